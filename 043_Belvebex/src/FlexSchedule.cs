@@ -1,0 +1,91 @@
+using C1.C1Schedule;
+using C1.Win.C1FlexGrid;
+namespace Belvebex
+{
+   public class FlexSchedule : C1.Win.C1FlexGrid.C1FlexGrid
+    {
+       /// <summary>
+       /// Merges the cell with neighbours showing the same text, first across the row, then down
+       /// the column. The clip argument is not used.
+       /// </summary>
+       public override C1.Win.C1FlexGrid.CellRange GetMergedRange(int row, int col, bool clip)
+       {
+           C1.Win.C1FlexGrid.CellRange r = this.GetCellRange(row, col);
+
+           //Testa a célula á direita como celula de origem
+           int Cols = this.Cols.Count;
+           int Cols_Fixas = this.Cols.Fixed;
+
+           // The bound is Cols-1 because i+1 is read. The scan stops at the first different text,
+           // so c2 ends on the last equal column.
+           for (int i = r.c1; i < Cols-1; i++)
+           {
+               if (this.GetDataDisplay(r.r1, i) != this.GetDataDisplay(r.r1, i + 1))
+               {
+                   break;
+               }
+               r.c2 = i+1;
+
+
+           }
+
+           //Testa a célula à esquerda como celula de origem
+           for (int i = r.c1; i > Cols_Fixas; i--)
+           {
+
+               if (this.GetDataDisplay(r.r1, i) != this.GetDataDisplay(r.r1, i-1))
+               {
+                   break;
+               }
+               r.c1 = i-1;
+
+           }
+
+
+           //Testa a célula acima como celula de origem
+           int  Rows = this.Rows.Count;
+           int Rows_Fixas = this.Rows.Fixed;
+
+           // This compares column r.c1, which has already moved left, so vertical merging follows
+           // only the leftmost column of the row run.
+           for (int i = r.r1; i < Rows-1; i++)
+           {
+
+               if (this.GetDataDisplay(i, r.c1) != this.GetDataDisplay(i+1,r.c1))
+               {
+                   break;
+                   
+               }
+               r.r2 = i+1;
+
+           }
+
+           //Testa a célula abaixo como celula de origem
+           for (int i = r.r1; i > Rows_Fixas; i--)
+           {
+               if (this.GetDataDisplay(i, r.c1) != this.GetDataDisplay(i-1, r.c1))
+               {
+                   break;
+               }
+               r.r1 = i-1;
+               
+           }
+
+
+
+
+
+           return r;
+       }
+
+
+
+
+
+    }
+    
+
+
+
+
+}

@@ -1,0 +1,9 @@
+using System.Security.Principal;
+using System.Windows.Forms;
+
+namespace Belvebex.My
+{
+    internal class MyApplication
+    {
+    }
+}
