@@ -342,7 +342,7 @@ namespace ImportaXmlNFe
                  String text = "";
                  while ((line = streamReader1.ReadLine()) != null)
                  {
-                     text = line;
+                     text += line + Environment.NewLine;
                  }
 
                  LblMensagem.Text = "1 ";

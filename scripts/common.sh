@@ -1,0 +1,86 @@
+# What test.sh and start.sh share: the Debian packages, the MariaDB that stands in for the Oracle
+# server (127.0.0.1:1521, database and user "belvebex", sql_mode=ORACLE), the build, and the
+# settings files laid under the literal names the programs open. BELVEBEX_OUT and BELVEBEX_DB,
+# where set, give a build its own output folder and database.
+ROOT=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
+OUT=${BELVEBEX_OUT:-$ROOT/out}
+DB_NAME=${BELVEBEX_DB:-belvebex}
+DB_DIR=${BELVEBEX_DB_DIR:-/tmp/belvebex-db}
+DB_PORT=1521
+PACKAGES="mono-devel libgdiplus xvfb xauth mariadb-server mariadb-client"
+
+need_packages() {
+    local missing=""
+    for p in $PACKAGES; do
+        dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"
+    done
+    if [ -n "$missing" ]; then
+        echo "Installing:$missing"
+        apt-get update -qq >/dev/null
+        DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $missing >/dev/null
+    fi
+}
+
+db() {
+    mariadb -h 127.0.0.1 -P "$DB_PORT" -u root "$@"
+}
+
+start_db() {
+    if mariadb-admin -h 127.0.0.1 -P "$DB_PORT" -u root ping >/dev/null 2>&1; then
+        return 0
+    fi
+    mkdir -p "$DB_DIR"
+    if [ ! -d "$DB_DIR/data/mysql" ]; then
+        mariadb-install-db --user=mysql --datadir="$DB_DIR/data" --auth-root-authentication-method=normal \
+            --skip-test-db >"$DB_DIR/install.log" 2>&1
+    fi
+    chown -R mysql:mysql "$DB_DIR"
+    (setsid mariadbd --no-defaults --user=mysql --datadir="$DB_DIR/data" --socket="$DB_DIR/sock" \
+        --pid-file="$DB_DIR/pid" --port="$DB_PORT" --bind-address=127.0.0.1 --lower-case-table-names=1 \
+        --sql-mode=ORACLE,NO_BACKSLASH_ESCAPES,EMPTY_STRING_IS_NULL --character-set-server=utf8mb4 \
+        --collation-server=utf8mb4_general_ci --skip-log-bin --log-error="$DB_DIR/error.log" \
+        </dev/null >/dev/null 2>&1 &)
+    for _ in $(seq 1 60); do
+        mariadb-admin -h 127.0.0.1 -P "$DB_PORT" -u root ping >/dev/null 2>&1 && return 0
+        sleep 1
+    done
+    echo "MariaDB did not start; see $DB_DIR/error.log" >&2
+    return 1
+}
+
+# Loads db/ into a new database; with "if-missing", only where there is none yet.
+load_db() {
+    if [ "${1:-}" = "if-missing" ] && db -e "use $DB_NAME" 2>/dev/null; then
+        return 0
+    fi
+    db -e "drop database if exists $DB_NAME; create database $DB_NAME;
+           create user if not exists belvebex@'%' identified by 'belvebex';
+           create user if not exists belvebex@'localhost' identified by 'belvebex';
+           grant all on *.* to belvebex@'%'; grant all on *.* to belvebex@'localhost';" || return 1
+    local f
+    for f in "$ROOT/db/schema.sql" "$ROOT"/db/pending/*schema*.sql "$ROOT/db/seed.sql" "$ROOT"/db/pending/*seed*.sql; do
+        [ -f "$f" ] || continue
+        db "$DB_NAME" <"$f" || { echo "loading $f failed" >&2; return 1; }
+    done
+}
+
+build() {
+    dotnet build "$ROOT/Enterprise.sln" -nologo -v q -clp:ErrorsOnly "$@"
+}
+
+# The programs open their settings as Windows paths; under Mono each one is a file whose name is
+# the whole path, beside the program.
+lay_settings() {
+    local dir=${1:-$OUT}
+    sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/settings/sessaodba.xml" \
+        >"$dir/c:\\belvebex\\erp\\tabelas\\sessaodba.xml"
+}
+
+# Runs a command under Xvfb when there is no display.
+with_display() {
+    if [ -n "${DISPLAY:-}" ]; then
+        "$@"
+    else
+        xvfb-run -a -s "-screen 0 1280x1024x24" "$@"
+    fi
+}

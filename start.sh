@@ -1,0 +1,30 @@
+#!/usr/bin/env bash
+# Starts one program of the project: ./start.sh PROGRAM [args]. The names are listed in the
+# README (ImportaXmlNFe, ...). Builds when needed, starts the database when none runs, lays the
+# settings files beside the program and runs it under Mono (Xvfb when there is no display).
+set -uo pipefail
+source "$(dirname "$0")/scripts/common.sh"
+
+if [ $# -lt 1 ]; then
+    echo "usage: ./start.sh PROGRAM [args]" >&2
+    exit 2
+fi
+program=$1
+shift
+
+need_packages || exit 1
+start_db || exit 1
+load_db if-missing || exit 1
+
+exe=$(find "$OUT" -maxdepth 2 -name "$program.exe" 2>/dev/null | head -1)
+if [ -z "$exe" ]; then
+    build || exit 1
+    exe=$(find "$OUT" -maxdepth 2 -name "$program.exe" | head -1)
+fi
+if [ -z "$exe" ]; then
+    echo "no program named $program (see the README)" >&2
+    exit 2
+fi
+dir=$(dirname "$exe")
+lay_settings "$dir"
+cd "$dir" && with_display mono "$(basename "$exe")" "$@"

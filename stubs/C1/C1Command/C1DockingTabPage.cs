@@ -1,0 +1,31 @@
+// Stand-in for C1.Win.C1Command.C1DockingTabPage: a TabPage whose tab can be hidden; a hidden
+// page leaves its tab control and comes back at its place when shown again.
+using System.Windows.Forms;
+
+namespace C1.Win.C1Command
+{
+    public class C1DockingTabPage : TabPage
+    {
+        private TabControl owner;
+        private int place;
+
+        public bool TabVisible
+        {
+            get => owner == null;
+            set
+            {
+                if (!value && owner == null && Parent is TabControl tabs)
+                {
+                    owner = tabs;
+                    place = tabs.TabPages.IndexOf(this);
+                    tabs.TabPages.Remove(this);
+                }
+                else if (value && owner != null)
+                {
+                    owner.TabPages.Insert(System.Math.Min(place, owner.TabPages.Count), this);
+                    owner = null;
+                }
+            }
+        }
+    }
+}

@@ -1,0 +1,45 @@
+// Stand-in for C1.Win.C1TrueDBGrid.C1DisplayColumn: how a split shows a column; width and
+// visibility go to the DataGridView column beneath where there is one.
+namespace C1.Win.C1TrueDBGrid
+{
+    public class C1DisplayColumn
+    {
+        private int width = 100;
+        private bool visible = true;
+
+        internal C1DisplayColumn(C1DataColumn column)
+        {
+            DataColumn = column;
+        }
+
+        public C1DataColumn DataColumn { get; }
+
+        public Style Style { get; } = new Style();
+
+        public Style HeadingStyle { get; } = new Style();
+
+        public bool Locked { get; set; }
+
+        public int Width
+        {
+            get => DataColumn.GridColumn?.Width ?? width;
+            set
+            {
+                width = value;
+                if (DataColumn.GridColumn != null)
+                    DataColumn.GridColumn.Width = value;
+            }
+        }
+
+        public bool Visible
+        {
+            get => DataColumn.GridColumn?.Visible ?? visible;
+            set
+            {
+                visible = value;
+                if (DataColumn.GridColumn != null)
+                    DataColumn.GridColumn.Visible = value;
+            }
+        }
+    }
+}

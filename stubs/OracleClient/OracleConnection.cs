@@ -1,0 +1,145 @@
+// Stand-in for System.Data.OracleClient.OracleConnection. It reads HOST, PORT and SERVICE_NAME/SID
+// out of the TNS "DATA SOURCE=(DESCRIPTION=...)" string (the service is the MariaDB database),
+// User ID and Password from the rest, opens a MySqlConnector connection and puts the session in
+// sql_mode=ORACLE.
+using System.Data.Common;
+using System.Text.RegularExpressions;
+using MySqlConnector;
+
+namespace System.Data.OracleClient
+{
+    public sealed class OracleConnection : DbConnection, ICloneable
+    {
+        internal const string SqlMode = "ORACLE,NO_BACKSLASH_ESCAPES,EMPTY_STRING_IS_NULL";
+
+        private string connectionString = "";
+        internal MySqlConnection Inner;
+        internal OracleTransaction ActiveTransaction;
+
+        public OracleConnection() { }
+
+        public OracleConnection(string connectionString)
+        {
+            this.connectionString = connectionString ?? "";
+        }
+
+        public override string ConnectionString
+        {
+            get => connectionString;
+            set => connectionString = value ?? "";
+        }
+
+        public override string Database => Inner?.Database ?? "";
+
+        public override string DataSource => ToMySql(connectionString).Server;
+
+        public override string ServerVersion => Inner?.ServerVersion ?? "";
+
+        public override ConnectionState State => Inner?.State ?? ConnectionState.Closed;
+
+        /// <summary>The MariaDB connection string for an Oracle one.</summary>
+        internal static MySqlConnectionStringBuilder ToMySql(string oracle)
+        {
+            string rest = oracle ?? "";
+            string host = null, port = null, service = null;
+            Match source = Regex.Match(rest, @"DATA\s+SOURCE\s*=\s*(\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\)|[^;]*)", RegexOptions.IgnoreCase);
+            if (source.Success)
+            {
+                string description = source.Groups[1].Value;
+                host = Field(description, "HOST");
+                port = Field(description, "PORT");
+                service = Field(description, "SERVICE_NAME") ?? Field(description, "SID");
+                if (host == null)
+                    service = description.Trim();
+                rest = rest.Remove(source.Index, source.Length);
+            }
+            var builder = new MySqlConnectionStringBuilder
+            {
+                Server = host ?? Environment.GetEnvironmentVariable("ORACLE_STANDIN_HOST") ?? "127.0.0.1",
+                Port = uint.TryParse(port, out uint p) ? p : 1521,
+                Database = service ?? "",
+                AllowUserVariables = true,
+                IgnoreCommandTransaction = true,
+                SslMode = MySqlSslMode.None,
+                AllowPublicKeyRetrieval = true,
+                ConvertZeroDateTime = true,
+                CharacterSet = "utf8mb4",
+                DefaultCommandTimeout = 120
+            };
+            foreach (string pair in rest.Split(';'))
+            {
+                int eq = pair.IndexOf('=');
+                if (eq < 0)
+                    continue;
+                string key = pair.Substring(0, eq).Trim().ToUpperInvariant().Replace(" ", "");
+                string value = pair.Substring(eq + 1).Trim();
+                if (key == "USERID" || key == "UID" || key == "USER")
+                    builder.UserID = value;
+                else if (key == "PASSWORD" || key == "PWD")
+                    builder.Password = value;
+            }
+            return builder;
+        }
+
+        private static string Field(string description, string name)
+        {
+            Match m = Regex.Match(description, @"\(\s*" + name + @"\s*=\s*([^)\s]+)\s*\)", RegexOptions.IgnoreCase);
+            return m.Success ? m.Groups[1].Value : null;
+        }
+
+        public override void Open()
+        {
+            if (State == ConnectionState.Open)
+                return;
+            Inner = new MySqlConnection(ToMySql(connectionString).ConnectionString);
+            try
+            {
+                Inner.Open();
+                using (var mode = new MySqlCommand("SET SESSION sql_mode='" + SqlMode + "'", Inner))
+                    mode.ExecuteNonQuery();
+            }
+            catch (MySqlException ex)
+            {
+                throw new OracleException(ex);
+            }
+        }
+
+        public override void Close()
+        {
+            Inner?.Close();
+            ActiveTransaction = null;
+        }
+
+        public override void ChangeDatabase(string databaseName) => Inner.ChangeDatabase(databaseName);
+
+        public new OracleTransaction BeginTransaction() => (OracleTransaction)BeginDbTransaction(IsolationLevel.ReadCommitted);
+
+        public new OracleTransaction BeginTransaction(IsolationLevel il) => (OracleTransaction)BeginDbTransaction(il);
+
+        protected override DbTransaction BeginDbTransaction(IsolationLevel isolationLevel)
+        {
+            if (State != ConnectionState.Open)
+                throw new InvalidOperationException("Invalid operation. The connection is closed.");
+            if (isolationLevel == IsolationLevel.Unspecified)
+                isolationLevel = IsolationLevel.ReadCommitted;
+            ActiveTransaction = new OracleTransaction(this, Inner.BeginTransaction(isolationLevel));
+            return ActiveTransaction;
+        }
+
+        public new OracleCommand CreateCommand() => new OracleCommand { Connection = this };
+
+        protected override DbCommand CreateDbCommand() => CreateCommand();
+
+        public object Clone() => new OracleConnection(connectionString);
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing)
+            {
+                Inner?.Dispose();
+                Inner = null;
+            }
+            base.Dispose(disposing);
+        }
+    }
+}

@@ -1,0 +1,37 @@
+#!/usr/bin/env bash
+# Builds the solution and runs every test project under Mono and Xvfb against a freshly loaded
+# database; the last line says "N passed, N failed".
+set -uo pipefail
+source "$(dirname "$0")/scripts/common.sh"
+
+need_packages || exit 1
+start_db || exit 1
+load_db || exit 1
+build || exit 1
+
+RUNNER=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+passed=0 failed=0 skipped=0
+while IFS= read -r dll; do
+    dir=$(dirname "$dll")
+    lay_settings "$dir"
+    log=$(mktemp)
+    (cd "$dir" && with_display mono "$RUNNER" "$(basename "$dll")" -noshadow -parallel none) 2>&1 | tee "$log"
+    line=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" "$log" | tail -1)
+    if [ -z "$line" ]; then
+        echo "$(basename "$dll"): the runner gave no summary" >&2
+        failed=$((failed + 1))
+    else
+        read -r total errors fails skips < <(echo "$line" | sed -E 's/.*Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+), Skipped: ([0-9]+).*/\1 \2 \3 \4/')
+        passed=$((passed + total - fails - skips))
+        failed=$((failed + fails + errors))
+        skipped=$((skipped + skips))
+    fi
+    rm -f "$log"
+done < <(find "$OUT" -name '*.Tests.dll' | sort)
+
+if [ "$skipped" -gt 0 ]; then
+    echo "$passed passed, $failed failed, $skipped skipped"
+else
+    echo "$passed passed, $failed failed"
+fi
+[ "$failed" -eq 0 ] && [ "$passed" -gt 0 ]
