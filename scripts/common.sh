@@ -57,8 +57,9 @@ load_db() {
            create user if not exists belvebex@'%' identified by 'belvebex';
            create user if not exists belvebex@'localhost' identified by 'belvebex';
            grant all on *.* to belvebex@'%'; grant all on *.* to belvebex@'localhost';" || return 1
-    local f
-    for f in "$ROOT/db/schema.sql" "$ROOT"/db/pending/*schema*.sql "$ROOT/db/seed.sql" "$ROOT"/db/pending/*seed*.sql; do
+    # BELVEBEX_PENDING, where set, picks the parts whose pending SQL is loaded (a glob on NNN).
+    local f sel=${BELVEBEX_PENDING:-*}
+    for f in "$ROOT/db/schema.sql" "$ROOT"/db/pending/${sel}_*schema*.sql "$ROOT/db/seed.sql" "$ROOT"/db/pending/${sel}_*seed*.sql; do
         [ -f "$f" ] || continue
         db "$DB_NAME" <"$f" || { echo "loading $f failed" >&2; return 1; }
     done
