@@ -57,9 +57,13 @@ load_db() {
            create user if not exists belvebex@'%' identified by 'belvebex';
            create user if not exists belvebex@'localhost' identified by 'belvebex';
            grant all on *.* to belvebex@'%'; grant all on *.* to belvebex@'localhost';" || return 1
-    # BELVEBEX_PENDING, where set, picks the parts whose pending SQL is loaded (a glob on NNN).
-    local f sel=${BELVEBEX_PENDING:-*}
-    for f in "$ROOT/db/schema.sql" "$ROOT"/db/pending/${sel}_*schema*.sql "$ROOT/db/seed.sql" "$ROOT"/db/pending/${sel}_*seed*.sql; do
+    # BELVEBEX_PENDING, where set, picks the parts whose pending SQL is loaded (globs on NNN).
+    local f sel schemas="" seeds=""
+    for sel in ${BELVEBEX_PENDING:-*}; do
+        schemas="$schemas $(ls "$ROOT"/db/pending/${sel}_*schema*.sql 2>/dev/null)"
+        seeds="$seeds $(ls "$ROOT"/db/pending/${sel}_*seed*.sql 2>/dev/null)"
+    done
+    for f in "$ROOT/db/schema.sql" $schemas "$ROOT/db/seed.sql" $seeds; do
         [ -f "$f" ] || continue
         db "$DB_NAME" <"$f" || { echo "loading $f failed" >&2; return 1; }
     done
