@@ -82,6 +82,20 @@ namespace ClasseBelvebex.Tests
         }
 
         [Fact]
+        public void IPPermitidoAcceptsOnlyTheAddressesOfSistCheck()
+        {
+            ClasseBelvebex classe = Classe();
+            string ip = classe.IPRemoto();
+            Assert.Equal("localhost", ip);
+
+            classe.DBdml("delete from sist_check where ip = '" + ip + "'");
+            Assert.False(classe.IPPermitido());
+            classe.DBdml("insert into sist_check (ip) values ('" + ip + "')");
+            Assert.True(classe.IPPermitido());
+            classe.DBdml("delete from sist_check where ip = '" + ip + "'");
+        }
+
+        [Fact]
         public void MinhaGradeShowsTheTableWithTheColumnTitles()
         {
             ClasseBelvebex classe = Classe();

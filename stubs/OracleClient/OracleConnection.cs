@@ -2,6 +2,7 @@
 // out of the TNS "DATA SOURCE=(DESCRIPTION=...)" string (the service is the MariaDB database),
 // User ID and Password from the rest, opens a MySqlConnector connection and puts the session in
 // sql_mode=ORACLE.
+using System.Collections.Generic;
 using System.Data.Common;
 using System.Text.RegularExpressions;
 using MySqlConnector;
@@ -101,6 +102,27 @@ namespace System.Data.OracleClient
             catch (MySqlException ex)
             {
                 throw new OracleException(ex);
+            }
+        }
+
+        private static readonly Dictionary<string, List<string>> bareFunctions = new Dictionary<string, List<string>>();
+
+        /// <summary>The functions of this database that take no arguments.</summary>
+        internal List<string> BareFunctions()
+        {
+            string key = Inner.DataSource + ":" + Inner.Database;
+            lock (bareFunctions)
+            {
+                if (bareFunctions.TryGetValue(key, out List<string> names))
+                    return names;
+                names = new List<string>();
+                using (var command = new MySqlCommand("select routine_name from information_schema.routines r where routine_schema = database() and routine_type = 'FUNCTION' " +
+                    "and not exists (select 1 from information_schema.parameters p where p.specific_schema = r.routine_schema and p.specific_name = r.routine_name and p.parameter_mode is not null)", Inner))
+                using (MySqlDataReader reader = command.ExecuteReader())
+                    while (reader.Read())
+                        names.Add(reader.GetString(0));
+                bareFunctions[key] = names;
+                return names;
             }
         }
 

@@ -58,11 +58,12 @@ namespace System.Data.OracleClient
 
         /// <summary>
         /// MariaDB's TO_CHAR takes dates only: TO_CHAR(x) becomes CONCAT(x), and TO_CHAR(x, format)
-        /// the schema's ora_to_char, which formats numbers and dates as Oracle does.
+        /// the schema's ora_to_char, which formats numbers and dates as Oracle does. A function
+        /// without arguments named without parentheses (Oracle allows it) gets them.
         /// </summary>
-        public static string RewriteFunctions(string sql)
+        public static string RewriteFunctions(string sql, ICollection<string> bareFunctions)
         {
-            if (string.IsNullOrEmpty(sql) || sql.IndexOf("to_char", StringComparison.OrdinalIgnoreCase) < 0)
+            if (string.IsNullOrEmpty(sql))
                 return sql;
             var result = new StringBuilder(sql.Length + 16);
             int i = 0;
@@ -90,13 +91,15 @@ namespace System.Data.OracleClient
                         if (close > 0)
                         {
                             for (int a = 0; a < args.Count; a++)
-                                args[a] = RewriteFunctions(args[a]);
+                                args[a] = RewriteFunctions(args[a], bareFunctions);
                             result.Append(args.Count == 1 ? "concat(" + args[0] + ")" : "ora_to_char(" + args[0] + ", " + args[1] + ")");
                             i = close + 1;
                             continue;
                         }
                     }
                     result.Append(name);
+                    if ((open >= sql.Length || sql[open] != '(') && (end >= sql.Length || sql[end] != '.') && Contains(bareFunctions, name))
+                        result.Append("()");
                     i = end;
                     continue;
                 }
