@@ -132,6 +132,7 @@ create table sist_empresa (
   razao_social varchar2(100),
   fantasia varchar2(60),
   cnpj varchar2(20),
+  cidade number(10),
   primary key (empresa, filial)
 )
 /
@@ -144,7 +145,29 @@ create table sist_usuario (
   email varchar2(100),
   empresa number(5),
   filial number(5),
-  ativo varchar2(1) default 'S'
+  ativo varchar2(1) default 'S',
+  perfil_acesso number(5),
+  permite_chat varchar2(1),
+  inativa_correntista varchar2(1),
+  acesso_completo varchar2(1),
+  data_inativo date,
+  repres number(7),
+  setor number(6),
+  exclui_chat varchar2(1),
+  ddd_fone number(4),
+  fone varchar2(15),
+  permite_cupom varchar2(1),
+  tipo_usuario_cupom varchar2(1),
+  replica_sales varchar2(1),
+  nome varchar2(100),
+  data_cadastro date,
+  acesso_usuarios varchar2(1),
+  acesso_hospedes varchar2(1),
+  acesso_apto_valores varchar2(1),
+  acesso_produto_servicos varchar2(1),
+  acesso_lancto_diarias varchar2(1),
+  acesso_reservas varchar2(1),
+  acesso_fechamento_caixa varchar2(1)
 )
 /
 
@@ -173,6 +196,7 @@ create table sist_programas_campos (
   campo varchar2(60) not null,
   campo_label varchar2(60),
   mostrar varchar2(1) default 'S',
+  descricao varchar2(100),
   primary key (programa, campo)
 )
 /
@@ -251,4 +275,2043 @@ create table nfe_leitura (
   seq_lote number(10),
   xml_nfe clob
 )
+/
+
+-- ---------------------------------------------------------------------------------------------
+-- Registers and modules: the tables, views and functions of the data-access libraries
+-- (SBegin ... SMarketing) and of the lookup lists (ComboBelvebex), written from their SQL.
+-- ---------------------------------------------------------------------------------------------
+
+-- Tables, views and functions that the data adapters of SControle (system and party registers) name, written from their SQL.
+-- Each statement ends with a line holding only "/".
+
+-- The update log that the licence screens read lives in its own schema, atualizacao.
+create database if not exists atualizacao
+/
+
+create table begincliente (
+  codigo number(10) not null,
+  nome varchar2(100),
+  nivel number,
+  grupo number,
+  endereco varchar2(100),
+  numero varchar2(7),
+  bairro varchar2(50),
+  cidade varchar2(100),
+  estado varchar2(2),
+  cep varchar2(9),
+  fone_celular number,
+  fone number,
+  email varchar2(100),
+  data_nascimento date,
+  login_cadastro number,
+  data_cadastro date,
+  primary key (codigo)
+)
+/
+
+create table beginnivel (
+  codigo number(5) not null,
+  descricao varchar2(100),
+  celular number,
+  fone number,
+  data_nasc date,
+  endereco varchar2(100),
+  numero varchar2(7),
+  e_mail varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table begingrupo (
+  nivel number(10) not null,
+  codigo number(5) not null,
+  descricao varchar2(100),
+  celular number,
+  fone number,
+  data_nasc date,
+  endereco varchar2(100),
+  numero varchar2(7),
+  e_mail varchar2(100),
+  primary key (codigo, nivel)
+)
+/
+
+create table admm_produto_fornecedor (
+  empresa number(10) not null,
+  produto varchar2(20) not null,
+  fornecedor number(7) not null,
+  login number,
+  codigo_fabricante varchar2(20),
+  ultima_atualizacao varchar2(100),
+  data date,
+  primary key (empresa, produto, fornecedor)
+)
+/
+
+create table cpag_fornecedor (
+  lote_minimo number,
+  dias_entrega number,
+  prazo_pagto varchar2(50),
+  codigo number(10) not null,
+  prazo_frete number,
+  tipo number,
+  conta_contabil number,
+  veiculo varchar2(7),
+  despesas_administrativa number,
+  baixa date,
+  condicao_pagto number,
+  veiculo_proprio varchar2(1),
+  modalidade number,
+  informacoes_adicionais varchar2(2000),
+  nit_inss_pis number,
+  entidade_sindical varchar2(15),
+  hora_embarque date,
+  replicar_registro varchar2(1),
+  replicar_atualizacao varchar2(1),
+  primary key (codigo)
+)
+/
+
+create table fisc_nat_operacao (
+  codigo number(5) not null,
+  descricao varchar2(200),
+  tipo_nota number,
+  operacao_icms number,
+  operacao_ipi number,
+  cupom_fiscal varchar2(1),
+  movimenta_estoque varchar2(1),
+  ativo varchar2(1),
+  sequencial number(2) not null,
+  gera_cobranca varchar2(1),
+  entrada_saida varchar2(1),
+  situacao_trib varchar2(10),
+  controle_fiscal number,
+  credito_imobilizado varchar2(1),
+  especie_nf number,
+  primary key (codigo, sequencial)
+)
+/
+
+create table sist_estado (
+  codigo number(10) not null,
+  pais number(5),
+  descricao varchar2(100),
+  sigla varchar2(10),
+  perc_icms number,
+  desconto number,
+  perc_icms_entrada number,
+  codigo_ibge number,
+  retem_st varchar2(1),
+  perc_fcp number,
+  primary key (codigo)
+)
+/
+
+create table coml_regiao (
+  regiao varchar2(10) not null,
+  nome varchar2(100),
+  primary key (regiao)
+)
+/
+
+create table agen_telefone (
+  codigo number(10) not null,
+  nome varchar2(100),
+  pessoa_contato varchar2(100),
+  fone varchar2(20),
+  celular varchar2(20),
+  fax varchar2(20),
+  e_mail varchar2(100),
+  correntista number,
+  fone_alternativo varchar2(20),
+  whatsapp varchar2(30),
+  primary key (codigo)
+)
+/
+
+create table coml_tipo_cliente (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table sist_perfil (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  data_criacao date,
+  tipo_liberacao varchar2(2),
+  empresa number,
+  filial number,
+  permite_chat varchar2(1),
+  inativa_correntista varchar2(1),
+  possui_privilegios varchar2(1),
+  primary key (codigo)
+)
+/
+
+create table sist_perfil_empresas (
+  perfil number(10) not null,
+  empresa number(10) not null,
+  filial number(10) not null,
+  primary key (perfil, empresa, filial)
+)
+/
+
+create table sist_perfil_parametros (
+  valor varchar2(100),
+  parametro number(10) not null,
+  perfil number(10) not null,
+  primary key (perfil, parametro)
+)
+/
+
+create table sist_perfil_programas (
+  perfil number(10) not null,
+  programa number(10) not null,
+  data_permissao date,
+  login number,
+  primary key (perfil, programa)
+)
+/
+
+create table sist_programas (
+  titulo varchar2(100),
+  codigo number(10) not null,
+  modulo_05 number,
+  tipo varchar2(1),
+  tipo_negocio number,
+  tipo_programa number,
+  path varchar2(200),
+  obs varchar2(1000),
+  primary key (codigo)
+)
+/
+
+create table sist_programas_relatorio (
+  programa number(10) not null,
+  parametro varchar2(30) not null,
+  descricao varchar2(30),
+  sequencia number,
+  tipo_campo number,
+  alimentar_campo number,
+  tamanho_campo number,
+  primary key (programa, parametro)
+)
+/
+
+create table sist_unidade (
+  unidade varchar2(10) not null,
+  nome varchar2(30),
+  primary key (unidade)
+)
+/
+
+create table sist_correntista (
+  codigo number(10) not null,
+  cpf_cnpj varchar2(14),
+  nome varchar2(100),
+  endereco varchar2(50),
+  bairro varchar2(50),
+  cidade number,
+  cep varchar2(9),
+  fone varchar2(15),
+  celular varchar2(15),
+  fax varchar2(15),
+  e_mail varchar2(200),
+  banco number,
+  agencia varchar2(6),
+  conta varchar2(12),
+  obs varchar2(4000),
+  insc_estadual varchar2(20),
+  bloqueado varchar2(1),
+  baixa date,
+  data_cadastro date,
+  home_page varchar2(200),
+  nome_fantasia varchar2(100),
+  digito_conta varchar2(2),
+  digito_agencia varchar2(2),
+  grupo_economico number,
+  pessoa_contato varchar2(60),
+  motivo_bloqueio varchar2(500),
+  data_bloqueio date,
+  usuario_bloqueio number,
+  numero varchar2(6),
+  complemento varchar2(100),
+  insc_municipal number,
+  ddd_celular number,
+  ddd_fax number,
+  ddd_fone number,
+  fone_2 varchar2(50),
+  ddd_fone_2 varchar2(15),
+  login number,
+  nome_titulo_conta varchar2(60),
+  caixa_postal varchar2(10),
+  rg varchar2(15),
+  comissao number,
+  usuario_cadastro number,
+  data_alteracao date,
+  optante_simples varchar2(1),
+  banco_2 number,
+  agencia_2 varchar2(6),
+  digito_agencia_2 varchar2(2),
+  conta_2 varchar2(12),
+  digito_conta_2 varchar2(2),
+  nome_titular_conta_2 varchar2(60),
+  primary key (codigo)
+)
+/
+
+create table cpag_fornecedor_veiculo (
+  fornecedor number(10) not null,
+  veiculo varchar2(7) not null,
+  primary key (fornecedor, veiculo)
+)
+/
+
+create table cpag_fornecedor_baixa_credito (
+  fornecedor number(10) not null,
+  fornecedor_lib number(10) not null,
+  primary key (fornecedor, fornecedor_lib)
+)
+/
+
+create table sist_correntista_atividade (
+  correntista number(10) not null,
+  atividade varchar2(10) not null,
+  municipio number,
+  primary key (correntista, atividade)
+)
+/
+
+create table cont_contabilista (
+  codigo number(10) not null,
+  crc varchar2(15),
+  baixa date,
+  primary key (codigo)
+)
+/
+
+create table coml_repres (
+  codigo number(10) not null,
+  comissao number,
+  cota number,
+  supervisor number,
+  regiao varchar2(10),
+  tipo varchar2(1),
+  conta_contabil number,
+  tipo_comissao number,
+  usuario number,
+  comissao_faturamento number,
+  comissao_liquidacao number,
+  comissao_reduzida number,
+  comissao_fixa number,
+  login number,
+  gerente_vendas number,
+  tabela_preco number,
+  baixa date,
+  representante_ferias varchar2(1),
+  primary key (codigo)
+)
+/
+
+create table coml_repres_regiao (
+  repres number(10) not null,
+  regiao varchar2(10) not null,
+  primary key (repres, regiao)
+)
+/
+
+create table admm_qualidade_iso (
+  codigo number(10) not null,
+  tipo number,
+  descricao varchar2(30),
+  peso number,
+  primary key (codigo)
+)
+/
+
+create table coml_cliente (
+  codigo number(10) not null,
+  ende_cob varchar2(50),
+  bairro_cob varchar2(50),
+  cidade_cob number,
+  cep_cob varchar2(10),
+  suframa number,
+  limite_credito number,
+  credito_lib varchar2(1),
+  paletizado varchar2(1),
+  cantoneira varchar2(1),
+  plastificado varchar2(1),
+  fitado varchar2(1),
+  previsao_vendas number,
+  livre_comercio varchar2(1),
+  codigo_obs_nf number,
+  descontos number,
+  banco_cobranca number,
+  conta_contabil number,
+  home_page varchar2(100),
+  capital_social number,
+  data_nasc_fundacao date,
+  naturalidade number,
+  local_trab varchar2(100),
+  endereco_trab varchar2(100),
+  bairro_trab varchar2(100),
+  cep_trab varchar2(10),
+  cidade_trab number,
+  fone_trab varchar2(15),
+  data_admissao date,
+  salario number,
+  fone_cob varchar2(15),
+  estado_civil number,
+  pai varchar2(100),
+  mae varchar2(100),
+  conjugue varchar2(100),
+  data_ultima_compra date,
+  emitir_nota varchar2(1),
+  condicao_pagto number,
+  prazo_pagto varchar2(50),
+  taxa_embarque number,
+  cobrar_taxa varchar2(15),
+  sos number,
+  taxa_cobranca number,
+  obs_confidencial varchar2(1000),
+  ende_entrega varchar2(50),
+  bairro_entrega varchar2(50),
+  cidade_entrega number,
+  cep_entrega varchar2(9),
+  distancia number,
+  fone_entrega varchar2(15),
+  cargo varchar2(50),
+  flg_impfotolito varchar2(1),
+  cobranca_bancaria varchar2(1),
+  repres number,
+  vendedor_externo number,
+  tabela_prazo number,
+  permite_alterar_prazo varchar2(1),
+  regiao_cliente varchar2(10),
+  classif_financeira varchar2(3),
+  numero_ent varchar2(6),
+  numero_cob varchar2(6),
+  exibe_vencto_fatura varchar2(1),
+  consumidor_final varchar2(1),
+  tabela_preco number,
+  liberacao_pedido date,
+  login number,
+  tipo_cliente number,
+  obs_comercial varchar2(4000),
+  agrupa_fatura varchar2(1),
+  limite_fixo_variavel varchar2(1),
+  transportadora number,
+  perc_limite_credito number,
+  tipo_frete varchar2(3),
+  classif_fiscal number,
+  caixa_postal_cob varchar2(10),
+  fax_cob varchar2(15),
+  identidade varchar2(30),
+  sexo varchar2(1),
+  dia_semana_pagto number,
+  tipo_caminhao number,
+  vencto_cadastro date,
+  imprimir_data_saida_nf varchar2(1),
+  tabela_impostos varchar2(1),
+  complemento_cob varchar2(100),
+  codigo_endereco_cob number,
+  cpf_conjuge varchar2(15),
+  cnpj_empresa_trab varchar2(14),
+  carteira_motorista number,
+  registro_motorista number,
+  categoria_motorista varchar2(3),
+  emissao_motorista date,
+  validade_motorista date,
+  nacionalidade varchar2(30),
+  pesquisa_satisfacao varchar2(1),
+  data_pesquisa_satisfacao date,
+  nacionalidade_conjugue varchar2(100),
+  estado_civil_conjuge number,
+  endereco_conjuge varchar2(50),
+  fone_conjuge varchar2(15),
+  profissao_conjugue varchar2(100),
+  gera_comissao varchar2(1),
+  data_nasc_conjugue date,
+  rg_conjuge varchar2(15),
+  local_trabalho_conjuge varchar2(50),
+  salario_conjuge number,
+  data_admissao_conjuge date,
+  outras_rendas number,
+  frequencia_visita varchar2(2),
+  visita_segunda varchar2(1),
+  visita_terca varchar2(1),
+  visita_quarta varchar2(1),
+  visita_quinta varchar2(1),
+  visita_sexta varchar2(1),
+  visita_sabado varchar2(1),
+  ordem_visita number,
+  volume_medio_semanal number,
+  valor_medio_semanal number,
+  volume_semanal_concor_a number,
+  volume_semanal_concor_b number,
+  volume_semanal_concor_c number,
+  volume_semanal_concor_d number,
+  volume_semanal_concor_e number,
+  motivo_inativacao number,
+  tipo_sos varchar2(1),
+  nao_faturar_icms varchar2(1),
+  pre_cadastro number,
+  apara number,
+  valor_apara number,
+  baixa date,
+  primary key (codigo)
+)
+/
+
+create table coml_cliente_contato (
+  cliente number(10) not null,
+  codigo number(10) not null,
+  cpf varchar2(11),
+  contato varchar2(30),
+  cargo varchar2(20),
+  email varchar2(50),
+  celular varchar2(12),
+  aniversario date,
+  data_cadastro date,
+  msn varchar2(50),
+  sexo varchar2(1),
+  fone_contato varchar2(12),
+  repres_empresa varchar2(1),
+  primary key (cliente, codigo)
+)
+/
+
+create table coml_cliente_dias_semana_pgto (
+  cliente number(10) not null,
+  dia number(1) not null,
+  marcado varchar2(1),
+  dia_extenso varchar2(20),
+  primary key (cliente, dia)
+)
+/
+
+create table coml_cliente_dias_faturar (
+  cliente number(10) not null,
+  dia number(2) not null,
+  marcado varchar2(1),
+  primary key (cliente, dia)
+)
+/
+
+create table coml_cliente_atendimento (
+  empresa number,
+  codigo number(10) not null,
+  data_contato date not null,
+  informacao varchar2(4000),
+  login number,
+  primary key (codigo, data_contato)
+)
+/
+
+create table sist_licenca_clientes (
+  codigo number(10) not null,
+  chave varchar2(100),
+  descricao varchar2(100),
+  data_limite_uso date,
+  data_instalacao date,
+  tipo_negocio varchar2(100),
+  numero_licenca varchar2(100),
+  atualizacao_apartir_de varchar2(100),
+  atualizacao_ate_dia varchar2(100),
+  versao_atual varchar2(100),
+  cnpj_contrato varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table coml_contrato (
+  cliente varchar2(100),
+  data_encerramento date,
+  codigo number(10)
+)
+/
+
+create table if not exists atualizacao.atualizados (
+  cnpj varchar2(100),
+  chave varchar2(50),
+  ip varchar2(100),
+  maquina varchar2(100),
+  data_atualizado date,
+  local_arquivo varchar2(100),
+  codigo_erro varchar2(100),
+  sessao_atualizada varchar2(100),
+  usuario_atualizado varchar2(100),
+  codigo_arquivo varchar2(100)
+)
+/
+
+create table if not exists atualizacao.robozenthi (
+  sac varchar2(100),
+  codigo number(10) not null,
+  arquivo varchar2(100),
+  data date,
+  tipo_atualizacao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table user_financeiro (
+  data date,
+  descricao varchar2(100),
+  credito number,
+  debito number,
+  codigo number(5) not null,
+  login number(5) not null,
+  primary key (login, codigo)
+)
+/
+
+create table sist_ruas (
+  codigo number(5) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table sist_bairro (
+  codigo number(5) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table sist_pais (
+  codigo number(5) not null,
+  sigla varchar2(2),
+  codigo_siscomex number,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table sist_estado_cfop (
+  empresa number(5) not null,
+  estado number(4) not null,
+  tipo_saida number(3) not null,
+  cfop number(5) not null,
+  cfop_seq number(2) not null,
+  filial number(5) not null,
+  primary key (empresa, filial, estado, cfop, cfop_seq, tipo_saida)
+)
+/
+
+create table sist_cidade (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  estado number,
+  ibge number,
+  codigo_dipj number,
+  regiao varchar2(10),
+  num_lojas number,
+  previsao_venda number,
+  ddd number,
+  pib number,
+  pop_urbana number,
+  pop_rural number,
+  latitude varchar2(10),
+  longitude varchar2(10),
+  area varchar2(12),
+  altitude varchar2(10),
+  ano_criacao number,
+  primary key (codigo)
+)
+/
+
+create table enge_processo_producao (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(40),
+  custo number,
+  qtde_dias number,
+  processo_tecnico varchar2(40),
+  origem_processo varchar2(1),
+  maquina number,
+  sequencia number,
+  tempo number,
+  setup varchar2(1),
+  situacao number,
+  data_inativo date,
+  login_que_inativou number,
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_produto_servicos (
+  empresa number(10) not null,
+  produto varchar2(20) not null,
+  servico varchar2(20),
+  fornecedor number,
+  qtde number,
+  valor_unitario number,
+  sequencia number(20) not null,
+  primary key (empresa, produto, sequencia)
+)
+/
+
+create table enge_maquina (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  valor_hora_maquina number,
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_produto_usinagem (
+  empresa number(10) not null,
+  maquina varchar2(20),
+  produto varchar2(20) not null,
+  horas number,
+  sequencia number(20) not null,
+  horas_estimadas number,
+  primary key (empresa, produto, sequencia)
+)
+/
+
+create table enge_produto_kit (
+  empresa number(10) not null,
+  filial number(10) not null,
+  codigo_kit varchar2(40) not null,
+  produto varchar2(40) not null,
+  qtde number,
+  valor_item number,
+  primary key (empresa, filial, produto, codigo_kit)
+)
+/
+
+create table enge_produto_mestre (
+  empresa number(10) not null,
+  codigo varchar2(20) not null,
+  codigo_barra varchar2(15),
+  descricao varchar2(100),
+  data_cadastro date,
+  data_inativo date,
+  portifolio varchar2(1),
+  controla_estoque varchar2(1),
+  vende_unitario varchar2(10),
+  linha number,
+  formato number,
+  estoque_minimo number,
+  estoque_maximo number,
+  grupo varchar2(10),
+  sub_grupo varchar2(10),
+  pei varchar2(10),
+  m3 number,
+  classif_fiscal varchar2(20),
+  colecao number,
+  unidade varchar2(10),
+  tipo_produto varchar2(10),
+  estoque varchar2(10),
+  data_fabricacao date,
+  aplicacao varchar2(1000),
+  qtde_por_caixa number,
+  situacao_tributaria varchar2(10),
+  nom_abreviado varchar2(50),
+  marca number,
+  prazo_garantia number,
+  conta_custo number,
+  conta_ativo number,
+  unidade_uso varchar2(10),
+  qtde_por_pallets number,
+  tolerancia_nota number,
+  fator_conversao number,
+  familia_produto number,
+  complemento varchar2(150),
+  obs varchar2(500),
+  codigo_fabricante_mestre varchar2(30),
+  local_estoque varchar2(50),
+  pilha number,
+  filial_pilha number,
+  codigo_nbm varchar2(10),
+  limite_estoque_negativo varchar2(10),
+  lote_minimo_compra number,
+  largura number,
+  altura number,
+  tipo_material varchar2(10),
+  comissao number,
+  login number,
+  peso_bruto number,
+  peso_liquido number,
+  revisao varchar2(30),
+  posicao varchar2(30),
+  modelo varchar2(30),
+  local_modelo number,
+  grau_dificuldade number,
+  comprimento number,
+  m2 number,
+  conjunto varchar2(30),
+  dimensoes varchar2(20),
+  bitola varchar2(30),
+  litros number,
+  tonalidade varchar2(10),
+  pecas varchar2(20),
+  atualiza_custo_ficha varchar2(10),
+  imagem blob,
+  desenho varchar2(30),
+  dureza varchar2(20),
+  materia_prima varchar2(1),
+  tipo_embalagem number,
+  embalagem_especial varchar2(80),
+  genero_produto varchar2(4),
+  extipi varchar2(5),
+  fator number,
+  peso_estimado number,
+  peso_bruto_1 number,
+  peso_bruto_2 number,
+  peso_bruto_3 number,
+  peso_usinado_1 number,
+  peso_usinado_2 number,
+  peso_usinado_3 number,
+  polegada varchar2(20),
+  espessura number,
+  comissao_embalamento number,
+  comissao_mesa number,
+  comissao_despenca number,
+  cor varchar2(5),
+  peso varchar2(1),
+  cst_ipi number,
+  cfop_venda number,
+  cfop_compra number,
+  origem_situacao_tributaria varchar2(10),
+  excecao_ibpt number,
+  lote_multiplo number,
+  processo number,
+  certificado_pcp number,
+  peso_realbolo_1 number,
+  peso_realbolo_2 number,
+  peso_realbolo_3 number,
+  peso_realbrutoalim_1 number,
+  peso_realbrutoalim_2 number,
+  peso_realbrutoalim_3 number,
+  certif_analise_quimica varchar2(1),
+  certif_tratamento_termico varchar2(1),
+  certif_particulas_magneticas varchar2(1),
+  certif_outros varchar2(1),
+  certif_dureza_em_hb varchar2(1),
+  certif_balanceamento varchar2(1),
+  certif_liquido_penetrante varchar2(1),
+  certif_dimensional varchar2(1),
+  certif_ultra_som varchar2(1),
+  certif_ensaio_mecanico varchar2(1),
+  tipo_processo number,
+  protecao number,
+  inci varchar2(100),
+  controla_lote varchar2(1),
+  kit varchar2(1),
+  unidade_exp varchar2(10),
+  fator_exp number,
+  cest varchar2(10),
+  login_alteracao number,
+  data_alteracao date,
+  figura number,
+  modelo_tipo varchar2(100),
+  luva_exo_tipo varchar2(100),
+  qtde_luva number,
+  caixa_macho_tipo varchar2(100),
+  qtde_macho number,
+  indic_prop_estoque number,
+  cod_prop_estoque number,
+  codigo_barra_proprio varchar2(1),
+  conta_custo_receita number,
+  sif varchar2(30),
+  exige_ctacusto_entr_nota varchar2(100),
+  origem_produto varchar2(100),
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_produto (
+  empresa number(10) not null,
+  produto varchar2(20) not null,
+  produto_mestre varchar2(20) not null,
+  codigo_barra varchar2(20),
+  validade date,
+  descricao varchar2(100),
+  desc_similar varchar2(50),
+  nome_fantasia varchar2(30),
+  desc_complementar varchar2(50),
+  comissao number,
+  cor varchar2(20),
+  tamanho varchar2(20),
+  tonalidade varchar2(20),
+  bitola varchar2(30),
+  classificacao varchar2(20),
+  peso_bruto varchar2(20),
+  peso_liquido varchar2(20),
+  peso_compl_bruto number,
+  peso_compl_bruto2 number,
+  peso_compl_liquido number,
+  peso_compl_liquido2 number,
+  comprimento varchar2(20),
+  largura varchar2(20),
+  altura number,
+  data_inativo date,
+  data_cadastro date,
+  login varchar2(20),
+  codigo_barra_14 varchar2(20),
+  codigo_fabricante varchar2(20),
+  complemento varchar2(150),
+  pontos number,
+  comissao_fat number,
+  comissao_liq number,
+  bonus number,
+  login_alteracao number,
+  numero_serie varchar2(30),
+  primary key (empresa, produto, produto_mestre)
+)
+/
+
+create table enge_produto_mestre_conversao (
+  empresa number(10) not null,
+  produto varchar2(20) not null,
+  unidade varchar2(6) not null,
+  fator number,
+  primary key (empresa, produto, unidade)
+)
+/
+
+create table enge_aplicacao (
+  codigo number(10) not null,
+  ativo varchar2(1),
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_produto_tipo (
+  codigo varchar2(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_tipo_protecao (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_nao_conformidade (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_op_situacao (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_tamanho (
+  codigo varchar2(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_medidas (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_laudo_inspecao (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_produto_marca (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  marca_associada number,
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_parada_motivo (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_defeito (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_solucao (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_acao_preventiva (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_disposicao (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  controle number,
+  descricao varchar2(100),
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_desenhista (
+  codigo number(10) not null,
+  ativo varchar2(1),
+  nome varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_formato (
+  codigo number(10) not null,
+  nome varchar2(100),
+  pecas_caixa number,
+  m2_caixas number,
+  peso_bruto number,
+  peso_liquido number,
+  caixa_palet number,
+  kg_m2 number,
+  primary key (codigo)
+)
+/
+
+create table enge_produto_cor (
+  empresa number(10) not null,
+  cor varchar2(10) not null,
+  ativo varchar2(2),
+  descricao varchar2(100),
+  primary key (empresa, cor)
+)
+/
+
+create table enge_material_tipo (
+  empresa number(10) not null,
+  codigo varchar2(10) not null,
+  descricao varchar2(100),
+  sequencia number,
+  codigo_internacional varchar2(50),
+  dureza varchar2(20),
+  aq_c_minima number,
+  aq_c_maxima number,
+  aq_mn_minima number,
+  aq_mn_maxima number,
+  aq_si_minima number,
+  aq_si_maxima number,
+  aq_p_minima number,
+  aq_p_maxima number,
+  aq_s_minima number,
+  aq_s_maxima number,
+  aq_cr_minima number,
+  aq_cr_maxima number,
+  aq_ni_minima number,
+  aq_ni_maxima number,
+  aq_mo_minima number,
+  aq_mo_maxima number,
+  aq_v_minima number,
+  aq_v_maxima number,
+  dureza_01_minima number,
+  dureza_01_maxima number,
+  dureza_02_minima number,
+  dureza_02_maxima number,
+  dureza_03_minima number,
+  dureza_03_maxima number,
+  dureza_04_minima number,
+  dureza_04_maxima number,
+  dureza_05_minima number,
+  dureza_05_maxima number,
+  dureza_06_minima number,
+  dureza_06_maxima number,
+  dureza_07_minima number,
+  dureza_07_maxima number,
+  dureza_08_minima number,
+  dureza_08_maxima number,
+  dureza_09_minima number,
+  dureza_09_maxima number,
+  dureza_10_minima number,
+  dureza_10_maxima number,
+  data_inativo date,
+  primary key (empresa, codigo)
+)
+/
+
+create table enge_grau_dificuldade (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table coml_ambientes (
+  empresa number(10) not null,
+  ambiente number(10) not null,
+  descricao varchar2(100),
+  primary key (empresa, ambiente)
+)
+/
+
+create table admm_familia_produto (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  nome varchar2(100),
+  codigo_pai varchar2(100),
+  codigo_barras varchar2(20),
+  conta_contabil number,
+  pontos_fidelidade number,
+  primary key (empresa, codigo)
+)
+/
+
+create table admm_grupo (
+  empresa number(10) not null,
+  codigo varchar2(10) not null,
+  nome varchar2(100),
+  descricao_tabela_preco varchar2(100),
+  codigo_barra varchar2(20),
+  ativo varchar2(1),
+  primary key (empresa, codigo)
+)
+/
+
+create table admm_sub_grupo (
+  empresa number(10) not null,
+  grupo varchar2(10) not null,
+  sub_grupo varchar2(10) not null,
+  nome varchar2(100),
+  permite_desconto varchar2(1),
+  conta_contabil number,
+  ativo varchar2(1),
+  primary key (empresa, grupo, sub_grupo)
+)
+/
+
+create table enge_colecao (
+  codigo number(10) not null,
+  nome varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table enge_linha (
+  colecao number(10) not null,
+  linha number(10) not null,
+  descricao varchar2(100),
+  primary key (colecao, linha)
+)
+/
+
+create table enge_produto_tipo_estoque (
+  tipo varchar2(10) not null,
+  estoque number(2) not null,
+  primary key (tipo, estoque)
+)
+/
+
+create table enge_produto_certificado (
+  empresa number(10) not null,
+  produto varchar2(20) not null,
+  certificado varchar2(500),
+  data date,
+  usuario number,
+  codigo number(5) not null,
+  data_cadastro date,
+  nota_fiscal varchar2(50),
+  obs varchar2(500),
+  primary key (empresa, produto, codigo)
+)
+/
+
+create table enge_reclamacao (
+  empresa number(10) not null,
+  filial number(10) not null,
+  protocolo number(20) not null,
+  lote varchar2(20),
+  produto varchar2(20),
+  situacao number,
+  data_reclame date,
+  data_finalizacao date,
+  responsavel varchar2(100),
+  reclamacao varchar2(4000),
+  solucao varchar2(4000),
+  setor varchar2(6),
+  codigo_nao_conforme number,
+  primary key (empresa, filial, protocolo)
+)
+/
+
+create table enge_produto_similar (
+  empresa number(10) not null,
+  produto varchar2(20) not null,
+  similar varchar2(20) not null,
+  qualidade varchar2(20),
+  comentario varchar2(1000),
+  primary key (empresa, produto, similar)
+)
+/
+
+create table enge_produto_agregado (
+  empresa number(10) not null,
+  produto varchar2(20) not null,
+  agregado varchar2(20) not null,
+  primary key (empresa, produto, agregado)
+)
+/
+
+create table enge_cliche_op (
+  empresa number,
+  filial number,
+  codigo number,
+  contato varchar2(100),
+  aprovado_por varchar2(100),
+  cliente varchar2(100),
+  faturar_para varchar2(100),
+  vendedor varchar2(100),
+  data_entrada date,
+  data_entrega date,
+  usuario number,
+  data_sistema date,
+  situacao varchar2(100),
+  obs varchar2(4000),
+  job varchar2(100),
+  chave_op number(10) not null,
+  numero_fornecedor varchar2(100),
+  primary key (chave_op)
+)
+/
+
+create table enge_cliche_op_produto (
+  chave_op number,
+  chave_produto varchar2(100) not null,
+  empresa number,
+  produto varchar2(100),
+  lineatura varchar2(100),
+  unidade_largura varchar2(100),
+  qtde number,
+  layout varchar2(100),
+  acabamento varchar2(100),
+  tamanho_margem varchar2(100),
+  obs varchar2(4000),
+  situacao varchar2(100),
+  impressao_recorte varchar2(100),
+  outros_acabamento varchar2(100),
+  primary key (chave_produto)
+)
+/
+
+create table enge_cliche_op_produto_mp (
+  chave_op number,
+  chave_mp number(15) not null,
+  chave_produto varchar2(100),
+  empresa number,
+  mp varchar2(100),
+  qtde number,
+  unidade varchar2(100),
+  primary key (chave_mp)
+)
+/
+
+create table enge_cliche_op_etapa (
+  empresa number(10) not null,
+  filial number(10) not null,
+  op number(10) not null,
+  sequencia number(3) not null,
+  produto varchar2(10) not null,
+  etapa varchar2(100),
+  data_hora_inicio date,
+  data_hora_fim date,
+  operador varchar2(100),
+  tipo varchar2(100),
+  obs varchar2(4000),
+  perda varchar2(100),
+  mp_aproveitada varchar2(100),
+  primary key (empresa, filial, op, produto, sequencia)
+)
+/
+
+create table esto_pilha (
+  empresa number(10) not null,
+  filial number(10) not null,
+  pilha number(7) not null,
+  limite_qtde number,
+  formato number,
+  grupo varchar2(4),
+  liberada varchar2(1),
+  descricao varchar2(30),
+  prateleira varchar2(15),
+  rua varchar2(15),
+  primary key (empresa, filial, pilha)
+)
+/
+
+create table esto_operacao (
+  codigo number(10) not null,
+  nome varchar2(50),
+  tipo_movto varchar2(1),
+  permitir_movto_usuario varchar2(1),
+  primary key (codigo)
+)
+/
+
+create table esto_tipo (
+  estoque number(10) not null,
+  nome varchar2(50),
+  permite_movto varchar2(1),
+  primary key (estoque)
+)
+/
+
+create table esto_prateleira (
+  empresa number(10) not null,
+  filial number(10) not null,
+  prateleira varchar2(15) not null,
+  rua varchar2(15) not null,
+  descricao varchar2(30),
+  primary key (empresa, filial, prateleira, rua)
+)
+/
+
+create table crec_cobranca (
+  codigo number(10) not null,
+  nome varchar2(100),
+  titulo_descontado varchar2(1),
+  primary key (codigo)
+)
+/
+
+create table finc_fluxo_caixa_saldo_inicial (
+  empresa number(10) not null,
+  filial number(10) not null,
+  conta number(5) not null,
+  descricao varchar2(100),
+  saldo number,
+  primary key (empresa, filial, conta)
+)
+/
+
+create table finc_fluxo_caixa_previsao (
+  empresa number(10) not null,
+  filial number,
+  conta number,
+  descricao varchar2(100),
+  vencto date,
+  credito number,
+  debito number,
+  codigo number(10) not null,
+  primary key (empresa, codigo)
+)
+/
+
+create table cont_conta_banco (
+  codigo number(10) not null,
+  nome varchar2(100),
+  cnb number,
+  agencia varchar2(6),
+  digito_agencia varchar2(1),
+  conta_corrente varchar2(15),
+  digito_conta varchar2(2),
+  limite_especial number,
+  contato varchar2(25),
+  fone varchar2(15),
+  fax varchar2(15),
+  endereco varchar2(100),
+  bairro varchar2(100),
+  cidade number,
+  cep varchar2(10),
+  contrato varchar2(20),
+  data_abertura_conta date,
+  data_vencto_cadastro date,
+  data_cadastro date,
+  login_cadastro number,
+  ativo varchar2(1),
+  data_inativo date,
+  usuario_inativacao number,
+  ultimo_bordero number,
+  conta_contabil number,
+  historico_cont_contabil number,
+  desc_hist_contabil varchar2(200),
+  conta_contabil_desconto number,
+  historico_cont_desconto number,
+  desc_hist_desconto varchar2(200),
+  conta_contabil_abat_dp_desc number,
+  historico_cont_abat number,
+  desc_hist_abat varchar2(200),
+  conta_contab_desconto_pagto number,
+  hist_contabil_desconto_pagto number,
+  desc_hist_desconto_pagto varchar2(200),
+  ultimo_arquivo number,
+  ultimo_bordero_cpag number,
+  ultimo_arquivo_cpag number,
+  sequencia_cheque number,
+  path_bordero_remessa varchar2(100),
+  path_bordero_retorno varchar2(100),
+  especie_bordero number,
+  dias_credito number,
+  protegida varchar2(1),
+  sequencia_bloqueto number,
+  codigo_cedente varchar2(20),
+  operacao_cedente varchar2(3),
+  codigo_cedente_reduzido varchar2(8),
+  convenio varchar2(8),
+  tipo_cobranca number,
+  taxa_boleto_bancario number,
+  protestar number,
+  modalidade_cobranca number,
+  carteira_impressa_boleto varchar2(3),
+  seq_bordero_folha number,
+  path_bordero_folha varchar2(200),
+  empresa number(10) not null,
+  filial number(10) not null,
+  carteira number,
+  carteira_sem_registro number,
+  tipo_layout number,
+  praca_cobranca varchar2(1),
+  fornecedor number,
+  primary key (codigo, empresa, filial)
+)
+/
+
+create table cont_conta_banco_contrato (
+  empresa number(10) not null,
+  filial number(10) not null,
+  codigo number(10) not null,
+  conta number,
+  produto varchar2(100),
+  valor_contratado number,
+  valor_parcela number,
+  parcelas number,
+  data_inicio date,
+  data_final date,
+  taxa_contrato number,
+  taxa_real number,
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table cont_banco_layout (
+  conta number(10) not null,
+  valor varchar2(40),
+  campo varchar2(10) not null,
+  empresa number(10) not null,
+  filial number(10) not null,
+  primary key (empresa, filial, conta, campo)
+)
+/
+
+create table cont_banco_layout_padrao (
+  campo varchar2(10) not null,
+  descricao varchar2(50),
+  tamanho number,
+  tipo_conteudo varchar2(1),
+  obs varchar2(2000),
+  banco number(10) not null,
+  tipo number(10) not null,
+  primary key (banco, tipo, campo)
+)
+/
+
+create table cont_banco (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  path_bordero varchar2(100),
+  ultimo_arquivo number,
+  logomarca blob,
+  codigo_digito_boleto varchar2(10),
+  carteiras_homologadas varchar2(200),
+  cnab_homologado varchar2(30),
+  texto_local_pagto_1 varchar2(120),
+  texto_local_pagto_2 varchar2(120),
+  instrucoes_1 varchar2(150),
+  instrucoes_2 varchar2(150),
+  boleto_uso_banco varchar2(20),
+  nome_abreviado varchar2(10),
+  ultimo_arquivo_folha number,
+  primary key (codigo)
+)
+/
+
+create table cont_especie_titulo (
+  banco number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (banco, codigo)
+)
+/
+
+create table cont_movto_remessa (
+  banco number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (banco, codigo)
+)
+/
+
+create table crec_tipo_movto_retorno (
+  cnb number(10) not null,
+  codigo number(10) not null,
+  nome varchar2(100),
+  cobranca number,
+  primary key (cnb, codigo)
+)
+/
+
+create table crec_tipo_ocorrencia_retorno (
+  cnb number(10) not null,
+  codigo number(10) not null,
+  nome varchar2(100),
+  primary key (cnb, codigo)
+)
+/
+
+create table cpag_bordero_tipo_movto (
+  banco number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (banco, codigo)
+)
+/
+
+create table cpag_tipo_ocorrencia_retorno (
+  cnb number(10) not null,
+  codigo number(10) not null,
+  nome varchar2(100),
+  codigo_operacao varchar2(10),
+  primary key (cnb, codigo)
+)
+/
+
+create table crec_motivo_rejeicao (
+  cnb number(10) not null,
+  rejeicao number(10) not null,
+  codigo_operacao varchar2(10),
+  descricao varchar2(100),
+  ocorrencia number(10) not null,
+  rowid bigint not null auto_increment unique,
+  primary key (cnb, ocorrencia, rejeicao)
+)
+/
+
+create table crec_titulo_situacao (
+  codigo number(10) not null,
+  nome varchar2(100),
+  permite_movto varchar2(1),
+  primary key (codigo)
+)
+/
+
+create table crec_alinea (
+  codigo number(10) not null,
+  nome varchar2(100),
+  cheque_devolvido varchar2(1),
+  primary key (codigo)
+)
+/
+
+create table cpag_titulo_tipo (
+  codigo number(10) not null,
+  nome varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table cpag_bordero_forma_lancto (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table cont_banco_praca_cobranca (
+  banco number(10) not null,
+  cep number(10) not null,
+  primary key (banco, cep)
+)
+/
+
+create table hotl_apto (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  valor number,
+  capacidade number,
+  primary key (codigo)
+)
+/
+
+create table hotl_itens_consumo (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  data_cadastro date,
+  valor number,
+  foto blob,
+  ativo varchar2(1),
+  primary key (codigo)
+)
+/
+
+create table hotl_hospede (
+  codigo number(10) not null,
+  nome varchar2(100),
+  endereco varchar2(100),
+  numero varchar2(6),
+  bairro varchar2(100),
+  cidade varchar2(100),
+  estado_pais varchar2(100),
+  identidade varchar2(100),
+  fone varchar2(100),
+  e_mail varchar2(100),
+  data_cadastro date,
+  acompanhante varchar2(100),
+  empresa varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table hotl_reserva (
+  codigo number(12) not null,
+  data_cadastro date,
+  data_inicio date,
+  data_fim date,
+  hospede number,
+  apto number,
+  valor_diaria number,
+  valor_adiantamento number,
+  usuario_reserva number,
+  usuario_entrada number,
+  total_despesa number,
+  valor_dolar number,
+  pagto_dinheiro number,
+  pagto_cheque number,
+  pagto_cartao number,
+  pagto_faturado number,
+  pagto_cortesia number,
+  taxa number,
+  data_fechamento date,
+  usuario_fechamento number,
+  situacao number,
+  obs varchar2(4000),
+  primary key (codigo)
+)
+/
+
+create table hotl_reserva_despesas (
+  codigo number(12) not null,
+  data date,
+  reserva number,
+  despesa number,
+  qtde number,
+  valor_unitario number,
+  usuario number,
+  usuario_estorno number,
+  fechamento date,
+  data_estorno date,
+  primary key (codigo)
+)
+/
+
+create table hotl_grafico (
+  data date,
+  apto varchar2(100),
+  usuario number,
+  valor_diaria number,
+  despesas number,
+  recebido number
+)
+/
+
+create table hotl_tipo_apto (
+  tipo varchar2(10) not null,
+  descricao varchar2(100),
+  valor number,
+  primary key (tipo)
+)
+/
+
+create table hotl_proforma (
+  codigo number(10) not null,
+  nome varchar2(100),
+  telefone varchar2(100),
+  data_cadastro date,
+  usuario_cadastro number,
+  empresa varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table hotl_proforma_itens (
+  proforma number(10) not null,
+  periodo_inicial date,
+  periodo_final date,
+  quarto varchar2(3) not null,
+  qtde number,
+  primary key (proforma, quarto)
+)
+/
+
+create table mark_empresas (
+  nome_fantasia varchar2(100),
+  pessoa_contato varchar2(100),
+  fone varchar2(100),
+  data_agenda date,
+  representante number,
+  ramo_atividade number,
+  situacao_concluido_motivo number,
+  codigo number(10) not null,
+  empresa number(10),
+  regiao varchar2(10),
+  cidade number(10),
+  obs varchar2(4000),
+  primary key (codigo)
+)
+/
+
+create table mark_empresas_atendimento (
+  data_contato date,
+  login number,
+  empresa number(5) not null,
+  codigo number(10) not null,
+  informacao varchar2(4000)
+)
+/
+
+create table mark_situacao_concluido (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table mark_pontos_fidelidade (
+  empresa number(10) not null,
+  codigo number(15) not null,
+  representante number,
+  cliente number,
+  data date,
+  historico varchar2(500),
+  pontos number,
+  vencto date,
+  tipo number,
+  primary key (codigo, empresa)
+)
+/
+
+create table enge_produto_classif (
+  empresa number(10) not null,
+  classificacao varchar2(20) not null,
+  descricao varchar2(200),
+  primary key (empresa, classificacao)
+)
+/
+
+create table rhum_setor (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(200),
+  primary key (empresa, codigo)
+)
+/
+
+create table cust_plano_contas (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  titulo varchar2(100),
+  conta_pai number(10),
+  nivel number(15,4),
+  primary key (empresa, codigo)
+)
+/
+
+create table fisc_classif_fiscal (
+  codigo varchar2(20) not null,
+  descricao varchar2(200),
+  reduzido varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table cont_plano_contas (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  titulo varchar2(100),
+  nivel number(15,4),
+  reduzido varchar2(100),
+  primary key (empresa, codigo)
+)
+/
+
+create table cont_niveis (
+  empresa number(10) not null,
+  nivel number(15,4) not null,
+  tamanho number(15,4),
+  primary key (empresa, nivel)
+)
+/
+
+create table cont_historico_contabil (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(200),
+  primary key (empresa, codigo)
+)
+/
+
+create table sist_grupo_economico (
+  codigo number(10) not null,
+  descricao varchar2(200),
+  primary key (codigo)
+)
+/
+
+create table cust_produto_venda_mestre (
+  empresa number(10) not null,
+  filial number(10) not null,
+  tabela number(10) not null,
+  nome varchar2(100),
+  data_baixa date,
+  primary key (empresa, filial, tabela)
+)
+/
+
+create table fisc_atividade_municipal (
+  municipio number(10) not null,
+  codigo varchar2(20) not null,
+  descricao varchar2(200),
+  primary key (municipio, codigo)
+)
+/
+
+create table cpag_tipo_fornecedor (
+  codigo number(10) not null,
+  descricao varchar2(200),
+  primary key (codigo)
+)
+/
+
+create table cpag_modalidade_fornecedor (
+  codigo number(10) not null,
+  descricao varchar2(200),
+  primary key (codigo)
+)
+/
+
+create table coml_condicoes_pagto (
+  empresa number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(200),
+  primary key (empresa, codigo)
+)
+/
+
+create table cpag_veiculo (
+  placa varchar2(20) not null,
+  nome_motorista varchar2(100),
+  primary key (placa)
+)
+/
+
+create table sist_correntista_empresa (
+  correntista number(10) not null,
+  empresa number(10) not null,
+  primary key (correntista, empresa)
+)
+/
+
+create table enge_produto_genero (
+  codigo varchar2(20) not null,
+  descricao varchar2(200),
+  primary key (codigo)
+)
+/
+
+create table fisc_classif_fiscal_extipi (
+  classif_fiscal varchar2(20) not null,
+  codigo_ex varchar2(20) not null,
+  descricao varchar2(200),
+  primary key (classif_fiscal, codigo_ex)
+)
+/
+
+create table sist_tipo_negocio (
+  codigo number(10) not null,
+  descricao varchar2(200),
+  primary key (codigo)
+)
+/
+
+create table sist_moeda (
+  codigo number(10) not null,
+  sigla varchar2(20),
+  primary key (codigo)
+)
+/
+
+create table coml_pedido (
+  empresa number(10) not null,
+  filial number(10) not null,
+  pedido number(10) not null,
+  cliente number(10),
+  repres number(10),
+  emissao date,
+  situacao varchar2(100),
+  primary key (empresa, filial, pedido)
+)
+/
+
+create table cust_produto_venda (
+  empresa number(10) not null,
+  filial number(10) not null,
+  codigo_tabela number(10) not null,
+  produto varchar2(20) not null,
+  valor_liquido number(15,4),
+  preco_vista number(15,4),
+  valor_liquido_sos number(15,4),
+  idsales varchar2(100),
+  primary key (empresa, filial, codigo_tabela, produto)
+)
+/
+
+create table if not exists atualizacao.tabela_erros (
+  codigo number(10) not null primary key,
+  descricao varchar2(200)
+)
+/
+
+-- A customer is a party of sist_correntista with its commercial data in coml_cliente.
+create or replace view v_coml_cliente as
+select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b.celular, b.fax, b.e_mail, b.banco, b.agencia, b.conta, b.obs, b.insc_estadual, b.bloqueado, b.data_cadastro, b.nome_fantasia, b.digito_conta, b.digito_agencia, b.grupo_economico, b.pessoa_contato, b.motivo_bloqueio, b.data_bloqueio, b.usuario_bloqueio, b.numero, b.complemento, b.insc_municipal, b.ddd_celular, b.ddd_fax, b.ddd_fone, b.fone_2, b.ddd_fone_2, b.nome_titulo_conta, b.caixa_postal, b.rg, b.comissao, b.usuario_cadastro, b.data_alteracao, b.optante_simples, b.banco_2, b.agencia_2, b.digito_agencia_2, b.conta_2, b.digito_conta_2, b.nome_titular_conta_2
+  from coml_cliente a, sist_correntista b
+ where a.codigo = b.codigo
+/
+
+-- A sales representative is a party of sist_correntista with its data in coml_repres.
+create or replace view v_coml_repres as
+select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b.celular, b.fax, b.e_mail, b.banco, b.agencia, b.conta, b.obs, b.insc_estadual, b.bloqueado, b.data_cadastro, b.home_page, b.nome_fantasia, b.digito_conta, b.digito_agencia, b.grupo_economico, b.pessoa_contato, b.motivo_bloqueio, b.data_bloqueio, b.usuario_bloqueio, b.numero, b.complemento, b.insc_municipal, b.ddd_celular, b.ddd_fax, b.ddd_fone, b.fone_2, b.ddd_fone_2, b.nome_titulo_conta, b.caixa_postal, b.rg, b.usuario_cadastro, b.data_alteracao, b.optante_simples, b.banco_2, b.agencia_2, b.digito_agencia_2, b.conta_2, b.digito_conta_2, b.nome_titular_conta_2
+  from coml_repres a, sist_correntista b
+ where a.codigo = b.codigo
+/
+
+-- A supplier is a party of sist_correntista with its purchasing data in cpag_fornecedor; atividade
+-- is the party's first activity.
+create or replace view v_cpag_fornecedor as
+select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b.celular, b.fax, b.e_mail, b.banco, b.agencia, b.conta, b.obs, b.insc_estadual, b.bloqueado, b.data_cadastro, b.home_page, b.nome_fantasia, b.digito_conta, b.digito_agencia, b.grupo_economico, b.pessoa_contato, b.motivo_bloqueio, b.data_bloqueio, b.usuario_bloqueio, b.numero, b.complemento, b.insc_municipal, b.ddd_celular, b.ddd_fax, b.ddd_fone, b.fone_2, b.ddd_fone_2, b.login, b.nome_titulo_conta, b.caixa_postal, b.rg, b.comissao, b.usuario_cadastro, b.data_alteracao, b.optante_simples, b.banco_2, b.agencia_2, b.digito_agencia_2, b.conta_2, b.digito_conta_2, b.nome_titular_conta_2,
+       (select min(c.atividade) from sist_correntista_atividade c where c.correntista = a.codigo) atividade
+  from cpag_fornecedor a, sist_correntista b
+ where a.codigo = b.codigo
+/
+
+-- The password a new user gets: its text encoded as ClasseBelvebex.CriptaSenha encodes ("E"):
+-- each character's code times the length, in four digits.
+create or replace function f_senha_user(p_texto varchar2, p_tipo varchar2) return varchar2 as
+  r varchar2(4000) := '';
+  i int := 1;
+begin
+  if p_tipo <> 'E' or p_texto is null then
+    return null;
+  end if;
+  while i <= char_length(p_texto) loop
+    r := r || lpad(ascii(substr(p_texto, i, 1)) * char_length(p_texto), 4, '0');
+    i := i + 1;
+  end loop;
+  return r;
+end;
+/
+
+-- A product (enge_produto) with the data of its master product; desc_produto is the product's own
+-- description, else the master's.
+create or replace view v_enge_produto_cadastro as
+select a.*, nvl(a.descricao, b.descricao) desc_produto, b.portifolio, b.controla_estoque, b.vende_unitario, b.linha, b.formato, b.estoque_minimo, b.estoque_maximo, b.grupo, b.sub_grupo, b.pei, b.m3, b.classif_fiscal, b.colecao, b.unidade, b.tipo_produto, b.estoque, b.data_fabricacao, b.aplicacao, b.qtde_por_caixa, b.situacao_tributaria, b.nom_abreviado, b.marca, b.prazo_garantia, b.conta_custo, b.conta_ativo, b.unidade_uso, b.qtde_por_pallets, b.tolerancia_nota, b.fator_conversao, b.familia_produto, b.obs, b.codigo_fabricante_mestre, b.local_estoque, b.pilha, b.filial_pilha, b.codigo_nbm, b.limite_estoque_negativo, b.lote_minimo_compra, b.tipo_material, b.revisao, b.posicao, b.modelo, b.local_modelo, b.grau_dificuldade, b.m2, b.conjunto, b.dimensoes, b.litros, b.pecas, b.atualiza_custo_ficha, b.imagem, b.desenho, b.dureza, b.materia_prima, b.tipo_embalagem, b.embalagem_especial, b.genero_produto, b.extipi, b.fator, b.peso_estimado, b.peso_bruto_1, b.peso_bruto_2, b.peso_bruto_3, b.peso_usinado_1, b.peso_usinado_2, b.peso_usinado_3, b.polegada, b.espessura, b.comissao_embalamento, b.comissao_mesa, b.comissao_despenca, b.peso, b.cst_ipi, b.cfop_venda, b.cfop_compra, b.origem_situacao_tributaria, b.excecao_ibpt, b.lote_multiplo, b.processo, b.certificado_pcp, b.peso_realbolo_1, b.peso_realbolo_2, b.peso_realbolo_3, b.peso_realbrutoalim_1, b.peso_realbrutoalim_2, b.peso_realbrutoalim_3, b.certif_analise_quimica, b.certif_tratamento_termico, b.certif_particulas_magneticas, b.certif_outros, b.certif_dureza_em_hb, b.certif_balanceamento, b.certif_liquido_penetrante, b.certif_dimensional, b.certif_ultra_som, b.certif_ensaio_mecanico, b.tipo_processo, b.protecao, b.inci, b.controla_lote, b.kit, b.unidade_exp, b.fator_exp, b.cest, b.data_alteracao, b.figura, b.modelo_tipo, b.luva_exo_tipo, b.qtde_luva, b.caixa_macho_tipo, b.qtde_macho, b.indic_prop_estoque, b.cod_prop_estoque, b.codigo_barra_proprio, b.conta_custo_receita, b.sif, b.exige_ctacusto_entr_nota, b.origem_produto
+  from enge_produto a, enge_produto_mestre b
+ where a.empresa = b.empresa
+   and a.produto_mestre = b.codigo
+/
+
+-- The user's name, else the login.
+create or replace function f_sist_nome_usuario(p_codigo number) return varchar2 as
+  v varchar2(200);
+begin
+  select max(nvl(nome_usuario, login)) into v from sist_usuario where codigo = p_codigo;
+  return v;
+end;
+/
+
+-- Prospect companies with the names of their region and city and the date of the last contact.
+create or replace view v_mark_empresas as
+select a.empresa, a.codigo, a.nome_fantasia nome, a.pessoa_contato, a.fone telefone, a.ramo_atividade,
+       a.representante, a.data_agenda, r.nome nome_regiao, c.descricao desc_cidade,
+       a.situacao_concluido_motivo, a.obs,
+       (select max(t.data_contato) from mark_empresas_atendimento t where t.empresa = a.empresa and t.codigo = a.codigo) data_contato
+  from mark_empresas a
+  left join coml_regiao r on r.regiao = a.regiao
+  left join sist_cidade c on c.codigo = a.cidade
+/
+
+-- The product's sale price in a branch's price table (no table: the general one); 0 where it has none.
+create or replace function f_cust_preco_venda(p_empresa number, p_filial number, p_produto varchar2, p_tabela number) return number as
+  v_preco number(15,4);
+begin
+  select max(valor_liquido) into v_preco
+    from cust_produto_venda
+   where empresa = p_empresa and filial = p_filial and produto = p_produto and codigo_tabela = nvl(p_tabela, 0);
+  return nvl(v_preco, 0);
+end;
+/
+
+-- The title of a cost account.
+create or replace function f_cust_retorna_plano_contas(p_empresa number, p_conta number) return varchar2 as
+  v_titulo varchar2(100);
+begin
+  select max(titulo) into v_titulo from cust_plano_contas where empresa = p_empresa and codigo = p_conta;
+  return v_titulo;
+end;
+/
+
+-- An accounting code cut into its levels' digits (cont_niveis.tamanho) and joined by dots.
+create or replace function f_cont_mascara_conta(p_conta varchar2, p_empresa number) return varchar2 as
+  v_resto varchar2(100) := p_conta;
+  v_conta varchar2(200);
+begin
+  for n in (select tamanho from cont_niveis where empresa = p_empresa order by nivel) loop
+    exit when v_resto is null;
+    v_conta := v_conta || case when v_conta is null then '' else '.' end || substr(v_resto, 1, n.tamanho);
+    v_resto := substr(v_resto, n.tamanho + 1);
+  end loop;
+  return v_conta || v_resto;
+end;
+/
+
+-- The name of a city.
+create or replace function f_sist_retorna_cidade(p_cidade number) return varchar2 as
+  v_nome varchar2(4000);
+begin
+  select max(descricao) into v_nome from sist_cidade where codigo = p_cidade;
+  return v_nome;
+end;
 /

@@ -79,6 +79,9 @@ lay_settings() {
     local dir=${1:-$OUT}
     sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/settings/sessaodba.xml" \
         >"$dir/c:\\belvebex\\erp\\tabelas\\sessaodba.xml"
+    # SHotel reads its own session file (session NORVOBEX).
+    sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/040_SHotel/src/sessaodba.xml" \
+        >"$dir/c:\\solrotec\\hotel\\sessaodba.xml"
 }
 
 # Runs a command under Xvfb when there is no display.

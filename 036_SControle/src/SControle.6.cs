@@ -8,10 +8,8 @@ namespace SControle
     /// Builds Oracle data adapters whose select, update, insert and delete commands all share one
     /// connection obtained for the given session.
     /// </summary>
-    public class SControle
+    public partial class SControle
     {
-        private ClasseBelvebex.ClasseBelvebex Classe;
-        private OracleDataAdapter adapter;
 
 
         /// <summary>

@@ -223,6 +223,7 @@ namespace SControle
             cmdupdate.Parameters.Add(new OracleParameter(":DATA_NASC_FUNDACAO", OracleType.DateTime, 10, "DATA_NASC_FUNDACAO"));
             cmdupdate.Parameters.Add(new OracleParameter(":NATURALIDADE", OracleType.Number, 5, "NATURALIDADE"));
             cmdupdate.Parameters.Add(new OracleParameter(":LOCAL_TRAB", OracleType.VarChar, 100, "LOCAL_TRAB"));
+            cmdupdate.Parameters.Add(new OracleParameter(":ENDERECO_TRAB", OracleType.VarChar, 100, "ENDERECO_TRAB"));
             cmdupdate.Parameters.Add(new OracleParameter(":BAIRRO_TRAB", OracleType.VarChar, 100, "BAIRRO_TRAB"));
             cmdupdate.Parameters.Add(new OracleParameter(":CEP_TRAB", OracleType.VarChar, 10, "CEP_TRAB"));
             cmdupdate.Parameters.Add(new OracleParameter(":CIDADE_TRAB", OracleType.Number, 5, "CIDADE_TRAB"));
@@ -233,7 +234,7 @@ namespace SControle
             cmdupdate.Parameters.Add(new OracleParameter(":ESTADO_CIVIL", OracleType.Number, 2, "ESTADO_CIVIL"));
             cmdupdate.Parameters.Add(new OracleParameter(":PAI", OracleType.VarChar, 100, "PAI"));
             cmdupdate.Parameters.Add(new OracleParameter(":MAE", OracleType.VarChar, 100, "MAE"));
-            cmdupdate.Parameters.Add(new OracleParameter(":CONJUGE", OracleType.VarChar, 100, "CONJUGE"));
+            cmdupdate.Parameters.Add(new OracleParameter(":CONJUGUE", OracleType.VarChar, 100, "CONJUGUE"));
             cmdupdate.Parameters.Add(new OracleParameter(":DATA_ULTIMA_COMPRA", OracleType.DateTime, 10, "DATA_ULTIMA_COMPRA"));
             cmdupdate.Parameters.Add(new OracleParameter(":EMITIR_NOTA", OracleType.VarChar, 1, "EMITIR_NOTA"));
             cmdupdate.Parameters.Add(new OracleParameter(":CONDICAO_PAGTO", OracleType.Number, 2, "CONDICAO_PAGTO"));
@@ -296,13 +297,13 @@ namespace SControle
             cmdupdate.Parameters.Add(new OracleParameter(":NACIONALIDADE", OracleType.VarChar, 30, "NACIONALIDADE"));
             cmdupdate.Parameters.Add(new OracleParameter(":PESQUISA_SATISFACAO", OracleType.VarChar, 1, "PESQUISA_SATISFACAO"));
             cmdupdate.Parameters.Add(new OracleParameter(":DATA_PESQUISA_SATISFACAO", OracleType.DateTime, 10, "DATA_PESQUISA_SATISFACAO"));
-            cmdupdate.Parameters.Add(new OracleParameter(":NACIONALIDADE_CONJUGE", OracleType.VarChar, 30, "NACIONALIDADE_CONJUGE"));
+            cmdupdate.Parameters.Add(new OracleParameter(":NACIONALIDADE_CONJUGUE", OracleType.VarChar, 30, "NACIONALIDADE_CONJUGUE"));
             cmdupdate.Parameters.Add(new OracleParameter(":ESTADO_CIVIL_CONJUGE", OracleType.Number, 2, "ESTADO_CIVIL_CONJUGE"));
             cmdupdate.Parameters.Add(new OracleParameter(":ENDERECO_CONJUGE", OracleType.VarChar, 50, "ENDERECO_CONJUGE"));
             cmdupdate.Parameters.Add(new OracleParameter(":FONE_CONJUGE", OracleType.VarChar, 15, "FONE_CONJUGE"));
-            cmdupdate.Parameters.Add(new OracleParameter(":PROFISSAO_CONJUGE", OracleType.VarChar, 30, "PROFISSAO_CONJUGE"));
+            cmdupdate.Parameters.Add(new OracleParameter(":PROFISSAO_CONJUGUE", OracleType.VarChar, 30, "PROFISSAO_CONJUGUE"));
             cmdupdate.Parameters.Add(new OracleParameter(":GERA_COMISSAO", OracleType.VarChar, 1, "GERA_COMISSAO"));
-            cmdupdate.Parameters.Add(new OracleParameter(":DATA_NASC_CONJUGE", OracleType.DateTime, 10, "DATA_NASC_CONJUGE"));
+            cmdupdate.Parameters.Add(new OracleParameter(":DATA_NASC_CONJUGUE", OracleType.DateTime, 10, "DATA_NASC_CONJUGUE"));
             cmdupdate.Parameters.Add(new OracleParameter(":RG_CONJUGE", OracleType.VarChar, 15, "RG_CONJUGE"));
             cmdupdate.Parameters.Add(new OracleParameter(":LOCAL_TRABALHO_CONJUGE", OracleType.VarChar, 50, "LOCAL_TRABALHO_CONJUGE"));
             cmdupdate.Parameters.Add(new OracleParameter(":SALARIO_CONJUGE", OracleType.Number, 15, "SALARIO_CONJUGE"));
@@ -378,7 +379,7 @@ namespace SControle
             " :visita_quarta, :visita_quinta, :visita_sexta, :visita_sabado, :ordem_visita, :volume_medio_semanal, " +
             " :valor_medio_semanal, :volume_semanal_concor_a, :volume_semanal_concor_b, :volume_semanal_concor_c, " +
             " :volume_semanal_concor_d, :volume_semanal_concor_e, :motivo_inativacao, :tipo_sos, :nao_faturar_icms, " +
-            " :pre_cadastro, :apara, :valor_apara,baixa) ";
+            " :pre_cadastro, :apara, :valor_apara,:baixa) ";
             cmdinsert = null;
             cmdinsert = new OracleCommand(sql, cn);
             cmdinsert.CommandType = CommandType.Text;
@@ -407,6 +408,7 @@ namespace SControle
             cmdinsert.Parameters.Add(new OracleParameter(":DATA_NASC_FUNDACAO", OracleType.DateTime, 10, "DATA_NASC_FUNDACAO"));
             cmdinsert.Parameters.Add(new OracleParameter(":NATURALIDADE", OracleType.Number, 5, "NATURALIDADE"));
             cmdinsert.Parameters.Add(new OracleParameter(":LOCAL_TRAB", OracleType.VarChar, 100, "LOCAL_TRAB"));
+            cmdinsert.Parameters.Add(new OracleParameter(":ENDERECO_TRAB", OracleType.VarChar, 100, "ENDERECO_TRAB"));
             cmdinsert.Parameters.Add(new OracleParameter(":BAIRRO_TRAB", OracleType.VarChar, 100, "BAIRRO_TRAB"));
             cmdinsert.Parameters.Add(new OracleParameter(":CEP_TRAB", OracleType.VarChar, 10, "CEP_TRAB"));
             cmdinsert.Parameters.Add(new OracleParameter(":CIDADE_TRAB", OracleType.Number, 5, "CIDADE_TRAB"));
@@ -417,7 +419,7 @@ namespace SControle
             cmdinsert.Parameters.Add(new OracleParameter(":ESTADO_CIVIL", OracleType.Number, 2, "ESTADO_CIVIL"));
             cmdinsert.Parameters.Add(new OracleParameter(":PAI", OracleType.VarChar, 100, "PAI"));
             cmdinsert.Parameters.Add(new OracleParameter(":MAE", OracleType.VarChar, 100, "MAE"));
-            cmdinsert.Parameters.Add(new OracleParameter(":CONJUGE", OracleType.VarChar, 100, "CONJUGE"));
+            cmdinsert.Parameters.Add(new OracleParameter(":CONJUGUE", OracleType.VarChar, 100, "CONJUGUE"));
             cmdinsert.Parameters.Add(new OracleParameter(":DATA_ULTIMA_COMPRA", OracleType.DateTime, 10, "DATA_ULTIMA_COMPRA"));
             cmdinsert.Parameters.Add(new OracleParameter(":EMITIR_NOTA", OracleType.VarChar, 1, "EMITIR_NOTA"));
             cmdinsert.Parameters.Add(new OracleParameter(":CONDICAO_PAGTO", OracleType.Number, 2, "CONDICAO_PAGTO"));
@@ -479,13 +481,13 @@ namespace SControle
             cmdinsert.Parameters.Add(new OracleParameter(":NACIONALIDADE", OracleType.VarChar, 30, "NACIONALIDADE"));
             cmdinsert.Parameters.Add(new OracleParameter(":PESQUISA_SATISFACAO", OracleType.VarChar, 1, "PESQUISA_SATISFACAO"));
             cmdinsert.Parameters.Add(new OracleParameter(":DATA_PESQUISA_SATISFACAO", OracleType.DateTime, 10, "DATA_PESQUISA_SATISFACAO"));
-            cmdinsert.Parameters.Add(new OracleParameter(":NACIONALIDADE_CONJUGE", OracleType.VarChar, 30, "NACIONALIDADE_CONJUGE"));
+            cmdinsert.Parameters.Add(new OracleParameter(":NACIONALIDADE_CONJUGUE", OracleType.VarChar, 30, "NACIONALIDADE_CONJUGUE"));
             cmdinsert.Parameters.Add(new OracleParameter(":ESTADO_CIVIL_CONJUGE", OracleType.Number, 2, "ESTADO_CIVIL_CONJUGE"));
             cmdinsert.Parameters.Add(new OracleParameter(":ENDERECO_CONJUGE", OracleType.VarChar, 50, "ENDERECO_CONJUGE"));
             cmdinsert.Parameters.Add(new OracleParameter(":FONE_CONJUGE", OracleType.VarChar, 15, "FONE_CONJUGE"));
-            cmdinsert.Parameters.Add(new OracleParameter(":PROFISSAO_CONJUGE", OracleType.VarChar, 30, "PROFISSAO_CONJUGE"));
+            cmdinsert.Parameters.Add(new OracleParameter(":PROFISSAO_CONJUGUE", OracleType.VarChar, 30, "PROFISSAO_CONJUGUE"));
             cmdinsert.Parameters.Add(new OracleParameter(":GERA_COMISSAO", OracleType.VarChar, 1, "GERA_COMISSAO"));
-            cmdinsert.Parameters.Add(new OracleParameter(":DATA_NASC_CONJUGE", OracleType.DateTime, 10, "DATA_NASC_CONJUGE"));
+            cmdinsert.Parameters.Add(new OracleParameter(":DATA_NASC_CONJUGUE", OracleType.DateTime, 10, "DATA_NASC_CONJUGUE"));
             cmdinsert.Parameters.Add(new OracleParameter(":RG_CONJUGE", OracleType.VarChar, 15, "RG_CONJUGE"));
             cmdinsert.Parameters.Add(new OracleParameter(":LOCAL_TRABALHO_CONJUGE", OracleType.VarChar, 50, "LOCAL_TRABALHO_CONJUGE"));
             cmdinsert.Parameters.Add(new OracleParameter(":SALARIO_CONJUGE", OracleType.Number, 15, "SALARIO_CONJUGE"));

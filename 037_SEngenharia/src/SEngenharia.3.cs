@@ -3,7 +3,6 @@ using System.Data;
 using System.Data.OracleClient;
 using System.Data.Common;
 using System.Data.SqlClient;
-using ClasseBelvebex.ClasseBelvebex;
 
 namespace SEngenharia
 {
@@ -12,7 +11,7 @@ namespace SEngenharia
     /// fill a DataTable through the returned adapter and write changes back through the same
     /// adapter.
     /// </summary>
-    public class SEngenharia
+    public partial class SEngenharia
     {
         /// <summary>
         /// Returns one adapter that carries select, update, insert and delete commands for

@@ -4,10 +4,8 @@ using System.Data.OracleClient;
 
 namespace SEngenharia
 {
-    public class SEngenharia
+    public partial class SEngenharia
     {
-        private ClasseBelvebex.ClasseBelvebex Classe;
-        private OracleDataAdapter adapter;
 
         // Cliche Op
         public OracleDataAdapter ENGE_CLICHE_OP(string Sessao)

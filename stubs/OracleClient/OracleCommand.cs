@@ -141,7 +141,7 @@ namespace System.Data.OracleClient
             else
             {
                 var names = parameters.All.Select(p => p.BindName).ToList();
-                text.Append(OracleSql.RewriteBinds(OracleSql.RewriteFunctions(CommandText, connection.BareFunctions()), names));
+                text.Append(OracleSql.RewriteBinds(OracleSql.RewriteFunctions(OracleSql.RewriteOuterJoins(CommandText), connection.BareFunctions()), names));
                 foreach (OracleParameter p in parameters)
                     if (!IsOut(p))
                         command.Parameters.AddWithValue("@" + p.BindName, ToServer(p));

@@ -2,9 +2,12 @@
 // sql_mode=ORACLE runs. Binds ":name" of the command's parameters become MySqlConnector's
 // "@name"; an OUT bind assigned in a PL/SQL block (":name := x") becomes "SET @name = x".
 // Oracle built-ins that MariaDB lacks or takes otherwise are called through the schema's own
-// functions (see RewriteFunctions). Text inside quotes and comments is left alone.
+// functions (see RewriteFunctions); Oracle's (+) outer joins become LEFT JOINs (RewriteOuterJoins).
+// Text inside quotes and comments is left alone.
 using System.Collections.Generic;
+using System.Linq;
 using System.Text;
+using System.Text.RegularExpressions;
 
 namespace System.Data.OracleClient
 {
@@ -57,6 +60,141 @@ namespace System.Data.OracleClient
         }
 
         /// <summary>
+        /// Oracle's outer join marker, which MariaDB lacks: in a SELECT whose WHERE holds
+        /// "a.x = b.y(+)", table b is LEFT JOINed on the conditions that mark it, after the tables
+        /// its conditions name; the other tables of the FROM stay a cross join in parentheses.
+        /// Subqueries are rewritten the same way.
+        /// </summary>
+        public static string RewriteOuterJoins(string sql)
+        {
+            if (string.IsNullOrEmpty(sql) || sql.IndexOf("(+)", StringComparison.Ordinal) < 0)
+                return sql;
+            // Subqueries first: each "(select ...)" that holds a marker.
+            var text = new StringBuilder(sql.Length);
+            for (int i = 0; i < sql.Length; i++)
+            {
+                int skip = SkipQuotedOrComment(sql, i);
+                if (skip > i)
+                {
+                    text.Append(sql, i, skip - i);
+                    i = skip - 1;
+                    continue;
+                }
+                if (sql[i] == '(' && Regex.IsMatch(sql.Substring(i + 1), @"^\s*select\b", RegexOptions.IgnoreCase))
+                {
+                    Arguments(sql, i, out int close);
+                    if (close > 0)
+                    {
+                        text.Append('(').Append(RewriteOuterJoins(sql.Substring(i + 1, close - i - 1))).Append(')');
+                        i = close;
+                        continue;
+                    }
+                }
+                text.Append(sql[i]);
+            }
+            sql = text.ToString();
+            int from = TopLevel(sql, "from", 0), where = from < 0 ? -1 : TopLevel(sql, "where", from);
+            if (where < 0)
+                return sql;
+            int end = sql.Length;
+            foreach (string word in new[] { "group", "order", "having", "union", "connect", "start", "minus", "intersect", "for" })
+            {
+                int at = TopLevel(sql, word, where);
+                if (at >= 0 && at < end)
+                    end = at;
+            }
+            string fromText = sql.Substring(from + 4, where - from - 4), whereText = sql.Substring(where + 5, end - where - 5);
+            if (whereText.IndexOf("(+)", StringComparison.Ordinal) < 0 || TopLevel(whereText, "or", 0) >= 0)
+                return sql;
+            var items = Split(fromText, ",");
+            var aliases = new List<string>();
+            foreach (string item in items)
+            {
+                string[] words = item.Trim().Split((char[])null, StringSplitOptions.RemoveEmptyEntries);
+                string alias = words[words.Length - 1];
+                aliases.Add(alias.Substring(alias.LastIndexOf('.') + 1).ToLowerInvariant());
+            }
+            var kept = new List<string>();
+            var on = new Dictionary<string, List<string>>();
+            foreach (string condition in Split(whereText, "and"))
+            {
+                Match marked = Regex.Match(condition, @"(\w+)\.\w+\s*\(\+\)");
+                if (!marked.Success)
+                {
+                    kept.Add(condition.Trim());
+                    continue;
+                }
+                string alias = marked.Groups[1].Value.ToLowerInvariant();
+                if (!on.ContainsKey(alias))
+                    on[alias] = new List<string>();
+                on[alias].Add(condition.Replace("(+)", "").Trim());
+            }
+            var joined = new List<string>();
+            var inner = new List<string>();
+            for (int n = 0; n < items.Count; n++)
+                if (!on.ContainsKey(aliases[n]))
+                {
+                    inner.Add(items[n].Trim());
+                    joined.Add(aliases[n]);
+                }
+            string result = inner.Count == 1 ? inner[0] : "(" + string.Join(", ", inner) + ")";
+            var pending = Enumerable.Range(0, items.Count).Where(n => on.ContainsKey(aliases[n])).ToList();
+            while (pending.Count > 0)
+            {
+                // The next table joined is one whose conditions name only tables already joined.
+                int next = pending.Where(n => Regex.Matches(string.Join(" ", on[aliases[n]]), @"(\w+)\.\w+").Cast<Match>()
+                    .Select(m => m.Groups[1].Value.ToLowerInvariant())
+                    .All(a => a == aliases[n] || joined.Contains(a) || !aliases.Contains(a))).DefaultIfEmpty(pending[0]).First();
+                pending.Remove(next);
+                joined.Add(aliases[next]);
+                result += " left join " + items[next].Trim() + " on (" + string.Join(" and ", on[aliases[next]]) + ")";
+            }
+            return sql.Substring(0, from + 4) + " " + result + " " + (kept.Count > 0 ? "where " + string.Join(" and ", kept) + " " : "") + sql.Substring(end);
+        }
+
+        /// <summary>Where the keyword stands outside parentheses, quotes and comments from start on, or -1.</summary>
+        private static int TopLevel(string sql, string word, int start)
+        {
+            int depth = 0;
+            for (int i = start; i < sql.Length; i++)
+            {
+                int skip = SkipQuotedOrComment(sql, i);
+                if (skip > i)
+                {
+                    i = skip - 1;
+                    continue;
+                }
+                if (sql[i] == '(')
+                    depth++;
+                else if (sql[i] == ')')
+                    depth--;
+                else if (depth == 0 && string.Compare(sql, i, word, 0, word.Length, StringComparison.OrdinalIgnoreCase) == 0
+                    && (!IsNameStart(word[0]) || (i == 0 || !IsNamePart(sql[i - 1])) && (i + word.Length >= sql.Length || !IsNamePart(sql[i + word.Length]))))
+                    return i;
+            }
+            return -1;
+        }
+
+        /// <summary>The text cut at each top-level separator (a comma or a keyword such as "and").</summary>
+        private static List<string> Split(string sql, string separator)
+        {
+            var parts = new List<string>();
+            int start = 0, search = 0, at;
+            while ((at = TopLevel(sql, separator, search)) >= 0)
+            {
+                search = at + separator.Length;
+                string part = sql.Substring(start, at - start);
+                // The "and" of "between x and y" stays inside its condition.
+                if (separator == "and" && Regex.Matches(part, @"\bbetween\b", RegexOptions.IgnoreCase).Count > Regex.Matches(part, @"\band\b", RegexOptions.IgnoreCase).Count)
+                    continue;
+                parts.Add(part);
+                start = search;
+            }
+            parts.Add(sql.Substring(start));
+            return parts;
+        }
+
+        /// <summary>
         /// MariaDB's TO_CHAR takes dates only: TO_CHAR(x) becomes CONCAT(x), and TO_CHAR(x, format)
         /// the schema's ora_to_char, which formats numbers and dates as Oracle does. A function
         /// without arguments named without parentheses (Oracle allows it) gets them.
@@ -74,6 +212,20 @@ namespace System.Data.OracleClient
                 {
                     result.Append(sql, i, skip - i);
                     i = skip;
+                    continue;
+                }
+                if (char.IsDigit(sql[i]) && (i == 0 || !(IsNamePart(sql[i - 1]) || sql[i - 1] == '.')))
+                {
+                    // Oracle ends a number at its first letter ("1and" is "1 and"); MariaDB reads
+                    // "1and" as a name, so a word written against a number gets its space.
+                    int end = i;
+                    while (end < sql.Length && (char.IsDigit(sql[end]) || sql[end] == '.'))
+                        end++;
+                    result.Append(sql, i, end - i);
+                    bool exponent = end + 1 < sql.Length && char.ToLowerInvariant(sql[end]) == 'e' && (char.IsDigit(sql[end + 1]) || sql[end + 1] == '-' || sql[end + 1] == '+');
+                    if (end < sql.Length && IsNameStart(sql[end]) && !exponent)
+                        result.Append(' ');
+                    i = end;
                     continue;
                 }
                 if (IsNameStart(sql[i]) && (i == 0 || !(IsNamePart(sql[i - 1]) || sql[i - 1] == '.')))
@@ -96,6 +248,15 @@ namespace System.Data.OracleClient
                             i = close + 1;
                             continue;
                         }
+                    }
+                    // Oracle's date arithmetic in days: SYSDATE - 30 is MariaDB's SYSDATE - INTERVAL 30 DAY.
+                    Match days = string.Equals(name, "sysdate", StringComparison.OrdinalIgnoreCase)
+                        ? Regex.Match(sql.Substring(end), @"^\s*([-+])\s*(\d+)\b(?!\s*[*/.])") : Match.Empty;
+                    if (days.Success)
+                    {
+                        result.Append(name).Append(' ').Append(days.Groups[1].Value).Append(" interval ").Append(days.Groups[2].Value).Append(" day");
+                        i = end + days.Length;
+                        continue;
                     }
                     result.Append(name);
                     if ((open >= sql.Length || sql[open] != '(') && (end >= sql.Length || sql[end] != '.') && Contains(bareFunctions, name))

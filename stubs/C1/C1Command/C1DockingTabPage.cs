@@ -9,6 +9,10 @@ namespace C1.Win.C1Command
         private TabControl owner;
         private int place;
 
+        public System.Drawing.Color TabBackColor { get; set; }
+
+        public System.Drawing.Color TabBackColorSelected { get; set; }
+
         public bool TabVisible
         {
             get => owner == null;

@@ -25,7 +25,7 @@ namespace C1.Win.C1List
                 : (DataSource is ITypedList typed ? typed.GetItemProperties(null) : null);
             if (fields != null)
                 foreach (PropertyDescriptor field in fields)
-                    columns.Add(new C1DataColumn(field.Name, field.Name));
+                    columns.Add(new C1DataColumn(field.Name, field.Name) { List = this });
         }
 
         public C1DataColumnCollection Columns => columns;
@@ -35,5 +35,40 @@ namespace C1.Win.C1List
         public DropdownPositionEnum DropdownPosition { get; set; }
 
         public bool ExtendRightColumn { get; set; }
+
+        /// <summary>The value member of the current row; a value given in another numeric type
+        /// than the source's (-1 for a decimal column) finds its row too.</summary>
+        public new object SelectedValue
+        {
+            get => base.SelectedValue;
+            set
+            {
+                System.Type type = DataManager?.GetItemProperties().Find(ValueMember, true)?.PropertyType;
+                if (type != null && value is System.IConvertible && !type.IsInstanceOfType(value))
+                {
+                    try { value = System.Convert.ChangeType(value, System.Nullable.GetUnderlyingType(type) ?? type); }
+                    catch (System.FormatException) { }
+                }
+                base.SelectedValue = value;
+            }
+        }
+
+        public bool AutoCompletion { get; set; }
+
+        public bool AutoDropDown { get; set; }
+
+        /// <summary>The index of the current row of the list.</summary>
+        public int Row
+        {
+            get => SelectedIndex;
+            set => SelectedIndex = value;
+        }
+
+        /// <summary>Removes a row the code added; a bound combo's rows come from its source, and
+        /// an index past the rows is refused.</summary>
+        public void RemoveItem(int index)
+        {
+            Items.RemoveAt(index);
+        }
     }
 }

@@ -1,5 +1,7 @@
 // Stand-in for C1.Win.C1TrueDBGrid.C1DataColumn: a column of the data a grid or combo shows.
-// In a grid it is the DataGridView column beneath; its Value is the current row's cell.
+// In a grid it is the DataGridView column beneath; its Value is the current row's cell. In a combo
+// its cells are the fields of the combo's items.
+using System.ComponentModel;
 using System.Windows.Forms;
 
 namespace C1.Win.C1TrueDBGrid
@@ -9,6 +11,7 @@ namespace C1.Win.C1TrueDBGrid
         private string caption;
         internal DataGridViewColumn GridColumn;
         internal DataGridView Grid;
+        internal ListControl List;
 
         public C1DataColumn() { }
 
@@ -16,6 +19,21 @@ namespace C1.Win.C1TrueDBGrid
         {
             this.caption = caption;
             DataField = dataField;
+        }
+
+        internal C1DisplayColumn Display;
+
+        /// <summary>Puts the column on a grid column, with the caption and look set so far.</summary>
+        internal void Attach(DataGridViewColumn gridColumn, DataGridView grid)
+        {
+            bool again = GridColumn != null;
+            GridColumn = gridColumn;
+            Grid = grid;
+            if (again)
+            {
+                gridColumn.HeaderText = caption;
+                Display?.Apply();
+            }
         }
 
         public string DataField { get; set; } = "";
@@ -44,6 +62,19 @@ namespace C1.Win.C1TrueDBGrid
                 if (row != null && GridColumn != null)
                     row.Cells[GridColumn.Index].Value = value;
             }
+        }
+
+        public ValueItems ValueItems { get; } = new ValueItems();
+
+        /// <summary>The list that the column's cells drop down in a grid.</summary>
+        public C1TrueDBDropdown DropDown { get; set; }
+
+        public object CellValue(int row)
+        {
+            if (Grid != null && GridColumn != null)
+                return Grid.Rows[row].Cells[GridColumn.Index].Value;
+            object item = ((ComboBox)List).Items[row];
+            return TypeDescriptor.GetProperties(item).Find(DataField, true)?.GetValue(item);
         }
 
         public string Text

@@ -10,6 +10,13 @@ namespace C1.Win.C1TrueDBGrid
         internal C1DisplayColumn(C1DataColumn column)
         {
             DataColumn = column;
+            column.Display = this;
+        }
+
+        internal void Apply()
+        {
+            Width = width;
+            Visible = visible;
         }
 
         public C1DataColumn DataColumn { get; }

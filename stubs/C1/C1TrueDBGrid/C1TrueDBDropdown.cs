@@ -1,11 +1,83 @@
 // Stand-in for C1.Win.C1TrueDBGrid.C1TrueDBDropdown: the list a grid column drops down, a grid
-// of its own that is hidden until shown.
+// of its own that is hidden until shown. A cell of that column shows the display text of the row
+// whose value it holds; a click on the cell shows the list under it, and a double click or Enter
+// on a row puts that row's value in the cell.
+using System;
+using System.Collections;
+using System.ComponentModel;
+using System.Drawing;
 using System.Windows.Forms;
 
 namespace C1.Win.C1TrueDBGrid
 {
     public class C1TrueDBDropdown : C1TrueDBGrid
     {
+        private DataGridViewCell target;
+
+        public C1TrueDBDropdown()
+        {
+            AllowUserToAddRows = false;
+            ReadOnly = true;
+            CellDoubleClick += (s, e) => { if (e.RowIndex >= 0) Pick(); };
+            KeyDown += (s, e) =>
+            {
+                if (e.KeyCode == Keys.Enter) { Pick(); e.Handled = true; }
+                else if (e.KeyCode == Keys.Escape) Visible = false;
+            };
+            Leave += (s, e) => Visible = false;
+        }
+
+        public C1DisplayColumnCollection DisplayColumns => Splits[0].DisplayColumns;
+
+        public string ValueMember { get; set; } = "";
+
+        public string DisplayMember { get; set; } = "";
+
+        public bool ValueTranslate { get; set; }
+
+        public bool ExtendRightColumn { get; set; }
+
+        public bool AllowSort { get; set; }
+
+        public bool AllowFilter { get; set; }
+
+        /// <summary>The display text of the row whose value member holds value; value itself
+        /// where no row holds it.</summary>
+        internal object Translate(object value)
+        {
+            IList rows = DataSource is IListSource source ? source.GetList() : DataSource as IList;
+            PropertyDescriptorCollection fields = (rows as ITypedList)?.GetItemProperties(null);
+            PropertyDescriptor key = fields?.Find(ValueMember, true), text = fields?.Find(DisplayMember, true);
+            if (key != null && text != null && value != null && value != DBNull.Value)
+                foreach (object row in rows)
+                    if (Convert.ToString(key.GetValue(row)) == Convert.ToString(value))
+                        return text.GetValue(row);
+            return value;
+        }
+
+        /// <summary>Shows the list under a grid's cell, for the user to pick the cell's value.</summary>
+        internal void ShowFor(DataGridViewCell cell)
+        {
+            target = cell;
+            Rectangle bounds = cell.DataGridView.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, false);
+            Point below = cell.DataGridView.PointToScreen(new Point(bounds.Left, bounds.Bottom));
+            Location = Parent != null ? Parent.PointToClient(below) : below;
+            Visible = true;
+            BringToFront();
+            Focus();
+        }
+
+        private void Pick()
+        {
+            if (target != null && CurrentRow != null && Columns[ValueMember] is C1DataColumn key)
+            {
+                target.DataGridView.CurrentCell = target;
+                target.Value = key.Value;
+                target.DataGridView.NotifyCurrentCellDirty(true);
+            }
+            Visible = false;
+        }
+
         public bool AllowColMove
         {
             get => AllowUserToOrderColumns;

@@ -1,0 +1,120 @@
+// Stand-in for C1.Win.C1FlexGrid.C1FlexGrid: a DataGridView whose rows and columns are addressed as
+// the grid does, with the fixed rows first (row 0 is the header row: its cells are the captions).
+// A cell given a check state holds a check box; a cell's image is kept in its Tag.
+using System;
+using System.Drawing;
+using System.IO;
+using System.Linq;
+using System.Text;
+using System.Windows.Forms;
+
+namespace C1.Win.C1FlexGrid
+{
+    public class C1FlexGrid : DataGridView
+    {
+        private Point mouse;
+
+        public C1FlexGrid()
+        {
+            AllowUserToAddRows = false;
+            AllowUserToDeleteRows = false;
+            RowHeadersVisible = false;
+            Cols = new ColumnCollection(this);
+            Rows = new RowCollection(this);
+            Styles = new CellStyleCollection(this);
+        }
+
+        public new ColumnCollection Cols { get; }
+
+        public new RowCollection Rows { get; }
+
+        public CellStyleCollection Styles { get; }
+
+        public VisualStyle VisualStyle { get; set; }
+
+        public FocusRectEnum FocusRect { get; set; }
+
+        public new SelectionModeEnum SelectionMode { get; set; }
+
+        /// <summary>The grid row under the mouse at its last move or click, -1 when none.</summary>
+        public int MouseRow
+        {
+            get
+            {
+                var hit = HitTest(mouse.X, mouse.Y);
+                return hit.Type == DataGridViewHitTestType.ColumnHeader ? 0 : hit.RowIndex < 0 ? -1 : hit.RowIndex + Rows.Fixed;
+            }
+        }
+
+        public int MouseCol => HitTest(mouse.X, mouse.Y).ColumnIndex;
+
+        protected override void OnMouseMove(MouseEventArgs e)
+        {
+            mouse = e.Location;
+            base.OnMouseMove(e);
+        }
+
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            mouse = e.Location;
+            base.OnMouseDown(e);
+        }
+
+        /// <summary>Adds a row whose cells are the text's tab-separated values.</summary>
+        public void AddItem(string item)
+        {
+            var valores = item.Split('\t');
+            int linha = base.Rows.Add();
+            for (int c = 0; c < valores.Length && c < ColumnCount; c++)
+                base.Rows[linha].Cells[c].Value = valores[c];
+        }
+
+        public object GetData(int row, int col) =>
+            row < Rows.Fixed ? Columns[col].HeaderText : Celula(row, col).Value;
+
+        public bool SetData(int row, int col, object value)
+        {
+            if (row < Rows.Fixed)
+                Columns[col].HeaderText = Convert.ToString(value);
+            else
+                Celula(row, col).Value = value;
+            return true;
+        }
+
+        public CheckEnum GetCellCheck(int row, int col)
+        {
+            var celula = Celula(row, col);
+            if (!(celula is DataGridViewCheckBoxCell))
+                return CheckEnum.None;
+            return Equals(celula.Value, true) ? CheckEnum.Checked : CheckEnum.Unchecked;
+        }
+
+        public void SetCellCheck(int row, int col, CheckEnum check)
+        {
+            var linha = base.Rows[row - Rows.Fixed];
+            if (!(linha.Cells[col] is DataGridViewCheckBoxCell))
+                linha.Cells[col] = new DataGridViewCheckBoxCell();
+            linha.Cells[col].Value = check == CheckEnum.Checked || check == CheckEnum.TSChecked;
+        }
+
+        public void SetCellImage(int row, int col, Image image) => Celula(row, col).Tag = image;
+
+        public void Select(int row, int col)
+        {
+            if (row >= Rows.Fixed && row - Rows.Fixed < base.Rows.Count && col < ColumnCount)
+                CurrentCell = Celula(row, col);
+        }
+
+        /// <summary>Writes the grid, header row first, one line a row with tab-separated cells.</summary>
+        public void SaveExcel(string fileName)
+        {
+            var texto = new StringBuilder();
+            texto.AppendLine(string.Join("\t", Columns.Cast<DataGridViewColumn>().Select(c => c.HeaderText)));
+            foreach (DataGridViewRow linha in base.Rows)
+                texto.AppendLine(string.Join("\t", linha.Cells.Cast<DataGridViewCell>().Select(c => Convert.ToString(c.Value))));
+            File.WriteAllText(fileName, texto.ToString(), Encoding.UTF8);
+        }
+
+        private DataGridViewCell Celula(int row, int col) => base.Rows[row - Rows.Fixed].Cells[col];
+    }
+}

@@ -1,0 +1,28 @@
+// Stand-in for C1.Win.C1InputPanel.InputButton: a button of an input panel.
+using System;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace C1.Win.C1InputPanel
+{
+    public class InputButton : InputComponent
+    {
+        public InputButton() : base(new Button { AutoSize = true, TextImageRelation = TextImageRelation.ImageBeforeText })
+        {
+        }
+
+        public Image Image
+        {
+            get => ((Button)Control).Image;
+            set => ((Button)Control).Image = value;
+        }
+
+        public event EventHandler Click
+        {
+            add => Control.Click += value;
+            remove => Control.Click -= value;
+        }
+
+        public void PerformClick() => ((Button)Control).PerformClick();
+    }
+}

@@ -1,0 +1,60 @@
+// Stand-in for C1.Win.C1InputPanel.InputComponent: an item of an input panel, shown by the
+// Windows Forms control beneath it.
+using System.Windows.Forms;
+
+namespace C1.Win.C1InputPanel
+{
+    public abstract class InputComponent
+    {
+        protected InputComponent(Control control)
+        {
+            Control = control;
+        }
+
+        internal Control Control { get; }
+
+        public string Name
+        {
+            get => Control.Name;
+            set => Control.Name = value;
+        }
+
+        public virtual string Text
+        {
+            get => Control.Text;
+            set => Control.Text = value;
+        }
+
+        public bool Enabled
+        {
+            get => Control.Enabled;
+            set => Control.Enabled = value;
+        }
+
+        public bool Visible
+        {
+            get => Control.Visible;
+            set => Control.Visible = value;
+        }
+
+        public int Width
+        {
+            get => Control.Width;
+            set => Control.Width = value;
+        }
+
+        public int Height
+        {
+            get => Control.Height;
+            set => Control.Height = value;
+        }
+
+        public Padding Padding
+        {
+            get => Control.Padding;
+            set => Control.Padding = value;
+        }
+
+        public BreakType Break { get; set; }
+    }
+}

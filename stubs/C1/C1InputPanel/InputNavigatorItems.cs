@@ -1,0 +1,19 @@
+// Stand-in for C1.Win.C1InputPanel.InputNavigatorItems: the buttons a data navigator shows.
+namespace C1.Win.C1InputPanel
+{
+    [System.Flags]
+    public enum InputNavigatorItems
+    {
+        None = 0,
+        First = 1, MoveFirst = 1,
+        Previous = 2, MovePrevious = 2,
+        Position = 4,
+        CountLabel = 8,
+        Next = 16, MoveNext = 16,
+        Last = 32, MoveLast = 32,
+        AddNew = 64,
+        Delete = 128,
+        Apply = 256,
+        Cancel = 512
+    }
+}

@@ -1,0 +1,9 @@
+// Stand-in for C1.Win.C1TrueDBGrid.ValueItems: how a column shows its values; with Translate set,
+// a column that drops down a list shows the list's display text for the value it holds.
+namespace C1.Win.C1TrueDBGrid
+{
+    public class ValueItems
+    {
+        public bool Translate { get; set; }
+    }
+}
