@@ -14,6 +14,7 @@ shift
 
 need_packages || exit 1
 start_db || exit 1
+start_mail || exit 1
 load_db if-missing || exit 1
 
 exe=$(find "$OUT" -maxdepth 2 -name "$program.exe" 2>/dev/null | head -1)

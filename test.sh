@@ -6,6 +6,7 @@ source "$(dirname "$0")/scripts/common.sh"
 
 need_packages || exit 1
 start_db || exit 1
+start_mail || exit 1
 load_db || exit 1
 build || exit 1
 
@@ -15,7 +16,7 @@ while IFS= read -r dll; do
     dir=$(dirname "$dll")
     lay_settings "$dir"
     log=$(mktemp)
-    (cd "$dir" && with_display mono "$RUNNER" "$(basename "$dll")" -noshadow -parallel none) 2>&1 | tee "$log"
+    (cd "$dir" && with_display timeout 900 mono "$RUNNER" "$(basename "$dll")" -noshadow -parallel none) 2>&1 | tee "$log"
     line=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" "$log" | tail -1)
     if [ -z "$line" ]; then
         echo "$(basename "$dll"): the runner gave no summary" >&2

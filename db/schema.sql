@@ -404,6 +404,7 @@ create table sist_estado (
   codigo_ibge number,
   retem_st varchar2(1),
   perc_fcp number,
+  id_sales varchar2(100),
   primary key (codigo)
 )
 /
@@ -612,6 +613,7 @@ create table coml_repres (
   tabela_preco number,
   baixa date,
   representante_ferias varchar2(1),
+  empresa number(10) not null,
   primary key (codigo)
 )
 /
@@ -762,6 +764,10 @@ create table coml_cliente (
   apara number,
   valor_apara number,
   baixa date,
+  empresa number(10) not null,
+  email_nfe varchar2(100),
+  numero_entrega varchar2(100),
+  id_sales varchar2(100),
   primary key (codigo)
 )
 /
@@ -921,6 +927,7 @@ create table sist_cidade (
   area varchar2(12),
   altitude varchar2(10),
   ano_criacao number,
+  id_sales varchar2(100),
   primary key (codigo)
 )
 /
@@ -1006,6 +1013,7 @@ create table enge_produto_mestre (
   pei varchar2(10),
   m3 number,
   classif_fiscal varchar2(20),
+  perc_ipi_venda number,
   colecao number,
   unidade varchar2(10),
   tipo_produto varchar2(10),
@@ -2181,6 +2189,23 @@ create table coml_pedido (
   repres number(10),
   emissao date,
   situacao varchar2(100),
+  pedido_internet number(10),
+  data_canc date,
+  usuario_ultima_atualizacao varchar2(100),
+  motivo_canc varchar2(4000),
+  data_acerto_comissao date,
+  titulo_comissao number(10),
+  nat_operacao number(10),
+  nat_operacao_seq number(10),
+  impresso varchar2(100),
+  data_inicio date,
+  mesa number(10),
+  cupom_fiscal number(10),
+  gerado_arquivo_ecf varchar2(100),
+  obs varchar2(4000),
+  desconto number(15,2),
+  condicao_pagto number(5),
+  data_sistema date,
   primary key (empresa, filial, pedido)
 )
 /
@@ -2206,7 +2231,11 @@ create table if not exists atualizacao.tabela_erros (
 
 -- A customer is a party of sist_correntista with its commercial data in coml_cliente.
 create or replace view v_coml_cliente as
-select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b.celular, b.fax, b.e_mail, b.banco, b.agencia, b.conta, b.obs, b.insc_estadual, b.bloqueado, b.data_cadastro, b.nome_fantasia, b.digito_conta, b.digito_agencia, b.grupo_economico, b.pessoa_contato, b.motivo_bloqueio, b.data_bloqueio, b.usuario_bloqueio, b.numero, b.complemento, b.insc_municipal, b.ddd_celular, b.ddd_fax, b.ddd_fone, b.fone_2, b.ddd_fone_2, b.nome_titulo_conta, b.caixa_postal, b.rg, b.comissao, b.usuario_cadastro, b.data_alteracao, b.optante_simples, b.banco_2, b.agencia_2, b.digito_agencia_2, b.conta_2, b.digito_conta_2, b.nome_titular_conta_2
+select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b.celular, b.fax, b.e_mail, b.banco, b.agencia, b.conta, b.obs, b.insc_estadual, b.bloqueado, b.data_cadastro, b.nome_fantasia, b.digito_conta, b.digito_agencia, b.grupo_economico, b.pessoa_contato, b.motivo_bloqueio, b.data_bloqueio, b.usuario_bloqueio, b.numero, b.complemento, b.insc_municipal, b.ddd_celular, b.ddd_fax, b.ddd_fone, b.fone_2, b.ddd_fone_2, b.nome_titulo_conta, b.caixa_postal, b.rg, b.comissao, b.usuario_cadastro, b.data_alteracao, b.optante_simples, b.banco_2, b.agencia_2, b.digito_agencia_2, b.conta_2, b.digito_conta_2, b.nome_titular_conta_2,
+       b.endereco || ', ' || b.numero endereco_com_numero,
+       a.ende_cob || ', ' || a.numero_cob ende_cobranca_com_numero,
+       a.ende_entrega || ', ' || a.numero_entrega ende_entrega_com_numero,
+       a.bairro_entrega bairro_ent, a.cidade_entrega cidade_ent, a.cep_entrega cep_ent
   from coml_cliente a, sist_correntista b
  where a.codigo = b.codigo
 /
@@ -2313,5 +2342,335 @@ create or replace function f_sist_retorna_cidade(p_cidade number) return varchar
 begin
   select max(descricao) into v_nome from sist_cidade where codigo = p_cidade;
   return v_nome;
+end;
+/
+
+create table esto_estoque (
+  empresa number(10) not null,
+  filial number(10) not null,
+  estoque number(10) not null,
+  produto varchar2(100) not null,
+  qtde number(15,4),
+  primary key (empresa, filial, estoque, produto)
+)
+/
+
+create table cust_tabela_preco_produto (
+  tabela number(10) not null,
+  produto varchar2(100) not null,
+  preco_venda number(15,4),
+  primary key (tabela, produto)
+)
+/
+
+create table crec_titulo (
+  empresa number(10) not null,
+  filial number(10) not null,
+  titulo varchar2(100) not null,
+  emissao date,
+  vencto date,
+  valor number(15,4),
+  saldo number(15,4),
+  cobranca number(10),
+  nota_fiscal number(10),
+  pedido number(10),
+  cliente number(10),
+  repres number(10),
+  comissao number(15,4),
+  data_baixa date,
+  situacao number(10),
+  data_cancto date,
+  motivo_cancto varchar2(4000),
+  login varchar2(100),
+  obs varchar2(4000),
+  banco number(10),
+  data_custo date,
+  moeda number(10),
+  condicao_pagto number(10),
+  conta_banco varchar2(100),
+  id_sales varchar2(100),
+  integrado_sales varchar2(100),
+  figura_codigo_barras clob,
+  lote_boleto varchar2(100),
+  nosso_numero varchar2(100),
+  nosso_numero_formatado varchar2(100),
+  codigo_barras varchar2(100),
+  barras_representacao varchar2(100),
+  num_titulo_banco varchar2(100),
+  carteira number(10),
+  primary key (empresa, filial, titulo)
+)
+/
+
+create table crec_titulo_pagto (
+  empresa number(10),
+  filial number(10),
+  titulo varchar2(100),
+  cliente number(10),
+  data_baixa date,
+  comissao_2 number(15,4),
+  base_comissao number(15,4),
+  data_sistema date,
+  tipo_baixa varchar2(100),
+  valor_titulo number(15,4),
+  juros number(15,4),
+  descontos number(15,4),
+  despesas number(15,4),
+  login varchar2(100),
+  banco_cobranca number(10),
+  data_comissao date,
+  valor_moeda_no_pagto number(15,4),
+  perc_comissao_externo_fat number(15,4),
+  conta varchar2(100),
+  data_contabil date,
+  lote_controle number(10),
+  titulo_comissao number(10)
+)
+/
+
+create table coml_pedido_online (
+  empresa number(10) not null,
+  pedido number(10) not null,
+  pedido_erp number(10),
+  obs_financeiro varchar2(4000),
+  situacao number(10),
+  data_emissao date,
+  origem varchar2(100),
+  repres number(10),
+  data_cadastro date,
+  codigo_cliente number(10),
+  razao_social varchar2(100),
+  tipo_frete varchar2(100),
+  condicao_pagto number(10),
+  usuario number(10),
+  obs varchar2(4000),
+  pedido_cliente varchar2(100),
+  prazo varchar2(100),
+  tipo varchar2(100),
+  numero_itens_online number(10),
+  mesa number(10),
+  idsales number(10),
+  peso_bruto number(15,4),
+  peso_liquido number(15,4),
+  perc_desconto_total number(15,4),
+  valor_desconto_total number(15,4),
+  tabela_valores varchar2(100),
+  previsao_entrega varchar2(100),
+  data_integrado date,
+  primary key (empresa, pedido)
+)
+/
+
+create table coml_pedido_online_itens (
+  empresa number(10),
+  pedido number(10),
+  produto varchar2(100),
+  descricao_produto varchar2(100),
+  nm_fantasia_produto varchar2(100),
+  tamanho varchar2(100),
+  cor_fundo varchar2(100),
+  cor_impressao varchar2(100),
+  modelo varchar2(100),
+  qtde number(15,4),
+  preco_unitario number(15,4),
+  valor_item number(15,4),
+  sequencia number(10),
+  perc_desconto number(15,4),
+  peso_bruto number(15,4),
+  peso_liquido number(15,4),
+  preco_venda number(15,4),
+  obs varchar2(4000)
+)
+/
+
+create table coml_nota (
+  empresa number(10) not null,
+  filial number(10) not null,
+  nota_fiscal number(10) not null,
+  pedido number(10),
+  xml_protocolo_nfe clob,
+  codigo_barras_nfe varchar2(100),
+  protocolo_nfe varchar2(100),
+  xml_nfe clob,
+  nfe_autorizada varchar2(100),
+  envio_email varchar2(100),
+  xml_cancelamento clob,
+  data_retorno_cancto_nfe date,
+  nf_inutilizada_data varchar2(100),
+  nf_inutilizada varchar2(100),
+  impressa varchar2(100),
+  modelo varchar2(100),
+  nome_certificado_nfe varchar2(100),
+  lote_recibo_id_dpec varchar2(100),
+  lote_recibo_data_dpec varchar2(100),
+  lote_numero_dpec varchar2(100),
+  xml_dpec_assinado clob,
+  xml_dpec clob,
+  cupom_fiscal varchar2(100),
+  placa varchar2(10),
+  km number(10)
+)
+/
+
+create table cpag_leitura_ofx (
+  empresa number(5) not null,
+  filial number(5) not null,
+  id_arquivo varchar2(30) not null,
+  id_lancamento varchar2(255),
+  data date,
+  valor number(15,2),
+  debito_credito varchar2(20),
+  operacao varchar2(20),
+  ativo varchar2(1) default 'S',
+  desc_despesa varchar2(255),
+  conta varchar2(30),
+  conciliado varchar2(1) default 'N'
+)
+/
+
+create table coml_pedido_itens (
+  empresa number(10) not null,
+  filial number(10) not null,
+  pedido number(10) not null,
+  produto varchar2(20) not null,
+  qtde number(15,4),
+  preco_unitario number(15,4),
+  valor_ipi number(15,2) default 0,
+  valor_desconto number(15,2) default 0,
+  valor_item number(15,2)
+)
+/
+
+create table coml_cupom_integra (
+  empresa number(10) not null,
+  filial number(10) not null,
+  pedido varchar2(20) not null,
+  financeiro varchar2(1),
+  tipo_cupom varchar2(1)
+)
+/
+
+create table coml_arquivo_ecf (
+  codigo number(10) not null,
+  sequencia number(5) not null,
+  arquivo varchar2(100),
+  data_geracao date,
+  tipo_arquivo varchar2(3) not null,
+  empresa number(10) not null,
+  filial number(10) not null,
+  pedido varchar2(20)
+)
+/
+
+create table coml_cupom (
+  empresa number(10) not null,
+  filial number(10) not null,
+  sequencia number(10) not null,
+  cliente number(10),
+  valor_pagar number(15,2),
+  valor_pago number(15,2),
+  troco number(15,2),
+  nome_maquina varchar2(60),
+  numero_serie_impressora varchar2(60),
+  numero_cupom number(10),
+  login number(10),
+  situacao number(2),
+  desconto number(15,2),
+  acrescimo number(15,2),
+  emissao date,
+  pedido varchar2(20),
+  apresentacao_cupom varchar2(1)
+)
+/
+
+create table coml_cupom_itens (
+  empresa number(10) not null,
+  filial number(10) not null,
+  sequencia_cupom number(10) not null,
+  produto varchar2(20),
+  desc_produto varchar2(200),
+  codigo_barra varchar2(100),
+  qtde number(15,4),
+  valor_unitario number(15,4),
+  valor_item number(15,2),
+  desconto number(15,2),
+  sequencia number(5),
+  situacao number(2),
+  valor_desconto number(15,2)
+)
+/
+
+create table coml_cupom_forma_pagto (
+  empresa number(10) not null,
+  filial number(10) not null,
+  sequencia_cupom number(10) not null,
+  forma_pagto number(5),
+  valor_pago number(15,2),
+  sequencia number(5),
+  vencimento date
+)
+/
+
+create or replace view v_enge_produto as
+select p.produto, p.empresa, p.descricao desc_produto, m.unidade, m.classif_fiscal, m.perc_ipi_venda,
+       p.complemento complemento_derivacao, p.cor, p.data_inativo
+  from enge_produto p, enge_produto_mestre m
+ where m.empresa = p.empresa
+   and m.codigo = p.produto_mestre
+/
+
+-- A payment of a receivable title, with the title's representative.
+create or replace view v_crec_titulo_pagto as
+select p.*, t.repres
+  from crec_titulo_pagto p, crec_titulo t
+ where t.empresa = p.empresa and t.filial = p.filial and t.titulo = p.titulo
+/
+
+-- "City/UF" of a city.
+create or replace function f_sist_retorna_cidade_estado(p_cidade number) return varchar2 as
+  v varchar2(300);
+begin
+  select max(c.descricao || '/' || e.sigla) into v
+    from sist_cidade c, sist_estado e
+   where c.codigo = p_cidade and e.codigo = c.estado;
+  return v;
+end;
+/
+
+-- A number as text with a decimal point, whatever the session's decimal separator.
+create or replace function f_sist_ponto(p_valor number) return varchar2 deterministic as
+begin
+  return replace(cast(p_valor as char), ',', '.');
+end;
+/
+
+-- The invoice number of an order.
+create or replace function f_coml_retorna_nf_pedido(p_pedido number) return varchar2 as
+  v varchar2(20);
+begin
+  select max(nota_fiscal) into v from coml_nota where pedido = p_pedido;
+  return v;
+end;
+/
+
+create or replace function f_sist_nome_correntista(p_empresa number, p_codigo number) return varchar2 as
+  v varchar2(100);
+begin
+  select max(nome) into v from sist_correntista where codigo = p_codigo;
+  return v;
+end;
+/
+
+-- The text with only its digits.
+create or replace function f_sist_tira_char(p_texto varchar2) return varchar2 deterministic as
+begin
+  return regexp_replace(p_texto, '[^0-9]', '');
+end;
+/
+
+-- Oracle's TO_NUMBER of a text or number.
+create or replace function to_number(p_valor varchar2) return double deterministic as
+begin
+  return p_valor + 0;
 end;
 /

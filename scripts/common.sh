@@ -7,7 +7,9 @@ OUT=${BELVEBEX_OUT:-$ROOT/out}
 DB_NAME=${BELVEBEX_DB:-belvebex}
 DB_DIR=${BELVEBEX_DB_DIR:-/tmp/belvebex-db}
 DB_PORT=1521
-PACKAGES="mono-devel libgdiplus xvfb xauth mariadb-server mariadb-client"
+PACKAGES="mono-devel libgdiplus xvfb xauth mariadb-server mariadb-client python3-aiosmtpd"
+MAIL_DIR=${BELVEBEX_MAIL_DIR:-/tmp/belvebex-mail}
+MAIL_PORT=2525
 
 need_packages() {
     local missing=""
@@ -48,6 +50,23 @@ start_db() {
     return 1
 }
 
+# The local SMTP server the programs mail through (127.0.0.1:2525): aiosmtpd keeps each message
+# as a file of the Maildir $MAIL_DIR.
+start_mail() {
+    if (exec 3<>/dev/tcp/127.0.0.1/$MAIL_PORT) 2>/dev/null; then
+        return 0
+    fi
+    mkdir -p "$MAIL_DIR"
+    (setsid /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:$MAIL_PORT -c aiosmtpd.handlers.Mailbox "$MAIL_DIR" \
+        </dev/null >/dev/null 2>&1 &)
+    for _ in $(seq 1 30); do
+        (exec 3<>/dev/tcp/127.0.0.1/$MAIL_PORT) 2>/dev/null && return 0
+        sleep 0.5
+    done
+    echo "The mail server did not start" >&2
+    return 1
+}
+
 # Loads db/ into a new database; with "if-missing", only where there is none yet.
 load_db() {
     if [ "${1:-}" = "if-missing" ] && db -e "use $DB_NAME" 2>/dev/null; then
@@ -63,7 +82,7 @@ load_db() {
         schemas="$schemas $(ls "$ROOT"/db/pending/${sel}_*schema*.sql 2>/dev/null)"
         seeds="$seeds $(ls "$ROOT"/db/pending/${sel}_*seed*.sql 2>/dev/null)"
     done
-    for f in "$ROOT/db/schema.sql" $schemas "$ROOT/db/seed.sql" $seeds; do
+    for f in "$ROOT/db/schema.sql" $schemas "$ROOT/db/seed.sql" $seeds "$ROOT/db/lojaweb.sql"; do
         [ -f "$f" ] || continue
         db "$DB_NAME" <"$f" || { echo "loading $f failed" >&2; return 1; }
     done
@@ -79,6 +98,14 @@ lay_settings() {
     local dir=${1:-$OUT}
     sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/settings/sessaodba.xml" \
         >"$dir/c:\\belvebex\\erp\\tabelas\\sessaodba.xml"
+    # pedidoweb's settings name the ERP's database.
+    [ -f "$dir/pedidoweb.exe.config" ] && sed -i "s|(SID=[a-z0-9_]*)|(SID=$DB_NAME)|" "$dir/pedidoweb.exe.config"
+    # webservice (042) starts the PDV integrator and reads what it exports; both under Windows paths.
+    if [ -f "$dir/webservice.exe" ]; then
+        mkdir -p "$dir/C:/DJSYSTEM/MONITOR" "$dir/C:\\DJSYSTEM\\MONITOR\\Exportar\\"
+        install -m 755 "$ROOT/stubs/DJIntegracao/DJIntegracao.sh" "$dir/C:/DJSYSTEM/MONITOR/DJIntegracao.exe"
+        install -m 755 "$ROOT/stubs/DJIntegracao/DJIntegracao.sh" "$dir/C:\\DJSYSTEM\\MONITOR\\DJIntegracao.exe"
+    fi
     # SHotel reads its own session file (session NORVOBEX).
     sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/040_SHotel/src/sessaodba.xml" \
         >"$dir/c:\\solrotec\\hotel\\sessaodba.xml"

@@ -500,7 +500,7 @@ Module replica
             sqlInfo = "Select * from pedidos where idpedido = " & db
             ' Each order gets its own connection for the existence check, and it is closed before
             ' the update.
-            Dim strServer As String = "Database=lojaweb1;Data Source=192.168.2.119;User Id=root;Password=<senha>"
+            Dim strServer As String = My.Settings.lojaweb
             myConn = New MySql.Data.MySqlClient.MySqlConnection(strServer)
             myCmd = New MySql.Data.MySqlClient.MySqlCommand(sqlInfo, myConn)
             myConn.Open()
@@ -610,7 +610,7 @@ Module replica
                     ' below.
                     Dim Email As New System.Net.Mail.MailMessage
                     Email.To.Add(New System.Net.Mail.MailAddress(emailrepres))
-                    Dim Var_Cliente As New System.Net.Mail.SmtpClient("mail.servidor.example")
+                    Dim Var_Cliente As New System.Net.Mail.SmtpClient(My.Settings.servidor_smtp)
                     Email.IsBodyHtml = True
                     Email.Subject = "Mudanca situação do pedido Web número:" & pedidoweb
                     Email.Body = "<html><body><br>" & "<b>" & "Sr(a) " & nomerepres & _
@@ -619,8 +619,8 @@ Module replica
                         "<br><br>" & "Distribuidora Setor Comercial" & "</b>" & "</body></html>"
                     Email.From = New System.Net.Mail.MailAddress("nfe@empresa.example")
 
-                    ' Port 25 with explicit credentials. SSL is not enabled here.
-                    Var_Cliente.Port = 25
+                    ' The port of the settings, with explicit credentials. SSL is not enabled here.
+                    Var_Cliente.Port = My.Settings.porta_smtp
                     Var_Cliente.Credentials = New System.Net.NetworkCredential("nfe@empresa.example", "<senha>")
                     Var_Cliente.Send(Email)
 

@@ -265,7 +265,7 @@ Module retorno
 
             sql_oracle = "Select * from cust_tabela_preco_produto where tabela = :tabela and produto = :produto"
 
-            Dim Oraconnect As String = "Data Source=ORCL_DB;User Id=app_user;Password=<password>"
+            Dim Oraconnect As String = My.Settings.oracle
 
             Dim oconn As New OracleClient.OracleConnection(Oraconnect)
 

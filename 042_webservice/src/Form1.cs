@@ -146,7 +146,7 @@ namespace webservice
                 cod_busca = Convert.ToInt32(cod_arq2.Substring(0, cod_arq2.Length - 4));
                 if (cod_busca > cod_arq)
                 {
-                    var leitor = new StreamReader(@"C:\DJSYSTEM\MONITOR\Exportar\" + fna.Name);
+                    var leitor = new StreamReader(fna.FullName);
                     var s = leitor.ReadLine();
                     while ((s = leitor.ReadLine()) != null)
                     {
@@ -484,7 +484,7 @@ namespace webservice
                     cod_busca = 0;
                     if (!erro)
                     {
-                        var arq = @"C:\DJSYSTEM\MONITOR\Exportar\" + fna.Name;
+                        var arq = fna.FullName;
                         var arq_exists = File.Exists(arq);
                         if (arq_exists)
                             File.Delete(arq);
@@ -3052,7 +3052,7 @@ namespace webservice
 
             try
             {
-                Process.Start(@"C:\DJSYSTEM\MONITOR\DJIntegracao.exe");
+                Process.Start(new ProcessStartInfo(@"C:\DJSYSTEM\MONITOR\DJIntegracao.exe") { UseShellExecute = false });
             }
             catch
             {
