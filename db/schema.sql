@@ -68,6 +68,26 @@ begin
 end;
 /
 
+-- TRUNC(date, format) (the Oracle client stand-in calls this one for a date and a format).
+create or replace function ora_trunc_data(p_data datetime, p_formato varchar2) return date deterministic as
+  f varchar2(20) := upper(nvl(p_formato, 'DD'));
+begin
+  if p_data is null then
+    return null;
+  end if;
+  if f in ('MONTH', 'MON', 'MM', 'RM') then
+    return str_to_date(date_format(p_data, '%Y-%m-01'), '%Y-%m-%d');
+  elsif f in ('YEAR', 'YYYY', 'YYY', 'YY', 'Y', 'SYYYY', 'SYEAR', 'RRRR', 'RR') then
+    return str_to_date(date_format(p_data, '%Y-01-01'), '%Y-%m-%d');
+  elsif f in ('HH', 'HH12', 'HH24') then
+    return str_to_date(date_format(p_data, '%Y-%m-%d %H:00:00'), '%Y-%m-%d %H:%i:%s');
+  elsif f = 'MI' then
+    return str_to_date(date_format(p_data, '%Y-%m-%d %H:%i:00'), '%Y-%m-%d %H:%i:%s');
+  end if;
+  return str_to_date(date_format(p_data, '%Y-%m-%d'), '%Y-%m-%d');
+end;
+/
+
 create or replace function initcap(p_valor varchar2) return varchar2 deterministic as
   v varchar2(4000) := lower(p_valor);
   r varchar2(4000) := '';

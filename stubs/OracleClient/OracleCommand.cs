@@ -103,6 +103,7 @@ namespace System.Data.OracleClient
                 throw new InvalidOperationException("ExecuteReader: Connection property has not been initialized.");
             if (connection.State != ConnectionState.Open)
                 throw new InvalidOperationException("Invalid operation. The connection is closed.");
+            connection.OpenReader?.Detach();
             var command = new MySqlCommand { Connection = connection.Inner, CommandTimeout = CommandTimeout };
             var text = new StringBuilder();
             foreach (OracleParameter p in parameters.All.Where(p => p.Direction == ParameterDirection.InputOutput && p.OracleType != OracleType.Cursor))
@@ -251,7 +252,7 @@ namespace System.Data.OracleClient
             try
             {
                 MySqlCommand command = Build();
-                return new OracleDataReader(this, command.ExecuteReader(behavior));
+                return new OracleDataReader(this, command.ExecuteReader(behavior & ~CommandBehavior.CloseConnection), (behavior & CommandBehavior.CloseConnection) != 0);
             }
             catch (MySqlException ex)
             {

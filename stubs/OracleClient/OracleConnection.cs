@@ -17,6 +17,9 @@ namespace System.Data.OracleClient
         internal MySqlConnection Inner;
         internal OracleTransaction ActiveTransaction;
 
+        /// <summary>The reader that is still reading from the server on this connection.</summary>
+        internal OracleDataReader OpenReader;
+
         public OracleConnection() { }
 
         public OracleConnection(string connectionString)
@@ -128,6 +131,7 @@ namespace System.Data.OracleClient
 
         public override void Close()
         {
+            OpenReader = null;
             Inner?.Close();
             ActiveTransaction = null;
         }

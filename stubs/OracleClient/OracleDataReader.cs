@@ -1,7 +1,10 @@
 // Stand-in for System.Data.OracleClient.OracleDataReader over a MySqlConnector reader. Numbers come
 // back as decimal and type names as Oracle's (NUMBER, VARCHAR2, DATE, CLOB, BLOB), as the Oracle
-// client gives them.
+// client gives them. Oracle lets a connection run other commands while a reader is still open;
+// MariaDB does not, so before another command runs on the connection the open reader reads the
+// rest of its rows into memory (Detach) and goes on from there.
 using System.Collections;
+using System.Collections.Generic;
 using System.Data.Common;
 using System.Globalization;
 using MySqlConnector;
@@ -10,14 +13,80 @@ namespace System.Data.OracleClient
 {
     public sealed class OracleDataReader : DbDataReader
     {
+        /// <summary>The rows and shape of one result set read into memory.</summary>
+        private sealed class ResultSet
+        {
+            public string[] Names;
+            public Type[] Types;
+            public string[] TypeNames;
+            public DataTable Schema;
+            public readonly List<object[]> Rows = new List<object[]>();
+        }
+
         private readonly OracleCommand command;
-        private readonly MySqlDataReader inner;
+        private readonly OracleConnection connection;
+        private readonly bool closeConnection;
+        private MySqlDataReader inner;
+        private List<ResultSet> sets;
+        private int set, row = -1;
+        private object[] current;
+        private int recordsAffected;
         private bool closed;
 
-        internal OracleDataReader(OracleCommand command, MySqlDataReader inner)
+        internal OracleDataReader(OracleCommand command, MySqlDataReader inner, bool closeConnection)
         {
             this.command = command;
+            connection = command.Connection;
             this.inner = inner;
+            this.closeConnection = closeConnection;
+            connection.OpenReader = this;
+        }
+
+        private bool Buffered => sets != null;
+
+        private ResultSet Set => sets[set];
+
+        /// <summary>Reads what is left of the result into memory and frees the connection.</summary>
+        internal void Detach()
+        {
+            if (closed || Buffered)
+                return;
+            var read = new List<ResultSet>();
+            bool first = true;
+            do
+            {
+                var rs = new ResultSet();
+                int n = inner.FieldCount;
+                rs.Names = new string[n];
+                rs.Types = new Type[n];
+                rs.TypeNames = new string[n];
+                for (int i = 0; i < n; i++)
+                {
+                    rs.Names[i] = GetName(i);
+                    rs.Types[i] = GetFieldType(i);
+                    rs.TypeNames[i] = GetDataTypeName(i);
+                }
+                rs.Schema = n > 0 ? GetSchemaTable() : null;
+                if (first && current != null)
+                    current = Values(n);
+                while (inner.Read())
+                    rs.Rows.Add(Values(n));
+                read.Add(rs);
+                first = false;
+            }
+            while (inner.NextResult());
+            recordsAffected = inner.RecordsAffected;
+            inner.Close();
+            inner = null;
+            sets = read;
+            command.FetchOutValues();
+        }
+
+        private object[] Values(int n)
+        {
+            var values = new object[n];
+            inner.GetValues(values);
+            return values;
         }
 
         private static bool IsNumeric(Type type) =>
@@ -25,25 +94,39 @@ namespace System.Data.OracleClient
             type == typeof(short) || type == typeof(sbyte) || type == typeof(byte) || type == typeof(uint) || type == typeof(ulong) ||
             type == typeof(ushort) || type == typeof(bool);
 
+        private object Raw(int ordinal) => Buffered ? current[ordinal] : inner.GetValue(ordinal);
+
         public override object this[int ordinal] => GetValue(ordinal);
 
         public override object this[string name] => GetValue(GetOrdinal(name));
 
         public override int Depth => 0;
 
-        public override int FieldCount => inner.FieldCount;
+        public override int FieldCount => Buffered ? (set < sets.Count ? Set.Names.Length : 0) : inner.FieldCount;
 
-        public override bool HasRows => inner.HasRows;
+        public override bool HasRows => Buffered ? set < sets.Count && (current != null || Set.Rows.Count > row + 1) : inner.HasRows;
 
         public override bool IsClosed => closed;
 
-        public override int RecordsAffected => inner.RecordsAffected;
+        public override int RecordsAffected => Buffered ? recordsAffected : inner.RecordsAffected;
 
         public override bool Read()
         {
+            if (Buffered)
+            {
+                if (set >= sets.Count || row + 1 >= Set.Rows.Count)
+                {
+                    current = null;
+                    return false;
+                }
+                current = Set.Rows[++row];
+                return true;
+            }
             try
             {
-                return inner.Read();
+                bool read = inner.Read();
+                current = read ? Array.Empty<object>() : null;
+                return read;
             }
             catch (MySqlException ex)
             {
@@ -53,8 +136,15 @@ namespace System.Data.OracleClient
 
         public override bool NextResult()
         {
+            if (Buffered)
+            {
+                current = null;
+                row = -1;
+                return ++set < sets.Count;
+            }
             try
             {
+                current = null;
                 return inner.NextResult();
             }
             catch (MySqlException ex)
@@ -68,8 +158,15 @@ namespace System.Data.OracleClient
             if (closed)
                 return;
             closed = true;
-            inner.Close();
-            command.FetchOutValues();
+            if (!Buffered)
+            {
+                inner.Close();
+                command.FetchOutValues();
+            }
+            if (connection.OpenReader == this)
+                connection.OpenReader = null;
+            if (closeConnection)
+                connection.Close();
         }
 
         protected override void Dispose(bool disposing)
@@ -79,18 +176,30 @@ namespace System.Data.OracleClient
             base.Dispose(disposing);
         }
 
-        public override string GetName(int ordinal) => inner.GetName(ordinal).ToUpperInvariant();
+        public override string GetName(int ordinal) => Buffered ? Set.Names[ordinal] : inner.GetName(ordinal).ToUpperInvariant();
 
-        public override int GetOrdinal(string name) => inner.GetOrdinal(name);
+        public override int GetOrdinal(string name)
+        {
+            if (!Buffered)
+                return inner.GetOrdinal(name);
+            int index = Array.FindIndex(Set.Names, n => string.Equals(n, name, StringComparison.OrdinalIgnoreCase));
+            if (index < 0)
+                throw new IndexOutOfRangeException(name);
+            return index;
+        }
 
         public override Type GetFieldType(int ordinal)
         {
+            if (Buffered)
+                return Set.Types[ordinal];
             Type type = inner.GetFieldType(ordinal);
             return IsNumeric(type) ? typeof(decimal) : type;
         }
 
         public override string GetDataTypeName(int ordinal)
         {
+            if (Buffered)
+                return Set.TypeNames[ordinal];
             string name = inner.GetDataTypeName(ordinal).ToUpperInvariant();
             if (IsNumeric(inner.GetFieldType(ordinal)))
                 return "NUMBER";
@@ -107,7 +216,7 @@ namespace System.Data.OracleClient
 
         public override object GetValue(int ordinal)
         {
-            object value = inner.GetValue(ordinal);
+            object value = Raw(ordinal);
             if (value != null && !(value is DBNull) && IsNumeric(value.GetType()))
                 return Convert.ToDecimal(value, CultureInfo.InvariantCulture);
             return value;
@@ -121,11 +230,11 @@ namespace System.Data.OracleClient
             return count;
         }
 
-        public override bool IsDBNull(int ordinal) => inner.IsDBNull(ordinal);
+        public override bool IsDBNull(int ordinal) => Raw(ordinal) is DBNull;
 
         public override string GetString(int ordinal)
         {
-            object value = inner.GetValue(ordinal);
+            object value = Raw(ordinal);
             if (value is string s)
                 return s;
             throw new InvalidCastException("Unable to cast object of type '" + value.GetType() + "' to type 'System.String'.");
@@ -153,25 +262,45 @@ namespace System.Data.OracleClient
 
         public override byte GetByte(int ordinal) => (byte)GetDecimal(ordinal);
 
-        public override DateTime GetDateTime(int ordinal) => inner.GetDateTime(ordinal);
+        public override DateTime GetDateTime(int ordinal) => Buffered ? (DateTime)Raw(ordinal) : inner.GetDateTime(ordinal);
 
         public override char GetChar(int ordinal) => GetString(ordinal)[0];
 
-        public override Guid GetGuid(int ordinal) => inner.GetGuid(ordinal);
+        public override Guid GetGuid(int ordinal) => Buffered ? (Guid)Raw(ordinal) : inner.GetGuid(ordinal);
 
-        public override long GetBytes(int ordinal, long dataOffset, byte[] buffer, int bufferOffset, int length) =>
-            inner.GetBytes(ordinal, dataOffset, buffer, bufferOffset, length);
+        public override long GetBytes(int ordinal, long dataOffset, byte[] buffer, int bufferOffset, int length)
+        {
+            if (!Buffered)
+                return inner.GetBytes(ordinal, dataOffset, buffer, bufferOffset, length);
+            var data = (byte[])Raw(ordinal);
+            if (buffer == null)
+                return data.Length;
+            int count = (int)Math.Max(0, Math.Min(length, data.Length - dataOffset));
+            Array.Copy(data, dataOffset, buffer, bufferOffset, count);
+            return count;
+        }
 
-        public override long GetChars(int ordinal, long dataOffset, char[] buffer, int bufferOffset, int length) =>
-            inner.GetChars(ordinal, dataOffset, buffer, bufferOffset, length);
+        public override long GetChars(int ordinal, long dataOffset, char[] buffer, int bufferOffset, int length)
+        {
+            if (!Buffered)
+                return inner.GetChars(ordinal, dataOffset, buffer, bufferOffset, length);
+            string data = GetString(ordinal);
+            if (buffer == null)
+                return data.Length;
+            int count = (int)Math.Max(0, Math.Min(length, data.Length - dataOffset));
+            data.CopyTo((int)dataOffset, buffer, bufferOffset, count);
+            return count;
+        }
 
         public OracleLob GetOracleLob(int ordinal) =>
-            new OracleLob(GetDataTypeName(ordinal) == "BLOB" ? OracleType.Blob : OracleType.Clob, inner.GetValue(ordinal));
+            new OracleLob(GetDataTypeName(ordinal) == "BLOB" ? OracleType.Blob : OracleType.Clob, Raw(ordinal));
 
         public override IEnumerator GetEnumerator() => new DbEnumerator(this, false);
 
         public override DataTable GetSchemaTable()
         {
+            if (Buffered)
+                return set < sets.Count ? Set.Schema : null;
             DataTable table = inner.GetSchemaTable();
             if (table == null)
                 return null;

@@ -2,7 +2,8 @@
 // sql_mode=ORACLE runs. Binds ":name" of the command's parameters become MySqlConnector's
 // "@name"; an OUT bind assigned in a PL/SQL block (":name := x") becomes "SET @name = x".
 // Oracle built-ins that MariaDB lacks or takes otherwise are called through the schema's own
-// functions (see RewriteFunctions); Oracle's (+) outer joins become LEFT JOINs (RewriteOuterJoins).
+// functions or its own (see RewriteFunctions: TO_CHAR, TRUNC, SYSDATE +/- days); Oracle's (+) outer
+// joins become LEFT JOINs (RewriteOuterJoins).
 // Text inside quotes and comments is left alone.
 using System.Collections.Generic;
 using System.Linq;
@@ -249,6 +250,18 @@ namespace System.Data.OracleClient
                             continue;
                         }
                     }
+                    if (string.Equals(name, "trunc", StringComparison.OrdinalIgnoreCase) && open < sql.Length && sql[open] == '(')
+                    {
+                        List<string> args = Arguments(sql, open, out int close);
+                        if (close > 0 && args.Count > 0 && args.Count <= 2)
+                        {
+                            for (int a = 0; a < args.Count; a++)
+                                args[a] = RewriteFunctions(args[a], bareFunctions);
+                            result.Append(Trunc(args));
+                            i = close + 1;
+                            continue;
+                        }
+                    }
                     // Oracle's date arithmetic in days: SYSDATE - 30 is MariaDB's SYSDATE - INTERVAL 30 DAY.
                     Match days = string.Equals(name, "sysdate", StringComparison.OrdinalIgnoreCase)
                         ? Regex.Match(sql.Substring(end), @"^\s*([-+])\s*(\d+)\b(?!\s*[*/.])") : Match.Empty;
@@ -268,6 +281,30 @@ namespace System.Data.OracleClient
                 i++;
             }
             return result.ToString();
+        }
+
+        /// <summary>
+        /// Oracle's TRUNC takes a date or a number, which MariaDB can't tell apart in one function:
+        /// a second argument in quotes that is not a number is a date format (the schema's
+        /// ora_trunc_data); a lone argument that names a date (SYSDATE, a column of dates by the
+        /// project's names: data..., emissao, vencto, ...) keeps its day (DATE); anything else is
+        /// a number cut to its decimals (TRUNCATE).
+        /// </summary>
+        private static string Trunc(List<string> args)
+        {
+            string value = args[0].Trim();
+            if (args.Count == 2)
+            {
+                string second = args[1].Trim();
+                bool quoted = second.Length > 1 && second[0] == '\'' && second[second.Length - 1] == '\'';
+                string inner = quoted ? second.Substring(1, second.Length - 2) : second;
+                if (quoted && !Regex.IsMatch(inner, @"^\s*-?\d+\s*$"))
+                    return "ora_trunc_data(" + value + ", " + second + ")";
+                return "truncate(" + value + ", " + inner + ")";
+            }
+            if (Regex.IsMatch(value, @"sysdate|dat|emissao|vencto|validade|mes_ano|atualiza|inicio|\bfim\b|_fim|entrada|fechamento|hora|baixa|pagto|movto|cadastro|demissao|fabricacao|add_months|last_day", RegexOptions.IgnoreCase))
+                return "date(" + value + ")";
+            return "truncate(" + value + ", 0)";
         }
 
         /// <summary>The arguments of the call whose "(" is at open; close is the index of its ")".</summary>
