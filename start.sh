@@ -17,10 +17,19 @@ start_db || exit 1
 start_mail || exit 1
 load_db if-missing || exit 1
 
-exe=$(find "$OUT" -maxdepth 2 -name "$program.exe" 2>/dev/null | head -1)
+# A program built into its own folder out/NNN (the Visual Basic editions of Belvebex) is named
+# with that number after its name: Belvebex046 is out/046/Belvebex.exe.
+locate() {
+    if [[ "$program" =~ ^(.+)([0-9]{3})$ ]] && [ -f "$OUT/${BASH_REMATCH[2]}/${BASH_REMATCH[1]}.exe" ]; then
+        echo "$OUT/${BASH_REMATCH[2]}/${BASH_REMATCH[1]}.exe"
+    elif [ -f "$OUT/$program.exe" ]; then
+        echo "$OUT/$program.exe"
+    fi
+}
+exe=$(locate)
 if [ -z "$exe" ]; then
     build || exit 1
-    exe=$(find "$OUT" -maxdepth 2 -name "$program.exe" | head -1)
+    exe=$(locate)
 fi
 if [ -z "$exe" ]; then
     echo "no program named $program (see the README)" >&2

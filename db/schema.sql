@@ -153,6 +153,10 @@ create table sist_empresa (
   fantasia varchar2(60),
   cnpj varchar2(20),
   cidade number(10),
+  arquivo_logo varchar2(200),
+  sincroniza_sales varchar2(1),
+  ambiente_sales varchar2(1),
+  token_focus varchar2(200),
   primary key (empresa, filial)
 )
 /
@@ -187,7 +191,11 @@ create table sist_usuario (
   acesso_produto_servicos varchar2(1),
   acesso_lancto_diarias varchar2(1),
   acesso_reservas varchar2(1),
-  acesso_fechamento_caixa varchar2(1)
+  acesso_fechamento_caixa varchar2(1),
+  meuestilo number(2) default 1,
+  meuwallpaper number,
+  usuario_conectado varchar2(1),
+  permite_usar_sql varchar2(1) default 'N'
 )
 /
 
@@ -309,6 +317,13 @@ create table nfe_leitura (
 create database if not exists atualizacao
 /
 
+-- The update robot's databases (016): the update service WTS and the licences.
+create database if not exists wts
+/
+
+create database if not exists basesolrotec
+/
+
 create table begincliente (
   codigo number(10) not null,
   nome varchar2(100),
@@ -389,6 +404,7 @@ create table cpag_fornecedor (
   hora_embarque date,
   replicar_registro varchar2(1),
   replicar_atualizacao varchar2(1),
+  conta number(10),
   primary key (codigo)
 )
 /
@@ -506,6 +522,7 @@ create table sist_programas (
   tipo_programa number,
   path varchar2(200),
   obs varchar2(1000),
+  ativo varchar2(1) default 'S',
   primary key (codigo)
 )
 /
@@ -856,7 +873,23 @@ create table sist_licenca_clientes (
 create table coml_contrato (
   cliente varchar2(100),
   data_encerramento date,
-  codigo number(10)
+  codigo number(10),
+  empresa number(5),
+  filial number(5),
+  data_contrato date,
+  produto varchar2(20),
+  descricao varchar2(200),
+  tipo varchar2(10),
+  situacao number(5),
+  cobrar_at varchar2(60),
+  obs varchar2(2000),
+  valor_mensal number(15,2),
+  valor_obra number(15,2),
+  data_vencimento date,
+  atualizado varchar2(1),
+  numero_parada number(5),
+  capacidade varchar2(30),
+  qtde number(10)
 )
 /
 
@@ -914,6 +947,7 @@ create table sist_pais (
   sigla varchar2(2),
   codigo_siscomex number,
   descricao varchar2(100),
+  data_cadastro date,
   primary key (codigo)
 )
 /
@@ -2270,7 +2304,7 @@ select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b
 -- A supplier is a party of sist_correntista with its purchasing data in cpag_fornecedor; atividade
 -- is the party's first activity.
 create or replace view v_cpag_fornecedor as
-select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b.celular, b.fax, b.e_mail, b.banco, b.agencia, b.conta, b.obs, b.insc_estadual, b.bloqueado, b.data_cadastro, b.home_page, b.nome_fantasia, b.digito_conta, b.digito_agencia, b.grupo_economico, b.pessoa_contato, b.motivo_bloqueio, b.data_bloqueio, b.usuario_bloqueio, b.numero, b.complemento, b.insc_municipal, b.ddd_celular, b.ddd_fax, b.ddd_fone, b.fone_2, b.ddd_fone_2, b.login, b.nome_titulo_conta, b.caixa_postal, b.rg, b.comissao, b.usuario_cadastro, b.data_alteracao, b.optante_simples, b.banco_2, b.agencia_2, b.digito_agencia_2, b.conta_2, b.digito_conta_2, b.nome_titular_conta_2,
+select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b.celular, b.fax, b.e_mail, b.banco, b.agencia, b.obs, b.insc_estadual, b.bloqueado, b.data_cadastro, b.home_page, b.nome_fantasia, b.digito_conta, b.digito_agencia, b.grupo_economico, b.pessoa_contato, b.motivo_bloqueio, b.data_bloqueio, b.usuario_bloqueio, b.numero, b.complemento, b.insc_municipal, b.ddd_celular, b.ddd_fax, b.ddd_fone, b.fone_2, b.ddd_fone_2, b.login, b.nome_titulo_conta, b.caixa_postal, b.rg, b.comissao, b.usuario_cadastro, b.data_alteracao, b.optante_simples, b.banco_2, b.agencia_2, b.digito_agencia_2, b.conta_2, b.digito_conta_2, b.nome_titular_conta_2,
        (select min(c.atividade) from sist_correntista_atividade c where c.correntista = a.codigo) atividade
   from cpag_fornecedor a, sist_correntista b
  where a.codigo = b.codigo
@@ -2371,6 +2405,11 @@ create table esto_estoque (
   estoque number(10) not null,
   produto varchar2(100) not null,
   qtde number(15,4),
+  ultima_compra date,
+  ultima_venda date,
+  preco_medio number(15,4),
+  preco_venda number(15,4),
+  preco_ult_compra number(15,4),
   primary key (empresa, filial, estoque, produto)
 )
 /
@@ -2528,7 +2567,16 @@ create table coml_nota (
   xml_dpec clob,
   cupom_fiscal varchar2(100),
   placa varchar2(10),
-  km number(10)
+  km number(10),
+  serie varchar2(3) not null,
+  emissao date,
+  cliente number(10),
+  repres number(10),
+  nat_operacao varchar2(10),
+  entrada_saida varchar2(1),
+  situacao number(2),
+  valor_nota number(15,2),
+  valor_item_produto number(15,2)
 )
 /
 
@@ -2692,5 +2740,822 @@ end;
 create or replace function to_number(p_valor varchar2) return double deterministic as
 begin
   return p_valor + 0;
+end;
+/
+
+create table sist_solrotec (
+  cnpj_contrato varchar2(20),
+  chave varchar2(100)
+)
+/
+
+create table sist_chat_contatos (
+  contato varchar2(100) not null primary key,
+  usuario_proxy varchar2(60),
+  senha_proxy varchar2(60),
+  ip_proxy varchar2(60),
+  porta_proxy varchar2(10),
+  apelido varchar2(60),
+  local_destino number(10),
+  status number(2),
+  privacidade number(2),
+  funcao varchar2(60),
+  data_cadastro date,
+  usuario_email varchar2(100),
+  senha_email varchar2(100),
+  smtp_email varchar2(100),
+  ssl_email varchar2(1),
+  porta_smtp varchar2(10)
+)
+/
+
+create table sist_log_atualizacao (
+  objeto varchar2(200),
+  data date,
+  ip varchar2(40),
+  maquina varchar2(100)
+)
+/
+
+create table if not exists basesolrotec.sist_licenca_clientes (
+  codigo number(10) not null primary key,
+  chave varchar2(100),
+  atualizacao_apartir_de date,
+  atualizacao_ate_dia date,
+  o_que_atualiza number(2)
+)
+/
+
+create table if not exists atualizacao.clientes_maquina (
+  codigo_licenca number(10) not null,
+  maquina varchar2(100) not null,
+  usuario varchar2(60),
+  versao_belvebex varchar2(30),
+  versao_robozenthi varchar2(30),
+  versao_nfe varchar2(30),
+  ultima_atualizacao date,
+  primary key (codigo_licenca, maquina)
+)
+/
+
+create table sist_consulti (
+  telefone_suporte varchar2(30),
+  tipo_negocio number(3)
+)
+/
+
+create table sist_consulti_modulos (
+  modulo number(5) not null primary key
+)
+/
+
+create table sist_modulos_05 (
+  codigo number(5) not null primary key,
+  descricao varchar2(60),
+  sistema number(2)
+)
+/
+
+create table sist_empresa_usuario (
+  usuario number(10) not null,
+  empresa number(5) not null,
+  filial number(5) not null,
+  primary key (usuario, empresa, filial)
+)
+/
+
+create table sist_usuario_conveniada (
+  usuario number(10) not null,
+  conveniada number(10) not null,
+  primary key (usuario, conveniada)
+)
+/
+
+create table sist_favoritos (
+  programa number(10) not null,
+  usuario number(10) not null,
+  primary key (programa, usuario)
+)
+/
+
+create table sist_ultimos_acessos (
+  programa number(10) not null,
+  usuario number(10) not null,
+  data_acesso date,
+  primary key (programa, usuario)
+)
+/
+
+create table sist_log_acesso (
+  login varchar2(30),
+  data date,
+  ip varchar2(40),
+  programa number(10),
+  browser varchar2(30),
+  empresa number(5),
+  filial number(5)
+)
+/
+
+create table sist_transacao (
+  terminal varchar2(100),
+  ip varchar2(40),
+  programa number(10),
+  valor varchar2(4000)
+)
+/
+
+create table sist_agenda_fone (
+  usuario number(10) not null,
+  data date not null,
+  hora_compromisso varchar2(5) not null,
+  compromisso varchar2(2000),
+  agendado_por number(10),
+  data_cadastro date,
+  primary key (usuario, data, hora_compromisso)
+)
+/
+
+create table sist_feriado_calendario (
+  codigo number(10) not null primary key,
+  descricao varchar2(100),
+  data date,
+  tipo_feriado varchar2(1),
+  cidade number(10)
+)
+/
+
+create table sist_bloco_notas (
+  codigo number(10) not null,
+  usuario number(10) not null,
+  titulo varchar2(100),
+  data_cadastro date,
+  bloco_nota clob,
+  primary key (codigo, usuario)
+)
+/
+
+create table sist_chat_local (
+  local number(10) not null primary key,
+  nome varchar2(60)
+)
+/
+
+create table sist_chat_privacidade (
+  codigo number(2) not null primary key,
+  descricao varchar2(60)
+)
+/
+
+create table sist_chat (
+  usuario_envio varchar2(100) not null,
+  usuario_receb varchar2(100) not null,
+  mensagem varchar2(4000),
+  data_hora_envio date
+)
+/
+
+create table sist_chat_log (
+  usuario_envio varchar2(100) not null,
+  usuario_receb varchar2(100) not null,
+  mensagem varchar2(4000),
+  data_hora_envio date
+)
+/
+
+create table sist_parametro_usuario (
+  usuario number(10) not null,
+  campo number(10) not null,
+  valor varchar2(4000),
+  primary key (usuario, campo)
+)
+/
+
+create table fro_veiculo (
+  empresa number(5) not null,
+  filial number(5) not null,
+  placa varchar2(10) not null,
+  descricao varchar2(100),
+  primary key (empresa, filial, placa)
+)
+/
+
+create table fro_viagem (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(10) not null,
+  data_cadastro date,
+  login number(10),
+  motorista number(10),
+  placa varchar2(10),
+  situacao number(3) default 0,
+  valor_adiantamento number(15,2),
+  data_retorno date,
+  data_saida date,
+  data_finalizada date,
+  destino varchar2(200),
+  total_frete number(15,2),
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table fro_viagem_frete (
+  empresa number(5) not null,
+  filial number(5) not null,
+  viagem number(10) not null,
+  codigo number(10) not null,
+  data_cadastro date,
+  login number(10),
+  data date,
+  adiantamento number(15,2),
+  obs varchar2(400),
+  data_chegada date,
+  conta_origem number(10),
+  tipo_frete number(3),
+  movto_conta number(10),
+  titulo varchar2(100),
+  empresa_titulo number(5),
+  filial_titulo number(5),
+  primary key (empresa, filial, viagem, codigo)
+)
+/
+
+create table fro_viagem_despesas (
+  empresa number(5) not null,
+  filial number(5) not null,
+  viagem number(10) not null,
+  codigo number(10) not null,
+  viagem_frete number(10),
+  login number(10),
+  data_cadastro date,
+  emissao date,
+  conta_custo number(10),
+  valor number(15,2),
+  obs varchar2(400),
+  situacao number(3),
+  titulo varchar2(100),
+  primary key (empresa, filial, viagem, codigo)
+)
+/
+
+create table fro_despesas_cadastro (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(10) not null,
+  despesas number(10) not null,
+  emissao date,
+  fornecedor number(10),
+  data_cadastro date,
+  login number(10),
+  situacao number(3),
+  total number(15,2),
+  vencimento date,
+  primary key (empresa, filial, despesas, codigo)
+)
+/
+
+create table fro_despesas_lancamentos (
+  empresa number(5) not null,
+  filial number(5) not null,
+  despesas number(10) not null,
+  codigo number(10) not null,
+  qtde number(15,3),
+  valor number(15,2),
+  km_inicio number(12,1),
+  km_fim number(12,1),
+  km_media number(12,2),
+  data_cadastro date,
+  login number(10),
+  obs varchar2(400),
+  despesas_cadastro number(10),
+  ctf number(1),
+  primary key (empresa, filial, despesas, codigo)
+)
+/
+
+create table fro_romaneio (
+  viagem number(10) not null,
+  codigo number(10) not null,
+  romaneio number(10),
+  primary key (viagem, codigo)
+)
+/
+
+create table coml_romaneio (
+  empresa number(5) not null,
+  filial number(5) not null,
+  romaneio number(10) not null,
+  emissao date,
+  data_embarque date,
+  desc_volume varchar2(200),
+  situacao number(3),
+  primary key (empresa, filial, romaneio)
+)
+/
+
+create table coml_romaneio_pedido (
+  empresa number(5) not null,
+  filial number(5) not null,
+  romaneio number(10) not null,
+  filial_pedido number(5) not null,
+  pedido number(10) not null,
+  primary key (empresa, filial, romaneio, filial_pedido, pedido)
+)
+/
+
+create table cpag_movto_conta (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(20) not null,
+  conta number(10),
+  saldo_anterior number(15,2),
+  valor number(15,2),
+  emissao date,
+  historico varchar2(400),
+  tipo_movto number(3),
+  realizado_banco varchar2(1),
+  docto varchar2(20),
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table cpag_titulo (
+  empresa number(5) not null,
+  filial number(5) not null,
+  titulo varchar2(100) not null,
+  emissao date,
+  vencto date,
+  situacao number(3),
+  cobranca number(10),
+  total_nota number(15,2),
+  saldo number(15,2),
+  moeda number(5),
+  valor number(15,2),
+  titulo_padrao varchar2(100),
+  tipo_titulo number(5),
+  login number(10),
+  fornecedor number(10),
+  calcula_pis varchar2(1),
+  calcula_cofins varchar2(1),
+  calcula_csll varchar2(1),
+  base_impostos number(15,2),
+  calcula_ir varchar2(1),
+  retem_iss varchar2(1),
+  valor_irrf number(15,2),
+  valor_pis number(15,2),
+  valor_cofins number(15,2),
+  valor_csll number(15,2),
+  valor_iss number(15,2),
+  credito_pis number(15,2),
+  credito_cofins number(15,2),
+  credito_csll number(15,2),
+  credito_irrf number(15,2),
+  credito_iss number(15,2),
+  credito_ipi number(15,2),
+  credito_icms number(15,2),
+  retencao_inss number(15,2),
+  valor_icms number(15,2),
+  data_custo date,
+  pis_cofins_csll number(15,2),
+  valor_multa number(15,2),
+  valor_juros number(15,2),
+  valor_despesas number(15,2),
+  valor_cartorio number(15,2),
+  valor_desconto number(15,2),
+  obs varchar2(400),
+  data_cancto date,
+  motivo_cancto varchar2(400),
+  primary key (empresa, filial, titulo)
+)
+/
+
+create table cpag_titulo_conta_custo (
+  empresa number(5) not null,
+  filial number(5) not null,
+  titulo varchar2(100) not null,
+  conta_custo number(10) not null,
+  percentual number(7,2),
+  titulo_padrao varchar2(100),
+  primary key (empresa, filial, titulo, conta_custo)
+)
+/
+
+create table cpag_titulo_pagto (
+  empresa number(5) not null,
+  filial number(5) not null,
+  titulo varchar2(100) not null,
+  data_baixa date,
+  data_sistema date,
+  tipo_baixa number(3),
+  valor_titulo number(15,2),
+  valor_pago number(15,2),
+  juros number(15,2),
+  descontos number(15,2),
+  despesas number(15,2),
+  valor_pago_moeda_titulo number(15,2),
+  login number(10),
+  fornecedor number(10),
+  multa number(15,2),
+  conta number(10),
+  filial_conta number(5)
+)
+/
+
+create table sist_parametro (
+  campo number(10) not null primary key,
+  descricao varchar2(200),
+  valor_padrao varchar2(4000)
+)
+/
+
+create table coml_contrato_locacao (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(10) not null,
+  cliente number(10),
+  cliente_faturar number(10),
+  unificar_contrato number(10),
+  contrato_unificado varchar2(1),
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table coml_contrato_locacao_itens (
+  empresa number(5) not null,
+  filial number(5) not null,
+  contrato number(10) not null,
+  sequencial number(10) not null,
+  produto varchar2(20),
+  setor varchar2(60),
+  suporte varchar2(60),
+  serie varchar2(60),
+  cont_pt number(12),
+  cont_color number(12),
+  tipo_contrato number(3),
+  situacao number(3),
+  primary key (empresa, filial, contrato, sequencial)
+)
+/
+
+create table coml_contrato_leitura_carga (
+  codigo number(10) not null primary key,
+  empresa number(5),
+  filial number(5),
+  referencia date,
+  serie varchar2(60),
+  suporte varchar2(60),
+  sequencial number(10),
+  contrato number(10),
+  cliente number(10),
+  cliente_faturar number(10),
+  produto varchar2(20),
+  data_carga date,
+  data_importacao date,
+  leitura_anterior_pt number(12),
+  leitura_atual_pt number(12),
+  contador_pt number(12),
+  leitura_anterior_color number(12),
+  leitura_atual_color number(12),
+  contador_color number(12),
+  faturado number(3),
+  unificar_contrato number(10),
+  contrato_unificado varchar2(1),
+  setor varchar2(60),
+  usuario number(10)
+)
+/
+
+create table coml_contrato_leitura (
+  codigo number(10) not null primary key,
+  empresa number(5),
+  filial number(5),
+  contrato number(10),
+  cliente number(10),
+  produto varchar2(20),
+  referencia date,
+  data_leitura date,
+  leitura_anterior_pt number(12),
+  leitura_atual_pt number(12),
+  contador_pt number(12),
+  leitura_anterior_color number(12),
+  leitura_atual_color number(12),
+  contador_color number(12),
+  faturado varchar2(1),
+  sequencial number(10),
+  suporte varchar2(60),
+  desconto number(15,2),
+  desconto_total number(15,2),
+  cliente_faturar number(10),
+  unificar_contrato number(10),
+  contrato_unificado varchar2(1),
+  acrescimo number(15,2),
+  setor varchar2(60)
+)
+/
+
+create table coml_nota_itens (
+  empresa number(5) not null,
+  filial number(5) not null,
+  nota_fiscal number(10) not null,
+  serie varchar2(3) not null,
+  produto varchar2(20) not null,
+  qtde number(15,3),
+  preco_unitario number(15,4),
+  valor_item number(15,2)
+)
+/
+
+create table coml_follow_up_situacao (
+  codigo number(5) not null primary key,
+  descricao varchar2(60)
+)
+/
+
+create table coml_follow_up (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(10) not null,
+  data date,
+  cliente number(10),
+  produto varchar2(20),
+  informacao varchar2(2000),
+  estimativa varchar2(20),
+  proposta varchar2(20),
+  pedido varchar2(20),
+  op varchar2(20),
+  situacao number(5),
+  usuario number(10),
+  valor number(15,2),
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table enge_operador (
+  codigo number(10) not null primary key,
+  nome varchar2(60),
+  habilitado varchar2(1),
+  empresa number(5),
+  filial number(5)
+)
+/
+
+create table coml_chamada_tipo (
+  codigo number(5) not null primary key,
+  descricao varchar2(60)
+)
+/
+
+create table coml_chamada (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(10) not null,
+  cliente number(10),
+  pedido varchar2(20),
+  tipo number(5),
+  tecnico number(10),
+  situacao number(2),
+  data_abertura date,
+  data_encerramento date,
+  valor_chamada number(15,2),
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table coml_chamada_servico (
+  empresa number(5) not null,
+  filial number(5) not null,
+  chamada number(10) not null,
+  produto varchar2(20) not null,
+  qtde number(15,3),
+  valor_item number(15,2)
+)
+/
+
+create table fro_conhecimento (
+  empresa number(5) not null,
+  filial number(5) not null,
+  conhecimento number(10) not null,
+  serie varchar2(3) not null,
+  emissao date,
+  tomador number(10),
+  produto varchar2(20),
+  chave_cte varchar2(44),
+  status varchar2(1),
+  situacao number(2),
+  total_cte number(15,2),
+  cidade_origem number(10),
+  cidade_destino number(10),
+  tipo_servico number(2),
+  tipo_fretamento number(2),
+  data_cancelamento date,
+  primary key (empresa, filial, conhecimento, serie)
+)
+/
+
+create table coml_contrato_art (
+  empresa number(5) not null,
+  filial number(5) not null,
+  contrato number(10) not null,
+  ano number(4) not null,
+  numero_art varchar2(30),
+  primary key (empresa, filial, contrato, ano)
+)
+/
+
+create table enge_ordem_producao (
+  empresa number(5) not null,
+  filial number(5) not null,
+  ordem number(10) not null,
+  produto varchar2(20),
+  qtde number(15,3),
+  qtde_produzida number(15,3),
+  situacao number(2),
+  primary key (empresa, filial, ordem)
+)
+/
+
+-- Called by each SQL update script at its end: notes the script as applied.
+create or replace procedure p_sist_grava_atualizacao(p_objeto varchar2, p_data varchar2, p_ip varchar2, p_maquina varchar2) as
+begin
+  insert into sist_log_atualizacao (objeto, data, ip, maquina) values (lower(p_objeto), sysdate, p_ip, p_maquina);
+end;
+/
+
+create database if not exists wts
+/
+
+create database if not exists atualizacao
+/
+
+create database if not exists basesolrotec
+/
+
+create user if not exists atualizacao@'%' identified by '<senha>'
+/
+
+create user if not exists atualizacao@'localhost' identified by '<senha>'
+/
+
+grant all on wts.* to atualizacao@'%'
+/
+
+grant all on wts.* to atualizacao@'localhost'
+/
+
+grant all on atualizacao.* to atualizacao@'%'
+/
+
+grant all on atualizacao.* to atualizacao@'localhost'
+/
+
+grant all on basesolrotec.* to atualizacao@'%'
+/
+
+grant all on basesolrotec.* to atualizacao@'localhost'
+/
+
+create or replace function wts.trunc(p_data datetime) return date deterministic as
+begin
+  return cast(p_data as date);
+end;
+/
+
+create or replace view v_sist_agenda_compromisso as
+select a.usuario, nvl(b.nome_usuario, b.login) nome_usuario, a.data, a.hora_compromisso,
+       a.compromisso, a.agendado_por, nvl(c.nome_usuario, c.login) nome_agendado_por, a.data_cadastro
+  from sist_agenda_fone a
+  join sist_usuario b on b.codigo = a.usuario
+  left join sist_usuario c on c.codigo = a.agendado_por
+/
+
+create or replace trigger tgi_sist_chat after insert on sist_chat for each row
+begin
+  insert into sist_chat_log (usuario_envio, usuario_receb, mensagem, data_hora_envio)
+  values (:new.usuario_envio, :new.usuario_receb, :new.mensagem, :new.data_hora_envio);
+end;
+/
+
+-- TRUNC of a date, which MariaDB lacks.
+create or replace function trunc(p_data datetime) return datetime deterministic as
+begin
+  return cast(cast(p_data as date) as datetime);
+end;
+/
+
+-- The login: refuses a user that does not exist, is inactive or gives another password (the
+-- password is kept as f_senha_user encodes it); else returns who the user is, the company, the
+-- installation's line of business and contract, and the user's chat contact.
+create or replace procedure P_NEW_ACESSO(p_usuario varchar2, p_senha varchar2, p_erro out varchar2,
+    p_mensagem out varchar2, p_nome_usuario out varchar2, p_codigo out number, p_empresa out number,
+    p_filial out number, p_tipo_negocio out number, p_cnpj_contrato out varchar2,
+    p_email_contato out varchar2, p_codigo_contato_chat out number,
+    p_apelido_contato_chat out varchar2, p_permite_usar_sql out varchar2) as
+  v_senha varchar2(200);
+  v_ativo varchar2(1);
+begin
+  p_erro := 'N';
+  p_mensagem := null;
+  select max(codigo), max(senha), max(ativo) into p_codigo, v_senha, v_ativo
+    from sist_usuario where lower(login) = lower(p_usuario);
+  if p_codigo is null or nvl(v_ativo, 'N') <> 'S' or v_senha is null
+     or v_senha <> f_senha_user(p_senha, 'E') then
+    p_erro := 'S';
+    p_mensagem := 'Usuário ou senha inválidos';
+    p_codigo := 0;
+    return;
+  end if;
+  select nvl(nome_usuario, login), nvl(empresa, 0), nvl(filial, 0), email, nvl(permite_usar_sql, 'N')
+    into p_nome_usuario, p_empresa, p_filial, p_email_contato, p_permite_usar_sql
+    from sist_usuario where codigo = p_codigo;
+  select nvl(max(tipo_negocio), 0) into p_tipo_negocio from sist_consulti;
+  select max(cnpj_contrato) into p_cnpj_contrato from sist_solrotec;
+  select nvl(max(local_destino), 0), max(apelido) into p_codigo_contato_chat, p_apelido_contato_chat
+    from sist_chat_contatos where contato = p_email_contato;
+  update sist_usuario set usuario_conectado = 'S' where codigo = p_codigo;
+end;
+/
+
+create or replace procedure p_grava_sist_agenda_fone(p_usuario number, p_data varchar2, p_hora varchar2,
+    p_compromisso varchar2, p_agendado_por number) as
+begin
+  update sist_agenda_fone set compromisso = p_compromisso, agendado_por = p_agendado_por
+   where usuario = p_usuario and data = to_date(p_data, 'DD/MM/YYYY') and hora_compromisso = p_hora;
+  if sql%rowcount = 0 then
+    insert into sist_agenda_fone (usuario, data, hora_compromisso, compromisso, agendado_por, data_cadastro)
+    values (p_usuario, to_date(p_data, 'DD/MM/YYYY'), p_hora, p_compromisso, p_agendado_por, sysdate);
+  end if;
+end;
+/
+
+create or replace procedure p_exclui_sist_agenda_fone(p_usuario number, p_data varchar2, p_hora varchar2) as
+begin
+  delete from sist_agenda_fone
+   where usuario = p_usuario and data = to_date(p_data, 'DD/MM/YYYY') and hora_compromisso = p_hora;
+end;
+/
+
+-- p_controle 1 adds a note (its code comes back in p_codigo_out), 2 changes note p_codigo_in.
+create or replace procedure P_GRAVA_SIST_BLOCO_NOTAS(p_controle number, p_codigo_in number, p_titulo varchar2,
+    p_data_cadastro varchar2, p_bloco_notas clob, p_usuario number, p_codigo_out out number) as
+begin
+  if p_controle = 1 then
+    select nvl(max(codigo), 0) + 1 into p_codigo_out from sist_bloco_notas where usuario = p_usuario;
+    insert into sist_bloco_notas (codigo, usuario, titulo, data_cadastro, bloco_nota)
+    values (p_codigo_out, p_usuario, p_titulo, sysdate, p_bloco_notas);
+  else
+    p_codigo_out := p_codigo_in;
+    update sist_bloco_notas set titulo = p_titulo, bloco_nota = p_bloco_notas
+     where codigo = p_codigo_in and usuario = p_usuario;
+  end if;
+end;
+/
+
+create or replace procedure P_EXCLUI_SIST_BLOCO_NOTAS(p_codigo_in number, p_usuario number) as
+begin
+  delete from sist_bloco_notas where codigo = p_codigo_in and usuario = p_usuario;
+end;
+/
+
+-- The chat record of a contact, added when there is none yet.
+create or replace procedure P_GRAVA_SIST_CHAT_CONTATOS(p_controle number, p_email varchar2, p_apelido varchar2,
+    p_status number, p_privacidade number, p_funcao varchar2, p_local_destino number,
+    p_usuario_email varchar2, p_senha_email varchar2, p_usuario_proxy varchar2, p_senha_proxy varchar2,
+    p_ip_proxy varchar2, p_porta_proxy varchar2, p_smtp_email varchar2, p_ssl_email varchar2,
+    p_porta_smtp varchar2) as
+begin
+  update sist_chat_contatos
+     set apelido = p_apelido, status = p_status, privacidade = p_privacidade, funcao = p_funcao,
+         local_destino = p_local_destino, usuario_email = p_usuario_email, senha_email = p_senha_email,
+         usuario_proxy = p_usuario_proxy, senha_proxy = p_senha_proxy, ip_proxy = p_ip_proxy,
+         porta_proxy = p_porta_proxy, smtp_email = p_smtp_email, ssl_email = p_ssl_email,
+         porta_smtp = p_porta_smtp
+   where contato = p_email;
+  if sql%rowcount = 0 then
+    insert into sist_chat_contatos (contato, apelido, status, privacidade, funcao, local_destino, data_cadastro,
+        usuario_email, senha_email, usuario_proxy, senha_proxy, ip_proxy, porta_proxy, smtp_email,
+        ssl_email, porta_smtp)
+    values (p_email, p_apelido, p_status, p_privacidade, p_funcao, p_local_destino, sysdate,
+        p_usuario_email, p_senha_email, p_usuario_proxy, p_senha_proxy, p_ip_proxy, p_porta_proxy,
+        p_smtp_email, p_ssl_email, p_porta_smtp);
+  end if;
+end;
+/
+
+-- 003_02263 (fleet trips): trips and their advances, titles, return freight, expenses, fuel and
+-- manifests, the vehicles, account movements and the payable titles the trips post; the user
+-- parameters (111: may reopen trips) and TRUNC, which MariaDB lacks.
+
+create or replace function trunc(p_data datetime) return datetime deterministic as
+begin
+  return cast(cast(p_data as date) as datetime);
+end;
+/
+
+-- The value of a user's parameter, or the default given.
+create or replace function f_sist_parametro_usuariodef(p_usuario number, p_campo number, p_default varchar2) return varchar2 as
+  v_valor varchar2(4000);
+begin
+  select max(valor) into v_valor from sist_parametro_usuario where usuario = p_usuario and campo = p_campo;
+  return nvl(v_valor, p_default);
 end;
 /

@@ -1,179 +1,492 @@
 -- The plainest rows that log in and let each program's jobs run.
 DELIMITER /
 
-insert into sist_empresa (empresa, filial, razao_social, fantasia, cnpj, cidade)
+insert ignore into sist_empresa (empresa, filial, razao_social, fantasia, cnpj, cidade)
 values (1, 1, 'Belvebex Tecnologia Ltda', 'Belvebex', '00000000000191', 4106902)
 /
 
-insert into sist_usuario (codigo, login, nome_usuario, senha, email, empresa, filial, ativo)
+insert ignore into sist_usuario (codigo, login, nome_usuario, senha, email, empresa, filial, ativo)
 values (1, 'ADMIN', 'Administrador', 'admin', 'admin@localhost', 1, 1, 'S')
 /
 
-insert into sist_colunas (campo, titulo) values ('FANTASIA', 'Nome Fantasia')
+insert ignore into sist_colunas (campo, titulo) values ('FANTASIA', 'Nome Fantasia')
 /
 
 -- Parameter 920 (company 1): ImportaXmlNFe stores the lot fields (RASTRO) of the NF-e it loads.
-insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 0, 920, 'S')
+insert ignore into sist_parametro_item (empresa, filial, campo, valor) values (1, 0, 920, 'S')
 /
 
 -- The plainest rows that fill each lookup list of ComboBelvebex for company 1, branch 1.
-insert into enge_produto_cor (empresa, cor, descricao, ativo) values (1, 'AZ', 'Azul', 'S')
+insert ignore into enge_produto_cor (empresa, cor, descricao, ativo) values (1, 'AZ', 'Azul', 'S')
 /
-insert into enge_produto_cor (empresa, cor, descricao, ativo) values (1, 'BR', 'Branco', 'S')
+insert ignore into enge_produto_cor (empresa, cor, descricao, ativo) values (1, 'BR', 'Branco', 'S')
 /
-insert into enge_produto_marca (empresa, codigo, descricao) values (1, 1, 'Marca Própria')
+insert ignore into enge_produto_marca (empresa, codigo, descricao) values (1, 1, 'Marca Própria')
 /
-insert into sist_unidade (unidade, nome) values ('UN', 'Unidade')
+insert ignore into sist_unidade (unidade, nome) values ('UN', 'Unidade')
 /
-insert into sist_unidade (unidade, nome) values ('KG', 'Quilograma')
+insert ignore into sist_unidade (unidade, nome) values ('KG', 'Quilograma')
 /
-insert into enge_produto_classif (empresa, classificacao, descricao) values (1, 'A', 'Primeira')
+insert ignore into enge_produto_classif (empresa, classificacao, descricao) values (1, 'A', 'Primeira')
 /
-insert into enge_produto_tipo (codigo, descricao) values (1, 'Acabado')
+insert ignore into enge_produto_tipo (codigo, descricao) values (1, 'Acabado')
 /
-insert into enge_produto_tipo (codigo, descricao) values (2, 'Matéria-prima')
+insert ignore into enge_produto_tipo (codigo, descricao) values (2, 'Matéria-prima')
 /
-insert into esto_tipo (estoque, nome, permite_movto) values (1, 'Almoxarifado', 'S')
+insert ignore into esto_tipo (estoque, nome, permite_movto) values (1, 'Almoxarifado', 'S')
 /
-insert into esto_tipo (estoque, nome, permite_movto) values (99, 'Bloqueado', 'N')
+insert ignore into esto_tipo (estoque, nome, permite_movto) values (99, 'Bloqueado', 'N')
 /
-insert into esto_operacao (codigo, nome, permitir_movto_usuario) values (1, 'Entrada', 'S')
+insert ignore into esto_operacao (codigo, nome, permitir_movto_usuario) values (1, 'Entrada', 'S')
 /
-insert into esto_operacao (codigo, nome, permitir_movto_usuario) values (2, 'Saída', 'S')
+insert ignore into esto_operacao (codigo, nome, permitir_movto_usuario) values (2, 'Saída', 'S')
 /
-insert into rhum_setor (empresa, codigo, descricao) values (1, 1, 'Produção')
+insert ignore into rhum_setor (empresa, codigo, descricao) values (1, 1, 'Produção')
 /
-insert into admm_familia_produto (empresa, codigo, nome) values (1, 1, 'Revestimentos')
+insert ignore into admm_familia_produto (empresa, codigo, nome) values (1, 1, 'Revestimentos')
 /
-insert into admm_grupo (empresa, codigo, nome) values (1, '1', 'Pisos')
+insert ignore into admm_grupo (empresa, codigo, nome) values (1, '1', 'Pisos')
 /
-insert into admm_sub_grupo (empresa, grupo, sub_grupo, nome) values (1, '1', '10', 'Cerâmicos')
+insert ignore into admm_sub_grupo (empresa, grupo, sub_grupo, nome) values (1, '1', '10', 'Cerâmicos')
 /
-insert into enge_colecao (codigo, nome) values (1, 'Verão')
+insert ignore into enge_colecao (codigo, nome) values (1, 'Verão')
 /
-insert into enge_linha (colecao, linha, descricao) values (1, 1, 'Praia')
+insert ignore into enge_linha (colecao, linha, descricao) values (1, 1, 'Praia')
 /
-insert into cust_plano_contas (empresa, codigo, titulo, conta_pai, nivel) values (1, 1, 'Despesas', null, 1)
+insert ignore into cust_plano_contas (empresa, codigo, titulo, conta_pai, nivel) values (1, 1, 'Despesas', null, 1)
 /
-insert into cust_plano_contas (empresa, codigo, titulo, conta_pai, nivel) values (1, 11, 'Energia', 1, 2)
+insert ignore into cust_plano_contas (empresa, codigo, titulo, conta_pai, nivel) values (1, 11, 'Energia', 1, 2)
 /
-insert into fisc_classif_fiscal (codigo, descricao, reduzido) values ('6907.21.00', 'Ladrilhos cerâmicos', '1')
+insert ignore into fisc_classif_fiscal (codigo, descricao, reduzido) values ('6907.21.00', 'Ladrilhos cerâmicos', '1')
 /
-insert into fisc_classif_fiscal (codigo, descricao, reduzido) values ('6907', 'Capítulo', null)
+insert ignore into fisc_classif_fiscal (codigo, descricao, reduzido) values ('6907', 'Capítulo', null)
 /
-insert into fisc_classif_fiscal_extipi (classif_fiscal, codigo_ex, descricao) values ('6907.21.00', '01', 'Ex 01')
+insert ignore into fisc_classif_fiscal_extipi (classif_fiscal, codigo_ex, descricao) values ('6907.21.00', '01', 'Ex 01')
 /
-insert into enge_material_tipo (empresa, codigo, descricao, dureza) values (1, 1, 'Aço 1045', '58 HRC')
+insert ignore into enge_material_tipo (empresa, codigo, descricao, dureza) values (1, 1, 'Aço 1045', '58 HRC')
 /
-insert into cont_niveis (empresa, nivel, tamanho) values (1, 1, 1)
+insert ignore into cont_niveis (empresa, nivel, tamanho) values (1, 1, 1)
 /
-insert into cont_niveis (empresa, nivel, tamanho) values (1, 2, 2)
+insert ignore into cont_niveis (empresa, nivel, tamanho) values (1, 2, 2)
 /
-insert into cont_plano_contas (empresa, codigo, titulo, nivel) values (1, 1, 'Ativo', 1)
+insert ignore into cont_plano_contas (empresa, codigo, titulo, nivel) values (1, 1, 'Ativo', 1)
 /
-insert into cont_plano_contas (empresa, codigo, titulo, nivel) values (1, 101, 'Caixa', 2)
+insert ignore into cont_plano_contas (empresa, codigo, titulo, nivel) values (1, 101, 'Caixa', 2)
 /
-insert into crec_cobranca (codigo, nome) values (1, 'Carteira')
+insert ignore into crec_cobranca (codigo, nome) values (1, 'Carteira')
 /
-insert into cont_historico_contabil (empresa, codigo, descricao) values (1, 1, 'Pagamento de fornecedor')
+insert ignore into cont_historico_contabil (empresa, codigo, descricao) values (1, 1, 'Pagamento de fornecedor')
 /
-insert into esto_pilha (empresa, filial, pilha, descricao, rua, prateleira) values (1, 1, 1, 'Pilha 1', 'A', '3')
+insert ignore into esto_pilha (empresa, filial, pilha, descricao, rua, prateleira) values (1, 1, 1, 'Pilha 1', 'A', '3')
 /
-insert into enge_grau_dificuldade (codigo, descricao) values (1, 'Fácil')
+insert ignore into enge_grau_dificuldade (codigo, descricao) values (1, 'Fácil')
 /
-insert into enge_produto_genero (codigo, descricao) values ('00', 'Serviço')
+insert ignore into enge_produto_genero (codigo, descricao) values ('00', 'Serviço')
 /
-insert into fisc_nat_operacao (codigo, sequencial, descricao, tipo_nota) values (5101, 1, 'Venda', 1)
+insert ignore into fisc_nat_operacao (codigo, sequencial, descricao, tipo_nota) values (5101, 1, 'Venda', 1)
 /
-insert into crec_titulo_situacao (codigo, nome) values (1, 'Aberto')
+insert ignore into crec_titulo_situacao (codigo, nome) values (1, 'Aberto')
 /
-insert into crec_titulo_situacao (codigo, nome) values (2, 'Liquidado')
+insert ignore into crec_titulo_situacao (codigo, nome) values (2, 'Liquidado')
 /
-insert into sist_grupo_economico (codigo, descricao) values (1, 'Grupo Sul')
+insert ignore into sist_grupo_economico (codigo, descricao) values (1, 'Grupo Sul')
 /
-insert into sist_estado (codigo, descricao, sigla) values (41, 'Paraná', 'PR')
+insert ignore into sist_estado (codigo, descricao, sigla) values (41, 'Paraná', 'PR')
 /
-insert into sist_cidade (codigo, descricao, estado) values (4106902, 'Curitiba', 41)
+insert ignore into sist_cidade (codigo, descricao, estado) values (4106902, 'Curitiba', 41)
 /
-insert into fisc_atividade_municipal (municipio, codigo, descricao) values (4106902, '0107', 'Suporte técnico')
+insert ignore into fisc_atividade_municipal (municipio, codigo, descricao) values (4106902, '0107', 'Suporte técnico')
 /
-insert into sist_correntista (codigo, nome, cidade) values (10, 'Cliente Teste', 4106902)
+insert ignore into sist_correntista (codigo, nome, cidade) values (10, 'Cliente Teste', 4106902)
 /
-insert into sist_correntista (codigo, nome, cidade) values (20, 'Transportes Teste', 4106902)
+insert ignore into sist_correntista (codigo, nome, cidade) values (20, 'Transportes Teste', 4106902)
 /
-insert into sist_correntista (codigo, nome, cidade, baixa) values (30, 'Correntista Baixado', 4106902, sysdate)
+insert ignore into sist_correntista (codigo, nome, cidade, baixa) values (30, 'Correntista Baixado', 4106902, sysdate)
 /
-insert into sist_correntista (codigo, nome, cidade) values (40, 'Vendedor Teste', 4106902)
+insert ignore into sist_correntista (codigo, nome, cidade) values (40, 'Vendedor Teste', 4106902)
 /
-insert into sist_correntista (codigo, nome, cidade) values (50, 'Supervisor Teste', 4106902)
+insert ignore into sist_correntista (codigo, nome, cidade) values (50, 'Supervisor Teste', 4106902)
 /
-insert into sist_correntista_empresa (correntista, empresa) values (50, 1)
+insert ignore into sist_correntista_empresa (correntista, empresa) values (50, 1)
 /
-insert into coml_cliente (codigo) values (10)
+insert ignore into coml_cliente (codigo) values (10)
 /
-insert into coml_cliente (codigo, baixa) values (30, sysdate)
+insert ignore into coml_cliente (codigo, baixa) values (30, sysdate)
 /
-insert into cpag_fornecedor (codigo, tipo) values (20, 0)
+insert ignore into cpag_fornecedor (codigo, tipo) values (20, 0)
 /
-insert into cpag_fornecedor (codigo, tipo) values (10, 1)
+insert ignore into cpag_fornecedor (codigo, tipo) values (10, 1)
 /
-insert into coml_repres (codigo, tipo) values (40, 'R')
+insert ignore into coml_repres (codigo, tipo) values (40, 'R')
 /
-insert into coml_repres (codigo, tipo) values (50, 'S')
+insert ignore into coml_repres (codigo, tipo) values (50, 'S')
 /
-insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao) values (1, 1, 1, 10, 40, sysdate - interval 10 day)
+insert ignore into coml_pedido (empresa, filial, pedido, cliente, repres, emissao) values (1, 1, 1, 10, 40, sysdate - interval 10 day)
 /
-insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao) values (1, 1, 2, 10, 50, sysdate - interval 40 day)
+insert ignore into coml_pedido (empresa, filial, pedido, cliente, repres, emissao) values (1, 1, 2, 10, 50, sysdate - interval 40 day)
 /
-insert into cust_produto_venda_mestre (empresa, filial, tabela, nome) values (1, 1, 5, 'Atacado')
+insert ignore into cust_produto_venda_mestre (empresa, filial, tabela, nome) values (1, 1, 5, 'Atacado')
 /
-insert into cust_produto_venda_mestre (empresa, filial, tabela, nome, data_baixa) values (1, 1, 6, 'Antiga', sysdate)
+insert ignore into cust_produto_venda_mestre (empresa, filial, tabela, nome, data_baixa) values (1, 1, 6, 'Antiga', sysdate)
 /
-insert into enge_maquina (empresa, codigo, descricao) values (1, 1, 'Prensa')
+insert ignore into enge_maquina (empresa, codigo, descricao) values (1, 1, 'Prensa')
 /
-insert into cont_banco (codigo, descricao) values (1, 'Banco do Brasil')
+insert ignore into cont_banco (codigo, descricao) values (1, 'Banco do Brasil')
 /
-insert into cont_banco (codigo, descricao) values (341, 'Itaú')
+insert ignore into cont_banco (codigo, descricao) values (341, 'Itaú')
 /
-insert into cpag_tipo_fornecedor (codigo, descricao) values (1, 'Matéria-prima')
+insert ignore into cpag_tipo_fornecedor (codigo, descricao) values (1, 'Matéria-prima')
 /
-insert into cpag_modalidade_fornecedor (codigo, descricao) values (1, 'Nacional')
+insert ignore into cpag_modalidade_fornecedor (codigo, descricao) values (1, 'Nacional')
 /
-insert into coml_condicoes_pagto (empresa, codigo, descricao) values (1, 1, 'À vista')
+insert ignore into coml_condicoes_pagto (empresa, codigo, descricao) values (1, 1, 'À vista')
 /
-insert into cpag_veiculo (placa, nome_motorista) values ('ABC1234', 'José')
+insert ignore into cpag_veiculo (placa, nome_motorista) values ('ABC1234', 'José')
 /
-insert into coml_regiao (regiao, nome) values (1, 'Sul')
+insert ignore into coml_regiao (regiao, nome) values (1, 'Sul')
 /
-insert into cont_banco_layout_padrao (banco, tipo, campo, descricao, tipo_conteudo, tamanho) values (341, 1, 'NOSSONUM', 'Nosso número', 'N', 8)
+insert ignore into cont_banco_layout_padrao (banco, tipo, campo, descricao, tipo_conteudo, tamanho) values (341, 1, 'NOSSONUM', 'Nosso número', 'N', 8)
 /
-insert into crec_tipo_movto_retorno (cnb, codigo, nome) values (341, 2, 'Entrada confirmada')
+insert ignore into crec_tipo_movto_retorno (cnb, codigo, nome) values (341, 2, 'Entrada confirmada')
 /
-insert into sist_tipo_negocio (codigo, descricao) values (1, 'Indústria')
+insert ignore into sist_tipo_negocio (codigo, descricao) values (1, 'Indústria')
 /
-insert into cont_conta_banco (empresa, filial, codigo, nome, cnb) values (1, 1, 1, 'Caixa', 0)
+insert ignore into cont_conta_banco (empresa, filial, codigo, nome, cnb) values (1, 1, 1, 'Caixa', 0)
 /
-insert into cont_conta_banco (empresa, filial, codigo, nome, cnb) values (1, 1, 2, 'Itaú Movimento', 341)
+insert ignore into cont_conta_banco (empresa, filial, codigo, nome, cnb) values (1, 1, 2, 'Itaú Movimento', 341)
 /
-insert into sist_moeda (codigo, sigla) values (1, 'R$')
+insert ignore into sist_moeda (codigo, sigla) values (1, 'R$')
 /
-insert into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, familia_produto, grupo) values (1, 'M1', 'Piso', 'V', 1, '1')
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, familia_produto, grupo) values (1, 'M1', 'Piso', 'V', 1, '1')
 /
-insert into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, familia_produto, grupo) values (1, 'M2', 'Argila', 'A', 1, null)
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, familia_produto, grupo) values (1, 'M2', 'Argila', 'A', 1, null)
 /
-insert into enge_produto_mestre (empresa, codigo, descricao, tipo_produto) values (1, 'M3', 'Instalação', 'S')
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto) values (1, 'M3', 'Instalação', 'S')
 /
-insert into enge_produto (empresa, produto, produto_mestre, descricao) values (1, '1001', 'M1', 'Piso 60x60')
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, '1001', 'M1', 'Piso 60x60')
 /
-insert into enge_produto (empresa, produto, produto_mestre, descricao) values (1, '1002', 'M1', 'Piso 45x45')
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, '1002', 'M1', 'Piso 45x45')
 /
-insert into enge_produto (empresa, produto, produto_mestre, descricao) values (1, '2001', 'M2', 'Argila vermelha')
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, '2001', 'M2', 'Argila vermelha')
 /
-insert into enge_produto (empresa, produto, produto_mestre, descricao) values (1, '3001', 'M3', 'Assentamento')
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, '3001', 'M3', 'Assentamento')
 /
-insert into cust_produto_venda (empresa, filial, codigo_tabela, produto, valor_liquido) values (1, 0, 0, '1001', 1234.5)
+insert ignore into cust_produto_venda (empresa, filial, codigo_tabela, produto, valor_liquido) values (1, 0, 0, '1001', 1234.5)
 /
 delete from atualizacao.tabela_erros where codigo = 1
 /
-insert into atualizacao.tabela_erros (codigo, descricao) values (1, 'XML sem protocolo')
+insert ignore into atualizacao.tabela_erros (codigo, descricao) values (1, 'XML sem protocolo')
+/
+
+-- 001_WindowsFormsApplication1 (places): a country, a state with one tax code, a zone, a city, a
+-- street and a district to list, edit and link.
+insert ignore into sist_pais (codigo, sigla, codigo_siscomex, descricao) values (1058, 'BR', 1058, 'Brasil')
+/
+insert ignore into sist_estado (codigo, pais, descricao, sigla, perc_icms, desconto, perc_icms_entrada, codigo_ibge, retem_st)
+values (35, 1058, 'São Paulo', 'SP', 18, 0, 12, 35, 'N')
+/
+insert ignore into coml_regiao (regiao, nome) values ('SE', 'Sudeste')
+/
+insert ignore into sist_cidade (codigo, descricao, estado, ibge, regiao) values (3550308, 'São Paulo', 35, 3550308, 'SE')
+/
+insert ignore into sist_ruas (codigo, descricao) values (1, 'Rua Direita')
+/
+insert ignore into sist_bairro (codigo, descricao) values (1, 'Centro')
+/
+insert ignore into fisc_nat_operacao (codigo, sequencial, descricao, tipo_nota) values (5102, 1, 'Venda de mercadoria', 1)
+/
+
+-- 002_02259 (meter readings): the folder of the counter files (parameter 1057, beside the
+-- program) and one leased printer (serial SER001) on contract 10 of customer 500.
+insert ignore into sist_parametro (campo, descricao, valor_padrao) values (1057, 'Pasta dos arquivos de leitura de impressão', 'leituras')
+/
+insert ignore into sist_parametro_item (empresa, filial, campo, valor) values (1, 0, 1057, 'leituras')
+/
+insert ignore into coml_contrato_locacao (empresa, filial, codigo, cliente, cliente_faturar, unificar_contrato, contrato_unificado)
+values (1, 1, 10, 500, 500, 0, 'N')
+/
+insert ignore into coml_contrato_locacao_itens (empresa, filial, contrato, sequencial, produto, setor, suporte, serie, cont_pt, cont_color, tipo_contrato, situacao)
+values (1, 1, 10, 1, 'IMP01', 'Financeiro', 'SUP01', 'SER001', 1000, 200, 0, 0)
+/
+
+-- 003_02263 (trips): a driver (supplier 700, account 3), a truck, the bank account advances leave
+-- from (61), the driver voucher account (parameter 55 = 62), a cost account, an open receivable title
+-- of customer 500, and an authorised manifest with one order item. User 1 may reopen trips
+-- (user parameter 111).
+insert ignore into sist_correntista (codigo, nome, nome_fantasia, cidade) values (500, 'Cliente Exemplo Ltda', 'Cliente Exemplo', 3550308)
+/
+insert ignore into sist_correntista (codigo, nome, nome_fantasia, cidade) values (700, 'João Motorista', 'João', 3550308)
+/
+insert ignore into coml_cliente (codigo) values (500)
+/
+insert ignore into cpag_fornecedor (codigo, tipo, conta) values (700, 0, 3)
+/
+insert ignore into fro_veiculo (empresa, filial, placa, descricao) values (1, 1, 'ABC1234', 'Caminhão')
+/
+insert ignore into cont_conta_banco (empresa, filial, codigo, nome, ativo) values (1, 1, 61, 'Caixa de viagens', 'S')
+/
+insert ignore into cont_conta_banco (empresa, filial, codigo, nome, ativo) values (1, 1, 62, 'Vales de motorista', 'S')
+/
+insert ignore into cust_plano_contas (empresa, codigo, titulo) values (1, 404, 'Despesas de viagem')
+/
+insert ignore into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 55, '62')
+/
+insert ignore into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 1098, '404')
+/
+insert ignore into sist_parametro_usuario (usuario, campo, valor) values (1, 111, 'S')
+/
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, cliente, situacao)
+values (1, 1, '9001', sysdate, sysdate, 300, 300, 500, 0)
+/
+insert ignore into coml_romaneio (empresa, filial, romaneio, emissao, data_embarque, desc_volume, situacao)
+values (1, 1, 77, sysdate, sysdate, 'Carga seca', 1)
+/
+insert ignore into coml_romaneio_pedido (empresa, filial, romaneio, filial_pedido, pedido) values (1, 1, 77, 1, 77)
+/
+insert ignore into coml_pedido (empresa, filial, pedido, cliente) values (1, 1, 77, 500)
+/
+insert ignore into coml_pedido_itens (empresa, filial, pedido, produto, qtde) values (1, 1, 77, 'P1', 2)
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao, peso_bruto) values (1, 'P1', 'M1', 'Produto', 1.5)
+/
+
+-- 016 RoboBelvebex: the contract and licence key of this installation.
+insert ignore into sist_solrotec (cnpj_contrato, chave) values ('00000000000191', 'BELVEBEX-LOCAL')
+/
+
+-- 043 Belvebex: the programs the main program starts. Type 4 is an executable beside Belvebex.exe,
+-- started with -s"session" -pNNNN -eN -fN -uN; type 3 is a form of Belvebex.exe by class name.
+-- 046's seed, loaded after this one, gives the administrator's profile (1) every program of the
+-- table; the consulta profile (2) gets none of these.
+insert ignore into sist_modulos_05 (codigo, descricao, sistema) values (3, 'Relatórios Gerenciais', 3)
+/
+insert ignore into sist_consulti_modulos (modulo) values (3)
+/
+
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2259, 'Leitura de Impressão', 3, 'P', 0, 4, '2259.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2263, 'Busca de Viagens', 3, 'C', 0, 4, '2263.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2334, 'Relatório de Vendas no Período', 3, 'R', 0, 4, '2334.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2389, 'Relatório de Produtos e Preço Venda', 3, 'R', 0, 4, '2389.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2417, 'Relatório de OS por Técnico', 3, 'R', 0, 4, '2417.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2433, 'Relatório de Follow-up', 3, 'R', 0, 4, '2433.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2434, 'Relatório de Comissão de Supervisor sobre o Faturamento', 3, 'R', 0, 4, '2434.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2480, 'Relatório de Vendas de CT-e no Período', 3, 'R', 0, 4, '2480.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2520, 'Relatório de Contratos', 3, 'R', 0, 4, '2520.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2581, 'Relatório de Giro Estoque Produção', 3, 'R', 0, 4, '2581.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (3000, 'NFe Dpec', 3, 'P', 0, 4, 'QuavoVex.exe', 'S')
+/
+
+-- 046 Belvebex: the rows that log in (admin/admin sees every program; consulta/consulta, of
+-- profile 2, only the agenda), build the menus and let the main form's jobs run.
+insert ignore into sist_perfil (codigo, descricao, data_criacao) values (1, 'Administrador', sysdate)
+/
+insert ignore into sist_perfil (codigo, descricao, data_criacao) values (2, 'Consulta', sysdate)
+/
+
+update sist_usuario set senha = f_senha_user('admin', 'E'), perfil_acesso = 1, permite_usar_sql = 'S', meuestilo = 1
+ where codigo = 1
+/
+insert ignore into sist_usuario (codigo, login, nome_usuario, senha, email, empresa, filial, ativo, perfil_acesso, meuestilo)
+values (2, 'consulta', 'Usuário de Consulta', f_senha_user('consulta', 'E'), 'consulta@localhost', 1, 1, 'S', 2, 1)
+/
+
+insert ignore into sist_empresa_usuario (usuario, empresa, filial) values (1, 1, 1)
+/
+insert ignore into sist_empresa_usuario (usuario, empresa, filial) values (2, 1, 1)
+/
+
+insert ignore into sist_consulti (telefone_suporte, tipo_negocio) values ('(41) 3000-0000', 1)
+/
+
+insert ignore into sist_modulos_05 (codigo, descricao, sistema) values (1, 'Sistema', 6)
+/
+insert ignore into sist_modulos_05 (codigo, descricao, sistema) values (2, 'Agenda', 1)
+/
+insert ignore into sist_consulti_modulos (modulo) values (1)
+/
+insert ignore into sist_consulti_modulos (modulo) values (2)
+/
+
+-- Type 3: a form of the program, by class name; types 1 and 2: Oracle Forms and Reports.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1585, 'Agenda corporativa', 2, 'P', 0, 3, 'Form1585', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2001, 'Controle de atualizações', 1, 'C', 0, 3, 'FormAtualizacoes', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2002, 'Histórico do chat', 1, 'C', 0, 3, 'FormChatLog', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (100, 'Cadastro de clientes', 1, 'P', 0, 1, 'fmb0100.fmx', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (101, 'Relação de clientes', 1, 'R', 0, 2, 'rel0101.rep', 'S')
+/
+
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login)
+select 1, codigo, sysdate, 1 from sist_programas
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (2, 1585, sysdate, 1)
+/
+
+insert ignore into sist_chat_privacidade (codigo, descricao) values (0, 'Visível para todos')
+/
+insert ignore into sist_chat_privacidade (codigo, descricao) values (3, 'Invisível')
+/
+insert ignore into sist_chat_local (local, nome) values (0, 'Matriz')
+/
+insert ignore into sist_chat_contatos (contato, apelido, local_destino, status, privacidade, data_cadastro)
+values ('admin@localhost', 'Admin', 0, 0, 0, sysdate)
+/
+insert ignore into sist_chat_contatos (contato, apelido, local_destino, status, privacidade, data_cadastro)
+values ('consulta@localhost', 'Consulta', 0, 0, 0, sysdate)
+/
+
+insert ignore into sist_feriado_calendario (codigo, descricao, data, tipo_feriado, cidade)
+values (1, 'Confraternização Universal', to_date('01/01/2000', 'DD/MM/YYYY'), 'N', null)
+/
+insert ignore into sist_feriado_calendario (codigo, descricao, data, tipo_feriado, cidade)
+values (2, 'Tiradentes', to_date('21/04/2000', 'DD/MM/YYYY'), 'N', null)
+/
+
+-- The logo the main form shows, from <PASTA_OBJETOS>\logomarcas\.
+update sist_empresa set arquivo_logo = 'belvebex.png' where empresa = 1 and filial = 1
+/
+
+-- Rows for the DevExpress screen programs (2334, 2389, 2433, 2434, 2417, 2480, 2520, 2581) of
+-- company 1, branch 1: a supervisor and a representative, two clients, products, this month's
+-- sales notes (one cancelled). Codes start with the program number so they stay apart from other
+-- parts' rows.
+insert ignore into sist_estado (codigo, descricao, sigla) values (35, 'São Paulo', 'SP')
+/
+insert ignore into sist_cidade (codigo, descricao, estado) values (3550308, 'São Paulo', 35)
+/
+insert ignore into sist_cidade (codigo, descricao, estado) values (3509502, 'Campinas', 35)
+/
+insert ignore into coml_regiao (regiao, nome) values ('SPC', 'São Paulo Capital')
+/
+insert ignore into coml_tipo_cliente (codigo, descricao) values (901, 'Varejo')
+/
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, cidade, data_cadastro) values (2334010, 'Carlos Supervisor', '11111111111', 3550308, sysdate)
+/
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, cidade, data_cadastro) values (2334011, 'Ana Vendedora', '22222222222', 3550308, sysdate)
+/
+insert ignore into sist_correntista (codigo, nome, nome_fantasia, cpf_cnpj, insc_estadual, endereco, numero, bairro, cidade, cep, ddd_fone, fone, e_mail, pessoa_contato, optante_simples, data_cadastro)
+values (2334100, 'Mercado Bom Preço Ltda', 'Bom Preço', '12345678000190', '110042490114', 'Rua das Flores', '100', 'Centro', 3550308, '01001-000', 11, '33334444', 'compras@bompreco.example', 'Marta', 'N', sysdate)
+/
+insert ignore into sist_correntista (codigo, nome, nome_fantasia, cpf_cnpj, endereco, numero, bairro, cidade, cep, data_cadastro)
+values (2334101, 'Padaria Central ME', 'Padaria Central', '98765432000110', 'Av. Brasil', '20', 'Jardim', 3509502, '13010-000', sysdate)
+/
+insert ignore into coml_repres (codigo, tipo, comissao) values (2334010, 'S', 2)
+/
+insert ignore into coml_repres (codigo, tipo, supervisor, comissao) values (2334011, 'R', 2334010, 5)
+/
+insert ignore into coml_cliente (codigo, repres, regiao_cliente, tipo_cliente, condicao_pagto, prazo_pagto, limite_credito, visita_segunda, visita_quinta, frequencia_visita, ordem_visita, tabela_preco, consumidor_final, ende_entrega, bairro_entrega, cidade_entrega, cep_entrega, volume_medio_semanal, valor_medio_semanal)
+values (2334100, 2334011, 'SPC', 901, 1, '30 dias', 5000, 'S', 'S', 'S', 1, 1, 'N', 'Rua do Depósito, 5', 'Distrito', 3509502, '13020-000', 12, 150)
+/
+insert ignore into coml_cliente (codigo, repres, regiao_cliente, tipo_cliente, limite_credito, consumidor_final)
+values (2334101, 2334011, 'SPC', 901, 800, 'N')
+/
+insert ignore into admm_grupo (empresa, codigo, nome) values (1, '9', 'Alimentos')
+/
+insert ignore into admm_familia_produto (empresa, codigo, nome) values (1, 9, 'Mercearia')
+/
+insert ignore into enge_produto_tipo (codigo, descricao) values ('V', 'Venda')
+/
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, unidade_uso, grupo, familia_produto, estoque_minimo, estoque_maximo)
+values (1, 'P2334A', 'Café Torrado 500g', 'V', 'UN', '9', 9, 50, 200)
+/
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, unidade_uso, grupo, familia_produto, estoque_minimo, estoque_maximo)
+values (1, 'P2334B', 'Açúcar Cristal 1kg', 'V', 'UN', '9', 9, 10, 100)
+/
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, unidade_uso) values (1, 'S2480', 'Frete', 'S', 'SV')
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, 'P2334A', 'P2334A', 'Café Torrado 500g')
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, 'P2334B', 'P2334B', 'Açúcar Cristal 1kg')
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, 'S2480', 'S2480', 'Frete')
+/
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, repres, nat_operacao, entrada_saida, situacao, valor_nota, valor_item_produto)
+values (1, 1, 2334001, '1', curdate(), 2334100, 2334011, '5102', 'S', 0, 150, 140)
+/
+insert ignore into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, qtde, preco_unitario, valor_item) values (1, 1, 2334001, '1', 'P2334A', 10, 14, 140)
+/
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, repres, nat_operacao, entrada_saida, situacao, valor_nota, valor_item_produto)
+values (1, 1, 2334002, '1', curdate(), 2334101, 2334011, '5102', 'S', 0, 80, 75)
+/
+insert ignore into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, qtde, preco_unitario, valor_item) values (1, 1, 2334002, '1', 'P2334B', 15, 5, 75)
+/
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, repres, nat_operacao, entrada_saida, situacao, valor_nota, valor_item_produto)
+values (1, 1, 2334003, '1', curdate(), 2334100, 2334011, '5102', 'S', 1, 999, 999)
+/
+insert ignore into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, qtde, preco_unitario, valor_item) values (1, 1, 2334003, '1', 'P2334A', 99, 10, 999)
+/
+
+-- 2389 (010) and 2581 (029): stock of branch 1.
+insert ignore into esto_estoque (empresa, filial, produto, estoque, qtde, ultima_compra, ultima_venda, preco_medio, preco_venda, preco_ult_compra)
+values (1, 1, 'P2334A', 1, 40, curdate(), curdate(), 9.5, 14, 9.8)
+/
+
+-- 2433 (013): a follow-up of this month.
+insert ignore into coml_follow_up_situacao (codigo, descricao) values (1, 'Em negociação')
+/
+insert ignore into coml_follow_up_situacao (codigo, descricao) values (2, 'Fechado')
+/
+insert ignore into coml_follow_up (empresa, filial, codigo, data, cliente, produto, informacao, estimativa, proposta, pedido, op, situacao, usuario, valor)
+values (1, 1, 1, curdate(), 2334100, 'P2334A', 'Cliente pediu proposta', 'E-10', 'PR-20', 'PD-30', 'OP-40', 1, 1, 1200)
+/
+
+-- 2417 (026): a technician and an open service call (OS) of this month.
+insert ignore into enge_operador (codigo, nome, habilitado, empresa, filial) values (2417, 'Técnico João', 'S', 1, 0)
+/
+insert ignore into coml_chamada_tipo (codigo, descricao) values (1, 'Corretiva')
+/
+insert ignore into coml_chamada_tipo (codigo, descricao) values (2, 'Preventiva')
+/
+insert ignore into coml_chamada (empresa, filial, codigo, cliente, pedido, tipo, tecnico, situacao, data_abertura, valor_chamada)
+values (1, 1, 2417001, 2334100, 'PD-77', 1, 2417, 0, curdate(), 300)
+/
+insert ignore into coml_chamada_servico (empresa, filial, chamada, produto, qtde, valor_item) values (1, 1, 2417001, 'S2480', 2, 150)
+/
+
+-- 2480 (027): an authorised CT-e of this month from São Paulo to Campinas.
+insert ignore into fro_conhecimento (empresa, filial, conhecimento, serie, emissao, tomador, produto, chave_cte, status, situacao, total_cte, cidade_origem, cidade_destino, tipo_servico, tipo_fretamento)
+values (1, 1, 2480001, '1', curdate(), 2334100, 'S2480', '35000012345678000190570010024800011000000010', 'S', 0, 950, 3550308, 3509502, 0, 1)
+/
+
+-- 2520 (028): two maintenance contracts closing this month, one with an ART.
+insert ignore into coml_contrato (empresa, filial, codigo, data_contrato, cliente, produto, descricao, tipo, situacao, cobrar_at, valor_mensal, valor_obra, data_vencimento, data_encerramento, atualizado, numero_parada, capacidade, qtde)
+values (1, 1, 2520001, curdate(), '2334100', 'P2334A', 'Manutenção do elevador social', '1', 1, 'Síndico', 500, 0, curdate(), curdate(), 'S', 8, '600 kg', 1)
+/
+insert ignore into coml_contrato_art (empresa, filial, contrato, ano, numero_art) values (1, 1, 2520001, year(curdate()), 'ART-2520-001')
+/
+insert ignore into coml_contrato (empresa, filial, codigo, data_contrato, cliente, produto, descricao, tipo, situacao, valor_mensal, data_encerramento)
+values (1, 1, 2520002, curdate(), '2334101', 'P2334B', 'Montagem de monta-carga', '0', 1, 300, curdate())
+/
+
+-- 2581 (029): an open production order of coffee at branch 1.
+insert ignore into enge_ordem_producao (empresa, filial, ordem, produto, qtde, qtde_produzida, situacao) values (1, 1, 2581001, 'P2334A', 50, 10, 0)
 /

@@ -98,6 +98,8 @@ lay_settings() {
     local dir=${1:-$OUT}
     sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/settings/sessaodba.xml" \
         >"$dir/c:\\belvebex\\erp\\tabelas\\sessaodba.xml"
+    # The main program reads <StartupPath>\parametros.xml: under Mono a file beside its folder.
+    cp "$ROOT/043_Belvebex/src/parametros.xml" "$(dirname "$dir")/$(basename "$dir")\\parametros.xml"
     # pedidoweb's settings name the ERP's database.
     [ -f "$dir/pedidoweb.exe.config" ] && sed -i "s|(SID=[a-z0-9_]*)|(SID=$DB_NAME)|" "$dir/pedidoweb.exe.config"
     # webservice (042) starts the PDV integrator and reads what it exports; both under Windows paths.

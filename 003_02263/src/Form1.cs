@@ -669,7 +669,7 @@ namespace _02263
             else
             {
                 // Going back to ABERTO clears the finish date before unlocking.
-                txtDateFinish.Text = null;
+                txtDateFinish.Text = "";
                 EditaCampos(true);
             }
         }

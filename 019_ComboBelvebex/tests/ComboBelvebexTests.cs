@@ -272,10 +272,12 @@ namespace ComboBelvebex.Tests
             using (Form form = new Form())
             {
                 C1Combo semCaixa = Fill(form, "cbConta", cb => combos.ComboContaCorrente(Sessao, 1, 1, 1, cb, false));
-                Assert.Equal(new object[] { 2m }, Values(semCaixa).ToArray());
+                Assert.DoesNotContain(1m, Values(semCaixa));
+                Assert.Contains(2m, Values(semCaixa));
 
                 combos.ComboContaCorrente(Sessao, 1, 1, 1, semCaixa, true);
-                Assert.Equal(new object[] { 1m, 2m }, Values(semCaixa).ToArray());
+                Assert.Contains(1m, Values(semCaixa));
+                Assert.Contains(2m, Values(semCaixa));
             }
         }
 

@@ -205,7 +205,7 @@ namespace Belvebex
 					{
 						fileName = "ifrun60.exe";
 						this.PathPrograma = "form_transicao.fmx";
-						string str4 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Conversions.ToChar(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Conversions.ToChar(34));
+						string str4 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34));
 						// Programs 713 and 723 take a title handed over through Default. That
 						// value is used once and cleared whether or not it was set, so a second
 						// launch gets the plain command line. 713 also overrides p_filial with
@@ -214,7 +214,7 @@ namespace Belvebex
 						{
 							if (Default.titulo_713.Length > 0)
 							{
-								str4 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + Conversions.ToString(Default.filial_713) + " p_filial_titulo=" + Conversions.ToString(Default.filial_713) + " p_titulo=" + Conversions.ToString(Conversions.ToChar(34)) + Default.titulo_713 + Conversions.ToString(Conversions.ToChar(34)) + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Conversions.ToChar(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Conversions.ToChar(34));
+								str4 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + Conversions.ToString(Default.filial_713) + " p_filial_titulo=" + Conversions.ToString(Default.filial_713) + " p_titulo=" + Conversions.ToString(Strings.Chr(34)) + Default.titulo_713 + Conversions.ToString(Strings.Chr(34)) + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34));
 							}
 							Default.titulo_713 = string.Empty;
 						}
@@ -222,7 +222,7 @@ namespace Belvebex
 						{
 							if (Default.titulo_723.Length > 0)
 							{
-								str4 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_filial_titulo=" + Conversions.ToString(Default.filial_723) + " p_titulo=" + Conversions.ToString(Conversions.ToChar(34)) + Default.titulo_723 + Conversions.ToString(Conversions.ToChar(34)) + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Conversions.ToChar(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Conversions.ToChar(34));
+								str4 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_filial_titulo=" + Conversions.ToString(Default.filial_723) + " p_titulo=" + Conversions.ToString(Strings.Chr(34)) + Default.titulo_723 + Conversions.ToString(Strings.Chr(34)) + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34));
 							}
 							Default.titulo_723 = string.Empty;
 						}
@@ -282,7 +282,7 @@ namespace Belvebex
 					}
 					// Session, program, company, branch and user are always appended after the
 					// stored argument.
-					string str13 = "-s" + Conversions.ToString(Conversions.ToChar(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Conversions.ToChar(34)) + " -p" + ProgramaExecutar + " -e" + BelvebexConecta.Default.CodigoEmpresa + " -f" + BelvebexConecta.Default.CodigoFilial + " -u" + BelvebexConecta.Default.CodigoUsuario;
+					string str13 = "-s" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34)) + " -p" + ProgramaExecutar + " -e" + BelvebexConecta.Default.CodigoEmpresa + " -f" + BelvebexConecta.Default.CodigoFilial + " -u" + BelvebexConecta.Default.CodigoUsuario;
 					try
 					{
 						string str14 = Application.StartupPath + @"\";

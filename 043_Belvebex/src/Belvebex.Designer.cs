@@ -530,7 +530,7 @@ namespace Belvebex
 			this.Compromisso.DefaultCellStyle = dataGridViewCellStyle8;
 			this.Compromisso.FillWeight = 118.0582F;
 			this.Compromisso.HeaderText = "Compromisso";
-			this.Compromisso.Name = "Compromisso";
+			this.Compromisso.Name = "compromisso";
 			// 
 			// Data
 			// 
@@ -538,7 +538,7 @@ namespace Belvebex
 			dataGridViewCellStyle9.Font = new System.Drawing.Font("Tahoma", 8.25F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
 			this.Data.DefaultCellStyle = dataGridViewCellStyle9;
 			this.Data.HeaderText = "Data";
-			this.Data.Name = "Data";
+			this.Data.Name = "data";
 			this.Data.Visible = false;
 			// 
 			// PictureBox2

@@ -74,8 +74,10 @@ public partial class Belvebex {
                     // ambiente_urls and the fields set above are assigned before
                     // buscar_pedidos_monetizze. They are shared FormSales state, and that call
                     // runs with whatever values they hold at that point.
+#if FORMSALES
                     FormSales.ambiente_urls(ambiente_SALES);
                     FormSales.buscar_pedidos_monetizze();
+#endif
 
                     // This step sets the flag back so the next run will pick up the branch. It is
                     // only reached if the fetch returns normally. An exception jumps to the catch
@@ -216,8 +218,10 @@ public partial class Belvebex {
                     FormSales.Sessao = BelvebexConecta.Default.Sessao;
                     FormSales.Classe.Sessao = BelvebexConecta.Default.Sessao;
                     FormSales.ambiente = ambiente_SALES;
+#if FORMSALES
                     FormSales.ambiente_urls(ambiente_SALES);
                     FormSales.buscar_pedidos_lojaintegrada();
+#endif
 
                     BelvebexConecta.Default.strSQL = " Update sist_empresa set sincroniza_SALES = 'S' " +
                                             " where empresa = " + BelvebexConecta.Default.CodigoEmpresa +

@@ -13,11 +13,7 @@ using Microsoft.VisualBasic.CompilerServices;
 using My;
 using My.Resources;
 using Newtonsoft.Json.Linq;
-using OpenPop.Mime;
-using OpenPop.Pop3;
 using Telerik.WinControls.UI;
-using TelerikDataGridFilterMenu;
-using Message = OpenPop.Mime.Message;
 
 namespace Belvebex
 {

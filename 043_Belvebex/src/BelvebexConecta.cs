@@ -9,7 +9,6 @@ namespace Belvebex
 	using Microsoft.VisualBasic;
 	using System.Data;
 	using System.Data.OracleClient;
-	using ClasseBelvebex;
 
     public partial class BelvebexConecta : System.Windows.Forms.Form
     {

@@ -6,8 +6,6 @@ using System.Diagnostics;
 using System.Drawing;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
-using Belvebex.My;
-using Belvebex.My.Resources;
 using ComboBelvebex;
 using System.Data.OleDb;
 using Telerik.WinControls.UI;

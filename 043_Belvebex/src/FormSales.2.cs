@@ -12,9 +12,6 @@ using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
 using ClasseBelvebex;
 using Newtonsoft.Json;
-using belvebex.Clientes_sales;
-using belvebex.comanda_item_sales;
-using belvebex.comanda_sales;
 
 #endregion
 

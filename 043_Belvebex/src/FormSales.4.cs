@@ -8,7 +8,6 @@ using System.Data.OracleClient;
 using System.Net.Http;
 using System.Net.Http.Headers;
 using System.Linq;
-using OpenPop.Pop3.Exceptions;
 using System.Drawing.Imaging;
 using Telerik.WinControls.Primitives;
 using System.Net.NetworkInformation;

@@ -3,7 +3,6 @@ using System.Data;
 using System.Linq;
 using System.Text;
 using System.Windows.Forms;
-using C1.Win.C1SuperTooltip;
 using System.Threading.Tasks;
 using System.IO;
 using System.Net;

@@ -684,7 +684,7 @@ Partial Public Class Belvebex
         Me.Compromisso.DefaultCellStyle = DataGridViewCellStyle3
         Me.Compromisso.FillWeight = 118.0582!
         Me.Compromisso.HeaderText = "Compromisso"
-        Me.Compromisso.Name = "Compromisso"
+        Me.Compromisso.Name = "compromisso"
         '
         'Data
         '
@@ -692,7 +692,7 @@ Partial Public Class Belvebex
         DataGridViewCellStyle4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Data.DefaultCellStyle = DataGridViewCellStyle4
         Me.Data.HeaderText = "Data"
-        Me.Data.Name = "Data"
+        Me.Data.Name = "data"
         Me.Data.Visible = False
         '
         'PictureBox2

@@ -372,7 +372,7 @@ Partial Public Class Belvebex
                 'parametros comuns a todos os exes
                 Dim ParametrosCall As String = "-s" & Convert.ToChar(34) & BelvebexConecta.Default.Sessao & Convert.ToChar(34) & " -p" & ProgramaExecutar & " -e" & BelvebexConecta.Default.CodigoEmpresa & " -f" & BelvebexConecta.Default.CodigoFilial & " -u" & BelvebexConecta.Default.CodigoUsuario
                 Try
-                    Dim PathExe As String = System.Windows.Forms.Application.StartupPath.ToString & "\"
+                    Dim PathExe As String = IO.Path.Combine(System.Windows.Forms.Application.StartupPath, My.Settings.PastaProgramas) & IO.Path.DirectorySeparatorChar
                     Call System.Diagnostics.Process.Start(PathExe & Path, Arguments & " " & ParametrosCall)
                 Catch
                     MessageBox.Show("O programa " & ProgramaExecutar & " " & Path & " não foi encontrado no sistema operacional")
@@ -643,7 +643,7 @@ Partial Public Class Belvebex
 
             Try
                 Dim p As New System.Diagnostics.Process()
-                p.StartInfo.FileName = System.Windows.Forms.Application.StartupPath.ToString & "\RoboBelvebex.exe"
+                p.StartInfo.FileName = IO.Path.Combine(System.Windows.Forms.Application.StartupPath, My.Settings.PastaProgramas, "RoboBelvebex.exe")
                 Dim dblQuote As Char = """"c
                 p.StartInfo.Arguments = "-s" & dblQuote.ToString & BelvebexConecta.Default.Sessao & dblQuote.ToString & " -u" & BelvebexConecta.Default.CodigoUsuario & " -e" & BelvebexConecta.Default.EmailContato
                 p.Start()

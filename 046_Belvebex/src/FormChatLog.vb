@@ -39,7 +39,7 @@ Public Class FormChatLog
         Try
             Dim STRSQL As String
             Dim exclui_chat As String
-            STRSQL = "select exclui_chat from sist_usuario where codigo = " & ZENTHICONECTA.Default.CodigoUsuario
+            STRSQL = "select exclui_chat from sist_usuario where codigo = " & BelvebexConecta.Default.CodigoUsuario
             exclui_chat = classe.DBRetornaValor(strSql)
             ' Only an explicit "N" hides the delete button; any other value, or an error swallowed
             ' by the Catch, leaves it visible.

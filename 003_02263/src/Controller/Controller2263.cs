@@ -11,7 +11,6 @@ using System.IO;
 using System.Diagnostics;
 using System.Globalization;
 using Belvebex;
-using DrabeVio;
 using _02263.Model;
 using Telerik.WinControls.Data;
 using Telerik.WinControls.UI;
@@ -388,11 +387,11 @@ namespace _02263.Controller
                 PdfWriter.GetInstance(pdfDoc, memoryStream);
                 pdfDoc.Open();
 
-                Font titulo = new Font(Font.FontFamily.HELVETICA, 10.0f, Font.BOLD);
-                Font header = new Font(Font.FontFamily.HELVETICA, 9.0f, Font.BOLD, new BaseColor(System.Drawing.Color.Black));
-                Font conteudo = new Font(Font.FontFamily.HELVETICA, 8.0f);
-                Font subtotal = new Font(Font.FontFamily.HELVETICA, 9.0f);
-                Font pular = new Font(Font.FontFamily.HELVETICA, 5.0f);
+                Font titulo = new Font(Font.HELVETICA, 10.0f, Font.BOLD);
+                Font header = new Font(Font.HELVETICA, 9.0f, Font.BOLD, new BaseColor(System.Drawing.Color.Black));
+                Font conteudo = new Font(Font.HELVETICA, 8.0f);
+                Font subtotal = new Font(Font.HELVETICA, 9.0f);
+                Font pular = new Font(Font.HELVETICA, 5.0f);
 
 
                 Paragraph TituloConsulta = new Paragraph(new Chunk("[2263] - Viagem " + numViagem, titulo));
@@ -798,21 +797,21 @@ namespace _02263.Controller
                     oCmd.CommandText = "INSERT INTO FRO_VIAGEM "
                                      + "        (CODIGO, EMPRESA, FILIAL, DATA_CADASTRO, LOGIN, MOTORISTA, PLACA, SITUACAO, "
                                      + "         VALOR_ADIANTAMENTO, DATA_RETORNO, DATA_SAIDA, DESTINO) "
-                                     + " VALUES (&CODIGO, &EMPRESA, &FILIAL, &DATA_CADASTRO, &LOGIN, &MOTORISTA, &PLACA, &SITUACAO, "
-                                     + "         &VALOR_ADIANTAMENTO, &DATA_RETORNO, &DATA_SAIDA, &DESTINO) ";
+                                     + " VALUES (:CODIGO, :EMPRESA, :FILIAL, :DATA_CADASTRO, :LOGIN, :MOTORISTA, :PLACA, :SITUACAO, "
+                                     + "         :VALOR_ADIANTAMENTO, :DATA_RETORNO, :DATA_SAIDA, :DESTINO) ";
                     oCmd.Parameters.Clear();
-                    oCmd.Parameters.AddWithValue("&CODIGO", _nmViagem);
-                    oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                    oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                    oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                    oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                    oCmd.Parameters.AddWithValue("&MOTORISTA", _motorista);
-                    oCmd.Parameters.AddWithValue("&PLACA", _placa);
-                    oCmd.Parameters.AddWithValue("&SITUACAO", _situação);
-                    oCmd.Parameters.AddWithValue("&VALOR_ADIANTAMENTO", Convert.ToDecimal(_vlAdiantamento));
-                    oCmd.Parameters.AddWithValue("&DATA_RETORNO", DateTime.Parse(_dtRetorno));
-                    oCmd.Parameters.AddWithValue("&DATA_SAIDA", DateTime.Parse(_dtSaida));
-                    oCmd.Parameters.AddWithValue("&DESTINO", _destino);
+                    oCmd.Parameters.AddWithValue(":CODIGO", _nmViagem);
+                    oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                    oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                    oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                    oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                    oCmd.Parameters.AddWithValue(":MOTORISTA", _motorista);
+                    oCmd.Parameters.AddWithValue(":PLACA", _placa);
+                    oCmd.Parameters.AddWithValue(":SITUACAO", _situação);
+                    oCmd.Parameters.AddWithValue(":VALOR_ADIANTAMENTO", Convert.ToDecimal(_vlAdiantamento));
+                    oCmd.Parameters.AddWithValue(":DATA_RETORNO", DateTime.Parse(_dtRetorno));
+                    oCmd.Parameters.AddWithValue(":DATA_SAIDA", DateTime.Parse(_dtSaida));
+                    oCmd.Parameters.AddWithValue(":DESTINO", _destino);
                     oCmd.ExecuteNonQuery();
                     #endregion
 
@@ -834,22 +833,22 @@ namespace _02263.Controller
                         oCmd.CommandText = "INSERT   INTO CPAG_MOVTO_CONTA (EMPRESA, FILIAL, CODIGO, CONTA,"
                                          + "                         SALDO_ANTERIOR, VALOR, EMISSAO, HISTORICO,"
                                          + "                         TIPO_MOVTO, REALIZADO_BANCO, DOCTO)"
-                                         + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA,"
-                                         + "                         &SALDO_ANTERIOR, &VALOR, trunc(sysdate), &HISTORICO "
+                                         + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA,"
+                                         + "                         :SALDO_ANTERIOR, :VALOR, trunc(sysdate), :HISTORICO "
                                          + " || ' ' || sysdate,"
-                                         + "                         &TIPO_MOVTO, 'N', &DOCTO) ";
+                                         + "                         :TIPO_MOVTO, 'N', :DOCTO) ";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoAntigo);
-                        oCmd.Parameters.AddWithValue("&CONTA", viewAdiantamento.Rows[i].Cells["ContaOrigem"].Value);
-                        oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", vSaldo);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoAntigo);
+                        oCmd.Parameters.AddWithValue(":CONTA", viewAdiantamento.Rows[i].Cells["ContaOrigem"].Value);
+                        oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", vSaldo);
                         // Negated so the origin account is debited. An advance of 500 is posted as
                         // -500 here and +500 on the driver's account below.
-                        oCmd.Parameters.AddWithValue("&VALOR", (Decimal)viewAdiantamento.Rows[i].Cells[3].Value * -1);
-                        oCmd.Parameters.AddWithValue("&HISTORICO", "Transferência adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
-                        oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                        oCmd.Parameters.AddWithValue("&DOCTO", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":VALOR", (Decimal)viewAdiantamento.Rows[i].Cells[3].Value * -1);
+                        oCmd.Parameters.AddWithValue(":HISTORICO", "Transferência adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                        oCmd.Parameters.AddWithValue(":DOCTO", _nmViagem);
                         oCmd.ExecuteNonQuery();
                         #endregion
 
@@ -865,42 +864,42 @@ namespace _02263.Controller
                         oCmd.CommandText = "INSERT   INTO CPAG_MOVTO_CONTA (EMPRESA, FILIAL, CODIGO, CONTA,"
                                          + "                         SALDO_ANTERIOR, VALOR, EMISSAO, HISTORICO,"
                                          + "                         TIPO_MOVTO, REALIZADO_BANCO, DOCTO)"
-                                         + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA,"
-                                         + "                         &SALDO_ANTERIOR, &VALOR, trunc(sysdate), &HISTORICO "
+                                         + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA,"
+                                         + "                         :SALDO_ANTERIOR, :VALOR, trunc(sysdate), :HISTORICO "
                                          + " || ' ' || sysdate,"
-                                         + "                         &TIPO_MOVTO, 'N', &DOCTO) ";
+                                         + "                         :TIPO_MOVTO, 'N', :DOCTO) ";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoAntigo);
-                        oCmd.Parameters.AddWithValue("&CONTA", contaMotorista);
-                        oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", vSaldo);
-                        oCmd.Parameters.AddWithValue("&VALOR", viewAdiantamento.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&HISTORICO", "Crédito de adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
-                        oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                        oCmd.Parameters.AddWithValue("&DOCTO", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoAntigo);
+                        oCmd.Parameters.AddWithValue(":CONTA", contaMotorista);
+                        oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", vSaldo);
+                        oCmd.Parameters.AddWithValue(":VALOR", viewAdiantamento.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":HISTORICO", "Crédito de adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                        oCmd.Parameters.AddWithValue(":DOCTO", _nmViagem);
                         oCmd.ExecuteNonQuery();
                         #endregion
 
                         #region "Movimenta Adiantamento"
                         oCmd.CommandText = "INSERT   INTO FRO_VIAGEM_FRETE (EMPRESA, FILIAL, CODIGO, VIAGEM, DATA_CADASTRO, LOGIN, DATA,"
                                          + "                         ADIANTAMENTO, OBS, DATA_CHEGADA, CONTA_ORIGEM, TIPO_FRETE, MOVTO_CONTA)"
-                                         + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &VIAGEM, &DATA_CADASTRO, &LOGIN, &DATA,"
-                                         + "                         &ADIANTAMENTO, &OBS, &DATA_CHEGADA, &CONTA_ORIGEM, &TIPO_FRETE, &MOVTO_CONTA) ";
+                                         + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :VIAGEM, :DATA_CADASTRO, :LOGIN, :DATA,"
+                                         + "                         :ADIANTAMENTO, :OBS, :DATA_CHEGADA, :CONTA_ORIGEM, :TIPO_FRETE, :MOVTO_CONTA) ";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&CODIGO", sCont);
-                        oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                        oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&DATA", DateTime.Parse(viewAdiantamento.Rows[i].Cells[1].Value.ToString()));
-                        oCmd.Parameters.AddWithValue("&ADIANTAMENTO", viewAdiantamento.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&OBS", viewAdiantamento.Rows[i].Cells[2].Value);
-                        oCmd.Parameters.AddWithValue("&DATA_CHEGADA", DateTime.Parse(_dtRetorno));
-                        oCmd.Parameters.AddWithValue("&CONTA_ORIGEM", viewAdiantamento.Rows[i].Cells[4].Value);
-                        oCmd.Parameters.AddWithValue("&TIPO_FRETE", "0");
-                        oCmd.Parameters.AddWithValue("&MOVTO_CONTA", nCodMovtoAntigo);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":CODIGO", sCont);
+                        oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":DATA", DateTime.Parse(viewAdiantamento.Rows[i].Cells[1].Value.ToString()));
+                        oCmd.Parameters.AddWithValue(":ADIANTAMENTO", viewAdiantamento.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":OBS", viewAdiantamento.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":DATA_CHEGADA", DateTime.Parse(_dtRetorno));
+                        oCmd.Parameters.AddWithValue(":CONTA_ORIGEM", viewAdiantamento.Rows[i].Cells[4].Value);
+                        oCmd.Parameters.AddWithValue(":TIPO_FRETE", "0");
+                        oCmd.Parameters.AddWithValue(":MOVTO_CONTA", nCodMovtoAntigo);
                         oCmd.ExecuteNonQuery();
                         // Writing the code back marks this row as saved, and UpdateTrip then skips
                         // it instead of posting it twice.
@@ -931,35 +930,35 @@ namespace _02263.Controller
                                          + "  VALOR_PAGO_MOEDA_TITULO, CLIENTE, COMISSAO_2, DATA_COMISSAO,  "
                                          + "  VALOR_PAGO_MOEDA_ORIGINAL, VALOR_MOEDA_NO_PAGTO, PERC_COMISSAO_EXTERNO_FAT, "
                                          + "  PERC_COMISSAO_EXTERNO_LIQ, CONTA, DATA_CONTABIL) "
-                                         + "VALUES (&EMPRESA, &FILIAL, &TITULO, trunc(sysdate), sysdate, &TIPO_BAIXA, &VALOR_TITULO, "
-                                         + " &VALOR_PAGO, &JUROS, &DESCONTOS, &DESPESAS, &BASE_COMISSAO, &LOGIN, &BANCO_COBRANCA,  "
-                                         + " &VALOR_PAGO_MOEDA_TITULO, &CLIENTE, &COMISSAO_2, sysdate,  "
-                                         + " &VALOR_PAGO_MOEDA_ORIGINAL, &VALOR_MOEDA_NO_PAGTO, &PERC_COMISSAO_EXTERNO_FAT, "
-                                         + " &PERC_COMISSAO_EXTERNO_LIQ, &CONTA, trunc(sysdate)) ";
+                                         + "VALUES (:EMPRESA, :FILIAL, :TITULO, trunc(sysdate), sysdate, :TIPO_BAIXA, :VALOR_TITULO, "
+                                         + " :VALOR_PAGO, :JUROS, :DESCONTOS, :DESPESAS, :BASE_COMISSAO, :LOGIN, :BANCO_COBRANCA,  "
+                                         + " :VALOR_PAGO_MOEDA_TITULO, :CLIENTE, :COMISSAO_2, sysdate,  "
+                                         + " :VALOR_PAGO_MOEDA_ORIGINAL, :VALOR_MOEDA_NO_PAGTO, :PERC_COMISSAO_EXTERNO_FAT, "
+                                         + " :PERC_COMISSAO_EXTERNO_LIQ, :CONTA, trunc(sysdate)) ";
                         oCmd.Parameters.Clear();
                         // The title's own company sits in cell 5 and its branch in cell 0, so the
                         // payment is posted against the title's company and branch, which can
                         // differ from the trip's.
-                        oCmd.Parameters.AddWithValue("&EMPRESA", viewTitulos.Rows[i].Cells[5].Value);
-                        oCmd.Parameters.AddWithValue("&FILIAL", viewTitulos.Rows[i].Cells[0].Value);
-                        oCmd.Parameters.AddWithValue("&TITULO", viewTitulos.Rows[i].Cells[2].Value);
-                        oCmd.Parameters.AddWithValue("&TIPO_BAIXA", vSituacao);
-                        oCmd.Parameters.AddWithValue("&VALOR_TITULO", viewTitulos.Rows[i].Cells[4].Value);
-                        oCmd.Parameters.AddWithValue("&VALOR_PAGO", viewTitulos.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&JUROS", 0);
-                        oCmd.Parameters.AddWithValue("&DESCONTOS", 0);
-                        oCmd.Parameters.AddWithValue("&DESPESAS", 0);
-                        oCmd.Parameters.AddWithValue("&BASE_COMISSAO", 0);
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&BANCO_COBRANCA", "N");
-                        oCmd.Parameters.AddWithValue("&VALOR_PAGO_MOEDA_TITULO", viewTitulos.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&CLIENTE", _motorista);
-                        oCmd.Parameters.AddWithValue("&COMISSAO_2", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_PAGO_MOEDA_ORIGINAL", viewTitulos.Rows[i].Cells[4].Value);
-                        oCmd.Parameters.AddWithValue("&VALOR_MOEDA_NO_PAGTO", viewTitulos.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&PERC_COMISSAO_EXTERNO_FAT", 0);
-                        oCmd.Parameters.AddWithValue("&PERC_COMISSAO_EXTERNO_LIQ", 0);
-                        oCmd.Parameters.AddWithValue("&CONTA", contaMotorista);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", viewTitulos.Rows[i].Cells[5].Value);
+                        oCmd.Parameters.AddWithValue(":FILIAL", viewTitulos.Rows[i].Cells[0].Value);
+                        oCmd.Parameters.AddWithValue(":TITULO", viewTitulos.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":TIPO_BAIXA", vSituacao);
+                        oCmd.Parameters.AddWithValue(":VALOR_TITULO", viewTitulos.Rows[i].Cells[4].Value);
+                        oCmd.Parameters.AddWithValue(":VALOR_PAGO", viewTitulos.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":JUROS", 0);
+                        oCmd.Parameters.AddWithValue(":DESCONTOS", 0);
+                        oCmd.Parameters.AddWithValue(":DESPESAS", 0);
+                        oCmd.Parameters.AddWithValue(":BASE_COMISSAO", 0);
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":BANCO_COBRANCA", "N");
+                        oCmd.Parameters.AddWithValue(":VALOR_PAGO_MOEDA_TITULO", viewTitulos.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":CLIENTE", _motorista);
+                        oCmd.Parameters.AddWithValue(":COMISSAO_2", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_PAGO_MOEDA_ORIGINAL", viewTitulos.Rows[i].Cells[4].Value);
+                        oCmd.Parameters.AddWithValue(":VALOR_MOEDA_NO_PAGTO", viewTitulos.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":PERC_COMISSAO_EXTERNO_FAT", 0);
+                        oCmd.Parameters.AddWithValue(":PERC_COMISSAO_EXTERNO_LIQ", 0);
+                        oCmd.Parameters.AddWithValue(":CONTA", contaMotorista);
                         oCmd.ExecuteNonQuery();
 
                         // The collected title is also kept as a trip freight row (TIPO_FRETE 1),
@@ -967,23 +966,23 @@ namespace _02263.Controller
                         // CREC_TITULO.
                         oCmd.CommandText = "INSERT   INTO FRO_VIAGEM_FRETE (EMPRESA, FILIAL, CODIGO, VIAGEM, DATA_CADASTRO, LOGIN, DATA,"
                                          + "                        ADIANTAMENTO, OBS, DATA_CHEGADA, TITULO, TIPO_FRETE, EMPRESA_TITULO, FILIAL_TITULO)"
-                                         + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &VIAGEM, &DATA_CADASTRO, &LOGIN, &DATA,"
-                                         + "                        &ADIANTAMENTO, &OBS, &DATA_CHEGADA, &TITULO, &TIPO_FRETE, &EMPRESA_TITULO, &FILIAL_TITULO)";
+                                         + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :VIAGEM, :DATA_CADASTRO, :LOGIN, :DATA,"
+                                         + "                        :ADIANTAMENTO, :OBS, :DATA_CHEGADA, :TITULO, :TIPO_FRETE, :EMPRESA_TITULO, :FILIAL_TITULO)";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&CODIGO", sCont);
-                        oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                        oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&DATA", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&ADIANTAMENTO", viewTitulos.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&OBS", viewTitulos.Rows[i].Cells[1].Value);
-                        oCmd.Parameters.AddWithValue("&DATA_CHEGADA", DateTime.Parse(_dtRetorno));
-                        oCmd.Parameters.AddWithValue("&TITULO", viewTitulos.Rows[i].Cells[2].Value);
-                        oCmd.Parameters.AddWithValue("&TIPO_FRETE", 1);
-                        oCmd.Parameters.AddWithValue("&EMPRESA_TITULO", viewTitulos.Rows[i].Cells[5].Value);
-                        oCmd.Parameters.AddWithValue("&FILIAL_TITULO", viewTitulos.Rows[i].Cells[0].Value);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":CODIGO", sCont);
+                        oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":DATA", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":ADIANTAMENTO", viewTitulos.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":OBS", viewTitulos.Rows[i].Cells[1].Value);
+                        oCmd.Parameters.AddWithValue(":DATA_CHEGADA", DateTime.Parse(_dtRetorno));
+                        oCmd.Parameters.AddWithValue(":TITULO", viewTitulos.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":TIPO_FRETE", 1);
+                        oCmd.Parameters.AddWithValue(":EMPRESA_TITULO", viewTitulos.Rows[i].Cells[5].Value);
+                        oCmd.Parameters.AddWithValue(":FILIAL_TITULO", viewTitulos.Rows[i].Cells[0].Value);
                         oCmd.ExecuteNonQuery();
                         viewTitulos.Rows[i].Cells["Codigo"].Value = sCont;
                         sCont++;
@@ -995,20 +994,20 @@ namespace _02263.Controller
                     {
                         oCmd.CommandText = "INSERT   INTO FRO_VIAGEM_FRETE (EMPRESA, FILIAL, CODIGO, VIAGEM, DATA_CADASTRO, LOGIN, DATA,"
                                          + "                         ADIANTAMENTO, OBS, DATA_CHEGADA, TIPO_FRETE)"
-                                         + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &VIAGEM, &DATA_CADASTRO, &LOGIN, &DATA,"
-                                         + "                         &ADIANTAMENTO, &OBS, &DATA_CHEGADA, &TIPO_FRETE)";
+                                         + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :VIAGEM, :DATA_CADASTRO, :LOGIN, :DATA,"
+                                         + "                         :ADIANTAMENTO, :OBS, :DATA_CHEGADA, :TIPO_FRETE)";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&CODIGO", sCont);
-                        oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                        oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&DATA", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&ADIANTAMENTO", viewFrete.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&OBS", viewFrete.Rows[i].Cells[2].Value);
-                        oCmd.Parameters.AddWithValue("&DATA_CHEGADA", DateTime.Parse(_dtRetorno));
-                        oCmd.Parameters.AddWithValue("&TIPO_FRETE", 2);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":CODIGO", sCont);
+                        oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":DATA", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":ADIANTAMENTO", viewFrete.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":OBS", viewFrete.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":DATA_CHEGADA", DateTime.Parse(_dtRetorno));
+                        oCmd.Parameters.AddWithValue(":TIPO_FRETE", 2);
                         oCmd.ExecuteNonQuery();
                         viewFrete.Rows[i].Cells["Codigo"].Value = sCont;
                         sCont++;
@@ -1029,72 +1028,72 @@ namespace _02263.Controller
                                       + "     VALOR_CSLL, VALOR_ISS, CREDITO_PIS, CREDITO_COFINS, CREDITO_CSLL, CREDITO_IRRF, CREDITO_ISS, "
                                       + "     CREDITO_IPI, CREDITO_ICMS, RETENCAO_INSS, VALOR_ICMS, DATA_CUSTO, PIS_COFINS_CSLL, "
                                       + "     VALOR_MULTA, VALOR_JUROS, VALOR_DESPESAS, VALOR_CARTORIO, VALOR_DESCONTO, OBS)"
-                                      + "VALUES (&EMPRESA, &FILIAL, &TITULO, &EMISSAO, &VENCTO, &SITUACAO, &COBRANCA, &TOTAL_NOTA, &SALDO,  "
-                                      + "     &MOEDA, &VALOR, &TITULO_PADRAO, &TIPO_TITULO, &LOGIN, &FORNECEDOR, &CALCULA_PIS, &CALCULA_COFINS, "
-                                      + "     &CALCULA_CSLL, &BASE_IMPOSTOS, &CALCULA_IR, &RETEM_ISS, &VALOR_IRRF, &VALOR_PIS, &VALOR_COFINS, "
-                                      + "     &VALOR_CSLL, &VALOR_ISS, &CREDITO_PIS, &CREDITO_COFINS, &CREDITO_CSLL, &CREDITO_IRRF, &CREDITO_ISS, "
-                                      + "     &CREDITO_IPI, &CREDITO_ICMS, &RETENCAO_INSS, &VALOR_ICMS, &DATA_CUSTO, &PIS_COFINS_CSLL, "
-                                      + "     &VALOR_MULTA, &VALOR_JUROS, &VALOR_DESPESAS, &VALOR_CARTORIO, &VALOR_DESCONTO, &OBS)";
+                                      + "VALUES (:EMPRESA, :FILIAL, :TITULO, :EMISSAO, :VENCTO, :SITUACAO, :COBRANCA, :TOTAL_NOTA, :SALDO,  "
+                                      + "     :MOEDA, :VALOR, :TITULO_PADRAO, :TIPO_TITULO, :LOGIN, :FORNECEDOR, :CALCULA_PIS, :CALCULA_COFINS, "
+                                      + "     :CALCULA_CSLL, :BASE_IMPOSTOS, :CALCULA_IR, :RETEM_ISS, :VALOR_IRRF, :VALOR_PIS, :VALOR_COFINS, "
+                                      + "     :VALOR_CSLL, :VALOR_ISS, :CREDITO_PIS, :CREDITO_COFINS, :CREDITO_CSLL, :CREDITO_IRRF, :CREDITO_ISS, "
+                                      + "     :CREDITO_IPI, :CREDITO_ICMS, :RETENCAO_INSS, :VALOR_ICMS, :DATA_CUSTO, :PIS_COFINS_CSLL, "
+                                      + "     :VALOR_MULTA, :VALOR_JUROS, :VALOR_DESPESAS, :VALOR_CARTORIO, :VALOR_DESCONTO, :OBS)";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
                         // The payable title key is trip code, expense counter and a fixed suffix.
                         // Trip 15, expense 2 gives "152D137", and TITULO_PADRAO is the same
                         // without the suffix ("152").
-                        oCmd.Parameters.AddWithValue("&TITULO", _nmViagem + sCont + "D137");
-                        oCmd.Parameters.AddWithValue("&EMISSAO", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&VENCTO", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&SITUACAO", 0);
-                        oCmd.Parameters.AddWithValue("&COBRANCA", 10);
-                        oCmd.Parameters.AddWithValue("&TOTAL_NOTA", viewDespesas.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&SALDO", viewDespesas.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&MOEDA", 1);
-                        oCmd.Parameters.AddWithValue("&VALOR", viewDespesas.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&TITULO_PADRAO", _nmViagem + sCont);
-                        oCmd.Parameters.AddWithValue("&TIPO_TITULO", 7);
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&FORNECEDOR", _motorista);
-                        oCmd.Parameters.AddWithValue("&CALCULA_PIS", "N");
-                        oCmd.Parameters.AddWithValue("&CALCULA_COFINS", "N");
-                        oCmd.Parameters.AddWithValue("&CALCULA_CSLL", "N");
-                        oCmd.Parameters.AddWithValue("&BASE_IMPOSTOS", 0);
-                        oCmd.Parameters.AddWithValue("&CALCULA_IR", "N");
-                        oCmd.Parameters.AddWithValue("&RETEM_ISS", "N");
-                        oCmd.Parameters.AddWithValue("&VALOR_IRRF", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_PIS", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_COFINS", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_CSLL", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_ISS", 0);
-                        oCmd.Parameters.AddWithValue("&CREDITO_PIS", 0);
-                        oCmd.Parameters.AddWithValue("&CREDITO_COFINS", 0);
-                        oCmd.Parameters.AddWithValue("&CREDITO_CSLL", 0);
-                        oCmd.Parameters.AddWithValue("&CREDITO_IRRF", 0);
-                        oCmd.Parameters.AddWithValue("&CREDITO_ISS", 0);
-                        oCmd.Parameters.AddWithValue("&CREDITO_IPI", 0);
-                        oCmd.Parameters.AddWithValue("&CREDITO_ICMS", 0);
-                        oCmd.Parameters.AddWithValue("&RETENCAO_INSS", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_ICMS", 0);
-                        oCmd.Parameters.AddWithValue("&DATA_CUSTO", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&PIS_COFINS_CSLL", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_MULTA", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_JUROS", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_DESPESAS", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_CARTORIO", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_DESCONTO", 0);
-                        oCmd.Parameters.AddWithValue("&OBS", "REFERENTE A VIAGEM " + _nmViagem + " DESPESA " + sCont);
+                        oCmd.Parameters.AddWithValue(":TITULO", _nmViagem + sCont + "D137");
+                        oCmd.Parameters.AddWithValue(":EMISSAO", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":VENCTO", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":SITUACAO", 0);
+                        oCmd.Parameters.AddWithValue(":COBRANCA", 10);
+                        oCmd.Parameters.AddWithValue(":TOTAL_NOTA", viewDespesas.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":SALDO", viewDespesas.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":MOEDA", 1);
+                        oCmd.Parameters.AddWithValue(":VALOR", viewDespesas.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":TITULO_PADRAO", _nmViagem + sCont);
+                        oCmd.Parameters.AddWithValue(":TIPO_TITULO", 7);
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":FORNECEDOR", _motorista);
+                        oCmd.Parameters.AddWithValue(":CALCULA_PIS", "N");
+                        oCmd.Parameters.AddWithValue(":CALCULA_COFINS", "N");
+                        oCmd.Parameters.AddWithValue(":CALCULA_CSLL", "N");
+                        oCmd.Parameters.AddWithValue(":BASE_IMPOSTOS", 0);
+                        oCmd.Parameters.AddWithValue(":CALCULA_IR", "N");
+                        oCmd.Parameters.AddWithValue(":RETEM_ISS", "N");
+                        oCmd.Parameters.AddWithValue(":VALOR_IRRF", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_PIS", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_COFINS", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_CSLL", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_ISS", 0);
+                        oCmd.Parameters.AddWithValue(":CREDITO_PIS", 0);
+                        oCmd.Parameters.AddWithValue(":CREDITO_COFINS", 0);
+                        oCmd.Parameters.AddWithValue(":CREDITO_CSLL", 0);
+                        oCmd.Parameters.AddWithValue(":CREDITO_IRRF", 0);
+                        oCmd.Parameters.AddWithValue(":CREDITO_ISS", 0);
+                        oCmd.Parameters.AddWithValue(":CREDITO_IPI", 0);
+                        oCmd.Parameters.AddWithValue(":CREDITO_ICMS", 0);
+                        oCmd.Parameters.AddWithValue(":RETENCAO_INSS", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_ICMS", 0);
+                        oCmd.Parameters.AddWithValue(":DATA_CUSTO", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":PIS_COFINS_CSLL", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_MULTA", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_JUROS", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_DESPESAS", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_CARTORIO", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_DESCONTO", 0);
+                        oCmd.Parameters.AddWithValue(":OBS", "REFERENTE A VIAGEM " + _nmViagem + " DESPESA " + sCont);
                         oCmd.ExecuteNonQuery();
 
                         // The whole expense goes to a single cost account, hence 100 percent.
                         oCmd.CommandText = "INSERT INTO CPAG_TITULO_CONTA_CUSTO "
                                          + " (EMPRESA, FILIAL, TITULO, CONTA_CUSTO,  PERCENTUAL, TITULO_PADRAO) "
-                                         + "     VALUES (&EMPRESA, &FILIAL, &TITULO, &CONTA_CUSTO,  &PERCENTUAL, &TITULO_PADRAO)";
+                                         + "     VALUES (:EMPRESA, :FILIAL, :TITULO, :CONTA_CUSTO,  :PERCENTUAL, :TITULO_PADRAO)";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&TITULO", _nmViagem + sCont + "D137");
-                        oCmd.Parameters.AddWithValue("&CONTA_CUSTO", viewDespesas.Rows[i].Cells[1].Value);
-                        oCmd.Parameters.AddWithValue("&PERCENTUAL", 100);
-                        oCmd.Parameters.AddWithValue("&TITULO_PADRAO", _nmViagem + sCont);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":TITULO", _nmViagem + sCont + "D137");
+                        oCmd.Parameters.AddWithValue(":CONTA_CUSTO", viewDespesas.Rows[i].Cells[1].Value);
+                        oCmd.Parameters.AddWithValue(":PERCENTUAL", 100);
+                        oCmd.Parameters.AddWithValue(":TITULO_PADRAO", _nmViagem + sCont);
                         oCmd.ExecuteNonQuery();
 
                         // The title is settled at once for its full value, so each expense is
@@ -1102,46 +1101,46 @@ namespace _02263.Controller
                         oCmd.CommandText = "INSERT INTO CPAG_TITULO_PAGTO "
                                          + "        (EMPRESA, FILIAL, TITULO, DATA_BAIXA, DATA_SISTEMA, TIPO_BAIXA, VALOR_TITULO, VALOR_PAGO, JUROS, "
                                          + "         DESCONTOS, DESPESAS, VALOR_PAGO_MOEDA_TITULO, LOGIN, FORNECEDOR, MULTA, CONTA, FILIAL_CONTA) "
-                                         + " VALUES (&EMPRESA, &FILIAL, &TITULO, trunc(sysdate), sysdate, &TIPO_BAIXA, &VALOR_TITULO, &VALOR_PAGO, &JUROS, "
-                                         + "           &DESCONTOS, &DESPESAS, &VALOR_PAGO_MOEDA_TITULO, &LOGIN, &FORNECEDOR, &MULTA, &CONTA, &FILIAL_CONTA)";
+                                         + " VALUES (:EMPRESA, :FILIAL, :TITULO, trunc(sysdate), sysdate, :TIPO_BAIXA, :VALOR_TITULO, :VALOR_PAGO, :JUROS, "
+                                         + "           :DESCONTOS, :DESPESAS, :VALOR_PAGO_MOEDA_TITULO, :LOGIN, :FORNECEDOR, :MULTA, :CONTA, :FILIAL_CONTA)";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&TITULO", _nmViagem + sCont + "D137");
-                        oCmd.Parameters.AddWithValue("&TIPO_BAIXA", 1);
-                        oCmd.Parameters.AddWithValue("&VALOR_TITULO", viewDespesas.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&VALOR_PAGO", viewDespesas.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&JUROS", 0);
-                        oCmd.Parameters.AddWithValue("&DESCONTOS", 0);
-                        oCmd.Parameters.AddWithValue("&DESPESAS", 0);
-                        oCmd.Parameters.AddWithValue("&VALOR_PAGO_MOEDA_TITULO", viewDespesas.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&FORNECEDOR", _motorista);
-                        oCmd.Parameters.AddWithValue("&MULTA", 0);
-                        oCmd.Parameters.AddWithValue("&CONTA", iConta);
-                        oCmd.Parameters.AddWithValue("&FILIAL_CONTA", _filial);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":TITULO", _nmViagem + sCont + "D137");
+                        oCmd.Parameters.AddWithValue(":TIPO_BAIXA", 1);
+                        oCmd.Parameters.AddWithValue(":VALOR_TITULO", viewDespesas.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":VALOR_PAGO", viewDespesas.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":JUROS", 0);
+                        oCmd.Parameters.AddWithValue(":DESCONTOS", 0);
+                        oCmd.Parameters.AddWithValue(":DESPESAS", 0);
+                        oCmd.Parameters.AddWithValue(":VALOR_PAGO_MOEDA_TITULO", viewDespesas.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":FORNECEDOR", _motorista);
+                        oCmd.Parameters.AddWithValue(":MULTA", 0);
+                        oCmd.Parameters.AddWithValue(":CONTA", iConta);
+                        oCmd.Parameters.AddWithValue(":FILIAL_CONTA", _filial);
                         oCmd.ExecuteNonQuery();
 
                         oCmd.CommandText = "INSERT     INTO FRO_VIAGEM_DESPESAS (EMPRESA, FILIAL, CODIGO, VIAGEM_FRETE, LOGIN, DATA_CADASTRO,"
                                          + "                              EMISSAO, CONTA_CUSTO, VALOR, VIAGEM, OBS, SITUACAO, TITULO)"
-                                         + "                      VALUES(&EMPRESA, &FILIAL, &CODIGO, &VIAGEM_FRETE, &LOGIN, &DATA_CADASTRO,"
-                                         + "                              &EMISSAO, &CONTA_CUSTO, &VALOR, &VIAGEM, &OBS, &SITUACAO, &TITULO)";
+                                         + "                      VALUES(:EMPRESA, :FILIAL, :CODIGO, :VIAGEM_FRETE, :LOGIN, :DATA_CADASTRO,"
+                                         + "                              :EMISSAO, :CONTA_CUSTO, :VALOR, :VIAGEM, :OBS, :SITUACAO, :TITULO)";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
                         // CODIGO here follows the row position (i + 1), which matches sCont
                         // because both start at 1 and advance once per row.
-                        oCmd.Parameters.AddWithValue("&CODIGO", (i + 1));
-                        oCmd.Parameters.AddWithValue("&VIAGEM_FRETE", (i + 1));
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&EMISSAO", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&CONTA_CUSTO", viewDespesas.Rows[i].Cells[1].Value);
-                        oCmd.Parameters.AddWithValue("&VALOR", viewDespesas.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                        oCmd.Parameters.AddWithValue("&OBS", viewDespesas.Rows[i].Cells[2].Value);
-                        oCmd.Parameters.AddWithValue("&SITUACAO", vNaturezaVal);
-                        oCmd.Parameters.AddWithValue("&TITULO", _nmViagem + sCont + "D137");
+                        oCmd.Parameters.AddWithValue(":CODIGO", (i + 1));
+                        oCmd.Parameters.AddWithValue(":VIAGEM_FRETE", (i + 1));
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":EMISSAO", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":CONTA_CUSTO", viewDespesas.Rows[i].Cells[1].Value);
+                        oCmd.Parameters.AddWithValue(":VALOR", viewDespesas.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":OBS", viewDespesas.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":SITUACAO", vNaturezaVal);
+                        oCmd.Parameters.AddWithValue(":TITULO", _nmViagem + sCont + "D137");
                         oCmd.ExecuteNonQuery();
                         viewDespesas.Rows[i].Cells["Codigo"].Value = (i + 1);
                         sCont++;
@@ -1156,15 +1155,15 @@ namespace _02263.Controller
                         if (_situação == "1" || _situação == "2")
                         {
                             oCmd.CommandText = "UPDATE FRO_VIAGEM"
-                                             + "   SET TOTAL_FRETE = &TOTAL_FRETE"
-                                             + "   WHERE EMPRESA = &EMPRESA "
-                                             + "     AND FILIAL  = &FILIAL"
-                                             + "     AND CODIGO  = &CODIGO";
+                                             + "   SET TOTAL_FRETE = :TOTAL_FRETE"
+                                             + "   WHERE EMPRESA = :EMPRESA "
+                                             + "     AND FILIAL  = :FILIAL"
+                                             + "     AND CODIGO  = :CODIGO";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", _nmViagem);
-                            oCmd.Parameters.AddWithValue("&TOTAL_FRETE", _valorDevolvido);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":TOTAL_FRETE", _valorDevolvido);
                             oCmd.ExecuteNonQuery();
 
                             var SQLConta = _db.RetornoSelect("select valor from sist_parametro_item where campo = 55 and empresa = " + _empresa + " and filial = " + _filial);
@@ -1183,18 +1182,18 @@ namespace _02263.Controller
                             // parameter 55.
                             oCmd.CommandText = "INSERT INTO CPAG_MOVTO_CONTA "
                                              + "        (EMPRESA, FILIAL, CODIGO, CONTA, SALDO_ANTERIOR,  VALOR, EMISSAO, HISTORICO, TIPO_MOVTO, REALIZADO_BANCO, DOCTO) "
-                                             + " VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA, &SALDO_ANTERIOR,  &VALOR, trunc(sysdate), &HISTORICO, &TIPO_MOVTO, &REALIZADO_BANCO, &DOCTO) ";
+                                             + " VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA, :SALDO_ANTERIOR,  :VALOR, trunc(sysdate), :HISTORICO, :TIPO_MOVTO, :REALIZADO_BANCO, :DOCTO) ";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoNovo);
-                            oCmd.Parameters.AddWithValue("&CONTA", SQLConta);
-                            oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", nSaldo);
-                            oCmd.Parameters.AddWithValue("&VALOR", _valorDevolvido);
-                            oCmd.Parameters.AddWithValue("&HISTORICO", sHistNovo);
-                            oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                            oCmd.Parameters.AddWithValue("&REALIZADO_BANCO", "N");
-                            oCmd.Parameters.AddWithValue("&DOCTO", 0);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoNovo);
+                            oCmd.Parameters.AddWithValue(":CONTA", SQLConta);
+                            oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", nSaldo);
+                            oCmd.Parameters.AddWithValue(":VALOR", _valorDevolvido);
+                            oCmd.Parameters.AddWithValue(":HISTORICO", sHistNovo);
+                            oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                            oCmd.Parameters.AddWithValue(":REALIZADO_BANCO", "N");
+                            oCmd.Parameters.AddWithValue(":DOCTO", 0);
                             oCmd.ExecuteNonQuery();
 
 
@@ -1211,19 +1210,19 @@ namespace _02263.Controller
                             oCmd.CommandText = "INSERT INTO CPAG_MOVTO_CONTA "
                                              + "        (EMPRESA, FILIAL, CODIGO, CONTA, SALDO_ANTERIOR, VALOR,"
                                              + "         EMISSAO, HISTORICO, TIPO_MOVTO, REALIZADO_BANCO, DOCTO) "
-                                             + " VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA, &SALDO_ANTERIOR, &VALOR,"
-                                             + "         trunc(sysdate), &HISTORICO, &TIPO_MOVTO, &REALIZADO_BANCO, &DOCTO)";
+                                             + " VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA, :SALDO_ANTERIOR, :VALOR,"
+                                             + "         trunc(sysdate), :HISTORICO, :TIPO_MOVTO, :REALIZADO_BANCO, :DOCTO)";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoNovo);
-                            oCmd.Parameters.AddWithValue("&CONTA", contaMotorista);
-                            oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", nSaldo);
-                            oCmd.Parameters.AddWithValue("&VALOR", _valorDevolvido);
-                            oCmd.Parameters.AddWithValue("&HISTORICO", sHistNovo);
-                            oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                            oCmd.Parameters.AddWithValue("&REALIZADO_BANCO", "N");
-                            oCmd.Parameters.AddWithValue("&DOCTO", 0);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoNovo);
+                            oCmd.Parameters.AddWithValue(":CONTA", contaMotorista);
+                            oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", nSaldo);
+                            oCmd.Parameters.AddWithValue(":VALOR", _valorDevolvido);
+                            oCmd.Parameters.AddWithValue(":HISTORICO", sHistNovo);
+                            oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                            oCmd.Parameters.AddWithValue(":REALIZADO_BANCO", "N");
+                            oCmd.Parameters.AddWithValue(":DOCTO", 0);
                             oCmd.ExecuteNonQuery();
                         }
                     }
@@ -1237,41 +1236,41 @@ namespace _02263.Controller
                         oCmd.CommandText = "INSERT INTO FRO_DESPESAS_CADASTRO "
                                          + "        (EMPRESA, FILIAL, CODIGO, DESPESAS, EMISSAO, FORNECEDOR, "
                                          + "         DATA_CADASTRO, LOGIN, SITUACAO, TOTAL, VENCIMENTO) "
-                                         + " VALUES (&EMPRESA, &FILIAL, &CODIGO, &DESPESAS, trunc(sysdate), &FORNECEDOR, "
-                                         + "         trunc(sysdate), &LOGIN, &SITUACAO, &TOTAL, trunc(sysdate)) ";
+                                         + " VALUES (:EMPRESA, :FILIAL, :CODIGO, :DESPESAS, trunc(sysdate), :FORNECEDOR, "
+                                         + "         trunc(sysdate), :LOGIN, :SITUACAO, :TOTAL, trunc(sysdate)) ";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&CODIGO", (i + 1));
-                        oCmd.Parameters.AddWithValue("&DESPESAS", _nmViagem);
-                        oCmd.Parameters.AddWithValue("&FORNECEDOR", _motorista);
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&SITUACAO", 1);
-                        oCmd.Parameters.AddWithValue("&TOTAL", viewCombustivel.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":CODIGO", (i + 1));
+                        oCmd.Parameters.AddWithValue(":DESPESAS", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":FORNECEDOR", _motorista);
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":SITUACAO", 1);
+                        oCmd.Parameters.AddWithValue(":TOTAL", viewCombustivel.Rows[i].Cells[2].Value);
                         oCmd.ExecuteNonQuery();
 
                         oCmd.CommandText = "INSERT INTO FRO_DESPESAS_LANCAMENTOS "
                                          + "        (EMPRESA, FILIAL, CODIGO, DESPESAS, QTDE, VALOR, KM_INICIO, KM_FIM,  "
                                          + "         KM_MEDIA, DATA_CADASTRO, LOGIN, OBS, DESPESAS_CADASTRO, CTF)"
-                                         + " VALUES (&EMPRESA, &FILIAL, &CODIGO, &DESPESAS, &QTDE, &VALOR, &KM_INICIO, &KM_FIM,  "
-                                         + "         &KM_MEDIA, &DATA_CADASTRO, &LOGIN, &OBS, &DESPESAS_CADASTRO, &CTF) ";
+                                         + " VALUES (:EMPRESA, :FILIAL, :CODIGO, :DESPESAS, :QTDE, :VALOR, :KM_INICIO, :KM_FIM,  "
+                                         + "         :KM_MEDIA, :DATA_CADASTRO, :LOGIN, :OBS, :DESPESAS_CADASTRO, :CTF) ";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&CODIGO", (i + 1));
-                        oCmd.Parameters.AddWithValue("&DESPESAS", _nmViagem);
-                        oCmd.Parameters.AddWithValue("&QTDE", viewCombustivel.Rows[i].Cells[3].Value);
-                        oCmd.Parameters.AddWithValue("&VALOR", viewCombustivel.Rows[i].Cells[2].Value);
-                        oCmd.Parameters.AddWithValue("&KM_INICIO", viewCombustivel.Rows[i].Cells[4].Value);
-                        oCmd.Parameters.AddWithValue("&KM_FIM", viewCombustivel.Rows[i].Cells[5].Value);
-                        oCmd.Parameters.AddWithValue("&KM_MEDIA", viewCombustivel.Rows[i].Cells[6].Value);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":CODIGO", (i + 1));
+                        oCmd.Parameters.AddWithValue(":DESPESAS", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":QTDE", viewCombustivel.Rows[i].Cells[3].Value);
+                        oCmd.Parameters.AddWithValue(":VALOR", viewCombustivel.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":KM_INICIO", viewCombustivel.Rows[i].Cells[4].Value);
+                        oCmd.Parameters.AddWithValue(":KM_FIM", viewCombustivel.Rows[i].Cells[5].Value);
+                        oCmd.Parameters.AddWithValue(":KM_MEDIA", viewCombustivel.Rows[i].Cells[6].Value);
                         // The fuel date comes from the grid here, while UpdateTrip stores the
                         // current date for rows it adds.
-                        oCmd.Parameters.AddWithValue("&DATA_CADASTRO", viewCombustivel.Rows[i].Cells[1].Value);
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&OBS", viewCombustivel.Rows[i].Cells[0].Value);
-                        oCmd.Parameters.AddWithValue("&DESPESAS_CADASTRO", (i + 1));
-                        oCmd.Parameters.AddWithValue("&CTF", viewCombustivel.Rows[i].Cells["CTF"].Value);
+                        oCmd.Parameters.AddWithValue(":DATA_CADASTRO", viewCombustivel.Rows[i].Cells[1].Value);
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":OBS", viewCombustivel.Rows[i].Cells[0].Value);
+                        oCmd.Parameters.AddWithValue(":DESPESAS_CADASTRO", (i + 1));
+                        oCmd.Parameters.AddWithValue(":CTF", viewCombustivel.Rows[i].Cells["CTF"].Value);
                         oCmd.ExecuteNonQuery();
                         viewCombustivel.Rows[i].Cells["Codigo"].Value = (i + 1);
                     }
@@ -1282,11 +1281,11 @@ namespace _02263.Controller
                     for (int i = 0; i < viewRomaneio.RowCount; i++)
                     {
                         oCmd.CommandText = "INSERT INTO FRO_ROMANEIO (CODIGO, VIAGEM, ROMANEIO) "
-                                         + " VALUES(&CODIGO, &VIAGEM, &ROMANEIO)";
+                                         + " VALUES(:CODIGO, :VIAGEM, :ROMANEIO)";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&CODIGO", (i + 1));
-                        oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                        oCmd.Parameters.AddWithValue("&ROMANEIO", viewRomaneio.Rows[i].Cells[2].Value);
+                        oCmd.Parameters.AddWithValue(":CODIGO", (i + 1));
+                        oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":ROMANEIO", viewRomaneio.Rows[i].Cells[2].Value);
                         oCmd.ExecuteNonQuery();
                         viewRomaneio.Rows[i].Cells["Codigo"].Value = (i + 1);
                     }
@@ -1535,14 +1534,14 @@ namespace _02263.Controller
                     {
                         oCmd.CommandText = "UPDATE FRO_VIAGEM"
                                          + "  SET SITUACAO = 0"
-                                         + "  WHERE EMPRESA  = &EMPRESA"
-                                         + "    AND FILIAL   = &FILIAL "
-                                         + "    AND CODIGO   = &VIAGEM "
+                                         + "  WHERE EMPRESA  = :EMPRESA"
+                                         + "    AND FILIAL   = :FILIAL "
+                                         + "    AND CODIGO   = :VIAGEM "
                                          + "    AND SITUACAO = 1";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", sCodEmpresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", sCodFilial);
-                        oCmd.Parameters.AddWithValue("&VIAGEM", sCodViagem);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", sCodEmpresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", sCodFilial);
+                        oCmd.Parameters.AddWithValue(":VIAGEM", sCodViagem);
                         oCmd.ExecuteNonQuery();
 
                         oTrans.Commit();
@@ -1581,15 +1580,15 @@ namespace _02263.Controller
                 {
                     oCmd.CommandText = "DELETE"
                                      + "   FROM FRO_VIAGEM_DESPESAS"
-                                     + "  WHERE EMPRESA = &EMPRESA"
-                                     + "    AND FILIAL  = &FILIAL "
-                                     + "    AND VIAGEM  = &VIAGEM "
-                                     + "    AND CODIGO  = &CODIGO ";
+                                     + "  WHERE EMPRESA = :EMPRESA"
+                                     + "    AND FILIAL  = :FILIAL "
+                                     + "    AND VIAGEM  = :VIAGEM "
+                                     + "    AND CODIGO  = :CODIGO ";
                     oCmd.Parameters.Clear();
-                    oCmd.Parameters.AddWithValue("&EMPRESA", sCodEmpresa);
-                    oCmd.Parameters.AddWithValue("&FILIAL", sCodFilial);
-                    oCmd.Parameters.AddWithValue("&VIAGEM", sCodViagem);
-                    oCmd.Parameters.AddWithValue("&CODIGO", sCodAdt);
+                    oCmd.Parameters.AddWithValue(":EMPRESA", sCodEmpresa);
+                    oCmd.Parameters.AddWithValue(":FILIAL", sCodFilial);
+                    oCmd.Parameters.AddWithValue(":VIAGEM", sCodViagem);
+                    oCmd.Parameters.AddWithValue(":CODIGO", sCodAdt);
                     oCmd.ExecuteNonQuery();
 
 
@@ -1622,11 +1621,11 @@ namespace _02263.Controller
                 {
                     oCmd.CommandText = "DELETE"
                                      + "   FROM FRO_ROMANEIO"
-                                     + "  WHERE VIAGEM  = &VIAGEM "
-                                     + "    AND CODIGO  = &CODIGO ";
+                                     + "  WHERE VIAGEM  = :VIAGEM "
+                                     + "    AND CODIGO  = :CODIGO ";
                     oCmd.Parameters.Clear();
-                    oCmd.Parameters.AddWithValue("&VIAGEM", sCodViagem);
-                    oCmd.Parameters.AddWithValue("&CODIGO", sCodAdt);
+                    oCmd.Parameters.AddWithValue(":VIAGEM", sCodViagem);
+                    oCmd.Parameters.AddWithValue(":CODIGO", sCodAdt);
                     oCmd.ExecuteNonQuery();
 
 
@@ -1660,15 +1659,15 @@ namespace _02263.Controller
                 {
                     oCmd.CommandText = "DELETE"
                                      + "   FROM FRO_VIAGEM_FRETE"
-                                     + "  WHERE EMPRESA = &EMPRESA"
-                                     + "    AND FILIAL  = &FILIAL "
-                                     + "    AND VIAGEM  = &VIAGEM "
-                                     + "    AND CODIGO  = &CODIGO ";
+                                     + "  WHERE EMPRESA = :EMPRESA"
+                                     + "    AND FILIAL  = :FILIAL "
+                                     + "    AND VIAGEM  = :VIAGEM "
+                                     + "    AND CODIGO  = :CODIGO ";
                     oCmd.Parameters.Clear();
-                    oCmd.Parameters.AddWithValue("&EMPRESA", sCodEmpresa);
-                    oCmd.Parameters.AddWithValue("&FILIAL", sCodFilial);
-                    oCmd.Parameters.AddWithValue("&VIAGEM", sCodViagem);
-                    oCmd.Parameters.AddWithValue("&CODIGO", sCodAdt);
+                    oCmd.Parameters.AddWithValue(":EMPRESA", sCodEmpresa);
+                    oCmd.Parameters.AddWithValue(":FILIAL", sCodFilial);
+                    oCmd.Parameters.AddWithValue(":VIAGEM", sCodViagem);
+                    oCmd.Parameters.AddWithValue(":CODIGO", sCodAdt);
                     oCmd.ExecuteNonQuery();
 
                     oTrans.Commit();
@@ -1702,30 +1701,30 @@ namespace _02263.Controller
                     #region "Estorna Despesa"
                     oCmd.CommandText = "DELETE"
                                      + "   FROM FRO_DESPESAS_LANCAMENTOS"
-                                     + "   WHERE EMPRESA  = &EMPRESA"
-                                     + "    AND FILIAL   = &FILIAL "
-                                     + "    AND DESPESAS = &VIAGEM "
-                                     + "    AND CODIGO   = &CODIGO ";
+                                     + "   WHERE EMPRESA  = :EMPRESA"
+                                     + "    AND FILIAL   = :FILIAL "
+                                     + "    AND DESPESAS = :VIAGEM "
+                                     + "    AND CODIGO   = :CODIGO ";
                     oCmd.Parameters.Clear();
-                    oCmd.Parameters.AddWithValue("&EMPRESA", sCodEmpresa);
-                    oCmd.Parameters.AddWithValue("&FILIAL", sCodFilial);
-                    oCmd.Parameters.AddWithValue("&VIAGEM", sCodViagem);
-                    oCmd.Parameters.AddWithValue("&CODIGO", sCodDesp);
+                    oCmd.Parameters.AddWithValue(":EMPRESA", sCodEmpresa);
+                    oCmd.Parameters.AddWithValue(":FILIAL", sCodFilial);
+                    oCmd.Parameters.AddWithValue(":VIAGEM", sCodViagem);
+                    oCmd.Parameters.AddWithValue(":CODIGO", sCodDesp);
                     oCmd.ExecuteNonQuery();
                     #endregion
 
                     #region "Estorna Despesa do Caminhão"
                     oCmd.CommandText = "DELETE"
                                      + "   FROM FRO_DESPESAS_CADASTRO"
-                                     + "  WHERE EMPRESA  = &EMPRESA "
-                                     + "    AND FILIAL   = &FILIAL  "
-                                     + "    AND DESPESAS = &VIAGEM  "
-                                     + "    AND CODIGO   = &CODIGO  ";
+                                     + "  WHERE EMPRESA  = :EMPRESA "
+                                     + "    AND FILIAL   = :FILIAL  "
+                                     + "    AND DESPESAS = :VIAGEM  "
+                                     + "    AND CODIGO   = :CODIGO  ";
                     oCmd.Parameters.Clear();
-                    oCmd.Parameters.AddWithValue("&EMPRESA", sCodEmpresa);
-                    oCmd.Parameters.AddWithValue("&FILIAL", sCodFilial);
-                    oCmd.Parameters.AddWithValue("&VIAGEM", sCodViagem);
-                    oCmd.Parameters.AddWithValue("&CODIGO", sCodDesp);
+                    oCmd.Parameters.AddWithValue(":EMPRESA", sCodEmpresa);
+                    oCmd.Parameters.AddWithValue(":FILIAL", sCodFilial);
+                    oCmd.Parameters.AddWithValue(":VIAGEM", sCodViagem);
+                    oCmd.Parameters.AddWithValue(":CODIGO", sCodDesp);
                     oCmd.ExecuteNonQuery();
                     #endregion
 
@@ -1803,29 +1802,29 @@ namespace _02263.Controller
 
                     //Atualiza viagem
                     oCmd.CommandText = "UPDATE FRO_VIAGEM"
-                        + "  SET DATA_CADASTRO      = &DATA_CADASTRO,"
-                        + "        LOGIN              = &LOGIN,"
-                        + "        PLACA              = &PLACA,"
-                        + "        SITUACAO           = &SITUACAO,"
-                        + "        VALOR_ADIANTAMENTO = &VALOR_ADIANTAMENTO,"
-                        + "        DATA_RETORNO       = &DATA_RETORNO ,"
-                        + "        DATA_SAIDA         = &DATA_SAIDA,"
-                        + "        DESTINO            = &DESTINO"
-                        + "  WHERE CODIGO  = &CODIGO "
-                        + "    AND EMPRESA = &EMPRESA "
-                        + "    AND FILIAL  = &FILIAL";
+                        + "  SET DATA_CADASTRO      = :DATA_CADASTRO,"
+                        + "        LOGIN              = :LOGIN,"
+                        + "        PLACA              = :PLACA,"
+                        + "        SITUACAO           = :SITUACAO,"
+                        + "        VALOR_ADIANTAMENTO = :VALOR_ADIANTAMENTO,"
+                        + "        DATA_RETORNO       = :DATA_RETORNO ,"
+                        + "        DATA_SAIDA         = :DATA_SAIDA,"
+                        + "        DESTINO            = :DESTINO"
+                        + "  WHERE CODIGO  = :CODIGO "
+                        + "    AND EMPRESA = :EMPRESA "
+                        + "    AND FILIAL  = :FILIAL";
                     oCmd.Parameters.Clear();
-                    oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                    oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                    oCmd.Parameters.AddWithValue("&CODIGO", _nmViagem);
-                    oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                    oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                    oCmd.Parameters.AddWithValue("&PLACA", _placa);
-                    oCmd.Parameters.AddWithValue("&SITUACAO", _situação);
-                    oCmd.Parameters.AddWithValue("&VALOR_ADIANTAMENTO", Convert.ToDecimal(_vlAdiantamento));
-                    oCmd.Parameters.AddWithValue("&DATA_RETORNO", DateTime.Parse(_dtRetorno));
-                    oCmd.Parameters.AddWithValue("&DATA_SAIDA", DateTime.Parse(_dtSaida));
-                    oCmd.Parameters.AddWithValue("&DESTINO", _destino);
+                    oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                    oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                    oCmd.Parameters.AddWithValue(":CODIGO", _nmViagem);
+                    oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                    oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                    oCmd.Parameters.AddWithValue(":PLACA", _placa);
+                    oCmd.Parameters.AddWithValue(":SITUACAO", _situação);
+                    oCmd.Parameters.AddWithValue(":VALOR_ADIANTAMENTO", Convert.ToDecimal(_vlAdiantamento));
+                    oCmd.Parameters.AddWithValue(":DATA_RETORNO", DateTime.Parse(_dtRetorno));
+                    oCmd.Parameters.AddWithValue(":DATA_SAIDA", DateTime.Parse(_dtSaida));
+                    oCmd.Parameters.AddWithValue(":DESTINO", _destino);
                     oCmd.ExecuteNonQuery();
 
 
@@ -1867,20 +1866,20 @@ namespace _02263.Controller
                             oCmd.CommandText = "INSERT   INTO CPAG_MOVTO_CONTA (EMPRESA, FILIAL, CODIGO, CONTA,"
                                              + "                         SALDO_ANTERIOR, VALOR, EMISSAO, HISTORICO,"
                                              + "                         TIPO_MOVTO, REALIZADO_BANCO, DOCTO)"
-                                             + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA,"
-                                             + "                         &SALDO_ANTERIOR, &VALOR, trunc(sysdate), &HISTORICO "
+                                             + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA,"
+                                             + "                         :SALDO_ANTERIOR, :VALOR, trunc(sysdate), :HISTORICO "
                                              + " || ' ' || sysdate,"
-                                             + "                         &TIPO_MOVTO, 'N', &DOCTO) ";
+                                             + "                         :TIPO_MOVTO, 'N', :DOCTO) ";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoAntigo);
-                            oCmd.Parameters.AddWithValue("&CONTA", viewAdiantamento.Rows[i].Cells["ContaOrigem"].Value);
-                            oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", vSaldo);
-                            oCmd.Parameters.AddWithValue("&VALOR", (Decimal)viewAdiantamento.Rows[i].Cells[3].Value * -1);
-                            oCmd.Parameters.AddWithValue("&HISTORICO", "Transferência adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
-                            oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                            oCmd.Parameters.AddWithValue("&DOCTO", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoAntigo);
+                            oCmd.Parameters.AddWithValue(":CONTA", viewAdiantamento.Rows[i].Cells["ContaOrigem"].Value);
+                            oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", vSaldo);
+                            oCmd.Parameters.AddWithValue(":VALOR", (Decimal)viewAdiantamento.Rows[i].Cells[3].Value * -1);
+                            oCmd.Parameters.AddWithValue(":HISTORICO", "Transferência adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                            oCmd.Parameters.AddWithValue(":DOCTO", _nmViagem);
                             oCmd.ExecuteNonQuery();
                             #endregion
 
@@ -1895,20 +1894,20 @@ namespace _02263.Controller
                             oCmd.CommandText = "INSERT   INTO CPAG_MOVTO_CONTA (EMPRESA, FILIAL, CODIGO, CONTA,"
                                              + "                         SALDO_ANTERIOR, VALOR, EMISSAO, HISTORICO,"
                                              + "                         TIPO_MOVTO, REALIZADO_BANCO, DOCTO)"
-                                             + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA,"
-                                             + "                         &SALDO_ANTERIOR, &VALOR, trunc(sysdate), &HISTORICO "
+                                             + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA,"
+                                             + "                         :SALDO_ANTERIOR, :VALOR, trunc(sysdate), :HISTORICO "
                                              + " || ' ' || sysdate,"
-                                             + "                         &TIPO_MOVTO, 'N', &DOCTO) ";
+                                             + "                         :TIPO_MOVTO, 'N', :DOCTO) ";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoAntigo);
-                            oCmd.Parameters.AddWithValue("&CONTA", contaMotorista);
-                            oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", vSaldo);
-                            oCmd.Parameters.AddWithValue("&VALOR", viewAdiantamento.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&HISTORICO", "Crédito de adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
-                            oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                            oCmd.Parameters.AddWithValue("&DOCTO", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoAntigo);
+                            oCmd.Parameters.AddWithValue(":CONTA", contaMotorista);
+                            oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", vSaldo);
+                            oCmd.Parameters.AddWithValue(":VALOR", viewAdiantamento.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":HISTORICO", "Crédito de adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                            oCmd.Parameters.AddWithValue(":DOCTO", _nmViagem);
                             oCmd.ExecuteNonQuery();
                             #endregion
 
@@ -1920,22 +1919,22 @@ namespace _02263.Controller
                             #region "Movimenta Adiantamento"
                             oCmd.CommandText = "INSERT   INTO FRO_VIAGEM_FRETE (EMPRESA, FILIAL, CODIGO, VIAGEM, DATA_CADASTRO, LOGIN, DATA,"
                                              + "                         ADIANTAMENTO, OBS, DATA_CHEGADA, CONTA_ORIGEM, TIPO_FRETE, MOVTO_CONTA)"
-                                             + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &VIAGEM, &DATA_CADASTRO, &LOGIN, &DATA,"
-                                             + "                         &ADIANTAMENTO, &OBS, &DATA_CHEGADA, &CONTA_ORIGEM, &TIPO_FRETE, &MOVTO_CONTA) ";
+                                             + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :VIAGEM, :DATA_CADASTRO, :LOGIN, :DATA,"
+                                             + "                         :ADIANTAMENTO, :OBS, :DATA_CHEGADA, :CONTA_ORIGEM, :TIPO_FRETE, :MOVTO_CONTA) ";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", nCodigo);
-                            oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                            oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                            oCmd.Parameters.AddWithValue("&DATA", DateTime.Parse(viewAdiantamento.Rows[i].Cells[1].Value.ToString()));
-                            oCmd.Parameters.AddWithValue("&ADIANTAMENTO", viewAdiantamento.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&OBS", viewAdiantamento.Rows[i].Cells[2].Value);
-                            oCmd.Parameters.AddWithValue("&DATA_CHEGADA", DateTime.Parse(_dtRetorno));
-                            oCmd.Parameters.AddWithValue("&CONTA_ORIGEM", viewAdiantamento.Rows[i].Cells[4].Value);
-                            oCmd.Parameters.AddWithValue("&TIPO_FRETE", "0");
-                            oCmd.Parameters.AddWithValue("&MOVTO_CONTA", nCodMovtoAntigo);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", nCodigo);
+                            oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                            oCmd.Parameters.AddWithValue(":DATA", DateTime.Parse(viewAdiantamento.Rows[i].Cells[1].Value.ToString()));
+                            oCmd.Parameters.AddWithValue(":ADIANTAMENTO", viewAdiantamento.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":OBS", viewAdiantamento.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":DATA_CHEGADA", DateTime.Parse(_dtRetorno));
+                            oCmd.Parameters.AddWithValue(":CONTA_ORIGEM", viewAdiantamento.Rows[i].Cells[4].Value);
+                            oCmd.Parameters.AddWithValue(":TIPO_FRETE", "0");
+                            oCmd.Parameters.AddWithValue(":MOVTO_CONTA", nCodMovtoAntigo);
                             oCmd.ExecuteNonQuery();
                             viewAdiantamento.Rows[i].Cells["Codigo"].Value = nCodigo;
                             #endregion
@@ -1974,32 +1973,32 @@ namespace _02263.Controller
                                          + "  VALOR_PAGO_MOEDA_TITULO, CLIENTE, COMISSAO_2, DATA_COMISSAO,  "
                                          + "  VALOR_PAGO_MOEDA_ORIGINAL, VALOR_MOEDA_NO_PAGTO, PERC_COMISSAO_EXTERNO_FAT, "
                                          + "  PERC_COMISSAO_EXTERNO_LIQ, CONTA, DATA_CONTABIL) "
-                                         + "VALUES (&EMPRESA, &FILIAL, &TITULO, trunc(sysdate), sysdate, &TIPO_BAIXA, &VALOR_TITULO, "
-                                         + " &VALOR_PAGO, &JUROS, &DESCONTOS, &DESPESAS, &BASE_COMISSAO, &LOGIN, &BANCO_COBRANCA,  "
-                                         + " &VALOR_PAGO_MOEDA_TITULO, &CLIENTE, &COMISSAO_2, sysdate,  "
-                                         + " &VALOR_PAGO_MOEDA_ORIGINAL, &VALOR_MOEDA_NO_PAGTO, &PERC_COMISSAO_EXTERNO_FAT, "
-                                         + " &PERC_COMISSAO_EXTERNO_LIQ, &CONTA, trunc(sysdate)) ";
+                                         + "VALUES (:EMPRESA, :FILIAL, :TITULO, trunc(sysdate), sysdate, :TIPO_BAIXA, :VALOR_TITULO, "
+                                         + " :VALOR_PAGO, :JUROS, :DESCONTOS, :DESPESAS, :BASE_COMISSAO, :LOGIN, :BANCO_COBRANCA,  "
+                                         + " :VALOR_PAGO_MOEDA_TITULO, :CLIENTE, :COMISSAO_2, sysdate,  "
+                                         + " :VALOR_PAGO_MOEDA_ORIGINAL, :VALOR_MOEDA_NO_PAGTO, :PERC_COMISSAO_EXTERNO_FAT, "
+                                         + " :PERC_COMISSAO_EXTERNO_LIQ, :CONTA, trunc(sysdate)) ";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", viewTitulos.Rows[i].Cells[5].Value);
-                            oCmd.Parameters.AddWithValue("&FILIAL", viewTitulos.Rows[i].Cells[0].Value);
-                            oCmd.Parameters.AddWithValue("&TITULO", viewTitulos.Rows[i].Cells[2].Value);
-                            oCmd.Parameters.AddWithValue("&TIPO_BAIXA", vSituacao);
-                            oCmd.Parameters.AddWithValue("&VALOR_TITULO", viewTitulos.Rows[i].Cells[4].Value);
-                            oCmd.Parameters.AddWithValue("&VALOR_PAGO", viewTitulos.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&JUROS", 0);
-                            oCmd.Parameters.AddWithValue("&DESCONTOS", 0);
-                            oCmd.Parameters.AddWithValue("&DESPESAS", 0);
-                            oCmd.Parameters.AddWithValue("&BASE_COMISSAO", 0);
-                            oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                            oCmd.Parameters.AddWithValue("&BANCO_COBRANCA", "N");
-                            oCmd.Parameters.AddWithValue("&VALOR_PAGO_MOEDA_TITULO", viewTitulos.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&CLIENTE", _motorista);
-                            oCmd.Parameters.AddWithValue("&COMISSAO_2", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_PAGO_MOEDA_ORIGINAL", viewTitulos.Rows[i].Cells[4].Value);
-                            oCmd.Parameters.AddWithValue("&VALOR_MOEDA_NO_PAGTO", viewTitulos.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&PERC_COMISSAO_EXTERNO_FAT", 0);
-                            oCmd.Parameters.AddWithValue("&PERC_COMISSAO_EXTERNO_LIQ", 0);
-                            oCmd.Parameters.AddWithValue("&CONTA", contaMotorista);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", viewTitulos.Rows[i].Cells[5].Value);
+                            oCmd.Parameters.AddWithValue(":FILIAL", viewTitulos.Rows[i].Cells[0].Value);
+                            oCmd.Parameters.AddWithValue(":TITULO", viewTitulos.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":TIPO_BAIXA", vSituacao);
+                            oCmd.Parameters.AddWithValue(":VALOR_TITULO", viewTitulos.Rows[i].Cells[4].Value);
+                            oCmd.Parameters.AddWithValue(":VALOR_PAGO", viewTitulos.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":JUROS", 0);
+                            oCmd.Parameters.AddWithValue(":DESCONTOS", 0);
+                            oCmd.Parameters.AddWithValue(":DESPESAS", 0);
+                            oCmd.Parameters.AddWithValue(":BASE_COMISSAO", 0);
+                            oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                            oCmd.Parameters.AddWithValue(":BANCO_COBRANCA", "N");
+                            oCmd.Parameters.AddWithValue(":VALOR_PAGO_MOEDA_TITULO", viewTitulos.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":CLIENTE", _motorista);
+                            oCmd.Parameters.AddWithValue(":COMISSAO_2", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_PAGO_MOEDA_ORIGINAL", viewTitulos.Rows[i].Cells[4].Value);
+                            oCmd.Parameters.AddWithValue(":VALOR_MOEDA_NO_PAGTO", viewTitulos.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":PERC_COMISSAO_EXTERNO_FAT", 0);
+                            oCmd.Parameters.AddWithValue(":PERC_COMISSAO_EXTERNO_LIQ", 0);
+                            oCmd.Parameters.AddWithValue(":CONTA", contaMotorista);
                             oCmd.ExecuteNonQuery();
 
                             // Same offset rule as for advances, and sCont carries on from the
@@ -2009,23 +2008,23 @@ namespace _02263.Controller
 
                             oCmd.CommandText = "INSERT   INTO FRO_VIAGEM_FRETE (EMPRESA, FILIAL, CODIGO, VIAGEM, DATA_CADASTRO, LOGIN, DATA,"
                                              + "                        ADIANTAMENTO, OBS, DATA_CHEGADA, TITULO, TIPO_FRETE, EMPRESA_TITULO, FILIAL_TITULO)"
-                                             + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &VIAGEM, &DATA_CADASTRO, &LOGIN, &DATA,"
-                                             + "                        &ADIANTAMENTO, &OBS, &DATA_CHEGADA, &TITULO, &TIPO_FRETE, &EMPRESA_TITULO, &FILIAL_TITULO)";
+                                             + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :VIAGEM, :DATA_CADASTRO, :LOGIN, :DATA,"
+                                             + "                        :ADIANTAMENTO, :OBS, :DATA_CHEGADA, :TITULO, :TIPO_FRETE, :EMPRESA_TITULO, :FILIAL_TITULO)";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", nCodigo);
-                            oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                            oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                            oCmd.Parameters.AddWithValue("&DATA", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&ADIANTAMENTO", viewTitulos.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&OBS", viewTitulos.Rows[i].Cells[1].Value);
-                            oCmd.Parameters.AddWithValue("&DATA_CHEGADA", DateTime.Parse(_dtRetorno));
-                            oCmd.Parameters.AddWithValue("&TITULO", viewTitulos.Rows[i].Cells[2].Value);
-                            oCmd.Parameters.AddWithValue("&TIPO_FRETE", 1);
-                            oCmd.Parameters.AddWithValue("&EMPRESA_TITULO", viewTitulos.Rows[i].Cells[5].Value);
-                            oCmd.Parameters.AddWithValue("&FILIAL_TITULO", viewTitulos.Rows[i].Cells[0].Value);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", nCodigo);
+                            oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                            oCmd.Parameters.AddWithValue(":DATA", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":ADIANTAMENTO", viewTitulos.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":OBS", viewTitulos.Rows[i].Cells[1].Value);
+                            oCmd.Parameters.AddWithValue(":DATA_CHEGADA", DateTime.Parse(_dtRetorno));
+                            oCmd.Parameters.AddWithValue(":TITULO", viewTitulos.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":TIPO_FRETE", 1);
+                            oCmd.Parameters.AddWithValue(":EMPRESA_TITULO", viewTitulos.Rows[i].Cells[5].Value);
+                            oCmd.Parameters.AddWithValue(":FILIAL_TITULO", viewTitulos.Rows[i].Cells[0].Value);
                             oCmd.ExecuteNonQuery();
                             viewTitulos.Rows[i].Cells["Codigo"].Value = nCodigo;
                             sCont++;
@@ -2051,20 +2050,20 @@ namespace _02263.Controller
 
                             oCmd.CommandText = "INSERT   INTO FRO_VIAGEM_FRETE (EMPRESA, FILIAL, CODIGO, VIAGEM, DATA_CADASTRO, LOGIN, DATA,"
                                              + "                         ADIANTAMENTO, OBS, DATA_CHEGADA, TIPO_FRETE)"
-                                             + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &VIAGEM, &DATA_CADASTRO, &LOGIN, &DATA,"
-                                             + "                         &ADIANTAMENTO, &OBS, &DATA_CHEGADA, &TIPO_FRETE)";
+                                             + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :VIAGEM, :DATA_CADASTRO, :LOGIN, :DATA,"
+                                             + "                         :ADIANTAMENTO, :OBS, :DATA_CHEGADA, :TIPO_FRETE)";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", nCodigo);
-                            oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                            oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                            oCmd.Parameters.AddWithValue("&DATA", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&ADIANTAMENTO", viewFrete.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&OBS", viewFrete.Rows[i].Cells[2].Value);
-                            oCmd.Parameters.AddWithValue("&DATA_CHEGADA", DateTime.Parse(_dtRetorno));
-                            oCmd.Parameters.AddWithValue("&TIPO_FRETE", 2);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", nCodigo);
+                            oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                            oCmd.Parameters.AddWithValue(":DATA", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":ADIANTAMENTO", viewFrete.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":OBS", viewFrete.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":DATA_CHEGADA", DateTime.Parse(_dtRetorno));
+                            oCmd.Parameters.AddWithValue(":TIPO_FRETE", 2);
                             oCmd.ExecuteNonQuery();
                             viewFrete.Rows[i].Cells["Codigo"].Value = nCodigo;
                             sCont++;
@@ -2099,114 +2098,114 @@ namespace _02263.Controller
                                               + "     VALOR_CSLL, VALOR_ISS, CREDITO_PIS, CREDITO_COFINS, CREDITO_CSLL, CREDITO_IRRF, CREDITO_ISS, "
                                               + "     CREDITO_IPI, CREDITO_ICMS, RETENCAO_INSS, VALOR_ICMS, DATA_CUSTO, PIS_COFINS_CSLL, "
                                               + "     VALOR_MULTA, VALOR_JUROS, VALOR_DESPESAS, VALOR_CARTORIO, VALOR_DESCONTO, OBS)"
-                                              + "VALUES (&EMPRESA, &FILIAL, &TITULO, &EMISSAO, &VENCTO, &SITUACAO, &COBRANCA, &TOTAL_NOTA, &SALDO,  "
-                                              + "     &MOEDA, &VALOR, &TITULO_PADRAO, &TIPO_TITULO, &LOGIN, &FORNECEDOR, &CALCULA_PIS, &CALCULA_COFINS, "
-                                              + "     &CALCULA_CSLL, &BASE_IMPOSTOS, &CALCULA_IR, &RETEM_ISS, &VALOR_IRRF, &VALOR_PIS, &VALOR_COFINS, "
-                                              + "     &VALOR_CSLL, &VALOR_ISS, &CREDITO_PIS, &CREDITO_COFINS, &CREDITO_CSLL, &CREDITO_IRRF, &CREDITO_ISS, "
-                                              + "     &CREDITO_IPI, &CREDITO_ICMS, &RETENCAO_INSS, &VALOR_ICMS, &DATA_CUSTO, &PIS_COFINS_CSLL, "
-                                              + "     &VALOR_MULTA, &VALOR_JUROS, &VALOR_DESPESAS, &VALOR_CARTORIO, &VALOR_DESCONTO, &OBS)";
+                                              + "VALUES (:EMPRESA, :FILIAL, :TITULO, :EMISSAO, :VENCTO, :SITUACAO, :COBRANCA, :TOTAL_NOTA, :SALDO,  "
+                                              + "     :MOEDA, :VALOR, :TITULO_PADRAO, :TIPO_TITULO, :LOGIN, :FORNECEDOR, :CALCULA_PIS, :CALCULA_COFINS, "
+                                              + "     :CALCULA_CSLL, :BASE_IMPOSTOS, :CALCULA_IR, :RETEM_ISS, :VALOR_IRRF, :VALOR_PIS, :VALOR_COFINS, "
+                                              + "     :VALOR_CSLL, :VALOR_ISS, :CREDITO_PIS, :CREDITO_COFINS, :CREDITO_CSLL, :CREDITO_IRRF, :CREDITO_ISS, "
+                                              + "     :CREDITO_IPI, :CREDITO_ICMS, :RETENCAO_INSS, :VALOR_ICMS, :DATA_CUSTO, :PIS_COFINS_CSLL, "
+                                              + "     :VALOR_MULTA, :VALOR_JUROS, :VALOR_DESPESAS, :VALOR_CARTORIO, :VALOR_DESCONTO, :OBS)";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&TITULO", _nmViagem + sCont + "D137");
-                            oCmd.Parameters.AddWithValue("&EMISSAO", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&VENCTO", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&SITUACAO", 0);
-                            oCmd.Parameters.AddWithValue("&COBRANCA", 10);
-                            oCmd.Parameters.AddWithValue("&TOTAL_NOTA", viewDespesas.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&SALDO", viewDespesas.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&MOEDA", 1);
-                            oCmd.Parameters.AddWithValue("&VALOR", viewDespesas.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&TITULO_PADRAO", _nmViagem + sCont);
-                            oCmd.Parameters.AddWithValue("&TIPO_TITULO", 7);
-                            oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                            oCmd.Parameters.AddWithValue("&FORNECEDOR", _motorista);
-                            oCmd.Parameters.AddWithValue("&CALCULA_PIS", "N");
-                            oCmd.Parameters.AddWithValue("&CALCULA_COFINS", "N");
-                            oCmd.Parameters.AddWithValue("&CALCULA_CSLL", "N");
-                            oCmd.Parameters.AddWithValue("&BASE_IMPOSTOS", 0);
-                            oCmd.Parameters.AddWithValue("&CALCULA_IR", "N");
-                            oCmd.Parameters.AddWithValue("&RETEM_ISS", "N");
-                            oCmd.Parameters.AddWithValue("&VALOR_IRRF", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_PIS", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_COFINS", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_CSLL", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_ISS", 0);
-                            oCmd.Parameters.AddWithValue("&CREDITO_PIS", 0);
-                            oCmd.Parameters.AddWithValue("&CREDITO_COFINS", 0);
-                            oCmd.Parameters.AddWithValue("&CREDITO_CSLL", 0);
-                            oCmd.Parameters.AddWithValue("&CREDITO_IRRF", 0);
-                            oCmd.Parameters.AddWithValue("&CREDITO_ISS", 0);
-                            oCmd.Parameters.AddWithValue("&CREDITO_IPI", 0);
-                            oCmd.Parameters.AddWithValue("&CREDITO_ICMS", 0);
-                            oCmd.Parameters.AddWithValue("&RETENCAO_INSS", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_ICMS", 0);
-                            oCmd.Parameters.AddWithValue("&DATA_CUSTO", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&PIS_COFINS_CSLL", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_MULTA", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_JUROS", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_DESPESAS", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_CARTORIO", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_DESCONTO", 0);
-                            oCmd.Parameters.AddWithValue("&OBS", "REFERENTE A VIAGEM " + _nmViagem + " DESPESA " + sCont);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":TITULO", _nmViagem + sCont + "D137");
+                            oCmd.Parameters.AddWithValue(":EMISSAO", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":VENCTO", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":SITUACAO", 0);
+                            oCmd.Parameters.AddWithValue(":COBRANCA", 10);
+                            oCmd.Parameters.AddWithValue(":TOTAL_NOTA", viewDespesas.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":SALDO", viewDespesas.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":MOEDA", 1);
+                            oCmd.Parameters.AddWithValue(":VALOR", viewDespesas.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":TITULO_PADRAO", _nmViagem + sCont);
+                            oCmd.Parameters.AddWithValue(":TIPO_TITULO", 7);
+                            oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                            oCmd.Parameters.AddWithValue(":FORNECEDOR", _motorista);
+                            oCmd.Parameters.AddWithValue(":CALCULA_PIS", "N");
+                            oCmd.Parameters.AddWithValue(":CALCULA_COFINS", "N");
+                            oCmd.Parameters.AddWithValue(":CALCULA_CSLL", "N");
+                            oCmd.Parameters.AddWithValue(":BASE_IMPOSTOS", 0);
+                            oCmd.Parameters.AddWithValue(":CALCULA_IR", "N");
+                            oCmd.Parameters.AddWithValue(":RETEM_ISS", "N");
+                            oCmd.Parameters.AddWithValue(":VALOR_IRRF", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_PIS", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_COFINS", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_CSLL", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_ISS", 0);
+                            oCmd.Parameters.AddWithValue(":CREDITO_PIS", 0);
+                            oCmd.Parameters.AddWithValue(":CREDITO_COFINS", 0);
+                            oCmd.Parameters.AddWithValue(":CREDITO_CSLL", 0);
+                            oCmd.Parameters.AddWithValue(":CREDITO_IRRF", 0);
+                            oCmd.Parameters.AddWithValue(":CREDITO_ISS", 0);
+                            oCmd.Parameters.AddWithValue(":CREDITO_IPI", 0);
+                            oCmd.Parameters.AddWithValue(":CREDITO_ICMS", 0);
+                            oCmd.Parameters.AddWithValue(":RETENCAO_INSS", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_ICMS", 0);
+                            oCmd.Parameters.AddWithValue(":DATA_CUSTO", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":PIS_COFINS_CSLL", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_MULTA", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_JUROS", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_DESPESAS", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_CARTORIO", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_DESCONTO", 0);
+                            oCmd.Parameters.AddWithValue(":OBS", "REFERENTE A VIAGEM " + _nmViagem + " DESPESA " + sCont);
                             oCmd.ExecuteNonQuery();
 
 
                             oCmd.CommandText = "INSERT INTO CPAG_TITULO_CONTA_CUSTO "
                                             + " (EMPRESA, FILIAL, TITULO, CONTA_CUSTO,  PERCENTUAL, TITULO_PADRAO) "
-                                            + "     VALUES (&EMPRESA, &FILIAL, &TITULO, &CONTA_CUSTO,  &PERCENTUAL, &TITULO_PADRAO)";
+                                            + "     VALUES (:EMPRESA, :FILIAL, :TITULO, :CONTA_CUSTO,  :PERCENTUAL, :TITULO_PADRAO)";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&TITULO", _nmViagem + sCont + "D137");
-                            oCmd.Parameters.AddWithValue("&CONTA_CUSTO", viewDespesas.Rows[i].Cells[1].Value);
-                            oCmd.Parameters.AddWithValue("&PERCENTUAL", 100);
-                            oCmd.Parameters.AddWithValue("&TITULO_PADRAO", _nmViagem + sCont);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":TITULO", _nmViagem + sCont + "D137");
+                            oCmd.Parameters.AddWithValue(":CONTA_CUSTO", viewDespesas.Rows[i].Cells[1].Value);
+                            oCmd.Parameters.AddWithValue(":PERCENTUAL", 100);
+                            oCmd.Parameters.AddWithValue(":TITULO_PADRAO", _nmViagem + sCont);
                             oCmd.ExecuteNonQuery();
 
                             oCmd.CommandText = "INSERT INTO CPAG_TITULO_PAGTO "
                                              + "        (EMPRESA, FILIAL, TITULO, DATA_BAIXA, DATA_SISTEMA, TIPO_BAIXA, VALOR_TITULO, VALOR_PAGO, JUROS, "
                                              + "         DESCONTOS, DESPESAS, VALOR_PAGO_MOEDA_TITULO, LOGIN, FORNECEDOR, MULTA, CONTA, FILIAL_CONTA) "
-                                             + " VALUES (&EMPRESA, &FILIAL, &TITULO, trunc(sysdate), sysdate, &TIPO_BAIXA, &VALOR_TITULO, &VALOR_PAGO, &JUROS, "
-                                             + "           &DESCONTOS, &DESPESAS, &VALOR_PAGO_MOEDA_TITULO, &LOGIN, &FORNECEDOR, &MULTA, &CONTA, &FILIAL_CONTA)";
+                                             + " VALUES (:EMPRESA, :FILIAL, :TITULO, trunc(sysdate), sysdate, :TIPO_BAIXA, :VALOR_TITULO, :VALOR_PAGO, :JUROS, "
+                                             + "           :DESCONTOS, :DESPESAS, :VALOR_PAGO_MOEDA_TITULO, :LOGIN, :FORNECEDOR, :MULTA, :CONTA, :FILIAL_CONTA)";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&TITULO", _nmViagem + sCont + "D137");
-                            oCmd.Parameters.AddWithValue("&TIPO_BAIXA", 1);
-                            oCmd.Parameters.AddWithValue("&VALOR_TITULO", viewDespesas.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&VALOR_PAGO", viewDespesas.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&JUROS", 0);
-                            oCmd.Parameters.AddWithValue("&DESCONTOS", 0);
-                            oCmd.Parameters.AddWithValue("&DESPESAS", 0);
-                            oCmd.Parameters.AddWithValue("&VALOR_PAGO_MOEDA_TITULO", viewDespesas.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                            oCmd.Parameters.AddWithValue("&FORNECEDOR", _motorista);
-                            oCmd.Parameters.AddWithValue("&MULTA", 0);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":TITULO", _nmViagem + sCont + "D137");
+                            oCmd.Parameters.AddWithValue(":TIPO_BAIXA", 1);
+                            oCmd.Parameters.AddWithValue(":VALOR_TITULO", viewDespesas.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":VALOR_PAGO", viewDespesas.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":JUROS", 0);
+                            oCmd.Parameters.AddWithValue(":DESCONTOS", 0);
+                            oCmd.Parameters.AddWithValue(":DESPESAS", 0);
+                            oCmd.Parameters.AddWithValue(":VALOR_PAGO_MOEDA_TITULO", viewDespesas.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                            oCmd.Parameters.AddWithValue(":FORNECEDOR", _motorista);
+                            oCmd.Parameters.AddWithValue(":MULTA", 0);
                             // UpdateTrip settles new expenses against the driver's account, while
                             // SaveTrip uses the parameter-55 account.
-                            oCmd.Parameters.AddWithValue("&CONTA", contaMotorista);
-                            oCmd.Parameters.AddWithValue("&FILIAL_CONTA", _filial);
+                            oCmd.Parameters.AddWithValue(":CONTA", contaMotorista);
+                            oCmd.Parameters.AddWithValue(":FILIAL_CONTA", _filial);
                             oCmd.ExecuteNonQuery();
 
                             oCmd.CommandText = "INSERT     INTO FRO_VIAGEM_DESPESAS (EMPRESA, FILIAL, CODIGO, VIAGEM_FRETE, LOGIN, DATA_CADASTRO,"
                                              + "                              EMISSAO, CONTA_CUSTO, VALOR, VIAGEM, OBS, SITUACAO, TITULO)"
-                                             + "                      VALUES(&EMPRESA, &FILIAL, &CODIGO, &VIAGEM_FRETE, &LOGIN, &DATA_CADASTRO,"
-                                             + "                              &EMISSAO, &CONTA_CUSTO, &VALOR, &VIAGEM, &OBS, &SITUACAO, &TITULO)";
+                                             + "                      VALUES(:EMPRESA, :FILIAL, :CODIGO, :VIAGEM_FRETE, :LOGIN, :DATA_CADASTRO,"
+                                             + "                              :EMISSAO, :CONTA_CUSTO, :VALOR, :VIAGEM, :OBS, :SITUACAO, :TITULO)";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", sCont);
-                            oCmd.Parameters.AddWithValue("&VIAGEM_FRETE", sCont);
-                            oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                            oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&EMISSAO", DateTime.Parse(_dtCadastro));
-                            oCmd.Parameters.AddWithValue("&CONTA_CUSTO", viewDespesas.Rows[i].Cells[1].Value);
-                            oCmd.Parameters.AddWithValue("&VALOR", viewDespesas.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                            oCmd.Parameters.AddWithValue("&OBS", viewDespesas.Rows[i].Cells[2].Value);
-                            oCmd.Parameters.AddWithValue("&SITUACAO", vNaturezaVal);
-                            oCmd.Parameters.AddWithValue("&TITULO", _nmViagem + sCont + "D137");
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", sCont);
+                            oCmd.Parameters.AddWithValue(":VIAGEM_FRETE", sCont);
+                            oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                            oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":EMISSAO", DateTime.Parse(_dtCadastro));
+                            oCmd.Parameters.AddWithValue(":CONTA_CUSTO", viewDespesas.Rows[i].Cells[1].Value);
+                            oCmd.Parameters.AddWithValue(":VALOR", viewDespesas.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":OBS", viewDespesas.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":SITUACAO", vNaturezaVal);
+                            oCmd.Parameters.AddWithValue(":TITULO", _nmViagem + sCont + "D137");
                             oCmd.ExecuteNonQuery();
                             viewDespesas.Rows[i].Cells["Codigo"].Value = sCont;
                             sCont++;
@@ -2234,38 +2233,38 @@ namespace _02263.Controller
                             oCmd.CommandText = "INSERT INTO FRO_DESPESAS_CADASTRO "
                                              + "        (EMPRESA, FILIAL, CODIGO, DESPESAS, EMISSAO, FORNECEDOR, "
                                              + "         DATA_CADASTRO, LOGIN, SITUACAO, TOTAL, VENCIMENTO) "
-                                             + " VALUES (&EMPRESA, &FILIAL, &CODIGO, &DESPESAS, trunc(sysdate), &FORNECEDOR, "
-                                             + "         trunc(sysdate), &LOGIN, &SITUACAO, &TOTAL, trunc(sysdate)) ";
+                                             + " VALUES (:EMPRESA, :FILIAL, :CODIGO, :DESPESAS, trunc(sysdate), :FORNECEDOR, "
+                                             + "         trunc(sysdate), :LOGIN, :SITUACAO, :TOTAL, trunc(sysdate)) ";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", sCont);
-                            oCmd.Parameters.AddWithValue("&DESPESAS", _nmViagem);
-                            oCmd.Parameters.AddWithValue("&FORNECEDOR", _motorista);
-                            oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                            oCmd.Parameters.AddWithValue("&SITUACAO", 1);
-                            oCmd.Parameters.AddWithValue("&TOTAL", viewCombustivel.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", sCont);
+                            oCmd.Parameters.AddWithValue(":DESPESAS", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":FORNECEDOR", _motorista);
+                            oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                            oCmd.Parameters.AddWithValue(":SITUACAO", 1);
+                            oCmd.Parameters.AddWithValue(":TOTAL", viewCombustivel.Rows[i].Cells[2].Value);
                             oCmd.ExecuteNonQuery();
 
                             oCmd.CommandText = "INSERT INTO FRO_DESPESAS_LANCAMENTOS "
                                                + "        (EMPRESA, FILIAL, CODIGO, DESPESAS, QTDE, VALOR, KM_INICIO, KM_FIM,  "
                                                + "         KM_MEDIA, DATA_CADASTRO, LOGIN, OBS, DESPESAS_CADASTRO, CTF)"
-                                               + " VALUES (&EMPRESA, &FILIAL, &CODIGO, &DESPESAS, &QTDE, &VALOR, &KM_INICIO, &KM_FIM,  "
-                                               + "         &KM_MEDIA, trunc(sysdate), &LOGIN, &OBS, &DESPESAS_CADASTRO, &CTF) ";
+                                               + " VALUES (:EMPRESA, :FILIAL, :CODIGO, :DESPESAS, :QTDE, :VALOR, :KM_INICIO, :KM_FIM,  "
+                                               + "         :KM_MEDIA, trunc(sysdate), :LOGIN, :OBS, :DESPESAS_CADASTRO, :CTF) ";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", sCont);
-                            oCmd.Parameters.AddWithValue("&DESPESAS", _nmViagem);
-                            oCmd.Parameters.AddWithValue("&QTDE", viewCombustivel.Rows[i].Cells[3].Value);
-                            oCmd.Parameters.AddWithValue("&VALOR", viewCombustivel.Rows[i].Cells[2].Value);
-                            oCmd.Parameters.AddWithValue("&KM_INICIO", viewCombustivel.Rows[i].Cells[4].Value);
-                            oCmd.Parameters.AddWithValue("&KM_FIM", viewCombustivel.Rows[i].Cells[5].Value);
-                            oCmd.Parameters.AddWithValue("&KM_MEDIA", viewCombustivel.Rows[i].Cells[6].Value);
-                            oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                            oCmd.Parameters.AddWithValue("&OBS", viewCombustivel.Rows[i].Cells[0].Value);
-                            oCmd.Parameters.AddWithValue("&DESPESAS_CADASTRO", sCont);
-                            oCmd.Parameters.AddWithValue("&CTF", viewCombustivel.Rows[i].Cells["CTF"].Value);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", sCont);
+                            oCmd.Parameters.AddWithValue(":DESPESAS", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":QTDE", viewCombustivel.Rows[i].Cells[3].Value);
+                            oCmd.Parameters.AddWithValue(":VALOR", viewCombustivel.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":KM_INICIO", viewCombustivel.Rows[i].Cells[4].Value);
+                            oCmd.Parameters.AddWithValue(":KM_FIM", viewCombustivel.Rows[i].Cells[5].Value);
+                            oCmd.Parameters.AddWithValue(":KM_MEDIA", viewCombustivel.Rows[i].Cells[6].Value);
+                            oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                            oCmd.Parameters.AddWithValue(":OBS", viewCombustivel.Rows[i].Cells[0].Value);
+                            oCmd.Parameters.AddWithValue(":DESPESAS_CADASTRO", sCont);
+                            oCmd.Parameters.AddWithValue(":CTF", viewCombustivel.Rows[i].Cells["CTF"].Value);
                             oCmd.ExecuteNonQuery();
                             viewCombustivel.Rows[i].Cells["Codigo"].Value = sCont;
                         }
@@ -2287,11 +2286,11 @@ namespace _02263.Controller
                             // key.
                             sCont = NewRomaneio(oCmd, _nmViagem);
                             oCmd.CommandText = "INSERT INTO FRO_ROMANEIO (CODIGO, VIAGEM, ROMANEIO)"
-                                             + "                    VALUES(&CODIGO, &VIAGEM, &ROMANEIO)";
+                                             + "                    VALUES(:CODIGO, :VIAGEM, :ROMANEIO)";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&CODIGO", sCont);
-                            oCmd.Parameters.AddWithValue("&VIAGEM", _nmViagem);
-                            oCmd.Parameters.AddWithValue("&ROMANEIO", viewRomaneio.Rows[i].Cells[2].Value);
+                            oCmd.Parameters.AddWithValue(":CODIGO", sCont);
+                            oCmd.Parameters.AddWithValue(":VIAGEM", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":ROMANEIO", viewRomaneio.Rows[i].Cells[2].Value);
                             oCmd.ExecuteNonQuery();
                             viewRomaneio.Rows[i].Cells["Codigo"].Value = sCont;
                         }
@@ -2307,15 +2306,15 @@ namespace _02263.Controller
                         if (_situação == "1" || _situação == "2")
                         {
                             oCmd.CommandText = "UPDATE FRO_VIAGEM"
-                                             + "   SET TOTAL_FRETE = &TOTAL_FRETE"
-                                             + "   WHERE EMPRESA = &EMPRESA "
-                                             + "     AND FILIAL  = &FILIAL"
-                                             + "     AND CODIGO  = &CODIGO";
+                                             + "   SET TOTAL_FRETE = :TOTAL_FRETE"
+                                             + "   WHERE EMPRESA = :EMPRESA "
+                                             + "     AND FILIAL  = :FILIAL"
+                                             + "     AND CODIGO  = :CODIGO";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", _nmViagem);
-                            oCmd.Parameters.AddWithValue("&TOTAL_FRETE", _valorDevolvido);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", _nmViagem);
+                            oCmd.Parameters.AddWithValue(":TOTAL_FRETE", _valorDevolvido);
                             oCmd.ExecuteNonQuery();
 
                             var SQLConta = _db.RetornoSelect("select valor from sist_parametro_item where campo = 55 and empresa = " + _empresa + " and filial = " + _filial);
@@ -2329,18 +2328,18 @@ namespace _02263.Controller
                             var sHistNovo = _valorDevolvido > 0 ? "Devolução de adiantamento de frete" : "Vale para o motorista";
                             oCmd.CommandText = "INSERT INTO CPAG_MOVTO_CONTA "
                                              + "        (EMPRESA, FILIAL, CODIGO, CONTA, SALDO_ANTERIOR,  VALOR, EMISSAO, HISTORICO, TIPO_MOVTO, REALIZADO_BANCO, DOCTO) "
-                                             + " VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA, &SALDO_ANTERIOR,  &VALOR, trunc(sysdate), &HISTORICO, &TIPO_MOVTO, &REALIZADO_BANCO, &DOCTO) ";
+                                             + " VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA, :SALDO_ANTERIOR,  :VALOR, trunc(sysdate), :HISTORICO, :TIPO_MOVTO, :REALIZADO_BANCO, :DOCTO) ";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoNovo);
-                            oCmd.Parameters.AddWithValue("&CONTA", SQLConta);
-                            oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", nSaldo);
-                            oCmd.Parameters.AddWithValue("&VALOR", _valorDevolvido);
-                            oCmd.Parameters.AddWithValue("&HISTORICO", sHistNovo);
-                            oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                            oCmd.Parameters.AddWithValue("&REALIZADO_BANCO", "N");
-                            oCmd.Parameters.AddWithValue("&DOCTO", 0);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoNovo);
+                            oCmd.Parameters.AddWithValue(":CONTA", SQLConta);
+                            oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", nSaldo);
+                            oCmd.Parameters.AddWithValue(":VALOR", _valorDevolvido);
+                            oCmd.Parameters.AddWithValue(":HISTORICO", sHistNovo);
+                            oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                            oCmd.Parameters.AddWithValue(":REALIZADO_BANCO", "N");
+                            oCmd.Parameters.AddWithValue(":DOCTO", 0);
                             oCmd.ExecuteNonQuery();
 
 
@@ -2354,19 +2353,19 @@ namespace _02263.Controller
                             oCmd.CommandText = "INSERT INTO CPAG_MOVTO_CONTA "
                                              + "        (EMPRESA, FILIAL, CODIGO, CONTA, SALDO_ANTERIOR, VALOR,"
                                              + "         EMISSAO, HISTORICO, TIPO_MOVTO, REALIZADO_BANCO, DOCTO) "
-                                             + " VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA, &SALDO_ANTERIOR, &VALOR,"
-                                             + "         trunc(sysdate), &HISTORICO, &TIPO_MOVTO, &REALIZADO_BANCO, &DOCTO)";
+                                             + " VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA, :SALDO_ANTERIOR, :VALOR,"
+                                             + "         trunc(sysdate), :HISTORICO, :TIPO_MOVTO, :REALIZADO_BANCO, :DOCTO)";
                             oCmd.Parameters.Clear();
-                            oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                            oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                            oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoNovo);
-                            oCmd.Parameters.AddWithValue("&CONTA", contaMotorista);
-                            oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", nSaldo);
-                            oCmd.Parameters.AddWithValue("&VALOR", _valorDevolvido);
-                            oCmd.Parameters.AddWithValue("&HISTORICO", sHistNovo);
-                            oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                            oCmd.Parameters.AddWithValue("&REALIZADO_BANCO", "N");
-                            oCmd.Parameters.AddWithValue("&DOCTO", 0);
+                            oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                            oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                            oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoNovo);
+                            oCmd.Parameters.AddWithValue(":CONTA", contaMotorista);
+                            oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", nSaldo);
+                            oCmd.Parameters.AddWithValue(":VALOR", _valorDevolvido);
+                            oCmd.Parameters.AddWithValue(":HISTORICO", sHistNovo);
+                            oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                            oCmd.Parameters.AddWithValue(":REALIZADO_BANCO", "N");
+                            oCmd.Parameters.AddWithValue(":DOCTO", 0);
                             oCmd.ExecuteNonQuery();
                         }
                     }
@@ -2453,29 +2452,29 @@ namespace _02263.Controller
                         }
 
                         oCmd.CommandText = "UPDATE FRO_VIAGEM"
-                                         + "    SET DATA_CADASTRO      = &DATA_CADASTRO,"
-                                         + "        LOGIN              = &LOGIN,"
-                                         + "        PLACA              = &PLACA,"
-                                         + "        SITUACAO           = &SITUACAO,"
-                                         + "        VALOR_ADIANTAMENTO = &VALOR_ADIANTAMENTO,"
-                                         + "        DATA_RETORNO       = &DATA_RETORNO,"
-                                         + "        DATA_SAIDA         = &DATA_SAIDA,"
-                                         + "        DESTINO            = &DESTINO"
-                                         + "  WHERE CODIGO  = &CODIGO"
-                                         + "    AND EMPRESA = &EMPRESA"
-                                         + "    AND FILIAL  = &FILIAL";
+                                         + "    SET DATA_CADASTRO      = :DATA_CADASTRO,"
+                                         + "        LOGIN              = :LOGIN,"
+                                         + "        PLACA              = :PLACA,"
+                                         + "        SITUACAO           = :SITUACAO,"
+                                         + "        VALOR_ADIANTAMENTO = :VALOR_ADIANTAMENTO,"
+                                         + "        DATA_RETORNO       = :DATA_RETORNO,"
+                                         + "        DATA_SAIDA         = :DATA_SAIDA,"
+                                         + "        DESTINO            = :DESTINO"
+                                         + "  WHERE CODIGO  = :CODIGO"
+                                         + "    AND EMPRESA = :EMPRESA"
+                                         + "    AND FILIAL  = :FILIAL";
                         oCmd.Parameters.Clear();
-                        oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                        oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                        oCmd.Parameters.AddWithValue("&CODIGO", _nmViagem);
-                        oCmd.Parameters.AddWithValue("&DATA_CADASTRO", DateTime.Parse(_dtCadastro));
-                        oCmd.Parameters.AddWithValue("&LOGIN", _usuario);
-                        oCmd.Parameters.AddWithValue("&PLACA", _placa);
-                        oCmd.Parameters.AddWithValue("&SITUACAO", _situação);
-                        oCmd.Parameters.AddWithValue("&VALOR_ADIANTAMENTO", Convert.ToDecimal(_vlAdiantamento));
-                        oCmd.Parameters.AddWithValue("&DATA_RETORNO", DateTime.Parse(_dtRetorno));
-                        oCmd.Parameters.AddWithValue("&DATA_SAIDA", DateTime.Parse(_dtSaida));
-                        oCmd.Parameters.AddWithValue("&DESTINO", _destino);
+                        oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                        oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                        oCmd.Parameters.AddWithValue(":CODIGO", _nmViagem);
+                        oCmd.Parameters.AddWithValue(":DATA_CADASTRO", DateTime.Parse(_dtCadastro));
+                        oCmd.Parameters.AddWithValue(":LOGIN", _usuario);
+                        oCmd.Parameters.AddWithValue(":PLACA", _placa);
+                        oCmd.Parameters.AddWithValue(":SITUACAO", _situação);
+                        oCmd.Parameters.AddWithValue(":VALOR_ADIANTAMENTO", Convert.ToDecimal(_vlAdiantamento));
+                        oCmd.Parameters.AddWithValue(":DATA_RETORNO", DateTime.Parse(_dtRetorno));
+                        oCmd.Parameters.AddWithValue(":DATA_SAIDA", DateTime.Parse(_dtSaida));
+                        oCmd.Parameters.AddWithValue(":DESTINO", _destino);
                         oCmd.ExecuteNonQuery();
                         #endregion
 
@@ -2511,22 +2510,22 @@ namespace _02263.Controller
                                 oCmd.CommandText = "INSERT   INTO CPAG_MOVTO_CONTA (EMPRESA, FILIAL, CODIGO, CONTA,"
                                                  + "                         SALDO_ANTERIOR, VALOR, EMISSAO, HISTORICO,"
                                                  + "                         TIPO_MOVTO, REALIZADO_BANCO, DOCTO)"
-                                                 + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA,"
-                                                 + "                         &SALDO_ANTERIOR, &VALOR, TO_CHAR(SYSDATE, 'DD-MM-YYYY'), &HISTORICO "
+                                                 + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA,"
+                                                 + "                         :SALDO_ANTERIOR, :VALOR, TO_CHAR(SYSDATE, 'DD-MM-YYYY'), :HISTORICO "
                                                  + " || ' ' || sysdate,"
-                                                 + "                         &TIPO_MOVTO, 'N', &DOCTO) ";
+                                                 + "                         :TIPO_MOVTO, 'N', :DOCTO) ";
                                 oCmd.Parameters.Clear();
-                                oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                                oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                                oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoAntigo);
-                                oCmd.Parameters.AddWithValue("&CONTA", viewAdiantamento.Rows[i].Cells["ContaOrigem"].Value);
-                                oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", vSaldo);
+                                oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                                oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                                oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoAntigo);
+                                oCmd.Parameters.AddWithValue(":CONTA", viewAdiantamento.Rows[i].Cells["ContaOrigem"].Value);
+                                oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", vSaldo);
                                 // The opposite signs of SaveTrip: the origin account gets the
                                 // amount back and the driver's account is debited.
-                                oCmd.Parameters.AddWithValue("&VALOR", (Decimal)viewAdiantamento.Rows[i].Cells[3].Value);
-                                oCmd.Parameters.AddWithValue("&HISTORICO", "Cancelamento - Transferência adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
-                                oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                                oCmd.Parameters.AddWithValue("&DOCTO", _nmViagem);
+                                oCmd.Parameters.AddWithValue(":VALOR", (Decimal)viewAdiantamento.Rows[i].Cells[3].Value);
+                                oCmd.Parameters.AddWithValue(":HISTORICO", "Cancelamento - Transferência adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
+                                oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                                oCmd.Parameters.AddWithValue(":DOCTO", _nmViagem);
                                 oCmd.ExecuteNonQuery();
                                 #endregion
 
@@ -2541,20 +2540,20 @@ namespace _02263.Controller
                                 oCmd.CommandText = "INSERT   INTO CPAG_MOVTO_CONTA (EMPRESA, FILIAL, CODIGO, CONTA,"
                                                  + "                         SALDO_ANTERIOR, VALOR, EMISSAO, HISTORICO,"
                                                  + "                         TIPO_MOVTO, REALIZADO_BANCO, DOCTO)"
-                                                 + "                 VALUES (&EMPRESA, &FILIAL, &CODIGO, &CONTA,"
-                                                 + "                         &SALDO_ANTERIOR, &VALOR, TO_CHAR(SYSDATE, 'DD-MM-YYYY'), &HISTORICO "
+                                                 + "                 VALUES (:EMPRESA, :FILIAL, :CODIGO, :CONTA,"
+                                                 + "                         :SALDO_ANTERIOR, :VALOR, TO_CHAR(SYSDATE, 'DD-MM-YYYY'), :HISTORICO "
                                                  + " || ' ' || sysdate,"
-                                                 + "                         &TIPO_MOVTO, 'N', &DOCTO) ";
+                                                 + "                         :TIPO_MOVTO, 'N', :DOCTO) ";
                                 oCmd.Parameters.Clear();
-                                oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                                oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                                oCmd.Parameters.AddWithValue("&CODIGO", nCodMovtoAntigo);
-                                oCmd.Parameters.AddWithValue("&CONTA", contaMotorista);
-                                oCmd.Parameters.AddWithValue("&SALDO_ANTERIOR", vSaldo);
-                                oCmd.Parameters.AddWithValue("&VALOR", (Decimal)viewAdiantamento.Rows[i].Cells[3].Value * -1);
-                                oCmd.Parameters.AddWithValue("&HISTORICO", "Cancelamento - Crédito de adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
-                                oCmd.Parameters.AddWithValue("&TIPO_MOVTO", 1);
-                                oCmd.Parameters.AddWithValue("&DOCTO", _nmViagem);
+                                oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                                oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                                oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoAntigo);
+                                oCmd.Parameters.AddWithValue(":CONTA", contaMotorista);
+                                oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", vSaldo);
+                                oCmd.Parameters.AddWithValue(":VALOR", (Decimal)viewAdiantamento.Rows[i].Cells[3].Value * -1);
+                                oCmd.Parameters.AddWithValue(":HISTORICO", "Cancelamento - Crédito de adiantamento de frete - " + viewAdiantamento.Rows[i].Cells[2].Value);
+                                oCmd.Parameters.AddWithValue(":TIPO_MOVTO", 1);
+                                oCmd.Parameters.AddWithValue(":DOCTO", _nmViagem);
                                 oCmd.ExecuteNonQuery();
                                 #endregion
 
@@ -2583,28 +2582,28 @@ namespace _02263.Controller
                                 // title.
                                 oCmd.CommandText = " DELETE " +
                                                         " FROM CREC_TITULO_PAGTO " +
-                                                        " WHERE EMPRESA = &EMPRESA " +
-                                                        "   AND FILIAL = &FILIAL " +
-                                                        "   AND TITULO = &TITULO";
+                                                        " WHERE EMPRESA = :EMPRESA " +
+                                                        "   AND FILIAL = :FILIAL " +
+                                                        "   AND TITULO = :TITULO";
                                 oCmd.Parameters.Clear();
-                                oCmd.Parameters.AddWithValue("&EMPRESA", viewTitulos.Rows[i].Cells[5].Value);
-                                oCmd.Parameters.AddWithValue("&FILIAL", viewTitulos.Rows[i].Cells[0].Value);
-                                oCmd.Parameters.AddWithValue("&TITULO", viewTitulos.Rows[i].Cells[2].Value);
+                                oCmd.Parameters.AddWithValue(":EMPRESA", viewTitulos.Rows[i].Cells[5].Value);
+                                oCmd.Parameters.AddWithValue(":FILIAL", viewTitulos.Rows[i].Cells[0].Value);
+                                oCmd.Parameters.AddWithValue(":TITULO", viewTitulos.Rows[i].Cells[2].Value);
                                 oCmd.ExecuteNonQuery();
 
                                 oCmd.CommandText = " update CREC_TITULO " +
                                                   "    SET SITUACAO = 20," +
                                                   "        SALDO    = 0," +
                                                   "        DATA_CANCTO = sysdate," +
-                                                  "        MOTIVO_CANCTO = &MOTIVO_CANCTO " +
-                                                  "  WHERE EMPRESA = &EMPRESA " +
-                                                  "   AND FILIAL = &FILIAL " +
-                                                  "   AND TITULO = &TITULO";
+                                                  "        MOTIVO_CANCTO = :MOTIVO_CANCTO " +
+                                                  "  WHERE EMPRESA = :EMPRESA " +
+                                                  "   AND FILIAL = :FILIAL " +
+                                                  "   AND TITULO = :TITULO";
                                 oCmd.Parameters.Clear();
-                                oCmd.Parameters.AddWithValue("&EMPRESA", viewTitulos.Rows[i].Cells[5].Value);
-                                oCmd.Parameters.AddWithValue("&FILIAL", viewTitulos.Rows[i].Cells[0].Value);
-                                oCmd.Parameters.AddWithValue("&TITULO", viewTitulos.Rows[i].Cells[2].Value);
-                                oCmd.Parameters.AddWithValue("&MOTIVO_CANCTO", "Cancelamento Ref. ao cancelamento da viagem " + _nmViagem);
+                                oCmd.Parameters.AddWithValue(":EMPRESA", viewTitulos.Rows[i].Cells[5].Value);
+                                oCmd.Parameters.AddWithValue(":FILIAL", viewTitulos.Rows[i].Cells[0].Value);
+                                oCmd.Parameters.AddWithValue(":TITULO", viewTitulos.Rows[i].Cells[2].Value);
+                                oCmd.Parameters.AddWithValue(":MOTIVO_CANCTO", "Cancelamento Ref. ao cancelamento da viagem " + _nmViagem);
                                 oCmd.ExecuteNonQuery();
 
                                 sCont++;
@@ -2644,28 +2643,28 @@ namespace _02263.Controller
                                 // with zero balance.
                                 oCmd.CommandText = " DELETE " +
                                                         " FROM CPAG_TITULO_PAGTO " +
-                                                        " WHERE EMPRESA = &EMPRESA " +
-                                                        "   AND FILIAL = &FILIAL " +
-                                                        "   AND TITULO = &TITULO";
+                                                        " WHERE EMPRESA = :EMPRESA " +
+                                                        "   AND FILIAL = :FILIAL " +
+                                                        "   AND TITULO = :TITULO";
                                 oCmd.Parameters.Clear();
-                                oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                                oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                                oCmd.Parameters.AddWithValue("&TITULO", sTitulo);
+                                oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                                oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                                oCmd.Parameters.AddWithValue(":TITULO", sTitulo);
                                 oCmd.ExecuteNonQuery();
 
                                 oCmd.CommandText = " update CPAG_TITULO " +
                                                    "    SET SITUACAO = 20," +
                                                    "        SALDO    = 0," +
                                                    "        DATA_CANCTO = sysdate," +
-                                                   "        MOTIVO_CANCTO = &MOTIVO_CANCTO " +
-                                                   "  WHERE EMPRESA = &EMPRESA " +
-                                                   "   AND FILIAL = &FILIAL " +
-                                                   "   AND TITULO = &TITULO";
+                                                   "        MOTIVO_CANCTO = :MOTIVO_CANCTO " +
+                                                   "  WHERE EMPRESA = :EMPRESA " +
+                                                   "   AND FILIAL = :FILIAL " +
+                                                   "   AND TITULO = :TITULO";
                                 oCmd.Parameters.Clear();
-                                oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                                oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                                oCmd.Parameters.AddWithValue("&TITULO", sTitulo);
-                                oCmd.Parameters.AddWithValue("&MOTIVO_CANCTO", "Cancelamento Ref. ao cancelamento da viagem " + _nmViagem);
+                                oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                                oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                                oCmd.Parameters.AddWithValue(":TITULO", sTitulo);
+                                oCmd.Parameters.AddWithValue(":MOTIVO_CANCTO", "Cancelamento Ref. ao cancelamento da viagem " + _nmViagem);
                                 oCmd.ExecuteNonQuery();
 
                                 sCont++;
@@ -2711,13 +2710,13 @@ namespace _02263.Controller
                                 }
 
                                 #region confirmar gravacao de devolucao
-                                oCmd.CommandText = "UPDATE FRO_VIAGEM SET TOTAL_FRETE = &TOTAL_FRETE"
-                                                 + " WHERE EMPRESA = &EMPRESA AND FILIAL = &FILIAL AND CODIGO = &CODIGO";
+                                oCmd.CommandText = "UPDATE FRO_VIAGEM SET TOTAL_FRETE = :TOTAL_FRETE"
+                                                 + " WHERE EMPRESA = :EMPRESA AND FILIAL = :FILIAL AND CODIGO = :CODIGO";
                                 oCmd.Parameters.Clear();
-                                oCmd.Parameters.AddWithValue("&TOTAL_FRETE", _valorDevolvido);
-                                oCmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                                oCmd.Parameters.AddWithValue("&FILIAL", _filial);
-                                oCmd.Parameters.AddWithValue("&CODIGO", _nmViagem);
+                                oCmd.Parameters.AddWithValue(":TOTAL_FRETE", _valorDevolvido);
+                                oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                                oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                                oCmd.Parameters.AddWithValue(":CODIGO", _nmViagem);
                                 oCmd.ExecuteNonQuery();
                                 #endregion
                             }

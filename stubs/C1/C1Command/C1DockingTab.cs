@@ -11,6 +11,8 @@ namespace C1.Win.C1Command
 
         public int TabsSpacing { get; set; }
 
+        public bool SelectedTabBold { get; set; }
+
         public VisualStyle VisualStyle { get; set; }
 
         public VisualStyle VisualStyleBase { get; set; }

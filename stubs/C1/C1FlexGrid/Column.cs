@@ -37,5 +37,11 @@ namespace C1.Win.C1FlexGrid
         }
 
         public bool AllowDragging { get; set; }
+
+        public bool Visible
+        {
+            get => coluna.Visible;
+            set => coluna.Visible = value;
+        }
     }
 }

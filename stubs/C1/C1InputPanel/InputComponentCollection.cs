@@ -13,6 +13,14 @@ namespace C1.Win.C1InputPanel
             this.panel = panel;
         }
 
+        public void AddRange(InputComponent[] items)
+        {
+            foreach (InputComponent item in items)
+            {
+                Add(item);
+            }
+        }
+
         protected override void InsertItem(int index, InputComponent item)
         {
             base.InsertItem(index, item);

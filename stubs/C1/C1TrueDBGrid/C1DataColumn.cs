@@ -38,6 +38,9 @@ namespace C1.Win.C1TrueDBGrid
 
         public string DataField { get; set; } = "";
 
+        /// <summary>The comparison of the filter bar for this column, kept as set.</summary>
+        public string FilterOperator { get; set; } = "";
+
         public string Caption
         {
             get => GridColumn?.HeaderText ?? caption;

@@ -27,6 +27,10 @@ namespace C1.Win.C1TrueDBGrid
 
         public bool Locked { get; set; }
 
+        public bool ButtonAlways { get; set; }
+
+        public bool AutoComplete { get; set; }
+
         public int Width
         {
             get => DataColumn.GridColumn?.Width ?? width;

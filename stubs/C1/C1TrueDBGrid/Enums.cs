@@ -11,5 +11,9 @@ namespace C1.Win.C1TrueDBGrid
 
     public enum RowSizingEnum { None, AllRows, IndividualRows }
 
+    public enum AlignHorzEnum { General, Near, Center, Far, Justify }
+
+    public enum PresentationEnum { Normal, RadioButton, SortedRadioButton, CheckBox, ComboBox, SortedComboBox }
+
     public enum TabActionEnum { ControlNavigation, ColumnNavigation, GridNavigation, GridColumnNavigation }
 }

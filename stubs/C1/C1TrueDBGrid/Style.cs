@@ -8,5 +8,6 @@ namespace C1.Win.C1TrueDBGrid
         public Color BackColor { get; set; } = SystemColors.Window;
         public Color ForeColor { get; set; } = SystemColors.WindowText;
         public Font Font { get; set; } = System.Windows.Forms.Control.DefaultFont;
+        public AlignHorzEnum HorizontalAlignment { get; set; }
     }
 }

@@ -5,5 +5,9 @@ namespace C1.Win.C1TrueDBGrid
     public class ValueItems
     {
         public bool Translate { get; set; }
+
+        public ValueItemCollection Values { get; } = new ValueItemCollection();
+
+        public PresentationEnum Presentation { get; set; }
     }
 }

@@ -709,7 +709,7 @@ namespace WindowsFormsApplication1.View.Modulos.Central_de_Controle
                 // reload follows.
                 if (ctrlCentral.InsertValues(this.txtCodeCity.Text, this.txtDescriptionCity.Text, (cbxRegionCity.SelectedValue == null) ? "" : cbxRegionCity.SelectedValue.ToString(), (cbxZoneCity.SelectedValue == null) ? "" : cbxZoneCity.SelectedValue.ToString(), this.txtCodeIBGE.Text))
                 {
-                    gridViewCity.Rows.Add(this.txtCodeCity.Text, this.txtDescriptionCity.Text, this.cbxRegionCity.Text, this.cbxZoneCity.Text, this.txtCodeIBGE.Text);
+                    gridViewCity.Rows.Add(this.txtCodeCity.Text, this.cbxRegionCity.Text, this.cbxZoneCity.Text, this.txtDescriptionCity.Text, this.txtCodeIBGE.Text);
                 }
             }
             this.txtCodeCity.Clear();
@@ -798,14 +798,14 @@ namespace WindowsFormsApplication1.View.Modulos.Central_de_Controle
                 // A country and an ST choice must both be selected. With either empty,
                 // SelectedValue is null and ToString throws before anything is saved.
                 ctrlCentral.UpdateValues(this.txtCodeRegion.Text, this.txtDescriptionRegion.Text, this.txtSiglaRegion.Text,
-                    this.cbxPais.SelectedValue.ToString(), this.txtIBGERegion.Text, this.txtDescRegion.Text,
-                    this.txtPercIcmsRegion.Text, this.txtPercEntradaRegion.Text, this.cbxST.SelectedValue.ToString());
+                    this.cbxPais.SelectedValue.ToString(), this.txtIBGERegion.Text, this.txtPercIcmsRegion.Text,
+                    this.txtDescRegion.Text, this.txtPercEntradaRegion.Text, this.cbxST.SelectedValue.ToString());
             }
             else
             {
                 ctrlCentral.InsertValues(this.txtCodeRegion.Text, this.txtDescriptionRegion.Text, this.txtSiglaRegion.Text,
-                    this.cbxPais.SelectedValue.ToString(), this.txtIBGERegion.Text, this.txtDescRegion.Text,
-                    this.txtPercIcmsRegion.Text, this.txtPercEntradaRegion.Text, this.cbxST.SelectedValue.ToString());
+                    this.cbxPais.SelectedValue.ToString(), this.txtIBGERegion.Text, this.txtPercIcmsRegion.Text,
+                    this.txtDescRegion.Text, this.txtPercEntradaRegion.Text, this.cbxST.SelectedValue.ToString());
             }
             ctrlCentral.FillGridRegion(this.gridViewRegion);
             this.txtCodeRegion.Clear(); 

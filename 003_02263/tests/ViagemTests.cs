@@ -1,0 +1,93 @@
+using System;
+using System.Windows.Forms;
+using Telerik.WinControls.UI;
+using Xunit;
+
+namespace _02263.Tests
+{
+    public class ViagemTests
+    {
+        private static readonly ClasseBelvebex.ClasseBelvebex Classe = new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" };
+
+        private static Form1 Abrir()
+        {
+            Cena.AtenderMensagens();
+            var form = new Form1();
+            form.Show();
+            Application.DoEvents();
+            return form;
+        }
+
+        // A trip with one advance of 500 from account 61 to the driver, saved as new.
+        public static void SalvaViagem()
+        {
+            Form1 form = Abrir();
+            Console.WriteLine("VIAGEM " + Cena.Campo<TextBox>(form, "txtCode").Text);
+            Cena.Campo<ComboBox>(form, "cbxDriver").SelectedValue = 700m;
+            Cena.Campo<ComboBox>(form, "cbxPlaca").SelectedIndex = 0;
+            Cena.Campo<TextBox>(form, "txtDestiny").Text = "Curitiba";
+            Cena.Campo<MaskedTextBox>(form, "txtDateExit").Text = DateTime.Today.ToString("dd/MM/yyyy");
+            Cena.Campo<MaskedTextBox>(form, "txtDateReturn").Text = DateTime.Today.AddDays(3).ToString("dd/MM/yyyy");
+            Cena.Campo<RadGridView>(form, "gridAdiantamento").Rows.Add(null, DateTime.Today, "Adiantamento", 500m, "61");
+            Cena.Clicar(form, "cmdSaveTrip_Click");
+        }
+
+        [Fact]
+        public void SavingANewTripPostsTheAdvanceBetweenTheAccounts()
+        {
+            string saida = Cena.Rodar("ViagemTests.SalvaViagem", "-sBELVEBEX", "-u1", "-e1", "-f1", "-p2263");
+            Assert.Contains("MSG Registro salvo com sucesso!", saida);
+            string viagem = saida.Substring(saida.IndexOf("VIAGEM ") + 7, 5).TrimStart('0');
+            Assert.Equal(0m, Classe.RetornaNumero("select situacao from fro_viagem where empresa = 1 and filial = 1 and codigo = " + viagem));
+            Assert.Equal(500m, Classe.RetornaNumero("select adiantamento from fro_viagem_frete where tipo_frete = 0 and viagem = " + viagem));
+            Assert.Equal(-500m, Classe.RetornaNumero("select sum(valor) from cpag_movto_conta where conta = 61 and docto = '" + viagem + "'"));
+            Assert.Equal(500m, Classe.RetornaNumero("select sum(valor) from cpag_movto_conta where conta = 3 and docto = '" + viagem + "'"));
+        }
+
+        // Without -s, -u, -e and -f the screen says so and closes.
+        public static void SemArgumentos()
+        {
+            Cena.AtenderMensagens();
+            var form = new Form1();
+            try
+            {
+                form.Show();
+            }
+            catch (ObjectDisposedException)
+            {
+            }
+            Console.WriteLine("DISPOSED " + form.IsDisposed);
+        }
+
+        [Fact]
+        public void EachSessionArgumentIsRequired()
+        {
+            string saida = Cena.Rodar("ViagemTests.SemArgumentos", "-sBELVEBEX", "-u1", "-e1");
+            Assert.Contains("MSG O programa Belvebex não está ativo!", saida);
+            Assert.Contains("DISPOSED True", saida);
+        }
+
+        // Reopens the closed trip given with -v, confirming the question.
+        public static void Reabre()
+        {
+            Cena.Resposta = DialogResult.Yes;
+            Form1 form = Abrir();
+            foreach (string arg in Environment.GetCommandLineArgs())
+                if (arg.StartsWith("-v"))
+                    Cena.Campo<TextBox>(form, "txtCode").Text = arg.Substring(2);
+            Cena.Clicar(form, "BtReabrir_Click");
+        }
+
+        [Fact]
+        public void ReopeningATripNeedsTheUsersParameter111()
+        {
+            Classe.DBdml("delete from fro_viagem where codigo in (91, 92)");
+            Classe.DBdml("insert into fro_viagem (empresa, filial, codigo, situacao, motorista) values (1, 1, 91, 1, 700)");
+            Classe.DBdml("insert into fro_viagem (empresa, filial, codigo, situacao, motorista) values (1, 1, 92, 1, 700)");
+            Assert.Contains("MSG Viagem reaberta com sucesso!", Cena.Rodar("ViagemTests.Reabre", "-sBELVEBEX", "-u1", "-e1", "-f1", "-v91"));
+            Assert.Contains("MSG Usuário não tem privelégio para reabrir viagens!", Cena.Rodar("ViagemTests.Reabre", "-sBELVEBEX", "-u2", "-e1", "-f1", "-v92"));
+            Assert.Equal(0m, Classe.RetornaNumero("select situacao from fro_viagem where codigo = 91"));
+            Assert.Equal(1m, Classe.RetornaNumero("select situacao from fro_viagem where codigo = 92"));
+        }
+    }
+}

@@ -1,0 +1,127 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+''' <summary>
+''' The forms of the program live on one thread, as in the program: every test runs its steps
+''' there. The message boxes a step shows are closed and their texts returned.
+''' </summary>
+Friend Module Tela
+
+    Private ReadOnly Fila As New BlockingCollection(Of Action)
+    Private ReadOnly Linha As Thread = IniciaLinha()
+    Public ReadOnly Classe As New ClasseBelvebex.ClasseBelvebex With {.Sessao = "BELVEBEX"}
+
+    Private Function IniciaLinha() As Thread
+        Dim t As New Thread(Sub()
+                                For Each acao As Action In Fila.GetConsumingEnumerable()
+                                    acao()
+                                Next
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Return t
+    End Function
+
+    Public Sub Executa(ByVal acao As Action)
+        Dim erro As Exception = Nothing
+        Dim feito As New ManualResetEventSlim()
+        Fila.Add(Sub()
+                     Try
+                         acao()
+                     Catch ex As Exception
+                         erro = ex
+                     Finally
+                         feito.Set()
+                     End Try
+                 End Sub)
+        feito.Wait()
+        If erro IsNot Nothing Then ExceptionDispatchInfo.Capture(erro).Throw()
+    End Sub
+
+    ''' <summary>Runs the step (on the forms' thread) and returns the texts of the message boxes it showed.</summary>
+    Public Function Mensagens(ByVal acao As Action) As List(Of String)
+        Dim vistas As New List(Of String)
+        Dim relogio As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler relogio.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                         If f.GetType().Name = "MessageBoxForm" Then
+                                             Dim texto As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                             vistas.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
+                                             f.Close()
+                                         End If
+                                     Next
+                                 End Sub
+        relogio.Start()
+        Try
+            acao()
+        Finally
+            relogio.Stop()
+            relogio.Dispose()
+        End Try
+        Return vistas
+    End Function
+
+    ''' <summary>Logs in through the login form as a user types it; returns the messages shown.</summary>
+    Public Function Entra(ByVal usuario As String, ByVal senha As String) As List(Of String)
+        Dim vistas As List(Of String) = Nothing
+        Executa(Sub()
+                    Dim conecta As BelvebexConecta = BelvebexConecta.Default
+                    If Not conecta.Visible Then conecta.Show()
+                    conecta.CbSessao.SelectedValue = "BELVEBEX"
+                    conecta.TxtUsuario.Text = usuario
+                    conecta.TxtSenha.Text = senha
+                    vistas = Mensagens(Sub() conecta.OK_Button.PerformClick())
+                    Application.DoEvents()
+                End Sub)
+        Return vistas
+    End Function
+
+    Public Function Valor(ByVal sql As String) As String
+        Return Classe.DBRetornaValor(sql)
+    End Function
+
+    Public Sub Grava(ByVal sql As String)
+        If Not Classe.DBdml(sql) Then Throw New Exception(Classe.DBErro)
+    End Sub
+
+    ''' <summary>Closes the main form, which brings the login back (a new user gets a new main form).</summary>
+    Public Sub Sai()
+        Executa(Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If TypeOf f Is Global.Belvebex.Belvebex Then f.Close()
+                    Next
+                    Application.DoEvents()
+                End Sub)
+    End Sub
+
+    ''' <summary>The texts of a menu and of all the items beneath it.</summary>
+    Public Function Itens(ByVal menu As ToolStripItemCollection) As List(Of String)
+        Dim textos As New List(Of String)
+        For Each item As ToolStripItem In menu
+            textos.Add(item.Text)
+            If TypeOf item Is ToolStripMenuItem Then textos.AddRange(Itens(DirectCast(item, ToolStripMenuItem).DropDownItems))
+        Next
+        Return textos
+    End Function
+
+    Public Function Aberto(ByVal nome As String) As Form
+        Return Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = nome)
+    End Function
+
+    ''' <summary>The text of the log file a stand-in Oracle runtime writes beside itself, once it holds the text looked for.</summary>
+    Public Function Registro(ByVal programa As String, ByVal procurado As String) As String
+        Dim arquivo As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, programa & ".log")
+        Dim texto As String = ""
+        For i As Integer = 1 To 100
+            If File.Exists(arquivo) Then
+                texto = File.ReadAllText(arquivo)
+                If texto.Contains(procurado) Then Exit For
+            End If
+            Thread.Sleep(100)
+        Next
+        Return texto
+    End Function
+End Module

@@ -1,0 +1,5 @@
+// Stand-in for DevExpress.Utils.FormatType: how a display format string is applied.
+namespace DevExpress.Utils
+{
+    public enum FormatType { None, Numeric, DateTime, Custom }
+}

@@ -1,0 +1,122 @@
+// Stand-in for DevExpress.XtraEditors.LookUpEdit: a drop-down list of the rows of its
+// Properties.DataSource, showing DisplayMember and giving ValueMember as EditValue. The list is
+// read again each time the SqlDataSource behind it is filled; a value not (yet) in the list is
+// kept as the EditValue, as it was given.
+using System;
+using System.Collections;
+using System.ComponentModel;
+using System.Globalization;
+using System.Windows.Forms;
+using DevExpress.DataAccess.Sql;
+using DevExpress.XtraEditors.Repository;
+
+namespace DevExpress.XtraEditors
+{
+    public class LookUpEdit : ComboBox
+    {
+        private object editValue;
+        private bool loading;
+        private SqlDataSource source;
+
+        public LookUpEdit()
+        {
+            DropDownStyle = ComboBoxStyle.DropDownList;
+            Properties.DataSourceChanged += (s, e) => Watch();
+        }
+
+        public RepositoryItemLookUpEdit Properties { get; } = new RepositoryItemLookUpEdit();
+
+        public event EventHandler EditValueChanged;
+
+        public object EditValue
+        {
+            get => editValue;
+            set
+            {
+                editValue = value;
+                Select(value);
+                EditValueChanged?.Invoke(this, EventArgs.Empty);
+            }
+        }
+
+        /// <summary>Follows the SqlDataSource the data source reads from, directly or through a BindingSource.</summary>
+        private void Watch()
+        {
+            if (source != null)
+                source.Filled -= Reload;
+            source = SqlDataSource.Behind(Properties.DataSource);
+            if (source != null)
+                source.Filled += Reload;
+            Reload(this, EventArgs.Empty);
+        }
+
+        private void Reload(object sender, EventArgs e)
+        {
+            loading = true;
+            BeginUpdate();
+            Items.Clear();
+            IList rows = SqlDataSource.Rows(Properties.DataSource, "");
+            if (rows != null)
+            {
+                PropertyDescriptorCollection fields = ListBindingHelper.GetListItemProperties(rows);
+                PropertyDescriptor value = fields.Find(Properties.ValueMember, true);
+                PropertyDescriptor display = fields.Find(Properties.DisplayMember, true) ?? value;
+                if (value != null)
+                    foreach (object row in rows)
+                        Items.Add(new Item(value.GetValue(row), Convert.ToString(display.GetValue(row))));
+            }
+            EndUpdate();
+            Select(editValue);
+            loading = false;
+        }
+
+        /// <summary>Shows the item of that value, or none.</summary>
+        private void Select(object value)
+        {
+            loading = true;
+            SelectedIndex = -1;
+            for (int i = 0; i < Items.Count; i++)
+                if (Same(((Item)Items[i]).Value, value))
+                {
+                    SelectedIndex = i;
+                    break;
+                }
+            loading = false;
+        }
+
+        /// <summary>Values match as numbers where both are numbers (a decimal -1 is the text "-1"), else as text.</summary>
+        private static bool Same(object a, object b)
+        {
+            if (a == null || b == null || a is DBNull || b is DBNull)
+                return (a == null || a is DBNull) && (b == null || b is DBNull);
+            string x = Convert.ToString(a, CultureInfo.InvariantCulture), y = Convert.ToString(b, CultureInfo.InvariantCulture);
+            if (decimal.TryParse(x, NumberStyles.Any, CultureInfo.InvariantCulture, out decimal m) &&
+                decimal.TryParse(y, NumberStyles.Any, CultureInfo.InvariantCulture, out decimal n))
+                return m == n;
+            return x == y;
+        }
+
+        protected override void OnSelectedIndexChanged(EventArgs e)
+        {
+            base.OnSelectedIndexChanged(e);
+            if (!loading && SelectedItem is Item item)
+            {
+                editValue = item.Value;
+                EditValueChanged?.Invoke(this, EventArgs.Empty);
+            }
+        }
+
+        private sealed class Item
+        {
+            public Item(object value, string text)
+            {
+                Value = value;
+                Text = text;
+            }
+
+            public object Value { get; }
+            public string Text { get; }
+            public override string ToString() => Text;
+        }
+    }
+}

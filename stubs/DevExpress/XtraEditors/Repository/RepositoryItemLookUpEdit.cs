@@ -1,0 +1,37 @@
+// Stand-in for DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit: where a look-up editor
+// takes its items (DataSource, DisplayMember, ValueMember) and how its list drops down.
+using System;
+using DevExpress.XtraEditors.Controls;
+
+namespace DevExpress.XtraEditors.Repository
+{
+    public class RepositoryItemLookUpEdit : RepositoryItemTextEdit
+    {
+        private object dataSource;
+
+        public LookUpColumnInfoCollection Columns { get; } = new LookUpColumnInfoCollection();
+        public string DisplayMember { get; set; } = "";
+        public string ValueMember { get; set; } = "";
+        public int DropDownRows { get; set; } = 7;
+        public bool ImmediatePopup { get; set; }
+        public string NullText { get; set; } = "";
+        public bool NullValuePromptShowForEmptyValue { get; set; }
+        public bool PopupSizeable { get; set; } = true;
+        public int PopupWidth { get; set; }
+
+        public object DataSource
+        {
+            get => dataSource;
+            set
+            {
+                dataSource = value;
+                DataSourceChanged?.Invoke(this, EventArgs.Empty);
+            }
+        }
+
+        internal event EventHandler DataSourceChanged;
+
+        /// <summary>The form's initialisation is over: the data source is now fully set.</summary>
+        public override void EndInit() => DataSourceChanged?.Invoke(this, EventArgs.Empty);
+    }
+}

@@ -1,0 +1,9 @@
+// Stand-in for DevExpress.XtraGrid.Columns.GridColumnCollection: a view's columns.
+using System.Collections.Generic;
+
+namespace DevExpress.XtraGrid.Columns
+{
+    public class GridColumnCollection : List<GridColumn>
+    {
+    }
+}

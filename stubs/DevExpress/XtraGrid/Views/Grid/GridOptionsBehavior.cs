@@ -1,0 +1,8 @@
+// Stand-in for DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior.
+namespace DevExpress.XtraGrid.Views.Grid
+{
+    public class GridOptionsBehavior
+    {
+        public bool Editable { get; set; } = true;
+    }
+}

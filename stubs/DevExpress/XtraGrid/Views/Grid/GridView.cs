@@ -1,0 +1,83 @@
+// Stand-in for DevExpress.XtraGrid.Views.Grid.GridView: the columns, sorting, grouping,
+// summaries and looks of a grid's rows. Its GridControl lays out and shows them; the view
+// collapses and expands the groups, answers hit tests and exports what it shows to XLSX
+// (through ClosedXML).
+using System;
+using System.Drawing;
+using System.Linq;
+using ClosedXML.Excel;
+using DevExpress.XtraGrid.Columns;
+using DevExpress.XtraGrid.Views.Base;
+using DevExpress.XtraGrid.Views.Grid.ViewInfo;
+
+namespace DevExpress.XtraGrid.Views.Grid
+{
+    public class GridView : BaseView
+    {
+        public GridColumnCollection Columns { get; } = new GridColumnCollection();
+        public GridColumnSortInfoCollection SortInfo { get; } = new GridColumnSortInfoCollection();
+        public GridSummaryItemCollection GroupSummary { get; } = new GridSummaryItemCollection();
+        public int GroupCount { get; set; }
+        public GridViewAppearances Appearance { get; } = new GridViewAppearances();
+        public GridOptionsBehavior OptionsBehavior { get; } = new GridOptionsBehavior();
+        public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
+        public GridOptionsSelection OptionsSelection { get; } = new GridOptionsSelection();
+        public GridOptionsView OptionsView { get; } = new GridOptionsView();
+
+        public event RowCellStyleEventHandler RowCellStyle;
+        public event FooterCellCustomDrawEventHandler CustomDrawFooterCell;
+
+        internal void RaiseRowCellStyle(RowCellStyleEventArgs e) => RowCellStyle?.Invoke(this, e);
+
+        internal void RaiseCustomDrawFooterCell(FooterCellCustomDrawEventArgs e) => CustomDrawFooterCell?.Invoke(this, e);
+
+        /// <summary>The grid that shows this view, or null while it is not the main view.</summary>
+        private GridControl Shown => GridControl != null && GridControl.MainView == this ? GridControl : null;
+
+        public void CollapseAllGroups() => Shown?.ShowLevels(1);
+
+        public void ExpandAllGroups() => Shown?.ShowLevels(int.MaxValue);
+
+        public void BestFitColumns() => Shown?.AutoResizeColumns();
+
+        public void RefreshRow(int rowHandle) => Shown?.RefreshRow(rowHandle);
+
+        public GridHitInfo CalcHitInfo(Point point)
+        {
+            GridControl grid = Shown;
+            return grid == null ? new GridHitInfo(false, GridControl.InvalidRowHandle, null) : grid.CalcHitInfo(point);
+        }
+
+        /// <summary>Writes the shown columns' titles, then every row: a group row's text, a data
+        /// row's values (numbers and dates as such) and the footer summaries.</summary>
+        public void ExportToXlsx(string filePath)
+        {
+            GridControl grid = Shown ?? throw new InvalidOperationException("A view que não está numa grade não pode ser exportada.");
+            using (var book = new XLWorkbook())
+            {
+                IXLWorksheet sheet = book.Worksheets.Add("Sheet1");
+                GridColumn[] columns = grid.ShownColumns;
+                for (int c = 0; c < columns.Length; c++)
+                    sheet.Cell(1, c + 1).Value = columns[c].Header;
+                sheet.Row(1).Style.Font.Bold = true;
+                int r = 2;
+                foreach (GridRow row in grid.LaidRows)
+                {
+                    if (row.Kind == GridRowKind.Group)
+                    {
+                        sheet.Cell(r, 1).Value = row.Text;
+                        sheet.Row(r).Style.Font.Bold = true;
+                    }
+                    for (int c = 0; c < columns.Length; c++)
+                    {
+                        object value = row.Kind == GridRowKind.Data ? grid.Value(row, columns[c]) : (object)row.Cell(columns[c]);
+                        if (value != null && !(value is DBNull) && !(row.Kind == GridRowKind.Group && c == 0 && value is string s && s.Length == 0))
+                            sheet.Cell(r, c + 1).Value = value;
+                    }
+                    r++;
+                }
+                book.SaveAs(filePath);
+            }
+        }
+    }
+}
