@@ -37,4 +37,14 @@ if [ -z "$exe" ]; then
 fi
 dir=$(dirname "$exe")
 lay_settings "$dir"
+# The web services some programs call stand in on this machine, at the addresses their settings name.
+serve() {
+    (exec 3<>/dev/tcp/127.0.0.1/$2) 2>/dev/null && return 0
+    (cd "$OUT" && setsid mono "$1.exe" "http://127.0.0.1:$2/$3/" </dev/null >/dev/null 2>&1 &)
+    sleep 2
+}
+case "$program" in
+    DownloadXml) serve FocusNFe 18431 v2 ;;
+    GeraGnre) serve Gnre 18432 gnre; certmgr -add -c My "$OUT/certificado.cer" >/dev/null 2>&1 ;;
+esac
 cd "$dir" && with_display mono "$(basename "$exe")" "$@"

@@ -157,6 +157,9 @@ create table sist_empresa (
   sincroniza_sales varchar2(1),
   ambiente_sales varchar2(1),
   token_focus varchar2(200),
+  pasta_xml_nfe varchar2(200),
+  modelo_nfe varchar2(2),
+  nfe_certificado varchar2(200),
   primary key (empresa, filial)
 )
 /
@@ -3557,5 +3560,136 @@ create or replace function f_sist_parametro_usuariodef(p_usuario number, p_campo
 begin
   select max(valor) into v_valor from sist_parametro_usuario where usuario = p_usuario and campo = p_campo;
   return nvl(v_valor, p_default);
+end;
+/
+
+create table nfe_empresa (
+  empresa number(5) not null,
+  filial number(5) not null,
+  nfe_tipo_ambiente number(1) default 2 not null,
+  nfe_tipo_layout number(1) default 1 not null,
+  nfe_sigla_ws varchar2(10),
+  nfe_estado varchar2(2) not null,
+  nfe_proxy varchar2(100),
+  nfe_usuario_proxy varchar2(60),
+  nfe_senha_proxy varchar2(60),
+  nfe_licenca_biblioteca varchar2(200),
+  nfe_licenca_nota_servico varchar2(200),
+  serie_nf_servico varchar2(5),
+  cnpj_empresa_prestadora varchar2(20),
+  insc_municipal varchar2(20),
+  nfe_ambiente_servicos number(1) default 2 not null,
+  codigo_ibge_estado number(2) not null,
+  codigo_ibge_empresa varchar2(7) not null,
+  versao_licenca varchar2(10),
+  versao_nfe varchar2(10),
+  obs_email varchar2(4000),
+  endereco varchar2(100),
+  numero varchar2(10),
+  complemento varchar2(60),
+  bairro varchar2(60),
+  desc_cidade varchar2(60),
+  cep varchar2(9),
+  fone varchar2(20),
+  inscricao_estadual varchar2(20),
+  iest varchar2(20),
+  cnae varchar2(10),
+  regime_apuracao varchar2(1),
+  primary key (empresa, filial)
+)
+/
+
+create table nfe_nota (
+  empresa number(5) not null,
+  filial number(5) not null,
+  nota_fiscal number(10) not null,
+  serie varchar2(5) not null,
+  chave_nfe varchar2(44),
+  nfe_autorizada varchar2(1) default 'N',
+  situacao varchar2(1) default 'N',
+  motivo_canc varchar2(255),
+  entrada_saida number(1) default 1,
+  emissao date not null,
+  data_saida date,
+  valor_nota number(15,2) default 0 not null,
+  valor_icms_substituto number(15,2) default 0 not null,
+  valor_icms_substituto_fcp number(15,2) default 0 not null,
+  obs varchar2(4000),
+  cod_obs varchar2(10),
+  desc_cod_obs varchar2(255),
+  endereco_ent varchar2(100),
+  bairro_ent varchar2(60),
+  codigo_ibge_cidade_ent varchar2(7),
+  cep_ent varchar2(9),
+  desc_cidade_ent varchar2(60),
+  sigla_estado_entrega varchar2(2),
+  cpf_cnpj_destinatario varchar2(14),
+  nome_cli varchar2(100),
+  fantasia_cli varchar2(60),
+  endereco_cli varchar2(100),
+  numero_cli varchar2(10),
+  complemento_cli varchar2(60),
+  bairro_cli varchar2(60),
+  codigo_ibge_cliente varchar2(7),
+  cidade_cli varchar2(60),
+  uf_cli varchar2(2),
+  cep_cli varchar2(9),
+  codigo_pais varchar2(4) default '1058',
+  nome_pais varchar2(60) default 'BRASIL',
+  fone_cli varchar2(20),
+  insc_estadual_cli varchar2(20),
+  e_mail varchar2(100),
+  rg_cliente varchar2(20),
+  tipo_insc_estadual varchar2(1),
+  primary key (empresa, filial, nota_fiscal, serie)
+)
+/
+
+create or replace package pkgNFE as
+  -- The NF-e settings of a company and branch (cur_nfe); no row while it has no NF-e registration.
+  procedure NFE_SERVER(p_empresa number, p_filial number);
+  -- One invoice with its issuer's settings and address and its recipient (cur_nfe).
+  procedure NFE(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2);
+end;
+/
+
+create or replace package body pkgNFE as
+  procedure NFE_SERVER(p_empresa number, p_filial number) as
+  begin
+    select n.nfe_tipo_ambiente, n.nfe_tipo_layout, e.nfe_certificado, n.nfe_sigla_ws, n.nfe_estado,
+           n.nfe_proxy, n.nfe_usuario_proxy, n.nfe_senha_proxy, n.nfe_licenca_biblioteca,
+           n.nfe_licenca_nota_servico, n.serie_nf_servico, n.cnpj_empresa_prestadora, n.insc_municipal,
+           n.nfe_ambiente_servicos, n.codigo_ibge_estado, n.codigo_ibge_empresa, n.versao_licenca,
+           n.versao_nfe, n.obs_email
+      from sist_empresa e
+      join nfe_empresa n on n.empresa = e.empresa and n.filial = e.filial
+     where e.empresa = p_empresa and e.filial = p_filial;
+  end;
+
+  procedure NFE(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2) as
+  begin
+    select t.chave_nfe, t.nfe_autorizada, t.situacao, t.motivo_canc, t.entrada_saida,
+           n.nfe_tipo_ambiente, n.nfe_tipo_layout, e.nfe_certificado, n.nfe_sigla_ws, n.nfe_estado,
+           n.nfe_proxy, n.nfe_usuario_proxy, n.nfe_senha_proxy, n.nfe_licenca_biblioteca,
+           n.codigo_ibge_estado, n.obs_email, e.cnpj, e.razao_social nome_empresa, e.fantasia,
+           n.endereco endereco_empresa, n.numero numero_empresa, n.complemento complemento_empresa,
+           n.bairro bairro_empresa, n.codigo_ibge_empresa, n.desc_cidade desc_cidade_empresa,
+           n.nfe_estado estado_empresa, n.cep cep_empresa, n.fone fone_empresa,
+           n.inscricao_estadual ie_empresa, n.iest, n.insc_municipal insc_municipal_empresa, n.cnae,
+           n.regime_apuracao, t.obs, t.cod_obs, t.desc_cod_obs, t.obs obssemcortes, t.endereco_ent,
+           t.bairro_ent, t.codigo_ibge_cidade_ent, t.cep_ent, t.desc_cidade_ent, t.sigla_estado_entrega,
+           t.valor_nota, t.emissao, nvl(t.data_saida, t.emissao) data_saida_nfe,
+           date_format(t.emissao, '%Y-%m-%dT%H:%i:%s-03:00') emissao_310,
+           date_format(nvl(t.data_saida, t.emissao), '%Y-%m-%dT%H:%i:%s-03:00') data_saida_nfe_310,
+           t.cpf_cnpj_destinatario, t.nome_cli, t.fantasia_cli, t.endereco_cli, t.numero_cli,
+           t.complemento_cli, t.bairro_cli, t.codigo_ibge_cliente, t.cidade_cli, t.uf_cli, t.cep_cli,
+           t.codigo_pais, t.nome_pais, t.fone_cli, t.insc_estadual_cli, t.e_mail, t.rg_cliente,
+           t.tipo_insc_estadual, t.valor_icms_substituto, t.valor_icms_substituto_fcp
+      from nfe_nota t
+      join sist_empresa e on e.empresa = t.empresa and e.filial = t.filial
+      join nfe_empresa n on n.empresa = t.empresa and n.filial = t.filial
+     where t.empresa = p_empresa and t.filial = p_filial
+       and t.nota_fiscal = p_nota_fiscal and t.serie = p_serie;
+  end;
 end;
 /

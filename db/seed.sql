@@ -490,3 +490,36 @@ values (1, 1, 2520002, curdate(), '2334101', 'P2334B', 'Montagem de monta-carga'
 -- 2581 (029): an open production order of coffee at branch 1.
 insert ignore into enge_ordem_producao (empresa, filial, ordem, produto, qtde, qtde_produzida, situacao) values (1, 1, 2581001, 'P2334A', 50, 10, 0)
 /
+
+-- Company 1/1's NF-e registration and Focus NF-e token, for DownloadXml (020) and GeraGnre (030).
+-- nfe_certificado names the certificate stubs/NFe_Util_2G/certificado.pem (e-CNPJ 00000000000191).
+insert ignore into nfe_empresa (empresa, filial, nfe_tipo_ambiente, nfe_tipo_layout, nfe_sigla_ws, nfe_estado,
+  nfe_ambiente_servicos, codigo_ibge_estado, codigo_ibge_empresa, versao_licenca, versao_nfe, obs_email,
+  endereco, numero, bairro, desc_cidade, cep, fone, inscricao_estadual, cnae, regime_apuracao)
+values (1, 1, 2, 1, 'SVRS', 'SC', 2, 42, '4205407', '2.00', '4.00', 'Segue a nota fiscal eletrônica.',
+  'Rua das Flores', '100', 'Centro', 'Florianopolis', '88010000', '4833330000', '250000000', '6201501', '3')
+/
+
+update sist_empresa
+   set token_focus = 'token-belvebex', pasta_xml_nfe = 'c:\Belvebex\NFe', modelo_nfe = '55',
+       nfe_certificado = 'BELVEBEX TECNOLOGIA LTDA'
+ where empresa = 1 and filial = 1
+/
+
+-- Invoices of company 1/1 with ICMS-ST for GeraGnre (030): 1/1 to a company in RJ (with FCP-ST),
+-- 2/1 to a company in MG.
+insert ignore into nfe_nota (empresa, filial, nota_fiscal, serie, chave_nfe, nfe_autorizada, situacao, emissao,
+  valor_nota, valor_icms_substituto, valor_icms_substituto_fcp, cpf_cnpj_destinatario, nome_cli, fantasia_cli,
+  endereco_cli, numero_cli, bairro_cli, codigo_ibge_cliente, cidade_cli, uf_cli, cep_cli, insc_estadual_cli)
+values (1, 1, 1, '1', '42261200000000000191550010000000011000000012', 'S', 'N', sysdate,
+  1000, 100, 2.5, '11222333000181', 'Comercio Carioca & Filhos Ltda', 'Carioca',
+  'Avenida Atlantica', '200', 'Copacabana', '3304557', 'Rio de Janeiro', 'RJ', '22010000', '12345678')
+/
+
+insert ignore into nfe_nota (empresa, filial, nota_fiscal, serie, chave_nfe, nfe_autorizada, situacao, emissao,
+  valor_nota, valor_icms_substituto, valor_icms_substituto_fcp, cpf_cnpj_destinatario, nome_cli, fantasia_cli,
+  endereco_cli, numero_cli, bairro_cli, codigo_ibge_cliente, cidade_cli, uf_cli, cep_cli, insc_estadual_cli)
+values (1, 1, 2, '1', '42261200000000000191550010000000021000000028', 'S', 'N', sysdate,
+  500, 40.1, 1, '44555666000199', 'Mineira Distribuidora Ltda', 'Mineira',
+  'Avenida Afonso Pena', '300', 'Centro', '3106200', 'Belo Horizonte', 'MG', '30130000', '0623079040081')
+/

@@ -113,6 +113,8 @@ namespace DownloadXml
 
         private string tipo = "1";
         private string url_envio = "";
+        // The API's address; the setting UrlFocusNFe of DownloadXml.exe.config points it elsewhere.
+        private readonly string url_focus = System.Configuration.ConfigurationManager.AppSettings["UrlFocusNFe"] ?? "https://api.focusnfe.com.br/v2/";
 
         private double valorFaturado;
 
@@ -336,7 +338,7 @@ namespace DownloadXml
 
 
             // Step 1: post the receipt confirmation for the invoice key in _chaveNFE.
-            url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas/" + _chaveNFE + "/manifesto";
+            url_envio = url_focus + "nfes_recebidas/" + _chaveNFE + "/manifesto";
             Nfe nfe = new Nfe();
             nfe.tipo = "confirmacao";
 
@@ -365,7 +367,7 @@ namespace DownloadXml
 
 
             // Step 2: fetch the invoice record for the same key and show it to the operator.
-            url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas/" + _chaveNFE;
+            url_envio = url_focus + "nfes_recebidas/" + _chaveNFE;
             using (var client = new System.Net.Http.HttpClient())
             {
                 ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls | SecurityProtocolType.Tls11 | SecurityProtocolType.Tls12;
@@ -381,7 +383,7 @@ namespace DownloadXml
 
             // Step 3: the same path with ".xml" returns the invoice XML, saved as <key>.xml in
             // _pastaNFE.
-            url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas/" + _chaveNFE +".xml"; 
+            url_envio = url_focus + "nfes_recebidas/" + _chaveNFE +".xml"; 
             var xmlRetorno = _pastaNFE + _chaveNFE + ".xml"; 
             // GravaArquivo opens the file with FileMode.Append, so an existing copy is removed
             // first. Otherwise the new XML would be appended to the old one.
@@ -422,11 +424,6 @@ namespace DownloadXml
                 }
                 FileStream file = new FileStream(path + nomeArquivo, FileMode.Append);
                 StreamWriter sw = new StreamWriter(file);
-                try
-                {
-                    File.Delete(path + nomeArquivo);
-                }
-                catch { }
                 sw.Write(registro + "\n");
                 sw.Flush();
                 sw.Close();
