@@ -9,6 +9,7 @@ start_db || exit 1
 start_mail || exit 1
 load_db || exit 1
 build || exit 1
+start_display || exit 1
 
 RUNNER=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 passed=0 failed=0 skipped=0

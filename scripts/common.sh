@@ -113,6 +113,23 @@ lay_settings() {
         >"$dir/c:\\solrotec\\hotel\\sessaodba.xml"
 }
 
+# Starts one Xvfb for this shell when there is no display (on the first free display number), so
+# that every program and test of the run shares it; it ends with the shell.
+start_display() {
+    [ -n "${DISPLAY:-}" ] && return 0
+    local n=99
+    while [ -e "/tmp/.X$n-lock" ] || [ -e "/tmp/.X11-unix/X$n" ]; do n=$((n + 1)); done
+    Xvfb ":$n" -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+    XVFB_PID=$!
+    trap 'kill $XVFB_PID 2>/dev/null' EXIT
+    for _ in $(seq 1 50); do
+        [ -e "/tmp/.X11-unix/X$n" ] && { export DISPLAY=":$n"; return 0; }
+        sleep 0.2
+    done
+    echo "Xvfb did not start" >&2
+    return 1
+}
+
 # Runs a command under Xvfb when there is no display.
 with_display() {
     if [ -n "${DISPLAY:-}" ]; then
