@@ -123,7 +123,7 @@ start_display() {
     XVFB_PID=$!
     trap 'kill $XVFB_PID 2>/dev/null' EXIT
     for _ in $(seq 1 50); do
-        [ -e "/tmp/.X11-unix/X$n" ] && { export DISPLAY=":$n"; return 0; }
+        [ -e "/tmp/.X11-unix/X$n" ] && { sleep 1; export DISPLAY=":$n"; return 0; }
         sleep 0.2
     done
     echo "Xvfb did not start" >&2
