@@ -275,22 +275,7 @@ begin
 end;
 /
 
-create or replace package pkgBELVEBEX as
-  -- The fields of a program and whether the screen shows them (cur_campos: campo, campo_label, mostrar).
-  procedure TAB_PROGRAMAS_CAMPOS(p_programa number);
-end;
-/
 
-create or replace package body pkgBELVEBEX as
-  procedure TAB_PROGRAMAS_CAMPOS(p_programa number) as
-  begin
-    select campo, campo_label, mostrar
-      from sist_programas_campos
-     where programa = p_programa
-     order by campo;
-  end;
-end;
-/
 
 -- ---------------------------------------------------------------------------------------------
 -- NF-e
@@ -428,6 +413,7 @@ create table fisc_nat_operacao (
   controle_fiscal number,
   credito_imobilizado varchar2(1),
   especie_nf number,
+  finalidade varchar2(100),
   primary key (codigo, sequencial)
 )
 /
@@ -3645,11 +3631,527 @@ create table nfe_nota (
 )
 /
 
+
+
+create table coml_pedido_itens_excluido (
+  empresa number(5) not null,
+  filial number(5) not null,
+  pedido varchar2(20) not null,
+  id_sales varchar2(100) not null
+)
+/
+
+create table fisc_nat_operacao_contab (
+  empresa number(10) not null,
+  cfop number(5) not null,
+  cfop_seq number(2) not null,
+  conta_contabil number(10),
+  primary key (empresa, cfop, cfop_seq)
+)
+/
+
+create table fisc_nat_operacao_icms (
+  empresa number(10) not null,
+  filial number(10) not null,
+  cfop number(5) not null,
+  cfop_seq number(2) not null,
+  operacao_icms number(2),
+  situacao_tributaria varchar2(10),
+  operacao_ipi number(2),
+  cst_ipi varchar2(10),
+  operacao_pis number(2),
+  operacao_cofins number(2),
+  cst_pis_cofins number(3),
+  cst_sped_pis_cofins number(3),
+  operacao_csll number(2),
+  operacao_irrf number(2),
+  operacao_iss number(2),
+  primary key (empresa, filial, cfop, cfop_seq)
+)
+/
+
+create table fisc_nat_operacao_conf (
+  codigo number(5) not null primary key,
+  descricao varchar2(200)
+)
+/
+
+create table fisc_nat_operacao_conf_valor (
+  empresa number(10) not null,
+  filial number(10) not null,
+  cfop number(5) not null,
+  cfop_seq number(2) not null,
+  codigo number(5) not null,
+  valor varchar2(100),
+  primary key (empresa, filial, cfop, cfop_seq, codigo)
+)
+/
+
+create table nfe_compras (
+  empresa number(5) not null,
+  filial number(5) not null,
+  chave varchar2(44) not null,
+  cnpj varchar2(20),
+  emitente varchar2(200),
+  emissao varchar2(40),
+  valor number(15,2),
+  manifestacao varchar2(40),
+  situacao varchar2(40),
+  versao number(20),
+  xml_disponivel varchar2(20),
+  tipo varchar2(5),
+  descartado varchar2(1) default 'N'
+)
+/
+
+create table admm_aviso (
+  empresa number(5) not null,
+  filial number(5) not null,
+  aviso number(10) not null,
+  fornecedor number(10),
+  chave_nfe varchar2(44),
+  primary key (empresa, filial, aviso)
+)
+/
+
+create table admm_conhecto_frete (
+  empresa number(5) not null,
+  filial number(5) not null,
+  sequencial number(10) not null,
+  chave_cte varchar2(44),
+  primary key (empresa, filial, sequencial)
+)
+/
+
+create table coml_mdfe (
+  empresa number(5) not null,
+  filial number(5) not null,
+  manifesto number(10) not null,
+  serie varchar2(3) not null,
+  emissao date,
+  chave_mdfe varchar2(44),
+  situacao number(2) default 0,
+  recibo varchar2(100),
+  xml_assinado longtext,
+  mdfe_autorizada varchar2(1) default 'N',
+  protocolo varchar2(4000),
+  numero_protocolo varchar2(50),
+  data_protocolo varchar2(50),
+  xml_procmdfe longtext,
+  codigo_barras_mdfe longblob,
+  primary key (empresa, filial, manifesto, serie)
+)
+/
+
+create table nfe_nota_item (
+  empresa number(5) not null,
+  filial number(5) not null,
+  nota_fiscal number(10) not null,
+  serie varchar2(5) not null,
+  item number(5) not null,
+  tipo_produto varchar2(1) default 'P',
+  produto varchar2(20) not null,
+  codigo_barra varchar2(20),
+  descricao varchar2(120) not null,
+  classif_fiscal varchar2(10),
+  extipi varchar2(3),
+  genero_produto_ncm number(2) default 0,
+  cfop number(4) not null,
+  retorno_cfop varchar2(1) default 'N',
+  unidade varchar2(6) not null,
+  qtde number(15,4) not null,
+  preco_unitario number(15,4) not null,
+  valor_item number(15,2) not null,
+  valor_frete number(15,2) default 0,
+  valor_seguro number(15,2) default 0,
+  valor_desconto number(15,2) default 0,
+  valor_outras_despesas number(15,2) default 0,
+  lote_estoque varchar2(20),
+  lote_validade date,
+  lote_fabricacao date,
+  situacao_tributaria varchar2(3) default '000',
+  base_icms number(15,2) default 0,
+  perc_reducao_base_icms number(5,2) default 0,
+  perc_icms number(5,2) default 0,
+  valor_icms number(15,2) default 0,
+  base_icms_sub number(15,2) default 0,
+  perc_icms_sub number(5,2) default 0,
+  valor_icms_sub number(15,2) default 0,
+  retem_st varchar2(1) default 'N',
+  perc_icms_sn number(5,2) default 0,
+  valor_icms_sn number(15,2) default 0,
+  cod_st_pis varchar2(2) default '01',
+  base_pis number(15,2) default 0,
+  perc_pis number(5,2) default 0,
+  valor_pis number(15,2) default 0,
+  cod_st_cofins varchar2(2) default '01',
+  base_cofins number(15,2) default 0,
+  perc_cofins number(5,2) default 0,
+  valor_cofins number(15,2) default 0,
+  base_cofins_st number(15,2) default 0,
+  perc_cofins_st number(5,2) default 0,
+  valor_cofins_st number(15,2) default 0,
+  cod_st_ipi varchar2(2) default '99',
+  base_ipi number(15,2) default 0,
+  perc_ipi number(5,2) default 0,
+  valor_ipi number(15,2) default 0,
+  perc_iss number(5,2) default 0,
+  valor_iss number(15,2) default 0,
+  base_calculo_ii number(15,2) default 0,
+  despesa_aduaneira number(15,2) default 0,
+  valor_ii number(15,2) default 0,
+  valor_iof_ii number(15,2) default 0,
+  primary key (empresa, filial, nota_fiscal, serie, item)
+)
+/
+
+create table nfe_nota_di (
+  empresa number(5) not null,
+  filial number(5) not null,
+  nota_fiscal number(10) not null,
+  serie varchar2(5) not null,
+  produto varchar2(20) not null,
+  numero_di varchar2(10) not null,
+  data_registro date not null,
+  local_desembaraco varchar2(60),
+  uf_desembaraco varchar2(2),
+  data_desembaraco date not null,
+  codigo_exportador varchar2(60),
+  primary key (empresa, filial, nota_fiscal, serie, produto, numero_di)
+)
+/
+
+create table nfe_nota_di_adicao (
+  empresa number(5) not null,
+  filial number(5) not null,
+  nota_fiscal number(10) not null,
+  serie varchar2(5) not null,
+  produto varchar2(20) not null,
+  numero_di varchar2(10) not null,
+  numero_adicao number(3) not null,
+  sequencia number(3) not null,
+  codigo_fabricante varchar2(60),
+  valor_desconto number(15,2) default 0,
+  primary key (empresa, filial, nota_fiscal, serie, produto, numero_di, numero_adicao, sequencia)
+)
+/
+
+create table nfe_nota_titulo (
+  empresa number(5) not null,
+  filial number(5) not null,
+  nota_fiscal number(10) not null,
+  serie varchar2(5) not null,
+  titulo varchar2(20) not null,
+  vencimento date not null,
+  valor_titulo number(15,2) not null,
+  primary key (empresa, filial, nota_fiscal, serie, titulo)
+)
+/
+
+-- 043 sales integrations (FormSales): the order header and item procedures of pkgBELVEBEX, the
+-- items deleted locally that the Sales service must delete too, the city lookup by name and UF.
+-- pkgBELVEBEX here holds the schema's TAB_PROGRAMAS_CAMPOS too: fold its procedures into the one
+-- package of db/schema.sql.
+
+-- Columns the sales code reads or writes that the schema's tables lack.
+alter table sist_empresa add column if not exists token_bling varchar2(200)
+/
+
+alter table coml_pedido add column if not exists valor_itens number(15,2)
+/
+
+alter table coml_pedido add column if not exists valor number(15,2)
+/
+
+alter table coml_pedido add column if not exists tipo_pedido number(5)
+/
+
+alter table coml_pedido add column if not exists valor_frete number(15,2)
+/
+
+alter table coml_pedido add column if not exists mesa_local varchar2(100)
+/
+
+alter table coml_pedido add column if not exists usuario number(10)
+/
+
+alter table coml_pedido_itens add column if not exists sequencia number(10)
+/
+
+alter table coml_pedido_itens add column if not exists descricao varchar2(200)
+/
+
+alter table coml_pedido_itens add column if not exists unidade varchar2(6)
+/
+
+alter table coml_pedido_itens add column if not exists perc_desconto number(15,4)
+/
+
+alter table coml_pedido_itens add column if not exists obs varchar2(4000)
+/
+
+alter table coml_pedido_itens add column if not exists impresso varchar2(1)
+/
+
+alter table coml_pedido_itens add column if not exists id_sales varchar2(100)
+/
+
+-- The city's code from its name and UF (accents and case aside); null where none matches.
+create or replace function F_CIDADE_CONV(p_cidade varchar2, p_uf varchar2) return number as
+  v_codigo number;
+begin
+  select min(c.codigo) into v_codigo
+    from sist_cidade c, sist_estado e
+   where e.codigo = c.estado
+     and upper(e.sigla) = upper(p_uf)
+     and upper(c.descricao) collate utf8mb4_general_ci = upper(p_cidade) collate utf8mb4_general_ci;
+  return v_codigo;
+end;
+/
+
+create or replace package pkgBELVEBEX as
+  -- The fields of a program and whether the screen shows them (cur_campos: campo, campo_label, mostrar).
+  procedure TAB_PROGRAMAS_CAMPOS(p_programa number);
+  -- Inserts (p_pedido blank or unknown) or updates an order header; the customer is p_codigo_cliente,
+  -- else the party with p_cpf_cnpj, else a new customer from the header's data.
+  procedure Belvebex_pedido(p_empresa number, p_filial number, p_pedido varchar2, p_tipo_pedido number, p_emissao varchar2,
+    p_situacao number, p_cpf_cnpj varchar2, p_insc_estadual varchar2, p_nome_cliente varchar2, p_endereco varchar2,
+    p_numero number, p_bairro varchar2, p_cidade number, p_cep varchar2, p_email varchar2, p_ddd varchar2, p_fone varchar2,
+    p_codigo_cliente varchar2, p_repres number, p_transp varchar2, p_forma_pagto number, p_parcelas number,
+    p_vencto_primeira varchar2, p_placa_transp varchar2, p_fatura_nfe varchar2, p_total_pedido number, p_perc_desconto number,
+    p_valor_desconto number, p_valor_pedido number, p_obs varchar2, p_obs_nota varchar2, p_usuario number, p_frete varchar2,
+    p_qtde number, p_vendedor_externo varchar2, p_pedido_retorno out varchar2, p_filial_retorno out number,
+    p_cliente_retorno out number, p_tabela_preco number, p_complemento varchar2, p_prazos varchar2, p_valor_frete number,
+    p_cod_issqn varchar2, p_mesa varchar2, p_valor_despesas number, p_valor_entrada number, p_nome_fantasia varchar2,
+    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2);
+  -- Inserts an item (p_controle 'I') or changes the item with sequence p_seq_receb; p_seq_retorno is its sequence.
+  procedure Belvebex_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2, p_produto varchar2, p_seq_receb number,
+    p_descricao varchar2, p_unidade varchar2, p_qtde number, p_preco_unitario number, p_valor_item number,
+    p_perc_desconto number, p_perc_icms number, p_perc_ipi number, p_login number, p_excluido varchar2, p_valor_custo number,
+    p_seq_retorno out number, p_controle varchar2, p_valor_origem number, p_obs varchar2);
+end;
+/
+
+create or replace package body pkgBELVEBEX as
+  procedure TAB_PROGRAMAS_CAMPOS(p_programa number) as
+  begin
+    select campo, campo_label, mostrar
+      from sist_programas_campos
+     where programa = p_programa
+     order by campo;
+  end;
+
+  procedure Belvebex_pedido(p_empresa number, p_filial number, p_pedido varchar2, p_tipo_pedido number, p_emissao varchar2,
+    p_situacao number, p_cpf_cnpj varchar2, p_insc_estadual varchar2, p_nome_cliente varchar2, p_endereco varchar2,
+    p_numero number, p_bairro varchar2, p_cidade number, p_cep varchar2, p_email varchar2, p_ddd varchar2, p_fone varchar2,
+    p_codigo_cliente varchar2, p_repres number, p_transp varchar2, p_forma_pagto number, p_parcelas number,
+    p_vencto_primeira varchar2, p_placa_transp varchar2, p_fatura_nfe varchar2, p_total_pedido number, p_perc_desconto number,
+    p_valor_desconto number, p_valor_pedido number, p_obs varchar2, p_obs_nota varchar2, p_usuario number, p_frete varchar2,
+    p_qtde number, p_vendedor_externo varchar2, p_pedido_retorno out varchar2, p_filial_retorno out number,
+    p_cliente_retorno out number, p_tabela_preco number, p_complemento varchar2, p_prazos varchar2, p_valor_frete number,
+    p_cod_issqn varchar2, p_mesa varchar2, p_valor_despesas number, p_valor_entrada number, p_nome_fantasia varchar2,
+    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2) as
+    v_cliente number;
+    v_pedido number;
+    v_existe number;
+    v_emissao date;
+  begin
+    v_cliente := p_codigo_cliente;
+    if v_cliente is null and p_cpf_cnpj is not null then
+      select max(codigo) into v_cliente from sist_correntista where cpf_cnpj = p_cpf_cnpj;
+    end if;
+    if v_cliente is null and p_nome_cliente is not null then
+      select nvl(max(codigo), 0) + 1 into v_cliente from sist_correntista;
+      insert into sist_correntista (codigo, cpf_cnpj, nome, nome_fantasia, endereco, numero, complemento, bairro, cidade, cep,
+                                    e_mail, ddd_fone, fone, insc_estadual, data_cadastro, usuario_cadastro)
+      values (v_cliente, p_cpf_cnpj, p_nome_cliente, nvl(p_nome_fantasia, p_nome_cliente), p_endereco, p_numero, p_complemento,
+              p_bairro, p_cidade, p_cep, p_email, p_ddd, p_fone, p_insc_estadual, sysdate, p_usuario);
+      insert into coml_cliente (codigo, repres, condicao_pagto) values (v_cliente, p_repres, p_forma_pagto);
+    end if;
+    v_emissao := nvl(to_date(p_emissao, 'dd/mm/yyyy'), trunc(sysdate));
+    v_pedido := p_pedido;
+    if v_pedido is null then
+      select nvl(max(pedido), 0) + 1 into v_pedido from coml_pedido where empresa = p_empresa and filial = p_filial;
+    end if;
+    select count(*) into v_existe from coml_pedido where empresa = p_empresa and filial = p_filial and pedido = v_pedido;
+    if v_existe = 0 then
+      insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, tipo_pedido, condicao_pagto, obs,
+                               desconto, valor_frete, valor, mesa, usuario, data_sistema)
+      values (p_empresa, p_filial, v_pedido, v_cliente, p_repres, v_emissao, nvl(p_situacao, 0), p_tipo_pedido, p_forma_pagto,
+              p_obs, p_valor_desconto, p_valor_frete, p_valor_pedido, p_mesa, p_usuario, sysdate);
+    else
+      update coml_pedido
+         set cliente = nvl(v_cliente, cliente), repres = nvl(p_repres, repres), situacao = nvl(p_situacao, situacao),
+             obs = nvl(p_obs, obs), desconto = nvl(p_valor_desconto, desconto), valor_frete = nvl(p_valor_frete, valor_frete),
+             mesa = nvl(p_mesa, mesa), usuario_ultima_atualizacao = p_usuario
+       where empresa = p_empresa and filial = p_filial and pedido = v_pedido;
+    end if;
+    p_pedido_retorno := v_pedido;
+    p_filial_retorno := p_filial;
+    p_cliente_retorno := v_cliente;
+  end;
+
+  procedure Belvebex_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2, p_produto varchar2, p_seq_receb number,
+    p_descricao varchar2, p_unidade varchar2, p_qtde number, p_preco_unitario number, p_valor_item number,
+    p_perc_desconto number, p_perc_icms number, p_perc_ipi number, p_login number, p_excluido varchar2, p_valor_custo number,
+    p_seq_retorno out number, p_controle varchar2, p_valor_origem number, p_obs varchar2) as
+    v_seq number;
+    v_existe number;
+  begin
+    v_seq := p_seq_receb;
+    if v_seq is null or v_seq = 0 then
+      select nvl(max(sequencia), 0) + 1 into v_seq from coml_pedido_itens where empresa = p_empresa and filial = p_filial and pedido = p_pedido;
+    end if;
+    select count(*) into v_existe from coml_pedido_itens where empresa = p_empresa and filial = p_filial and pedido = p_pedido and sequencia = v_seq;
+    if v_existe = 0 then
+      insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, unidade, qtde, preco_unitario,
+                                     valor_item, perc_desconto, obs, impresso)
+      values (p_empresa, p_filial, p_pedido, v_seq, p_produto, p_descricao, p_unidade, p_qtde, p_preco_unitario,
+              p_valor_item, p_perc_desconto, p_obs, 'N');
+    else
+      update coml_pedido_itens
+         set produto = p_produto, descricao = p_descricao, qtde = p_qtde, preco_unitario = p_preco_unitario,
+             valor_item = p_valor_item, perc_desconto = p_perc_desconto, obs = p_obs
+       where empresa = p_empresa and filial = p_filial and pedido = p_pedido and sequencia = v_seq;
+    end if;
+    p_seq_retorno := v_seq;
+  end;
+end;
+/
+
+-- The title of an account of the company's chart of accounts.
+create or replace function F_CONT_RETORNA_PLANO_CONTA(p_empresa number, p_conta number) return varchar2 as
+  v_titulo varchar2(100);
+begin
+  select titulo into v_titulo from cont_plano_contas where empresa = p_empresa and codigo = p_conta;
+  return v_titulo;
+exception
+  when no_data_found then
+    return null;
+end;
+/
+
+-- The value a branch gives parameter p_codigo of a CFOP, null when it gives none.
+create or replace function F_FISC_CFOP_PARAMETRO(p_empresa number, p_filial number, p_cfop number, p_cfop_seq number, p_codigo number) return varchar2 as
+  v_valor varchar2(100);
+begin
+  select valor into v_valor from fisc_nat_operacao_conf_valor
+   where empresa = p_empresa and filial = p_filial and cfop = p_cfop and cfop_seq = p_cfop_seq and codigo = p_codigo;
+  return v_valor;
+exception
+  when no_data_found then
+    return null;
+end;
+/
+
+create index nfe_compras_chave on nfe_compras (chave)
+/
+
+-- 11 digits as a CPF (000.000.000-00), 14 as a CNPJ (00.000.000/0000-00), anything else as given.
+create or replace function f_sist_mascara_cpf_cnpj(p_documento varchar2) return varchar2 deterministic as
+  d varchar2(20) := regexp_replace(p_documento, '[^0-9]', '');
+begin
+  if char_length(d) = 11 then
+    return substr(d, 1, 3) || '.' || substr(d, 4, 3) || '.' || substr(d, 7, 3) || '-' || substr(d, 10, 2);
+  elsif char_length(d) = 14 then
+    return substr(d, 1, 2) || '.' || substr(d, 3, 3) || '.' || substr(d, 6, 3) || '/' || substr(d, 9, 4) || '-' || substr(d, 13, 2);
+  end if;
+  return p_documento;
+end;
+/
+
+-- NF-e sender QuavoVex (048): the invoice columns it reads and writes on coml_nota, the NF-e view of
+-- the invoice's items, import declarations and titles, and the package pkgNFE with every procedure
+-- the NF-e programs call (020's NFE_SERVER and NFE, as 020 wrote them, with the columns 048 reads
+-- added). Needs 020's nfe_empresa and nfe_nota.
+
+alter table sist_empresa add column if not exists pasta_xml_nfe varchar2(200)
+/
+
+alter table sist_empresa add column if not exists modelo_nfe varchar2(2)
+/
+
+alter table sist_empresa add column if not exists nfe_certificado varchar2(200)
+/
+
+alter table sist_empresa add column if not exists versao_nfe varchar2(20)
+/
+
+alter table sist_empresa add column if not exists proximo_lote_servico varchar2(20)
+/
+
+alter table coml_nota add column if not exists serie varchar2(3),
+  add column if not exists emissao date,
+  add column if not exists cliente number(10),
+  add column if not exists situacao number(2) default 0,
+  add column if not exists valor_nota number(15,2),
+  add column if not exists chave_nfe varchar2(44),
+  add column if not exists xml_nfe longtext,
+  add column if not exists xml_protocolo_nfe longtext,
+  add column if not exists protocolo_nfe varchar2(100),
+  add column if not exists codigo_barras_nfe longblob,
+  add column if not exists nfe_autorizada varchar2(1),
+  add column if not exists nfe_denegada varchar2(1),
+  add column if not exists envio_email varchar2(100),
+  add column if not exists xml_cancelamento longtext,
+  add column if not exists impressa varchar2(1) default 'N',
+  add column if not exists modelo varchar2(2),
+  add column if not exists nome_certificado_nfe varchar2(200),
+  add column if not exists lote_recibo_id varchar2(100),
+  add column if not exists lote_recibo_id_dpec varchar2(100),
+  add column if not exists lote_recibo_data_dpec varchar2(100),
+  add column if not exists lote_numero_dpec number(10),
+  add column if not exists xml_dpec longtext,
+  add column if not exists xml_dpec_assinado longtext
+/
+
+-- What the NF-e prints of an invoice beyond 020's nfe_nota: operation, purpose, freight and carrier.
+alter table nfe_nota add column if not exists desc_nat_operacao varchar2(100),
+  add column if not exists indicacao_pagto number(1) default 0,
+  add column if not exists finalidade_nfe number(1) default 1,
+  add column if not exists complemento_ref_nf number(10) default 0,
+  add column if not exists complemento_ref_serie varchar2(3),
+  add column if not exists cfop_produto number(4) default 0,
+  add column if not exists cfop_servico number(4) default 0,
+  add column if not exists codigo_ibge_iss varchar2(7),
+  add column if not exists cod_issqn number(6) default 0,
+  add column if not exists frete varchar2(1) default '1',
+  add column if not exists cpf_cnpj_transp varchar2(14),
+  add column if not exists nome_transp varchar2(100),
+  add column if not exists insc_estadual_transp varchar2(20),
+  add column if not exists endereco_transp varchar2(100),
+  add column if not exists cidade_transp varchar2(60),
+  add column if not exists uf_transp varchar2(2),
+  add column if not exists placa varchar2(10),
+  add column if not exists qtde_especie number(10) default 0,
+  add column if not exists especie varchar2(30),
+  add column if not exists peso_liquido number(15,3) default 0,
+  add column if not exists peso_bruto number(15,3) default 0,
+  add column if not exists valor_ii number(15,2) default 0
+/
+
 create or replace package pkgNFE as
-  -- The NF-e settings of a company and branch (cur_nfe); no row while it has no NF-e registration.
   procedure NFE_SERVER(p_empresa number, p_filial number);
-  -- One invoice with its issuer's settings and address and its recipient (cur_nfe).
   procedure NFE(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2);
+  -- The notes of a series not yet authorised: first, last, the last one a lot of 50 may reach, and
+  -- the next lot number.
+  procedure nfe_intervalo_dpec(p_empresa number, p_filial number, p_serie varchar2);
+  -- Lots sent whose notes are not all authorised.
+  procedure nfe_verifica_lote(p_empresa number, p_filial number, p_serie varchar2);
+  -- The notes of a range not yet authorised (p_lote 0), or those of a lot sent.
+  procedure nfe_notas_intervalo_dpec(p_empresa number, p_filial number, p_nota_inicial number, p_nota_final number, p_serie varchar2, p_lote number);
+  -- retorno -1 with the reason for a note that can't become an NF-e, 0 otherwise.
+  procedure nfe_valida_nota(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2);
+  procedure nfe_grava_chave(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2, p_chave_nfe varchar2);
+  procedure NFE_ITENS_VENDA(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2);
+  procedure nfe_di(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2, p_produto varchar2);
+  procedure nfe_di_adicao(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2, p_produto varchar2, p_numero_di varchar2);
+  procedure NFE_TITULOS(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2);
+  -- The note a complementary or adjusting NF-e refers to.
+  procedure nfe_complemetar(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2);
+  procedure nfe_busca_lote(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2);
+  -- The MDF-e sender's (045) manifests of a range not yet authorised (coml_mdfe of 045).
+  procedure nfe_notas_intervalo_mdfe(p_empresa number, p_filial number, p_manifesto_inicial number, p_manifesto_final number, p_serie varchar2, p_lote number);
 end;
 /
 
@@ -3660,7 +4162,7 @@ create or replace package body pkgNFE as
            n.nfe_proxy, n.nfe_usuario_proxy, n.nfe_senha_proxy, n.nfe_licenca_biblioteca,
            n.nfe_licenca_nota_servico, n.serie_nf_servico, n.cnpj_empresa_prestadora, n.insc_municipal,
            n.nfe_ambiente_servicos, n.codigo_ibge_estado, n.codigo_ibge_empresa, n.versao_licenca,
-           n.versao_nfe, n.obs_email
+           e.versao_nfe, n.obs_email
       from sist_empresa e
       join nfe_empresa n on n.empresa = e.empresa and n.filial = e.filial
      where e.empresa = p_empresa and e.filial = p_filial;
@@ -3684,12 +4186,129 @@ create or replace package body pkgNFE as
            t.cpf_cnpj_destinatario, t.nome_cli, t.fantasia_cli, t.endereco_cli, t.numero_cli,
            t.complemento_cli, t.bairro_cli, t.codigo_ibge_cliente, t.cidade_cli, t.uf_cli, t.cep_cli,
            t.codigo_pais, t.nome_pais, t.fone_cli, t.insc_estadual_cli, t.e_mail, t.rg_cliente,
-           t.tipo_insc_estadual, t.valor_icms_substituto, t.valor_icms_substituto_fcp
+           t.tipo_insc_estadual, t.valor_icms_substituto, t.valor_icms_substituto_fcp,
+           c.lote_recibo_id recibo_nfe, c.xml_nfe, c.protocolo_nfe, c.xml_protocolo_nfe,
+           t.desc_nat_operacao, t.indicacao_pagto "indicacaoPagto", t.finalidade_nfe, t.complemento_ref_nf,
+           t.complemento_ref_serie, t.cfop_produto, t.cfop_servico, t.codigo_ibge_iss, t.cod_issqn,
+           t.frete, t.cpf_cnpj_transp, t.nome_transp, t.insc_estadual_transp, t.endereco_transp,
+           t.cidade_transp, t.uf_transp, t.placa, t.qtde_especie, t.especie, t.peso_liquido, t.peso_bruto,
+           t.valor_ii
       from nfe_nota t
       join sist_empresa e on e.empresa = t.empresa and e.filial = t.filial
       join nfe_empresa n on n.empresa = t.empresa and n.filial = t.filial
+      left join coml_nota c on c.empresa = t.empresa and c.filial = t.filial and c.nota_fiscal = t.nota_fiscal and c.serie = t.serie
      where t.empresa = p_empresa and t.filial = p_filial
        and t.nota_fiscal = p_nota_fiscal and t.serie = p_serie;
+  end;
+
+  procedure nfe_intervalo_dpec(p_empresa number, p_filial number, p_serie varchar2) as
+  begin
+    select min(c.nota_fiscal) nota_min, max(c.nota_fiscal) nota_max, min(c.nota_fiscal) + 49 nota_media,
+           (select nvl(max(l.lote_numero_dpec), 0) + 1 from coml_nota l where l.empresa = p_empresa and l.filial = p_filial) lote
+      from coml_nota c
+     where c.empresa = p_empresa and c.filial = p_filial and c.serie = p_serie
+       and nvl(c.nfe_autorizada, 'N') = 'N' and c.lote_numero_dpec is null and nvl(c.situacao, 0) = 0;
+  end;
+
+  procedure nfe_verifica_lote(p_empresa number, p_filial number, p_serie varchar2) as
+  begin
+    select distinct c.lote_numero_dpec lote_numero
+      from coml_nota c
+     where c.empresa = p_empresa and c.filial = p_filial and c.serie = p_serie
+       and c.lote_numero_dpec is not null and nvl(c.nfe_autorizada, 'N') = 'N'
+     order by 1;
+  end;
+
+  procedure nfe_notas_intervalo_dpec(p_empresa number, p_filial number, p_nota_inicial number, p_nota_final number, p_serie varchar2, p_lote number) as
+  begin
+    select c.nota_fiscal, c.serie, c.cliente, c.emissao
+      from coml_nota c
+     where c.empresa = p_empresa and c.filial = p_filial and c.serie = p_serie
+       and ((p_lote = 0 and c.nota_fiscal between p_nota_inicial and p_nota_final
+             and nvl(c.nfe_autorizada, 'N') = 'N' and nvl(c.situacao, 0) = 0)
+         or (p_lote <> 0 and c.lote_numero_dpec = p_lote and nvl(c.nfe_autorizada, 'N') = 'N'))
+     order by c.nota_fiscal;
+  end;
+
+  procedure nfe_valida_nota(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2) as
+    v_notas number;
+    v_itens number;
+    v_destinatarios number;
+  begin
+    select count(*), count(t.cpf_cnpj_destinatario) into v_notas, v_destinatarios from nfe_nota t
+     where t.empresa = p_empresa and t.filial = p_filial and t.nota_fiscal = p_nota_fiscal and t.serie = p_serie;
+    select count(*) into v_itens from nfe_nota_item i
+     where i.empresa = p_empresa and i.filial = p_filial and i.nota_fiscal = p_nota_fiscal and i.serie = p_serie;
+    select case when v_notas = 0 or v_itens = 0 or v_destinatarios = 0 then -1 else 0 end retorno,
+           case when v_notas = 0 then 'Nota fiscal sem os dados da NF-e' when v_itens = 0 then 'Nota fiscal sem itens'
+                when v_destinatarios = 0 then 'Destinatário sem CPF/CNPJ' else 'Nota válida' end mensagem from dual;
+  end;
+
+  procedure nfe_grava_chave(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2, p_chave_nfe varchar2) as
+    v_gravadas number;
+  begin
+    update coml_nota set chave_nfe = p_chave_nfe
+     where empresa = p_empresa and filial = p_filial and nota_fiscal = p_nota_fiscal and serie = p_serie;
+    v_gravadas := row_count();
+    update nfe_nota set chave_nfe = p_chave_nfe
+     where empresa = p_empresa and filial = p_filial and nota_fiscal = p_nota_fiscal and serie = p_serie;
+    select case when v_gravadas = 0 then -1 else 0 end retorno,
+           case when v_gravadas = 0 then 'Nota fiscal não encontrada' else 'Chave gravada' end mensagem from dual;
+  end;
+
+  procedure NFE_ITENS_VENDA(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2) as
+  begin
+    select i.*, cast(i.qtde as char) qtde_2, cast(i.preco_unitario as char) preco_unitario_2
+      from nfe_nota_item i
+     where i.empresa = p_empresa and i.filial = p_filial and i.nota_fiscal = p_nota_fiscal and i.serie = p_serie
+     order by i.item;
+  end;
+
+  procedure nfe_di(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2, p_produto varchar2) as
+  begin
+    select d.* from nfe_nota_di d
+     where d.empresa = p_empresa and d.filial = p_filial and d.nota_fiscal = p_nota_fiscal and d.serie = p_serie and d.produto = p_produto;
+  end;
+
+  procedure nfe_di_adicao(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2, p_produto varchar2, p_numero_di varchar2) as
+  begin
+    select a.* from nfe_nota_di_adicao a
+     where a.empresa = p_empresa and a.filial = p_filial and a.nota_fiscal = p_nota_fiscal and a.serie = p_serie
+       and a.produto = p_produto and a.numero_di = p_numero_di
+     order by a.numero_adicao, a.sequencia;
+  end;
+
+  procedure NFE_TITULOS(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2) as
+  begin
+    select t.titulo, t.vencimento, t.valor_titulo from nfe_nota_titulo t
+     where t.empresa = p_empresa and t.filial = p_filial and t.nota_fiscal = p_nota_fiscal and t.serie = p_serie
+     order by t.vencimento;
+  end;
+
+  procedure nfe_complemetar(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2) as
+  begin
+    select date_format(t.emissao, '%y%m') emissao, e.cnpj cpf_cnpj, nvl(c.modelo, '55') modelo, t.chave_nfe
+      from nfe_nota t
+      join sist_empresa e on e.empresa = t.empresa and e.filial = t.filial
+      left join coml_nota c on c.empresa = t.empresa and c.filial = t.filial and c.nota_fiscal = t.nota_fiscal and c.serie = t.serie
+     where t.empresa = p_empresa and t.filial = p_filial and t.nota_fiscal = p_nota_fiscal and t.serie = p_serie;
+  end;
+
+  procedure nfe_busca_lote(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2) as
+  begin
+    select c.xml_protocolo_nfe, nvl(c.lote_recibo_id, c.lote_recibo_id_dpec) lote_recibo_id, c.chave_nfe
+      from coml_nota c
+     where c.empresa = p_empresa and c.filial = p_filial and c.nota_fiscal = p_nota_fiscal and c.serie = p_serie;
+  end;
+
+  procedure nfe_notas_intervalo_mdfe(p_empresa number, p_filial number, p_manifesto_inicial number, p_manifesto_final number, p_serie varchar2, p_lote number) as
+  begin
+    select m.manifesto, m.serie, m.emissao, m.chave_mdfe
+      from coml_mdfe m
+     where m.empresa = p_empresa and m.filial = p_filial and m.serie = p_serie
+       and m.manifesto between p_manifesto_inicial and p_manifesto_final
+       and nvl(m.mdfe_autorizada, 'N') = 'N' and m.situacao = 0
+     order by m.manifesto;
   end;
 end;
 /

@@ -523,3 +523,279 @@ values (1, 1, 2, '1', '42261200000000000191550010000000021000000028', 'S', 'N', 
   500, 40.1, 1, '44555666000199', 'Mineira Distribuidora Ltda', 'Mineira',
   'Avenida Afonso Pena', '300', 'Centro', '3106200', 'Belo Horizonte', 'MG', '30130000', '0623079040081')
 /
+
+-- 043 stock, invoicing and report screens: each form opens from the main program by its number
+-- (type 3: the class name); the administrator's profile (1) may open them all.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1153, 'Consulta de estoque', 3, 'C', 0, 3, 'FormConsultaEstoque', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2135, 'Consulta de estoque por lote', 3, 'C', 0, 3, 'FormConsultaEstoqueLote', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2552, 'Materiais para ordens de produção', 3, 'C', 0, 3, 'FormConsultaEstoqueOP', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (143, 'Consulta movimentação do estoque', 3, 'C', 0, 3, 'FormConsultaMovtoEstoque', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9861, 'Movimentação de estoque', 3, 'P', 0, 3, 'FormMovtoEstoque', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9862, 'Entrada de notas', 3, 'P', 0, 3, 'FormEntradaNota', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2261, 'Consulta de CFOP', 3, 'C', 0, 3, 'FormConsultaCFOP', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (217, 'Faturamento no período', 3, 'R', 0, 3, 'FormRelatNFArvore', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2295, 'Notas do livro fiscal', 3, 'R', 0, 3, 'FormRelatNFfiscal', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9863, 'Notas com retenções', 3, 'R', 0, 3, 'FormRelatNFretem', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (142, 'Pedidos no período', 3, 'R', 0, 3, 'FormRelatPedidoArvore', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1957, 'Relatório gerencial', 3, 'R', 0, 3, 'FormRelatorioGerencial_1', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2218, 'Folha de pagamento por funcionário', 3, 'R', 0, 3, 'FormRelatFolhaPagtoArvore', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9864, 'Tabelas de engenharia (PCP)', 3, 'P', 0, 3, 'FormTabelasPCP', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9865, 'PER/DCOMP crédito de IPI', 3, 'P', 0, 3, 'FormPerdComp', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9866, 'Relatório de estoque', 3, 'R', 0, 3, 'FormRelatEstoque', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9867, 'Pedidos para produção', 3, 'R', 0, 3, 'FormRelatPedidoOP', 'S')
+/
+-- Type 5 opens FormRelatorio, whatever the path says.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9868, 'Relatório', 3, 'R', 0, 5, 'FormRelatorio', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login)
+select 1, codigo, sysdate, 1 from sist_programas where codigo in (1153, 2135, 2552, 143, 9861, 9862, 2261, 217, 2295, 9863, 142, 1957, 2218, 9864, 9865, 9866, 9867, 9868)
+/
+
+-- Two CFOPs of company 1, branch 1 (6102 active with its accounting account, 2102 inactive) and
+-- a parameter of 6102.
+insert ignore into cont_plano_contas (empresa, codigo, titulo, nivel, reduzido) values (1, 3101, 'Receita de vendas', 1, '3101')
+/
+insert ignore into fisc_nat_operacao (codigo, sequencial, descricao, tipo_nota, ativo) values (6102, 1, 'Venda de mercadoria para fora do estado', 1, 'S')
+/
+insert ignore into fisc_nat_operacao (codigo, sequencial, descricao, tipo_nota, ativo) values (2102, 1, 'Compra para comercialização de fora do estado', 2, 'N')
+/
+insert ignore into fisc_nat_operacao_contab (empresa, cfop, cfop_seq, conta_contabil) values (1, 6102, 1, 3101)
+/
+insert ignore into fisc_nat_operacao_icms (empresa, filial, cfop, cfop_seq, operacao_icms, situacao_tributaria, operacao_ipi, cst_ipi, operacao_pis, operacao_cofins, cst_pis_cofins, cst_sped_pis_cofins, operacao_csll, operacao_irrf, operacao_iss) values (1, 1, 6102, 1, 1, '00', 3, '53', 1, 1, 1, 1, 1, 3, 2)
+/
+insert ignore into fisc_nat_operacao_icms (empresa, filial, cfop, cfop_seq, operacao_icms, situacao_tributaria, operacao_ipi, cst_ipi, operacao_pis, operacao_cofins, cst_pis_cofins, cst_sped_pis_cofins, operacao_csll, operacao_irrf, operacao_iss) values (1, 1, 2102, 1, 2, '40', 2, '03', 2, 2, 7, 71, 2, 3, 2)
+/
+insert ignore into fisc_nat_operacao_conf (codigo, descricao) values (18, 'Faz base do IRPJ (lucro presumido)')
+/
+insert ignore into fisc_nat_operacao_conf_valor (empresa, filial, cfop, cfop_seq, codigo, valor) values (1, 1, 6102, 1, 18, 'S')
+/
+
+-- BelvebexCompras (044): company 1/1 receives its suppliers' notes under its own CNPJ; programs 832
+-- (purchase invoice entry) and 900 (freight entry), Oracle Forms screens the received keys open.
+update nfe_empresa set cnpj_empresa_prestadora = '00000000000191' where empresa = 1 and filial = 1
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (832, 'Nota Fiscal de Entrada', 3, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (900, 'Conhecimento de Frete de Entrada', 3, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 832, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 900, sysdate, 1)
+/
+
+-- MDF-e sender (045): manifests 1 and 2 (series 1) of company 1/1 to send, 3 with a wrong check
+-- digit in its key; the program 3001 row that starts it.
+insert ignore into coml_mdfe (empresa, filial, manifesto, serie, emissao, chave_mdfe, situacao)
+values (1, 1, 1, '1', sysdate, '42241200000000000191580010000000011000000010', 0)
+/
+insert ignore into coml_mdfe (empresa, filial, manifesto, serie, emissao, chave_mdfe, situacao)
+values (1, 1, 2, '1', sysdate, '42241200000000000191580010000000021000000025', 0)
+/
+insert ignore into coml_mdfe (empresa, filial, manifesto, serie, emissao, chave_mdfe, situacao)
+values (1, 1, 3, '1', sysdate, '42241200000000000191580010000000031000000031', 0)
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (3001, 'MDFe', 3, 'P', 0, 4, 'QuavoVexMDFe.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 3001, sysdate, 1)
+/
+
+-- Invoices 101 and 102 (series 1) of company 1/1 ready to become NF-e for the sender (048), with
+-- their items and titles; parameter 160 (the NF-e series) and 921 (boleto allowed). Needs 020's
+-- seed (company 1/1's NF-e registration).
+insert ignore into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 160, '1')
+/
+insert ignore into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 921, 'S')
+/
+
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, situacao, valor_nota, nfe_autorizada)
+values (1, 1, 101, '1', sysdate, 1, 0, 150, 'N')
+/
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, situacao, valor_nota, nfe_autorizada)
+values (1, 1, 102, '1', sysdate, 1, 0, 80, 'N')
+/
+
+insert ignore into nfe_nota (empresa, filial, nota_fiscal, serie, emissao, valor_nota, cpf_cnpj_destinatario, nome_cli, endereco_cli,
+  numero_cli, bairro_cli, codigo_ibge_cliente, cidade_cli, uf_cli, cep_cli, insc_estadual_cli, e_mail, desc_nat_operacao,
+  cfop_produto, nome_transp, uf_transp, qtde_especie, especie, peso_liquido, peso_bruto)
+values (1, 1, 101, '1', sysdate, 150, '11222333000181', 'CLIENTE TESTE LTDA', 'Rua Um', '10', 'Centro', '4205407',
+  'Florianopolis', 'SC', '88010000', 'ISENTO', 'cliente@example.com', 'VENDA DE MERCADORIA', 5102, 'TRANSPORTADORA', 'SC', 1,
+  'CAIXA', 2.5, 3)
+/
+-- Note 102 lacks its items: the check of pkgNFE.nfe_valida_nota refuses it.
+insert ignore into nfe_nota (empresa, filial, nota_fiscal, serie, emissao, valor_nota, cpf_cnpj_destinatario, nome_cli, endereco_cli,
+  numero_cli, bairro_cli, codigo_ibge_cliente, cidade_cli, uf_cli, cep_cli, desc_nat_operacao, cfop_produto)
+values (1, 1, 102, '1', sysdate, 80, '11222333000181', 'CLIENTE TESTE LTDA', 'Rua Um', '10', 'Centro', '4205407',
+  'Florianopolis', 'SC', '88010000', 'VENDA DE MERCADORIA', 5102)
+/
+
+insert ignore into nfe_nota_item (empresa, filial, nota_fiscal, serie, item, produto, descricao, classif_fiscal, cfop, unidade, qtde,
+  preco_unitario, valor_item, base_icms, perc_icms, valor_icms)
+values (1, 1, 101, '1', 1, 'P001', 'PRODUTO TESTE', '61091000', 5102, 'UN', 3, 50, 150, 150, 17, 25.5)
+/
+
+insert ignore into nfe_nota_titulo (empresa, filial, nota_fiscal, serie, titulo, vencimento, valor_titulo)
+values (1, 1, 101, '1', '101/1', sysdate + 30, 150)
+/
+
+-- 046 Belvebex, its business forms (issue 13): the programs that open them by number. Type 3 is a
+-- form of the program by class name; type 5 the report parameter form (FormRelatorio), here for
+-- the report 4622 whose parameters sist_programas_relatorio lists. The administrator's profile (1)
+-- may start them all.
+insert ignore into sist_modulos_05 (codigo, descricao, sistema) values (4, 'Cadastros e consultas', 1)
+/
+insert ignore into sist_consulti_modulos (modulo) values (4)
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1, 'Cadastro de perfil de acesso', 4, 'P', 0, 3, 'Form0001', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (31, 'Ruas, bairros, cidades, regiões, estados e países', 4, 'P', 0, 3, 'Form0031', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (139, 'Consulta de matéria-prima por produto acabado', 4, 'P', 0, 3, 'Form0139', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (273, 'Tabelas básicas do financeiro', 4, 'P', 0, 3, 'Form0273', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (276, 'Protocolo de recolhimento de lote', 4, 'P', 0, 3, 'Form0276', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (555, 'Agenda de pré-venda', 4, 'P', 0, 3, 'Form0555', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1791, 'Cadastro de feriados', 4, 'P', 0, 3, 'Form1791', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4601, 'Agenda de pedidos por grupo de produto', 4, 'P', 0, 3, 'FormAgendaEvvanor', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (294, 'Análise financeira', 4, 'P', 0, 3, 'FormAnaliseFinanceira', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4602, 'Cadastro de bancos', 4, 'P', 0, 3, 'FormBanco', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4603, 'Impressão de boleto', 4, 'P', 0, 3, 'FormBoleto', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1153, 'Consulta de estoque', 4, 'P', 0, 3, 'FormConsultaEstoque', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (143, 'Consulta da movimentação do estoque', 4, 'P', 0, 3, 'FormConsultaMovtoEstoque', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4604, 'Contas a pagar', 4, 'P', 0, 3, 'FormConsultaTituloPagar', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4605, 'Contas bancárias e de caixa', 4, 'P', 0, 3, 'FormContaBanco', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (232, 'Controle de recebimentos com cartão', 4, 'P', 0, 3, 'FormControleCartao', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4606, 'Controle de pontos de fidelidade', 4, 'P', 0, 3, 'FormControleFidelidade', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4607, 'Meu controle financeiro', 4, 'P', 0, 3, 'FormControleFinanceiro', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4608, 'Cadastro de correntistas', 4, 'P', 0, 3, 'FormCorrentista', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4609, 'Movimentação do estoque', 4, 'P', 0, 3, 'FormEstoque', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4610, 'Fluxo de caixa', 4, 'P', 0, 3, 'FormFluxoCaixa', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4611, 'Seleção de registro', 4, 'P', 0, 3, 'FormGrade', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4612, 'Gráfico', 4, 'P', 0, 3, 'FormGrafico', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4613, 'Movimentação e inventário do estoque', 4, 'P', 0, 3, 'FormMovtoEstoque', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4614, 'Parâmetros ISO', 4, 'P', 0, 3, 'FormParametrosIso', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4615, 'Cadastro de pedido da loja', 4, 'P', 0, 3, 'FormPedidoLoja', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4616, 'Praças de cobrança', 4, 'P', 0, 3, 'FormPracaCobranca', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4617, 'Parâmetros dos programas', 4, 'P', 0, 3, 'FormPrograma', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1097, 'Relatório de custos do exercício', 4, 'P', 0, 3, 'FormReceitaDespesa', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (952, 'Relatório de contas a receber', 4, 'P', 0, 3, 'FormRelContasReceber', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (217, 'Relatório de faturamento', 4, 'P', 0, 3, 'FormRelatNFArvore', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (142, 'Relatório de pedidos', 4, 'P', 0, 3, 'FormRelatPedidoArvore', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1957, 'Relatório gerencial', 4, 'P', 0, 3, 'FormRelatorioGerencial_1', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4618, 'Seguro-desemprego', 4, 'P', 0, 3, 'FormSeguroDesemprego', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4619, 'Tabelas do estoque', 4, 'P', 0, 3, 'FormTabelasEstoque', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4620, 'Tabelas do PCP', 4, 'P', 0, 3, 'FormTabelasPCP', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4621, 'Tabelas do produto', 4, 'P', 0, 3, 'FormTabelasProduto', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4622, 'Relação de títulos a pagar', 4, 'R', 0, 5, 'rel4622.rep', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login)
+select 1, codigo, sysdate, 1 from sist_programas where modulo_05 = 4
+/

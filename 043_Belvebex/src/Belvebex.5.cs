@@ -327,12 +327,52 @@ namespace Belvebex
         private void timerPedidos2054_Tick(object sender, EventArgs e) { IniciaSincronizacao(timerPedidos2054, bwPedidos2054); }
         private void timerpedidomonetizze_Tick(object sender, EventArgs e) { IniciaSincronizacao(timerpedidomonetizze, bwmonetizze); }
 
+        // Each worker runs its FormSales synchronisation for the branch the user is in, holding the
+        // branch's sincroniza_SALES at 'N' meanwhile, as bwmonetizze_DoWork does for its branches.
+        private void Sincroniza(Action<FormSales> sincronizacao)
+        {
+            string empresa = BelvebexConecta.Default.CodigoEmpresa.ToString();
+            string filial = BelvebexConecta.Default.CodigoFilial.ToString();
+            if (!Classe.DBdml("Update sist_empresa set sincroniza_SALES = 'N' where empresa = " + empresa + " and filial = " + filial))
+            {
+                MessageBox.Show(Classe.DBErro, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                return;
+            }
+            try
+            {
+                string ambiente_SALES = Classe.DBRetornaValor("select nvl(ambiente_SALES, 'T') from sist_empresa where empresa = " + empresa + " and filial = " + filial);
+                FormSales._empresa = BelvebexConecta.Default.CodigoEmpresa;
+                FormSales._filial = Convert.ToInt32(filial);
+                FormSales._usuario = Convert.ToInt32(BelvebexConecta.Default.CodigoUsuario);
+                FormSales.cnpj_empresa = cnpj_empresa;
+                FormSales.Sessao = BelvebexConecta.Default.Sessao;
+                FormSales.Classe.Sessao = BelvebexConecta.Default.Sessao;
+                FormSales.ambiente = ambiente_SALES;
+                FormSales.ambiente_urls(ambiente_SALES);
+                sincronizacao(FormSales);
+            }
+            catch (Exception ex)
+            {
+                MessageBox.Show(ex.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+            }
+            Classe.DBdml("Update sist_empresa set sincroniza_SALES = 'S' where empresa = " + empresa + " and filial = " + filial);
+        }
+
+#if FORMSALES
+        private void bwComanda_DoWork(object sender, DoWorkEventArgs e) { Sincroniza(f => f.buscar_comandas(f.cnpj_empresa)); }
+        private void bwAssistencia_DoWork(object sender, DoWorkEventArgs e) { Sincroniza(f => f.envia_ordens_servicos()); }
+        private void bwTitulosGerencial_DoWork(object sender, DoWorkEventArgs e) { Sincroniza(f => f.busca_titulos_receber_abertos_gerencial()); }
+        private void bwPedidoBling_DoWork(object sender, DoWorkEventArgs e) { Sincroniza(f => f.buscar_pedidos_bling()); }
+        private void bwpedidoscoleta_DoWork(object sender, DoWorkEventArgs e) { Sincroniza(f => f.envia_pedidos_online(f.cnpj_empresa)); }
+        private void bwPedidos2054_DoWork(object sender, DoWorkEventArgs e) { Sincroniza(f => f.buscar_pedidos_online(f.cnpj_empresa)); }
+#else
         private void bwComanda_DoWork(object sender, DoWorkEventArgs e) { }
         private void bwAssistencia_DoWork(object sender, DoWorkEventArgs e) { }
         private void bwTitulosGerencial_DoWork(object sender, DoWorkEventArgs e) { }
         private void bwPedidoBling_DoWork(object sender, DoWorkEventArgs e) { }
         private void bwpedidoscoleta_DoWork(object sender, DoWorkEventArgs e) { }
         private void bwPedidos2054_DoWork(object sender, DoWorkEventArgs e) { }
+#endif
         private void bwConsultaPortalBelvebex_DoWork(object sender, DoWorkEventArgs e) { }
 
         private void bwComanda_RunWorkerCompleted(object sender, RunWorkerCompletedEventArgs e) { timerComanda.Enabled = true; }

@@ -1,4 +1,3 @@
-using C1.C1Schedule;
 using C1.Win.C1FlexGrid;
 namespace Belvebex
 {

@@ -4,6 +4,7 @@ using C1.Win.C1TrueDBGrid;
 
 using System;
 using System.Collections.Generic;
+using System.ComponentModel;
 using System.Data;
 using System.Drawing;
 using System.Data.OracleClient;

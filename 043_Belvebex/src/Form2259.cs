@@ -75,10 +75,10 @@ namespace Belvebex
         /// </summary>
         private void Form2259_Load(object sender, EventArgs e)
         {
-            Sessao = Belvebex.Properties.BelvebexConecta.Default.Sessao;
+            Sessao = BelvebexConecta.Default.Sessao;
             Classe.Sessao = Sessao;
-            _empresa = Belvebex.Properties.BelvebexConecta.Default.CodigoEmpresa;
-            _filial = Belvebex.Properties.BelvebexConecta.Default.CodigoFilial;
+            _empresa = BelvebexConecta.Default.CodigoEmpresa;
+            _filial = BelvebexConecta.Default.CodigoFilial;
 
             // Until an import or a search defines columns, the grid shows only the header row and
             // one hidden column.
@@ -86,8 +86,8 @@ namespace Belvebex
             fg.Cols[0].Visible = false;
             fg.Rows.Count = 1;
             fg.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
-            descricaoPrograma = global::Belvebex.Properties.Belvebex.Default.DescricaoPrograma;
-            ProgramaExecutar = global::Belvebex.Properties.Belvebex.Default.PathPrograma;
+            descricaoPrograma = Belvebex.Default.DescricaoPrograma;
+            ProgramaExecutar = Belvebex.Default.PathPrograma;
 
             // The picker shows only month and year. Every handler reads it as MM/yyyy, so the day
             // it holds is ignored.
@@ -263,7 +263,7 @@ namespace Belvebex
                                 "sysdate," + LEITURA_ANTERIOR_PT +
                                 "," + LEITURA_ATUAL_PT + "," + CONTADOR_PT + "," + LEITURA_ANTERIOR_COLOR +
                                 "," + LEITURA_ATUAL_COLOR + "," + CONTADOR_COLOR +
-                                ", 'N', :unificar_contrato, :contrato_unificado, :setor," + Belvebex.Properties.BelvebexConecta.Default.codigo_usuario + ")";
+                                ", 'N', :unificar_contrato, :contrato_unificado, :setor," + BelvebexConecta.Default.CodigoUsuario + ")";
 
                             OracleConnection conexaoAbastecimentoOs = Classe.ConexaoBanco();
                             OracleCommand executarComandoAbastecimentoProdutoOs = Classe.ConexaoComando(comandoAbastecimentoProdutoOs);
@@ -322,7 +322,7 @@ namespace Belvebex
                             "sysdate," + LEITURA_ANTERIOR_PT +
                             "," + LEITURA_ATUAL_PT + "," + CONTADOR_PT + "," + LEITURA_ANTERIOR_COLOR +
                             "," + LEITURA_ATUAL_COLOR + "," + CONTADOR_COLOR +
-                            ", 'N', :unificar_contrato, :contrato_unificado, :setor," + Belvebex.Properties.BelvebexConecta.Default.codigo_usuario + ")";
+                            ", 'N', :unificar_contrato, :contrato_unificado, :setor," + BelvebexConecta.Default.CodigoUsuario + ")";
 
                         OracleConnection conexaoAbastecimentoOs = Classe.ConexaoBanco();
                         OracleCommand executarComandoAbastecimentoProdutoOs = Classe.ConexaoComando(comandoAbastecimentoProdutoOs);

@@ -90,6 +90,7 @@ namespace Belvebex
             ExportToExcelML excelML = new ExportToExcelML(this.radGridCfop);
             excelML.ExportVisualSettings = true;
             excelML.SheetName = "CFOP";
+            excelML.ExcelCellFormatting += exporter_ExcelCellFormatting;
             try
             {
                 this.DialogoBox.FileName = "Rel2261_cfop.xls";
@@ -129,6 +130,7 @@ namespace Belvebex
             ExportToExcelML excelML = new ExportToExcelML(radGridParametros);
             excelML.ExportVisualSettings = true;
             excelML.SheetName = "Parametros";
+            excelML.ExcelCellFormatting += exporter_ExcelCellFormatting;
             try
             {
                 this.DialogoBox.FileName = "Rel2261_parametro.xls";

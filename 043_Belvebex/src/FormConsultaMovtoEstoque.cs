@@ -630,7 +630,7 @@ namespace Belvebex
 
             // In the header and footer, tabs split the text into left, centre and right sections,
             // and {0} and {1} become the page number and page count.
-            fg.PrintGrid("rel0217", flags, NomeEmpresa + "  [0217] Faturamento no período de: " +
+            fg.PrintGrid("rel0143", flags, NomeEmpresa + "  [0143] Consulta movimentação do estoque no período de: " +
                                            Convert.ToDateTime(DataInicial_1.Text).ToShortDateString() + " à " +
                                            Convert.ToDateTime(DataFinal_1.Text).ToShortDateString() +
                                            "\t\tImpresso em: " + Convert.ToDateTime(DateTime.Now), "\t - Página {0} de {1}\tBelvebex Tecnologia");

@@ -13,9 +13,6 @@ using C1.Win.C1Command;
 
 using C1.Win.C1Input;
 using Telerik.WinControls.Primitives;
-using Telerik.WinControls.UI.Data;
-using Telerik.WinControls.Export;
-using Telerik.WinControls.Data.FilterExpressions;
 
 using C1.Win.C1InputPanel;
 
@@ -26,14 +23,12 @@ using Telerik.WinControls.UI.Docking;
 
 
 using DevExpress.XtraBars;
-using Telerik.WinControls.UI.GridView;
 using System.Windows.Threading;
 
 using System.Net.Http;
 using ComboBelvebex;
 
 using DevExpress.XtraEditors;
-using DevExpress.XtraBars.Alerter;
 
 
 

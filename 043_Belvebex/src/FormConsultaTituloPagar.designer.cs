@@ -9,7 +9,6 @@ namespace Belvebex
     using System.Drawing;
     using C1.Win;
     using C1.Win.C1TrueDBGrid;
-    using Belvebex.My;
     using System.Data.OracleClient;
     using System.Globalization;
 

@@ -5,7 +5,6 @@ using C1.Win.C1InputPanel;
 using System.Net.Mail;
 using ComboBelvebex;
 using Telerik.WinControls.UI;
-using Belvebex.SistemaFinanceiro.regrasPresentation;
 
 namespace Belvebex
 {

@@ -308,7 +308,7 @@ namespace Belvebex
 
             ds.Tables["crec_titulo_conta_custo"].Clear();
 
-            OracleConnection consulta1 = ClasseBelvebex.Classe.ConexaoBanco();
+            OracleConnection consulta1 = Classe.ConexaoBanco();
             string strsql = "select conta, percentual " +
                             " from cust_rateio_contas " +
                             " where empresa = :empresa and rateio = :rateio" +
@@ -375,7 +375,7 @@ namespace Belvebex
 
             try
             {
-                string strsql = "select F_SIST_PARAMETRO_USUARIODEF(" + ClasseBelvebex.BelvebexConecta.Default.CodigoUsuario + ", 130, 'S') from dual";
+                string strsql = "select F_SIST_PARAMETRO_USUARIODEF(" + BelvebexConecta.Default.CodigoUsuario + ", 130, 'S') from dual";
                 sPermissao = Classe.DBRetornaValor(strsql);
             }
             catch
@@ -442,7 +442,7 @@ namespace Belvebex
                 comando.Parameters.Add("p_filial", OracleType.Number, 3).Value = filial;
                 comando.Parameters.Add("p_titulo", OracleType.VarChar, 20).Value = c1TDBGridTitulos[c1TDBGridTitulos.Row, 1].ToString();
                 comando.Parameters.Add("p_tipo_baixa", OracleType.Number, 20).Value = c1TDBGridTitulosPagto[c1TDBGridTitulosPagto.Row, 19].ToString();
-                comando.Parameters.Add("p_login", OracleType.VarChar, 20).Value = ClasseBelvebex.BelvebexConecta.Default.CodigoUsuario;
+                comando.Parameters.Add("p_login", OracleType.VarChar, 20).Value = BelvebexConecta.Default.CodigoUsuario;
                 comando.Parameters.Add("p_motivo_estorno", OracleType.VarChar, 20).Value = "";
                 comando.Parameters.Add("p_data_baixa", OracleType.DateTime, 20).Value = Convert.ToDateTime(c1TDBGridTitulosPagto[c1TDBGridTitulosPagto.Row, 1].ToString());
                 comando.Parameters.Add("p_valor_pago", OracleType.Number, 20).Value = Convert.ToDouble(c1TDBGridTitulosPagto[c1TDBGridTitulosPagto.Row, 3].ToString());
@@ -538,9 +538,9 @@ namespace Belvebex
                 FormBarraProgresso.Default.Show();
                 FormBarraProgresso.Default.Update();
 
-                ComboBelvebex.ComboCliente(Sessao, ClasseBelvebex.BelvebexConecta.Default.MeuEstilo, ClasseBelvebex.BelvebexConecta.Default.CodigoEmpresa, this.cbcliente, true);
+                ComboBelvebex.ComboCliente(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, this.cbcliente, true);
 
-                Combocliente = ComboBelvebex.DropDownCliente(Sessao, ClasseBelvebex.BelvebexConecta.Default.MeuEstilo, ClasseBelvebex.BelvebexConecta.Default.CodigoEmpresa, this);
+                Combocliente = ComboBelvebex.DropDownCliente(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, this);
 
                 c1TDBGridTitulos.Columns["cliente"].DropDown = Combocliente;
                 c1TDBGridTitulos.Columns["cliente"].ValueItems.Translate = true;
@@ -564,35 +564,35 @@ namespace Belvebex
             {
                 Alimentaclientees();
 
-                ComboBanco = ComboBelvebex.DropDownBanco(Sessao, ClasseBelvebex.BelvebexConecta.Default.MeuEstilo, ClasseBelvebex.BelvebexConecta.Default.CodigoEmpresa, this);
+                ComboBanco = ComboBelvebex.DropDownBanco(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, this);
                 c1TDBGridTitulos.Columns["banco"].DropDown = ComboBanco;
                 c1TDBGridTitulos.Columns["banco"].ValueItems.Translate = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["banco"].ButtonAlways = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["banco"].AutoComplete = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["banco"].AutoDropDown = true;
 
-                ComboCobranca = ComboBelvebex.DropDownCrecCobranca(Sessao, ClasseBelvebex.BelvebexConecta.Default.MeuEstilo, ClasseBelvebex.BelvebexConecta.Default.CodigoEmpresa, this);
+                ComboCobranca = ComboBelvebex.DropDownCrecCobranca(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, this);
                 c1TDBGridTitulos.Columns["cobranca"].DropDown = ComboCobranca;
                 c1TDBGridTitulos.Columns["cobranca"].ValueItems.Translate = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["cobranca"].ButtonAlways = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["cobranca"].AutoComplete = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["cobranca"].AutoDropDown = true;
 
-                ComboMoeda = ComboBelvebex.DropDownSistMoeda(Sessao, ClasseBelvebex.BelvebexConecta.Default.MeuEstilo, ClasseBelvebex.BelvebexConecta.Default.CodigoEmpresa, this);
+                ComboMoeda = ComboBelvebex.DropDownSistMoeda(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, this);
                 c1TDBGridTitulos.Columns["moeda"].DropDown = ComboMoeda;
                 c1TDBGridTitulos.Columns["moeda"].ValueItems.Translate = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["moeda"].ButtonAlways = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["moeda"].AutoComplete = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["moeda"].AutoDropDown = true;
 
-                ComboCondicaoPagto = ComboBelvebex.DropDownComlCondicoesPagto(Sessao, ClasseBelvebex.BelvebexConecta.Default.MeuEstilo, ClasseBelvebex.BelvebexConecta.Default.CodigoEmpresa, this);
+                ComboCondicaoPagto = ComboBelvebex.DropDownComlCondicoesPagto(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, this);
                 c1TDBGridTitulos.Columns["condicao_pagto"].DropDown = ComboCondicaoPagto;
                 c1TDBGridTitulos.Columns["condicao_pagto"].ValueItems.Translate = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["condicao_pagto"].ButtonAlways = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["condicao_pagto"].AutoComplete = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["condicao_pagto"].AutoDropDown = true;
 
-                ComboContaBanco = ComboBelvebex.DropDownContContaBanco(Sessao, ClasseBelvebex.BelvebexConecta.Default.MeuEstilo, ClasseBelvebex.BelvebexConecta.Default.CodigoEmpresa, ClasseBelvebex.BelvebexConecta.Default.CodigoFilial, true, this);
+                ComboContaBanco = ComboBelvebex.DropDownContContaBanco(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, BelvebexConecta.Default.CodigoFilial, true, this);
                 c1TDBGridTitulos.Columns["conta_banco"].DropDown = ComboContaBanco;
                 c1TDBGridTitulos.Columns["conta_banco"].ValueItems.Translate = true;
                 c1TDBGridTitulos.Splits[0].DisplayColumns["conta_banco"].ButtonAlways = true;

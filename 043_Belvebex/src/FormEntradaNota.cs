@@ -1,7 +1,6 @@
 using SControle;
 using ClasseBelvebex;
 using ComboBelvebex;
-using Belvebex.Compras;
 using C1.Win.C1Command;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
@@ -15,7 +14,6 @@ using System.Reflection.Emit;
 using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
 using C1.Win.C1TrueDBGrid;
-using Belvebex.Relatorios.Internos.Relatorios;
 
 namespace Belvebex
 {

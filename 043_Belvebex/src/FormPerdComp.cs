@@ -3,7 +3,6 @@ using System.Data;
 using System.Windows.Forms;
 using ClasseBelvebex;
 using System.IO;
-using Belvebex.Properties;
 using System.Data.OracleClient;
 using System.Data.Sql;
 using System.Data.SqlClient;
@@ -32,17 +31,17 @@ namespace Belvebex
         private void FormPerdComp_Load(object sender, EventArgs e)
         {
             // Session is set on Classe before the first query made through it.
-            Sessao = Belvebex.Properties.BelvebexConecta.Default.Sessao;
+            Sessao = BelvebexConecta.Default.Sessao;
             Classe.Sessao = Sessao;
 
-            _empresa = Belvebex.Properties.BelvebexConecta.Default.CodigoEmpresa;
-            _filial = Belvebex.Properties.BelvebexConecta.Default.CodigoFilial;
+            _empresa = BelvebexConecta.Default.CodigoEmpresa;
+            _filial = BelvebexConecta.Default.CodigoFilial;
 
             // Title suffix in the form "fantasia(empresa/filial)", e.g. fantasia X, empresa 1,
             // filial 2 gives "X(1/2)".
             string retornoEmpresa = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " + _empresa + " and filial = " + _filial + "");
 
-            tituloPrograma = Belvebex.Properties.Belvebex.Default.DescricaoPrograma;
+            tituloPrograma = Belvebex.Default.DescricaoPrograma;
             this.Text = tituloPrograma + " - " + retornoEmpresa;
         }
 

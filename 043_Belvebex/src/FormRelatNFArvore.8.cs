@@ -14,52 +14,6 @@ namespace Belvebex
 {
     public partial class FormRelatNFArvore : Form
     {
-        private C1FlexGrid fg;
-        private C1FlexGrid fgTipoInsc;
-        private C1FlexGrid fgCFOP;
-        private C1FlexGrid fgCidade;
-        private C1FlexGrid fgCidadeProduto;
-        private C1FlexGrid fgCliente;
-        private C1FlexGrid fgCurvaFamiliaProduto;
-        private DataTree.C1FlexDataTree fgEmissao;
-        private C1FlexGrid fgEstado;
-        private C1FlexGrid fgProduto;
-        private C1FlexGrid fgProdutoNFSTIPI;
-        private C1FlexGrid fgRepresentante;
-        private C1FlexGrid fgSituacao;
-        /// <summary>
-        /// Each grid has one collapse level. In this file only bt_contrair_Click changes these, and
-        /// it only lowers them, with 0 as the floor.
-        /// </summary>
-        private int nivelContraidoCidade;
-        private int nivelContraidoEstado;
-        private int nivelContraidoFamilia;
-        private int nivelContraidoSituacao;
-        private C1DockingTabPage GuiaNotas;
-        private C1DockingTabPage GuiaAnaliseFamilia;
-        private C1DockingTabPage GuiaPedidosEmissao;
-        private C1DockingTabPage GuiaPedidosCliente;
-        private C1DockingTabPage GuiaPedidosCidade;
-        private C1DockingTabPage GuiaPedidosEstado;
-        private C1DockingTabPage GuiaPedidosSituacao;
-        private C1DockingTabPage GuiaNFProdutosSTIPI;
-        private C1DockingTabPage GuiaCFOP;
-        private C1DockingTabPage GuiaRepresentante;
-        private C1DockingTabPage GuiaCidadeProduto;
-        private C1DockingTabPage GuiaTipoInsc;
-        /// <summary>
-        /// Fields without an initializer also start at 0, the top level. The first click on an
-        /// untouched grid therefore shows only top-level nodes.
-        /// </summary>
-        private int nivelContraido = 0;
-        private int nivelContraidoTipoInsc = 0;
-        private int nivelContraidoCFOP = 0;
-        private int nivelContraidoCidadeProduto = 0;
-        private int nivelContraidoCliente = 0;
-        private int nivelContraidoEmissao = 0;
-        private int nivelContraidoNFProdutosSTIPI = 0;
-        private int nivelContraidoProduto = 0;
-        private int nivelContraidoRepres = 0;
         /// <summary>
         /// Collapses the grid on the selected tab by one tree level. Each grid keeps its own
         /// counter, so switching tabs leaves the depth of the other grids as it was. The checks are

@@ -314,6 +314,7 @@ namespace Belvebex
             // Keeps the grid's visual formatting in the exported sheet.
             excelExporter.ExportVisualSettings = true;
             excelExporter.SheetName = "CFOP";
+            excelExporter.ExcelCellFormatting += exporter_ExcelCellFormatting;
 
 
             try
@@ -358,6 +359,7 @@ namespace Belvebex
 
             excelExporter.ExportVisualSettings = true;
             excelExporter.SheetName = "Parametros";
+            excelExporter.ExcelCellFormatting += exporter_ExcelCellFormatting;
 
             try
             {

@@ -346,6 +346,7 @@ namespace Belvebex {
 
             //Set the sheet name.
             excelExporter.SheetName = "CFOP";
+            excelExporter.ExcelCellFormatting += exporter_ExcelCellFormatting;
 
             //// ask the user for export file path
             try {
@@ -383,6 +384,7 @@ namespace Belvebex {
 
             //Set the sheet name.
             excelExporter.SheetName = "Parametros";
+            excelExporter.ExcelCellFormatting += exporter_ExcelCellFormatting;
 
             //// ask the user for export file path
             try {

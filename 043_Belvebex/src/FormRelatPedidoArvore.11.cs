@@ -1,4 +1,3 @@
-using FormPedido;
 using SEngenharia;
 using System;
 using System.Collections.Generic;

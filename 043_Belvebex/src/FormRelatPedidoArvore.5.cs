@@ -1,14 +1,11 @@
 using System.Drawing;
 using System.Windows.Forms;
 
-using Componentes;
 
 using C1.Win.C1FlexGrid;
-using C1.Win.C1FlexGrid.Util;
 using C1.Win.C1Command;
 using System.Data.OracleClient;
 using System.Drawing.Printing;
-using ClasseRelatorio;
 using C1.Win.C1Input;
 using System.Data.Sql;
 

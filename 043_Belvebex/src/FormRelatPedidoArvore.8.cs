@@ -1,18 +1,9 @@
 #region Imports
 
 using C1.Win.C1FlexGrid;
-using ClasseFinanceiro;
-using ClasseMarketing;
-using ClassePedidoVenda;
-using Componentes_Padrao;
-using SFinanceiro;
-using SMarketing;
-using SPedidoVenda;
 using System;
 using System.Data.OracleClient;
 using System.Windows.Forms;
-using BelvebexAPI.ClasseBelvebex;
-using BelvebexAPI.SControle;
 
 #endregion
 

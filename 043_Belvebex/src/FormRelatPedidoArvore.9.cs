@@ -14,7 +14,6 @@ using Telerik.WinControls.Layouts;
 using Microsoft.VisualBasic;
 using GridViewSummaryItem = Telerik.WinControls.UI.GridViewSummaryItem;
 using C1.Win.C1Schedule;
-using C1.Win.C1SuperTooltip;
 using System.Net.Mail;
 using System.Net.Http;
 using System.Net.Http.Headers;

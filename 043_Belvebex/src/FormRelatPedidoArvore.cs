@@ -5,11 +5,7 @@ using Microsoft.VisualBasic;
 using C1.Win.C1Command;
 using C1.Win.C1FlexGrid;
 using DevExpress.Utils;
-using DevExpress.Utils.Drawing;
-using DevExpress.Utils.Menu;
-using DevExpress.Utils.Win;
 using DevExpress.XtraBars;
-using DevExpress.XtraBars.Docking;
 using DevExpress.XtraEditors;
 using System.Data.OracleClient;
 
@@ -262,19 +258,6 @@ namespace Belvebex {
           
         }
 
-
-		
-		private static void defaultInstance_FormClosed(object sender, System.Windows.Forms.FormClosedEventArgs e)
-		{
-            // Dropping the reference here makes Default create a fresh form on its next use
-            // instead of returning the disposed one.
-            defaultInstance = null;
-      
-    
-            // Closing this form always sets FormPrincipal.childFormNumber back to zero, whatever
-            // value it held before.
-            FormPrincipal.childFormNumber = 0;
-		}
 
 	}
 }

@@ -3,7 +3,6 @@ using System.Linq;
 using System.Drawing;
 using System.Windows.Forms;
 using System.Data.OracleClient;
-using C1.Win.C1FlexGrid.Util;
 
 namespace Belvebex
 {

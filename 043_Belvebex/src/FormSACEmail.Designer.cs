@@ -27,7 +27,7 @@ namespace Belvebex
         /// the contents of this method with the code editor.
         /// </summary>
         private void InitializeComponent() {
-            System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(Belvebex.FormSACEmail));
+            System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(FormSACEmail));
             this.btnPesqEmails = new System.Windows.Forms.Button();
             this.painelAnexos = new System.Windows.Forms.Panel();
             this.painelCabecalho = new System.Windows.Forms.Panel();

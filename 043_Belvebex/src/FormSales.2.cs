@@ -12,6 +12,7 @@ using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
 using ClasseBelvebex;
 using Newtonsoft.Json;
+using Altera_Status = belvebex.comanda_sales.Altera_Status;
 
 #endregion
 
@@ -345,9 +346,8 @@ namespace Belvebex
                             client0.DefaultRequestHeaders.Accept.Add(new MediaTypeWithQualityHeaderValue("application/json"));
                             client0.DefaultRequestHeaders.Authorization = new AuthenticationHeaderValue("Bearer", token);
 
-                            // The delete result is not checked against the local table, so rows
-                            // stay in coml_pedido_itens_excluido and are sent again on every run.
-                            var message0 = client.DeleteAsync(url0);
+                            // A deleted item leaves coml_pedido_itens_excluido, so it is sent only once.
+                            var message0 = client0.DeleteAsync(url0);
 
                             if (message0.Result.IsSuccessStatusCode)
                             {
@@ -359,17 +359,17 @@ namespace Belvebex
                                 {
                                     // ignored
                                 }
+                                Executa("delete from coml_pedido_itens_excluido where id_sales = :id_sales", "id_sales", reader0["id_sales"].ToString());
                             }
                             else
                             {
-                                try { var resultadoPost1 = message0.Result.Content.ReadAsStringAsync().Result; }
+                                var resultadoPost1 = "";
+                                try { resultadoPost1 = message0.Result.Content.ReadAsStringAsync().Result; }
                                 catch
                                 {
                                     // ignored
                                 }
-                                // The message shows the earlier order list response, not the
-                                // delete response.
-                                MessageBox.Show("BC 1 Erro - " + response);
+                                MessageBox.Show("BC 1 Erro - " + resultadoPost1);
                             }
                         }
                     }

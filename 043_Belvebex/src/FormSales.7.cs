@@ -48,7 +48,7 @@ namespace Belvebex
                     //Resgatar o numero do pedido no bling
 
                     string x_numero = dr.GetString(0);
-                    string url = "https://bling.com.br/Api/v2/pedido/";
+                    string url = url_bling + "pedido/";
                     string tipo_retorno = "/json/?apikey=";
                     // The API token is read from sist_empresa for this empresa/filial on every
                     // order.
@@ -484,7 +484,7 @@ namespace Belvebex
             {
 
                 //Buscar o numero dos pedido da data de hoje
-                String url_pedido_hoje = "https://bling.com.br/Api/v2/pedidos/json/?apikey=";
+                String url_pedido_hoje = url_bling + "pedidos/json/?apikey=";
 
                 String token_bling_filtro = Classe.DBRetornaValor(" select token_bling " +
                                                                                 " from sist_empresa " +

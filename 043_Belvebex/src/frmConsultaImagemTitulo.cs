@@ -10,7 +10,6 @@ using Telerik.WinControls.UI;
 using System.Data.OracleClient;
 using System.Globalization;
 using ClasseBelvebex;
-using Belvebex.UI.Translate;
 using System.Data.SqlClient;
 
 namespace Belvebex

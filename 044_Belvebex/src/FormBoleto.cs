@@ -149,6 +149,8 @@ namespace Belvebex
         ClasseBelvebex.BancoDados _db;
 
         string token = "";
+        // The API's address; the setting UrlFocusNFe of BelvebexCompras.exe.config points it elsewhere.
+        string url_focus = System.Configuration.ConfigurationManager.AppSettings["UrlFocusNFe"] ?? "https://api.focusnfe.com.br/v2/";
         string url_envio = "";
         string minimizado = "";
 
@@ -322,7 +324,7 @@ namespace Belvebex
         private void ciencia()
         {
 
-            url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&pendente_ciencia";
+            url_envio = url_focus + "nfes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&pendente_ciencia";
 
             var webRequest = System.Text.Encoding.ASCII.GetBytes(token);
 
@@ -345,7 +347,7 @@ namespace Belvebex
                     string chave;
                     chave = x.chave_nfe;                    
 
-                    url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas/" + chave + "/manifesto";
+                    url_envio = url_focus + "nfes_recebidas/" + chave + "/manifesto";
 
                     var nfe = new Nfe2();
                     nfe.tipo = "ciencia";
@@ -363,7 +365,7 @@ namespace Belvebex
                             client2.DefaultRequestHeaders.Accept.Add(new MediaTypeWithQualityHeaderValue("application/json"));
                             client2.DefaultRequestHeaders.Authorization = new AuthenticationHeaderValue("Basic", Convert.ToBase64String(webRequest2));
 
-                            var result2 = client.PostAsync(url_envio, content2);
+                            var result2 = client2.PostAsync(url_envio, content2).Result;
 
                     }
 
@@ -493,7 +495,7 @@ namespace Belvebex
                         if (result == DialogResult.Yes)
                         {
 
-                            url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas/" + chave + "/manifesto";
+                            url_envio = url_focus + "nfes_recebidas/" + chave + "/manifesto";
 
                             var nfe = new Nfe2();
                             nfe.tipo = "ciencia";
@@ -896,7 +898,7 @@ namespace Belvebex
             {
 
 
-                url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&pendente_ciencia";
+                url_envio = url_focus + "nfes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&pendente_ciencia";
 
                 using (var client = new HttpClient())
                 {
@@ -919,7 +921,7 @@ namespace Belvebex
                            
                                 chave = x.chave_nfe;
 
-                                url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas/" + chave + "/manifesto";
+                                url_envio = url_focus + "nfes_recebidas/" + chave + "/manifesto";
 
                                 var nfe = new Nfe2();
                                 nfe.tipo = "ciencia";
@@ -935,7 +937,7 @@ namespace Belvebex
                                     ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls | SecurityProtocolType.Tls11 | SecurityProtocolType.Tls12;  // Suporta todos protocolos TLS
                                     client2.DefaultRequestHeaders.Accept.Add(new MediaTypeWithQualityHeaderValue("application/json"));
                                     client2.DefaultRequestHeaders.Authorization = new AuthenticationHeaderValue("Basic", Convert.ToBase64String(webRequest3));
-                                    var result2 = client.PostAsync(url_envio, content2);
+                                    var result2 = client2.PostAsync(url_envio, content2).Result;
                                 }
                             
                         }
@@ -948,7 +950,7 @@ namespace Belvebex
             #endregion
 
 
-            url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&versao=" + versao;
+            url_envio = url_focus + "nfes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&versao=" + versao;
 
             using (var client = new HttpClient())
             {
@@ -1083,7 +1085,7 @@ namespace Belvebex
             }
 
             // ********************************** IMPORTAÇÃO NFE - VERSÃO SEGUINTE *****************************************************************
-            url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&versao=" + VersaoConvertida;
+            url_envio = url_focus + "nfes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&versao=" + VersaoConvertida;
 
             using (var client = new HttpClient())
             {
@@ -1340,7 +1342,7 @@ namespace Belvebex
             versao = Classe.DBRetornaValor(strSql);
             
           
-            url_envio = "https://api.focusnfe.com.br/v2/ctes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&versao=" + versao;
+            url_envio = url_focus + "ctes_recebidas?cnpj=" + _CNPJEmpresaPrestadora + "&versao=" + versao;
 
             try
             {
@@ -1624,7 +1626,7 @@ namespace Belvebex
             if (result == DialogResult.Yes)
             {
 
-                url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas/" + chave + "/manifesto";
+                url_envio = url_focus + "nfes_recebidas/" + chave + "/manifesto";
               
                 if (!"nao_realizada".Equals(cbTipoManifesta.SelectedValue))
                 {
@@ -1742,7 +1744,7 @@ namespace Belvebex
             {
 
                 string cChaveAcesso = tbChaveManifesta.Text;
-                url_envio = "https://api.focusnfe.com.br/v2/nfes_recebidas/" + cChaveAcesso + ".pdf";
+                url_envio = url_focus + "nfes_recebidas/" + cChaveAcesso + ".pdf";
 
                 string path;
                 path = _pastaNFE + cChaveAcesso + ".pdf";
@@ -1772,7 +1774,7 @@ namespace Belvebex
             {
 
                 string cChaveAcesso = tbChaveManifesta.Text;
-                url_envio = "https://api.focusnfe.com.br/v2/ctes_recebidas/" + cChaveAcesso + ".pdf";
+                url_envio = url_focus + "ctes_recebidas/" + cChaveAcesso + ".pdf";
 
                 string path;
                 path = _pastaNFE + cChaveAcesso + ".pdf";

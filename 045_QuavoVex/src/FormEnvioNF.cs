@@ -614,6 +614,7 @@ namespace QuavoVex
 
         private void btConsultaLote_Click(object sender, EventArgs e)
         {
+            this.BuscaLoteMdfe();
         }
 
         /// <summary>

@@ -1226,7 +1226,7 @@ Public Class Form0001
 
     End Sub
 
-    Private Sub c1TDBDropDownEmpresa_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBDropDownEmpresa_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' The company key is the profile, company and branch, each padded to 4, so profile 3,
         ' company 1 and branch 2 give "000300010002". Empresa_Filial uses 3 digits each ("001002")
         ' to match the dropdown's EmpresaFilial. LiberaEmpresadoPerfil builds the same
@@ -1240,7 +1240,7 @@ Public Class Form0001
         VerificaEmpresaLiberada(_empresa, _filial, ChavePk, Empresa_Filial)
     End Sub
 
-    Private Sub c1TDBDropDownParametro_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBDropDownParametro_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
 
         ' This must stay 4 plus 10 digits to match the ChavePK produced by the parameters select.
         Dim ChavePk As String = Me.PerfilConsultado.ToString.PadLeft(4, "0") & c1TDBDropDownParametro.Columns(0).CellValue(c1TDBDropDownParametro.Row).ToString.PadLeft(10, "0")
@@ -1249,14 +1249,14 @@ Public Class Form0001
         VerificaParametroLiberado(_codigo, ChavePk)
     End Sub
 
-    Private Sub c1TDBDropDownPrograma_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBDropDownPrograma_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Same 4 plus 5 digit format as ChecarPrograma.
         Dim ChavePk As String = Me.PerfilConsultado.ToString.PadLeft(4, "0") & c1TDBDropDownPrograma.Columns(0).CellValue(c1TDBDropDownPrograma.Row).ToString.PadLeft(5, "0")
         Dim _programa As Integer = Convert.ToInt16(c1TDBDropDownPrograma.Columns(0).CellValue(c1TDBDropDownPrograma.Row))
         VerificaProgramaLiberado(_programa, ChavePk)
     End Sub
 
-    Private Sub c1TDBDropDownEmpresaPerfil_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBDropDownEmpresaPerfil_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Dropdown columns follow the sist_combo_empresa select: 0 empresa, 1 filial, 2 fantasia,
         ' 3 EmpresaFilial. Profile cells 4, 5 and 6 receive the 6-digit code, the company and the
         ' branch.
@@ -1424,7 +1424,7 @@ Public Class Form0001
 
     End Sub
 
-    Private Sub c1TDBComboPerfilUsuario_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBComboPerfilUsuario_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Choosing a profile copies its defaults onto the user. Combo columns follow the profile
         ' select: 0 codigo, 2 possui_privilegios, 3 empresa, 4 filial, 5 EmpresaFilial, 6
         ' inativa_correntista, 7 permite_chat. User cells 4 to 8, 13 and 14 receive them by
@@ -1460,7 +1460,7 @@ Public Class Form0001
 
     End Sub
 
-    Private Sub c1TDBComboEmpresaUsuario_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBComboEmpresaUsuario_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Combo columns come from the sist_combo_empresa_usuario select: 0 empresa, 1 filial, 3
         ' EmpresaFilial.
         Me.c1TDBGridUsuario.Item(c1TDBGridUsuario.Row, 5) = c1TDBComboEmpresaUsuario.Columns(3).CellValue(c1TDBComboEmpresaUsuario.Row)
@@ -1470,7 +1470,7 @@ Public Class Form0001
 
     End Sub
 
-    Private Sub c1TDBGridParametros_BeforeUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBGridParametros_BeforeUpdate(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' A blank valor cancels the row commit and returns the cursor to column 3, so the row
         ' stays in edit until a value is given.
         If Me.c1TDBGridParametros.Columns("valor").Text.ToString.Length = 0 Then

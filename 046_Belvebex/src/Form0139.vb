@@ -25,9 +25,9 @@ Public Class Form0139
                 ByVal e As System.EventArgs)
         '<>=============================================================================<>
         '||identifica a sessão de trabalho nos servidores de dados
-        Classe.Sessao = BelvebexConecta.My.Settings.Sessao
-        _empresa = BelvebexConecta.My.Settings.CodigoEmpresa
-        _filial = BelvebexConecta.My.Settings.CodigoFilial
+        Classe.Sessao = BelvebexConecta.Default.Sessao
+        _empresa = BelvebexConecta.Default.CodigoEmpresa
+        _filial = BelvebexConecta.Default.CodigoFilial
         '<>=============================================================================<>
         '||identifica a empresa e filial associada ao usuário
         Dim empresaFilialAtual As String
@@ -36,7 +36,7 @@ Public Class Form0139
         empresaFilialAtual = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " & _
                                 _empresa & " and filial = " & _
                                 _filial)
-        tituloPrograma = My.Settings.DescricaoPrograma
+        tituloPrograma = Belvebex.Default.DescricaoPrograma
         Me.Text = tituloPrograma & " - " & empresaFilialAtual
         '<>=============================================================================<>>
         '||carrega combos com matérias-primas.
@@ -267,12 +267,12 @@ Public Class Form0139
         ' the update would shift the count by one.
         qtdeProdutoEspelho = Convert.ToInt32(Classe.DBRetornaValor(_sql))
         'inativa produto
-        _resultado = Classe.DBdml("Update enge_produto set data_inativo = sysdate, login = " & BelvebexConecta.My.Settings.CodigoUsuario & " where empresa = " & _empresa & " and produto = '" & _mp & "'")
+        _resultado = Classe.DBdml("Update enge_produto set data_inativo = sysdate, login = " & BelvebexConecta.Default.CodigoUsuario & " where empresa = " & _empresa & " and produto = '" & _mp & "'")
         'inativa produto espelho
         If (qtdeProdutoEspelho = 1) Then
             ' This branch runs only when that count is exactly 1, so a master product that still
             ' has other active products stays active.
-            _sql = "Update enge_produto_mestre set data_inativo = sysdate, login = " & BelvebexConecta.My.Settings.CodigoUsuario & _
+            _sql = "Update enge_produto_mestre set data_inativo = sysdate, login = " & BelvebexConecta.Default.CodigoUsuario & _
                         " where empresa = " & _empresa & " and codigo in (select b.produto_mestre from enge_produto b where b.empresa = " & _empresa & " and b.produto = '" & _mp & "')"
             ' _resultado is overwritten here, so the success message reflects this update, not the
             ' earlier one.

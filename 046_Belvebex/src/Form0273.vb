@@ -35,12 +35,12 @@ Public Class Form0273
     Dim MeuEstilo As Decimal = 1D
 
     Private Sub Form0273_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        sessao = BelvebexConecta.My.Settings.Sessao
+        sessao = BelvebexConecta.Default.Sessao
         ' Set this before any other Classe call. DropDownBanco below reads Classe.Sessao.
         Classe.Sessao = sessao
-        _empresa = BelvebexConecta.My.Settings.CodigoEmpresa
-        _filial = BelvebexConecta.My.Settings.CodigoFilial
-        tituloPrograma = Belvebex.My.Settings.DescricaoPrograma
+        _empresa = BelvebexConecta.Default.CodigoEmpresa
+        _filial = BelvebexConecta.Default.CodigoFilial
+        tituloPrograma = Belvebex.Default.DescricaoPrograma
         Me.Text = tituloPrograma
 
         adapterCrecCobranca = SFinanceiro.CREC_COBRANCA(sessao)
@@ -103,7 +103,7 @@ Public Class Form0273
         ' New rows added through the grid or navigator start with N.
         ds.Tables("crec_cobranca").Columns("titulo_descontado").DefaultValue = "N"
 
-        ComboBanco = ComboBelvebex.DropDownBanco(Classe.Sessao, BelvebexConecta.My.Settings.MeuEstilo, _empresa, Me)
+        ComboBanco = ComboBelvebex.DropDownBanco(Classe.Sessao, BelvebexConecta.Default.MeuEstilo, _empresa, Me)
 
         c1TDBGridCrecTituloSituacao = Classe.CriaGrade(MeuEstilo)
         painelGradeSituacaoTitulo.Controls.Add(c1TDBGridCrecTituloSituacao)

@@ -19,7 +19,7 @@ Public Class Form1791
     End Sub
 
     Private Sub __Inicializa()
-        Classe.Sessao = BelvebexConecta.Default.Sessao()
+        Classe.Sessao = BelvebexConecta.Default.Sessao
         ControleRegistro = 0
         Classe.MostraPaineis()
         Classe.MostraProcura()

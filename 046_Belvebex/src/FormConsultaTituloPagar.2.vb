@@ -11,8 +11,8 @@ Partial Public Class FormConsultaTituloPagar
 
     Private Sub FormConsultaTituloPagar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Me.Sessao = BelvebexConecta.My.Settings.Sessao
-        Classe.Sessao = BelvebexConecta.My.Settings.Sessao
+        Me.Sessao = BelvebexConecta.Default.Sessao
+        Classe.Sessao = BelvebexConecta.Default.Sessao
 
         Dim BeginDate As String = "01/"
         ' The string is parsed with the current culture, so "01/" is read as the day only where
@@ -32,10 +32,10 @@ Partial Public Class FormConsultaTituloPagar
         BaixaInicial.Value = moIni
         BaixaFinal.Value = lastDayOfMonth
 
-        ComboBelvebex.ComboSituacaoTitulo(Me.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbSituacao, True)
+        ComboBelvebex.ComboSituacaoTitulo(Me.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbSituacao, True)
         cbSituacao.SelectedValue = 0
 
-        ComboBelvebex.ComboComlCondicoesPagto(Me.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbCondicao, True)
+        ComboBelvebex.ComboComlCondicoesPagto(Me.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbCondicao, True)
 
 
         ' Each code is the company and the branch, each padded to three digits. For example,
@@ -43,14 +43,14 @@ Partial Public Class FormConsultaTituloPagar
         ' the current company are listed.
         Dim sql As String = "select to_char(lpad(b.empresa,3,'0')||lpad(b.filial,3,'0')) codigo_empresa,  " _
                            & " b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, " _
-                           & " sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " & BelvebexConecta.My.Settings.CodigoUsuario _
-                           & " and b.empresa = " & BelvebexConecta.My.Settings.CodigoEmpresa
+                           & " sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " & BelvebexConecta.Default.CodigoUsuario _
+                           & " and b.empresa = " & BelvebexConecta.Default.CodigoEmpresa
         ' '000000' keeps the same six-character shape as real codes so it can be the combo value
         ' for "Todas". The ORDER BY sorts on the name column, so "Todas" is placed among the
         ' branch names alphabetically.
         sql = sql & " union all select '000000' codigo_empresa, 'Todas' nome_empresa from dual "
         sql = sql & " order by 2 "
-        My.Settings.PreencherC1Combo(cbFilial, "codigo_empresa", "nome_empresa", sql)
+        Belvebex.Default.PreencherC1Combo(cbFilial, "codigo_empresa", "nome_empresa", sql)
 
         ' Defaults to every branch. A bill passed in from outside may override this below.
         cbFilial.SelectedValue = "000000"
@@ -61,8 +61,8 @@ Partial Public Class FormConsultaTituloPagar
         Try
             sql = " select codigo, descricao " _
                    & " from cust_rateio " _
-                   & " where empresa = " & BelvebexConecta.My.Settings.CodigoEmpresa & " and receita_despesa = 'D'"
-            My.Settings.PreencherC1Combo(cbRateioCusto, "codigo", "descricao", sql)
+                   & " where empresa = " & BelvebexConecta.Default.CodigoEmpresa & " and receita_despesa = 'D'"
+            Belvebex.Default.PreencherC1Combo(cbRateioCusto, "codigo", "descricao", sql)
         Catch
             MessageBox.Show("Tabela cust_rateio não existe em sua base de dados. Por favor contacte o suporte Belvebex")
             Exit Sub
@@ -75,23 +75,23 @@ Partial Public Class FormConsultaTituloPagar
 
         ' A non-empty tituloPagarConsulta means another screen asked to open one specific bill. In
         ' that case the filter is prefilled and only that bill is loaded instead of an empty list.
-        If Not BelvebexConecta.My.Settings.tituloPagarConsulta.Length = 0 Then
-            TxtFiltroTitulo.Text = BelvebexConecta.My.Settings.tituloPagarConsulta
+        If Not BelvebexConecta.Default.tituloPagarConsulta.Length = 0 Then
+            TxtFiltroTitulo.Text = BelvebexConecta.Default.tituloPagarConsulta
             Try
                 ' Built in the same six-digit company+branch form as the combo codes, so it can
                 ' match an entry. Any error here is ignored and the query still runs under the
                 ' default branch.
-                cbFilial.SelectedValue = BelvebexConecta.My.Settings.empresaConsulta.ToString.PadLeft(3, "0"c) & BelvebexConecta.My.Settings.filialConsulta.ToString.PadLeft(3, "0"c)
+                cbFilial.SelectedValue = BelvebexConecta.Default.empresaConsulta.ToString.PadLeft(3, "0"c) & BelvebexConecta.Default.filialConsulta.ToString.PadLeft(3, "0"c)
             Catch
 
             End Try
 
-            PreencheTitulo(BelvebexConecta.My.Settings.tituloPagarConsulta)
+            PreencheTitulo(BelvebexConecta.Default.tituloPagarConsulta)
             ' These settings are cleared only after PreencheTitulo has run. This way the request
             ' is used once, and the next opening falls back to the empty list.
-            BelvebexConecta.My.Settings.tituloPagarConsulta = ""
-            BelvebexConecta.My.Settings.empresaConsulta = 0
-            BelvebexConecta.My.Settings.filialConsulta = 0
+            BelvebexConecta.Default.tituloPagarConsulta = ""
+            BelvebexConecta.Default.empresaConsulta = 0
+            BelvebexConecta.Default.filialConsulta = 0
             ' Bound after PreencheTitulo so the "Titulos" table already exists in ds.
             c1TDBGridTitulos.DataSource = ds.Tables("Titulos")
             NavTitulos.DataSource = ds.Tables("Titulos")
@@ -305,7 +305,7 @@ Partial Public Class FormConsultaTituloPagar
 
         ' The payments table is filled before SetDataBinding so its named columns exist when
         ' captions and formats are applied.
-        PreenchePagtosTitulo(BelvebexConecta.My.Settings.CodigoFilial.ToString, "1nao")
+        PreenchePagtosTitulo(BelvebexConecta.Default.CodigoFilial.ToString, "1nao")
         c1TDBGridTitulosPagto.AllowAddNew = False
         c1TDBGridTitulosPagto.AllowDelete = False
         c1TDBGridTitulosPagto.AllowUpdate = False
@@ -502,7 +502,7 @@ Partial Public Class FormConsultaTituloPagar
         ' Sorting on to_char(codigo) is textual, so "10" comes before "2".
         sql = " select codigo, lpad(' ', length(codigo), ' ') || titulo ||' ('||codigo||')' desc_titulo " _
             & " from cust_plano_contas " _
-            & " where empresa = " & BelvebexConecta.My.Settings.CodigoEmpresa _
+            & " where empresa = " & BelvebexConecta.Default.CodigoEmpresa _
             & " order by to_char(codigo)"
         ' Filled into the shared data set under "cust_plano_contas", which is the table the
         ' dropdown below reads.
@@ -540,10 +540,10 @@ Partial Public Class FormConsultaTituloPagar
 
         ' These are filled after their SelectedValue bindings were added above. A bound value only
         ' shows once the matching entry exists in the list.
-        ComboBelvebex.ComboSimNao(Me.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbCalculaCOFINS)
-        ComboBelvebex.ComboSimNao(Me.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbCalculaCSLL)
-        ComboBelvebex.ComboSimNao(Me.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbCalculaIR)
-        ComboBelvebex.ComboSimNao(Me.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbCalculaPIS)
+        ComboBelvebex.ComboSimNao(Me.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbCalculaCOFINS)
+        ComboBelvebex.ComboSimNao(Me.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbCalculaCSLL)
+        ComboBelvebex.ComboSimNao(Me.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbCalculaIR)
+        ComboBelvebex.ComboSimNao(Me.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbCalculaPIS)
 
         ' Handlers are attached only after all grids are bound and configured. Row, column and
         ' cell events raised while loading therefore do not reach them.

@@ -17,7 +17,7 @@ Partial Public Class FormConsultaTituloPagar
             Return ok
         End If
 
-        Dim conn As OracleConnection = ConexaoBanco()
+        Dim conn As OracleConnection = Classe.ConexaoBanco()
         Dim sql As String
 
         'Grava os dados do título
@@ -381,7 +381,7 @@ Partial Public Class FormConsultaTituloPagar
         End If
         ' Any cost rows already shown for the bill are replaced by the chosen split.
         ds.Tables("cpag_titulo_conta_custo").Clear()
-        Dim conn As OracleConnection = ConexaoBanco()
+        Dim conn As OracleConnection = Classe.ConexaoBanco()
         Dim sql As String
         sql = "select conta, percentual " & _
               " from cust_rateio_contas " & _
@@ -444,11 +444,11 @@ Partial Public Class FormConsultaTituloPagar
 
         dataEstornar = formTelaConfirmaEstornoPagto.retornodataEstorno
 
-        Dim cm As OracleCommand = ConexaoComando("pkgBelvebex.p_cpag_estorna_pagto")
+        Dim cm As OracleCommand = Classe.ConexaoComando("pkgBelvebex.p_cpag_estorna_pagto")
 
         Classe.Sessao = BelvebexConecta.Default.Sessao
 
-        Dim conn As OracleConnection = ConexaoBanco()
+        Dim conn As OracleConnection = Classe.ConexaoBanco()
         cm.Connection = conn
         cm.CommandType = CommandType.StoredProcedure
         Try
@@ -550,7 +550,7 @@ Partial Public Class FormConsultaTituloPagar
 
             Dim sql As String = "select count(*) from v_cpag_fornecedor "
 
-            totalFornecedores = RetornaNumero(sql)
+            totalFornecedores = Classe.RetornaNumero(sql)
 
             FormBarraProgresso.Default.MaximoBarra = Convert.ToInt32(totalFornecedores)
             FormBarraProgresso.Default.LblBarraProgresso.Text = "Alimentando tabela com " & totalFornecedores & " fornecedores..."

@@ -58,8 +58,8 @@ Partial Public Class FormCorrentista
         ' The program code in the settings decides which tabs are shown and which correspondent
         ' type this form edits. A non-numeric setting makes Convert.ToInt32 throw and the load
         ' stops here.
-        codigoPrograma = Convert.ToInt32(My.Settings.CodigoPrograma)
-        Me.Text = My.Settings.DescricaoPrograma
+        codigoPrograma = Convert.ToInt32(Belvebex.Default.CodigoPrograma)
+        Me.Text = Belvebex.Default.DescricaoPrograma
         ' One entry per possible day of the month, 1 through 31.
         For i As Integer = 1 To 31
             ch_dias_do_mes.Items.Add(i.ToString())
@@ -93,7 +93,7 @@ Partial Public Class FormCorrentista
 
         ' The session has to be set on Classe before the grids, combos and adapters below are
         ' created and filled, since they all receive or use it.
-        Sessao = BelvebexConecta.My.Settings.Sessao
+        Sessao = BelvebexConecta.Default.Sessao
         Classe.Sessao = Sessao
 
         codigoConsultar = "-1"
@@ -151,33 +151,33 @@ Partial Public Class FormCorrentista
         AddHandler c1TDBGridPesquisa.RowColChange, AddressOf c1TDBGridPesquisa_RowColChange
         AddHandler c1TDBGridPesquisa.AfterFilter, AddressOf c1TDBGridPesquisa_Filter
 
-        Me.ComboBelvebex.ComboGrupoEconomico(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbGrupoEconomico)
-        Me.ComboBelvebex.ComboCidade(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbCidade)
-        Me.ComboBelvebex.ComboBanco(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbBanco)
+        Me.ComboBelvebex.ComboGrupoEconomico(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbGrupoEconomico)
+        Me.ComboBelvebex.ComboCidade(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbCidade)
+        Me.ComboBelvebex.ComboBanco(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbBanco)
         ' From here on, the calls go to a new ComboBelvebex instance. The group, city and bank
         ' combos above were filled by the previous one.
         Me.ComboBelvebex = New ComboBelvebex.ComboBelvebex()
-        Me.ComboBelvebex.ComboBanco(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbBancoAlternativo)
-        Me.ComboBelvebex.ComboTipoFornecedor(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbFornTipo)
-        Me.ComboBelvebex.ComboCpagModalidadeFornecedor(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbFornModalidade)
-        Me.ComboBelvebex.ComboComlCondicoesPagto(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbFornCondicaoPagto, False)
-        Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbFornVeiculoProprio)
-        Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbFornAtivo)
-        Me.ComboBelvebex.ComboContaContabil(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbFornContaContabil)
-        Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbContAtivo)
-        Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CorrCbOptanteSimples)
+        Me.ComboBelvebex.ComboBanco(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbBancoAlternativo)
+        Me.ComboBelvebex.ComboTipoFornecedor(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbFornTipo)
+        Me.ComboBelvebex.ComboCpagModalidadeFornecedor(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbFornModalidade)
+        Me.ComboBelvebex.ComboComlCondicoesPagto(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbFornCondicaoPagto, False)
+        Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbFornVeiculoProprio)
+        Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbFornAtivo)
+        Me.ComboBelvebex.ComboContaContabil(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbFornContaContabil)
+        Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbContAtivo)
+        Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CorrCbOptanteSimples)
         ' The representative choice lists are filled only for program 233. Their SelectedValue
         ' bindings further down are added for every program.
         If codigoPrograma = 233 Then
-            Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbReprAtivo)
-            Me.ComboBelvebex.ComboContaContabil(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbReprContaContabil)
-            Me.ComboBelvebex.ComboTipoRepresentante(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbReprTipo)
-            Me.ComboBelvebex.ComboTipoComissao(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbReprTipoComissao)
-            Me.ComboBelvebex.ComboSupervisorVendas(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbReprSupervisor)
-            Me.ComboBelvebex.ComboGerenteVendas(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbReprGerente)
-            Me.ComboBelvebex.ComboUsuario(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, CbReprUsuario)
-            Me.ComboBelvebex.ComboTabelaPreco(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, BelvebexConecta.My.Settings.CodigoFilial, CbReprTabelaPreco)
-            Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbFerias)
+            Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbReprAtivo)
+            Me.ComboBelvebex.ComboContaContabil(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbReprContaContabil)
+            Me.ComboBelvebex.ComboTipoRepresentante(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbReprTipo)
+            Me.ComboBelvebex.ComboTipoComissao(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbReprTipoComissao)
+            Me.ComboBelvebex.ComboSupervisorVendas(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbReprSupervisor)
+            Me.ComboBelvebex.ComboGerenteVendas(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbReprGerente)
+            Me.ComboBelvebex.ComboUsuario(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbReprUsuario)
+            Me.ComboBelvebex.ComboTabelaPreco(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, BelvebexConecta.Default.CodigoFilial, CbReprTabelaPreco)
+            Me.ComboBelvebex.ComboSimNao(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbFerias)
         End If
 
 
@@ -316,7 +316,7 @@ Partial Public Class FormCorrentista
 
         ' Each detail grid follows the same steps: create it, add it to its panel, fill its table,
         ' bind it, then set captions, hidden columns and the dropdown for the editable column.
-        c1TDBGridAtividadesMunicipais = Classe.CriaGrade(BelvebexConecta.My.Settings.MeuEstilo)
+        c1TDBGridAtividadesMunicipais = Classe.CriaGrade(BelvebexConecta.Default.MeuEstilo)
         PainelAtividadesMunicipais.Controls.Add(c1TDBGridAtividadesMunicipais)
 
         adapterAtividadesMunicipais = Me.SControle.SIST_CORRENTISTA_ATIVIDADE(Sessao)
@@ -345,7 +345,7 @@ Partial Public Class FormCorrentista
 
         ' The activity dropdown is built for the city selected in CbCidade at this point, before
         ' any record is loaded. Convert.ToInt32 gives 0 when SelectedValue is Nothing.
-        ComboAtividadeCorrentista = Me.ComboBelvebex.DropDownFiscAtividadeMunicipal(Sessao, BelvebexConecta.My.Settings.MeuEstilo, Convert.ToInt32(CbCidade.SelectedValue), Me)
+        ComboAtividadeCorrentista = Me.ComboBelvebex.DropDownFiscAtividadeMunicipal(Sessao, BelvebexConecta.Default.MeuEstilo, Convert.ToInt32(CbCidade.SelectedValue), Me)
         c1TDBGridAtividadesMunicipais.Columns("atividade").DropDown = ComboAtividadeCorrentista
         ' Translate makes the cell show the dropdown's text for the stored code instead of the raw
         ' code.
@@ -353,7 +353,7 @@ Partial Public Class FormCorrentista
         ' ButtonAlways shows the dropdown button on every row, not only on the cell being edited.
         c1TDBGridAtividadesMunicipais.Splits(0).DisplayColumns("atividade").ButtonAlways = True
 
-        c1TDBGridVeiculosFornecedor = Classe.CriaGrade(BelvebexConecta.My.Settings.MeuEstilo)
+        c1TDBGridVeiculosFornecedor = Classe.CriaGrade(BelvebexConecta.Default.MeuEstilo)
         PainelVeiculosTransportador.Controls.Add(c1TDBGridVeiculosFornecedor)
 
         adapterVeiculosFornecedor = Me.SControle.CPAG_FORNECEDOR_VEICULO(Sessao)
@@ -382,13 +382,13 @@ Partial Public Class FormCorrentista
 
         Cols("veiculo").Width = 300
 
-        ComboVeiculoFornecedor = Me.ComboBelvebex.DropDownCpagVeiculo(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, Me)
+        ComboVeiculoFornecedor = Me.ComboBelvebex.DropDownCpagVeiculo(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, Me)
         c1TDBGridVeiculosFornecedor.Columns("veiculo").DropDown = ComboVeiculoFornecedor
         c1TDBGridVeiculosFornecedor.Columns("veiculo").ValueItems.Translate = True
         c1TDBGridVeiculosFornecedor.Splits(0).DisplayColumns("veiculo").ButtonAlways = True
 
         ' grade de regioes do representante (VENDEDOR)
-        c1TDBGridRegioesRepresentante = Classe.CriaGrade(BelvebexConecta.My.Settings.MeuEstilo)
+        c1TDBGridRegioesRepresentante = Classe.CriaGrade(BelvebexConecta.Default.MeuEstilo)
         painelRepresRegiao.Controls.Add(c1TDBGridRegioesRepresentante)
 
         adapterRegiaoRepresentante = Me.SControle.COML_REPRES_REGIAO(Sessao)
@@ -413,7 +413,7 @@ Partial Public Class FormCorrentista
 
         Cols("regiao").Width = 300
 
-        ComboRegiaoRepres = Me.ComboBelvebex.DropDownRegiao(Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, Me)
+        ComboRegiaoRepres = Me.ComboBelvebex.DropDownRegiao(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, Me)
         c1TDBGridRegioesRepresentante.Columns("regiao").DropDown = ComboRegiaoRepres
         c1TDBGridRegioesRepresentante.Columns("regiao").ValueItems.Translate = True
         c1TDBGridRegioesRepresentante.Splits(0).DisplayColumns("regiao").ButtonAlways = True

@@ -303,7 +303,7 @@ Partial Public Class FormCorrentista
         ConsultaCorrentista()
     End Sub
 
-    Private Sub c1TDBGridPesquisa_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles c1TDBGridPesquisa.RowColChange
+    Private Sub c1TDBGridPesquisa_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             ' The record reloads only when the first column of the current row differs from
             ' codigoSelecionado. Pending changes are checked before the reload.
@@ -315,7 +315,7 @@ Partial Public Class FormCorrentista
         End Try
     End Sub
 
-    Private Sub c1TDBGridPesquisa_Filter(ByVal sender As Object, ByVal e As System.EventArgs) Handles c1TDBGridPesquisa.Filter
+    Private Sub c1TDBGridPesquisa_Filter(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             ' Clearing the code makes ConsultaCorrentista take the record from the grid's current
             ' row after filtering.
@@ -442,7 +442,7 @@ Partial Public Class FormCorrentista
         End If
     End Sub
 
-    Private Sub BtInserirFornecedor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtInserirFornecedor.Click
+    Private Sub BtInserirFornecedor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.cmFornecedor.AddNew()
         Me.painelClassificacaoFornecedor.Enabled = True
         Me.PainelVeiculosTransportador.Enabled = True
@@ -452,14 +452,14 @@ Partial Public Class FormCorrentista
         Me.CbFornVeiculoProprio.SelectedValue = "N"
     End Sub
 
-    Private Sub BtInserirContabilista_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtInserirContabilista.Click
+    Private Sub BtInserirContabilista_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.cmContador.AddNew()
         Me.PainelContador.Enabled = True
         Me.painelInsereContabilista.Enabled = False
         Me.CbContAtivo.SelectedValue = "S"
     End Sub
 
-    Private Sub CorrCpfCnpj_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles CorrCpfCnpj.Validated
+    Private Sub CorrCpfCnpj_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
         ValidaCPFCNPJ()
     End Sub
 
@@ -573,7 +573,7 @@ Partial Public Class FormCorrentista
 
     End Sub
 
-    Private Sub CorrInscEstadual_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles CorrInscEstadual.Validated
+    Private Sub CorrInscEstadual_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
         ValidaInscEstadual()
     End Sub
 

@@ -28,7 +28,7 @@ Partial Public Class FormCorrentista
     ''' </summary>
     Private ds As New DataSet
     Private Cols As C1.Win.C1TrueDBGrid.C1DisplayColumnCollection
-    Private Colunas As C1.Win.C1List.C1DisplayColumnCollection
+    Private Colunas As C1.Win.C1TrueDBGrid.C1DisplayColumnCollection
     ''' <summary>
     ''' X and Y are the cursor position at the moment the form object is constructed. They are not
     ''' updated afterwards.
@@ -78,13 +78,13 @@ Partial Public Class FormCorrentista
 #Region "Controles"
     Private components As System.ComponentModel.IContainer
     Private c1PainelNavegaCorrentista As C1.Win.C1InputPanel.C1InputPanel
-    Private BtGravar As C1.Win.C1InputPanel.InputButton
-    Private BtPrimeiro As C1.Win.C1InputPanel.InputButton
-    Private BtAnterior As C1.Win.C1InputPanel.InputButton
+    Private WithEvents BtGravar As C1.Win.C1InputPanel.InputButton
+    Private WithEvents BtPrimeiro As C1.Win.C1InputPanel.InputButton
+    Private WithEvents BtAnterior As C1.Win.C1InputPanel.InputButton
     Private NavConsultaCorrentista As C1.Win.C1InputPanel.InputDataNavigator
-    Private BtProximo As C1.Win.C1InputPanel.InputButton
-    Private BtUltimo As C1.Win.C1InputPanel.InputButton
-    Private BtInserir As C1.Win.C1InputPanel.InputButton
+    Private WithEvents BtProximo As C1.Win.C1InputPanel.InputButton
+    Private WithEvents BtUltimo As C1.Win.C1InputPanel.InputButton
+    Private WithEvents BtInserir As C1.Win.C1InputPanel.InputButton
     Private LblObs As System.Windows.Forms.Label
     Private CorrOBS As C1.Win.C1Input.C1TextBox
     Private PainelGuias As System.Windows.Forms.Panel

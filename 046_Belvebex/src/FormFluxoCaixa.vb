@@ -326,7 +326,7 @@ Public Class FormFluxoCaixa
     End Sub
 
 
-    Private Sub c1TDBDropDownConta_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBDropDownConta_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         c1TDBGridSaldo.Item(c1TDBGridSaldo.Row, 0) = _empresa
         ' Dropdown indexes follow the SqlConta column order (0 descricao, 1 codigo, 3 filial).
         ' Grid positions 0, 1, 2 and 4 follow the saldo adapter's columns, so reordering either
@@ -336,7 +336,7 @@ Public Class FormFluxoCaixa
         c1TDBGridSaldo.Item(c1TDBGridSaldo.Row, 4) = c1TDBDropDownConta.Columns(0).CellValue(c1TDBDropDownConta.Row)
     End Sub
 
-    Private Sub c1TDBDropDownContaPrevisao_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBDropDownContaPrevisao_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         c1TDBGridPrevisao.Item(c1TDBGridPrevisao.Row, 0) = _empresa
         ' Same dropdown indexes as the saldo grid, with grid positions 0 to 2 following the
         ' previsão adapter's columns.

@@ -29,7 +29,7 @@ Public Class FormGrafico
                     & "select 13 codigo, 'Funil' nome from dual union all " _
                     & "select 14 codigo, 'Pirâmide' nome from dual  order by 2"
 
-        PreencherCbo(cbTipoGrafico, "codigo", "nome", Cbo1SQL)
+        Belvebex.Default.PreencherCbo(cbTipoGrafico, "codigo", "nome", Cbo1SQL)
 
         ' Code 14 is Pyramid, the same type the designer gives Series1. The initial selection and
         ' the chart agree without running the handler.

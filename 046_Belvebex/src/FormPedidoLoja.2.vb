@@ -62,8 +62,8 @@ Partial Public Class FormPedidoLoja
         fg.Rows.Count = 1
         fg.VisualStyle = VisualStyle.Office2007Blue
 
-        descricaoPrograma = My.Settings.DescricaoPrograma
-        ProgramaExecutar = My.Settings.PathPrograma
+        descricaoPrograma = Belvebex.Default.DescricaoPrograma
+        ProgramaExecutar = Belvebex.Default.PathPrograma
 
         fg(0, 1) = "Produto"
         fg(0, 2) = "Descrição"

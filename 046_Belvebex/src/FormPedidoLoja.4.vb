@@ -96,7 +96,7 @@ Partial Public Class FormPedidoLoja
     ''' Offers to save pending changes first. A blank order number opens the order list; otherwise
     ''' it loads that order.
     ''' </summary>
-    Private Sub button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btConsultaPedido.Click
+    Private Sub button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         ConsultouCliente = True
         LblControleCFOP.Visible = False
@@ -384,14 +384,14 @@ Partial Public Class FormPedidoLoja
         CalculaFG()
     End Sub
 
-    Private Sub btConsultarCliente_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btConsultarCliente.Click
+    Private Sub btConsultarCliente_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ConsultouCliente = True
         c1TDBGridConsultaCliente.BringToFront()
         c1TDBGridConsultaCliente.Show()
     End Sub
 
-    Private Sub btConsultaProduto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btConsultaProduto.Click
+    Private Sub btConsultaProduto_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ' Clears any lot picked earlier so it is not carried into the next product.
         _loteQtde = 0
@@ -410,7 +410,7 @@ Partial Public Class FormPedidoLoja
     ''' Saves header and items before printing so the report reads the current data. Resetting
     ''' inserirClicado stops the unsaved-order prompt.
     ''' </summary>
-    Private Sub btImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btImprimir.Click
+    Private Sub btImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         GravarCabecalhoPedido()
         GravarPedidoItens()
@@ -421,13 +421,13 @@ Partial Public Class FormPedidoLoja
         ' The initial and final order are the same number, so the report covers one order. The
         ' title is wrapped in double quotes because it may contain spaces.
         varParametros = " module='" & Classe.PathBelvebex & varRelatorio _
-            & "' USERID='" & My.Settings.StringConexao & "'" _
+            & "' USERID='" & Belvebex.Default.StringConexao & "'" _
             & "  p_empresa=" & _empresa _
             & "  p_filial=" & _filialPedido _
             & "  p_pedido_inicial='" & pdNumero.Text & "'" _
             & " p_pedido_final='" & pdNumero.Text & "'" _
             & " p_pedido='" & pdNumero.Text & "'" _
-            & " p_login=" & My.Settings.CodigoUsuario _
+            & " p_login=" & BelvebexConecta.Default.CodigoUsuario _
             & "  p_titulo_programa=" & Convert.ToChar(34) & descricaoPrograma & Convert.ToChar(34) & " "
         Classe.GeraRelatorioReports(varParametros)
     End Sub
@@ -436,7 +436,7 @@ Partial Public Class FormPedidoLoja
     ''' Blocks quotes, payment methods without a settlement type, and orders not open. For branches
     ''' below 500 with invoicing enabled, it also resolves the CFOP before finalizing.
     ''' </summary>
-    Private Sub btFinalizar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btFinalizar.Click
+    Private Sub btFinalizar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim varSQL As String = ""
         ' If either parameter lookup fails, it defaults to "S".
         Try
@@ -597,7 +597,7 @@ Partial Public Class FormPedidoLoja
                 cmd.Parameters.Add("p_empresa", System.Data.OracleClient.OracleType.Number, 5).Value = _empresa
                 cmd.Parameters.Add("p_filial", System.Data.OracleClient.OracleType.Number, 5).Value = _filialPedido
                 cmd.Parameters.Add("p_pedido", System.Data.OracleClient.OracleType.VarChar, 20).Value = TxtPedidoGravar.Text
-                cmd.Parameters.Add("p_login", System.Data.OracleClient.OracleType.Number, 15).Value = My.Settings.CodigoUsuario
+                cmd.Parameters.Add("p_login", System.Data.OracleClient.OracleType.Number, 15).Value = BelvebexConecta.Default.CodigoUsuario
                 ' Sent as null. The procedure returns the title through p_titulo_padrao_retorno.
                 cmd.Parameters.Add("p_titulo_padrao", System.Data.OracleClient.OracleType.Number, 15).Value = DBNull.Value
                 cmd.Parameters.Add("p_tipo_pedido", System.Data.OracleClient.OracleType.Number, 5).Value = _tipoPedido
@@ -634,7 +634,7 @@ Partial Public Class FormPedidoLoja
                                 ' The session is quoted because it may contain spaces. The
                                 ' invoicing program receives the order's branch, not the login
                                 ' branch.
-                                varParamFilho = "-s" & Convert.ToChar(34) & My.Settings.Sessao & Convert.ToChar(34) & " -p" & ProgramaExecutar & " -e" & _empresa & " -f" & _filialPedido & " -u" & My.Settings.CodigoUsuario
+                                varParamFilho = "-s" & Convert.ToChar(34) & BelvebexConecta.Default.Sessao & Convert.ToChar(34) & " -p" & ProgramaExecutar & " -e" & _empresa & " -f" & _filialPedido & " -u" & BelvebexConecta.Default.CodigoUsuario
                                 Try
                                     ' The executable is looked up next to this application. If it
                                     ' is missing, the start fails into the Catch.

@@ -35,7 +35,7 @@ Partial Public Class FormPedidoLoja
         adapterComboCFOP.Fill(ds, "sist_combo_cfop")
         ' Every call builds a new grid instance, adds it to the header panel and attaches the
         ' handlers to that instance.
-        c1TDBGridConsultaCFOP = Classe.CriaGrade(BelvebexConecta.My.Settings.MeuEstilo)
+        c1TDBGridConsultaCFOP = Classe.CriaGrade(BelvebexConecta.Default.MeuEstilo)
         painelCabecalho.Controls.Add(c1TDBGridConsultaCFOP)
         c1TDBGridConsultaCFOP.Width = 900
         c1TDBGridConsultaCFOP.DataSource = ds.Tables("sist_combo_cfop")
@@ -106,7 +106,7 @@ Partial Public Class FormPedidoLoja
                     _comm.Parameters.Add("p_empresa", OracleType.Number, 5).Value = _empresa
                     _comm.Parameters.Add("p_filial", OracleType.Number, 5).Value = _filialPedido
                     _comm.Parameters.Add("p_pedido", OracleType.VarChar, 20).Value = TxtPedidoGravar.Text
-                    _comm.Parameters.Add("p_login", OracleType.Number, 10).Value = BelvebexConecta.My.Settings.CodigoUsuario
+                    _comm.Parameters.Add("p_login", OracleType.Number, 10).Value = BelvebexConecta.Default.CodigoUsuario
                     _comm.Parameters.Add("p_mensagem", OracleType.VarChar, 500).Direction = ParameterDirection.Output
                     _comm.Parameters.Add("p_controle_retorno", OracleType.Number, 20).Direction = ParameterDirection.Output
                     ' The procedure reports its outcome through p_controle_retorno and p_mensagem.
@@ -161,7 +161,7 @@ Partial Public Class FormPedidoLoja
                     _comm.Parameters.Add("p_empresa", OracleType.Number, 5).Value = _empresa
                     _comm.Parameters.Add("p_filial", OracleType.Number, 5).Value = _filialPedido
                     _comm.Parameters.Add("p_pedido", OracleType.VarChar, 20).Value = TxtPedidoGravar.Text
-                    _comm.Parameters.Add("p_login", OracleType.Number, 10).Value = BelvebexConecta.My.Settings.CodigoUsuario
+                    _comm.Parameters.Add("p_login", OracleType.Number, 10).Value = BelvebexConecta.Default.CodigoUsuario
                     _comm.Parameters.Add("p_mensagem", OracleType.VarChar, 500).Direction = ParameterDirection.Output
                     _comm.Parameters.Add("p_controle_retorno", OracleType.Number, 20).Direction = ParameterDirection.Output
                     _Conn.Open()
@@ -257,8 +257,8 @@ Partial Public Class FormPedidoLoja
         fmb._filial = _filial
         fmb.tituloPadrao = _tituloPadrao
         fmb.Sessao = Classe.Sessao
-        fmb._codigoUsuario = BelvebexConecta.My.Settings.CodigoUsuario
-        fmb.StringConexao = My.Settings.StringConexao
+        fmb._codigoUsuario = BelvebexConecta.Default.CodigoUsuario
+        fmb.StringConexao = Belvebex.Default.StringConexao
         fmb.tituloPrograma = "Impressão de boletos"
         fmb.gerarPDF = False
         ' The path is named after the order number even though gerarPDF is False.

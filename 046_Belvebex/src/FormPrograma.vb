@@ -414,7 +414,7 @@ Public Class FormPrograma
     ''' Runs when a parameter row is committed. Both checks run in turn, and either one cancels the
     ''' commit, so the row stays in edit until it is corrected.
     ''' </summary>
-    Private Sub c1TDBGridParametrosRelatorio_BeforeUpdate(sender As System.Object, e As C1.Win.C1TrueDBGrid.CancelEventArgs)
+    Private Sub c1TDBGridParametrosRelatorio_BeforeUpdate(sender As System.Object, e As System.ComponentModel.CancelEventArgs)
         'Verifica se o tamanho do campo está dento dos padrões
 
         If Not c1TDBGridParametrosRelatorio.Columns("tamanho_campo").Text.ToString().Length > 0 Then

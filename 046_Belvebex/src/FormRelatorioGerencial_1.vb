@@ -121,7 +121,7 @@ Public Class FormRelatorioGerencial_1
     ''' </summary>
     Private Sub FormRelatorioGerencial_1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Classe.Sessao = BelvebexConecta.My.Settings.Sessao
+        Classe.Sessao = BelvebexConecta.Default.Sessao
         Dim InicioMes As Date
         Dim FinalMes As Date
         InicioMes = Convert.ToDateTime("01/" & Date.Now.Month.ToString & "/" & Date.Now.Year.ToString)
@@ -129,7 +129,7 @@ Public Class FormRelatorioGerencial_1
         data_inicial.Value = InicioMes
         data_final.Value = FinalMes
 
-        _empresa = BelvebexConecta.My.Settings.CodigoEmpresa
+        _empresa = BelvebexConecta.Default.CodigoEmpresa
 
         ' The user's branches of the current company are joined with the -1 'Todas as filiais' row
         ' and ordered by the display name.
@@ -138,33 +138,33 @@ Public Class FormRelatorioGerencial_1
                                 " from sist_empresa_usuario a, sist_empresa b" & _
                                 " where(a.empresa = b.empresa)" & _
                                 " and a.filial = b.filial" & _
-                                " and a.usuario = " & BelvebexConecta.My.Settings.CodigoUsuario & _
+                                " and a.usuario = " & BelvebexConecta.Default.CodigoUsuario & _
                                 " and b.empresa = " & _empresa & _
                                 " union all" & _
                                 " select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual " & _
                                 " order by 2"
 
-        Belvebex.My.Settings.PreencherC1Combo(cbFilial, "codigo_empresa", "nome_empresa", Script)
+        Belvebex.Default.PreencherC1Combo(cbFilial, "codigo_empresa", "nome_empresa", Script)
         cbFilial.SelectedValue = -1
 
         Script = "select -1 codigo, 'Todos' nome from dual " & _
                                 " order by 2"
-        Belvebex.My.Settings.PreencherC1Combo(cbFornecedor, "codigo", "nome", Script)
+        Belvebex.Default.PreencherC1Combo(cbFornecedor, "codigo", "nome", Script)
         cbFornecedor.SelectedValue = -1
 
         Script = "select -1 codigo, 'Todos' nome from dual " & _
                                 " order by 2"
-        Belvebex.My.Settings.PreencherC1Combo(cbCliente, "codigo", "nome", Script)
+        Belvebex.Default.PreencherC1Combo(cbCliente, "codigo", "nome", Script)
         cbCliente.SelectedValue = -1
 
         Script = "select -1 codigo, 'Todos' nome from dual " & _
                                 " order by 2"
-        Belvebex.My.Settings.PreencherC1Combo(cbRepresentante, "codigo", "nome", Script)
+        Belvebex.Default.PreencherC1Combo(cbRepresentante, "codigo", "nome", Script)
         cbRepresentante.SelectedValue = -1
 
         Script = "select -1 codigo, 'Todos' nome from dual " & _
                                 " order by 2"
-        Belvebex.My.Settings.PreencherC1Combo(cbFamiliaVenda, "codigo", "nome", Script)
+        Belvebex.Default.PreencherC1Combo(cbFamiliaVenda, "codigo", "nome", Script)
         cbFamiliaVenda.SelectedValue = -1
 
         ' Fills the financial tab on open with the current month and every filter at -1.
@@ -643,7 +643,7 @@ Public Class FormRelatorioGerencial_1
         _flex.PrintParameters.FooterFont = New Font("Arial Narrow", 7, FontStyle.Italic)
 
         Dim nomeEmpresa As String = ""
-        nomeEmpresa = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " & _empresa & " and filial = " & BelvebexConecta.My.Settings.CodigoFilial)
+        nomeEmpresa = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " & _empresa & " and filial = " & BelvebexConecta.Default.CodigoFilial)
         If GuiasGerencialFinanceiro.IsSelected Then
             _flex.PrintGrid("rel1957", _
                             flags, _
@@ -681,7 +681,7 @@ Public Class FormRelatorioGerencial_1
             FormBarraProgresso.Default.Show()
             FormBarraProgresso.Default.Update()
 
-            ComboBelvebex.ComboFornecedor(Classe.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbFornecedor, True)
+            ComboBelvebex.ComboFornecedor(Classe.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbFornecedor, True)
 
             FormBarraProgresso.Default.Visible = False
             FormBarraProgresso.Default.Hide()
@@ -708,7 +708,7 @@ Public Class FormRelatorioGerencial_1
             FormBarraProgresso.Default.Show()
             FormBarraProgresso.Default.Update()
 
-            ComboBelvebex.ComboFamiliaProduto(Classe.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbFamiliaVenda)
+            ComboBelvebex.ComboFamiliaProduto(Classe.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbFamiliaVenda)
 
             FormBarraProgresso.Default.Visible = False
             FormBarraProgresso.Default.Hide()
@@ -735,7 +735,7 @@ Public Class FormRelatorioGerencial_1
             FormBarraProgresso.Default.Show()
             FormBarraProgresso.Default.Update()
 
-            ComboBelvebex.ComboCliente(Classe.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbCliente, True)
+            ComboBelvebex.ComboCliente(Classe.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbCliente, True)
 
             FormBarraProgresso.Default.Visible = False
             FormBarraProgresso.Default.Hide()
@@ -763,7 +763,7 @@ Public Class FormRelatorioGerencial_1
             FormBarraProgresso.Default.Show()
             FormBarraProgresso.Default.Update()
 
-            ComboBelvebex.ComboRepresentante(Classe.Sessao, BelvebexConecta.My.Settings.MeuEstilo, BelvebexConecta.My.Settings.CodigoEmpresa, cbRepresentante, True)
+            ComboBelvebex.ComboRepresentante(Classe.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, cbRepresentante, True)
 
             FormBarraProgresso.Default.Visible = False
             FormBarraProgresso.Default.Hide()

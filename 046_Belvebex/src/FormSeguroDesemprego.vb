@@ -32,18 +32,18 @@ Public Class FormSeguroDesemprego
 
         ' Session, company and branch come from settings. All later queries are limited to this
         ' company and branch.
-        Classe.Sessao = BelvebexConecta.My.Settings.Sessao
-        _empresa = BelvebexConecta.My.Settings.CodigoEmpresa
-        _filial = BelvebexConecta.My.Settings.CodigoFilial
+        Classe.Sessao = BelvebexConecta.Default.Sessao
+        _empresa = BelvebexConecta.Default.CodigoEmpresa
+        _filial = BelvebexConecta.Default.CodigoFilial
 
         Dim nome_empresa As String = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " & _empresa & " and filial = " & _filial)
 
-        tituloPrograma = My.Settings.DescricaoPrograma
+        tituloPrograma = Belvebex.Default.DescricaoPrograma
         Me.Text = tituloPrograma & " - " & nome_empresa
 
         Dim sql_cbempresa As String = "select to_char(lpad(b.empresa,3,'0')||lpad(b.filial,3,'0')) codigo_empresa, " & _
             " b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, " & _
-            " sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " & BelvebexConecta.My.Settings.CodigoUsuario
+            " sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " & BelvebexConecta.Default.CodigoUsuario
 
         sql_cbempresa = sql_cbempresa & " and b.empresa = " & _empresa
 
@@ -67,7 +67,7 @@ Public Class FormSeguroDesemprego
         " and a.empresa = " & _empresa & _
         " and a.filial = " & _filial
 
-        ComboBelvebex.PreencherC1Combo(cbMatricula, "matricula", "nome", sql)
+        Classe.PreencherC1Combo(cbMatricula, "matricula", "nome", sql)
 
         ' Starts with no employee selected.
         cbMatricula.SelectedValue = ""

@@ -16,13 +16,8 @@ using ICSharpCode.SharpZipLib.Zip;
 using ICSharpCode.SharpZipLib.Zip.Compression.Streams;
 using C1.Win.C1FlexGrid;
 using Belvebex;
-using Belvebex.Utilidades;
 using C1.Win.C1Input;
-using QuavoVex.PDF;
 using QuavoVex.Properties;
-using QuavoVex.NFe2QCom;
-using QuavoVex.Utilidades;
-using QuavoVex.NFSe;
 
 namespace QuavoVex
 {
@@ -641,7 +636,7 @@ namespace QuavoVex
             _gridResumo = new C1FlexGrid();
 
             _gridResumo.Size = new Size(400, 200);
-            _gridResumo.VisualStyle = VisualStyle.Office2007Blue;
+            _gridResumo.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
             _gridResumo.Cols.Count = 6;
             _gridResumo.Rows.Count = 1;
             // No fixed columns, so the first column holds data like the others.

@@ -15,7 +15,7 @@ using Newtonsoft.Json.Linq;
 
 namespace FocusNFe
 {
-    public class ServidorFocusNFe : IDisposable
+    public partial class ServidorFocusNFe : IDisposable
     {
         private readonly HttpListener listener = new HttpListener();
         private readonly string prefixo;
@@ -74,7 +74,7 @@ namespace FocusNFe
                 lock (Requisicoes)
                 {
                     Requisicoes.Add(pedido.HttpMethod + " " + caminho + " " + token + " " + corpo);
-                    resposta = Responde(pedido.HttpMethod, caminho, token, corpo, out status, ref tipo);
+                    resposta = ListaRecebidos(contexto, caminho, token, out status, ref tipo) ?? Responde(pedido.HttpMethod, caminho, token, corpo, out status, ref tipo);
                 }
                 byte[] bytes = Encoding.UTF8.GetBytes(resposta);
                 contexto.Response.StatusCode = status;

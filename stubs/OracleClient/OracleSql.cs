@@ -262,6 +262,18 @@ namespace System.Data.OracleClient
                             continue;
                         }
                     }
+                    // TO_DATE(text) reads the session's date format, DD/MM/RRRR, whose separators Oracle
+                    // lets go missing: the schema's to_date with that format over the digits.
+                    if (string.Equals(name, "to_date", StringComparison.OrdinalIgnoreCase) && open < sql.Length && sql[open] == '(')
+                    {
+                        List<string> args = Arguments(sql, open, out int close);
+                        if (close > 0 && args.Count == 1)
+                        {
+                            result.Append("to_date(regexp_replace(" + RewriteFunctions(args[0], bareFunctions) + ", '[^0-9]', ''), 'DDMMYYYY')");
+                            i = close + 1;
+                            continue;
+                        }
+                    }
                     // Oracle's date arithmetic in days: SYSDATE - 30 is MariaDB's SYSDATE - INTERVAL 30 DAY.
                     Match days = string.Equals(name, "sysdate", StringComparison.OrdinalIgnoreCase)
                         ? Regex.Match(sql.Substring(end), @"^\s*([-+])\s*(\d+)\b(?!\s*[*/.])") : Match.Empty;

@@ -11,7 +11,15 @@ namespace C1.Win.C1Command
 
         public int TabsSpacing { get; set; }
 
+        public int Indent { get; set; }
+
         public bool SelectedTabBold { get; set; }
+
+        public bool MultiLine
+        {
+            get => Multiline;
+            set => Multiline = value;
+        }
 
         public VisualStyle VisualStyle { get; set; }
 

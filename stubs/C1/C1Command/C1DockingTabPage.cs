@@ -11,6 +11,15 @@ namespace C1.Win.C1Command
 
         public System.Drawing.Color TabBackColor { get; set; }
 
+        /// <summary>Whether this page is the one its tab control shows.</summary>
+        public bool IsSelected => Parent is TabControl tabs && tabs.SelectedTab == this;
+
+        public string CaptionText
+        {
+            get => Text;
+            set => Text = value;
+        }
+
         public System.Drawing.Color TabBackColorSelected { get; set; }
 
         public bool TabVisible

@@ -10,7 +10,7 @@ using System.Windows.Forms;
 
 namespace C1.Win.C1FlexGrid
 {
-    public class C1FlexGrid : DataGridView
+    public partial class C1FlexGrid : DataGridView
     {
         private Point mouse;
 
@@ -21,14 +21,52 @@ namespace C1.Win.C1FlexGrid
             RowHeadersVisible = false;
             Cols = new ColumnCollection(this);
             Rows = new RowCollection(this);
-            Styles = new CellStyleCollection(this);
+            Styles = new CellStyleCollection("");
         }
 
         public new ColumnCollection Cols { get; }
 
         public new RowCollection Rows { get; }
 
-        public CellStyleCollection Styles { get; }
+        /// <summary>The named styles; a collection set here styles this grid's rows from then on.</summary>
+        public CellStyleCollection Styles
+        {
+            get => styles;
+            set { styles = value; styles.Attach(this); }
+        }
+
+        private CellStyleCollection styles;
+
+        /// <summary>The grid's column layout in ComponentOne's text form, kept as set.</summary>
+        public string ColumnInfo { get; set; }
+
+        public HighLightEnum HighLight { get; set; }
+
+        public bool AllowEditing
+        {
+            get => !ReadOnly;
+            set => ReadOnly = !value;
+        }
+
+        /// <summary>The grid row of the current cell (the fixed rows counted), -1 when none.</summary>
+        public int Row => CurrentCell == null ? -1 : CurrentCell.RowIndex + Rows.Fixed;
+
+        public int Col => CurrentCell == null ? -1 : CurrentCell.ColumnIndex;
+
+        /// <summary>Where the selection ends: the current cell, as one cell is selected at a time.</summary>
+        public int RowSel => Row;
+
+        public int ColSel => Col;
+
+        /// <summary>The value of a cell by grid row and column (row 0: the column captions).</summary>
+        public new object this[int row, int col]
+        {
+            get => GetData(row, col);
+            set => SetData(row, col, value);
+        }
+
+        /// <summary>Removes a data row, given by its grid row.</summary>
+        public void RemoveItem(int row) => base.Rows.RemoveAt(row - Rows.Fixed);
 
         public VisualStyle VisualStyle { get; set; }
 
@@ -52,6 +90,17 @@ namespace C1.Win.C1FlexGrid
         {
             mouse = e.Location;
             base.OnMouseMove(e);
+        }
+
+        /// <summary>Raised on a double click, before the grid acts on it; a handler may cancel it.</summary>
+        public event BeforeMouseDownEventHandler BeforeDoubleClick;
+
+        protected override void OnMouseDoubleClick(MouseEventArgs e)
+        {
+            var before = new BeforeMouseDownEventArgs(e.Button, e.Clicks, e.X, e.Y, e.Delta);
+            BeforeDoubleClick?.Invoke(this, before);
+            if (!before.Cancel)
+                base.OnMouseDoubleClick(e);
         }
 
         protected override void OnMouseDown(MouseEventArgs e)
@@ -114,6 +163,14 @@ namespace C1.Win.C1FlexGrid
                 texto.AppendLine(string.Join("\t", linha.Cells.Cast<DataGridViewCell>().Select(c => Convert.ToString(c.Value))));
             File.WriteAllText(fileName, texto.ToString(), Encoding.UTF8);
         }
+
+        public CellRange GetCellRange(int row, int col) => new CellRange { r1 = row, c1 = col, r2 = row, c2 = col };
+
+        /// <summary>The cell's value as the grid shows it.</summary>
+        public string GetDataDisplay(int row, int col) => Convert.ToString(GetData(row, col));
+
+        /// <summary>The block of cells shown merged with the given one: this grid merges none.</summary>
+        public virtual CellRange GetMergedRange(int row, int col, bool clip) => GetCellRange(row, col);
 
         private DataGridViewCell Celula(int row, int col) => base.Rows[row - Rows.Fixed].Cells[col];
     }

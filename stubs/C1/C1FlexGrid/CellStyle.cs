@@ -13,6 +13,26 @@ namespace C1.Win.C1FlexGrid
             this.estilo = estilo;
         }
 
+        internal DataGridViewCellStyle Estilo => estilo;
+
+        public CellBorder Border { get; } = new CellBorder();
+
+        public StringTrimming Trimming { get; set; }
+
+        public TextEffectEnum TextEffect { get; set; }
+
+        public Color ForeColor
+        {
+            get => estilo.ForeColor;
+            set => estilo.ForeColor = value;
+        }
+
+        public Font Font
+        {
+            get => estilo.Font;
+            set => estilo.Font = value;
+        }
+
         public Color BackColor
         {
             get => estilo.BackColor;

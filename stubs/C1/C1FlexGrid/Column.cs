@@ -36,7 +36,38 @@ namespace C1.Win.C1FlexGrid
             set => coluna.SortMode = value ? DataGridViewColumnSortMode.Automatic : DataGridViewColumnSortMode.NotSortable;
         }
 
+        /// <summary>The column's index in the grid.</summary>
+        public int SafeIndex => coluna.Index;
+
         public bool AllowDragging { get; set; }
+
+        /// <summary>A .NET format for the column's values, such as "##,##0.00".</summary>
+        public string Format
+        {
+            get => coluna.DefaultCellStyle.Format;
+            set => coluna.DefaultCellStyle.Format = value;
+        }
+
+        public int WidthDisplay
+        {
+            get => coluna.Width;
+            set => coluna.Width = value;
+        }
+
+        /// <summary>Whether the column is selected; a grid that selects rows keeps its selection.</summary>
+        public bool Selected
+        {
+            get => coluna.Selected;
+            set
+            {
+                var modo = coluna.DataGridView?.SelectionMode;
+                if (modo == DataGridViewSelectionMode.FullColumnSelect || modo == DataGridViewSelectionMode.ColumnHeaderSelect)
+                    coluna.Selected = value;
+            }
+        }
+
+        /// <summary>Where the column's images sit in their cells, kept as set.</summary>
+        public ImageAlignEnum ImageAlign { get; set; }
 
         public bool Visible
         {

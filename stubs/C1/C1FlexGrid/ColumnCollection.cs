@@ -21,6 +21,12 @@ namespace C1.Win.C1FlexGrid
         /// <summary>The columns before the scrolling ones; they stay in place.</summary>
         public int Fixed { get; set; } = 1;
 
+        /// <summary>The width a column has when none is given.</summary>
+        public int DefaultSize { get; set; } = 100;
+
         public Column this[int index] => new Column(grid.Columns[index]);
+
+        /// <summary>The column of that name (a data source's column name).</summary>
+        public Column this[string name] => new Column(grid.Columns[name]);
     }
 }

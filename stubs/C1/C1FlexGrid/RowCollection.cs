@@ -12,6 +12,8 @@ namespace C1.Win.C1FlexGrid
 
         public int Fixed { get; set; } = 1;
 
+        public Row this[int index] => new Row(((System.Windows.Forms.DataGridView)grid).Rows[index - Fixed]);
+
         /// <summary>The fixed rows and the data rows; setting it adds or drops data rows at the end.</summary>
         public int Count
         {

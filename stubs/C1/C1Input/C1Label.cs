@@ -13,6 +13,8 @@ namespace C1.Win.C1Input
 
         public VisualStyle VisualStyleBaseStyle { get; set; }
 
+        public bool UseFieldStyle { get; set; }
+
         public void BeginInit()
         {
         }

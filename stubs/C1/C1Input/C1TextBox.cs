@@ -9,6 +9,54 @@ namespace C1.Win.C1Input
     {
         public bool TextDetached { get; set; }
 
+        private object dataSource;
+        private string dataField = "";
+
+        /// <summary>The rows whose DataField the box shows and edits, at the current row.</summary>
+        public object DataSource
+        {
+            get => dataSource;
+            set { dataSource = value; Bind(); }
+        }
+
+        public string DataField
+        {
+            get => dataField;
+            set { dataField = value ?? ""; Bind(); }
+        }
+
+        private void Bind()
+        {
+            DataBindings.Clear();
+            if (dataSource != null && dataField.Length > 0)
+                DataBindings.Add("Text", dataSource, dataField, true);
+        }
+
+        /// <summary>The box's value: its text.</summary>
+        public object Value
+        {
+            get => Text;
+            set => Text = System.Convert.ToString(value);
+        }
+        // How the box takes and shows its value, kept as set.
+        public NumericInputKeyFlags NumericInputKeys { get; set; }
+        public string NullText { get; set; } = "";
+        public bool AcceptsEscape { get; set; }
+        public bool ShowFocusRectangle { get; set; }
+        public bool NumericInput { get; set; }
+        public bool EmptyAsNull { get; set; }
+        public bool DateTimeInput { get; set; }
+        public System.Type DataType { get; set; } = typeof(string);
+        public PostValidationSettings PostValidation { get; } = new PostValidationSettings();
+
+        public class PostValidationSettings
+        {
+            public PostValidationTypeEnum Validation { get; set; }
+        }
+
+        public VisualStyle VisualStyle { get; set; }
+        public VisualStyle VisualStyleBaseStyle { get; set; }
+
         public void BeginInit()
         {
         }

@@ -17,6 +17,8 @@ namespace C1.Win.C1InputPanel
 
         public VisualStyle VisualStyle { get; set; }
 
+        public int BorderThickness { get; set; }
+
         public void BeginInit()
         {
         }

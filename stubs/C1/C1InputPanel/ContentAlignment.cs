@@ -6,6 +6,8 @@ namespace C1.Win.C1InputPanel
     {
         TopLeft = 1, TopCenter = 2, TopRight = 4,
         MiddleLeft = 16, MiddleCenter = 32, MiddleRight = 64,
-        BottomLeft = 256, BottomCenter = 512, BottomRight = 1024
+        BottomLeft = 256, BottomCenter = 512, BottomRight = 1024,
+        Near = TopLeft,
+        Center = TopCenter
     }
 }

@@ -23,6 +23,9 @@ namespace C1.Win.C1InputPanel
             remove => Control.Click -= value;
         }
 
+        /// <summary>Whether a click toggles the button, kept as set.</summary>
+        public bool CheckOnClick { get; set; }
+
         public void PerformClick() => ((Button)Control).PerformClick();
     }
 }

@@ -55,6 +55,9 @@ namespace C1.Win.C1InputPanel
             set => Control.Padding = value;
         }
 
+        /// <summary>The tip of the item, kept as set.</summary>
+        public string ToolTipText { get; set; }
+
         public BreakType Break { get; set; }
     }
 }

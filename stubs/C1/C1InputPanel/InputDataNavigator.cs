@@ -22,8 +22,8 @@ namespace C1.Win.C1InputPanel
         public InputDataNavigator() : base(new ToolStrip { GripStyle = ToolStripGripStyle.Hidden, Dock = DockStyle.None, AutoSize = true })
         {
             strip = (ToolStrip)Control;
-            first = Button("|<", m => m.Position = 0);
-            previous = Button("<", m => m.Position--);
+            first = Button("|<", m => m.Position = 0, InputNavigatorButton.MoveFirst);
+            previous = Button("<", m => m.Position--, InputNavigatorButton.MovePrevious);
             position = new ToolStripTextBox { Width = 40 };
             position.KeyDown += (s, e) =>
             {
@@ -31,18 +31,21 @@ namespace C1.Win.C1InputPanel
                     manager.Position = p - 1;
             };
             count = new ToolStripLabel();
-            next = Button(">", m => m.Position++);
-            last = Button(">|", m => m.Position = m.Count - 1);
-            addNew = Button("+", m => m.AddNew());
-            delete = Button("x", m => { if (m.Count > 0) m.RemoveAt(m.Position); });
-            apply = Button("ok", m => m.EndCurrentEdit());
-            cancel = Button("-", m => m.CancelCurrentEdit());
+            next = Button(">", m => m.Position++, InputNavigatorButton.MoveNext);
+            last = Button(">|", m => m.Position = m.Count - 1, InputNavigatorButton.MoveLast);
+            addNew = Button("+", m => m.AddNew(), InputNavigatorButton.Add);
+            delete = Button("x", m => { if (m.Count > 0) m.RemoveAt(m.Position); }, InputNavigatorButton.Delete);
+            apply = Button("ok", m => m.EndCurrentEdit(), InputNavigatorButton.Apply);
+            cancel = Button("-", m => m.CancelCurrentEdit(), InputNavigatorButton.Cancel);
             strip.Items.AddRange(new ToolStripItem[] { first, previous, position, count, next, last, addNew, delete, apply, cancel });
             strip.BindingContextChanged += (s, e) => Bind();
             Show();
         }
 
-        private ToolStripButton Button(string text, Action<CurrencyManager> action)
+        /// <summary>Raised after a button has done its work on the rows.</summary>
+        public event InputNavigatorClickEventHandler ButtonClick;
+
+        private ToolStripButton Button(string text, Action<CurrencyManager> action, InputNavigatorButton which)
         {
             var button = new ToolStripButton(text);
             button.Click += (s, e) =>
@@ -50,6 +53,7 @@ namespace C1.Win.C1InputPanel
                 if (manager != null)
                     action(manager);
                 ShowPosition();
+                ButtonClick?.Invoke(this, new InputNavigatorClickEventArgs(which));
             };
             return button;
         }
@@ -130,6 +134,22 @@ namespace C1.Win.C1InputPanel
                 Show();
             }
         }
+
+        /// <summary>The currency manager of the data source, whose current row the navigator shows.</summary>
+        public CurrencyManager CurrencyManager => manager;
+
+        /// <summary>The index of the current row.</summary>
+        public int Position
+        {
+            get => manager?.Position ?? -1;
+            set
+            {
+                if (manager != null)
+                    manager.Position = value;
+            }
+        }
+
+        public int ElementHeight { get; set; }
 
         public string CountLabelFormat { get; set; } = "of {0}";
 

@@ -9,6 +9,12 @@ namespace C1.Win.C1InputPanel
         {
         }
 
+        public System.Drawing.Font Font
+        {
+            get => Control.Font;
+            set => Control.Font = value;
+        }
+
         public ContentAlignment HorizontalAlignment
         {
             get => (ContentAlignment)((Label)Control).TextAlign;

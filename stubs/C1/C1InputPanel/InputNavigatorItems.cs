@@ -14,6 +14,11 @@ namespace C1.Win.C1InputPanel
         AddNew = 64,
         Delete = 128,
         Apply = 256,
-        Cancel = 512
+        Cancel = 512,
+        Default = 1023,
+        Add = 64,
+        All = 1023,
+        Current = 4,
+        Details = 1024
     }
 }

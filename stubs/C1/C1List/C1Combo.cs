@@ -7,14 +7,59 @@ using C1.Win.C1TrueDBGrid;
 
 namespace C1.Win.C1List
 {
-    public class C1Combo : ComboBox
+    public class C1Combo : ComboBox, ISupportInitialize
     {
         private readonly C1DataColumnCollection columns = new C1DataColumnCollection();
+
+        public void BeginInit()
+        {
+        }
+
+        public void EndInit()
+        {
+        }
 
         public C1Combo()
         {
             Splits = new SplitCollection(columns);
+            DropDown += (s, e) => BeforeOpen?.Invoke(this, new CancelEventArgs());
+            DropDownClosed += (s, e) => Close?.Invoke(this, e);
         }
+
+        /// <summary>Raised as the list opens (it opens whatever the handler says).</summary>
+        public event CancelEventHandler BeforeOpen;
+
+        /// <summary>Raised as the list closes.</summary>
+        public event CloseEventHandler Close;
+
+        /// <summary>Whether the list only picks (DropdownList) or also takes typed text.</summary>
+        public ComboStyleEnum ComboStyle
+        {
+            get => DropDownStyle == ComboBoxStyle.DropDownList ? ComboStyleEnum.DropdownList : ComboStyleEnum.DropdownCombo;
+            set => DropDownStyle = value == ComboStyleEnum.DropdownList ? ComboBoxStyle.DropDownList : ComboBoxStyle.DropDown;
+        }
+
+        // The look of the list and its editor, kept as set.
+        public char AddItemSeparator { get; set; }
+        public bool AutoSelect { get; set; }
+        public string Caption { get; set; }
+        public int CaptionHeight { get; set; }
+        public CharacterCasing CharacterCasing { get; set; }
+        public int ColumnCaptionHeight { get; set; }
+        public int ColumnFooterHeight { get; set; }
+        public int ContentHeight { get; set; }
+        public System.Drawing.Color DeadAreaBackColor { get; set; }
+        public System.Drawing.Color EditorBackColor { get; set; }
+        public System.Drawing.Font EditorFont { get; set; }
+        public System.Drawing.Color EditorForeColor { get; set; }
+        public int EditorHeight { get; set; }
+        public System.Collections.Generic.List<System.Drawing.Image> Images { get; } = new System.Collections.Generic.List<System.Drawing.Image>();
+        public long MatchEntryTimeout { get; set; }
+        public Cursor MouseCursor { get; set; }
+        public string PropBag { get; set; }
+        public GridLines RowDivider { get; } = new GridLines();
+        public System.Drawing.Color RowSubDividerColor { get; set; }
+        public VisualStyle VisualStyle { get; set; }
 
         protected override void OnDataSourceChanged(System.EventArgs e)
         {
@@ -27,6 +72,26 @@ namespace C1.Win.C1List
                 foreach (PropertyDescriptor field in fields)
                     columns.Add(new C1DataColumn(field.Name, field.Name) { List = this });
         }
+
+        /// <summary>Raised when another row of the list becomes the current one.</summary>
+        public event System.EventHandler RowChange;
+
+        protected override void OnSelectedIndexChanged(System.EventArgs e)
+        {
+            base.OnSelectedIndexChanged(e);
+            RowChange?.Invoke(this, e);
+        }
+
+        /// <summary>Empties the list: a bound combo lets go of its source.</summary>
+        public void ClearItems()
+        {
+            if (DataSource != null)
+                DataSource = null;
+            else
+                Items.Clear();
+        }
+
+        public bool AllowColMove { get; set; }
 
         public C1DataColumnCollection Columns => columns;
 

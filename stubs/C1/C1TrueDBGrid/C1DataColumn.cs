@@ -36,7 +36,24 @@ namespace C1.Win.C1TrueDBGrid
             }
         }
 
+        /// <summary>The data column that a grid event's column shows: this one.</summary>
+        public C1DataColumn DataColumn => this;
+
         public string DataField { get; set; } = "";
+
+        /// <summary>The format of the column's numbers, put on the grid column's cell style.</summary>
+        public string NumberFormat
+        {
+            get => numberFormat;
+            set
+            {
+                numberFormat = value;
+                if (GridColumn != null)
+                    GridColumn.DefaultCellStyle.Format = value;
+            }
+        }
+
+        private string numberFormat;
 
         /// <summary>The comparison of the filter bar for this column, kept as set.</summary>
         public string FilterOperator { get; set; } = "";
@@ -71,6 +88,9 @@ namespace C1.Win.C1TrueDBGrid
 
         /// <summary>The list that the column's cells drop down in a grid.</summary>
         public C1TrueDBDropdown DropDown { get; set; }
+
+        /// <summary>The text the cell of that row shows.</summary>
+        public string CellText(int row) => System.Convert.ToString(Grid != null && GridColumn != null ? Grid.Rows[row].Cells[GridColumn.Index].FormattedValue : CellValue(row));
 
         public object CellValue(int row)
         {

@@ -27,9 +27,21 @@ namespace C1.Win.C1TrueDBGrid
 
         public bool Locked { get; set; }
 
+        public bool AllowFocus { get; set; } = true;
+
         public bool ButtonAlways { get; set; }
 
         public bool AutoComplete { get; set; }
+
+        public bool AutoDropDown { get; set; }
+
+        /// <summary>Whether the grid raises FetchCellStyle for this column's cells.</summary>
+        public bool FetchStyle { get; set; }
+
+        /// <summary>Whether a click on the column's cells raises the grid's ButtonClick.</summary>
+        public bool Button { get; set; }
+
+        public bool ButtonText { get; set; }
 
         public int Width
         {

@@ -69,14 +69,24 @@ namespace C1.Win.C1TrueDBGrid
 
         private void Pick()
         {
-            if (target != null && CurrentRow != null && Columns[ValueMember] is C1DataColumn key)
+            var choice = new CancelEventArgs();
+            SelChange?.Invoke(this, choice);
+            if (target != null && CurrentRow != null && !choice.Cancel && Columns[ValueMember] is C1DataColumn key)
             {
                 target.DataGridView.CurrentCell = target;
                 target.Value = key.Value;
                 target.DataGridView.NotifyCurrentCellDirty(true);
             }
             Visible = false;
+            DropDownClose?.Invoke(this, EventArgs.Empty);
         }
+
+        /// <summary>Raised when the user picks a row, before its value goes to the cell; a
+        /// handler may cancel the pick.</summary>
+        public event CancelEventHandler SelChange;
+
+        /// <summary>Raised when the list closes after a pick.</summary>
+        public event EventHandler DropDownClose;
 
         public bool AllowColMove
         {

@@ -15,5 +15,9 @@ namespace C1.Win.C1TrueDBGrid
 
     public enum PresentationEnum { Normal, RadioButton, SortedRadioButton, CheckBox, ComboBox, SortedComboBox }
 
+    public enum CellTipEnum { NoCellTips, Anchored, Floating }
+
+    public enum RowSelectorEnum { AllRows, SelectedRows }
+
     public enum TabActionEnum { ControlNavigation, ColumnNavigation, GridNavigation, GridColumnNavigation }
 }

@@ -29,7 +29,13 @@ namespace C1.Win.C1TrueDBGrid
         public bool ShowOptionsDialog { get; set; }
         public bool RepeatColumnHeaders { get; set; }
         public bool UseGridColors { get; set; }
-        public PageSettings PageSettings { get; } = new PageSettings();
+        private PageSettings pageSettings = new PageSettings();
+
+        public PageSettings PageSettings
+        {
+            get => pageSettings;
+            set => pageSettings = value ?? new PageSettings();
+        }
 
         /// <summary>The lines the preview prints: the header, the column titles and each row.</summary>
         internal string[] Lines()

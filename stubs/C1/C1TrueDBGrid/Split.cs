@@ -9,5 +9,7 @@ namespace C1.Win.C1TrueDBGrid
         }
 
         public C1DisplayColumnCollection DisplayColumns { get; }
+
+        public Style EditorStyle { get; } = new Style();
     }
 }

@@ -8,6 +8,10 @@ namespace C1.Win.C1TrueDBGrid
 
         public ValueItemCollection Values { get; } = new ValueItemCollection();
 
+        // How the column's list of values behaves, kept as set.
+        public int MaxComboItems { get; set; }
+        public bool CycleOnClick { get; set; }
+
         public PresentationEnum Presentation { get; set; }
     }
 }

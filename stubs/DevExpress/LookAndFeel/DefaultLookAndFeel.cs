@@ -8,6 +8,8 @@ namespace DevExpress.LookAndFeel
     {
         public DefaultLookAndFeel() { }
 
+        public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
+
         public DefaultLookAndFeel(IContainer container)
         {
             container.Add(this);

@@ -4,5 +4,6 @@ namespace DevExpress.LookAndFeel
 {
     public class UserLookAndFeel
     {
+        public string SkinName { get; set; }
     }
 }

@@ -6,6 +6,8 @@ namespace DevExpress.XtraEditors
 {
     public class GroupControl : GroupBox, ISupportInitialize
     {
+        public DevExpress.Utils.AppearanceObject AppearanceCaption { get; } = new DevExpress.Utils.AppearanceObject();
+
         public void BeginInit() { }
         public void EndInit() { }
     }

@@ -74,6 +74,7 @@ namespace DevExpress.XtraGrid
         public List<BaseView> ViewCollection { get; } = new List<BaseView>();
         public GridLevelTree LevelTree { get; } = new GridLevelTree();
         public EmbeddedNavigator EmbeddedNavigator { get; } = new EmbeddedNavigator();
+        public DevExpress.XtraEditors.Repository.RepositoryItemCollection RepositoryItems { get; } = new DevExpress.XtraEditors.Repository.RepositoryItemCollection();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
 
         /// <summary>Printing is always at hand: PrintableComponentLink prints the grid.</summary>

@@ -13,6 +13,13 @@ namespace DevExpress.XtraGrid
             ShowInGroupColumnFooter = showInGroupColumnFooter;
         }
 
+        public GridGroupSummaryItem(SummaryItemType summaryType, string fieldName, GridColumn showInGroupColumnFooter, string displayFormat, object tag)
+            : this(summaryType, fieldName, showInGroupColumnFooter, displayFormat)
+        {
+            Tag = tag;
+        }
+
         public GridColumn ShowInGroupColumnFooter { get; }
+        public object Tag { get; }
     }
 }

@@ -4,5 +4,8 @@ namespace Telerik.WinControls.Data
 {
     public class SortDescriptor
     {
+        public string PropertyName { get; set; }
+
+        public System.ComponentModel.ListSortDirection Direction { get; set; }
     }
 }

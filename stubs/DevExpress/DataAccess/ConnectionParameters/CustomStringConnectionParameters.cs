@@ -2,7 +2,7 @@
 // connection given as one string, "XpoProvider=NAME;" followed by the provider's own string.
 namespace DevExpress.DataAccess.ConnectionParameters
 {
-    public class CustomStringConnectionParameters
+    public class CustomStringConnectionParameters : DataConnectionParametersBase
     {
         public string ConnectionString { get; set; } = "";
     }

@@ -1,34 +1,11 @@
 // Stand-in for DevExpress.DataAccess.Sql.QueryParameter: a named, typed value bound to a query's
 // :NAME placeholder; until the code gives it a value it holds ValueInfo, the designer's default
-// as text, in its Type.
-using System;
-using System.Globalization;
-using DevExpress.Data;
+// as text, in its Type (see Parameter).
+using DevExpress.XtraReports.Parameters;
 
 namespace DevExpress.DataAccess.Sql
 {
-    public class QueryParameter : IParameter
+    public class QueryParameter : Parameter
     {
-        private object value;
-        private bool valueSet;
-
-        public string Name { get; set; }
-        public Type Type { get; set; } = typeof(string);
-        public string ValueInfo { get; set; }
-
-        public object Value
-        {
-            get
-            {
-                if (valueSet || ValueInfo == null)
-                    return value;
-                return Type == typeof(string) ? ValueInfo : Convert.ChangeType(ValueInfo, Type, CultureInfo.InvariantCulture);
-            }
-            set
-            {
-                this.value = value;
-                valueSet = true;
-            }
-        }
     }
 }

@@ -30,7 +30,7 @@ namespace DevExpress.DataAccess.Sql
 
         public string Name { get; set; }
         public string ConnectionName { get; set; }
-        public CustomStringConnectionParameters ConnectionParameters { get; set; }
+        public DataConnectionParametersBase ConnectionParameters { get; set; }
         public SqlQueryCollection Queries { get; }
 
         /// <summary>The designer's saved result schema; the stand-in learns the schema from each fill.</summary>
@@ -79,9 +79,9 @@ namespace DevExpress.DataAccess.Sql
 
         public void Fill()
         {
-            if (ConnectionParameters == null)
+            if (!(ConnectionParameters is CustomStringConnectionParameters custom))
                 throw new InvalidOperationException("A conexão do SqlDataSource '" + Name + "' não foi informada.");
-            string connectionString = Regex.Replace(ConnectionParameters.ConnectionString, @"^\s*XpoProvider\s*=[^;]*;", "", RegexOptions.IgnoreCase);
+            string connectionString = Regex.Replace(custom.ConnectionString, @"^\s*XpoProvider\s*=[^;]*;", "", RegexOptions.IgnoreCase);
             using (var connection = new OracleConnection(connectionString))
             {
                 connection.Open();

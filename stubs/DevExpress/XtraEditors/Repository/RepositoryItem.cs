@@ -8,6 +8,8 @@ namespace DevExpress.XtraEditors.Repository
 {
     public class RepositoryItem : ISupportInitialize
     {
+        public string Name { get; set; }
+        public bool AutoHeight { get; set; } = true;
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public EditorButtonCollection Buttons { get; } = new EditorButtonCollection();
 

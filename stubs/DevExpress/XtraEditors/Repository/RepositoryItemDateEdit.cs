@@ -4,6 +4,7 @@ namespace DevExpress.XtraEditors.Repository
 {
     public class RepositoryItemDateEdit : RepositoryItemTextEdit
     {
+        public int WeekDayAbbreviationLength { get; set; }
         public RepositoryItemTextEdit CalendarTimeProperties { get; } = new RepositoryItemTextEdit();
     }
 }

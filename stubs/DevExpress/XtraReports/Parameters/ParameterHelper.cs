@@ -16,5 +16,9 @@ namespace DevExpress.XtraReports.Parameters
                     return parameter;
             return null;
         }
+
+        /// <summary>The parameter of that name in the list, or null; also called as a method of the list.</summary>
+        public static Parameter GetByName(this System.Collections.Generic.IEnumerable<IParameter> parameters, string name) =>
+            GetByName((IEnumerable)parameters, name) as Parameter;
     }
 }

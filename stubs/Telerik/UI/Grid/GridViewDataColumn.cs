@@ -32,6 +32,12 @@ namespace Telerik.WinControls.UI
 
         public bool EnableExpressionEditor { get; set; }
 
+        public System.Drawing.ContentAlignment TextAlignment { get; set; }
+
+        public RadSortOrder SortOrder { get; set; }
+
+        public Export.DisplayFormatType ExcelExportType { get; set; }
+
         public int Index => Owner == null ? -1 : Owner.Columns.IndexOf(this);
 
         /// <summary>The value as the column holds it.</summary>

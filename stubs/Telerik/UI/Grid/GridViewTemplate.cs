@@ -51,6 +51,12 @@ namespace Telerik.WinControls.UI
 
         public bool ShowHeaderCellButtons { get; set; }
 
+        public bool AutoGenerateColumns { get; set; }
+
+        public bool ShowTotals { get; set; }
+
+        public System.Collections.Generic.List<Telerik.WinControls.Data.SortDescriptor> SortDescriptors { get; } = new System.Collections.Generic.List<Telerik.WinControls.Data.SortDescriptor>();
+
         public void BeginInit()
         {
         }

@@ -68,6 +68,10 @@ namespace Telerik.WinControls.UI
         public event GridViewRowEventHandler UserDeletedRow;
         public event RowValidatingEventHandler RowValidating;
         public event HyperlinkOpenedEventHandler HyperlinkOpened;
+        public event GroupSummaryEvaluateEventHandler GroupSummaryEvaluate;
+
+        /// <summary>The totals rows shown above the rows.</summary>
+        public System.Collections.Generic.List<GridViewSummaryRowItem> SummaryRowsTop { get; } = new System.Collections.Generic.List<GridViewSummaryRowItem>();
 
         public GridViewTemplate MasterTemplate { get; }
 

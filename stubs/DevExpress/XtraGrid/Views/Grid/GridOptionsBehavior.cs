@@ -4,5 +4,6 @@ namespace DevExpress.XtraGrid.Views.Grid
     public class GridOptionsBehavior
     {
         public bool Editable { get; set; } = true;
+        public DevExpress.Utils.DefaultBoolean AlignGroupSummaryInGroupRow { get; set; }
     }
 }

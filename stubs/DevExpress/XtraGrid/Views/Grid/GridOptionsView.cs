@@ -8,5 +8,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public bool EnableAppearanceEvenRow { get; set; }
         public GroupFooterShowMode GroupFooterShowMode { get; set; } = GroupFooterShowMode.VisibleIfExpanded;
         public bool ShowFooter { get; set; }
+        public bool ShowGroupPanel { get; set; } = true;
     }
 }

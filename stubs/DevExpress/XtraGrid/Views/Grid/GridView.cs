@@ -19,6 +19,8 @@ namespace DevExpress.XtraGrid.Views.Grid
         public GridSummaryItemCollection GroupSummary { get; } = new GridSummaryItemCollection();
         public int GroupCount { get; set; }
         public GridViewAppearances Appearance { get; } = new GridViewAppearances();
+        public GridViewAppearances AppearancePrint { get; } = new GridViewAppearances();
+        public Rectangle CustomizationFormBounds { get; set; }
         public GridOptionsBehavior OptionsBehavior { get; } = new GridOptionsBehavior();
         public GridOptionsPrint OptionsPrint { get; } = new GridOptionsPrint();
         public GridOptionsSelection OptionsSelection { get; } = new GridOptionsSelection();

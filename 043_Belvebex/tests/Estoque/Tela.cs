@@ -1,0 +1,131 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Reflection;
+using System.Threading;
+using System.Windows.Forms;
+using Xunit;
+
+namespace Belvebex.Estoque.Tests
+{
+    /// <summary>
+    /// The main program as a user drives it: logs in, starts a screen by its number from the main
+    /// form, and answers what the screen opens: message boxes (their texts kept), the save dialog
+    /// (given Arquivo) and the print preview (its document's name kept, then closed).
+    /// </summary>
+    internal static class Tela
+    {
+        public static readonly List<string> Mensagens = new List<string>();
+        public static readonly List<string> Impressoes = new List<string>();
+        public static string Arquivo;
+        private static Form atual;
+
+        public static T Abre<T>(string programa) where T : Form
+        {
+            BelvebexConecta conecta = BelvebexConecta.Default;
+            if (!Belvebex.Default.Visible)
+            {
+                if (!conecta.Created)
+                {
+                    conecta.Show();
+                    Application.DoEvents();
+                }
+                Campo<TextBox>(conecta, "TxtUsuario").Text = "ADMIN";
+                conecta.TxtSenha.Text = "admin";
+                Campo<ComboBox>(conecta, "CbSessao").SelectedValue = "BELVEBEX";
+                Responde(() => Chama(conecta, "OK_Button_Click", conecta, EventArgs.Empty));
+                Assert.True(Belvebex.Default.Visible, string.Join("\n", Mensagens));
+            }
+            foreach (Form f in Application.OpenForms.OfType<T>().ToList())
+                f.Close();
+            Responde(() => Belvebex.Default.ExecutaPrograma(programa));
+            T tela = Application.OpenForms.OfType<T>().Single();
+            atual = tela;
+            for (int i = 0; i < 50 && !tela.Visible; i++)
+            {
+                Application.DoEvents();
+                Thread.Sleep(50);
+            }
+            return tela;
+        }
+
+        public static T Campo<T>(object dono, string nome) =>
+            (T)dono.GetType().GetField(nome, BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.Instance).GetValue(dono);
+
+        public static object Chama(object dono, string metodo, params object[] argumentos)
+        {
+            try
+            {
+                return dono.GetType().GetMethod(metodo, BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.Instance).Invoke(dono, argumentos);
+            }
+            catch (TargetInvocationException e)
+            {
+                throw e.InnerException;
+            }
+        }
+
+        /// <summary>Runs a click handler of the open screen with a timer that answers what it opens.</summary>
+        public static void Clica(Form tela, string metodo) => Responde(() => Chama(tela, metodo, tela, EventArgs.Empty));
+
+        public static void Responde(Action acao)
+        {
+            Mensagens.Clear();
+            var atendente = new System.Windows.Forms.Timer { Interval = 100 };
+            atendente.Tick += (s, e) => Atende();
+            atendente.Start();
+            try
+            {
+                acao();
+                Application.DoEvents();
+            }
+            finally
+            {
+                atendente.Stop();
+                atendente.Dispose();
+            }
+        }
+
+        private static object Privado(object dono, string nome)
+        {
+            for (Type t = dono.GetType(); t != null; t = t.BaseType)
+            {
+                FieldInfo campo = t.GetField(nome, BindingFlags.NonPublic | BindingFlags.Instance);
+                if (campo != null)
+                    return campo.GetValue(dono);
+            }
+            return null;
+        }
+
+        private static void Atende()
+        {
+            foreach (Form f in Application.OpenForms.Cast<Form>().ToList())
+            {
+                if (Privado(f, "msgbox_text") is string texto)
+                {
+                    Mensagens.Add(texto);
+                    f.Close();
+                }
+                else if (f is PrintPreviewDialog previa)
+                {
+                    Impressoes.Add(previa.Document?.DocumentName ?? previa.Text);
+                    previa.Close();
+                }
+            }
+            if (atual == null)
+                return;
+            foreach (FieldInfo campo in atual.GetType().GetFields(BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.Instance))
+            {
+                if (!(campo.GetValue(atual) is FileDialog dialogo) || !(Privado(dialogo, "form") is Form janela) || !janela.Visible)
+                    continue;
+                ((ComboBox)Privado(dialogo, "fileNameComboBox")).Text = Arquivo;
+                typeof(FileDialog).GetMethod("OnClickOpenSaveButton", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(dialogo, new object[] { dialogo, EventArgs.Empty });
+            }
+        }
+
+        public static void Executa(string sql)
+        {
+            var classe = new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" };
+            Assert.True(classe.DBdml(sql), classe.DBErro);
+        }
+    }
+}

@@ -1,0 +1,8 @@
+// Stand-in for OpenPop.Common.Logging.ILog: a log that takes error messages.
+namespace OpenPop.Common.Logging
+{
+    public interface ILog
+    {
+        void LogError(string message);
+    }
+}
