@@ -187,6 +187,10 @@ namespace ComboBelvebex.Tests
         [Fact]
         public void FilterListsStartOnTodosElseOfferABlankRow()
         {
+            // The orders that make representative 40 recent and 50 not (other tests may clear them).
+            classe.DBdml("delete from coml_pedido where empresa = 1 and filial = 1 and pedido in (1, 2)");
+            classe.DBdml("insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao) values (1, 1, 1, 10, 40, sysdate - interval 10 day)");
+            classe.DBdml("insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao) values (1, 1, 2, 10, 50, sysdate - interval 40 day)");
             // One instance a list: an instance appends each fill to the table of the same name.
             var casos = new List<(string nome, Action<ComboBelvebex, C1Combo, bool> preencher, object valor, string todos)>
             {
