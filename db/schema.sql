@@ -3710,6 +3710,19 @@ create table admm_aviso (
   aviso number(10) not null,
   fornecedor number(10),
   chave_nfe varchar2(44),
+  docto_entrada number(10),
+  serie varchar2(3),
+  data_entrada date,
+  data_emissao date,
+  situacao number(2),
+  ordem_compra varchar2(20),
+  tipo_nota number(5),
+  nat_operacao varchar2(10),
+  transportador number(10),
+  valor_nota number(15,2),
+  valor_frete number(15,2),
+  data_cancto date,
+  motivo_cancto varchar2(200),
   primary key (empresa, filial, aviso)
 )
 /
@@ -4311,4 +4324,48 @@ create or replace package body pkgNFE as
      order by m.manifesto;
   end;
 end;
+/
+
+create table admm_aviso_itens (
+  empresa number(5) not null,
+  filial number(5) not null,
+  aviso number(10) not null,
+  item number(5) not null,
+  produto varchar2(20),
+  qtde number(15,3),
+  unidade_compra varchar2(10),
+  preco_unitario number(15,4),
+  valor_total number(15,2),
+  valor_icms number(15,2),
+  valor_ipi number(15,2),
+  valor_icms_sub number(15,2),
+  valor_frete number(15,2),
+  cfop varchar2(10),
+  primary key (empresa, filial, aviso, item)
+)
+/
+
+create table fisc_nota_tipo (
+  codigo number(5) not null primary key,
+  descricao varchar2(60),
+  considerar varchar2(1)
+)
+/
+
+create table sist_grupo_empresa (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(5) not null,
+  descricao varchar2(60),
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table sist_grupo_empresa_item (
+  grupo_empresa number(5) not null,
+  empresa1 number(5) not null,
+  filial1 number(5) not null,
+  empresa number(5) not null,
+  filial number(5) not null
+)
 /

@@ -799,3 +799,52 @@ values (4622, 'Relação de títulos a pagar', 4, 'R', 0, 5, 'rel4622.rep', 'S')
 insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login)
 select 1, codigo, sysdate, 1 from sist_programas where modulo_05 = 4
 /
+
+-- 2326 (004) and 2430 (012): two entries of this month from supplier 700, one cancelled.
+insert ignore into fisc_nota_tipo (codigo, descricao, considerar) values (1, 'Compra', 'C')
+/
+insert ignore into fisc_nota_tipo (codigo, descricao, considerar) values (2, 'Remessa', 'R')
+/
+insert ignore into enge_produto_marca (empresa, codigo, descricao) values (1, 1, 'Marca Boa')
+/
+insert ignore into admm_aviso (empresa, filial, aviso, fornecedor, docto_entrada, serie, data_entrada, data_emissao, situacao, ordem_compra, tipo_nota, nat_operacao, transportador, valor_nota, valor_frete)
+values (1, 1, 2326001, 700, 5501, '1', curdate(), curdate(), 0, 'OC-10', 1, '1102', 20, 260, 10)
+/
+insert ignore into admm_aviso_itens (empresa, filial, aviso, item, produto, qtde, unidade_compra, preco_unitario, valor_total, valor_icms, valor_ipi, valor_icms_sub, valor_frete, cfop)
+values (1, 1, 2326001, 1, 'P2334A', 20, 'UN', 10, 200, 24, 20, 5, 8, '1102')
+/
+insert ignore into admm_aviso_itens (empresa, filial, aviso, item, produto, qtde, unidade_compra, preco_unitario, valor_total, valor_icms, valor_ipi, valor_icms_sub, valor_frete, cfop)
+values (1, 1, 2326001, 2, 'P2334B', 10, 'UN', 5, 50, 6, 0, 0, 2, '1102')
+/
+insert ignore into admm_aviso (empresa, filial, aviso, fornecedor, docto_entrada, serie, data_entrada, data_emissao, situacao, ordem_compra, tipo_nota, nat_operacao, valor_nota, data_cancto, motivo_cancto)
+values (1, 1, 2326002, 700, 5502, '1', curdate(), curdate(), 1, 'OC-11', 2, '1949', 30, curdate(), 'Nota devolvida')
+/
+insert ignore into admm_aviso_itens (empresa, filial, aviso, item, produto, qtde, unidade_compra, preco_unitario, valor_total, valor_icms, valor_ipi, valor_icms_sub, valor_frete, cfop)
+values (1, 1, 2326002, 1, 'P2334A', 3, 'UN', 10, 30, 0, 0, 0, 0, '1949')
+/
+insert ignore into sist_grupo_empresa (empresa, filial, codigo, descricao) values (1, 1, 1, 'Grupo Matriz')
+/
+insert ignore into sist_grupo_empresa_item (grupo_empresa, empresa1, filial1, empresa, filial) values (1, 1, 1, 1, 1)
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2326, 'Relatório de avisos de entrada', 3, 'R', 0, 4, '2326.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2430, 'Relatório de avisos de entrada', 3, 'R', 0, 4, '2430.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2326, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2430, sysdate, 1)
+/
+
+-- 2357 (025): a sale of last month, so that the pivot shows two months in order.
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, repres, nat_operacao, entrada_saida, situacao, valor_nota, valor_item_produto)
+values (1, 1, 2357001, '1', curdate() - interval 1 month, 2334100, 2334011, '5102', 'S', 0, 48, 48)
+/
+insert ignore into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, qtde, preco_unitario, valor_item) values (1, 1, 2357001, '1', 'P2334A', 4, 12, 48)
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2357, 'Relatório Resumo Mensal de Vendas', 3, 'R', 0, 4, '2357.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2357, sysdate, 1)
+/

@@ -426,14 +426,5 @@ namespace FormRelatAvisoArvore
                     return;
             }
         }
-
-        protected override void Dispose(bool disposing)
-        {
-            if (disposing && (this.components != null))
-            {
-                this.components.Dispose();
-            }
-            base.Dispose(disposing);
-        }
     }
 }

@@ -45,7 +45,6 @@ namespace FormRelatAvisoArvore
         private string Sessao;
         private int _iExp;
 
-        private System.ComponentModel.IContainer components;
         private PanelControl PnTop;
         private SqlDataSource DsNotas;
         private SimpleButton BtExcel;

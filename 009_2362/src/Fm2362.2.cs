@@ -42,7 +42,7 @@ namespace _2362
                     ParameterHelper.GetByName((DsGrid.Queries["QryMargemContrib"] as CustomSqlQuery).Parameters, "P_SITUACAO").Value = CbSituacao.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryMargemContrib"] as CustomSqlQuery).Parameters, "P_PEDIDO").Value = edPedido.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryMargemContrib"] as CustomSqlQuery).Parameters, "P_CONTRATO").Value = edContrato.EditValue;
-                    ParameterHelper.GetByName((DsGrid.Queries["QryMargemContrib"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edIxvimex.EditValue;
+                    ParameterHelper.GetByName((DsGrid.Queries["QryMargemContrib"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edNexxus.EditValue;
                     // Convert.ToString turns a null EditValue into an empty string, so an empty
                     // product selection reaches the query as "" rather than null.
                     ParameterHelper.GetByName((DsGrid.Queries["QryMargemContrib"] as CustomSqlQuery).Parameters, "P_PRODUTO").Value = Convert.ToString(CbProduto.EditValue);
@@ -65,7 +65,7 @@ namespace _2362
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoMes"] as CustomSqlQuery).Parameters, "P_SITUACAO").Value = CbSituacao.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoMes"] as CustomSqlQuery).Parameters, "P_PEDIDO").Value = edPedido.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoMes"] as CustomSqlQuery).Parameters, "P_CONTRATO").Value = edContrato.EditValue;
-                    ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoMes"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edIxvimex.EditValue;
+                    ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoMes"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edNexxus.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoMes"] as CustomSqlQuery).Parameters, "P_PRODUTO").Value = Convert.ToString(CbProduto.EditValue);
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoMes"] as CustomSqlQuery).Parameters, "P_EMPRESA").Value = _empresa;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoMes"] as CustomSqlQuery).Parameters, "P_FILIAL").Value = _filial;
@@ -86,7 +86,7 @@ namespace _2362
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoAnual"] as CustomSqlQuery).Parameters, "P_SITUACAO").Value = CbSituacao.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoAnual"] as CustomSqlQuery).Parameters, "P_PEDIDO").Value = edPedido.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoAnual"] as CustomSqlQuery).Parameters, "P_CONTRATO").Value = edContrato.EditValue;
-                    ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoAnual"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edIxvimex.EditValue;
+                    ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoAnual"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edNexxus.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoAnual"] as CustomSqlQuery).Parameters, "P_PRODUTO").Value = Convert.ToString(CbProduto.EditValue);
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoAnual"] as CustomSqlQuery).Parameters, "P_EMPRESA").Value = _empresa;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoAnual"] as CustomSqlQuery).Parameters, "P_FILIAL").Value = _filial;
@@ -105,7 +105,7 @@ namespace _2362
                     ParameterHelper.GetByName((DsGrid.Queries["QryProdutoMes"] as CustomSqlQuery).Parameters, "P_SITUACAO").Value = CbSituacao.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryProdutoMes"] as CustomSqlQuery).Parameters, "P_PEDIDO").Value = edPedido.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryProdutoMes"] as CustomSqlQuery).Parameters, "P_CONTRATO").Value = edContrato.EditValue;
-                    ParameterHelper.GetByName((DsGrid.Queries["QryProdutoMes"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edIxvimex.EditValue;
+                    ParameterHelper.GetByName((DsGrid.Queries["QryProdutoMes"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edNexxus.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryProdutoMes"] as CustomSqlQuery).Parameters, "P_PRODUTO").Value = Convert.ToString(CbProduto.EditValue);
                     ParameterHelper.GetByName((DsGrid.Queries["QryProdutoMes"] as CustomSqlQuery).Parameters, "P_EMPRESA").Value = _empresa;
                     ParameterHelper.GetByName((DsGrid.Queries["QryProdutoMes"] as CustomSqlQuery).Parameters, "P_FILIAL").Value = _filial;
@@ -123,7 +123,7 @@ namespace _2362
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoGrupoEconomico"] as CustomSqlQuery).Parameters, "P_SITUACAO").Value = CbSituacao.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoGrupoEconomico"] as CustomSqlQuery).Parameters, "P_PEDIDO").Value = edPedido.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoGrupoEconomico"] as CustomSqlQuery).Parameters, "P_CONTRATO").Value = edContrato.EditValue;
-                    ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoGrupoEconomico"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edIxvimex.EditValue;
+                    ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoGrupoEconomico"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edNexxus.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoGrupoEconomico"] as CustomSqlQuery).Parameters, "P_PRODUTO").Value = Convert.ToString(CbProduto.EditValue);
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoGrupoEconomico"] as CustomSqlQuery).Parameters, "P_EMPRESA").Value = _empresa;
                     ParameterHelper.GetByName((DsGrid.Queries["QryFaturamentoGrupoEconomico"] as CustomSqlQuery).Parameters, "P_FILIAL").Value = _filial;
@@ -152,7 +152,7 @@ namespace _2362
                     ParameterHelper.GetByName((DsGrid.Queries["QryDespesaContrato"] as CustomSqlQuery).Parameters, "P_SITUACAO").Value = CbSituacao.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryDespesaContrato"] as CustomSqlQuery).Parameters, "P_PEDIDO").Value = edPedido.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryDespesaContrato"] as CustomSqlQuery).Parameters, "P_CONTRATO").Value = edContrato.EditValue;
-                    ParameterHelper.GetByName((DsGrid.Queries["QryDespesaContrato"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edIxvimex.EditValue;
+                    ParameterHelper.GetByName((DsGrid.Queries["QryDespesaContrato"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edNexxus.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryDespesaContrato"] as CustomSqlQuery).Parameters, "P_EMPRESA").Value = _empresa;
                     ParameterHelper.GetByName((DsGrid.Queries["QryDespesaContrato"] as CustomSqlQuery).Parameters, "P_FILIAL").Value = _filial;
                     ParameterHelper.GetByName((DsGrid.Queries["QryDespesaContrato"] as CustomSqlQuery).Parameters, "P_CLIENTE").Value = Convert.ToDecimal(CbCliente.EditValue);
@@ -166,7 +166,7 @@ namespace _2362
                     ParameterHelper.GetByName((DsGrid.Queries["QryRecebimentoMensal"] as CustomSqlQuery).Parameters, "P_SITUACAO").Value = CbSituacao.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryRecebimentoMensal"] as CustomSqlQuery).Parameters, "P_PEDIDO").Value = edPedido.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryRecebimentoMensal"] as CustomSqlQuery).Parameters, "P_CONTRATO").Value = edContrato.EditValue;
-                    ParameterHelper.GetByName((DsGrid.Queries["QryRecebimentoMensal"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edIxvimex.EditValue;
+                    ParameterHelper.GetByName((DsGrid.Queries["QryRecebimentoMensal"] as CustomSqlQuery).Parameters, "P_COD_CLIENTE").Value = edNexxus.EditValue;
                     ParameterHelper.GetByName((DsGrid.Queries["QryRecebimentoMensal"] as CustomSqlQuery).Parameters, "P_PRODUTO").Value = Convert.ToString(CbProduto.EditValue);
                     ParameterHelper.GetByName((DsGrid.Queries["QryRecebimentoMensal"] as CustomSqlQuery).Parameters, "P_EMPRESA").Value = _empresa;
                     ParameterHelper.GetByName((DsGrid.Queries["QryRecebimentoMensal"] as CustomSqlQuery).Parameters, "P_FILIAL").Value = _filial;
