@@ -15,6 +15,7 @@ shift
 need_packages || exit 1
 start_db || exit 1
 start_mail || exit 1
+start_pop || exit 1
 load_db if-missing || exit 1
 
 # A program built into its own folder out/NNN (the Visual Basic editions of Belvebex) is named

@@ -7,6 +7,7 @@ source "$(dirname "$0")/scripts/common.sh"
 need_packages || exit 1
 start_db || exit 1
 start_mail || exit 1
+start_pop || exit 1
 load_db || exit 1
 build || exit 1
 start_display || exit 1

@@ -1175,6 +1175,7 @@ create table enge_produto_mestre (
   sif varchar2(30),
   exige_ctacusto_entr_nota varchar2(100),
   origem_produto varchar2(100),
+  codigo_licenciado varchar2(20),
   primary key (empresa, codigo)
 )
 /
@@ -2278,7 +2279,8 @@ select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b
        b.endereco || ', ' || b.numero endereco_com_numero,
        a.ende_cob || ', ' || a.numero_cob ende_cobranca_com_numero,
        a.ende_entrega || ', ' || a.numero_entrega ende_entrega_com_numero,
-       a.bairro_entrega bairro_ent, a.cidade_entrega cidade_ent, a.cep_entrega cep_ent
+       a.bairro_entrega bairro_ent, a.cidade_entrega cidade_ent, a.cep_entrega cep_ent,
+       a.ende_entrega endereco_ent
   from coml_cliente a, sist_correntista b
  where a.codigo = b.codigo
 /
@@ -2319,7 +2321,7 @@ end;
 -- A product (enge_produto) with the data of its master product; desc_produto is the product's own
 -- description, else the master's.
 create or replace view v_enge_produto_cadastro as
-select a.*, nvl(a.descricao, b.descricao) desc_produto, b.portifolio, b.controla_estoque, b.vende_unitario, b.linha, b.formato, b.estoque_minimo, b.estoque_maximo, b.grupo, b.sub_grupo, b.pei, b.m3, b.classif_fiscal, b.colecao, b.unidade, b.tipo_produto, b.estoque, b.data_fabricacao, b.aplicacao, b.qtde_por_caixa, b.situacao_tributaria, b.nom_abreviado, b.marca, b.prazo_garantia, b.conta_custo, b.conta_ativo, b.unidade_uso, b.qtde_por_pallets, b.tolerancia_nota, b.fator_conversao, b.familia_produto, b.obs, b.codigo_fabricante_mestre, b.local_estoque, b.pilha, b.filial_pilha, b.codigo_nbm, b.limite_estoque_negativo, b.lote_minimo_compra, b.tipo_material, b.revisao, b.posicao, b.modelo, b.local_modelo, b.grau_dificuldade, b.m2, b.conjunto, b.dimensoes, b.litros, b.pecas, b.atualiza_custo_ficha, b.imagem, b.desenho, b.dureza, b.materia_prima, b.tipo_embalagem, b.embalagem_especial, b.genero_produto, b.extipi, b.fator, b.peso_estimado, b.peso_bruto_1, b.peso_bruto_2, b.peso_bruto_3, b.peso_usinado_1, b.peso_usinado_2, b.peso_usinado_3, b.polegada, b.espessura, b.comissao_embalamento, b.comissao_mesa, b.comissao_despenca, b.peso, b.cst_ipi, b.cfop_venda, b.cfop_compra, b.origem_situacao_tributaria, b.excecao_ibpt, b.lote_multiplo, b.processo, b.certificado_pcp, b.peso_realbolo_1, b.peso_realbolo_2, b.peso_realbolo_3, b.peso_realbrutoalim_1, b.peso_realbrutoalim_2, b.peso_realbrutoalim_3, b.certif_analise_quimica, b.certif_tratamento_termico, b.certif_particulas_magneticas, b.certif_outros, b.certif_dureza_em_hb, b.certif_balanceamento, b.certif_liquido_penetrante, b.certif_dimensional, b.certif_ultra_som, b.certif_ensaio_mecanico, b.tipo_processo, b.protecao, b.inci, b.controla_lote, b.kit, b.unidade_exp, b.fator_exp, b.cest, b.data_alteracao, b.figura, b.modelo_tipo, b.luva_exo_tipo, b.qtde_luva, b.caixa_macho_tipo, b.qtde_macho, b.indic_prop_estoque, b.cod_prop_estoque, b.codigo_barra_proprio, b.conta_custo_receita, b.sif, b.exige_ctacusto_entr_nota, b.origem_produto
+select a.*, nvl(a.descricao, b.descricao) desc_produto, b.portifolio, b.controla_estoque, b.vende_unitario, b.linha, b.formato, b.estoque_minimo, b.estoque_maximo, b.grupo, b.sub_grupo, b.pei, b.m3, b.classif_fiscal, b.colecao, b.unidade, b.tipo_produto, b.estoque, b.data_fabricacao, b.aplicacao, b.qtde_por_caixa, b.situacao_tributaria, b.nom_abreviado, b.marca, b.prazo_garantia, b.conta_custo, b.conta_ativo, b.unidade_uso, b.qtde_por_pallets, b.tolerancia_nota, b.fator_conversao, b.familia_produto, b.obs, b.codigo_fabricante_mestre, b.local_estoque, b.pilha, b.filial_pilha, b.codigo_nbm, b.limite_estoque_negativo, b.lote_minimo_compra, b.tipo_material, b.revisao, b.posicao, b.modelo, b.local_modelo, b.grau_dificuldade, b.m2, b.conjunto, b.dimensoes, b.litros, b.pecas, b.atualiza_custo_ficha, b.imagem, b.desenho, b.dureza, b.materia_prima, b.tipo_embalagem, b.embalagem_especial, b.genero_produto, b.extipi, b.fator, b.peso_estimado, b.peso_bruto_1, b.peso_bruto_2, b.peso_bruto_3, b.peso_usinado_1, b.peso_usinado_2, b.peso_usinado_3, b.polegada, b.espessura, b.comissao_embalamento, b.comissao_mesa, b.comissao_despenca, b.peso, b.cst_ipi, b.cfop_venda, b.cfop_compra, b.origem_situacao_tributaria, b.excecao_ibpt, b.lote_multiplo, b.processo, b.certificado_pcp, b.peso_realbolo_1, b.peso_realbolo_2, b.peso_realbolo_3, b.peso_realbrutoalim_1, b.peso_realbrutoalim_2, b.peso_realbrutoalim_3, b.certif_analise_quimica, b.certif_tratamento_termico, b.certif_particulas_magneticas, b.certif_outros, b.certif_dureza_em_hb, b.certif_balanceamento, b.certif_liquido_penetrante, b.certif_dimensional, b.certif_ultra_som, b.certif_ensaio_mecanico, b.tipo_processo, b.protecao, b.inci, b.controla_lote, b.kit, b.unidade_exp, b.fator_exp, b.cest, b.data_alteracao, b.figura, b.modelo_tipo, b.luva_exo_tipo, b.qtde_luva, b.caixa_macho_tipo, b.qtde_macho, b.indic_prop_estoque, b.cod_prop_estoque, b.codigo_barra_proprio, b.conta_custo_receita, b.sif, b.exige_ctacusto_entr_nota, b.origem_produto, b.codigo_licenciado
   from enge_produto a, enge_produto_mestre b
  where a.empresa = b.empresa
    and a.produto_mestre = b.codigo
@@ -2446,6 +2448,7 @@ create table crec_titulo (
   barras_representacao varchar2(100),
   num_titulo_banco varchar2(100),
   carteira number(10),
+  serie varchar2(3),
   primary key (empresa, filial, titulo)
 )
 /
@@ -2565,7 +2568,12 @@ create table coml_nota (
   entrada_saida varchar2(1),
   situacao number(2),
   valor_nota number(15,2),
-  valor_item_produto number(15,2)
+  valor_item_produto number(15,2),
+  valor_frete number(15,2),
+  valor_seguro number(15,2),
+  peso_liquido number(15,3),
+  peso_bruto number(15,3),
+  obs varchar2(4000)
 )
 /
 
@@ -3250,7 +3258,18 @@ create table coml_nota_itens (
   produto varchar2(20) not null,
   qtde number(15,3),
   preco_unitario number(15,4),
-  valor_item number(15,2)
+  valor_item number(15,2),
+  unidade varchar2(6),
+  cfop varchar2(10),
+  base_icms number(15,2),
+  perc_icms number(15,2),
+  valor_icms number(15,2),
+  base_ipi number(15,2),
+  perc_ipi number(15,2),
+  valor_ipi number(15,2),
+  base_icms_sub number(15,2),
+  perc_icms_sub number(15,2),
+  valor_icms_sub number(15,2)
 )
 /
 
@@ -3922,115 +3941,7 @@ begin
 end;
 /
 
-create or replace package pkgBELVEBEX as
-  -- The fields of a program and whether the screen shows them (cur_campos: campo, campo_label, mostrar).
-  procedure TAB_PROGRAMAS_CAMPOS(p_programa number);
-  -- Inserts (p_pedido blank or unknown) or updates an order header; the customer is p_codigo_cliente,
-  -- else the party with p_cpf_cnpj, else a new customer from the header's data.
-  procedure Belvebex_pedido(p_empresa number, p_filial number, p_pedido varchar2, p_tipo_pedido number, p_emissao varchar2,
-    p_situacao number, p_cpf_cnpj varchar2, p_insc_estadual varchar2, p_nome_cliente varchar2, p_endereco varchar2,
-    p_numero number, p_bairro varchar2, p_cidade number, p_cep varchar2, p_email varchar2, p_ddd varchar2, p_fone varchar2,
-    p_codigo_cliente varchar2, p_repres number, p_transp varchar2, p_forma_pagto number, p_parcelas number,
-    p_vencto_primeira varchar2, p_placa_transp varchar2, p_fatura_nfe varchar2, p_total_pedido number, p_perc_desconto number,
-    p_valor_desconto number, p_valor_pedido number, p_obs varchar2, p_obs_nota varchar2, p_usuario number, p_frete varchar2,
-    p_qtde number, p_vendedor_externo varchar2, p_pedido_retorno out varchar2, p_filial_retorno out number,
-    p_cliente_retorno out number, p_tabela_preco number, p_complemento varchar2, p_prazos varchar2, p_valor_frete number,
-    p_cod_issqn varchar2, p_mesa varchar2, p_valor_despesas number, p_valor_entrada number, p_nome_fantasia varchar2,
-    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2);
-  -- Inserts an item (p_controle 'I') or changes the item with sequence p_seq_receb; p_seq_retorno is its sequence.
-  procedure Belvebex_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2, p_produto varchar2, p_seq_receb number,
-    p_descricao varchar2, p_unidade varchar2, p_qtde number, p_preco_unitario number, p_valor_item number,
-    p_perc_desconto number, p_perc_icms number, p_perc_ipi number, p_login number, p_excluido varchar2, p_valor_custo number,
-    p_seq_retorno out number, p_controle varchar2, p_valor_origem number, p_obs varchar2);
-end;
-/
 
-create or replace package body pkgBELVEBEX as
-  procedure TAB_PROGRAMAS_CAMPOS(p_programa number) as
-  begin
-    select campo, campo_label, mostrar
-      from sist_programas_campos
-     where programa = p_programa
-     order by campo;
-  end;
-
-  procedure Belvebex_pedido(p_empresa number, p_filial number, p_pedido varchar2, p_tipo_pedido number, p_emissao varchar2,
-    p_situacao number, p_cpf_cnpj varchar2, p_insc_estadual varchar2, p_nome_cliente varchar2, p_endereco varchar2,
-    p_numero number, p_bairro varchar2, p_cidade number, p_cep varchar2, p_email varchar2, p_ddd varchar2, p_fone varchar2,
-    p_codigo_cliente varchar2, p_repres number, p_transp varchar2, p_forma_pagto number, p_parcelas number,
-    p_vencto_primeira varchar2, p_placa_transp varchar2, p_fatura_nfe varchar2, p_total_pedido number, p_perc_desconto number,
-    p_valor_desconto number, p_valor_pedido number, p_obs varchar2, p_obs_nota varchar2, p_usuario number, p_frete varchar2,
-    p_qtde number, p_vendedor_externo varchar2, p_pedido_retorno out varchar2, p_filial_retorno out number,
-    p_cliente_retorno out number, p_tabela_preco number, p_complemento varchar2, p_prazos varchar2, p_valor_frete number,
-    p_cod_issqn varchar2, p_mesa varchar2, p_valor_despesas number, p_valor_entrada number, p_nome_fantasia varchar2,
-    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2) as
-    v_cliente number;
-    v_pedido number;
-    v_existe number;
-    v_emissao date;
-  begin
-    v_cliente := p_codigo_cliente;
-    if v_cliente is null and p_cpf_cnpj is not null then
-      select max(codigo) into v_cliente from sist_correntista where cpf_cnpj = p_cpf_cnpj;
-    end if;
-    if v_cliente is null and p_nome_cliente is not null then
-      select nvl(max(codigo), 0) + 1 into v_cliente from sist_correntista;
-      insert into sist_correntista (codigo, cpf_cnpj, nome, nome_fantasia, endereco, numero, complemento, bairro, cidade, cep,
-                                    e_mail, ddd_fone, fone, insc_estadual, data_cadastro, usuario_cadastro)
-      values (v_cliente, p_cpf_cnpj, p_nome_cliente, nvl(p_nome_fantasia, p_nome_cliente), p_endereco, p_numero, p_complemento,
-              p_bairro, p_cidade, p_cep, p_email, p_ddd, p_fone, p_insc_estadual, sysdate, p_usuario);
-      insert into coml_cliente (codigo, repres, condicao_pagto) values (v_cliente, p_repres, p_forma_pagto);
-    end if;
-    v_emissao := nvl(to_date(p_emissao, 'dd/mm/yyyy'), trunc(sysdate));
-    v_pedido := p_pedido;
-    if v_pedido is null then
-      select nvl(max(pedido), 0) + 1 into v_pedido from coml_pedido where empresa = p_empresa and filial = p_filial;
-    end if;
-    select count(*) into v_existe from coml_pedido where empresa = p_empresa and filial = p_filial and pedido = v_pedido;
-    if v_existe = 0 then
-      insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, tipo_pedido, condicao_pagto, obs,
-                               desconto, valor_frete, valor, mesa, usuario, data_sistema)
-      values (p_empresa, p_filial, v_pedido, v_cliente, p_repres, v_emissao, nvl(p_situacao, 0), p_tipo_pedido, p_forma_pagto,
-              p_obs, p_valor_desconto, p_valor_frete, p_valor_pedido, p_mesa, p_usuario, sysdate);
-    else
-      update coml_pedido
-         set cliente = nvl(v_cliente, cliente), repres = nvl(p_repres, repres), situacao = nvl(p_situacao, situacao),
-             obs = nvl(p_obs, obs), desconto = nvl(p_valor_desconto, desconto), valor_frete = nvl(p_valor_frete, valor_frete),
-             mesa = nvl(p_mesa, mesa), usuario_ultima_atualizacao = p_usuario
-       where empresa = p_empresa and filial = p_filial and pedido = v_pedido;
-    end if;
-    p_pedido_retorno := v_pedido;
-    p_filial_retorno := p_filial;
-    p_cliente_retorno := v_cliente;
-  end;
-
-  procedure Belvebex_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2, p_produto varchar2, p_seq_receb number,
-    p_descricao varchar2, p_unidade varchar2, p_qtde number, p_preco_unitario number, p_valor_item number,
-    p_perc_desconto number, p_perc_icms number, p_perc_ipi number, p_login number, p_excluido varchar2, p_valor_custo number,
-    p_seq_retorno out number, p_controle varchar2, p_valor_origem number, p_obs varchar2) as
-    v_seq number;
-    v_existe number;
-  begin
-    v_seq := p_seq_receb;
-    if v_seq is null or v_seq = 0 then
-      select nvl(max(sequencia), 0) + 1 into v_seq from coml_pedido_itens where empresa = p_empresa and filial = p_filial and pedido = p_pedido;
-    end if;
-    select count(*) into v_existe from coml_pedido_itens where empresa = p_empresa and filial = p_filial and pedido = p_pedido and sequencia = v_seq;
-    if v_existe = 0 then
-      insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, unidade, qtde, preco_unitario,
-                                     valor_item, perc_desconto, obs, impresso)
-      values (p_empresa, p_filial, p_pedido, v_seq, p_produto, p_descricao, p_unidade, p_qtde, p_preco_unitario,
-              p_valor_item, p_perc_desconto, p_obs, 'N');
-    else
-      update coml_pedido_itens
-         set produto = p_produto, descricao = p_descricao, qtde = p_qtde, preco_unitario = p_preco_unitario,
-             valor_item = p_valor_item, perc_desconto = p_perc_desconto, obs = p_obs
-       where empresa = p_empresa and filial = p_filial and pedido = p_pedido and sequencia = v_seq;
-    end if;
-    p_seq_retorno := v_seq;
-  end;
-end;
-/
 
 -- The title of an account of the company's chart of accounts.
 create or replace function F_CONT_RETORNA_PLANO_CONTA(p_empresa number, p_conta number) return varchar2 as
@@ -4368,4 +4279,846 @@ create table sist_grupo_empresa_item (
   empresa number(5) not null,
   filial number(5) not null
 )
+/
+
+create table coml_pedido_lote (
+  empresa number(10) not null,
+  filial number(10) not null,
+  produto varchar2(20) not null,
+  lote varchar2(20),
+  pedido number(10) not null,
+  data_fabricacao date
+)
+/
+
+create table esto_entrada_saida (
+  empresa number(10) not null,
+  filial number(10) not null,
+  seq_entrada_saida number(10) not null,
+  produto varchar2(20) not null,
+  estoque number(10),
+  pilha number(7),
+  operacao number(10),
+  tipo_movto varchar2(1),
+  data date,
+  data_sistema date,
+  qtde number(15,4),
+  saldo_anterior number(15,4),
+  qtde_entrada number(15,4) default 0,
+  valor_entrada number(15,2) default 0,
+  qtde_saida number(15,4) default 0,
+  valor_saida number(15,2) default 0,
+  qtde_saldo number(15,4),
+  valor_saldo number(15,2),
+  valor_adicional number(15,2) default 0,
+  documento varchar2(20),
+  login number(10),
+  ip varchar2(50),
+  terminal varchar2(50),
+  pedido number(10),
+  obs varchar2(1000),
+  conta_custo number(10),
+  aviso number(10),
+  nota_fiscal number(10),
+  local_consumo number(10),
+  seq_movto number(10),
+  requisicao number(10),
+  perc_icms number(7,2),
+  valor_do_icms number(15,2),
+  perc_ipi number(7,2),
+  valor_ipi number(15,2),
+  lote_contabil number(10),
+  filial_lote number(10),
+  lote_fabricacao varchar2(20),
+  fabricacao date,
+  validade_fabricacao date,
+  fornecedor number(10),
+  primary key (empresa, filial, seq_entrada_saida)
+)
+/
+
+create table esto_lote (
+  empresa number(10) not null,
+  filial number(10) not null,
+  produto varchar2(20) not null,
+  lote varchar2(20) not null,
+  qtde number(15,4),
+  qtde_produzida number(15,4),
+  fabricacao date,
+  validade date,
+  fornecedor number(10),
+  comprimento number(15,4),
+  largura number(15,4),
+  espessura number(15,4),
+  primary key (empresa, filial, produto, lote)
+)
+/
+
+create table esto_produto_pilha (
+  empresa number(10) not null,
+  filial number(10) not null,
+  produto varchar2(20) not null,
+  pilha number(7) not null,
+  qtde number(15,4),
+  primary key (empresa, filial, produto, pilha)
+)
+/
+
+create table admm_ordem_compra_itens (
+  empresa number(10) not null,
+  filial number(10) not null,
+  ordem_compra number(10) not null,
+  produto varchar2(20) not null,
+  qtde number(15,4),
+  qtde_recebida number(15,4) default 0,
+  primary key (empresa, filial, ordem_compra, produto)
+)
+/
+
+create table enge_ficha_padrao (
+  empresa number(10) not null,
+  produto varchar2(20) not null,
+  qtde_em_pecas number(15,4),
+  primary key (empresa, produto)
+)
+/
+
+create table enge_ficha_padrao_mat (
+  empresa number(10) not null,
+  produto varchar2(20) not null,
+  sequencia number(5) not null,
+  material varchar2(20) not null,
+  qtde number(15,6),
+  primary key (empresa, produto, sequencia)
+)
+/
+
+create table enge_ordem_producao_mp (
+  empresa number(10) not null,
+  filial number(10) not null,
+  ordem_producao number(10) not null,
+  sequencia number(5) not null,
+  materia_prima varchar2(20),
+  qtde_necessaria number(15,4),
+  qtde_consumida number(15,4),
+  valor_custo number(15,4),
+  fornecedor number(10),
+  lote_fornecedor varchar2(20),
+  primary key (empresa, filial, ordem_producao, sequencia)
+)
+/
+
+create table fisc_entrada_saida (
+  empresa number(10) not null,
+  filial number(10) not null,
+  lancto number(10) not null,
+  tipo_operacao varchar2(1),
+  documento number(10),
+  serie varchar2(3),
+  modelo varchar2(2),
+  especie varchar2(10),
+  chave_nfe varchar2(44),
+  nfe_denegada varchar2(1),
+  data_docto date,
+  data_movto date,
+  emissao_propria varchar2(1),
+  nf_complementar varchar2(1),
+  situacao number(2) default 0,
+  emitente number(10),
+  destinatario number(10),
+  frete varchar2(3),
+  nat_operacao varchar2(10),
+  nat_operacao_seq number(5),
+  cfop_servico varchar2(10),
+  cfop_servicoseq number(5),
+  valor_contabil number(15,2) default 0,
+  valor_mercadoria number(15,2) default 0,
+  valor_seguro number(15,2) default 0,
+  valor_desconto number(15,2) default 0,
+  valor_frete number(15,2) default 0,
+  valor_outras_despesas number(15,2) default 0,
+  base_icms number(15,2) default 0,
+  aliquota_icms number(7,2) default 0,
+  valor_icms number(15,2) default 0,
+  credito_icms number(15,2) default 0,
+  base_icms_subst number(15,2) default 0,
+  valor_icms_subst number(15,2) default 0,
+  base_ipi number(15,2) default 0,
+  aliquota_ipi number(7,2) default 0,
+  valor_ipi number(15,2) default 0,
+  credito_ipi number(15,2) default 0,
+  isentas_ipi number(15,2) default 0,
+  outras_ipi number(15,2) default 0,
+  base_pis number(15,2) default 0,
+  retencao_pis number(15,2) default 0,
+  base_cofins number(15,2) default 0,
+  retencao_cofins number(15,2) default 0,
+  retencao_csll number(15,2) default 0,
+  retencao_irrf number(15,2) default 0,
+  retencao_irpj number(15,2) default 0,
+  credito_irpj number(15,2) default 0,
+  base_iss number(15,2) default 0,
+  retencao_iss number(15,2) default 0,
+  credito_iss number(15,2) default 0,
+  iss_devido number(15,2) default 0,
+  retencao_inss number(15,2) default 0,
+  credito_inss number(15,2) default 0,
+  observacao varchar2(1000),
+  lote_contabil number(10),
+  primary key (empresa, filial, lancto)
+)
+/
+
+create table fisc_entrada_saida_produto (
+  empresa number(10) not null,
+  filial number(10) not null,
+  lancto number(10) not null,
+  produto varchar2(20) not null,
+  conta_custo number(10),
+  valor_contabil number(15,2) default 0,
+  base_icms number(15,2) default 0,
+  valor_icms number(15,2) default 0,
+  base_ipi number(15,2) default 0,
+  valor_ipi number(15,2) default 0,
+  primary key (empresa, filial, lancto, produto)
+)
+/
+
+create table fisc_compl_ipi (
+  empresa number(10) not null,
+  filial number(10) not null,
+  mes_ano date not null,
+  outros_debitos_1_dec number(15,2) default 0,
+  outros_debitos_2_dec number(15,2) default 0,
+  outros_debitos_3_dec number(15,2) default 0,
+  estorno_creditos_1_dec number(15,2) default 0,
+  estorno_creditos_2_dec number(15,2) default 0,
+  estorno_creditos_3_dec number(15,2) default 0,
+  outros_creditos_1_dec number(15,2) default 0,
+  outros_creditos_2_dec number(15,2) default 0,
+  outros_creditos_3_dec number(15,2) default 0,
+  estorno_debitos_1_dec number(15,2) default 0,
+  estorno_debitos_2_dec number(15,2) default 0,
+  estorno_debitos_3_dec number(15,2) default 0,
+  deducoes_1_dec number(15,2) default 0,
+  deducoes_2_dec number(15,2) default 0,
+  deducoes_3_dec number(15,2) default 0,
+  credito_presumido_1_dec number(15,2) default 0,
+  credito_presumido_2_dec number(15,2) default 0,
+  credito_presumido_3_dec number(15,2) default 0,
+  credito_extemp_1_dec number(15,2) default 0,
+  credito_extemp_2_dec number(15,2) default 0,
+  credito_extemp_3_dec number(15,2) default 0,
+  credito_ressarc_1_dec number(15,2) default 0,
+  credito_ressarc_2_dec number(15,2) default 0,
+  credito_ressarc_3_dec number(15,2) default 0,
+  primary key (empresa, filial, mes_ano)
+)
+/
+
+create table mark_ajuste_pontos_fidelidade (
+  empresa number(10) not null,
+  codigo number(15) not null,
+  cliente number(10),
+  data date,
+  historico varchar2(500),
+  pontos number,
+  tipo number(1),
+  login number(10),
+  primary key (empresa, codigo)
+)
+/
+
+-- The stock ledger with the names of its operation and stock.
+create or replace view v_esto_movto_completo as
+select a.*, o.nome desc_operacao, t.nome desc_nome_estoque
+  from esto_entrada_saida a
+  left join esto_operacao o on o.codigo = a.operacao
+  left join esto_tipo t on t.estoque = a.estoque
+/
+
+-- What a product holds in a company: in one branch (-1 every branch) and one stock (-1 every
+-- stock).
+create or replace function f_esto_qtde(p_empresa number, p_filial number, p_estoque number, p_produto varchar2) return number as
+  v number;
+begin
+  select nvl(sum(qtde), 0) into v from esto_estoque
+   where empresa = p_empresa and (p_filial = -1 or filial = p_filial)
+     and (p_estoque = -1 or estoque = p_estoque) and produto = p_produto;
+  return v;
+end;
+/
+
+-- The quantity and the value a product held in a branch at the end of a day ('DD/MM/YYYY'), from
+-- the ledger.
+create or replace function f_esto_qtde_anterior(p_empresa number, p_filial number, p_produto varchar2, p_data varchar2) return number as
+  v number;
+begin
+  select nvl(sum(qtde_entrada - qtde_saida), 0) into v from esto_entrada_saida
+   where empresa = p_empresa and filial = p_filial and produto = p_produto
+     and data < to_date(p_data, 'DD/MM/YYYY') + interval 1 day;
+  return v;
+end;
+/
+
+create or replace function f_esto_saldo_anterior_valor(p_empresa number, p_filial number, p_produto varchar2, p_data varchar2) return number as
+  v number;
+begin
+  select nvl(sum(valor_entrada - valor_saida), 0) into v from esto_entrada_saida
+   where empresa = p_empresa and filial = p_filial and produto = p_produto
+     and data < to_date(p_data, 'DD/MM/YYYY') + interval 1 day;
+  return v;
+end;
+/
+
+-- A product's average purchase cost in a branch (null: every branch) up to a date (null: today):
+-- the value of its entries over their quantity; with the additional costs (freight, ...) where
+-- p_adicional is 'S'.
+create or replace function f_cust_custo_medio_compra_data(p_empresa number, p_filial number, p_produto varchar2, p_data date, p_adicional varchar2) return number as
+  v number;
+begin
+  select round(sum(valor_entrada + decode(p_adicional, 'S', nvl(valor_adicional, 0), 0)) * power(nullif(sum(qtde_entrada), 0), -1), 4)
+    into v from esto_entrada_saida
+   where empresa = p_empresa and (p_filial is null or filial = p_filial) and produto = p_produto
+     and tipo_movto = 'E' and (p_data is null or data <= p_data);
+  return nvl(v, 0);
+end;
+/
+
+create or replace function f_cust_custo_medio_produto(p_empresa number, p_filial number, p_produto varchar2) return number as
+begin
+  return f_cust_custo_medio_compra_data(p_empresa, p_filial, p_produto, null, 'N');
+end;
+/
+
+-- The unit cost on a product's stock card in a branch: the value over the quantity of its balance.
+create or replace function f_cust_valor_custo_cardex(p_empresa number, p_filial number, p_produto varchar2) return number as
+  v number;
+begin
+  select round(sum(valor_entrada - valor_saida) * power(nullif(sum(qtde_entrada - qtde_saida), 0), -1), 4) into v
+    from esto_entrada_saida where empresa = p_empresa and filial = p_filial and produto = p_produto;
+  return nvl(v, 0);
+end;
+/
+
+-- What the open purchase orders of a branch still have to deliver of a product.
+create or replace function f_admm_compras_saldo(p_empresa number, p_filial number, p_produto varchar2) return number as
+  v number;
+begin
+  select nvl(sum(qtde - nvl(qtde_recebida, 0)), 0) into v from admm_ordem_compra_itens
+   where empresa = p_empresa and (p_filial is null or filial = p_filial) and produto = p_produto;
+  return v;
+end;
+/
+
+-- 'S' where the product has a printing-plate (stamp) sheet.
+create or replace function f_possui_ficha_carimbo(p_empresa number, p_produto varchar2) return varchar2 as
+  v number;
+begin
+  select count(*) into v from enge_cliche_op_produto where empresa = p_empresa and produto = p_produto;
+  return case when v > 0 then 'S' else 'N' end;
+end;
+/
+
+create or replace function f_enge_produto_marca(p_empresa number, p_marca number) return varchar2 as
+  v varchar2(100);
+begin
+  select max(descricao) into v from enge_produto_marca where empresa = p_empresa and codigo = p_marca;
+  return v;
+end;
+/
+
+create or replace function f_descricao_pilha(p_empresa number, p_filial number, p_pilha number) return varchar2 as
+  v varchar2(30);
+begin
+  select max(descricao) into v from esto_pilha where empresa = p_empresa and filial = p_filial and pilha = p_pilha;
+  return v;
+end;
+/
+
+create or replace function f_sist_retorna_nome_usuario(p_codigo number) return varchar2 as
+begin
+  return f_sist_nome_usuario(p_codigo);
+end;
+/
+
+create or replace function f_sist_retorna_nome_produto(p_empresa number, p_produto varchar2) return varchar2 as
+  v varchar2(100);
+begin
+  select max(desc_produto) into v from v_enge_produto_cadastro where empresa = p_empresa and produto = p_produto;
+  return v;
+end;
+/
+
+create or replace function f_sist_valor_parametro_usuario(p_usuario number, p_campo number) return varchar2 as
+begin
+  return f_sist_parametro_usuariodef(p_usuario, p_campo, null);
+end;
+/
+
+create or replace function f_sist_retorna_numero(p_valor varchar2) return varchar2 deterministic as
+begin
+  return regexp_replace(p_valor, '[^0-9]', '');
+end;
+/
+
+create or replace function f_sist_retorna_cnpj(p_codigo number) return varchar2 as
+  v varchar2(14);
+begin
+  select max(cpf_cnpj) into v from sist_correntista where codigo = p_codigo;
+  return v;
+end;
+/
+
+create or replace function f_sist_retorna_cnpj_empresa(p_empresa number, p_filial number) return varchar2 as
+  v varchar2(20);
+begin
+  select max(f_sist_retorna_numero(cnpj)) into v from sist_empresa where empresa = p_empresa and filial = p_filial;
+  return v;
+end;
+/
+
+create or replace function f_fisc_cfop_descricao(p_cfop varchar2, p_seq number) return varchar2 as
+  v varchar2(200);
+begin
+  select max(descricao) into v from fisc_nat_operacao where codigo = p_cfop and sequencial = p_seq;
+  return v;
+end;
+/
+
+create or replace function f_fisc_cst_sped_pis_cofins(p_empresa number, p_filial number, p_cfop varchar2, p_seq number) return varchar2 as
+  v varchar2(10);
+begin
+  select max(cst_sped_pis_cofins) into v from fisc_nat_operacao_icms
+   where empresa = p_empresa and filial = p_filial and cfop = p_cfop and cfop_seq = p_seq;
+  return v;
+end;
+/
+
+create or replace function f_enge_classif_fiscal(p_empresa number, p_produto varchar2) return varchar2 as
+  v varchar2(20);
+begin
+  select max(classif_fiscal) into v from v_enge_produto_cadastro where empresa = p_empresa and produto = p_produto;
+  return v;
+end;
+/
+
+-- The NCM of a fiscal classification: its digits.
+create or replace function f_fisc_ncm(p_classif varchar2) return varchar2 deterministic as
+begin
+  return f_sist_retorna_numero(p_classif);
+end;
+/
+
+-- Stock of a product: what it holds (EstoqueDoProduto) and its movements (MovimentaEstoque).
+create or replace package pkgEstoque as
+  procedure EstoqueDoProduto(p_empresa number, p_filial number, p_estoque number, p_local_estoque number, p_produto varchar2,
+    p_estoque_total out number, p_estoque_local out number, p_mensagem_erro out varchar2, p_erro out varchar2, p_filial_retorno out number);
+  procedure MovimentaEstoque(p_empresa number, p_filial number, p_estoque number, p_local_estoque number, p_local_consumo varchar2,
+    p_operacao number, p_produto varchar2, p_qtde number, p_docto varchar2, p_login number, p_obs varchar2, p_data varchar2,
+    p_lote varchar2, p_fabricacao varchar2, p_validade varchar2, p_fornecedor number, p_mensagem_erro out varchar2, p_erro out varchar2);
+end;
+/
+
+create or replace package body pkgEstoque as
+  -- The stock of the product in the branch and stock, and in the location; the branch it is in.
+  procedure EstoqueDoProduto(p_empresa number, p_filial number, p_estoque number, p_local_estoque number, p_produto varchar2,
+    p_estoque_total out number, p_estoque_local out number, p_mensagem_erro out varchar2, p_erro out varchar2, p_filial_retorno out number) as
+    v_existe number;
+  begin
+    p_erro := 'N';
+    p_mensagem_erro := null;
+    p_filial_retorno := p_filial;
+    select count(*) into v_existe from enge_produto where empresa = p_empresa and produto = p_produto;
+    if v_existe = 0 then
+      p_erro := 'S';
+      p_mensagem_erro := 'Produto ' || p_produto || ' não cadastrado';
+      return;
+    end if;
+    p_estoque_total := f_esto_qtde(p_empresa, p_filial, p_estoque, p_produto);
+    select nvl(sum(qtde), 0) into p_estoque_local from esto_produto_pilha
+     where empresa = p_empresa and filial = p_filial and produto = p_produto and pilha = p_local_estoque;
+  end;
+
+  -- Posts one movement: the operation says entry (E) or exit (S); the stock, the location and the
+  -- lot move by the quantity, and the ledger gets the row with the balance after it, valued at the
+  -- product's average cost.
+  procedure MovimentaEstoque(p_empresa number, p_filial number, p_estoque number, p_local_estoque number, p_local_consumo varchar2,
+    p_operacao number, p_produto varchar2, p_qtde number, p_docto varchar2, p_login number, p_obs varchar2, p_data varchar2,
+    p_lote varchar2, p_fabricacao varchar2, p_validade varchar2, p_fornecedor number, p_mensagem_erro out varchar2, p_erro out varchar2) as
+    v_tipo varchar2(1);
+    v_sinal number;
+    v_saldo number;
+    v_valor_saldo number;
+    v_custo number;
+    v_seq number;
+  begin
+    p_erro := 'N';
+    p_mensagem_erro := null;
+    select max(tipo_movto) into v_tipo from esto_operacao where codigo = p_operacao;
+    if v_tipo is null or v_tipo not in ('E', 'S') then
+      p_erro := 'S';
+      p_mensagem_erro := 'Operação ' || p_operacao || ' não é de entrada nem de saída';
+      return;
+    end if;
+    v_sinal := case when v_tipo = 'E' then 1 else -1 end;
+
+    update esto_estoque set qtde = nvl(qtde, 0) + v_sinal * p_qtde
+     where empresa = p_empresa and filial = p_filial and estoque = p_estoque and produto = p_produto;
+    if sql%rowcount = 0 then
+      insert into esto_estoque (empresa, filial, estoque, produto, qtde) values (p_empresa, p_filial, p_estoque, p_produto, v_sinal * p_qtde);
+    end if;
+
+    update esto_produto_pilha set qtde = nvl(qtde, 0) + v_sinal * p_qtde
+     where empresa = p_empresa and filial = p_filial and produto = p_produto and pilha = p_local_estoque;
+    if sql%rowcount = 0 then
+      insert into esto_produto_pilha (empresa, filial, produto, pilha, qtde) values (p_empresa, p_filial, p_produto, p_local_estoque, v_sinal * p_qtde);
+    end if;
+
+    if p_lote is not null then
+      update esto_lote set qtde = nvl(qtde, 0) + v_sinal * p_qtde
+       where empresa = p_empresa and filial = p_filial and produto = p_produto and lote = p_lote;
+      if sql%rowcount = 0 then
+        insert into esto_lote (empresa, filial, produto, lote, qtde, fabricacao, validade, fornecedor)
+        values (p_empresa, p_filial, p_produto, p_lote, v_sinal * p_qtde, to_date(p_fabricacao, 'DD/MM/YYYY'),
+                to_date(p_validade, 'DD/MM/YYYY'), nullif(p_fornecedor, -1));
+      end if;
+    end if;
+
+    select nvl(sum(qtde_entrada - qtde_saida), 0), nvl(sum(valor_entrada - valor_saida), 0)
+      into v_saldo, v_valor_saldo
+      from esto_entrada_saida where empresa = p_empresa and filial = p_filial and produto = p_produto;
+    v_custo := f_cust_valor_custo_cardex(p_empresa, p_filial, p_produto);
+    select nvl(max(seq_entrada_saida), 0) + 1 into v_seq from esto_entrada_saida where empresa = p_empresa and filial = p_filial;
+
+    insert into esto_entrada_saida (empresa, filial, seq_entrada_saida, produto, estoque, pilha, operacao, tipo_movto, data,
+      data_sistema, qtde, saldo_anterior, qtde_entrada, valor_entrada, qtde_saida, valor_saida, qtde_saldo, valor_saldo,
+      documento, login, ip, obs, local_consumo, lote_fabricacao, filial_lote, fabricacao, validade_fabricacao, fornecedor)
+    values (p_empresa, p_filial, v_seq, p_produto, p_estoque, p_local_estoque, p_operacao, v_tipo, to_date(p_data, 'DD/MM/YYYY'),
+      sysdate, p_qtde, v_saldo, decode(v_tipo, 'E', p_qtde, 0), decode(v_tipo, 'E', round(p_qtde * v_custo, 2), 0),
+      decode(v_tipo, 'S', p_qtde, 0), decode(v_tipo, 'S', round(p_qtde * v_custo, 2), 0), v_saldo + v_sinal * p_qtde,
+      v_valor_saldo + v_sinal * round(p_qtde * v_custo, 2), p_docto, p_login, f_sist_ip, p_obs, p_local_consumo, p_lote,
+      decode(p_lote, null, null, p_filial), to_date(p_fabricacao, 'DD/MM/YYYY'), to_date(p_validade, 'DD/MM/YYYY'),
+      nullif(p_fornecedor, -1));
+  end;
+end;
+/
+
+-- The name of a city.
+create or replace function F_SIST_RETORNA_CIDADE2(p_cidade number) return varchar2 as
+  v varchar2(100);
+begin
+  select max(descricao) into v from sist_cidade where codigo = p_cidade;
+  return v;
+end;
+/
+
+-- The initials of the state of a city.
+create or replace function F_SIST_RETORNA_SIGLA_ESTADO(p_cidade number) return varchar2 as
+  v varchar2(2);
+begin
+  select max(e.sigla) into v from sist_cidade c, sist_estado e where c.codigo = p_cidade and e.codigo = c.estado;
+  return v;
+end;
+/
+
+-- pkgBELVEBEX as db/schema.sql has it, with the sales screens' procedures beside.
+create or replace package pkgBELVEBEX as
+  -- The fields of a program and whether the screen shows them (cur_campos: campo, campo_label, mostrar).
+  procedure TAB_PROGRAMAS_CAMPOS(p_programa number);
+  -- Inserts (p_pedido blank or unknown) or updates an order header; the customer is p_codigo_cliente,
+  -- else the party with p_cpf_cnpj, else a new customer from the header's data.
+  procedure Belvebex_pedido(p_empresa number, p_filial number, p_pedido varchar2, p_tipo_pedido number, p_emissao varchar2,
+    p_situacao number, p_cpf_cnpj varchar2, p_insc_estadual varchar2, p_nome_cliente varchar2, p_endereco varchar2,
+    p_numero number, p_bairro varchar2, p_cidade number, p_cep varchar2, p_email varchar2, p_ddd varchar2, p_fone varchar2,
+    p_codigo_cliente varchar2, p_repres number, p_transp varchar2, p_forma_pagto number, p_parcelas number,
+    p_vencto_primeira varchar2, p_placa_transp varchar2, p_fatura_nfe varchar2, p_total_pedido number, p_perc_desconto number,
+    p_valor_desconto number, p_valor_pedido number, p_obs varchar2, p_obs_nota varchar2, p_usuario number, p_frete varchar2,
+    p_qtde number, p_vendedor_externo varchar2, p_pedido_retorno out varchar2, p_filial_retorno out number,
+    p_cliente_retorno out number, p_tabela_preco number, p_complemento varchar2, p_prazos varchar2, p_valor_frete number,
+    p_cod_issqn varchar2, p_mesa varchar2, p_valor_despesas number, p_valor_entrada number, p_nome_fantasia varchar2,
+    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2);
+  -- Inserts an item (p_controle 'I') or changes the item with sequence p_seq_receb; p_seq_retorno is its sequence.
+  procedure Belvebex_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2, p_produto varchar2, p_seq_receb number,
+    p_descricao varchar2, p_unidade varchar2, p_qtde number, p_preco_unitario number, p_valor_item number,
+    p_perc_desconto number, p_perc_icms number, p_perc_ipi number, p_login number, p_excluido varchar2, p_valor_custo number,
+    p_seq_retorno out number, p_controle varchar2, p_valor_origem number, p_obs varchar2);
+  -- The loyalty-points movements of a customer in a period (cursor_pontos: codigo, data,
+  -- historico, pontos, vencto): points earned, redeemed or reversed, then the adjustments
+  -- (tipo 1 credit, 2 debit, signed).
+  procedure ExtratoPontosFidelidade(p_empresa number, p_filial number, p_data_inicial date, p_data_final date,
+                                    p_cliente number);
+end;
+/
+
+create or replace package body pkgBELVEBEX as
+  procedure TAB_PROGRAMAS_CAMPOS(p_programa number) as
+  begin
+    select campo, campo_label, mostrar
+      from sist_programas_campos
+     where programa = p_programa
+     order by campo;
+  end;
+
+  procedure Belvebex_pedido(p_empresa number, p_filial number, p_pedido varchar2, p_tipo_pedido number, p_emissao varchar2,
+    p_situacao number, p_cpf_cnpj varchar2, p_insc_estadual varchar2, p_nome_cliente varchar2, p_endereco varchar2,
+    p_numero number, p_bairro varchar2, p_cidade number, p_cep varchar2, p_email varchar2, p_ddd varchar2, p_fone varchar2,
+    p_codigo_cliente varchar2, p_repres number, p_transp varchar2, p_forma_pagto number, p_parcelas number,
+    p_vencto_primeira varchar2, p_placa_transp varchar2, p_fatura_nfe varchar2, p_total_pedido number, p_perc_desconto number,
+    p_valor_desconto number, p_valor_pedido number, p_obs varchar2, p_obs_nota varchar2, p_usuario number, p_frete varchar2,
+    p_qtde number, p_vendedor_externo varchar2, p_pedido_retorno out varchar2, p_filial_retorno out number,
+    p_cliente_retorno out number, p_tabela_preco number, p_complemento varchar2, p_prazos varchar2, p_valor_frete number,
+    p_cod_issqn varchar2, p_mesa varchar2, p_valor_despesas number, p_valor_entrada number, p_nome_fantasia varchar2,
+    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2) as
+    v_cliente number;
+    v_pedido number;
+    v_existe number;
+    v_emissao date;
+  begin
+    v_cliente := p_codigo_cliente;
+    if v_cliente is null and p_cpf_cnpj is not null then
+      select max(codigo) into v_cliente from sist_correntista where cpf_cnpj = p_cpf_cnpj;
+    end if;
+    if v_cliente is null and p_nome_cliente is not null then
+      select nvl(max(codigo), 0) + 1 into v_cliente from sist_correntista;
+      insert into sist_correntista (codigo, cpf_cnpj, nome, nome_fantasia, endereco, numero, complemento, bairro, cidade, cep,
+                                    e_mail, ddd_fone, fone, insc_estadual, data_cadastro, usuario_cadastro)
+      values (v_cliente, p_cpf_cnpj, p_nome_cliente, nvl(p_nome_fantasia, p_nome_cliente), p_endereco, p_numero, p_complemento,
+              p_bairro, p_cidade, p_cep, p_email, p_ddd, p_fone, p_insc_estadual, sysdate, p_usuario);
+      insert into coml_cliente (codigo, repres, condicao_pagto) values (v_cliente, p_repres, p_forma_pagto);
+    end if;
+    v_emissao := nvl(to_date(p_emissao, 'dd/mm/yyyy'), trunc(sysdate));
+    v_pedido := p_pedido;
+    if v_pedido is null then
+      select nvl(max(pedido), 0) + 1 into v_pedido from coml_pedido where empresa = p_empresa and filial = p_filial;
+    end if;
+    select count(*) into v_existe from coml_pedido where empresa = p_empresa and filial = p_filial and pedido = v_pedido;
+    if v_existe = 0 then
+      insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, tipo_pedido, condicao_pagto, obs,
+                               desconto, valor_frete, valor, mesa, usuario, data_sistema)
+      values (p_empresa, p_filial, v_pedido, v_cliente, p_repres, v_emissao, nvl(p_situacao, 0), p_tipo_pedido, p_forma_pagto,
+              p_obs, p_valor_desconto, p_valor_frete, p_valor_pedido, p_mesa, p_usuario, sysdate);
+    else
+      update coml_pedido
+         set cliente = nvl(v_cliente, cliente), repres = nvl(p_repres, repres), situacao = nvl(p_situacao, situacao),
+             obs = nvl(p_obs, obs), desconto = nvl(p_valor_desconto, desconto), valor_frete = nvl(p_valor_frete, valor_frete),
+             mesa = nvl(p_mesa, mesa), usuario_ultima_atualizacao = p_usuario
+       where empresa = p_empresa and filial = p_filial and pedido = v_pedido;
+    end if;
+    p_pedido_retorno := v_pedido;
+    p_filial_retorno := p_filial;
+    p_cliente_retorno := v_cliente;
+  end;
+
+  procedure Belvebex_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2, p_produto varchar2, p_seq_receb number,
+    p_descricao varchar2, p_unidade varchar2, p_qtde number, p_preco_unitario number, p_valor_item number,
+    p_perc_desconto number, p_perc_icms number, p_perc_ipi number, p_login number, p_excluido varchar2, p_valor_custo number,
+    p_seq_retorno out number, p_controle varchar2, p_valor_origem number, p_obs varchar2) as
+    v_seq number;
+    v_existe number;
+  begin
+    v_seq := p_seq_receb;
+    if v_seq is null or v_seq = 0 then
+      select nvl(max(sequencia), 0) + 1 into v_seq from coml_pedido_itens where empresa = p_empresa and filial = p_filial and pedido = p_pedido;
+    end if;
+    select count(*) into v_existe from coml_pedido_itens where empresa = p_empresa and filial = p_filial and pedido = p_pedido and sequencia = v_seq;
+    if v_existe = 0 then
+      insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, unidade, qtde, preco_unitario,
+                                     valor_item, perc_desconto, obs, impresso)
+      values (p_empresa, p_filial, p_pedido, v_seq, p_produto, p_descricao, p_unidade, p_qtde, p_preco_unitario,
+              p_valor_item, p_perc_desconto, p_obs, 'N');
+    else
+      update coml_pedido_itens
+         set produto = p_produto, descricao = p_descricao, qtde = p_qtde, preco_unitario = p_preco_unitario,
+             valor_item = p_valor_item, perc_desconto = p_perc_desconto, obs = p_obs
+       where empresa = p_empresa and filial = p_filial and pedido = p_pedido and sequencia = v_seq;
+    end if;
+    p_seq_retorno := v_seq;
+  end;
+
+  procedure ExtratoPontosFidelidade(p_empresa number, p_filial number, p_data_inicial date, p_data_final date,
+                                    p_cliente number) as
+  begin
+    select codigo, data, historico, pontos, vencto
+      from (select codigo, data, historico, pontos, vencto
+              from mark_pontos_fidelidade
+             where empresa = p_empresa and cliente = p_cliente and date(data) between p_data_inicial and p_data_final
+            union all
+            select codigo, data, historico, decode(tipo, 1, pontos, pontos * -1) pontos, null vencto
+              from mark_ajuste_pontos_fidelidade
+             where empresa = p_empresa and cliente = p_cliente and date(data) between p_data_inicial and p_data_final) m
+     order by data, codigo;
+  end;
+end;
+/
+
+create table sist_usuario_parametro (
+  codigo number(10) not null primary key,
+  descricao varchar2(200)
+)
+/
+
+create table sist_solrotec_modulos (
+  cnpj_contrato varchar2(14) not null,
+  modulo number(10) not null,
+  primary key (cnpj_contrato, modulo)
+)
+/
+
+create table coml_agenda_evvanor (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(10) not null,
+  data_base date,
+  data_para_compra date,
+  cliente number(10),
+  grupo_produto varchar2(10),
+  repres number(10),
+  desc_segmento varchar2(100),
+  ultimo_pedido number(10),
+  ultima_compra date,
+  ultimo_prazo varchar2(60),
+  ultima_qtde number(15,3),
+  ultimo_preco number(15,4),
+  frete varchar2(60),
+  caminhao varchar2(60),
+  vencto_cadastro date,
+  potencial number(15,3),
+  consumo number(15,3),
+  mes_ano_1 varchar2(10),
+  mes_ano_2 varchar2(10),
+  mes_ano_3 varchar2(10),
+  mes_ano_4 varchar2(10),
+  mes_ano_5 varchar2(10),
+  mes_ano_6 varchar2(10),
+  mes_ano_1_valor number(15,3),
+  mes_ano_2_valor number(15,3),
+  mes_ano_3_valor number(15,3),
+  mes_ano_4_valor number(15,3),
+  mes_ano_5_valor number(15,3),
+  mes_ano_6_valor number(15,3),
+  nome_preposto varchar2(100),
+  login number(10),
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table coml_agenda_evvanor_informe (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo_agenda number(10) not null,
+  informe varchar2(4000),
+  data date,
+  login number(10)
+)
+/
+
+create table sac_email (
+  id number(10) not null primary key,
+  remetente varchar2(200),
+  destinatario varchar2(200),
+  data_envio date,
+  data_receb date,
+  mensagem clob,
+  status number(1),
+  sac number(10),
+  empresa number(5),
+  filial number(5),
+  assunto varchar2(500)
+)
+/
+
+create table sac_email_anexos (
+  id number(10) not null primary key,
+  id_email number(10),
+  nome varchar2(300),
+  caminho varchar2(500)
+)
+/
+
+-- A profile typed in Form0001 is saved without a code: it takes the next one.
+create or replace trigger tgi_sist_perfil before insert on sist_perfil for each row
+declare
+  v_codigo number;
+begin
+  if :new.codigo is null then
+    select nvl(max(codigo), 0) + 1 into v_codigo from sist_perfil;
+    :new.codigo := v_codigo;
+  end if;
+end;
+/
+
+-- Copies profile p_perfil_modelo (its programs, parameters and companies) into a new profile,
+-- whose code comes back in p_perfil_criado.
+create or replace procedure P_INSERE_PERFIL(p_perfil_modelo number, p_perfil_criado out number) as
+begin
+  select nvl(max(codigo), 0) + 1 into p_perfil_criado from sist_perfil;
+  insert into sist_perfil (codigo, descricao, data_criacao, tipo_liberacao, empresa, filial, permite_chat,
+                           inativa_correntista, possui_privilegios)
+  select p_perfil_criado, descricao, sysdate, tipo_liberacao, empresa, filial, permite_chat,
+         inativa_correntista, possui_privilegios
+    from sist_perfil where codigo = p_perfil_modelo;
+  insert into sist_perfil_programas (perfil, programa, data_permissao, login)
+  select p_perfil_criado, programa, sysdate, login from sist_perfil_programas where perfil = p_perfil_modelo;
+  insert into sist_perfil_parametros (perfil, parametro, valor)
+  select p_perfil_criado, parametro, valor from sist_perfil_parametros where perfil = p_perfil_modelo;
+  insert into sist_perfil_empresas (perfil, empresa, filial)
+  select p_perfil_criado, empresa, filial from sist_perfil_empresas where perfil = p_perfil_modelo;
+end;
+/
+
+-- Cities with their state, as Form1791's city combo lists them.
+create or replace view v_sist_cidade_estado as
+select c.codigo, c.descricao || ' - ' || e.sigla descricao
+  from sist_cidade c left join sist_estado e on e.codigo = c.estado
+/
+
+-- p_controle 1 adds a holiday (its code comes back in p_codigo_out), 2 changes holiday
+-- p_codigo_in. p_tipo is the text of the type combo ("Unico", "Anual"): its first letter is kept.
+create or replace procedure P_GRAVA_SIST_FERIADO_CALEND(p_controle number, p_codigo_in number, p_descricao varchar2,
+    p_data varchar2, p_tipo varchar2, p_cidade number, p_codigo_out out number) as
+begin
+  if p_controle = 1 then
+    select nvl(max(codigo), 0) + 1 into p_codigo_out from sist_feriado_calendario;
+    insert into sist_feriado_calendario (codigo, descricao, data, tipo_feriado, cidade)
+    values (p_codigo_out, p_descricao, to_date(p_data, 'DD/MM/YYYY'), substr(p_tipo, 1, 1), p_cidade);
+  else
+    p_codigo_out := p_codigo_in;
+    update sist_feriado_calendario
+       set descricao = p_descricao, data = to_date(p_data, 'DD/MM/YYYY'), tipo_feriado = substr(p_tipo, 1, 1),
+           cidade = p_cidade
+     where codigo = p_codigo_in;
+  end if;
+end;
+/
+
+create or replace procedure P_EXCLUI_SIST_FERIADO_CALEND(p_codigo_in number) as
+begin
+  delete from sist_feriado_calendario where codigo = p_codigo_in;
+end;
+/
+
+create or replace view v_coml_agenda_evvanor as
+select a.empresa, a.filial, a.codigo, a.data_base, a.data_para_compra data_agenda, a.grupo_produto,
+       g.nome descricao_grupo, a.cliente, c.nome nome_cliente, c.nome_fantasia, ci.descricao cidade_cliente,
+       c.pessoa_contato, c.fone, a.repres, r.nome nome_repres, a.desc_segmento, a.ultimo_pedido,
+       a.ultima_compra, a.ultimo_prazo, a.ultima_qtde, a.ultimo_preco, a.frete, a.caminhao, a.vencto_cadastro,
+       a.potencial, a.consumo, a.mes_ano_1_valor, a.mes_ano_2_valor, a.mes_ano_3_valor, a.mes_ano_4_valor,
+       a.mes_ano_5_valor, a.mes_ano_6_valor,
+       (select group_concat(to_char(i.data, 'DD/MM/YYYY') || ' ' || i.informe order by i.data separator '\n')
+          from coml_agenda_evvanor_informe i
+         where i.empresa = a.empresa and i.filial = a.filial and i.codigo_agenda = a.codigo) informacao,
+       cast(null as varchar2(4000)) adicionar_informacao, a.nome_preposto
+  from coml_agenda_evvanor a
+  left join v_coml_cliente c on c.codigo = a.cliente
+  left join sist_cidade ci on ci.codigo = c.cidade
+  left join admm_grupo g on g.empresa = a.empresa and g.codigo = a.grupo_produto
+  left join v_coml_repres r on r.codigo = a.repres
+/
+
+-- The mailbox belongs to schema CONSULTI, by whose name FormSACEmail writes it.
+create database if not exists consulti
+/
+
+execute immediate concat('create or replace view consulti.sac_email as select * from ', database(), '.sac_email')
 /

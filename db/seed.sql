@@ -848,3 +848,213 @@ values (2357, 'Relatório Resumo Mensal de Vendas', 3, 'R', 0, 4, '2357.exe', 'S
 /
 insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2357, sysdate, 1)
 /
+
+-- 043 stock, invoicing and report screens: family 43 (paints) of company 1, branch 1, with its
+-- stock, locations, lots, ledger and purchase orders; a month of the fiscal register.
+insert ignore into admm_familia_produto (empresa, codigo, nome) values (1, 43, 'Tintas')
+/
+insert ignore into admm_grupo (empresa, codigo, nome) values (1, '43', 'Tintas')
+/
+insert ignore into admm_sub_grupo (empresa, grupo, sub_grupo, nome) values (1, '43', '1', 'Acrílicas')
+/
+insert ignore into enge_produto_marca (empresa, codigo, descricao) values (1, 43, 'Cores Vivas')
+/
+insert ignore into esto_tipo (estoque, nome, permite_movto) values (43, 'Produção', 'S')
+/
+insert ignore into esto_operacao (codigo, nome, tipo_movto, permitir_movto_usuario) values (43, 'Entrada por ajuste', 'E', 'S')
+/
+insert ignore into esto_operacao (codigo, nome, tipo_movto, permitir_movto_usuario) values (44, 'Saída por ajuste', 'S', 'S')
+/
+insert ignore into esto_pilha (empresa, filial, pilha, descricao, rua, prateleira) values (1, 1, 43, 'Pilha das tintas', 'T', '1')
+/
+insert ignore into cust_plano_contas (empresa, codigo, titulo) values (1, 4301, 'Custo das tintas')
+/
+
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, unidade_uso, grupo, sub_grupo, familia_produto, marca,
+  estoque_minimo, estoque_maximo, conta_custo, conta_ativo, classif_fiscal, controla_lote, pilha)
+values (1, 'E43A', 'Tinta acrílica', 'V', 'LT', '43', '1', 43, 43, 100, 500, 4301, 1143, '3209.10.10', 'N', 43)
+/
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, unidade_uso, grupo, sub_grupo, familia_produto, marca,
+  estoque_minimo, estoque_maximo, conta_custo, conta_ativo, classif_fiscal, controla_lote, pilha)
+values (1, 'E43B', 'Verniz', 'V', 'LT', '43', '1', 43, 43, 5, 50, 4301, 1143, '3208.10.10', 'S', 43)
+/
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, unidade_uso, grupo, sub_grupo, familia_produto,
+  materia_prima, conta_ativo, controla_lote, pilha)
+values (1, 'E43M', 'Resina', 'A', 'KG', '43', '1', 43, 'S', 1143, 'N', 43)
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao, codigo_fabricante) values (1, 'E4301', 'E43A', 'Tinta acrílica branca 18L', 'CV-01')
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, 'E4302', 'E43B', 'Verniz marítimo 3,6L')
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, 'E4303', 'E43M', 'Resina acrílica')
+/
+
+-- Stock: the white paint holds 70 in stock 1 and 5 in stock 43; the varnish nothing (its lots
+-- hold it); the resin 40.
+insert ignore into esto_estoque (empresa, filial, estoque, produto, qtde, preco_medio) values (1, 1, 1, 'E4301', 70, 10)
+/
+insert ignore into esto_estoque (empresa, filial, estoque, produto, qtde, preco_medio) values (1, 1, 43, 'E4301', 5, 10)
+/
+insert ignore into esto_estoque (empresa, filial, estoque, produto, qtde) values (1, 1, 1, 'E4302', 0)
+/
+insert ignore into esto_estoque (empresa, filial, estoque, produto, qtde, preco_medio) values (1, 1, 1, 'E4303', 40, 7.5)
+/
+insert ignore into esto_produto_pilha (empresa, filial, produto, pilha, qtde) values (1, 1, 'E4301', 43, 70)
+/
+insert ignore into esto_produto_pilha (empresa, filial, produto, pilha, qtde) values (1, 1, 'E4303', 43, 40)
+/
+insert ignore into esto_lote (empresa, filial, produto, lote, qtde, qtde_produzida, fabricacao, validade, comprimento, largura, espessura)
+values (1, 1, 'E4302', 'L43A', 12, 12, sysdate - interval 30 day, sysdate + interval 60 day, 10, 5, 1)
+/
+insert ignore into esto_lote (empresa, filial, produto, lote, qtde, qtde_produzida, fabricacao, validade)
+values (1, 1, 'E4302', 'L43B', 0, 8, sysdate - interval 40 day, sysdate + interval 90 day)
+/
+insert ignore into admm_ordem_compra_itens (empresa, filial, ordem_compra, produto, qtde, qtde_recebida) values (1, 1, 4301, 'E4301', 50, 20)
+/
+
+-- The white paint's ledger: 100 in at 10.00 (50.00 of freight) twenty days ago, 30 out ten days ago.
+insert ignore into esto_entrada_saida (empresa, filial, seq_entrada_saida, produto, estoque, pilha, operacao, tipo_movto, data, data_sistema,
+  qtde, saldo_anterior, qtde_entrada, valor_entrada, qtde_saida, valor_saida, qtde_saldo, valor_saldo, valor_adicional, documento, login, nota_fiscal)
+values (1, 1, 1, 'E4301', 1, 43, 43, 'E', trunc(sysdate) - interval 20 day, sysdate, 100, 0, 100, 1000, 0, 0, 100, 1000, 50, 'NF4301', 1, 4301)
+/
+insert ignore into esto_entrada_saida (empresa, filial, seq_entrada_saida, produto, estoque, pilha, operacao, tipo_movto, data, data_sistema,
+  qtde, saldo_anterior, qtde_entrada, valor_entrada, qtde_saida, valor_saida, qtde_saldo, valor_saldo, documento, login, local_consumo)
+values (1, 1, 2, 'E4301', 1, 43, 44, 'S', trunc(sysdate) - interval 10 day, sysdate, 30, 100, 0, 0, 30, 300, 70, 700, 'REQ43', 1, null)
+/
+
+-- The fiscal register: an entry (with IPI and withheld PIS) and an issue of this month.
+insert ignore into fisc_entrada_saida (empresa, filial, lancto, tipo_operacao, documento, serie, modelo, especie, data_docto, data_movto,
+  emissao_propria, situacao, emitente, nat_operacao, nat_operacao_seq, valor_contabil, valor_mercadoria, base_icms, aliquota_icms, valor_icms,
+  base_ipi, aliquota_ipi, valor_ipi, credito_ipi, base_pis, retencao_pis, observacao)
+values (1, 1, 4301, 'E', 4301, '1', '55', 'NFE', trunc(sysdate), trunc(sysdate), 'N', 0, 500, '2102', 1, 1100, 1000, 1000, 18, 180,
+  1000, 10, 100, 100, 1000, 6.5, 'Compra de tintas')
+/
+insert ignore into fisc_entrada_saida (empresa, filial, lancto, tipo_operacao, documento, serie, modelo, especie, data_docto, data_movto,
+  emissao_propria, situacao, destinatario, nat_operacao, nat_operacao_seq, valor_contabil, valor_mercadoria, base_icms, aliquota_icms, valor_icms)
+values (1, 1, 4302, 'S', 4302, '1', '55', 'NFE', trunc(sysdate), trunc(sysdate), 'S', 0, 500, '6102', 1, 2000, 2000, 2000, 12, 240)
+/
+insert ignore into fisc_entrada_saida_produto (empresa, filial, lancto, produto, conta_custo, valor_contabil, base_icms, valor_icms, base_ipi, valor_ipi)
+values (1, 1, 4301, 'E4301', 4301, 1100, 1000, 180, 1000, 100)
+/
+insert ignore into fisc_entrada_saida_produto (empresa, filial, lancto, produto, conta_custo, valor_contabil, base_icms, valor_icms)
+values (1, 1, 4302, 'E4301', 4301, 2000, 2000, 240)
+/
+insert ignore into fisc_compl_ipi (empresa, filial, mes_ano, outros_debitos_1_dec, credito_presumido_1_dec, credito_presumido_2_dec)
+values (1, 1, date_format(sysdate, '%Y-%m-01'), 3, 4, 1)
+/
+
+-- 043 sales screens: the Vendas module and the type 3 rows that open each screen from the main
+-- form's program box, for the administrator's profile; FormControleFidelidade is 4606 (db/seed.sql).
+insert ignore into sist_modulos_05 (codigo, descricao, sistema) values (7, 'Vendas', 3)
+/
+insert ignore into sist_consulti_modulos (modulo) values (7)
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2174, 'Relatório de lotes por pedido', 7, 'C', 0, 3, 'FormConsultaPedidoLote', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2051, 'Exportação de notas em XML', 7, 'P', 0, 3, 'Form2051', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login)
+select 1, codigo, sysdate, 1 from sist_programas where modulo_05 = 7
+/
+-- Order 1 of customer 10: three units of product 1001 scanned today, two of lot L1, one of L2.
+insert ignore into coml_pedido_lote (empresa, filial, produto, lote, pedido, data_fabricacao)
+select 1, 1, '1001', 'L1', 1, sysdate from dual where not exists (select 1 from coml_pedido_lote where pedido = 1 and empresa = 1)
+union all select 1, 1, '1001', 'L1', 1, sysdate from dual where not exists (select 1 from coml_pedido_lote where pedido = 1 and empresa = 1)
+union all select 1, 1, '1001', 'L2', 1, sysdate from dual where not exists (select 1 from coml_pedido_lote where pedido = 1 and empresa = 1)
+/
+-- Loyalty points of customer 10 this month: 100 earned, 30 redeemed; adjustments: 10 credited, 5 debited.
+insert ignore into mark_pontos_fidelidade (empresa, codigo, cliente, data, historico, pontos, vencto, tipo)
+values (1, 1, 10, sysdate, 'Pedido 1', 100, sysdate + interval 1 year, 0)
+/
+insert ignore into mark_pontos_fidelidade (empresa, codigo, cliente, data, historico, pontos, vencto, tipo)
+values (1, 2, 10, sysdate, 'Resgate', -30, null, 1)
+/
+insert ignore into mark_ajuste_pontos_fidelidade (empresa, codigo, cliente, data, historico, pontos, tipo)
+values (1, 1, 10, sysdate, 'Bônus', 10, 1)
+/
+insert ignore into mark_ajuste_pontos_fidelidade (empresa, codigo, cliente, data, historico, pontos, tipo)
+values (1, 2, 10, sysdate, 'Correção', 5, 2)
+/
+-- Invoice 501/1 of today to customer 10 by representative 40: one licensed item (product 1001 of
+-- master M1) and one that is not (2001), and its title.
+update enge_produto_mestre set codigo_licenciado = 'LIC1' where empresa = 1 and codigo = 'M1'
+/
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, pedido, emissao, cliente, repres, valor_nota, valor_item_produto,
+                              valor_frete, valor_seguro, peso_liquido, peso_bruto, obs)
+values (1, 1, 501, '1', 1, sysdate, 10, 40, 260, 250, 10, 0, 12.5, 13, 'Entrega rápida')
+/
+insert ignore into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, qtde, preco_unitario, valor_item, unidade, cfop,
+                             base_icms, perc_icms, valor_icms, base_ipi, perc_ipi, valor_ipi, base_icms_sub, perc_icms_sub, valor_icms_sub)
+select 1, 1, 501, '1', '1001', 2, 100, 200, 'M2', '5102', 200, 18, 36, 200, 10, 20, 0, 0, 0 from dual
+ where not exists (select 1 from coml_nota_itens where nota_fiscal = 501 and produto = '1001')
+union all
+select 1, 1, 501, '1', '2001', 1, 50, 50, 'KG', '5102', 50, 18, 9, 0, 0, 0, 0, 0, 0 from dual
+ where not exists (select 1 from coml_nota_itens where nota_fiscal = 501 and produto = '2001')
+/
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, nota_fiscal, serie, cliente, repres, situacao)
+values (1, 1, '501-1', sysdate, sysdate + interval 30 day, 260, 260, 501, '1', 10, 40, 0)
+/
+
+-- 043 administration and agenda screens: their program rows (type 3, a form of Belvebex.exe by
+-- class name), which the administrator's profile may start, and the rows their jobs start from.
+-- Program 2259 is the meter-reading program 002; its screen in Belvebex.exe takes 9801.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1, 'Cadastro de perfil de acesso', 1, 'P', 0, 3, 'Form0001', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (555, 'Agenda de pré-vendas', 2, 'P', 0, 3, 'Form0555', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1791, 'Calendário de feriados', 2, 'P', 0, 3, 'Form1791', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9801, 'Leitura de impressão por arquivo', 1, 'P', 0, 3, 'Form2259', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9802, 'Agenda de pedidos', 2, 'C', 0, 3, 'FormAgendaEvvanor', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9803, 'E-mails do SAC', 1, 'P', 0, 3, 'FormSACEmail', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login)
+select 1, codigo, sysdate, 1 from sist_programas where codigo in (1, 555, 1791, 9801, 9802, 9803)
+/
+
+-- The installation's contract has the system, agenda and report modules.
+insert ignore into sist_solrotec_modulos (cnpj_contrato, modulo)
+select s.cnpj_contrato, m.codigo from sist_solrotec s, sist_modulos_05 m where m.codigo in (1, 2, 3)
+/
+
+-- Parameters a profile may set.
+insert ignore into sist_usuario_parametro (codigo, descricao) values (130, 'Permite estornar pagamentos')
+/
+insert ignore into sist_usuario_parametro (codigo, descricao) values (1240, 'Busca pedidos Monetizze')
+/
+
+-- A leased printer (serial SER-2259) on contract 2259 of customer 10, its meters at 1000 mono and
+-- 200 colour pages.
+insert ignore into coml_contrato_locacao (empresa, filial, codigo, cliente, cliente_faturar, unificar_contrato, contrato_unificado)
+values (1, 1, 2259, 10, 10, null, 'N')
+/
+insert ignore into coml_contrato_locacao_itens (empresa, filial, contrato, sequencial, produto, setor, suporte, serie,
+  cont_pt, cont_color, tipo_contrato, situacao)
+values (1, 1, 2259, 1, 'P1', 'Financeiro', 'Suporte 1', 'SER-2259', 1000, 200, 0, 0)
+/
+
+-- A prospect of the pre-sales agenda (Form0555), with one contact already logged.
+insert ignore into mark_situacao_concluido (codigo, descricao) values (1, 'Fechou negócio')
+/
+insert ignore into mark_empresas (codigo, empresa, nome_fantasia, pessoa_contato, fone, data_agenda, ramo_atividade, cidade, obs)
+values (555, 1, 'Padaria Pão Quente', 'Maria', '41 3333-0555', sysdate, 901, 4106902, 'Quer visita na segunda')
+/
+insert ignore into mark_empresas_atendimento (data_contato, login, empresa, codigo, informacao)
+values (sysdate - interval 1 day, 1, 1, 555, 'Primeiro contato por telefone')
+/
+
+-- FormSACEmail numbers each fetched message max(id) + 1, which an empty mailbox table leaves
+-- null: the table starts with a message already discarded (status 3).
+insert ignore into sac_email (id, remetente, destinatario, data_envio, data_receb, mensagem, status, empresa, filial, assunto)
+values (1, 'suporte@mailbox.example', 'suporte@mailbox.example', sysdate, sysdate, 'Caixa de e-mails do SAC', 3, 1, 1, 'Caixa de e-mails do SAC')
+/

@@ -7,7 +7,7 @@ OUT=${BELVEBEX_OUT:-$ROOT/out}
 DB_NAME=${BELVEBEX_DB:-belvebex}
 DB_DIR=${BELVEBEX_DB_DIR:-/tmp/belvebex-db}
 DB_PORT=1521
-PACKAGES="mono-devel libgdiplus xvfb xauth mariadb-server mariadb-client python3-aiosmtpd"
+PACKAGES="mono-devel libgdiplus xvfb xauth mariadb-server mariadb-client python3-aiosmtpd dovecot-pop3d"
 MAIL_DIR=${BELVEBEX_MAIL_DIR:-/tmp/belvebex-mail}
 MAIL_PORT=2525
 
@@ -64,6 +64,26 @@ start_mail() {
         sleep 0.5
     done
     echo "The mail server did not start" >&2
+    return 1
+}
+
+# The local POP3 server FormSACEmail fetches from (Debian's dovecot on 127.0.0.1:1110, no TLS):
+# its mailbox is the Maildir the local SMTP server delivers into.
+POP_DIR=${BELVEBEX_POP_DIR:-/tmp/belvebex-pop}
+start_pop() {
+    if (exec 3<>/dev/tcp/127.0.0.1/1110) 2>/dev/null; then
+        return 0
+    fi
+    mkdir -p "$POP_DIR/run" "$POP_DIR/state" "$POP_DIR/home" "$MAIL_DIR/new" "$MAIL_DIR/cur" "$MAIL_DIR/tmp"
+    chmod 0777 "$POP_DIR/home" "$MAIL_DIR" "$MAIL_DIR/new" "$MAIL_DIR/cur" "$MAIL_DIR/tmp"
+    sed -e "s|@POP_DIR@|$POP_DIR|g" -e "s|@MAIL_DIR@|$MAIL_DIR|g" -e "s|@USERS@|$ROOT/stubs/OpenPop/pop3/users|g" \
+        "$ROOT/stubs/OpenPop/pop3/dovecot.conf" >"$POP_DIR/dovecot.conf"
+    dovecot -c "$POP_DIR/dovecot.conf" || return 1
+    for _ in $(seq 1 30); do
+        (exec 3<>/dev/tcp/127.0.0.1/1110) 2>/dev/null && return 0
+        sleep 0.5
+    done
+    echo "The POP3 server did not start; see $POP_DIR/dovecot.log" >&2
     return 1
 }
 

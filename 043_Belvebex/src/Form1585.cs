@@ -271,7 +271,7 @@ namespace Belvebex
             PainelCadastro.Enabled = true;
             // The new appointment defaults to the logged-in user. This must come after
             // LimpaCampos, which clears the combo.
-            CbUsuario.SelectedValue = BelvebexConecta.Default.CodigoUsuario;
+            CbUsuario.SelectedValue = Convert.ToDecimal(BelvebexConecta.Default.CodigoUsuario);
             CbUsuario.Focus();
         }
 
@@ -300,7 +300,7 @@ namespace Belvebex
                 // The grid row supplies the key (user code, date, half-hour slot) that identifies
                 // one appointment. Any failure here is swallowed, including the case where the
                 // grid has no current row yet.
-                LeCadastro(Classe.meuDataGridView.CurrentRow.Cells["usuario"].Value.ToString(), Convert.ToDateTime(Classe.meuDataGridView.CurrentRow.Cells["data"].Value), Classe.meuDataGridView.CurrentRow.Cells["hora_compromisso"].Value.ToString());
+                LeCadastro(Classe.meuDataGridView.CurrentRow.Cells["Usuario"].Value.ToString(), Convert.ToDateTime(Classe.meuDataGridView.CurrentRow.Cells["Data"].Value), Classe.meuDataGridView.CurrentRow.Cells["Hora_Compromisso"].Value.ToString());
             }
             catch (Exception)
             {
@@ -545,7 +545,7 @@ namespace Belvebex
             Classe.BotaoSalvar.Click += __SalvarRegistro_Click;
             Classe.MenuExcluirRegistro.Click += __ExcluirRegistro_Click;
             Classe.BotaoExcluir.Click += __ExcluirRegistro_Click;
-            Classe.CbProcura.SelectedValue = BelvebexConecta.Default.CodigoUsuario;
+            Classe.CbProcura.SelectedValue = Convert.ToDecimal(BelvebexConecta.Default.CodigoUsuario);
             // The initial filter uses the logged-in user's code, which was just selected in
             // CbProcura.
             Classe.FiltrarRegistro = " where usuario = " + Classe.CbProcura.SelectedValue + " and trunc(data) between to_date('" + LiteralTexto(Classe.TxtDataInicial.Text) + "','DD/MM/YYYY') and to_date('" + LiteralTexto(Classe.TxtDataFinal.Text) + "','dd/mm/yyyy')";
@@ -557,7 +557,7 @@ namespace Belvebex
             // "d" shows the short date with no time part.
             celStyle.Format = "d";
             // The "data" column exists only after IniciarCampos has built the grid.
-            Classe.meuDataGridView.Columns["data"].DefaultCellStyle = celStyle;
+            Classe.meuDataGridView.Columns["Data"].DefaultCellStyle = celStyle;
 
             // Called with null arguments once setup is done, so the panel shows the first selected
             // row as soon as the form opens.

@@ -155,7 +155,7 @@ public partial class Form1791 {
 		__TestaEdicao();
 		LimpaCampos();
 		try {
-			LeCadastro(Classe.meuDataGridView.CurrentRow.Cells["codigo"].Value.ToString());
+			LeCadastro(Classe.meuDataGridView.CurrentRow.Cells["Codigo"].Value.ToString());
 		} catch (Exception ex) {
 		}
 	}

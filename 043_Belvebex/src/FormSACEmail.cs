@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Configuration;
 using System.Data.OracleClient;
 using System.IO;
 using System.Windows.Forms;
@@ -282,8 +283,10 @@ namespace Belvebex
                 if (pop3Client.Connected)
                     pop3Client.Disconnect();
 
-                pop3Client.Connect("pop.gmail.com", 995, true);
-                pop3Client.Authenticate("automatico@mailbox.example ", "<password>");
+                // The server comes from the settings ServidorPop3, PortaPop3 and SslPop3; Gmail's where none is set.
+                pop3Client.Connect(ConfigurationManager.AppSettings["ServidorPop3"] ?? "pop.gmail.com",
+                    int.Parse(ConfigurationManager.AppSettings["PortaPop3"] ?? "995"), (ConfigurationManager.AppSettings["SslPop3"] ?? "S") == "S");
+                pop3Client.Authenticate("automatico@mailbox.example", "<password>");
 
                 int count = pop3Client.GetMessageCount();
 

@@ -142,12 +142,13 @@ namespace System.Data.OracleClient
             else
             {
                 var names = parameters.All.Select(p => p.BindName).ToList();
-                text.Append(OracleSql.RewriteBinds(OracleSql.RewriteFunctions(OracleSql.RewriteOuterJoins(CommandText), connection.BareFunctions()), names));
+                text.Append(OracleSql.DateBinds(OracleSql.RewriteBinds(OracleSql.RewriteFunctions(OracleSql.RewriteOuterJoins(CommandText), connection.BareFunctions()), names),
+                    parameters.All.Where(p => p.OracleType != OracleType.DateTime && p.OracleType != OracleType.Timestamp && p.Value is string).Select(p => (p.BindName, (string)p.Value))));
                 foreach (OracleParameter p in parameters)
                     if (!IsOut(p))
                         command.Parameters.AddWithValue("@" + p.BindName, ToServer(p));
             }
-            command.CommandText = text.ToString();
+            command.CommandText = OracleSql.DeleteFrom(text.ToString());
             return command;
         }
 

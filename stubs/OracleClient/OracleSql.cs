@@ -60,6 +60,12 @@ namespace System.Data.OracleClient
             return result.ToString();
         }
 
+        /// <summary>Oracle's "DELETE table WHERE ...", without FROM, which MariaDB needs.</summary>
+        public static string DeleteFrom(string sql)
+        {
+            return sql == null ? null : Regex.Replace(sql, @"^(\s*delete)\s+(?!from\b)", "$1 from ", RegexOptions.IgnoreCase);
+        }
+
         /// <summary>
         /// Oracle's outer join marker, which MariaDB lacks: in a SELECT whose WHERE holds
         /// "a.x = b.y(+)", table b is LEFT JOINed on the conditions that mark it, after the tables
@@ -195,6 +201,14 @@ namespace System.Data.OracleClient
             return parts;
         }
 
+        /// <summary>A bind holding a 'DD/MM/YYYY' text compared with a date is read in the session's date format.</summary>
+        public static string DateBinds(string sql, IEnumerable<(string Name, string Value)> binds)
+        {
+            foreach (var bind in binds.Where(b => Regex.IsMatch(b.Value, @"^\d{1,2}/\d{1,2}/\d{4}$")))
+                sql = Regex.Replace(sql, @"(\bbetween|\band|[=<>])(\s*)@" + bind.Name + @"\b", "$1$2str_to_date(@" + bind.Name + ", '%d/%m/%Y')", RegexOptions.IgnoreCase);
+            return sql;
+        }
+
         /// <summary>
         /// MariaDB's TO_CHAR takes dates only: TO_CHAR(x) becomes CONCAT(x), and TO_CHAR(x, format)
         /// the schema's ora_to_char, which formats numbers and dates as Oracle does. A function
@@ -211,7 +225,11 @@ namespace System.Data.OracleClient
                 int skip = SkipQuotedOrComment(sql, i);
                 if (skip > i)
                 {
-                    result.Append(sql, i, skip - i);
+                    // A 'DD/MM/YYYY' text compared with a date is read in the session's date format.
+                    string text = sql.Substring(i, skip - i);
+                    if (Regex.IsMatch(text, @"^'\d{1,2}/\d{1,2}/\d{4}'$") && Regex.IsMatch(result.ToString(), @"(\bbetween|\band|[=<>])\s*$", RegexOptions.IgnoreCase))
+                        text = "str_to_date(" + text + ", '%d/%m/%Y')";
+                    result.Append(text);
                     i = skip;
                     continue;
                 }

@@ -10,7 +10,7 @@ namespace Belvebex.Estoque.Tests
 {
     /// <summary>
     /// The main program as a user drives it: logs in, starts a screen by its number from the main
-    /// form, and answers what the screen opens: message boxes (their texts kept), the save dialog
+    /// form, and answers what the screen opens: message boxes (their texts kept; Yes to a question where Sim says so), the save dialog
     /// (given Arquivo) and the print preview (its document's name kept, then closed).
     /// </summary>
     internal static class Tela
@@ -18,6 +18,9 @@ namespace Belvebex.Estoque.Tests
         public static readonly List<string> Mensagens = new List<string>();
         public static readonly List<string> Impressoes = new List<string>();
         public static string Arquivo;
+
+        /// <summary>Whether the questions of the next click are answered Yes (else they are closed).</summary>
+        public static bool Sim;
         private static Form atual;
 
         public static T Abre<T>(string programa) where T : Form
@@ -36,6 +39,9 @@ namespace Belvebex.Estoque.Tests
                 Responde(() => Chama(conecta, "OK_Button_Click", conecta, EventArgs.Empty));
                 Assert.True(Belvebex.Default.Visible, string.Join("\n", Mensagens));
             }
+            // The program runs on one thread, in the culture the login set (pt-BR); the runner may
+            // move the test classes to other threads.
+            Thread.CurrentThread.CurrentCulture = Thread.CurrentThread.CurrentUICulture = new System.Globalization.CultureInfo("pt-BR");
             foreach (Form f in Application.OpenForms.OfType<T>().ToList())
                 f.Close();
             Responde(() => Belvebex.Default.ExecutaPrograma(programa));
@@ -60,7 +66,8 @@ namespace Belvebex.Estoque.Tests
             }
             catch (TargetInvocationException e)
             {
-                throw e.InnerException;
+                System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(e.InnerException).Throw();
+                throw;
             }
         }
 
@@ -103,7 +110,11 @@ namespace Belvebex.Estoque.Tests
                 if (Privado(f, "msgbox_text") is string texto)
                 {
                     Mensagens.Add(texto);
-                    f.Close();
+                    Button sim = Sim ? f.Controls.OfType<Button>().FirstOrDefault(b => b.DialogResult == DialogResult.Yes) : null;
+                    if (sim != null)
+                        sim.PerformClick();
+                    else
+                        f.Close();
                 }
                 else if (f is PrintPreviewDialog previa)
                 {

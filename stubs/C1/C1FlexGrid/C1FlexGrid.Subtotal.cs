@@ -68,6 +68,11 @@ namespace C1.Win.C1FlexGrid
                 fonte = value;
                 DataView vista = value is DataView v ? v : value is DataTable t ? t.DefaultView
                     : value is DataSet ds && ds.Tables.Count > 0 ? ds.Tables[0].DefaultView : null;
+                if (vinculada != null)
+                    vinculada.ListChanged -= FonteMudou;
+                vinculada = vista;
+                if (vista != null)
+                    vista.ListChanged += FonteMudou;
                 base.Rows.Clear();
                 Columns.Clear();
                 if (vista == null)
@@ -84,6 +89,26 @@ namespace C1.Win.C1FlexGrid
                         valores[c + Cols.Fixed] = linha[c];
                     base.Rows.Add(valores);
                 }
+            }
+        }
+
+        private DataView vinculada;
+
+        /// <summary>The bound source's rows were cleared or filled again: the grid shows them anew.</summary>
+        private void FonteMudou(object sender, ListChangedEventArgs e)
+        {
+            // A column added to the bound table (a Fill with other columns) comes after the others.
+            if (e.ListChangedType == ListChangedType.PropertyDescriptorAdded && e.PropertyDescriptor != null)
+                Columns.Add(new DataGridViewTextBoxColumn { Name = e.PropertyDescriptor.Name, HeaderText = e.PropertyDescriptor.Name, ValueType = e.PropertyDescriptor.PropertyType });
+            if (e.ListChangedType != ListChangedType.Reset && e.ListChangedType != ListChangedType.ItemAdded && e.ListChangedType != ListChangedType.ItemDeleted)
+                return;
+            base.Rows.Clear();
+            foreach (DataRowView linha in vinculada)
+            {
+                var valores = new object[ColumnCount];
+                for (int c = 0; c < vinculada.Table.Columns.Count && c + Cols.Fixed < ColumnCount; c++)
+                    valores[c + Cols.Fixed] = linha[c];
+                base.Rows.Add(valores);
             }
         }
 

@@ -37,8 +37,22 @@ namespace C1.Win.C1FlexGrid
 
         private CellStyleCollection styles;
 
-        /// <summary>The grid's column layout in ComponentOne's text form, kept as set.</summary>
-        public string ColumnInfo { get; set; }
+        /// <summary>
+        /// The grid's column layout in ComponentOne's text form, kept as set; a grid without columns
+        /// gets as many as its first figure gives.
+        /// </summary>
+        public string ColumnInfo
+        {
+            get => columnInfo;
+            set
+            {
+                columnInfo = value;
+                if (ColumnCount == 0 && int.TryParse(value?.Split(',')[0], out int colunas))
+                    Cols.Count = colunas;
+            }
+        }
+
+        private string columnInfo;
 
         public HighLightEnum HighLight { get; set; }
 

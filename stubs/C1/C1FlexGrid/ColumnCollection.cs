@@ -26,7 +26,9 @@ namespace C1.Win.C1FlexGrid
 
         public Column this[int index] => new Column(grid.Columns[index]);
 
-        /// <summary>The column of that name (a data source's column name).</summary>
-        public Column this[string name] => new Column(grid.Columns[name]);
+        /// <summary>The column of that name (a data source's column name), in any case.</summary>
+        public Column this[string name] => new Column(grid.Columns[name]
+            ?? System.Linq.Enumerable.FirstOrDefault(System.Linq.Enumerable.Cast<DataGridViewColumn>(grid.Columns),
+                c => string.Equals(c.Name, name, System.StringComparison.OrdinalIgnoreCase)));
     }
 }

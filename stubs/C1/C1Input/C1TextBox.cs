@@ -55,6 +55,8 @@ namespace C1.Win.C1Input
         }
 
         public VisualStyle VisualStyle { get; set; }
+        public FormatInfo DisplayFormat { get; } = new FormatInfo();
+        public FormatInfo EditFormat { get; } = new FormatInfo();
         public VisualStyle VisualStyleBaseStyle { get; set; }
 
         public void BeginInit()

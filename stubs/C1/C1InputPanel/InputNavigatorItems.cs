@@ -19,6 +19,13 @@ namespace C1.Win.C1InputPanel
         Add = 64,
         All = 1023,
         Current = 4,
-        Details = 1024
+        Details = 1024,
+        Count = 8,
+        Navigators = 51,
+        BackForward = 18,
+        AddNewButton = 64,
+        DeleteButton = 128,
+        Save = 256,
+        Edit = 2048
     }
 }

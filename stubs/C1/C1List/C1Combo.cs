@@ -80,6 +80,7 @@ namespace C1.Win.C1List
         {
             base.OnSelectedIndexChanged(e);
             RowChange?.Invoke(this, e);
+            SelChange?.Invoke(this, new CancelEventArgs());
         }
 
         /// <summary>Empties the list: a bound combo lets go of its source.</summary>
@@ -99,6 +100,11 @@ namespace C1.Win.C1List
 
         public DropdownPositionEnum DropdownPosition { get; set; }
 
+        public new FlatModeEnum FlatStyle { get; set; }
+
+        /// <summary>Raised as another item is picked.</summary>
+        public event CancelEventHandler SelChange;
+
         public bool ExtendRightColumn { get; set; }
 
         /// <summary>The value member of the current row; a value given in another numeric type
@@ -109,7 +115,7 @@ namespace C1.Win.C1List
             set
             {
                 System.Type type = DataManager?.GetItemProperties().Find(ValueMember, true)?.PropertyType;
-                if (type != null && value is System.IConvertible && !type.IsInstanceOfType(value))
+                if (type != null && value is System.IConvertible && !(value is System.DBNull) && !type.IsInstanceOfType(value))
                 {
                     try { value = System.Convert.ChangeType(value, System.Nullable.GetUnderlyingType(type) ?? type); }
                     catch (System.FormatException) { }

@@ -1,0 +1,100 @@
+using System;
+using System.IO;
+using System.Linq;
+using System.Net.Mail;
+using System.Windows.Forms;
+using Xunit;
+
+namespace Belvebex.Administracao.Tests
+{
+    /// <summary>The jobs of the administration and agenda screens, each opened from the main form by
+    /// its program number and driven through its own buttons.</summary>
+    [Collection("Belvebex")]
+    public class TrabalhosTests
+    {
+        [Fact]
+        public void HolidaySavedFromTheCalendarIsStoredWithItsTypeAndCity()
+        {
+            Tela.Executa("delete from sist_feriado_calendario where descricao = 'Dia do Teste'");
+            Form1791 tela = Tela.Abre<Form1791>("1791");
+            Tela.Chama(tela, "NovoRegistro");
+            Tela.Campo<TextBox>(tela, "TxtTitulo").Text = "Dia do Teste";
+            Tela.Campo<MaskedTextBox>(tela, "TxtData").Text = "07/09/2030";
+            Tela.Campo<ComboBox>(tela, "CBTipo").SelectedItem = "Unico";
+            Tela.Campo<ComboBox>(tela, "CbCidade").SelectedValue = 4106902m;
+            Tela.Responde(() => Tela.Chama(tela, "SalvarCadastro"));
+
+            Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal("07/09/2030 U 4106902", Tela.Valor("select to_char(data, 'DD/MM/YYYY') || ' ' || tipo_feriado || ' ' || to_char(cidade) from sist_feriado_calendario where descricao = 'Dia do Teste'"));
+        }
+
+        [Fact]
+        public void CorporateAgendaSavesTheAppointmentOfTheLoggedUser()
+        {
+            Tela.Executa("delete from sist_agenda_fone where compromisso = 'Reunião de teste'");
+            Form1585 tela = Tela.Abre<Form1585>("1585");
+            tela.NovoRegistro();
+            Assert.Equal(1m, Tela.Campo<ComboBox>(tela, "CbUsuario").SelectedValue);
+            Tela.Campo<DateTimePicker>(tela, "txtdata").Value = new DateTime(2030, 3, 5);
+            Tela.Campo<ComboBox>(tela, "CBHora").SelectedItem = "09:30";
+            Tela.Campo<TextBox>(tela, "TxtCompromisso").Text = "Reunião de teste";
+            Tela.Responde(() => tela.SalvarCadastro());
+
+            Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal("1 05/03/2030 09:30 1", Tela.Valor("select to_char(usuario) || ' ' || to_char(data, 'DD/MM/YYYY') || ' ' || hora_compromisso || ' ' || to_char(agendado_por) from sist_agenda_fone where compromisso = 'Reunião de teste'"));
+        }
+
+        /// <summary>The file's counts are added to the meters of the contract item whose serial
+        /// the line names; lines of another month than the picker's are left out.</summary>
+        [Fact]
+        public void MeterReadingImportAddsTheFileCountsToTheContractMetersAndSavesTheLoad()
+        {
+            string pasta = Path.Combine(Path.GetTempPath(), "belvebex-leituras");
+            Directory.CreateDirectory(pasta);
+            foreach (string f in Directory.GetFiles(pasta))
+                File.Delete(f);
+            File.WriteAllLines(Path.Combine(pasta, "carga.csv"), new[]
+            {
+                "Empresa;Data Final;Data Inicial;x;x;Serial;x;x;Color;x;x;Mono;PDC;Local;Modelo;Apelido;a;b",
+                "1;31/03/2030 10:00:00;01/03/2030;x;x;SER-2259;x;x;50;x;x;250;P1;Sala;M1;Impressora;a;b",
+                "1;28/02/2030 10:00:00;01/02/2030;x;x;SER-2259;x;x;9;x;x;9;P1;Sala;M1;Impressora;a;b"
+            });
+            Tela.Executa("delete from sist_parametro_item where empresa = 1 and filial = 1 and campo = 1057");
+            Tela.Executa("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 1057, '" + pasta + "/')");
+            Tela.Executa("delete from coml_contrato_leitura_carga where serie = 'SER-2259'");
+
+            Form2259 tela = Tela.Abre<Form2259>("9801");
+            Tela.Campo<DateTimePicker>(tela, "pdCompPlano").Value = new DateTime(2030, 3, 15);
+            Tela.Responde(() => Tela.Chama(tela, "btImportaArquivos_Click", tela, EventArgs.Empty));
+            var grade = Tela.Campo<C1.Win.C1FlexGrid.C1FlexGrid>(tela, "fg");
+            Assert.Equal(2, grade.Rows.Count);
+            Tela.Responde(() => Tela.Chama(tela, "btGravaArquivos_Click", tela, EventArgs.Empty));
+
+            Assert.Equal("2259 1000 1250 250 200 250 50 03/2030",
+                Tela.Valor("select to_char(contrato) || ' ' || to_char(leitura_anterior_pt) || ' ' || to_char(leitura_atual_pt) || ' ' || to_char(contador_pt) || ' ' || " +
+                           "to_char(leitura_anterior_color) || ' ' || to_char(leitura_atual_color) || ' ' || to_char(contador_color) || ' ' || to_char(referencia, 'MM/YYYY') " +
+                           "from coml_contrato_leitura_carga where serie = 'SER-2259'"));
+        }
+
+        /// <summary>A message mailed to the mailbox comes in through the POP3 server: its sender,
+        /// subject and text go to sac_email as pending (status 0), its attachment to the disk.</summary>
+        [Fact]
+        public void MailFetchStoresEachMessageOfTheMailboxInSacEmail()
+        {
+            string assunto = "Chamado " + Guid.NewGuid().ToString("N").Substring(0, 8);
+            using (var mensagem = new MailMessage("cliente@example.com", "automatico@mailbox.example", assunto, "A impressora parou."))
+            using (var smtp = new SmtpClient("127.0.0.1", 2525))
+            {
+                mensagem.Attachments.Add(new Attachment(new MemoryStream(new byte[] { 1, 2, 3 }), "foto-" + assunto.Substring(8) + ".bin"));
+                smtp.Send(mensagem);
+            }
+
+            FormSACEmail tela = Tela.Abre<FormSACEmail>("9803");
+            Tela.Responde(() => Tela.Chama(tela, "btnPesqEmails_Click", tela, EventArgs.Empty));
+
+            Assert.True(Tela.Mensagens.Any(m => m.StartsWith("Mail received!")), string.Join("\n", Tela.Mensagens));
+            Assert.Equal("cliente@example.com|0|1|A impressora parou.", Tela.Valor("select remetente || '|' || to_char(status) || '|' || to_char(empresa) || '|' || mensagem from sac_email where assunto = '" + assunto + "'").Trim());
+            Assert.True(File.Exists("C:\\Belvebex\\foto-" + assunto.Substring(8) + ".bin"));
+        }
+    }
+}
