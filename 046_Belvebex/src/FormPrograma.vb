@@ -24,7 +24,7 @@ Public Class FormPrograma
     Private adapterSist_tipo_negocio As OracleDataAdapter
     Private adapterSist_tabelas_relatorio As OracleDataAdapter
     Private adapterSist_programas_campos As OracleDataAdapter
-    Private Cols As C1DisplayColumnCollection
+    Private Cols As C1.Win.C1TrueDBGrid.C1DisplayColumnCollection
 
     Private Sessao As String
     Private c1TDBDropDownModulo As C1TrueDBDropdown
