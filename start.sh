@@ -48,4 +48,6 @@ case "$program" in
     DownloadXml) serve FocusNFe 18431 v2 ;;
     GeraGnre) serve Gnre 18432 gnre; certmgr -add -c My "$OUT/certificado.cer" >/dev/null 2>&1 ;;
 esac
+# The programs read and write numbers and dates the Brazilian way.
+export LANG=pt_BR.UTF-8
 cd "$dir" && with_display mono "$(basename "$exe")" "$@"

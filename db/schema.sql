@@ -28,6 +28,10 @@ end;
 
 create or replace function to_date(p_valor varchar2, p_formato varchar2) return date deterministic as
 begin
+  -- A date given where Oracle would take it as text in its own format arrives here as ISO text.
+  if p_valor regexp '^[0-9]{4}-[0-9]{2}-[0-9]{2}' then
+    return cast(p_valor as datetime);
+  end if;
   return str_to_date(p_valor, f_sist_formato_data(p_formato));
 end;
 /
@@ -2321,7 +2325,8 @@ end;
 -- A product (enge_produto) with the data of its master product; desc_produto is the product's own
 -- description, else the master's.
 create or replace view v_enge_produto_cadastro as
-select a.*, nvl(a.descricao, b.descricao) desc_produto, b.portifolio, b.controla_estoque, b.vende_unitario, b.linha, b.formato, b.estoque_minimo, b.estoque_maximo, b.grupo, b.sub_grupo, b.pei, b.m3, b.classif_fiscal, b.colecao, b.unidade, b.tipo_produto, b.estoque, b.data_fabricacao, b.aplicacao, b.qtde_por_caixa, b.situacao_tributaria, b.nom_abreviado, b.marca, b.prazo_garantia, b.conta_custo, b.conta_ativo, b.unidade_uso, b.qtde_por_pallets, b.tolerancia_nota, b.fator_conversao, b.familia_produto, b.obs, b.codigo_fabricante_mestre, b.local_estoque, b.pilha, b.filial_pilha, b.codigo_nbm, b.limite_estoque_negativo, b.lote_minimo_compra, b.tipo_material, b.revisao, b.posicao, b.modelo, b.local_modelo, b.grau_dificuldade, b.m2, b.conjunto, b.dimensoes, b.litros, b.pecas, b.atualiza_custo_ficha, b.imagem, b.desenho, b.dureza, b.materia_prima, b.tipo_embalagem, b.embalagem_especial, b.genero_produto, b.extipi, b.fator, b.peso_estimado, b.peso_bruto_1, b.peso_bruto_2, b.peso_bruto_3, b.peso_usinado_1, b.peso_usinado_2, b.peso_usinado_3, b.polegada, b.espessura, b.comissao_embalamento, b.comissao_mesa, b.comissao_despenca, b.peso, b.cst_ipi, b.cfop_venda, b.cfop_compra, b.origem_situacao_tributaria, b.excecao_ibpt, b.lote_multiplo, b.processo, b.certificado_pcp, b.peso_realbolo_1, b.peso_realbolo_2, b.peso_realbolo_3, b.peso_realbrutoalim_1, b.peso_realbrutoalim_2, b.peso_realbrutoalim_3, b.certif_analise_quimica, b.certif_tratamento_termico, b.certif_particulas_magneticas, b.certif_outros, b.certif_dureza_em_hb, b.certif_balanceamento, b.certif_liquido_penetrante, b.certif_dimensional, b.certif_ultra_som, b.certif_ensaio_mecanico, b.tipo_processo, b.protecao, b.inci, b.controla_lote, b.kit, b.unidade_exp, b.fator_exp, b.cest, b.data_alteracao, b.figura, b.modelo_tipo, b.luva_exo_tipo, b.qtde_luva, b.caixa_macho_tipo, b.qtde_macho, b.indic_prop_estoque, b.cod_prop_estoque, b.codigo_barra_proprio, b.conta_custo_receita, b.sif, b.exige_ctacusto_entr_nota, b.origem_produto, b.codigo_licenciado
+select a.*, nvl(a.descricao, b.descricao) desc_produto, b.portifolio, b.controla_estoque, b.vende_unitario, b.linha, b.formato, b.estoque_minimo, b.estoque_maximo, b.grupo, b.sub_grupo, b.pei, b.m3, b.classif_fiscal, b.colecao, b.unidade, b.tipo_produto, b.estoque, b.data_fabricacao, b.aplicacao, b.qtde_por_caixa, b.situacao_tributaria, b.nom_abreviado, b.marca, b.prazo_garantia, b.conta_custo, b.conta_ativo, b.unidade_uso, b.qtde_por_pallets, b.tolerancia_nota, b.fator_conversao, b.familia_produto, b.obs, b.codigo_fabricante_mestre, b.local_estoque, b.pilha, b.filial_pilha, b.codigo_nbm, b.limite_estoque_negativo, b.lote_minimo_compra, b.tipo_material, b.revisao, b.posicao, b.modelo, b.local_modelo, b.grau_dificuldade, b.m2, b.conjunto, b.dimensoes, b.litros, b.pecas, b.atualiza_custo_ficha, b.imagem, b.desenho, b.dureza, b.materia_prima, b.tipo_embalagem, b.embalagem_especial, b.genero_produto, b.extipi, b.fator, b.peso_estimado, b.peso_bruto_1, b.peso_bruto_2, b.peso_bruto_3, b.peso_usinado_1, b.peso_usinado_2, b.peso_usinado_3, b.polegada, b.espessura, b.comissao_embalamento, b.comissao_mesa, b.comissao_despenca, b.peso, b.cst_ipi, b.cfop_venda, b.cfop_compra, b.origem_situacao_tributaria, b.excecao_ibpt, b.lote_multiplo, b.processo, b.certificado_pcp, b.peso_realbolo_1, b.peso_realbolo_2, b.peso_realbolo_3, b.peso_realbrutoalim_1, b.peso_realbrutoalim_2, b.peso_realbrutoalim_3, b.certif_analise_quimica, b.certif_tratamento_termico, b.certif_particulas_magneticas, b.certif_outros, b.certif_dureza_em_hb, b.certif_balanceamento, b.certif_liquido_penetrante, b.certif_dimensional, b.certif_ultra_som, b.certif_ensaio_mecanico, b.tipo_processo, b.protecao, b.inci, b.controla_lote, b.kit, b.unidade_exp, b.fator_exp, b.cest, b.data_alteracao, b.figura, b.modelo_tipo, b.luva_exo_tipo, b.qtde_luva, b.caixa_macho_tipo, b.qtde_macho, b.indic_prop_estoque, b.cod_prop_estoque, b.codigo_barra_proprio, b.conta_custo_receita, b.sif, b.exige_ctacusto_entr_nota, b.origem_produto, b.codigo_licenciado,
+       (select c.descricao from enge_produto_cor c where c.empresa = a.empresa and c.cor = a.cor) desc_cor
   from enge_produto a, enge_produto_mestre b
  where a.empresa = b.empresa
    and a.produto_mestre = b.codigo
@@ -5121,4 +5126,170 @@ create database if not exists consulti
 /
 
 execute immediate concat('create or replace view consulti.sac_email as select * from ', database(), '.sac_email')
+/
+
+create table sist_sequencias_filial (
+  empresa number(5) not null,
+  filial number(5) not null,
+  crec_titulo number(10) default 1,
+  primary key (empresa, filial)
+)
+/
+
+create table coml_multi_plano (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  venda_minima number(15,2) default 0,
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table coml_multi_plano_nivel (
+  empresa number(5) not null,
+  filial number(5) not null,
+  plano number(10) not null,
+  nivel number(3) not null,
+  perc_comissao number(7,4),
+  primary key (empresa, filial, plano, nivel)
+)
+/
+
+create table coml_multi_plano_competencia (
+  empresa number(5) not null,
+  filial number(5) not null,
+  repres number(10) not null,
+  competencia date not null,
+  plano number(10),
+  valor_vendas number(15,2),
+  titulo_gerado varchar2(1) default 'N',
+  primary key (empresa, filial, repres, competencia)
+)
+/
+
+create table coml_multi_plano_comissao (
+  empresa number(5) not null,
+  filial number(5) not null,
+  repres number(10) not null,
+  titulo varchar2(100) not null,
+  competencia date not null,
+  nivel number(3) not null,
+  plano number(10),
+  pedido number(10),
+  filial_pedido number(5),
+  emissao_titulo date,
+  data_baixa date,
+  valor_recebido number(15,2),
+  valor_base number(15,2),
+  perc_comissao number(7,4),
+  valor_comissao number(15,2),
+  gerar_titulo varchar2(1) default 'N',
+  titulo_comissao varchar2(100),
+  titulo_comissao_gerado varchar2(1) default 'N',
+  primary key (empresa, filial, repres, titulo, competencia, nivel)
+)
+/
+
+-- The plans of a month: each representative's sales (receivables issued in the month) pick the
+-- plan with the highest minimum reached. 4: the month is already calculated.
+create or replace procedure P_COML_MULTI_PONTO_COMPETENCIA(p_empresa number, p_filial number, p_competencia varchar2, p_retorno out number) as
+  v_competencia date := to_date(p_competencia, 'DD/MM/YYYY');
+  v_existe number;
+begin
+  select count(*) into v_existe from coml_multi_plano_competencia
+   where empresa = p_empresa and filial = p_filial and competencia = v_competencia;
+  if v_existe > 0 then
+    p_retorno := 4;
+    return;
+  end if;
+  for v in (select repres, sum(valor) total from crec_titulo
+             where empresa = p_empresa and filial = p_filial and repres is not null
+               and emissao >= v_competencia and emissao < v_competencia + interval 1 month
+               and data_cancto is null
+             group by repres) loop
+    insert into coml_multi_plano_competencia (empresa, filial, repres, competencia, plano, valor_vendas, titulo_gerado)
+    select p_empresa, p_filial, v.repres, v_competencia, codigo, v.total, 'N'
+      from coml_multi_plano
+     where empresa = p_empresa and filial = p_filial and venda_minima <= v.total
+     order by venda_minima desc
+     limit 1;
+  end loop;
+  p_retorno := 0;
+end;
+/
+
+-- The commissions of a month: each payment settled in the month pays its seller (level 1) and the
+-- supervisors above (levels 2, 3, ...) the percentage of their level in the plan each reached
+-- that month. 2: the month is already calculated and must be reopened first.
+create or replace procedure P_COML_MULTI_PONTO_COMISSAO(p_empresa number, p_filial number, p_competencia varchar2, p_retorno out number) as
+  v_competencia date := to_date(p_competencia, 'DD/MM/YYYY');
+  v_existe number;
+  v_repres number;
+  v_nivel number;
+  v_plano number;
+  v_perc number;
+begin
+  select count(*) into v_existe from coml_multi_plano_comissao
+   where empresa = p_empresa and filial = p_filial and competencia = v_competencia;
+  if v_existe > 0 then
+    p_retorno := 2;
+    return;
+  end if;
+  for t in (select c.titulo, c.repres, c.pedido, c.emissao, max(a.data_baixa) data_baixa,
+                   sum(a.valor_titulo) valor_recebido, sum(nvl(a.base_comissao, a.valor_titulo)) valor_base
+              from crec_titulo_pagto a, crec_titulo c
+             where a.empresa = p_empresa and a.filial = p_filial
+               and a.data_baixa >= v_competencia and a.data_baixa < v_competencia + interval 1 month
+               and c.empresa = a.empresa and c.filial = a.filial and c.titulo = a.titulo and c.repres is not null
+             group by c.titulo, c.repres, c.pedido, c.emissao) loop
+    v_repres := t.repres;
+    v_nivel := 1;
+    while v_repres is not null and v_nivel <= 10 loop
+      select max(plano) into v_plano from coml_multi_plano_competencia
+       where empresa = p_empresa and filial = p_filial and repres = v_repres and competencia = v_competencia;
+      select max(perc_comissao) into v_perc from coml_multi_plano_nivel
+       where empresa = p_empresa and filial = p_filial and plano = v_plano and nivel = v_nivel;
+      if v_perc is not null then
+        insert into coml_multi_plano_comissao (empresa, filial, repres, titulo, competencia, nivel, plano, pedido, filial_pedido,
+               emissao_titulo, data_baixa, valor_recebido, valor_base, perc_comissao, valor_comissao)
+        values (p_empresa, p_filial, v_repres, t.titulo, v_competencia, v_nivel, v_plano, t.pedido, p_filial,
+               t.emissao, t.data_baixa, t.valor_recebido, t.valor_base, v_perc, round(t.valor_base * v_perc * 0.01, 2));
+      end if;
+      select max(supervisor) into v_repres from coml_repres where codigo = v_repres;
+      v_nivel := v_nivel + 1;
+    end loop;
+  end loop;
+  p_retorno := 0;
+end;
+/
+
+-- The payables of the commissions marked gerar_titulo: one per representative, numbered
+-- 'COM' || the branch's sequence, due on p_vencimento, with the commission rows and the plan
+-- month marked as billed.
+create or replace procedure P_COML_MULTI_PLANO_TIT_COM(p_empresa number, p_filial number, p_competencia varchar2, p_vencimento varchar2, p_retorno out number) as
+  v_competencia date := to_date(p_competencia, 'DD/MM/YYYY');
+  v_seq number;
+  v_titulo varchar2(100);
+begin
+  for r in (select repres, sum(valor_comissao) valor from coml_multi_plano_comissao
+             where empresa = p_empresa and filial = p_filial and competencia = v_competencia
+               and gerar_titulo = 'S' and titulo_comissao_gerado = 'N'
+             group by repres) loop
+    insert ignore into sist_sequencias_filial (empresa, filial, crec_titulo) values (p_empresa, p_filial, 1);
+    select crec_titulo into v_seq from sist_sequencias_filial where empresa = p_empresa and filial = p_filial for update;
+    update sist_sequencias_filial set crec_titulo = crec_titulo + 1 where empresa = p_empresa and filial = p_filial;
+    v_titulo := 'COM' || v_seq;
+    insert into cpag_titulo (empresa, filial, titulo, situacao, emissao, fornecedor, vencto, valor, saldo, cobranca,
+           moeda, titulo_padrao, tipo_titulo, obs, total_nota)
+    values (p_empresa, p_filial, v_titulo, 0, sysdate, r.repres, to_date(p_vencimento, 'DD/MM/YYYY'), r.valor, r.valor, 1,
+           1, v_seq, 1, 'Comissao da competencia ' || to_char(v_competencia, 'MM/YYYY'), r.valor);
+    update coml_multi_plano_comissao set titulo_comissao = v_titulo, titulo_comissao_gerado = 'S', gerar_titulo = 'N'
+     where empresa = p_empresa and filial = p_filial and competencia = v_competencia and repres = r.repres
+       and gerar_titulo = 'S' and titulo_comissao_gerado = 'N';
+    update coml_multi_plano_competencia set titulo_gerado = 'S'
+     where empresa = p_empresa and filial = p_filial and competencia = v_competencia and repres = r.repres;
+  end loop;
+  p_retorno := 0;
+end;
 /

@@ -1058,3 +1058,38 @@ values (sysdate - interval 1 day, 1, 1, 555, 'Primeiro contato por telefone')
 insert ignore into sac_email (id, remetente, destinatario, data_envio, data_receb, mensagem, status, empresa, filial, assunto)
 values (1, 'suporte@mailbox.example', 'suporte@mailbox.example', sysdate, sysdate, 'Caixa de e-mails do SAC', 3, 1, 1, 'Caixa de e-mails do SAC')
 /
+
+-- 043 sales screens: the commission plans of 2183 (FormMultiCalculo). Representative 40 sells
+-- under supervisor 50; this month's receivable MC1 of order 1 (1000, settled today) puts both
+-- in plan 2 (5% to the seller) and supervisor 50 in plan 1 (1% on level 2).
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2183, 'Cálculo de comissões multinível', 7, 'P', 0, 3, 'FormMultiCalculo', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login)
+select 1, codigo, sysdate, 1 from sist_programas where modulo_05 = 7
+/
+insert ignore into sist_sequencias_filial (empresa, filial, crec_titulo) values (1, 1, 1)
+/
+insert ignore into coml_multi_plano (empresa, filial, codigo, descricao, venda_minima) values (1, 1, 1, 'Bronze', 0)
+/
+insert ignore into coml_multi_plano (empresa, filial, codigo, descricao, venda_minima) values (1, 1, 2, 'Prata', 500)
+/
+insert ignore into coml_multi_plano_nivel (empresa, filial, plano, nivel, perc_comissao) values (1, 1, 1, 1, 3)
+/
+insert ignore into coml_multi_plano_nivel (empresa, filial, plano, nivel, perc_comissao) values (1, 1, 2, 1, 5)
+/
+insert ignore into coml_multi_plano_nivel (empresa, filial, plano, nivel, perc_comissao) values (1, 1, 2, 2, 2)
+/
+insert ignore into coml_multi_plano_nivel (empresa, filial, plano, nivel, perc_comissao) values (1, 1, 1, 2, 1)
+/
+update coml_repres set supervisor = 50 where codigo = 40
+/
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao)
+values (1, 1, 'MC1', sysdate, sysdate, 1000, 0, 1, 10, 40, 2)
+/
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao)
+values (1, 1, 'MC2', sysdate, sysdate, 200, 200, 1, 10, 50, 0)
+/
+insert ignore into crec_titulo_pagto (empresa, filial, titulo, cliente, data_baixa, valor_titulo, base_comissao)
+values (1, 1, 'MC1', 10, sysdate, 1000, 1000)
+/

@@ -1,9 +1,7 @@
 namespace Belvebex
 {
     using C1.Win.C1FlexGrid;
-    using C1.Win.C1FlexGrid.Util;
     using DevExpress.XtraBars;
-    using DevExpress.XtraBars.Ribbon;
     using DevExpress.XtraEditors;
     using System;
     using System.Data;

@@ -8,36 +8,6 @@ namespace Belvebex
 {
 	public partial class FormMultiCalculo : Form
 	{
-		/// <summary>
-		/// Binds only the filter parameters whose placeholders the caller appended to the SQL,
-		/// using the same four conditions; the checks here and in the click handlers must stay in
-		/// step, or a placeholder will be left unbound or a parameter will be bound with no
-		/// placeholder.
-		/// </summary>
-		private void AdicionaParametrosFiltro( System.Data.OracleClient.OracleCommand cm )
-		{
-			if ( cbRepres.SelectedValue != null && cbRepres.SelectedValue.ToString().Length > 0 )
-			{ cm.Parameters.AddWithValue( "repres", cbRepres.SelectedValue ); }
-			if ( cbGerente.SelectedValue != null && cbGerente.SelectedValue.ToString().Length > 0 )
-			{ cm.Parameters.AddWithValue( "gerente", cbGerente.SelectedValue ); }
-			if ( tbTitulo.Text.Length > 0 )
-			{ cm.Parameters.AddWithValue( "titulo", tbTitulo.Text ); }
-			if ( tbPedido.Text.Length > 0 )
-			{ cm.Parameters.AddWithValue( "pedido", tbPedido.Text ); }
-		}
-
-		/// <summary>
-		/// Reads a percentage typed with a dot as the decimal separator, whatever the machine
-		/// culture: "7.5" gives 7.5. Text that does not parse is passed on unchanged, and the
-		/// database then has to convert it.
-		/// </summary>
-		private static object ValorPercentual( string texto )
-		{
-			decimal valor;
-			if ( decimal.TryParse( texto, NumberStyles.Float, CultureInfo.InvariantCulture, out valor ) )
-			{ return valor; }
-			return texto;
-		}
 
 		/// <summary>
 		/// Lists payments whose settlement date falls in the chosen range, with commission split by
@@ -154,11 +124,11 @@ namespace Belvebex
 					if ( dr["ok"].ToString() == "O" )
 					{
 						// The new row is always the last row, so its index is Rows.Count - 1.
-						fg.SetCellImage( fg.Rows.Count - 1, 15, My.Resources.Resources.exclui );
+						fg.SetCellImage( fg.Rows.Count - 1, 15, global::My.Resources.Resources.exclui );
 					}
 					else
 					{
-						fg.SetCellImage( fg.Rows.Count - 1, 15, My.Resources.Resources.gem_okay );
+						fg.SetCellImage( fg.Rows.Count - 1, 15, global::My.Resources.Resources.gem_okay );
 					}
 
 					fg.Cols[15].Selected = false;

@@ -1,0 +1,99 @@
+using System;
+using System.Globalization;
+using System.Linq;
+using System.Threading;
+using System.Windows.Forms;
+using C1.Win.C1FlexGrid;
+using Belvebex.Estoque.Tests;
+using Xunit;
+
+namespace Belvebex.Vendas.Tests
+{
+    /// <summary>
+    /// 2183, the multi-level commissions, against db/pending/043ven_seed.sql: this month's
+    /// receivable MC1 (1000, settled) of representative 40, whose supervisor is 50.
+    /// </summary>
+    [Collection("Belvebex")]
+    public class MultiCalculoTests
+    {
+        public MultiCalculoTests() => Thread.CurrentThread.CurrentCulture = new CultureInfo("pt-BR");
+
+        private static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
+
+        private static string[] Linhas(C1FlexGrid grade) =>
+            Enumerable.Range(1, grade.Rows.Count - 1).Select(r => string.Join("|", Enumerable.Range(1, grade.Cols.Count - 1).Select(c => Convert.ToString(grade[r, c])))).ToArray();
+
+        // Mono's question box gives its Yes button no DialogResult: the questions (texts ending in
+        // "?") are answered by clicking its first button.
+        private static void ClicaSim()
+        {
+            foreach (Form f in Application.OpenForms.Cast<Form>().ToList())
+            {
+                var texto = f.GetType().GetField("msgbox_text", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance)?.GetValue(f) as string;
+                if (f.Visible && texto != null && texto.TrimEnd().EndsWith("?"))
+                    f.Controls.OfType<Button>().First().PerformClick();
+            }
+        }
+
+        [Fact]
+        public void PlanosComissoesETitulosDoMesSeCalculamUmaVezEReabrem()
+        {
+            Tela.Executa("insert ignore into coml_pedido (empresa, filial, pedido, cliente, emissao) values (1, 1, 1, 10, sysdate)");
+            FormMultiCalculo tela = Tela.Abre<FormMultiCalculo>("2183");
+            var grade = Tela.Campo<C1FlexGrid>(tela, "fg");
+            string mes = "01/" + DateTime.Today.ToString("MM/yyyy");
+
+            // Plans: 40 sold 1000 or more this month (plan 2, Prata), 50 only 200 (plan 1).
+            Tela.Clica(tela, "btCalculaPlanos_Click");
+            Assert.Equal(new[] { "Cálculo dos planos efetuado com sucesso!" }, Tela.Mensagens);
+            Tela.Clica(tela, "btCalculaPlanos_Click");
+            Assert.Equal(new[] { "Competência já calculada, deve ser reaberta antes do recálculo!" }, Tela.Mensagens);
+            Tela.Clica(tela, "btConsultaPlanos_Click");
+            Assert.Contains(Linhas(grade), l => l.StartsWith("40|Vendedor Teste|") && l.EndsWith("|2|Prata|N"));
+            Assert.Contains(Linhas(grade), l => l.StartsWith("50|Supervisor Teste|") && l.EndsWith("|1|Bronze|N"));
+
+            // Commissions: 5% of MC1 to the seller, 1% (level 2 of plan 1) to the supervisor; a
+            // second run is refused.
+            Tela.Clica(tela, "btCalculoComissao_Click");
+            Assert.Equal(new[] { "Cálculo das comissões efetuado com sucesso!" }, Tela.Mensagens);
+            Tela.Clica(tela, "btCalculoComissao_Click");
+            Assert.Equal(new[] { "Deve ser estornado o cálculo antes de ser recalculado!" }, Tela.Mensagens);
+            Tela.Clica(tela, "btConsultaComissoes_Click");
+            string[] linhas = Linhas(grade);
+            Assert.Contains(linhas, l => l.StartsWith("MC1|1|") && l.Contains("|40|Vendedor Teste|") && l.Contains("|1|Prata|1.000,00|1.000,00|5,0000|50,00||O|"));
+            Assert.Contains(linhas, l => l.Contains("|50|Supervisor Teste|") && l.Contains("|2|Bronze|1.000,00|1.000,00|1,0000|10,00||O|"));
+            Assert.StartsWith("TOTAIS|", linhas.Last());
+            Assert.Contains("|2.000,00|2.000,00||60,00|", linhas.Last());
+
+            // Payables: one per representative, and the plans of the month then can't be reopened.
+            var sim = new System.Windows.Forms.Timer { Interval = 30 };
+            sim.Tick += (o, a) => ClicaSim();
+            sim.Start();
+            try
+            {
+                Tela.Clica(tela, "btComissaoTodas_Click");
+                Assert.Contains("Titulos gerados com sucesso!", Tela.Mensagens);
+                Assert.Equal("50.00", Valor("select to_char(valor) from cpag_titulo where fornecedor = 40 and titulo like 'COM%'"));
+                Assert.Equal("10.00", Valor("select to_char(valor) from cpag_titulo where fornecedor = 50 and titulo like 'COM%'"));
+                Assert.Equal("2", Valor("select to_char(count(*)) from coml_multi_plano_comissao where titulo_comissao_gerado = 'S' and competencia = '" + mes + "'"));
+
+                Tela.Clica(tela, "bt_reabrir_Click");
+                Assert.StartsWith("Existem titulos gerados", Tela.Mensagens.Single());
+                Assert.Equal("2", Valor("select to_char(count(*)) from coml_multi_plano_competencia where competencia = '" + mes + "'"));
+
+                // Reopening the commissions deletes their payables, then the plans reopen too.
+                Tela.Clica(tela, "btReabrirComissoes_Click");
+                Assert.Contains(Tela.Mensagens, m => m.EndsWith("reaberta com sucesso!"));
+                Assert.Equal("0", Valor("select to_char(count(*)) from cpag_titulo where titulo like 'COM%'"));
+                Assert.Equal("0", Valor("select to_char(count(*)) from coml_multi_plano_comissao"));
+                Tela.Clica(tela, "bt_reabrir_Click");
+                Assert.Equal("0", Valor("select to_char(count(*)) from coml_multi_plano_competencia"));
+            }
+            finally
+            {
+                sim.Stop();
+            }
+            tela.Close();
+        }
+    }
+}
