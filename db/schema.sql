@@ -2101,6 +2101,7 @@ create table cust_plano_contas (
   titulo varchar2(100),
   conta_pai number(10),
   nivel number(15,4),
+  receita_despesa varchar2(1),
   primary key (empresa, codigo)
 )
 /
@@ -2807,7 +2808,8 @@ create table sist_consulti (
 /
 
 create table sist_consulti_modulos (
-  modulo number(5) not null primary key
+  modulo number(5) not null primary key,
+  cnpj_contrato varchar2(20)
 )
 /
 
@@ -3127,6 +3129,49 @@ create table cpag_titulo (
   obs varchar2(400),
   data_cancto date,
   motivo_cancto varchar2(400),
+  af_cofins varchar2(100),
+  af_csll varchar2(100),
+  af_inss varchar2(100),
+  af_irrf varchar2(100),
+  af_iss varchar2(100),
+  af_pis varchar2(100),
+  area_funcional number(10),
+  autorizacao varchar2(100),
+  aviso varchar2(100),
+  banco number(10),
+  bordero number(10),
+  ccontabil_cofins varchar2(100),
+  ccontabil_csll varchar2(100),
+  ccontabil_inss varchar2(100),
+  ccontabil_irrf varchar2(100),
+  ccontabil_iss varchar2(100),
+  ccontabil_pis varchar2(100),
+  ccusto_cofins varchar2(100),
+  ccusto_csll varchar2(100),
+  ccusto_inss varchar2(100),
+  ccusto_irrf varchar2(100),
+  ccusto_iss varchar2(100),
+  ccusto_pis varchar2(100),
+  codigo_barras varchar2(100),
+  condicao_pagto number(10),
+  conta_banco number(10),
+  conta_contabil varchar2(100),
+  data_contabil date,
+  data_sistema date,
+  emissao_bordero date,
+  escrita_fiscal varchar2(100),
+  favorecido varchar2(100),
+  filial_bordero number(10),
+  filial_conta number(10),
+  filial_lote number(10),
+  imagem varchar2(100),
+  login_alteracao number(10),
+  lote_cancto number(10),
+  lote_contabil number(10),
+  nota_fiscal number(10),
+  nr_documento varchar2(100),
+  num_titulo_banco varchar2(100),
+  ordem_compra number(10),
   primary key (empresa, filial, titulo)
 )
 /
@@ -3138,6 +3183,7 @@ create table cpag_titulo_conta_custo (
   conta_custo number(10) not null,
   percentual number(7,2),
   titulo_padrao varchar2(100),
+  login number(10),
   primary key (empresa, filial, titulo, conta_custo)
 )
 /
@@ -3159,7 +3205,14 @@ create table cpag_titulo_pagto (
   fornecedor number(10),
   multa number(15,2),
   conta number(10),
-  filial_conta number(5)
+  filial_conta number(5),
+  valor_cartorio number(15,2) default 0,
+  historico varchar2(400),
+  credito number(15,2),
+  titulo_permuta varchar2(100),
+  filial_lote number(5),
+  lote_contabil number(10),
+  lote_baixa number(10)
 )
 /
 
@@ -4853,6 +4906,13 @@ create or replace package pkgBELVEBEX as
   -- (tipo 1 credit, 2 debit, signed).
   procedure ExtratoPontosFidelidade(p_empresa number, p_filial number, p_data_inicial date, p_data_final date,
                                     p_cliente number);
+  -- Reverses one payment of a payable title (by day, amount and payment lot): the payment goes,
+  -- its amount returns to the balance, the title is open again (0, or 11 while partly paid) and
+  -- the history keeps the reversal date. p_mensagem tells why nothing was reversed.
+  procedure p_cpag_estorna_pagto(p_empresa number, p_filial number, p_titulo varchar2, p_tipo_baixa number,
+                                 p_login varchar2, p_motivo_estorno varchar2, p_data_baixa date, p_valor_pago number,
+                                 p_mensagem_cheque out varchar2, p_mensagem out varchar2, p_codigo_erro out number,
+                                 p_data_estorno date, p_lote_baixa number);
 end;
 /
 
@@ -4953,6 +5013,38 @@ create or replace package body pkgBELVEBEX as
               from mark_ajuste_pontos_fidelidade
              where empresa = p_empresa and cliente = p_cliente and date(data) between p_data_inicial and p_data_final) m
      order by data, codigo;
+  end;
+
+  procedure p_cpag_estorna_pagto(p_empresa number, p_filial number, p_titulo varchar2, p_tipo_baixa number,
+                                 p_login varchar2, p_motivo_estorno varchar2, p_data_baixa date, p_valor_pago number,
+                                 p_mensagem_cheque out varchar2, p_mensagem out varchar2, p_codigo_erro out number,
+                                 p_data_estorno date, p_lote_baixa number) as
+    v_pago number;
+  begin
+    p_mensagem_cheque := null;
+    p_mensagem := null;
+    p_codigo_erro := 0;
+    select sum(valor_pago) into v_pago from cpag_titulo_pagto
+     where empresa = p_empresa and filial = p_filial and titulo = p_titulo
+       and trunc(data_baixa) = trunc(p_data_baixa) and round(valor_pago, 2) = round(p_valor_pago, 2)
+       and nvl(lote_baixa, 0) = nvl(p_lote_baixa, 0);
+    if v_pago is null then
+      p_mensagem := 'Pagamento não encontrado para estorno';
+      p_codigo_erro := 1;
+      return;
+    end if;
+    delete from cpag_titulo_pagto
+     where empresa = p_empresa and filial = p_filial and titulo = p_titulo
+       and trunc(data_baixa) = trunc(p_data_baixa) and round(valor_pago, 2) = round(p_valor_pago, 2)
+       and nvl(lote_baixa, 0) = nvl(p_lote_baixa, 0);
+    update cpag_titulo
+       set saldo = least(valor, nvl(saldo, 0) + v_pago),
+           situacao = case when nvl(saldo, 0) + v_pago >= valor then 0 else 11 end,
+           login_alteracao = p_login
+     where empresa = p_empresa and filial = p_filial and titulo = p_titulo;
+    insert into cpag_titulo_movto (empresa, filial, titulo, data, login, movto)
+    values (p_empresa, p_filial, p_titulo, sysdate, p_login,
+            'Estorno em ' || to_char(p_data_estorno, 'dd/mm/yyyy') || ' do pagamento de ' || to_char(p_data_baixa, 'dd/mm/yyyy') || ': ' || v_pago);
   end;
 end;
 /
@@ -5291,5 +5383,177 @@ begin
      where empresa = p_empresa and filial = p_filial and competencia = v_competencia and repres = r.repres;
   end loop;
   p_retorno := 0;
+end;
+/
+
+create table crec_cheque (
+  empresa number(10) not null,
+  filial number(10) not null,
+  codigo number(10) not null,
+  cheque varchar2(20),
+  banco number(5),
+  agencia varchar2(10),
+  conta varchar2(20),
+  vencto date,
+  valor number(15,2),
+  correntista number(10),
+  cliente number(10),
+  situacao number(2),
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table cpag_titulo_movto (
+  empresa number(5) not null,
+  filial number(5) not null,
+  titulo varchar2(100) not null,
+  data date,
+  login number(10),
+  movto varchar2(400)
+)
+/
+
+create table cpag_credito (
+  empresa number(5) not null,
+  filial number(5) not null,
+  fornecedor number(10) not null,
+  codigo number(10),
+  valor number(15,2),
+  saldo number(15,2)
+)
+/
+
+create table cpag_titulo_custo_contabil (
+  empresa number(5) not null,
+  filial number(5) not null,
+  titulo varchar2(100) not null,
+  conta_contabil varchar2(100),
+  conta_custo varchar2(100),
+  valor_custo number(15,2)
+)
+/
+
+create table crec_cheque_titulo_pago (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo_cheque number(10) not null,
+  filial_titulo number(5),
+  titulo varchar2(100)
+)
+/
+
+create table crec_tipo_baixa (
+  codigo number(5) not null,
+  descricao varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table cont_area_funcional (
+  empresa number(5) not null,
+  area_funcional number(10) not null,
+  descricao varchar2(100),
+  primary key (empresa, area_funcional)
+)
+/
+
+create table cust_rateio (
+  empresa number(5) not null,
+  codigo number(10) not null,
+  descricao varchar2(100),
+  receita_despesa varchar2(1),
+  primary key (empresa, codigo)
+)
+/
+
+create table cust_rateio_contas (
+  empresa number(5) not null,
+  rateio number(10) not null,
+  conta_custo varchar2(100) not null,
+  percentual number(7,4)
+)
+/
+
+-- The factor that turns a value in a currency into reais on a date: 1 for the real (currency
+-- 0 or 1, or none) and for a currency without a quotation.
+create or replace function f_sist_moeda_valor(p_moeda number, p_data date) return number as
+begin
+  return 1;
+end;
+/
+
+-- Cancels a payable title (p_cancelar 2) or every open title of the same standard title (1):
+-- situation 20, the balance taken to zero, the date, reason and user kept, a line of history.
+create or replace procedure p_cpag_cancela_titulo(p_empresa number, p_filial number, p_motivo_cancto varchar2,
+                                                  p_login number, p_titulo varchar2, p_cancelar number) as
+  v_padrao varchar2(100);
+begin
+  select titulo_padrao into v_padrao from cpag_titulo
+   where empresa = p_empresa and filial = p_filial and titulo = p_titulo;
+  insert into cpag_titulo_movto (empresa, filial, titulo, data, login, movto)
+  select empresa, filial, titulo, sysdate, p_login, 'Cancelamento: ' || p_motivo_cancto
+    from cpag_titulo
+   where empresa = p_empresa and filial = p_filial
+     and (titulo = p_titulo or (p_cancelar = 1 and titulo_padrao = v_padrao and situacao < 20 and saldo = valor));
+  update cpag_titulo
+     set situacao = 20, saldo = 0, data_cancto = sysdate, motivo_cancto = p_motivo_cancto, login_alteracao = p_login
+   where empresa = p_empresa and filial = p_filial
+     and (titulo = p_titulo or (p_cancelar = 1 and titulo_padrao = v_padrao and situacao < 20 and saldo = valor));
+end;
+/
+
+create table sist_tabelas_relatorio (
+  codigo number(10) not null,
+  descricao varchar2(100),
+  "sql" varchar2(4000),
+  valor_default varchar2(200),
+  primary key (codigo)
+)
+/
+
+create table crec_cartao (
+  empresa number(5) not null,
+  filial number(5) not null,
+  codigo number(10) not null,
+  data date,
+  data_prevista date,
+  tipo varchar2(1),
+  cliente number(10),
+  titulo varchar2(20),
+  pedido number(10),
+  nota_fiscal number(10),
+  valor_pagto number(15,2),
+  valor_taxa number(15,2),
+  data_credito date,
+  conta number(10),
+  filial_conta number(5),
+  primary key (empresa, filial, codigo)
+)
+/
+
+-- The value an account holds for one field of its bank's layout.
+create or replace function f_cont_valor_campo_layout(p_empresa number, p_filial number, p_conta number, p_campo varchar2) return varchar2 as
+  v varchar2(200);
+begin
+  select max(valor) into v
+    from cont_banco_layout
+   where empresa = p_empresa and filial = p_filial and conta = p_conta and campo = p_campo;
+  return v;
+end;
+/
+
+-- Keeps an account's value of a layout field; a value longer than the field is refused with a message.
+create or replace procedure p_cont_grava_banco_layout(p_empresa number, p_filial number, p_conta number, p_campo varchar2,
+  p_valor varchar2, p_tamanho number, p_tipo_conteudo varchar2, p_descricao varchar2, p_mensagem_erro out varchar2) as
+begin
+  p_mensagem_erro := null;
+  if p_tamanho is not null and length(p_valor) > p_tamanho then
+    p_mensagem_erro := 'O campo ' || p_descricao || ' aceita no máximo ' || p_tamanho || ' caracteres';
+    return;
+  end if;
+  delete from cont_banco_layout where empresa = p_empresa and filial = p_filial and conta = p_conta and campo = p_campo;
+  if p_valor is not null then
+    insert into cont_banco_layout (empresa, filial, conta, campo, valor) values (p_empresa, p_filial, p_conta, p_campo, p_valor);
+  end if;
 end;
 /

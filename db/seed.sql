@@ -1093,3 +1093,43 @@ values (1, 1, 'MC2', sysdate, sysdate, 200, 200, 1, 10, 50, 0)
 insert ignore into crec_titulo_pagto (empresa, filial, titulo, cliente, data_baixa, valor_titulo, base_comissao)
 values (1, 1, 'MC1', 10, sysdate, 1000, 1000)
 /
+
+-- 043 financial screens: the Financeiro module and the type 3 rows that open each screen from
+-- the main form's program box, for the administrator's profile.
+insert ignore into sist_modulos_05 (codigo, descricao, sistema) values (5, 'Financeiro', 2)
+/
+insert ignore into sist_consulti_modulos (modulo) values (5)
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9501, 'Consulta de títulos a pagar', 5, 'C', 0, 3, 'FormConsultaTituloPagar', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login)
+select 1, codigo, sysdate, 1 from sist_programas where codigo between 9501 and 9599
+/
+-- A supplier, a bank account, a kind of settlement and a payable title with one payment, so the
+-- payables screen has a title to show, cancel and reverse.
+insert ignore into sist_correntista (codigo, nome, cidade) values (60, 'Fornecedor Teste', 4106902)
+/
+insert ignore into cont_conta_banco (codigo, empresa, filial, nome, cnb) values (1, 1, 1, 'Banco Teste', 1)
+/
+insert ignore into crec_tipo_baixa (codigo, descricao) values (1, 'Dinheiro')
+/
+insert ignore into cpag_titulo (empresa, filial, titulo, titulo_padrao, emissao, vencto, situacao, valor, saldo, fornecedor, moeda, total_nota)
+values (1, 1, 'P-1001', 'P-1001', sysdate, sysdate, 11, 300, 200, 60, 1, 300)
+/
+insert ignore into cpag_titulo_pagto (empresa, filial, titulo, data_baixa, data_sistema, valor_pago, juros, descontos, despesas, multa, valor_cartorio, tipo_baixa, filial_conta, conta, login)
+select 1, 1, 'P-1001', sysdate, sysdate, 100, 0, 0, 0, 0, 0, 1, 1, 1, 1 from dual
+ where not exists (select 1 from cpag_titulo_pagto where empresa = 1 and filial = 1 and titulo = 'P-1001')
+/
+
+-- Rows the 046 forms show from the start: the licence of this installation (FormAtualizacoes
+-- lists the licences of clients with an open contract; there is no key in it).
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, cidade) values (4600, 'Cliente do Contrato', '11222333000181', 4106902)
+/
+insert ignore into coml_cliente (codigo) values (4600)
+/
+insert ignore into coml_contrato (cliente, codigo, empresa, filial, data_contrato, descricao) values ('4600', 4600, 1, 1, sysdate, 'Contrato de uso')
+/
+insert ignore into sist_licenca_clientes (codigo, descricao, data_instalacao, tipo_negocio, numero_licenca, cnpj_contrato)
+values (1, 'Servidor', sysdate, '0', '1', '11222333000181')
+/

@@ -118,7 +118,7 @@ Partial Public Class Form1585
 
         ' Preset to the logged-in user before the filter is built, because the filter reads
         ' SelectedValue and would fail on Nothing.
-        Classe.CbProcura.SelectedValue = BelvebexConecta.Default.CodigoUsuario
+        Classe.CbProcura.SelectedValue = CDec(BelvebexConecta.Default.CodigoUsuario)
 
         ' The filter takes the user code unquoted and the dates as DD/MM/YYYY text with quotes
         ' doubled. trunc(data) drops the time of day, so both ends of the range are inclusive
@@ -135,7 +135,7 @@ Partial Public Class Form1585
         campo.Format = "d"
         ' The "data" column only exists once IniciarCampos has filled the grid, so this must come
         ' after it.
-        Classe.meuDataGridView.Columns("data").DefaultCellStyle = campo
+        Classe.meuDataGridView.Columns("Data").DefaultCellStyle = campo
         ' Called directly so the first row's details are shown at startup.
         meudataGridView_SelectionChanged(Nothing, Nothing)
 
@@ -224,7 +224,7 @@ Partial Public Class Form1585
         'habilita o painel de edição de cadastro
         PainelCadastro.Enabled = True
         'Coloca o foco no primeiro campo 
-        CbUsuario.SelectedValue = BelvebexConecta.Default.CodigoUsuario
+        CbUsuario.SelectedValue = CDec(BelvebexConecta.Default.CodigoUsuario)
         CbUsuario.Focus()
     End Sub
 
@@ -248,9 +248,9 @@ Partial Public Class Form1585
         Try
             ' An entry is identified by user code, date and time slot. With an empty grid
             ' CurrentRow is Nothing, the exception is swallowed and the fields stay blank.
-            LeCadastro(Classe.meuDataGridView.CurrentRow.Cells.Item("usuario").Value.ToString(), _
-                       Convert.ToDateTime(Classe.meuDataGridView.CurrentRow.Cells.Item("data").Value), _
-                       Classe.meuDataGridView.CurrentRow.Cells.Item("hora_compromisso").Value.ToString())
+            LeCadastro(Classe.meuDataGridView.CurrentRow.Cells.Item("Usuario").Value.ToString(), _
+                       Convert.ToDateTime(Classe.meuDataGridView.CurrentRow.Cells.Item("Data").Value), _
+                       Classe.meuDataGridView.CurrentRow.Cells.Item("Hora_Compromisso").Value.ToString())
         Catch ex As Exception
         End Try
     End Sub

@@ -99,35 +99,35 @@ Public Class FormControleFinanceiro
         ' Calcula reads the grid rows, so it must run after the DataSource has been assigned.
         Call Calcula()
 
-        DGFinanceiro.Columns("descricao").HeaderText = "Descrição"
-        DGFinanceiro.Columns("data").HeaderText = "Data"
-        DGFinanceiro.Columns("credito").HeaderText = "Crédito"
-        DGFinanceiro.Columns("debito").HeaderText = "Débito"
-        DGFinanceiro.Columns("saldo").HeaderText = "Saldo"
+        DGFinanceiro.Columns("DESCRICAO").HeaderText = "Descrição"
+        DGFinanceiro.Columns("DATA").HeaderText = "Data"
+        DGFinanceiro.Columns("CREDITO").HeaderText = "Crédito"
+        DGFinanceiro.Columns("DEBITO").HeaderText = "Débito"
+        DGFinanceiro.Columns("Saldo").HeaderText = "Saldo"
 
         ' These columns stay bound while hidden; login is filled in by UserAddedRow.
-        DGFinanceiro.Columns("controle").Visible = False
-        DGFinanceiro.Columns("codigo").Visible = False
-        DGFinanceiro.Columns("login").Visible = False
+        DGFinanceiro.Columns("CONTROLE").Visible = False
+        DGFinanceiro.Columns("CODIGO").Visible = False
+        DGFinanceiro.Columns("LOGIN").Visible = False
 
-        DGFinanceiro.Columns("debito").DefaultCellStyle = CelulaPadraoDeb
-        DGFinanceiro.Columns("credito").DefaultCellStyle = CelulaPadraoCred
-        DGFinanceiro.Columns("saldo").DefaultCellStyle = CelulaPadraoCred
+        DGFinanceiro.Columns("DEBITO").DefaultCellStyle = CelulaPadraoDeb
+        DGFinanceiro.Columns("CREDITO").DefaultCellStyle = CelulaPadraoCred
+        DGFinanceiro.Columns("Saldo").DefaultCellStyle = CelulaPadraoCred
 
-        DGFinanceiro.Columns("data").FillWeight = 100
-        DGFinanceiro.Columns("data").Width = 100
-        DGFinanceiro.Columns("credito").FillWeight = 100
-        DGFinanceiro.Columns("credito").Width = 100
-        DGFinanceiro.Columns("debito").FillWeight = 100
-        DGFinanceiro.Columns("debito").Width = 100
-        DGFinanceiro.Columns("saldo").FillWeight = 100
-        DGFinanceiro.Columns("saldo").Width = 100
+        DGFinanceiro.Columns("DATA").FillWeight = 100
+        DGFinanceiro.Columns("DATA").Width = 100
+        DGFinanceiro.Columns("CREDITO").FillWeight = 100
+        DGFinanceiro.Columns("CREDITO").Width = 100
+        DGFinanceiro.Columns("DEBITO").FillWeight = 100
+        DGFinanceiro.Columns("DEBITO").Width = 100
+        DGFinanceiro.Columns("Saldo").FillWeight = 100
+        DGFinanceiro.Columns("Saldo").Width = 100
 
-        DGFinanceiro.Columns("data").DisplayIndex = 0
-        DGFinanceiro.Columns("descricao").DisplayIndex = 1
-        DGFinanceiro.Columns("credito").DisplayIndex = 2
-        DGFinanceiro.Columns("debito").DisplayIndex = 3
-        DGFinanceiro.Columns("saldo").DisplayIndex = 4
+        DGFinanceiro.Columns("DATA").DisplayIndex = 0
+        DGFinanceiro.Columns("DESCRICAO").DisplayIndex = 1
+        DGFinanceiro.Columns("CREDITO").DisplayIndex = 2
+        DGFinanceiro.Columns("DEBITO").DisplayIndex = 3
+        DGFinanceiro.Columns("Saldo").DisplayIndex = 4
 
     End Sub
 #End Region
@@ -138,7 +138,7 @@ Public Class FormControleFinanceiro
     End Sub
     Private Sub DGFinanceiro_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles DGFinanceiro.UserAddedRow
         ' A row the user adds gets the signed-in user's code, so it is saved under that login.
-        DGFinanceiro.CurrentRow.Cells("login").Value = BelvebexConecta.Default.CodigoUsuario
+        If DGFinanceiro.Columns.Contains("LOGIN") Then DGFinanceiro.CurrentRow.Cells("LOGIN").Value = BelvebexConecta.Default.CodigoUsuario
     End Sub
     Private Sub DataConsultar_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataConsultar.CloseUp
         ds.Tables("user_financeiro").Clear()
@@ -173,17 +173,17 @@ Public Class FormControleFinanceiro
                 Try
                     ' An empty credit or debit becomes 0 so that Double.Parse always gets a
                     ' number.
-                    If DGFinanceiro.Rows(LINHA.Index).Cells("Credito").Value Is DBNull.Value Then DGFinanceiro.Rows(LINHA.Index).Cells("Credito").Value = 0
+                    If DGFinanceiro.Rows(LINHA.Index).Cells("CREDITO").Value Is DBNull.Value Then DGFinanceiro.Rows(LINHA.Index).Cells("CREDITO").Value = 0
                 Catch
-                    DGFinanceiro.Rows(LINHA.Index).Cells("Credito").Value = 0
+                    DGFinanceiro.Rows(LINHA.Index).Cells("CREDITO").Value = 0
                 End Try
                 Try
-                    If DGFinanceiro.Rows(LINHA.Index).Cells("Debito").Value Is DBNull.Value Then DGFinanceiro.Rows(LINHA.Index).Cells("Debito").Value = 0
+                    If DGFinanceiro.Rows(LINHA.Index).Cells("DEBITO").Value Is DBNull.Value Then DGFinanceiro.Rows(LINHA.Index).Cells("DEBITO").Value = 0
                 Catch
-                    DGFinanceiro.Rows(LINHA.Index).Cells("Debito").Value = 0
+                    DGFinanceiro.Rows(LINHA.Index).Cells("DEBITO").Value = 0
                 End Try
 
-                DGFinanceiro.Rows(LINHA.Index).Cells("Saldo").Value = SaldoAnterior + Double.Parse(DGFinanceiro.Rows(LINHA.Index).Cells("Credito").Value.ToString) - Double.Parse(DGFinanceiro.Rows(LINHA.Index).Cells("Debito").Value.ToString)
+                DGFinanceiro.Rows(LINHA.Index).Cells("Saldo").Value = SaldoAnterior + Double.Parse(DGFinanceiro.Rows(LINHA.Index).Cells("CREDITO").Value.ToString) - Double.Parse(DGFinanceiro.Rows(LINHA.Index).Cells("DEBITO").Value.ToString)
                 Dim CELULA As DataGridViewCell = DGFinanceiro.Rows(LINHA.Index).Cells("Saldo")
                 SaldoAnterior = Convert.ToDouble(DGFinanceiro.Rows(LINHA.Index).Cells("Saldo").Value)
 

@@ -229,6 +229,9 @@ namespace System.Data.OracleClient
                     string text = sql.Substring(i, skip - i);
                     if (Regex.IsMatch(text, @"^'\d{1,2}/\d{1,2}/\d{4}'$") && Regex.IsMatch(result.ToString(), @"(\bbetween|\band|[=<>])\s*$", RegexOptions.IgnoreCase))
                         text = "str_to_date(" + text + ", '%d/%m/%Y')";
+                    // Oracle ends a line at "--"; MariaDB only at "-- " ("--a.x" is minus minus a.x).
+                    if (text.StartsWith("--", StringComparison.Ordinal))
+                        text = "-- " + text.Substring(2);
                     result.Append(text);
                     i = skip;
                     continue;

@@ -10,6 +10,9 @@ namespace C1.Win.C1TrueDBGrid.BaseGrid
         {
             DataMember = dataMember;
             DataSource = dataSource;
+            // Mono may clear the member as the source changes: it is set again then.
+            if (DataMember != (dataMember ?? ""))
+                DataMember = dataMember;
         }
     }
 }

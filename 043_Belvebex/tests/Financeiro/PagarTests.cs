@@ -1,0 +1,127 @@
+using System;
+using System.Data;
+using System.Linq;
+using System.Windows.Forms;
+using C1.Win.C1TrueDBGrid;
+using Xunit;
+
+namespace Belvebex.Financeiro.Tests
+{
+    /// <summary>
+    /// The payables screen (FormConsultaTituloPagar) opened from the main form's program box:
+    /// query, save, cancel and the reversal of a payment, against the database.
+    /// </summary>
+    [Collection("Belvebex")]
+    public class PagarTests
+    {
+        /// <summary>A title of 300 with one payment of 100 (balance 200), made anew for each test.</summary>
+        private static void Titulo(string titulo, string padrao)
+        {
+            Tela.Executa("delete from cpag_titulo_pagto where titulo = '" + titulo + "'");
+            Tela.Executa("delete from cpag_titulo where titulo = '" + titulo + "'");
+            Tela.Executa("insert into cpag_titulo (empresa, filial, titulo, titulo_padrao, emissao, vencto, situacao, valor, saldo, fornecedor, moeda, total_nota) " +
+                         "values (1, 1, '" + titulo + "', '" + padrao + "', sysdate, sysdate, 11, 300, 200, 60, 1, 300)");
+            Tela.Executa("insert into cpag_titulo_pagto (empresa, filial, titulo, data_baixa, data_sistema, valor_pago, juros, descontos, despesas, multa, valor_cartorio, tipo_baixa, filial_conta, conta, login) " +
+                         "values (1, 1, '" + titulo + "', sysdate, sysdate, 100, 0, 0, 0, 0, 0, 1, 1, 1, 1)");
+        }
+
+        /// <summary>Opens the screen and queries one title by its number, as the user does.</summary>
+        private static FormConsultaTituloPagar Consulta(string titulo)
+        {
+            var form = Tela.Abre<FormConsultaTituloPagar>("9501");
+            Tela.Campo<TextBox>(form, "TxtFiltroTitulo").Text = titulo;
+            Tela.Sim = true;
+            Tela.ComMensagens(() => Tela.Chama(form, "BtConsultar_Click", null, null));
+            return form;
+        }
+
+        [Fact]
+        public void ConsultaMostraOTituloSeusPagamentosETotais()
+        {
+            Titulo("PT-1", "PT-1");
+            var form = Consulta("PT-1");
+
+            var titulos = Tela.Campo<C1TrueDBGrid>(form, "c1TDBGridTitulos");
+            Assert.Equal(1, ((DataTable)titulos.DataSource).Rows.Count);
+            Assert.Equal("60", titulos[0, 7].ToString());
+            Assert.Equal(300m, Convert.ToDecimal(titulos[0, 8]));
+            Assert.Equal(300.0.ToString("c"), Tela.Campo<TextBox>(form, "TxtTotValor").Text);
+            Assert.Equal(200.0.ToString("c"), Tela.Campo<TextBox>(form, "TxtTotSaldo").Text);
+            var pagtos = Tela.Campo<DataSet>(form, "ds").Tables["TitulosPagto"];
+            Assert.Equal(100m, Convert.ToDecimal(pagtos.Rows.Cast<DataRow>().Single()["valor_pago"]));
+        }
+
+        [Fact]
+        public void CancelaComMotivoTodasAsParcelasAbertasDoTituloPadrao()
+        {
+            Titulo("PT-2", "PAD-2");
+            Titulo("PT-3", "PAD-2");
+            Tela.Executa("update cpag_titulo set situacao = 0, saldo = valor where titulo = 'PT-3'");
+            var form = Consulta("PT-2");
+
+            Tela.Campo<TextBox>(form, "TxtMotivoCancto").Text = "";
+            Tela.ComMensagens(() => Tela.Chama(form, "BtCancelar_Click", null, null));
+            Assert.Contains("Favor informar o motivo do cancelamento", Tela.Mensagens);
+
+            Tela.Campo<TextBox>(form, "TxtMotivoCancto").Text = "Nota devolvida";
+            Tela.Sim = true;
+            Tela.ComMensagens(() => Tela.Chama(form, "BtCancelar_Click", null, null));
+
+            Assert.Contains("Título cancelado com sucesso", Tela.Mensagens);
+            Assert.Equal("20 0 Nota devolvida", Tela.Valor("select situacao || ' ' || floor(saldo) || ' ' || motivo_cancto from cpag_titulo where titulo = 'PT-2'"));
+            Assert.Equal("20", Tela.Valor("select to_char(situacao) from cpag_titulo where titulo = 'PT-3'"));
+        }
+
+        [Fact]
+        public void EstornaOPagamentoNaDataConfirmadaEReabreOSaldo()
+        {
+            Titulo("PT-4", "PT-4");
+            Tela.Executa("delete from sist_parametro_usuario where usuario = 1 and campo = 130");
+            var form = Consulta("PT-4");
+            var pagtos = Tela.Campo<C1TrueDBGrid>(form, "c1TDBGridTitulosPagto");
+            DateTime dataEstorno = DateTime.Today.AddDays(-1);
+            Tela.Dialogo = f =>
+            {
+                if (!(f is FormTelaConfirmaEstornoPagto))
+                    return false;
+                Tela.Campo<DateTimePicker>(f, "dataEstornar").Value = dataEstorno;
+                Tela.Campo<Button>(f, "BtConfirmar").PerformClick();
+                return true;
+            };
+            Tela.Sim = true;
+            try
+            {
+                Tela.ComMensagens(() => Tela.Chama(form, "c1TDBGridTitulosPagto_ButtonClick", pagtos, EventArgs.Empty));
+            }
+            finally
+            {
+                Tela.Dialogo = f => false;
+            }
+
+            Assert.Contains("Pagamento estornado com sucesso", Tela.Mensagens);
+            Assert.Equal("0 300", Tela.Valor("select situacao || ' ' || floor(saldo) from cpag_titulo where titulo = 'PT-4'"));
+            Assert.Equal("0", Tela.Valor("select to_char(count(*)) from cpag_titulo_pagto where titulo = 'PT-4'"));
+            Assert.Contains(dataEstorno.ToString("dd/MM/yyyy"), Tela.Valor("select movto from cpag_titulo_movto where titulo = 'PT-4'"));
+            Assert.Empty(((DataSet)pagtos.DataSource).Tables["TitulosPagto"].Rows);
+        }
+
+        [Fact]
+        public void EstornoRecusadoSemPermissaoDoUsuario()
+        {
+            Titulo("PT-5", "PT-5");
+            Tela.Executa("delete from sist_parametro_usuario where usuario = 1 and campo = 130");
+            Tela.Executa("insert into sist_parametro_usuario (usuario, campo, valor) values (1, 130, 'N')");
+            try
+            {
+                var form = Consulta("PT-5");
+                Tela.ComMensagens(() => Tela.Chama(form, "c1TDBGridTitulosPagto_ButtonClick", null, EventArgs.Empty));
+                Assert.Contains("Você não possui permissão para estornar pagamentos.", Tela.Mensagens);
+                Assert.Equal("1", Tela.Valor("select to_char(count(*)) from cpag_titulo_pagto where titulo = 'PT-5'"));
+            }
+            finally
+            {
+                Tela.Executa("delete from sist_parametro_usuario where usuario = 1 and campo = 130");
+            }
+        }
+    }
+}
