@@ -397,6 +397,7 @@ create table cpag_fornecedor (
   replicar_registro varchar2(1),
   replicar_atualizacao varchar2(1),
   conta number(10),
+  ramo_atividade number(5),
   primary key (codigo)
 )
 /
@@ -2255,6 +2256,11 @@ create table coml_pedido (
   desconto number(15,2),
   condicao_pagto number(5),
   data_sistema date,
+  credenciada number(10),
+  nr_cartao number(16),
+  valor number(15,2),
+  pendente_liberacao varchar2(1),
+  lib_credito date,
   primary key (empresa, filial, pedido)
 )
 /
@@ -2327,6 +2333,7 @@ end;
 -- description, else the master's.
 create or replace view v_enge_produto_cadastro as
 select a.*, nvl(a.descricao, b.descricao) desc_produto, b.portifolio, b.controla_estoque, b.vende_unitario, b.linha, b.formato, b.estoque_minimo, b.estoque_maximo, b.grupo, b.sub_grupo, b.pei, b.m3, b.classif_fiscal, b.colecao, b.unidade, b.tipo_produto, b.estoque, b.data_fabricacao, b.aplicacao, b.qtde_por_caixa, b.situacao_tributaria, b.nom_abreviado, b.marca, b.prazo_garantia, b.conta_custo, b.conta_ativo, b.unidade_uso, b.qtde_por_pallets, b.tolerancia_nota, b.fator_conversao, b.familia_produto, b.obs, b.codigo_fabricante_mestre, b.local_estoque, b.pilha, b.filial_pilha, b.codigo_nbm, b.limite_estoque_negativo, b.lote_minimo_compra, b.tipo_material, b.revisao, b.posicao, b.modelo, b.local_modelo, b.grau_dificuldade, b.m2, b.conjunto, b.dimensoes, b.litros, b.pecas, b.atualiza_custo_ficha, b.imagem, b.desenho, b.dureza, b.materia_prima, b.tipo_embalagem, b.embalagem_especial, b.genero_produto, b.extipi, b.fator, b.peso_estimado, b.peso_bruto_1, b.peso_bruto_2, b.peso_bruto_3, b.peso_usinado_1, b.peso_usinado_2, b.peso_usinado_3, b.polegada, b.espessura, b.comissao_embalamento, b.comissao_mesa, b.comissao_despenca, b.peso, b.cst_ipi, b.cfop_venda, b.cfop_compra, b.origem_situacao_tributaria, b.excecao_ibpt, b.lote_multiplo, b.processo, b.certificado_pcp, b.peso_realbolo_1, b.peso_realbolo_2, b.peso_realbolo_3, b.peso_realbrutoalim_1, b.peso_realbrutoalim_2, b.peso_realbrutoalim_3, b.certif_analise_quimica, b.certif_tratamento_termico, b.certif_particulas_magneticas, b.certif_outros, b.certif_dureza_em_hb, b.certif_balanceamento, b.certif_liquido_penetrante, b.certif_dimensional, b.certif_ultra_som, b.certif_ensaio_mecanico, b.tipo_processo, b.protecao, b.inci, b.controla_lote, b.kit, b.unidade_exp, b.fator_exp, b.cest, b.data_alteracao, b.figura, b.modelo_tipo, b.luva_exo_tipo, b.qtde_luva, b.caixa_macho_tipo, b.qtde_macho, b.indic_prop_estoque, b.cod_prop_estoque, b.codigo_barra_proprio, b.conta_custo_receita, b.sif, b.exige_ctacusto_entr_nota, b.origem_produto, b.codigo_licenciado,
+       a.codigo_barra_14 codigo_barra_14_produto,
        (select c.descricao from enge_produto_cor c where c.empresa = a.empresa and c.cor = a.cor) desc_cor
   from enge_produto a, enge_produto_mestre b
  where a.empresa = b.empresa
@@ -5556,4 +5563,205 @@ begin
     insert into cont_banco_layout (empresa, filial, conta, campo, valor) values (p_empresa, p_filial, p_conta, p_campo, p_valor);
   end if;
 end;
+/
+
+create table coml_pedido_titulo (
+  empresa number(10) not null,
+  filial number(10) not null,
+  pedido number(10) not null,
+  parcela number(3) not null,
+  condicao_pagto number(5),
+  vencto date,
+  valor_titulo number(15,2),
+  titulo varchar2(100),
+  situacao number(2) default 0,
+  primary key (empresa, filial, pedido, parcela)
+)
+/
+
+create table sist_usuario_credenciada (
+  usuario number(10) not null,
+  credenciada number(10) not null,
+  primary key (usuario, credenciada)
+)
+/
+
+create table coml_conveniada (
+  codigo number(10) not null,
+  tipo_cobranca varchar2(1),
+  dia_fechamento number(2),
+  dia_vencimento number(2),
+  tolerancia_atraso number(3) default 0,
+  primary key (codigo)
+)
+/
+
+create table coml_card_associado (
+  codigo number(10) not null,
+  conveniada number(10) not null,
+  limite number(15,2),
+  parcelas number(3),
+  situacao varchar2(1) default 'T',
+  spc varchar2(1) default 'N',
+  vencimento number(2),
+  primary key (codigo)
+)
+/
+
+create table coml_card_cartao (
+  codigo number(16) not null,
+  cliente number(10) not null,
+  nome_dependente varchar2(100),
+  senha varchar2(20),
+  situacao number(5),
+  data_ativacao date,
+  primary key (codigo)
+)
+/
+
+create table coml_card_regra_cartao (
+  codigo number(5) not null,
+  descricao varchar2(60),
+  bloqueia varchar2(1) default 'N',
+  mensagem_venda varchar2(200),
+  primary key (codigo)
+)
+/
+
+create table coml_conveniada_restricao (
+  conveniada number(10) not null,
+  ramo_atividade number(5) not null,
+  nr_parcelas number(3) default 0,
+  bloqueado varchar2(1) default 'N',
+  observacao varchar2(500),
+  primary key (conveniada, ramo_atividade)
+)
+/
+
+create table sist_credenciada_restricao (
+  conveniada number(10) not null,
+  credenciada number(10) not null,
+  data_restricao date,
+  observacao varchar2(500),
+  primary key (conveniada, credenciada)
+)
+/
+
+create or replace view v_coml_conveniada as
+select a.*, b.nome, b.cpf_cnpj, b.bloqueado
+  from coml_conveniada a, sist_correntista b
+ where a.codigo = b.codigo
+/
+
+-- Associates and dependants with their cards.
+create or replace view v_coml_cliente_dependente as
+select b.nome nome_associado, k.nome_dependente, b.cpf_cnpj, k.codigo nro_cartao, a.conveniada,
+       nvl(b.bloqueado, 'N') bloqueado, a.codigo, a.limite, a.parcelas, a.situacao, a.spc, a.vencimento
+  from coml_card_associado a
+  join sist_correntista b on b.codigo = a.codigo
+  left join coml_card_cartao k on k.cliente = a.codigo
+/
+
+-- Units of an order's product already scanned with their lots.
+create or replace function f_coml_pedido_lote(p_empresa number, p_filial number, p_pedido number, p_produto varchar2) return number as
+  v number;
+begin
+  select count(*) into v from coml_pedido_lote
+   where empresa = p_empresa and filial = p_filial and pedido = p_pedido and produto = p_produto;
+  return v;
+end;
+/
+
+-- The credit a client uses: the balance of its open receivables (of every branch when p_filial is
+-- null).
+create or replace function f_coml_credito_utilizado(p_empresa number, p_filial number, p_cliente number) return number as
+  v number;
+begin
+  select nvl(sum(saldo), 0) into v from crec_titulo
+   where empresa = p_empresa and (p_filial is null or filial = p_filial) and cliente = p_cliente
+     and situacao <> 20 and saldo > 0;
+  return v;
+end;
+/
+
+create or replace view v_sist_correntista as
+select * from sist_correntista
+/
+
+-- What an associate owes on the crediário: the balance of its open titles.
+create or replace function f_coml_credito_crediario(p_empresa number, p_filial number, p_cliente number) return number as
+  v number;
+begin
+  select nvl(sum(saldo), 0) into v from crec_titulo
+   where empresa = p_empresa and (p_filial is null or filial = p_filial) and cliente = p_cliente
+     and situacao in (0, 11);
+  return v;
+end;
+/
+
+-- What an associate has bought on the card and its conveniada has not been billed for yet.
+create or replace function f_coml_credito_conveniada(p_empresa number, p_filial number, p_cliente number) return number as
+  v number;
+begin
+  select nvl(sum(t.valor_titulo), 0) into v
+    from coml_pedido p, coml_pedido_titulo t
+   where p.empresa = p_empresa and (p_filial is null or p.filial = p_filial) and p.cliente = p_cliente
+     and p.situacao <> 1 and t.empresa = p.empresa and t.filial = p.filial and t.pedido = p.pedido
+     and t.situacao = 0 and t.titulo is null;
+  return v;
+end;
+/
+
+-- Records a card sale: the order of the credenciada and its instalments, one a month from the
+-- first due date, each the value split in whole cents, the last taking the cents left over.
+create or replace procedure P_COML_PEDIDO_CARD(p_empresa number, p_filial number, p_pedido varchar2,
+    p_tipo_pedido number, p_emissao varchar2, p_situacao number, p_cartao number, p_codigo_cliente varchar2,
+    p_repres number, p_forma_pagto number, p_parcelas number, p_vencto_primeira varchar2,
+    p_total_pedido number, p_valor_pedido number, p_obs varchar2, p_usuario number,
+    p_credenciada number, p_conveniada number) as
+  v_parcela number(15,2) := (p_total_pedido * 100 div p_parcelas) * 0.01;
+begin
+  insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, obs, condicao_pagto,
+                           data_sistema, usuario_ultima_atualizacao, nr_cartao, valor, credenciada)
+  values (p_empresa, p_filial, p_pedido, p_codigo_cliente, p_repres, to_date(p_emissao, 'DD/MM/YYYY'), p_situacao,
+          p_obs, p_forma_pagto, sysdate, p_usuario, p_cartao, p_valor_pedido, p_credenciada);
+  for i in 1 .. p_parcelas loop
+    insert into coml_pedido_titulo (empresa, filial, pedido, parcela, condicao_pagto, vencto, valor_titulo, situacao)
+    values (p_empresa, p_filial, p_pedido, i, p_forma_pagto,
+            add_months(to_date(p_vencto_primeira, 'DD/MM/YYYY'), i - 1),
+            case when i = p_parcelas then p_total_pedido - v_parcela * (p_parcelas - 1) else v_parcela end, 0);
+  end loop;
+end;
+/
+
+-- The receivables of the card sales whose conveniada bills each associate (crediário): one title
+-- an instalment, for those that have none yet.
+create or replace procedure P_COML_GERA_TITULO_CARD as
+begin
+  insert into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao, login)
+  select p.empresa, p.filial, p.pedido || '/' || t.parcela, p.emissao, t.vencto, t.valor_titulo, t.valor_titulo,
+         p.pedido, p.cliente, p.repres, 0, p.usuario_ultima_atualizacao
+    from coml_pedido p, coml_pedido_titulo t, coml_card_associado a, coml_conveniada c
+   where t.empresa = p.empresa and t.filial = p.filial and t.pedido = p.pedido
+     and p.nr_cartao is not null and p.situacao = 0
+     and a.codigo = p.cliente and c.codigo = a.conveniada and c.tipo_cobranca = 'C'
+     and not exists (select 1 from crec_titulo x
+                      where x.empresa = p.empresa and x.filial = p.filial and x.titulo = p.pedido || '/' || t.parcela);
+end;
+/
+
+-- Service orders (OS) with their service items, for the OS reports of 2407 and 2584: one row per
+-- service of an order, with its type, technician, client and invoice.
+create or replace view v_coml_chamada_os as
+select c.empresa, c.filial, c.codigo os, c.data_abertura emissao, c.cliente, cli.nome nome_cliente,
+       c.tipo, t.descricao tipo_os, c.situacao, c.tecnico codigo_tecnico, o.nome tecnico,
+       s.produto servico, p.desc_produto, p.grupo, p.sub_grupo, p.familia_produto familia,
+       s.qtde horas_faturadas, s.valor_item valor_faturamento, n.nota_fiscal
+  from coml_chamada c
+  join coml_chamada_servico s on s.empresa = c.empresa and s.filial = c.filial and s.chamada = c.codigo
+  join v_enge_produto_cadastro p on p.empresa = s.empresa and p.produto = s.produto
+  left join v_coml_cliente cli on cli.codigo = c.cliente
+  left join coml_chamada_tipo t on t.codigo = c.tipo
+  left join enge_operador o on o.codigo = c.tecnico
+  left join coml_nota n on n.empresa = c.empresa and n.filial = c.filial and cast(n.pedido as char) = c.pedido
 /

@@ -1084,14 +1084,14 @@ insert ignore into coml_multi_plano_nivel (empresa, filial, plano, nivel, perc_c
 /
 update coml_repres set supervisor = 50 where codigo = 40
 /
-insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao)
-values (1, 1, 'MC1', sysdate, sysdate, 1000, 0, 1, 10, 40, 2)
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao, cobranca)
+values (1, 1, 'MC1', sysdate, sysdate, 1000, 0, 1, 10, 40, 2, 1)
 /
-insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao)
-values (1, 1, 'MC2', sysdate, sysdate, 200, 200, 1, 10, 50, 0)
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao, cobranca)
+values (1, 1, 'MC2', sysdate, sysdate, 200, 200, 1, 10, 50, 0, 1)
 /
-insert ignore into crec_titulo_pagto (empresa, filial, titulo, cliente, data_baixa, valor_titulo, base_comissao)
-values (1, 1, 'MC1', 10, sysdate, 1000, 1000)
+insert ignore into crec_titulo_pagto (empresa, filial, titulo, cliente, data_baixa, valor_titulo, base_comissao, comissao_2)
+values (1, 1, 'MC1', 10, sysdate, 1000, 1000, 0)
 /
 
 -- 043 financial screens: the Financeiro module and the type 3 rows that open each screen from
@@ -1132,4 +1132,103 @@ insert ignore into coml_contrato (cliente, codigo, empresa, filial, data_contrat
 /
 insert ignore into sist_licenca_clientes (codigo, descricao, data_instalacao, tipo_negocio, numero_licenca, cnpj_contrato)
 values (1, 'Servidor', sysdate, '0', '1', '11222333000181')
+/
+
+-- 022 Belvebex: the lot scanning of order 2387001 (company 1/1): program 2387 (FormPedidoLote,
+-- which the main form's Comercial button starts) for the administrator's profile, a client with
+-- released credit, two products with their 14-digit bar codes and the order's items.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2387, 'Separação de lotes do pedido', 3, 'P', 0, 3, 'FormPedidoLote', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2387, sysdate, 1)
+/
+
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, data_cadastro) values (2387100, 'Casa dos Pisos Ltda', '11222333000181', sysdate)
+/
+insert ignore into coml_cliente (codigo, limite_credito, credito_lib) values (2387100, 10000, 'S')
+/
+insert ignore into enge_produto_mestre (empresa, codigo, descricao) values (1, 'P2387', 'Porcelanato 60x60')
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao, cor, codigo_barra_14)
+values (1, '2387A', 'P2387', 'Porcelanato 60x60 Azul', 'AZ', '07890000023871')
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao, cor, codigo_barra_14)
+values (1, '2387B', 'P2387', 'Porcelanato 60x60 Branco', 'BR', '07890000023872')
+/
+insert ignore into coml_pedido (empresa, filial, pedido, cliente, emissao, situacao) values (1, 1, 2387001, 2387100, sysdate, 0)
+/
+insert ignore into coml_pedido_itens (empresa, filial, pedido, produto, qtde, preco_unitario, valor_item) values (1, 1, 2387001, '2387A', 2, 80, 160)
+/
+insert ignore into coml_pedido_itens (empresa, filial, pedido, produto, qtde, preco_unitario, valor_item) values (1, 1, 2387001, '2387B', 1, 80, 80)
+/
+
+-- 047 Belvebex (Vendas Cartão), company 1/1: the credenciada 4700001 the administrator sells for,
+-- the seller Vera (user 4701, a representative), two conveniadas (4700100 billed monthly,
+-- 4700200 crediário), an associate of each with a card, the cards' rules and one sale (4700901).
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, data_cadastro) values (4700001, 'Farmácia Central Ltda', '04700001000110', sysdate)
+/
+insert ignore into cpag_fornecedor (codigo, ramo_atividade) values (4700001, 1)
+/
+insert ignore into sist_usuario_credenciada (usuario, credenciada) values (1, 4700001)
+/
+
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, data_cadastro) values (4700010, 'Vera Vendedora', '47000100010', sysdate)
+/
+insert ignore into coml_repres (codigo, empresa, tipo, comissao) values (4700010, 1, 'R', 1)
+/
+insert ignore into sist_usuario (codigo, login, nome_usuario, senha, email, empresa, filial, ativo, perfil_acesso, repres)
+values (4701, 'vera', 'Vera Vendedora', f_senha_user('vera', 'E'), 'vera@localhost', 1, 1, 'S', 2, 4700010)
+/
+
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, data_cadastro) values (4700100, 'Prefeitura Municipal', '04700100000101', sysdate)
+/
+insert ignore into coml_conveniada (codigo, tipo_cobranca, dia_fechamento, dia_vencimento, tolerancia_atraso) values (4700100, 'F', 20, 10, 5)
+/
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, data_cadastro) values (4700200, 'Associação dos Servidores', '04700200000102', sysdate)
+/
+insert ignore into coml_conveniada (codigo, tipo_cobranca, dia_fechamento, dia_vencimento, tolerancia_atraso) values (4700200, 'C', 0, 15, 0)
+/
+
+insert ignore into coml_card_regra_cartao (codigo, descricao, bloqueia, mensagem_venda) values (1, 'Ativo', 'N', 'Venda liberada')
+/
+insert ignore into coml_card_regra_cartao (codigo, descricao, bloqueia, mensagem_venda) values (2, 'Perdido', 'S', 'Cartão bloqueado por perda')
+/
+
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, data_cadastro) values (4700500, 'João Associado', '12345678909', sysdate)
+/
+insert ignore into coml_card_associado (codigo, conveniada, limite, parcelas, situacao, spc, vencimento) values (4700500, 4700100, 1000, 3, 'T', 'N', 10)
+/
+insert ignore into coml_card_cartao (codigo, cliente, senha, situacao) values (6037000000000001, 4700500, '1234', 1)
+/
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, data_cadastro) values (4700501, 'Maria Crediário', '98765432100', sysdate)
+/
+insert ignore into coml_card_associado (codigo, conveniada, limite, parcelas, situacao, spc, vencimento) values (4700501, 4700200, 500, 2, 'T', 'N', 15)
+/
+insert ignore into coml_card_cartao (codigo, cliente, senha, situacao) values (6037000000000002, 4700501, '4321', 1)
+/
+
+insert ignore into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, nr_cartao, valor, credenciada, data_sistema)
+values (1, 1, 4700901, 4700500, 4700010, sysdate, 0, 6037000000000001, 50, 4700001, sysdate)
+/
+insert ignore into coml_pedido_titulo (empresa, filial, pedido, parcela, condicao_pagto, vencto, valor_titulo, situacao)
+values (1, 1, 4700901, 1, 1, sysdate + interval 30 day, 50, 0)
+/
+
+-- 2407 (011) and 2584 (015) report on the service order 2417001 of db/seed.sql; branch 1 for user 1 and a
+-- subgroup of group 1.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2407, 'Relatório de Ordens de Serviço', 3, 'R', 0, 4, '2407.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2407, sysdate, 1)
+/
+insert ignore into sist_empresa_usuario (usuario, empresa, filial) values (1, 1, 1)
+/
+insert ignore into admm_sub_grupo (empresa, grupo, sub_grupo, nome) values (1, '1', '01', 'Porcelanato')
+/
+
+-- 2584 (015) reports on the service order of db/pending/011_seed.sql.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2584, 'Relatório de Ordens de Serviço', 3, 'R', 0, 4, '2584.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2584, sysdate, 1)
 /

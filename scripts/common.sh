@@ -128,6 +128,8 @@ lay_settings() {
         install -m 755 "$ROOT/stubs/DJIntegracao/DJIntegracao.sh" "$dir/C:/DJSYSTEM/MONITOR/DJIntegracao.exe"
         install -m 755 "$ROOT/stubs/DJIntegracao/DJIntegracao.sh" "$dir/C:\\DJSYSTEM\\MONITOR\\DJIntegracao.exe"
     fi
+    # The lot scanning of 022/047 plays its error sound from a Windows path.
+    [ -f "$dir/Erro.wav" ] && cp "$dir/Erro.wav" "$dir/C:\\Belvebex\\Erp\\Dotnet\\Erro.wav"
     # SHotel reads its own session file (session NORVOBEX).
     sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/040_SHotel/src/sessaodba.xml" \
         >"$dir/c:\\solrotec\\hotel\\sessaodba.xml"

@@ -452,8 +452,8 @@ Public Class Belvebex
                     Dim param As String = "-s" & Chr(34) & BelvebexConecta.Default.Sessao & Chr(34) & " -p" & ProgramaExecutar & " -e" & BelvebexConecta.Default.CodigoEmpresa & " -f" & BelvebexConecta.Default.CodigoFilial & " -u" & BelvebexConecta.Default.CodigoUsuario
 
                     Try
-                        Dim path As String = Application.StartupPath.ToString() & "\"
-                        ' The executable is looked for in this application's folder. Any start
+                        Dim path As String = IO.Path.Combine(Application.StartupPath, My.Settings.PastaProgramas) & IO.Path.DirectorySeparatorChar
+                        ' The executable is looked for in the programs' folder (PastaProgramas). Any start
                         ' failure is reported as not found.
                         Process.Start(path & Instrucao, Parametro & " " & param)
                     Catch
@@ -595,7 +595,7 @@ Public Class Belvebex
             ' can kill the process on close; if the start fails, the id stays 0.
             Try
                 Dim IniciaRobo As New Process
-                IniciaRobo.StartInfo.FileName = Application.StartupPath.ToString() + "\RoboBelvebex.exe"
+                IniciaRobo.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, My.Settings.PastaProgramas, "RoboBelvebex.exe")
                 Dim QuoteString As Char = Chr(34)
                 IniciaRobo.StartInfo.Arguments = "-s" & QuoteString & BelvebexConecta.Default.Sessao & QuoteString & " -u" & BelvebexConecta.Default.CodigoUsuario & " -e" & BelvebexConecta.Default.EmailContato
                 IniciaRobo.Start()

@@ -381,7 +381,7 @@ Public Class FormCancelaPedido
             Dim prog As String = "ifrun60.exe"
 
             Dim parametros As String = " module='" & Classe.PathBelvebex & arquivoImp & _
-                 "' USERID='" & My.Settings.StringConexao & "'" & " p_empresa=" & _
+                 "' USERID='" & Belvebex.Default.StringConexao & "'" & " p_empresa=" & _
               Global.Belvebex.My.Settings.CodigoEmpresa & " p_filial=" & Global.Belvebex.My.Settings.CodigoFilial & " p_pedido='" & My.Settings.p_pedido & "' p_tipo =" & My.Settings.p_tipo_impressao & " p_login=" & Global.Belvebex.My.Settings.CodigoUsuario
 
             System.Diagnostics.Process.Start(prog, parametros)
@@ -442,7 +442,7 @@ Public Class FormCancelaPedido
         c1TDBGridConsultaPedido.AllowUpdate = False
         c1TDBGridConsultaPedido.Visible = False
 
-        vendedor = String.Empty
+        vendedor = Belvebex.LoginVendedor()
         If String.IsNullOrEmpty(vendedor) Then
             Close()
         End If

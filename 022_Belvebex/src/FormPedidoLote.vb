@@ -594,8 +594,8 @@ Public Class FormPedidoLote
                                 cmdCliente2.Parameters.AddWithValue("lote", CB.Substring(18, 5))
                                 cmdCliente2.Parameters.AddWithValue("pedido", tbPedido.Text)
                                 ' to_date without a format mask parses with the session's
-                                ' NLS_DATE_FORMAT, so this "yy/mm/dd" text must suit that setting.
-                                cmdCliente2.Parameters.AddWithValue("data_fabricacao", dtAno & "/" & dtMes & "/" & dtDia)
+                                ' NLS_DATE_FORMAT (DD/MM/RRRR), so the text is "dd/mm/yy".
+                                cmdCliente2.Parameters.AddWithValue("data_fabricacao", dtDia & "/" & dtMes & "/" & dtAno)
 
                                 ConCliente2.Open()
                                 cmdCliente2.ExecuteNonQuery()

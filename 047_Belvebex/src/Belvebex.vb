@@ -524,9 +524,9 @@ BelvebexConecta.Default.CodigoEmpresa & ", " & BelvebexConecta.Default.CodigoFil
                     ParametroVB = "-s" & Chr(34) & BelvebexConecta.Default.Sessao & Chr(34) & " -p" & ProgramaExecutar & " -e" & BelvebexConecta.Default.CodigoEmpresa & " -f" & BelvebexConecta.Default.CodigoFilial & " -u" & BelvebexConecta.Default.CodigoUsuario
 
                     Try
-                        ' The executable is resolved in the application's startup folder, not
+                        ' The executable is resolved in the programs' folder (PastaProgramas), not
                         ' through the system path.
-                        Dim strPath As String = System.Windows.Forms.Application.StartupPath.ToString & "\"
+                        Dim strPath As String = IO.Path.Combine(System.Windows.Forms.Application.StartupPath, My.Settings.PastaProgramas) & IO.Path.DirectorySeparatorChar
                         System.Diagnostics.Process.Start(strPath & Executavel, Modulo & " " & ParametroVB)
 
                     Catch
@@ -699,7 +699,7 @@ BelvebexConecta.Default.CodigoEmpresa & ", " & BelvebexConecta.Default.CodigoFil
         If BelvebexConecta.Default.CodigoUsuario <> "25" Then
             Try
                 Dim myProcess As New Process()
-                myProcess.StartInfo.FileName = Application.StartupPath.ToString & "\RoboBelvebex.exe"
+                myProcess.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, My.Settings.PastaProgramas, "RoboBelvebex.exe")
 
                 Dim M As Char
                 M = Chr(34)

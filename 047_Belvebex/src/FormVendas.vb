@@ -67,17 +67,17 @@ Public Class FormVendas
     End Sub
 
     Private Sub FormVendas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Sessao = BelvebexConecta.My.Settings.Sessao
+        Sessao = BelvebexConecta.Default.Sessao
         Classe.Sessao = Sessao
-        _empresa = BelvebexConecta.My.Settings.CodigoEmpresa
-        _filial = BelvebexConecta.My.Settings.CodigoFilial
+        _empresa = BelvebexConecta.Default.CodigoEmpresa
+        _filial = BelvebexConecta.Default.CodigoFilial
         Dim empresa As String = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " & _empresa & " and filial = " & _filial)
         Me.Text = Me.Text & " - " & empresa
 
-        Me.descricaoPrograma = My.Settings.DescricaoPrograma
-        Me.ProgramaExecutar = My.Settings.PathPrograma
+        Me.descricaoPrograma = Belvebex.Default.DescricaoPrograma
+        Me.ProgramaExecutar = Belvebex.Default.PathPrograma
         AlimentaComboConsultaPedido()
-        c1TDBGridConsultaCliente = Classe.CriaGrade(BelvebexConecta.My.Settings.MeuEstilo)
+        c1TDBGridConsultaCliente = Classe.CriaGrade(BelvebexConecta.Default.MeuEstilo)
         painelCabecalho.Controls.Add(c1TDBGridConsultaCliente)
         c1TDBGridConsultaCliente.Width = 900
         c1TDBGridConsultaCliente.DataSource = ds.Tables("sist_combo_cliente")
@@ -157,8 +157,8 @@ Public Class FormVendas
         tbVendedor.ReadOnly = True
 
         tbCredenciada.ReadOnly = False
-        Dim nomecre As String = Classe.DBRetornaValor("select nome from v_sist_correntista where codigo = " & BelvebexConecta.My.Settings.CodigoCredenciada.ToString())
-        tbCredenciada.Text = BelvebexConecta.My.Settings.CodigoCredenciada.ToString() & " - " & nomecre
+        Dim nomecre As String = Classe.DBRetornaValor("select nome from v_sist_correntista where codigo = " & BelvebexConecta.Default.CodigoCredenciada.ToString())
+        tbCredenciada.Text = BelvebexConecta.Default.CodigoCredenciada.ToString() & " - " & nomecre
         tbCredenciada.ReadOnly = True
 
     End Sub
@@ -419,7 +419,7 @@ Public Class FormVendas
         Dim ramoatividade As String = ""
         Dim parcela As String = ""
 
-        parcela = "select ramo_atividade from cpag_fornecedor where codigo =  " & BelvebexConecta.My.Settings.CodigoCredenciada.ToString()
+        parcela = "select ramo_atividade from cpag_fornecedor where codigo =  " & BelvebexConecta.Default.CodigoCredenciada.ToString()
         Dim con As OracleConnection = Classe.ConexaoBanco
         Dim comand As OracleCommand = Classe.ConexaoComando(parcela)
         comand.Connection = con
@@ -493,7 +493,7 @@ Public Class FormVendas
         Dim restricaoobs As String = ""
         Dim restricao As Boolean = False
         parcela = ""
-        parcela = "select conveniada, credenciada, data_restricao, observacao from sist_credenciada_restricao where conveniada = :conveniada and credenciada = " & BelvebexConecta.My.Settings.CodigoCredenciada.ToString()
+        parcela = "select conveniada, credenciada, data_restricao, observacao from sist_credenciada_restricao where conveniada = :conveniada and credenciada = " & BelvebexConecta.Default.CodigoCredenciada.ToString()
 
         con = Classe.ConexaoBanco
         comand = Classe.ConexaoComando(parcela)
@@ -755,8 +755,8 @@ Public Class FormVendas
             comand.Parameters.Add("p_total_pedido", OracleType.Number, 15).Value = Me.tbValor.Text.Replace(".", ",")
             comand.Parameters.Add("p_valor_pedido", OracleType.Number, 15).Value = Me.tbValor.Text.Replace(".", ",")
             comand.Parameters.Add("p_obs", OracleType.VarChar, 1000).Value = tbObservacao.Text
-            comand.Parameters.Add("p_usuario", OracleType.Number, 15).Value = BelvebexConecta.My.Settings.CodigoUsuario
-            comand.Parameters.Add("p_credenciada", OracleType.Number, 7).Value = BelvebexConecta.My.Settings.CodigoCredenciada.ToString()
+            comand.Parameters.Add("p_usuario", OracleType.Number, 15).Value = BelvebexConecta.Default.CodigoUsuario
+            comand.Parameters.Add("p_credenciada", OracleType.Number, 7).Value = BelvebexConecta.Default.CodigoCredenciada.ToString()
             comand.Parameters.Add("p_conveniada", OracleType.Number, 7).Value = Me.codconveniada
             pCon.Open()
             comand.ExecuteNonQuery()
@@ -828,12 +828,12 @@ Public Class FormVendas
         Dim formPedido As String = "fmb7006.fmx"
         Dim formExecutar As String = "ifrun60.exe"
         Dim Param As String = " module='" & Classe.PathBelvebex() & formPedido & "' " _
-                        & "USERID='" & My.Settings.StringConexao & "' " _
-                        & "p_empresa=" & BelvebexConecta.My.Settings.CodigoEmpresa _
-                        & " p_filial=" & BelvebexConecta.My.Settings.CodigoFilial _
+                        & "USERID='" & Belvebex.Default.StringConexao & "' " _
+                        & "p_empresa=" & BelvebexConecta.Default.CodigoEmpresa _
+                        & " p_filial=" & BelvebexConecta.Default.CodigoFilial _
                         & " p_pedido='" & My.Settings.p_pedido & "' " _
                         & "p_tipo =" & My.Settings.p_tipo_impressao _
-                        & " p_login=" & BelvebexConecta.My.Settings.CodigoUsuario
+                        & " p_login=" & BelvebexConecta.Default.CodigoUsuario
         Process.Start(formExecutar, Param)
 
         pCon = Classe.ConexaoBanco()

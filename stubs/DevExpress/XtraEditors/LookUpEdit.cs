@@ -33,9 +33,11 @@ namespace DevExpress.XtraEditors
             get => editValue;
             set
             {
+                bool changed = !Equals(editValue, value);
                 editValue = value;
                 Select(value);
-                EditValueChanged?.Invoke(this, EventArgs.Empty);
+                if (changed)
+                    EditValueChanged?.Invoke(this, EventArgs.Empty);
             }
         }
 

@@ -12,7 +12,7 @@ using DevExpress.XtraGrid.Views.Grid.ViewInfo;
 
 namespace DevExpress.XtraGrid.Views.Grid
 {
-    public class GridView : BaseView
+    public class GridView : ColumnView
     {
         public GridColumnCollection Columns { get; } = new GridColumnCollection();
         public GridColumnSortInfoCollection SortInfo { get; } = new GridColumnSortInfoCollection();
@@ -42,7 +42,7 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public void BestFitColumns() => Shown?.AutoResizeColumns();
 
-        public void RefreshRow(int rowHandle) => Shown?.RefreshRow(rowHandle);
+        public override void RefreshRow(int rowHandle) => Shown?.RefreshRow(rowHandle);
 
         public GridHitInfo CalcHitInfo(Point point)
         {
