@@ -20,9 +20,15 @@ while IFS= read -r dll; do
     dir=$(dirname "$dll")
     lay_settings "$dir"
     log=$(mktemp)
-    (cd "$dir" && with_display timeout 900 mono "$RUNNER" "$(basename "$dll")" -noshadow -parallel none) 2>&1 | tee "$log"
+    (cd "$dir" && with_display timeout 900 mono "$RUNNER" "$(basename "$dll")" -noshadow -parallel none -verbose) 2>&1 | tee "$log"
     line=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" "$log" | tail -1)
-    if [ -z "$line" ]; then
+    if [ -z "$line" ] && grep -q "^  Finished: " "$log"; then
+        # Mono may end the runner while it unloads the tests' domain (a window's finalizer meets
+        # the closed X connection) before the summary: count the tests' own lines.
+        fails=$(grep -c "\[FAIL\]$" "$log")
+        passed=$((passed + $(grep -c "\[FINISHED\]" "$log") - fails))
+        failed=$((failed + fails))
+    elif [ -z "$line" ]; then
         echo "$(basename "$dll"): the runner gave no summary" >&2
         failed=$((failed + 1))
     else

@@ -11,6 +11,7 @@ DELIMITER /
 create or replace function f_sist_formato_data(p_formato varchar2) return varchar2 deterministic as
   v varchar2(200) := upper(nvl(p_formato, 'DD/MM/YYYY HH24:MI:SS'));
 begin
+  v := replace(v, 'MONTH', '%M');
   v := replace(v, 'YYYY', '%Y');
   v := replace(v, 'RRRR', '%Y');
   v := replace(v, 'YY', '%y');
@@ -799,6 +800,9 @@ create table coml_cliente (
   email_nfe varchar2(100),
   numero_entrega varchar2(100),
   id_sales varchar2(100),
+  mensagem_boleto varchar2(400),
+  email_pagar varchar2(100),
+  codigo_cliente varchar2(20),
   primary key (codigo)
 )
 /
@@ -2227,6 +2231,7 @@ create table sist_tipo_negocio (
 create table sist_moeda (
   codigo number(10) not null,
   sigla varchar2(20),
+  descricao varchar2(100),
   primary key (codigo)
 )
 /
@@ -2414,6 +2419,7 @@ create table esto_estoque (
   preco_medio number(15,4),
   preco_venda number(15,4),
   preco_ult_compra number(15,4),
+  saldo_anterior number(15,3),
   primary key (empresa, filial, estoque, produto)
 )
 /
@@ -2462,6 +2468,73 @@ create table crec_titulo (
   num_titulo_banco varchar2(100),
   carteira number(10),
   serie varchar2(3),
+  af_cofins varchar2(100),
+  af_csll varchar2(100),
+  af_inss varchar2(100),
+  af_irrf varchar2(100),
+  af_iss varchar2(100),
+  af_pis varchar2(100),
+  area_funcional number(10),
+  autorizacao varchar2(100),
+  aviso varchar2(100),
+  base_impostos number(15,2),
+  bordero number(10),
+  calcula_cofins varchar2(1),
+  calcula_csll varchar2(1),
+  calcula_ir varchar2(1),
+  calcula_pis varchar2(1),
+  ccontabil_cofins varchar2(100),
+  ccontabil_csll varchar2(100),
+  ccontabil_inss varchar2(100),
+  ccontabil_irrf varchar2(100),
+  ccontabil_iss varchar2(100),
+  ccontabil_pis varchar2(100),
+  ccusto_cofins varchar2(100),
+  ccusto_csll varchar2(100),
+  ccusto_inss varchar2(100),
+  ccusto_irrf varchar2(100),
+  ccusto_iss varchar2(100),
+  ccusto_pis varchar2(100),
+  conta_contabil varchar2(100),
+  credito_cofins number(15,2),
+  credito_csll number(15,2),
+  credito_icms number(15,2),
+  credito_ipi number(15,2),
+  credito_irrf number(15,2),
+  credito_iss number(15,2),
+  credito_pis number(15,2),
+  data_acerto_comissao date,
+  data_contabil date,
+  data_sistema date,
+  emissao_bordero date,
+  escrita_fiscal varchar2(100),
+  favorecido varchar2(100),
+  filial_bordero number(10),
+  filial_conta number(10),
+  filial_lote number(10),
+  imagem varchar2(100),
+  login_alteracao number(10),
+  lote_cancto number(10),
+  lote_contabil number(10),
+  nr_documento varchar2(100),
+  ordem_compra number(10),
+  pis_cofins_csll number(15,2),
+  retem_iss varchar2(1),
+  retencao_inss number(15,2),
+  tipo_titulo number(5),
+  titulo_padrao varchar2(100),
+  total_nota number(15,2),
+  valor_cartorio number(15,2),
+  valor_cofins number(15,2),
+  valor_csll number(15,2),
+  valor_desconto number(15,2),
+  valor_despesas number(15,2),
+  valor_icms number(15,2),
+  valor_irrf number(15,2),
+  valor_iss number(15,2),
+  valor_juros number(15,2),
+  valor_multa number(15,2),
+  valor_pis number(15,2),
   primary key (empresa, filial, titulo)
 )
 /
@@ -2488,7 +2561,17 @@ create table crec_titulo_pagto (
   conta varchar2(100),
   data_contabil date,
   lote_controle number(10),
-  titulo_comissao number(10)
+  titulo_comissao number(10),
+  valor_pago number(15,4),
+  valor_cartorio number(15,4),
+  multa number(15,4),
+  historico varchar2(400),
+  filial_conta number(5),
+  credito number(15,4),
+  titulo_permuta varchar2(100),
+  filial_lote number(5),
+  lote_contabil number(10),
+  lote_baixa number(10)
 )
 /
 
@@ -2586,7 +2669,8 @@ create table coml_nota (
   valor_seguro number(15,2),
   peso_liquido number(15,3),
   peso_bruto number(15,3),
-  obs varchar2(4000)
+  obs varchar2(4000),
+  tipo_consumidor number(1)
 )
 /
 
@@ -3443,6 +3527,15 @@ create table enge_ordem_producao (
   qtde number(15,3),
   qtde_produzida number(15,3),
   situacao number(2),
+  codigo number(10),
+  data_inicio date,
+  data_fechamento date,
+  qtde_prevista number(15,3),
+  ficha number(10),
+  lote_producao varchar2(20),
+  usuario_finalizacao number(10),
+  data_cancelamento date,
+  validade date,
   primary key (empresa, filial, ordem)
 )
 /
@@ -3807,6 +3900,12 @@ create table admm_aviso (
   valor_frete number(15,2),
   data_cancto date,
   motivo_cancto varchar2(200),
+  calcula_pis varchar2(1),
+  calcula_cofins varchar2(1),
+  calcula_csll varchar2(1),
+  calcula_ir varchar2(1),
+  calcula_piscofinscsll varchar2(1),
+  valor_pis_cofins_csll number(15,2) default 0,
   primary key (empresa, filial, aviso)
 )
 /
@@ -4920,6 +5019,12 @@ create or replace package pkgBELVEBEX as
                                  p_login varchar2, p_motivo_estorno varchar2, p_data_baixa date, p_valor_pago number,
                                  p_mensagem_cheque out varchar2, p_mensagem out varchar2, p_codigo_erro out number,
                                  p_data_estorno date, p_lote_baixa number);
+  -- The next master product code of a company: its highest numeric code plus one.
+  procedure seq_enge_produto_mestre(p_empresa number, p_situacao_veiculo varchar2, p_codigo out varchar2);
+  -- The last update of a product's supplier row and the last receipt of the product from that supplier.
+  procedure admm_produto_fornecedor(p_empresa number, p_filial number, p_produto varchar2, p_fornecedor number,
+    p_ultima_atualizacao out date, p_aviso out number, p_nota_serie out varchar2, p_data_ultima_compra out varchar2,
+    p_valor_ultima_compra out number);
 end;
 /
 
@@ -5052,6 +5157,31 @@ create or replace package body pkgBELVEBEX as
     insert into cpag_titulo_movto (empresa, filial, titulo, data, login, movto)
     values (p_empresa, p_filial, p_titulo, sysdate, p_login,
             'Estorno em ' || to_char(p_data_estorno, 'dd/mm/yyyy') || ' do pagamento de ' || to_char(p_data_baixa, 'dd/mm/yyyy') || ': ' || v_pago);
+  end;
+
+  procedure seq_enge_produto_mestre(p_empresa number, p_situacao_veiculo varchar2, p_codigo out varchar2) as
+  begin
+    select cast(nvl(max(cast(codigo as decimal(20))), 0) + 1 as char) into p_codigo
+      from enge_produto_mestre
+     where empresa = p_empresa and codigo regexp '^[0-9]+$';
+  end;
+
+  procedure admm_produto_fornecedor(p_empresa number, p_filial number, p_produto varchar2, p_fornecedor number,
+    p_ultima_atualizacao out date, p_aviso out number, p_nota_serie out varchar2, p_data_ultima_compra out varchar2,
+    p_valor_ultima_compra out number) as
+  begin
+    select max(data) into p_ultima_atualizacao from admm_produto_fornecedor
+     where empresa = p_empresa and produto = p_produto and fornecedor = p_fornecedor;
+    select max(aviso) into p_aviso from v_admm_aviso
+     where empresa = p_empresa and filial = p_filial and produto = p_produto and fornecedor = p_fornecedor
+       and nvl(situacao, 0) <> 1
+       and data_entrada = (select max(data_entrada) from v_admm_aviso
+                            where empresa = p_empresa and filial = p_filial and produto = p_produto
+                              and fornecedor = p_fornecedor and nvl(situacao, 0) <> 1);
+    select max(docto_entrada || '/' || serie), max(to_char(data_entrada, 'DD/MM/YYYY')), max(preco_unitario)
+      into p_nota_serie, p_data_ultima_compra, p_valor_ultima_compra
+      from v_admm_aviso
+     where empresa = p_empresa and filial = p_filial and aviso = p_aviso and produto = p_produto;
   end;
 end;
 /
@@ -5764,4 +5894,155 @@ select c.empresa, c.filial, c.codigo os, c.data_abertura emissao, c.cliente, cli
   left join coml_chamada_tipo t on t.codigo = c.tipo
   left join enge_operador o on o.codigo = c.tecnico
   left join coml_nota n on n.empresa = c.empresa and n.filial = c.filial and cast(n.pedido as char) = c.pedido
+/
+
+create table crec_titulo_tipo (
+  codigo number(10) not null,
+  nome varchar2(100),
+  primary key (codigo)
+)
+/
+
+create table crec_titulo_movto (
+  empresa number(5) not null,
+  filial number(5) not null,
+  titulo varchar2(100) not null,
+  data date,
+  login number(10),
+  movto varchar2(400)
+)
+/
+
+create table crec_credito (
+  empresa number(5) not null,
+  filial number(5) not null,
+  cliente number(10) not null,
+  codigo number(10),
+  valor number(15,2),
+  saldo number(15,2)
+)
+/
+
+create table crec_titulo_custo_contabil (
+  empresa number(5) not null,
+  filial number(5) not null,
+  titulo varchar2(100) not null,
+  conta_contabil varchar2(100),
+  conta_custo varchar2(100),
+  valor_custo number(15,2)
+)
+/
+
+create table crec_titulo_conta_custo (
+  empresa number(5) not null,
+  filial number(5) not null,
+  titulo varchar2(100) not null,
+  conta_custo number(10) not null,
+  percentual number(7,2),
+  titulo_padrao varchar2(100),
+  login number(10),
+  primary key (empresa, filial, titulo, conta_custo)
+)
+/
+
+-- Cancels the title, or with p_cancelar = 1 every open instalment of its titulo_padrao, noting it
+-- in the title's movements.
+create or replace procedure p_crec_cancela_titulo(p_empresa number, p_filial number, p_motivo_cancto varchar2,
+                                                  p_login number, p_titulo varchar2, p_cancelar number) as
+  v_padrao varchar2(100);
+begin
+  select titulo_padrao into v_padrao from crec_titulo
+   where empresa = p_empresa and filial = p_filial and titulo = p_titulo;
+  insert into crec_titulo_movto (empresa, filial, titulo, data, login, movto)
+  select empresa, filial, titulo, sysdate, p_login, 'Cancelamento: ' || p_motivo_cancto
+    from crec_titulo
+   where empresa = p_empresa and filial = p_filial
+     and (titulo = p_titulo or (p_cancelar = 1 and titulo_padrao = v_padrao and situacao < 20 and saldo = valor));
+  update crec_titulo
+     set situacao = 20, saldo = 0, data_cancto = sysdate, motivo_cancto = p_motivo_cancto, login_alteracao = p_login
+   where empresa = p_empresa and filial = p_filial
+     and (titulo = p_titulo or (p_cancelar = 1 and titulo_padrao = v_padrao and situacao < 20 and saldo = valor));
+end;
+/
+
+-- Reverses the payment of the title made on p_data_baixa with p_valor_pago: the payment goes, its
+-- amount returns to the balance and the reversal is noted in the title's movements.
+create or replace procedure p_crec_estorna_pagto(p_empresa number, p_filial number, p_titulo varchar2, p_tipo_baixa number,
+                                                 p_login varchar2, p_motivo_estorno varchar2, p_data_baixa date, p_valor_pago number,
+                                                 p_mensagem_cheque out varchar2, p_mensagem out varchar2, p_codigo_erro out number,
+                                                 p_data_estorno date, p_lote_baixa number) as
+  v_pago number;
+begin
+  p_mensagem_cheque := null;
+  p_mensagem := null;
+  p_codigo_erro := 0;
+  select sum(valor_pago) into v_pago from crec_titulo_pagto
+   where empresa = p_empresa and filial = p_filial and titulo = p_titulo
+     and trunc(data_baixa) = trunc(p_data_baixa) and round(valor_pago, 2) = round(p_valor_pago, 2)
+     and nvl(lote_baixa, 0) = nvl(p_lote_baixa, 0);
+  if v_pago is null then
+    p_mensagem := 'Pagamento não encontrado para estorno';
+    p_codigo_erro := 1;
+    return;
+  end if;
+  delete from crec_titulo_pagto
+   where empresa = p_empresa and filial = p_filial and titulo = p_titulo
+     and trunc(data_baixa) = trunc(p_data_baixa) and round(valor_pago, 2) = round(p_valor_pago, 2)
+     and nvl(lote_baixa, 0) = nvl(p_lote_baixa, 0);
+  update crec_titulo
+     set saldo = least(valor, nvl(saldo, 0) + v_pago),
+         situacao = case when nvl(saldo, 0) + v_pago >= valor then 0 else 11 end,
+         login_alteracao = p_login
+   where empresa = p_empresa and filial = p_filial and titulo = p_titulo;
+  insert into crec_titulo_movto (empresa, filial, titulo, data, login, movto)
+  values (p_empresa, p_filial, p_titulo, sysdate, p_login,
+          'Estorno em ' || to_char(p_data_estorno, 'dd/mm/yyyy') || ' do pagamento de ' || to_char(p_data_baixa, 'dd/mm/yyyy') || ': ' || v_pago);
+end;
+/
+
+-- The NFS-e issued for an invoice. This schema keeps no NFS-e of any invoice, so there is none.
+create or replace function f_retorna_nfse(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2) return varchar2 as
+begin
+  return null;
+end;
+/
+
+create or replace function f_esto_qtde_estoque(p_empresa number, p_filial number, p_produto varchar2, p_estoque number) return number as
+  v number;
+begin
+  select nvl(sum(qtde), 0) into v from esto_estoque
+   where empresa = p_empresa and filial = p_filial and produto = p_produto
+     and (p_estoque is null or estoque = p_estoque);
+  return v;
+end;
+/
+
+-- A product's cost price in a branch: the last price it was bought for.
+create or replace function f_cust_preco_custo(p_empresa number, p_filial number, p_produto varchar2) return number as
+  v number;
+begin
+  select max(preco_ult_compra) into v from esto_estoque
+   where empresa = p_empresa and filial = p_filial and produto = p_produto;
+  return nvl(v, 0);
+end;
+/
+
+-- The items of the purchase receipts, with their receipt's note, date, supplier and state.
+create or replace view v_admm_aviso as
+select a.empresa, a.filial, a.aviso, b.item item_compra, a.docto_entrada, a.serie, a.data_entrada, a.fornecedor,
+       a.situacao, b.produto, b.qtde, b.preco_unitario, b.valor_total valor_item
+  from admm_aviso a
+  join admm_aviso_itens b on b.empresa = a.empresa and b.filial = a.filial and b.aviso = a.aviso
+/
+
+-- Gives the destination product every similar product of the origin that it lacks.
+create or replace procedure p_enge_copia_produto_similar(p_empresa number, p_produto_origem varchar2, p_produto_destino varchar2) as
+begin
+  insert into enge_produto_similar (empresa, produto, similar, qualidade, comentario)
+  select a.empresa, p_produto_destino, a.similar, a.qualidade, a.comentario
+    from enge_produto_similar a
+   where a.empresa = p_empresa and a.produto = p_produto_origem and a.similar <> p_produto_destino
+     and not exists (select 1 from enge_produto_similar b
+                      where b.empresa = a.empresa and b.produto = p_produto_destino and b.similar = a.similar);
+end;
 /

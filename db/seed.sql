@@ -1143,11 +1143,11 @@ values (2387, 'Separação de lotes do pedido', 3, 'P', 0, 3, 'FormPedidoLote', 
 insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2387, sysdate, 1)
 /
 
-insert ignore into sist_correntista (codigo, nome, cpf_cnpj, data_cadastro) values (2387100, 'Casa dos Pisos Ltda', '11222333000181', sysdate)
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, cidade, data_cadastro) values (2387100, 'Casa dos Pisos Ltda', '11222333000181', 3550308, sysdate)
 /
 insert ignore into coml_cliente (codigo, limite_credito, credito_lib) values (2387100, 10000, 'S')
 /
-insert ignore into enge_produto_mestre (empresa, codigo, descricao) values (1, 'P2387', 'Porcelanato 60x60')
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, unidade, classif_fiscal, perc_ipi_venda) values (1, 'P2387', 'Porcelanato 60x60', 'M2', '69072100', 0)
 /
 insert ignore into enge_produto (empresa, produto, produto_mestre, descricao, cor, codigo_barra_14)
 values (1, '2387A', 'P2387', 'Porcelanato 60x60 Azul', 'AZ', '07890000023871')
@@ -1231,4 +1231,163 @@ insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio
 values (2584, 'Relatório de Ordens de Serviço', 3, 'R', 0, 4, '2584.exe', 'S')
 /
 insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2584, sysdate, 1)
+/
+
+-- 043fin_seed.sql
+-- The receivables screen opens from the main form's program box; a receivable title of customer 10
+-- with one payment to query, cancel and reverse; a bank account that prints slips (cont_banco 756)
+-- and the administrator's mail sender on the local SMTP server.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9502, 'Consulta de títulos a receber', 5, 'C', 0, 3, 'FormConsultaTituloReceber', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9502, sysdate, 1)
+/
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, cliente, situacao, titulo_padrao, codigo_barras, conta_banco)
+values (1, 1, '7001/1', sysdate, sysdate + interval 30 day, 500, 300, 10, 11, '7001', '75691234500000500001234567890123456789012345', '3')
+/
+insert ignore into crec_titulo_pagto (empresa, filial, titulo, cliente, data_baixa, data_sistema, tipo_baixa, valor_pago, juros, descontos, despesas, multa, valor_cartorio, filial_conta, conta, login)
+values (1, 1, '7001/1', 10, sysdate, sysdate, 1, 200, 0, 0, 0, 0, 0, 1, 3, 1)
+/
+insert ignore into cont_banco (codigo, descricao, texto_local_pagto_1, instrucoes_1) values (756, 'Sicoob', 'Pagável em qualquer banco', 'Não receber após 30 dias')
+/
+insert ignore into cont_conta_banco (empresa, filial, codigo, nome, cnb, agencia, conta_corrente, modalidade_cobranca)
+values (1, 1, 3, 'Sicoob Cobrança', 756, '3001', '12345', 1)
+/
+update sist_chat_contatos set smtp_email = '127.0.0.1', porta_smtp = '2525', ssl_email = 'N',
+       usuario_email = 'admin@localhost', senha_email = null
+ where contato = 'admin@localhost'
+/
+
+-- 043est_seed.sql
+-- Stock, invoicing and report screens of 043: a service invoice with withholdings (March 2024),
+-- a sale invoice for a final consumer, and production orders of white paint made from resin.
+insert ignore into fisc_entrada_saida (empresa, filial, lancto, tipo_operacao, documento, serie, modelo, especie, data_docto, data_movto,
+  emissao_propria, situacao, emitente, nat_operacao, nat_operacao_seq, valor_contabil, valor_mercadoria,
+  retencao_pis, retencao_cofins, retencao_csll, retencao_irrf, base_iss, retencao_iss, observacao)
+values (1, 1, 4303, 'E', 4303, '1', '55', 'NFS', date '2024-03-15', date '2024-03-15', 'N', 0, 500, '2102', 1, 1000, 1000,
+  6.5, 30, 10, 15, 1000, 50, 'Manutenção')
+/
+insert ignore into admm_aviso (empresa, filial, aviso, fornecedor, docto_entrada, serie, data_entrada, data_emissao, situacao, nat_operacao,
+  valor_nota, calcula_pis, calcula_cofins, calcula_csll, calcula_ir, calcula_piscofinscsll, valor_pis_cofins_csll)
+values (1, 1, 4303, 500, 4303, '1', date '2024-03-15', date '2024-03-15', 0, '2102', 1000, 'N', 'S', 'N', 'S', 'S', 46.5)
+/
+insert ignore into fisc_entrada_saida (empresa, filial, lancto, tipo_operacao, documento, serie, modelo, especie, data_docto, data_movto,
+  emissao_propria, situacao, emitente, nat_operacao, nat_operacao_seq, valor_contabil, valor_mercadoria, retencao_pis, observacao)
+values (1, 1, 4304, 'E', 4304, '1', '55', 'NFS', date '2024-03-16', date '2024-03-16', 'N', 0, 500, '2102', 1, 200, 200, 1.3, 'Limpeza')
+/
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, nat_operacao, entrada_saida, situacao, valor_nota, tipo_consumidor)
+values (1, 1, 4305, '1', date '2024-03-20', 500, '6102', 'S', 0, 300, 1)
+/
+insert ignore into fisc_entrada_saida (empresa, filial, lancto, tipo_operacao, documento, serie, modelo, especie, data_docto, data_movto,
+  emissao_propria, situacao, destinatario, nat_operacao, nat_operacao_seq, valor_contabil, valor_mercadoria, base_icms, aliquota_icms, valor_icms)
+values (1, 1, 4305, 'S', 4305, '1', '55', 'NFE', date '2024-03-20', date '2024-03-20', 'S', 0, 500, '6102', 1, 300, 300, 300, 12, 36)
+/
+insert ignore into fisc_entrada_saida_produto (empresa, filial, lancto, produto, conta_custo, valor_contabil, base_icms, valor_icms)
+values (1, 1, 4305, 'E4301', 4301, 300, 300, 36)
+/
+insert ignore into enge_ficha_padrao (empresa, produto, qtde_em_pecas) values (1, 'E4301', 100)
+/
+insert ignore into enge_ficha_padrao_mat (empresa, produto, sequencia, material, qtde) values (1, 'E4301', 1, 'E4303', 25)
+/
+insert ignore into enge_ordem_producao (empresa, filial, ordem, codigo, produto, qtde, qtde_prevista, qtde_produzida, situacao, data_inicio)
+values (1, 1, 4310, 4310, 'E4301', 200, 200, 80, 0, date '2024-03-10')
+/
+insert ignore into enge_ordem_producao (empresa, filial, ordem, codigo, produto, qtde, qtde_prevista, qtde_produzida, situacao, data_inicio,
+  data_fechamento, usuario_finalizacao)
+values (1, 1, 4311, 4311, 'E4301', 100, 100, 100, 1, date '2024-03-05', date '2024-03-12', 1)
+/
+insert ignore into enge_ordem_producao_mp (empresa, filial, ordem_producao, sequencia, materia_prima, qtde_necessaria, qtde_consumida,
+  valor_custo, fornecedor, lote_fornecedor)
+values (1, 1, 4310, 1, 'E4303', 50, 20, 7.5, 500, 'R-77')
+/
+insert ignore into enge_ordem_producao_mp (empresa, filial, ordem_producao, sequencia, materia_prima, qtde_necessaria, qtde_consumida,
+  valor_custo, fornecedor, lote_fornecedor)
+values (1, 1, 4311, 1, 'E4303', 25, 25, 7.5, 500, 'R-76')
+/
+
+-- 043rel_seed.sql
+-- The tree reports of payables (2425) and receivables (952): receivables of two clients and
+-- payables of one supplier due in March and April 2031; one of each is cancelled.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2425, 'Relatório de contas a pagar', 4, 'P', 0, 3, 'FormRelContasPagar', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2425, sysdate, 1)
+/
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, cliente, repres, moeda, cobranca, situacao)
+values (1, 1, 'R952-1', date '2031-02-20', date '2031-03-10', 100, 100, 10, 40, 1, 1, 0)
+/
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, cliente, repres, moeda, cobranca, situacao)
+values (1, 1, 'R952-2', date '2031-02-25', date '2031-03-20', 250, 200, 500, 40, 1, 1, 1)
+/
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, cliente, repres, moeda, cobranca, situacao)
+values (1, 1, 'R952-3', date '2031-03-05', date '2031-04-15', 400, 400, 10, 40, 1, 1, 0)
+/
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, cliente, repres, moeda, cobranca, situacao, data_cancto)
+values (1, 1, 'R952-4', date '2031-03-05', date '2031-04-16', 900, 900, 10, 40, 1, 1, 0, date '2031-03-06')
+/
+
+-- 049_seed.sql
+-- 049 DorriRia: product registration as program 4900 (DorriRia.exe, type 4) for the administrator's
+-- profile.
+
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (4900, 'Cadastro de produtos', 3, 'P', 0, 4, 'DorriRia.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 4900, sysdate, 1)
+/
+
+-- Two screws of company 1, the first with a variant, a similar product, a supplier with his code,
+-- a receipt from him and stock in branch 1; a third product that takes the copied similars. User
+-- 2 (consulta) may not save products (user parameter 14).
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, data_cadastro, tipo_produto)
+values (1, '4901', 'Parafuso sextavado 1/4', sysdate, 1)
+/
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, data_cadastro, tipo_produto)
+values (1, '4902', 'Parafuso sextavado 5/16', sysdate, 1)
+/
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, data_cadastro, tipo_produto)
+values (1, '4903', 'Porca sextavada 1/4', sysdate, 1)
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao, cor)
+values (1, '4901.1', '4901', 'Parafuso sextavado 1/4 zincado', 'ZN')
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao)
+values (1, '4901', '4901', 'Parafuso sextavado 1/4')
+/
+insert ignore into enge_produto_similar (empresa, produto, similar, qualidade) values (1, '4901', '4902', 'Igual')
+/
+insert ignore into sist_correntista (codigo, nome, cidade) values (4900100, 'Fixadores Sul Ltda', 4106902)
+/
+insert ignore into cpag_fornecedor (codigo, lote_minimo, dias_entrega) values (4900100, 100, 5)
+/
+insert ignore into admm_produto_fornecedor (empresa, produto, fornecedor, codigo_fabricante, data)
+values (1, '4901', 4900100, 'FS-14', sysdate)
+/
+insert ignore into admm_aviso (empresa, filial, aviso, fornecedor, docto_entrada, serie, data_entrada, situacao)
+values (1, 1, 4901, 4900100, 1234, '1', sysdate, 0)
+/
+insert ignore into admm_aviso_itens (empresa, filial, aviso, item, produto, qtde, preco_unitario, valor_total)
+values (1, 1, 4901, 1, '4901', 100, 0.35, 35)
+/
+insert ignore into esto_estoque (empresa, filial, estoque, produto, qtde, preco_ult_compra)
+values (1, 1, 1, '4901', 100, 0.35)
+/
+insert ignore into sist_parametro_usuario (usuario, campo, valor) values (2, 14, 'S')
+/
+
+-- 001 (places), 024 (OFX import) and 042 (PDV exchange) as programs of the main form (type 4).
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9001, 'Central de Controle', 3, 'P', 0, 4, 'WindowsFormsApplication1.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9024, 'Importação de extrato OFX', 3, 'P', 0, 4, 'WindowsFormsApplication2.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9042, 'Integração PDV', 3, 'P', 0, 4, 'webservice.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9001, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9024, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9042, sysdate, 1)
 /

@@ -130,6 +130,12 @@ lay_settings() {
     fi
     # The lot scanning of 022/047 plays its error sound from a Windows path.
     [ -f "$dir/Erro.wav" ] && cp "$dir/Erro.wav" "$dir/C:\\Belvebex\\Erp\\Dotnet\\Erro.wav"
+    # Product registration (049) starts the launcher C:\belvebex\erp\dotnet\ExecutaPrograma.exe: Mono
+    # looks for it at /belvebex/erp/dotnet, then loads that name from the current folder.
+    if [ -f "$dir/DorriRia.exe" ]; then
+        mkdir -p /belvebex/erp/dotnet && install -m 755 "$OUT/ExecutaPrograma.exe" /belvebex/erp/dotnet/ExecutaPrograma.exe
+        cp "$OUT/ExecutaPrograma.exe" "$dir/C:\\belvebex\\erp\\dotnet\\ExecutaPrograma.exe"
+    fi
     # SHotel reads its own session file (session NORVOBEX).
     sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/040_SHotel/src/sessaodba.xml" \
         >"$dir/c:\\solrotec\\hotel\\sessaodba.xml"

@@ -31,6 +31,7 @@ namespace Belvebex
         public string CnpjContrato;
         public int CodigoCidade;
         public int CodigoContatoChat;
+        public string CodigoConveniada = "0";
         public int CodigoEmpresa;
         public int CodigoFilial;
         public string CodigoUsuario;

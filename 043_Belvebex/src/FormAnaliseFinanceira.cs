@@ -157,7 +157,7 @@ namespace Belvebex
 			r = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' " +
 			                                        "from sist_empresa " +
 			                                        "where empresa = " +_empresa + " and filial = " + _filial + "");
-			tituloPrograma = global::Belvebex.Default.DescricaoPrograma;
+			tituloPrograma = Belvebex.Default.DescricaoPrograma;
 			this.Text =  tituloPrograma + " - " + r;
 			
 			String sql = "select 1 codigo, 'Pontos' nome from dual "+

@@ -4,15 +4,10 @@ using System;
 using System.Data;
 using System.Windows.Forms;
 using System.Data.OracleClient;
-using C1.C1Schedule;
 using C1.Win.C1List;
 using Telerik.WinControls;
 using Telerik.WinControls.UI;
-using Telerik.WinControls.UI.Data;
 using Telerik.WinControls.Data;
-using MiscData;
-using Telerik.WinControls.Enumerations;
-using Telerik.WinControls.Themes;
 
 #endregion
 

@@ -8,8 +8,6 @@ using System.Drawing;
 using System.Windows.Forms;
 using System.Data.OracleClient;
 
-using ClsProduto;
-using ComboBox;
 
 namespace Belvebex
 {

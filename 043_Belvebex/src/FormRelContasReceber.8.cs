@@ -230,14 +230,5 @@ namespace Belvebex
                 Belvebex.Default.PreencherCbo(cbCliente, "codigo", "nome", qrRetorno);
             }
         }
-
-        protected override void Dispose(bool disposing)
-        {
-            if (disposing && (components != null))
-            {
-                components.Dispose();
-            }
-            base.Dispose(disposing);
-        }
     }
 }

@@ -22,7 +22,7 @@ namespace Belvebex
         /// This holds the shared instance handed out by Default. It is static, so it outlives any
         /// single form object.
         /// </summary>
-        static private FormRelatNFArvore defaultInstance;
+        static private FormRelContasReceber defaultInstance;
         private int _empresa;
         private int _filial;
         /// <summary>
@@ -60,7 +60,6 @@ namespace Belvebex
         private bool mostraCoresVencto;
         private bool mostraCoresCurvaABC;
 
-        private IContainer components;
         private C1DockingTab c1DockingTab1;
         private C1DockingTabPage GuiaEmissao;
         private C1InputPanel painelEmissao;
@@ -218,7 +217,7 @@ namespace Belvebex
         /// This is a lazily created shared instance. It is built on first access and reused by
         /// later callers until it is replaced.
         /// </summary>
-        public static FormRelatNFArvore Default
+        public static FormRelContasReceber Default
         {
             get
             {
@@ -226,7 +225,7 @@ namespace Belvebex
                 // same form object.
                 if (defaultInstance == null)
                 {
-                    defaultInstance = new FormRelatNFArvore();
+                    defaultInstance = new FormRelContasReceber();
                     // The FormClosed handler is attached only where the instance is created, so
                     // each instance is subscribed exactly once and never twice.
                     defaultInstance.FormClosed += new FormClosedEventHandler(defaultInstance_FormClosed);

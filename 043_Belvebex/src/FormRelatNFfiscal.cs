@@ -114,12 +114,12 @@ namespace Belvebex
             string sql = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " + BelvebexConecta.Default.CodigoUsuario + " and b.empresa = " + _empresa + " union all select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql);
             // Starts on "Todas as filiais".
-            cbFilial.SelectedValue = -1;
+            cbFilial.SelectedValue = -1M;
 
             sql = "select 1 codigo, 'Lançamentos' nome from dual union all select 2 codigo, 'Produtos' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbTipo, "codigo", "nome", sql);
             // Starts on Lançamentos. Ordering by name puts it before Produtos.
-            cbTipo.SelectedValue = 1;
+            cbTipo.SelectedValue = 1M;
 
             // CurrentProvider is static, so these translations apply to every RadGridView and
             // print dialog in the process, not only this form.

@@ -89,7 +89,7 @@ namespace Belvebex {
             Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", strQuery);
 
             // Starts with every branch selected, so the first query is not limited to one branch.
-            cbFilial.SelectedValue = -1;
+            cbFilial.SelectedValue = -1M;
 
             // CurrentProvider is static, so these translations apply to every Telerik grid and
             // print dialog in the process from here on.

@@ -82,13 +82,13 @@ namespace Belvebex.View
             SqlCbo = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " + BelvebexConecta.Default.CodigoUsuario + " and b.empresa = " + _empresa + " union all select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual  order by 2";
             // The query adds a row with code -1, "Todas as filiais". Selecting it means no branch
             // filter in FillGridPedido.
-            Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", SqlCbo); cbFilial.SelectedValue = -1;
+            Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", SqlCbo); cbFilial.SelectedValue = -1M;
 
             SqlCbo = "select '0' codigo, 'Aberto' nome from dual union all select '1' codigo, 'Cancelado' nome from dual " +
                                           " union all select '2' codigo, 'Faturado' nome from dual " +
                                           " union all select '3' codigo, 'Aguardando Entrega' nome from dual " +
                                           " union all select '-1' codigo, 'Todos' nome from dual  order by 1";
-            Belvebex.Default.PreencherCbo(cbSituacao, "codigo", "nome", SqlCbo); cbSituacao.SelectedValue = -1;
+            Belvebex.Default.PreencherCbo(cbSituacao, "codigo", "nome", SqlCbo); cbSituacao.SelectedValue = "-1";
 
             // These providers are global, so they translate every grid and print dialog opened
             // after this form loads.

@@ -98,7 +98,7 @@ namespace Belvebex.Vendas.Tests
             {
                 numero = "501", numeroPedidoLoja = "9001", data = DateTime.Today, situacao = "Em Aberto", desconto = "0",
                 observacoes = "entregar", valorfrete = "1000", totalprodutos = "2000", totalvenda = "2000",
-                cliente = new { nome = "Maria Bling", cnpj = "123.456.789-09", endereco = "Rua A", numero = "10", bairro = "Centro", cep = "80000000", cidade = "Curitiba", uf = "PR", email = "m@x", celular = "4199" },
+                cliente = new { nome = "Maria Bling", cnpj = "529.982.247-25", endereco = "Rua A", numero = "10", bairro = "Centro", cep = "80000000", cidade = "Curitiba", uf = "PR", email = "m@x", celular = "4199" },
                 transporte = new { cnpj = "", tipo_frete = "R" },
                 itens = new[] { new { item = new { codigo = "P9", descricao = "Caneca", descricaoDetalhada = "", quantidade = "2", valorunidade = "10" } } }
             }));
@@ -107,7 +107,7 @@ namespace Belvebex.Vendas.Tests
 
             sales.buscar_pedidos_bling();
 
-            Assert.Equal("Maria Bling|12345678909|20.00", classe.DBRetornaValor(
+            Assert.Equal("Maria Bling|52998224725|20.00", classe.DBRetornaValor(
                 "select c.nome || '|' || c.cpf_cnpj || '|' || to_char(p.valor) from coml_pedido p, sist_correntista c where p.pedido = 501 and c.codigo = p.cliente"));
             Assert.Equal("P9|2.0000|20.00", classe.DBRetornaValor("select produto || '|' || to_char(qtde) || '|' || to_char(valor_item) from coml_pedido_itens where pedido = 501"));
         }

@@ -79,7 +79,7 @@ namespace Belvebex.Vendas.Tests
 
                 Tela.Clica(tela, "bt_reabrir_Click");
                 Assert.StartsWith("Existem titulos gerados", Tela.Mensagens.Single());
-                Assert.Equal("2", Valor("select to_char(count(*)) from coml_multi_plano_competencia where competencia = '" + mes + "'"));
+                Assert.Equal("2", Valor("select to_char(count(*)) from coml_multi_plano_competencia where repres in (40, 50) and competencia = '" + mes + "'"));
 
                 // Reopening the commissions deletes their payables, then the plans reopen too.
                 Tela.Clica(tela, "btReabrirComissoes_Click");

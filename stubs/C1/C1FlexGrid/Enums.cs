@@ -29,7 +29,7 @@ namespace C1.Win.C1FlexGrid
 
     public enum FileFlags { None = 0, IncludeFixedCells = 1, ExcludeEmptyRows = 2, SaveMergedRanges = 4, AsDisplayed = 8, VisibleOnly = 16, SelectedRowsOnly = 32, LoadMergedRanges = 64, IncludeMergedRanges = 128, NoFreezing = 256, OpenXml = 512 }
 
-    public enum PrintGridFlags { None = 0, ActualSize = 1, FitToPageWidth = 2, FitToPage = 3, ShowPreviewDialog = 4, ShowPageSetupDialog = 8, ShowPrintDialog = 16, ExtendLastCol = 32, FitToPageHeight = 64 }
+    public enum PrintGridFlags { None = 0, ActualSize = 1, FitToPageWidth = 2, FitToPage = 3, ShowPreviewDialog = 4, ShowPageSetupDialog = 8, ShowPrintDialog = 16, ExtendLastCol = 32, FitToPageHeight = 64, GridStyle = 128, ExportDataMap = 256 }
 
     public enum TextAlignEnum { LeftTop, LeftCenter, LeftBottom, CenterTop, CenterCenter, CenterBottom, RightTop, RightCenter, RightBottom, GeneralTop, GeneralCenter, GeneralBottom }
 
@@ -37,5 +37,5 @@ namespace C1.Win.C1FlexGrid
 
     public enum BorderStyleEnum { None, Flat, Double, Raised, Inset, Groove, Fillet, Dotted }
 
-    public enum SelectionModeEnum { Default, Cell, CellRange, Row, RowRange, Column, ColumnRange, ListBox, MultiRange }
+    public enum SelectionModeEnum { Default, Cell, CellRange, Row, RowRange, Column, ColumnRange, ListBox, MultiRange, Free }
 }

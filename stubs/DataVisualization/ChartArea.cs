@@ -1,0 +1,9 @@
+// Stand-in for System.Windows.Forms.DataVisualization.Charting.ChartArea: a named area with its 3D setting.
+namespace System.Windows.Forms.DataVisualization.Charting
+{
+    public class ChartArea
+    {
+        public string Name { get; set; } = "";
+        public ChartArea3DStyle Area3DStyle { get; } = new ChartArea3DStyle();
+    }
+}
