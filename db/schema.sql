@@ -3263,6 +3263,7 @@ create table cpag_titulo (
   nr_documento varchar2(100),
   num_titulo_banco varchar2(100),
   ordem_compra number(10),
+  serie varchar2(3),
   primary key (empresa, filial, titulo)
 )
 /
@@ -6045,4 +6046,23 @@ begin
      and not exists (select 1 from enge_produto_similar b
                       where b.empresa = a.empresa and b.produto = p_produto_destino and b.similar = a.similar);
 end;
+/
+
+create table coml_contrato_lancamento (
+  empresa number(5) not null,
+  filial number(5) not null,
+  contrato number(10) not null,
+  lancamento number(10) not null,
+  pedido number(10),
+  proposta number(10),
+  emissao date,
+  tipo_registro varchar2(1),
+  cliente_fatura number(10),
+  tipo_despesa varchar2(100),
+  fixo_variavel varchar2(1),
+  valor number(15,2),
+  valor_pago number(15,2),
+  data_pagamento date,
+  primary key (empresa, filial, contrato, lancamento)
+)
 /

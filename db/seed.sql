@@ -1391,3 +1391,103 @@ insert ignore into sist_perfil_programas (perfil, programa, data_permissao, logi
 /
 insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9042, sysdate, 1)
 /
+
+-- The other parts built as their own executables, as programs of the main form (type 4).
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2362, 'Relatório de Vendas no Período (contratos)', 3, 'P', 0, 4, '2362.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9016, 'Atualizador Belvebex', 3, 'P', 0, 4, 'RoboBelvebex.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9017, 'Impressão de boleto', 3, 'P', 0, 4, 'Boleto.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9020, 'Download de XML de NF-e', 3, 'P', 0, 4, 'DownloadXml.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9021, 'Envio de e-mail', 3, 'P', 0, 4, 'sendmail.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9023, 'Importação de XML de NF-e', 3, 'P', 0, 4, 'ImportaXmlNFe.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9030, 'Geração de GNRE', 3, 'P', 0, 4, 'GeraGnre.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9031, 'Replicação da loja web', 3, 'P', 0, 4, 'pedidoweb.exe', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9044, 'Manifesto de notas recebidas', 3, 'P', 0, 4, 'BelvebexCompras.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2362, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9016, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9017, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9020, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9021, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9023, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9030, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9031, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9044, sysdate, 1)
+/
+
+-- Boleto.exe (017): parameter 998 lists the bank accounts of every branch ('S') or of the
+-- current one; parameter 1035 is the default account for slips (0 = none).
+insert ignore into sist_parametro (campo, descricao, valor_padrao) values (998, 'Boleto lista as contas bancárias de todas as filiais', 'S')
+/
+insert ignore into sist_parametro (campo, descricao, valor_padrao) values (1035, 'Conta bancária padrão para boleto', '0')
+/
+insert ignore into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 998, 'S')
+/
+insert ignore into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 1035, '3')
+/
+
+-- 2362 (009): two contracts of this month, one active for Mercado Bom Preço (billed to Padaria
+-- Central) and one inactive for a customer of the economic group Grupo Sul, each with a revenue
+-- and an expense; only the first contract's entries are paid.
+
+insert ignore into sist_correntista (codigo, nome, cidade, grupo_economico) values (2362100, 'Construtora Sul Ltda', 4106902, 1)
+/
+insert ignore into coml_cliente (codigo) values (2362100)
+/
+insert ignore into coml_contrato (empresa, filial, codigo, data_contrato, cliente, produto, descricao, situacao)
+values (1, 1, 2362001, curdate(), '2334100', 'P2334A', 'Fornecimento de café', 1)
+/
+insert ignore into coml_contrato (empresa, filial, codigo, data_contrato, cliente, produto, descricao, situacao)
+values (1, 1, 2362002, curdate(), '2362100', 'P2334B', 'Fornecimento de açúcar', 2)
+/
+insert ignore into coml_contrato_lancamento (empresa, filial, contrato, lancamento, pedido, proposta, emissao, tipo_registro, cliente_fatura, valor, valor_pago, data_pagamento)
+values (1, 1, 2362001, 1, 501, 901, curdate(), 'R', 2334101, 1000, 1000, curdate())
+/
+insert ignore into coml_contrato_lancamento (empresa, filial, contrato, lancamento, pedido, proposta, emissao, tipo_registro, tipo_despesa, fixo_variavel, valor, valor_pago, data_pagamento)
+values (1, 1, 2362001, 2, 501, 901, curdate(), 'D', 'Mão de obra', 'V', 400, 400, curdate())
+/
+insert ignore into coml_contrato_lancamento (empresa, filial, contrato, lancamento, pedido, proposta, emissao, tipo_registro, valor, valor_pago)
+values (1, 1, 2362002, 1, 502, 902, curdate(), 'R', 3000, 0)
+/
+insert ignore into coml_contrato_lancamento (empresa, filial, contrato, lancamento, pedido, proposta, emissao, tipo_registro, tipo_despesa, fixo_variavel, valor, valor_pago)
+values (1, 1, 2362002, 2, 502, 902, curdate(), 'D', 'Aluguel de equipamento', 'F', 600, 0)
+/
+
+-- The payables tree report (2425): payables of supplier 20 due in March and April 2031; the last
+-- one is cancelled.
+insert ignore into cpag_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, fornecedor, moeda, situacao, obs)
+values (1, 1, 'P2425-1', date '2031-02-20', date '2031-03-10', 100, 100, 20, 1, 0, 'Frete de fevereiro')
+/
+insert ignore into cpag_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, fornecedor, moeda, situacao)
+values (1, 1, 'P2425-2', date '2031-02-25', date '2031-03-20', 250, 200, 20, 1, 1)
+/
+insert ignore into cpag_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, fornecedor, moeda, situacao)
+values (1, 1, 'P2425-3', date '2031-03-05', date '2031-04-15', 400, 400, 20, 1, 0)
+/
+insert ignore into cpag_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, fornecedor, moeda, situacao, data_cancto)
+values (1, 1, 'P2425-4', date '2031-03-05', date '2031-04-16', 900, 900, 20, 1, 0, date '2031-03-06')
+/

@@ -136,6 +136,11 @@ lay_settings() {
         mkdir -p /belvebex/erp/dotnet && install -m 755 "$OUT/ExecutaPrograma.exe" /belvebex/erp/dotnet/ExecutaPrograma.exe
         cp "$OUT/ExecutaPrograma.exe" "$dir/C:\\belvebex\\erp\\dotnet\\ExecutaPrograma.exe"
     fi
+    # The update robot (016) reads <StartupPath>\ip.xml and lists its download folders beside its own.
+    if [ -f "$dir/RoboBelvebex.exe" ]; then
+        cp "$dir/ip.xml" "$(dirname "$dir")/$(basename "$dir")\\ip.xml"
+        mkdir -p "$(dirname "$dir")/$(basename "$dir")\\" "$(dirname "$dir")/$(basename "$dir")\\\\baixados\\" "$dir/c:\\belvebex\\erp\\"
+    fi
     # SHotel reads its own session file (session NORVOBEX).
     sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/040_SHotel/src/sessaodba.xml" \
         >"$dir/c:\\solrotec\\hotel\\sessaodba.xml"

@@ -103,7 +103,7 @@ namespace _2362
                     {
                         if (tcRelatorio.SelectedTabPageIndex == tbRelatorio4.TabIndex)
                         {
-                            ShowGridPreview(gridView3);
+                            ShowGridPreview(gridView6);
                         }
                         else
                         {

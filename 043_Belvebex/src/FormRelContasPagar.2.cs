@@ -10,7 +10,6 @@ using C1.Win.C1FlexGrid;
 using Telerik.WinControls.Layouts;
 using C1.Win.C1Schedule;
 using Telerik.WinControls.Primitives;
-using Telerik.WinControls.Enumerations;
 using Newtonsoft.Json;
 using Newtonsoft.Json.Converters;
 

@@ -1,13 +1,8 @@
 using System.Windows.Forms;
 using System.Drawing;
 using System.Drawing.Printing;
-using Belvebex.Engenharia;
-using Belvebex.Financeiro;
-using Belvebex.Estoque;
-using Belvebex.Compras;
 using C1.Win.C1TrueDBGrid;
 using Telerik.WinControls;
-using BELVEBEX.SControladoria;
 using DataTree;
 
 namespace Belvebex

@@ -1,12 +1,7 @@
 using System.Drawing;
 using System.Windows.Forms;
-using CALTANOR.Utilitarios;
-using CALTANOR.DBBanco;
-using CALTANOR.CamadaFinanceiros;
-using CALTANOR.Contratos;
 using System.Data.OracleClient;
 using C1.Win.C1FlexGrid;
-using C1.Win.C1FlexGrid.Classic;
 using C1.Win.C1Command;
 using C1.Win.C1Input;
 using System.Xml.Serialization;

@@ -15,74 +15,7 @@ namespace Belvebex {
         /// Shared instance handed out by Default. It is created on first access and cleared again
         /// when that form closes.
         /// </summary>
-        private static FormRelatNFArvore defaultInstance;
-
-        /// <summary>
-        /// Designer-managed container for the components created in InitializeComponent.
-        /// </summary>
-        private IContainer components;
-        private C1.Win.C1Command.C1DockingTab c1DockingTab1;
-        private C1.Win.C1Command.C1DockingTabPage GuiaEmissao;
-        private C1.Win.C1InputPanel.C1InputPanel painelEmissao;
-        private C1.Win.C1Command.C1DockingTabPage GuiaContaBanco;
-        private C1.Win.C1InputPanel.C1InputPanel painelContaBanco;
-        private C1.Win.C1Command.C1DockingTabPage GuiaContaReceita;
-        private C1.Win.C1InputPanel.C1InputPanel painelContaReceita;
-        private C1.Win.C1Command.C1DockingTabPage GuiaCliente;
-        private Panel painelCliente;
-        private C1.Win.C1Command.C1DockingTabPage GuiaCidade;
-        private Panel painelCidade;
-        private C1.Win.C1Command.C1DockingTabPage GuiaCobranca;
-        private Panel painelCobranca;
-        private Panel painelParametros;
-        private Label LblGrupoEmpresa;
-        private ComboBox cbGrupoEmpresas;
-        private Label LblCliente;
-        private Label LblConta;
-        private ComboBox cbContaBanco;
-        private Label LblCobranca;
-        private ComboBox cbCobranca;
-        private Label LblContaReceita;
-        private ComboBox cbContaReceita;
-        private Button bt_retirarCores;
-        private Label label1;
-        private Label label2;
-        private Label LblFiltroData;
-        private ComboBox cbFilial;
-        private DateTimePicker data_final;
-        private DateTimePicker data_inicial;
-        private Button bt_expandir;
-        private Button bt_contrair;
-        private Button BtImprimir_1;
-        private Button BtExportarExcel_1;
-        private Button BtGerarConsulta_1;
-        private Label LblTipoData;
-        private TextBox TxtSerie;
-        private Label LblNotaFiscal;
-        private TextBox TxtNotaFiscal;
-        private Label LblCidade;
-        private ComboBox cbCidade;
-        private C1.Win.C1Command.C1DockingTabPage GuiaVencto;
-        private RadioButton RBVencto;
-        private RadioButton RBEmissao;
-        private C1.Win.C1InputPanel.C1InputPanel painelVencto;
-        private Label LblTaxaJuros;
-        private TextBox TxtJuros;
-        private C1.Win.C1SuperTooltip.C1SuperTooltip DicaRelatorio;
-        private Label LblPercent;
-        private SaveFileDialog DialogoBox;
-        private Button BtGrafico;
-        private TextBox tbCliente;
-        private ComboBox cbCliente;
-        private ComboBox cbMoeda;
-        private Label label3;
-        private Label label4;
-        private ComboBox cbCondPagto;
-        private Button btPesqCliRaz;
-        private Button btPesqCliFant;
-        private Button btPesqCliCnpj;
-        private C1.Win.C1Command.C1DockingTabPage GuiaCurvaABC;
-        private C1.Win.C1InputPanel.C1InputPanel painelCurvaABC;
+        private static FormRelContasPagar defaultInstance;
 
         /// <summary>
         /// One DataSet per grouping tab. They are readonly, so each tab keeps the same DataSet
@@ -205,11 +138,11 @@ namespace Belvebex {
         /// Lazily creates the shared instance. The getter has no lock, so it relies on being called
         /// only from the UI thread.
         /// </summary>
-        public static FormRelatNFArvore Default {
+        public static FormRelContasPagar Default {
             get {
                 if (defaultInstance == null)
                 {
-                    defaultInstance = new FormRelatNFArvore();
+                    defaultInstance = new FormRelContasPagar();
                     // Clears the shared reference on close, so the next access builds a new form
                     // instead of returning a disposed one.
                     defaultInstance.FormClosed += defaultInstance_FormClosed;

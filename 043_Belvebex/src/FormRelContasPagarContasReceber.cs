@@ -5,7 +5,6 @@ using C1.Win.C1FlexGrid;
 using C1.Win.C1TrueDBGrid;
 using System.Net.Http;
 using SFinanceiro;
-using SControladoria.SControle;
 using SControle;
 
 namespace Belvebex {

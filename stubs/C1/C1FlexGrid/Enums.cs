@@ -27,7 +27,7 @@ namespace C1.Win.C1FlexGrid
 
     public enum DrawModeEnum { Normal, OwnerDraw }
 
-    public enum FileFlags { None = 0, IncludeFixedCells = 1, ExcludeEmptyRows = 2, SaveMergedRanges = 4, AsDisplayed = 8, VisibleOnly = 16, SelectedRowsOnly = 32, LoadMergedRanges = 64, IncludeMergedRanges = 128, NoFreezing = 256, OpenXml = 512 }
+    public enum FileFlags { None = 0, IncludeFixedCells = 1, ExcludeEmptyRows = 2, SaveMergedRanges = 4, AsDisplayed = 8, VisibleOnly = 16, SelectedRowsOnly = 32, LoadMergedRanges = 64, IncludeMergedRanges = 128, NoFreezing = 256, OpenXml = 512, VisualStyles = 1024 }
 
     public enum PrintGridFlags { None = 0, ActualSize = 1, FitToPageWidth = 2, FitToPage = 3, ShowPreviewDialog = 4, ShowPageSetupDialog = 8, ShowPrintDialog = 16, ExtendLastCol = 32, FitToPageHeight = 64, GridStyle = 128, ExportDataMap = 256 }
 
