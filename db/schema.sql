@@ -2266,6 +2266,8 @@ create table coml_pedido (
   valor number(15,2),
   pendente_liberacao varchar2(1),
   lib_credito date,
+  tipo_venda varchar2(1),
+  login number(10),
   primary key (empresa, filial, pedido)
 )
 /
@@ -2699,7 +2701,40 @@ create table coml_pedido_itens (
   preco_unitario number(15,4),
   valor_ipi number(15,2) default 0,
   valor_desconto number(15,2) default 0,
-  valor_item number(15,2)
+  valor_item number(15,2),
+  saldo number(15,4),
+  rentab_produto number(15,4),
+  faturar varchar2(1),
+  utiliza_estoque varchar2(1),
+  valor_icms number(15,2),
+  valor_iss number(15,2),
+  perc_ipi number(15,4),
+  perc_icms number(15,4),
+  perc_iss number(15,4),
+  perc_comissao number(15,4),
+  perc_comissao_produto number(15,4),
+  valor_origem number(15,4),
+  qtde_cancelada number(15,4),
+  tipo_saida number(5),
+  perc_comissao_2 number(15,4),
+  valor_cobrado number(15,4),
+  usuario varchar2(100),
+  faturar_troca varchar2(1),
+  faturar_bonificacao varchar2(1),
+  unidade_venda varchar2(6),
+  marca_reserva varchar2(1),
+  base_comissao number(15,4),
+  movimentou_estoque varchar2(1),
+  valor_custo number(15,4),
+  perc_acrescimo number(15,4),
+  valor_acrescimo number(15,2),
+  valor_imposto_tribut number(15,2),
+  qtde_entregue number(15,4),
+  qtde_solicitada number(15,4),
+  liberado varchar2(1),
+  lote_estoque varchar2(20),
+  lote_validade date,
+  filial_estoque number(10)
 )
 /
 
@@ -6065,4 +6100,26 @@ create table coml_contrato_lancamento (
   data_pagamento date,
   primary key (empresa, filial, contrato, lancamento)
 )
+/
+
+create table esto_historico (
+  data date,
+  historico varchar2(4000)
+)
+/
+
+-- Writes a line of the stock history.
+create or replace procedure p_esto_historico(p_historico varchar2) as
+begin
+  insert into esto_historico (data, historico) values (sysdate, p_historico);
+end;
+/
+
+-- The owner schema of the tables on the Oracle server: its order table is this database's.
+create database if not exists solrotec
+/
+
+begin
+  execute immediate concat('create or replace view solrotec.coml_pedido as select * from ', database(), '.coml_pedido');
+end;
 /

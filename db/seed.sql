@@ -1491,3 +1491,100 @@ values (1, 1, 'P2425-3', date '2031-03-05', date '2031-04-15', 400, 400, 20, 1, 
 insert ignore into cpag_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, fornecedor, moeda, situacao, data_cancto)
 values (1, 1, 'P2425-4', date '2031-03-05', date '2031-04-16', 900, 900, 20, 1, 0, date '2031-03-06')
 /
+
+-- 005_seed.sql
+-- 2328 (005): forecast and expense payables of supplier 700 due this month, and a notice of the
+-- same supplier that a forecast is confirmed against.
+
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2328, 'Efetivação de títulos previstos', 3, 'P', 0, 4, '2328.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2328, sysdate, 1)
+/
+insert ignore into cpag_titulo_tipo (codigo, nome) values (6, 'Despesas')
+/
+insert ignore into cpag_titulo_tipo (codigo, nome) values (99, 'Previsto')
+/
+insert ignore into crec_titulo_situacao (codigo, nome) values (0, 'Em aberto')
+/
+insert ignore into crec_titulo_situacao (codigo, nome) values (20, 'Cancelado')
+/
+insert ignore into cpag_titulo (empresa, filial, titulo, emissao, vencto, situacao, valor, saldo, fornecedor, tipo_titulo, moeda)
+values (1, 1, 'PREV-2328-1', curdate(), curdate(), 0, 150, 150, 700, 99, 1)
+/
+insert ignore into cpag_titulo (empresa, filial, titulo, emissao, vencto, situacao, valor, saldo, fornecedor, tipo_titulo, moeda)
+values (1, 1, 'PREV-2328-2', curdate(), curdate(), 0, 80, 80, 700, 99, 1)
+/
+insert ignore into cpag_titulo (empresa, filial, titulo, emissao, vencto, situacao, valor, saldo, fornecedor, tipo_titulo, moeda)
+values (1, 1, 'DESP-2328-1', curdate(), curdate(), 0, 45, 45, 700, 6, 1)
+/
+insert ignore into admm_aviso (empresa, filial, aviso, fornecedor, docto_entrada, serie, data_entrada, data_emissao, situacao, valor_nota)
+values (1, 1, 2328001, 700, 5503, '1', curdate(), curdate(), 0, 150)
+/
+
+-- 008_seed.sql
+-- 2339 (008), lots by order: program 2339, an order of 10 of product P2339A at 2.50 without
+-- lots, a quote whose item has its lot, an order of 7 and a quote of 2 (its item with its lot)
+-- whose lots the save tests give, and the product's three lots in stock (6, 8 and 5).
+
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2339, 'Produção de Apontamento por Lote', 3, 'R', 0, 4, '2339.exe', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 2339, sysdate, 1)
+/
+insert ignore into coml_pedido (empresa, filial, pedido, cliente, emissao, situacao, tipo_venda, tipo_pedido, valor)
+values (1, 1, 2339001, 10, sysdate, 0, 'P', 2, 25)
+/
+insert ignore into coml_pedido (empresa, filial, pedido, cliente, emissao, situacao, tipo_venda, tipo_pedido, valor)
+values (1, 1, 2339002, 10, sysdate, 0, 'O', 3, 10)
+/
+insert ignore into coml_pedido_itens (empresa, filial, pedido, produto, descricao, qtde, preco_unitario, valor_item, unidade_venda, usuario, faturar)
+select 1, 1, 2339001, 'P2339A', 'Produto com lote', 10, 2.5, 25, 'UN', 'ADMIN', 'S' from dual
+ where not exists (select 1 from coml_pedido_itens where pedido = 2339001)
+/
+insert ignore into coml_pedido (empresa, filial, pedido, cliente, emissao, situacao, tipo_venda, tipo_pedido, valor)
+values (1, 1, 2339003, 10, sysdate, 0, 'P', 2, 17.5)
+/
+insert ignore into coml_pedido_itens (empresa, filial, pedido, produto, descricao, qtde, preco_unitario, valor_item, unidade_venda, usuario, faturar)
+select 1, 1, 2339003, 'P2339A', 'Produto com lote', 7, 2.5, 17.5, 'UN', 'ADMIN', 'S' from dual
+ where not exists (select 1 from coml_pedido_itens where pedido = 2339003)
+/
+insert ignore into coml_pedido_itens (empresa, filial, pedido, produto, descricao, qtde, preco_unitario, valor_item, unidade_venda, usuario, faturar, lote_estoque, lote_validade)
+select 1, 1, 2339002, 'P2339A', 'Produto com lote', 4, 2.5, 10, 'UN', 'ADMIN', 'S', 'L2', curdate() + interval 60 day from dual
+ where not exists (select 1 from coml_pedido_itens where pedido = 2339002)
+/
+insert ignore into coml_pedido (empresa, filial, pedido, cliente, emissao, situacao, tipo_venda, tipo_pedido, valor)
+values (1, 1, 2339004, 10, sysdate, 0, 'O', 3, 5)
+/
+insert ignore into coml_pedido_itens (empresa, filial, pedido, produto, descricao, qtde, preco_unitario, valor_item, unidade_venda, usuario, faturar, lote_estoque, lote_validade)
+select 1, 1, 2339004, 'P2339A', 'Produto com lote', 2, 2.5, 5, 'UN', 'ADMIN', 'S', 'L2', curdate() + interval 60 day from dual
+ where not exists (select 1 from coml_pedido_itens where pedido = 2339004)
+/
+insert ignore into esto_lote (empresa, filial, produto, lote, qtde, fabricacao, validade)
+values (1, 1, 'P2339A', 'L1', 6, curdate() - interval 30 day, curdate() + interval 30 day)
+/
+insert ignore into esto_lote (empresa, filial, produto, lote, qtde, fabricacao, validade)
+values (1, 1, 'P2339A', 'L2', 8, curdate() - interval 20 day, curdate() + interval 60 day)
+/
+insert ignore into esto_lote (empresa, filial, produto, lote, qtde, fabricacao, validade)
+values (1, 1, 'P2339A', 'L3', 5, curdate() - interval 10 day, curdate() + interval 90 day)
+/
+
+-- 043recv_seed.sql
+-- 043 FormConsultaTituloReceber: the Oracle Forms programs its buttons start (Novo Titulo 766,
+-- Receber Titulos 723 with the current title, Anuência / Pendência / Recibo 1047), for profile 1.
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (766, 'Novo título a receber', 5, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (723, 'Recebimento de títulos', 5, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (1047, 'Anuência / Pendência / Recibo', 5, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 766, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 723, sysdate, 1)
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 1047, sysdate, 1)
+/

@@ -53,9 +53,7 @@ namespace _2328
                 }
 
               
-                // The incoming connection string is prefixed with an XPO provider key before it
-                // reaches OracleConnection.
-                using (OracleConnection Conexao = new OracleConnection("XpoProvider=Oracle;" + con))
+                using (OracleConnection Conexao = new OracleConnection(con))
                 {
                     Conexao.Open();
                     OracleCommand Comando = Conexao.CreateCommand();

@@ -212,8 +212,11 @@ namespace _2328
 
             // The designer components must exist before the connections and the date editors are
             // set below. The LoadView call above has to come first so the process can exit without
-            // building the form.
+            // building the form. The designer sets the caption, so the company and user read above
+            // are added to it again.
+            string legenda = Text;
             InitializeComponent();
+            Text += legenda;
 
             try
             {

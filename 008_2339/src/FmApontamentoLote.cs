@@ -399,15 +399,15 @@ namespace _2339
                     // This removes every item row of this product in this order, whatever lot each
                     // held. The loop below writes one row per allocation row in its place.
                     cmd.CommandText = "DELETE FROM COML_PEDIDO_ITENS " +
-                      "  WHERE EMPRESA = &EMPRESA   " +
-                      "    AND FILIAL = &FILIAL  " +
-                      "    AND PRODUTO = &PRODUTO  " +
-                      "    AND PEDIDO = &PEDIDO ";
+                      "  WHERE EMPRESA = :EMPRESA   " +
+                      "    AND FILIAL = :FILIAL  " +
+                      "    AND PRODUTO = :PRODUTO  " +
+                      "    AND PEDIDO = :PEDIDO ";
                     cmd.Parameters.Clear();
-                    cmd.Parameters.AddWithValue("&EMPRESA", _empresa);
-                    cmd.Parameters.AddWithValue("&FILIAL", _filial);
-                    cmd.Parameters.AddWithValue("&PRODUTO", produto);
-                    cmd.Parameters.AddWithValue("&PEDIDO", pedido);
+                    cmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                    cmd.Parameters.AddWithValue(":FILIAL", _filial);
+                    cmd.Parameters.AddWithValue(":PRODUTO", produto);
+                    cmd.Parameters.AddWithValue(":PEDIDO", pedido);
                     cmd.ExecuteNonQuery();
 
                     cmd.CommandText = "p_esto_historico";
@@ -433,63 +433,63 @@ namespace _2339
                                             "  PERC_ACRESCIMO, VALOR_ACRESCIMO, VALOR_IMPOSTO_TRIBUT, QTDE_ENTREGUE, QTDE_SOLICITADA,   " +
                                             "  LIBERADO, PRECO_UNITARIO, LOTE_ESTOQUE, LOTE_VALIDADE, FILIAL_ESTOQUE) " +
                                             "VALUES " +
-                                            "(   &EMPRESA, &FILIAL, &PEDIDO, &PRODUTO, &DESCRICAO,   " +
-                                            "  &P_QTDE, &P_QTDE * &PRECO_UNITARIO, &SALDO, &RENTAB_PRODUTO, &FATURAR,   " +
-                                            "  &UTILIZA_ESTOQUE, &VALOR_IPI, &VALOR_ICMS, &VALOR_ISS, &PERC_IPI,   " +
-                                            "  &PERC_ICMS, &PERC_ISS, &PERC_DESCONTO, &PERC_COMISSAO, &PERC_COMISSAO_PRODUTO,   " +
-                                            "  &VALOR_DESCONTO, &VALOR_ORIGEM, null,   " +
-                                            "  &QTDE_CANCELADA, &TIPO_SAIDA,   " +
-                                            "  &PERC_COMISSAO_2, &VALOR_COBRADO, &USUARIO, &FATURAR_TROCA, &FATURAR_BONIFICACAO,   " +
-                                            "  &UNIDADE_VENDA, &MARCA_RESERVA, &BASE_COMISSAO, &MOVIMENTOU_ESTOQUE, &VALOR_CUSTO,   " +
-                                            "  &PERC_ACRESCIMO, &VALOR_ACRESCIMO, &VALOR_IMPOSTO_TRIBUT, &QTDE_ENTREGUE, &QTDE_SOLICITADA,   " +
-                                            "  &LIBERADO, &PRECO_UNITARIO, &LOTE_ESTOQUE, &LOTE_VALIDADE, F_SIST_VALOR_PARAMETRODEF(&EMPRESA, &FILIAL, 345, &FILIAL))";
+                                            "(   :EMPRESA, :FILIAL, :PEDIDO, :PRODUTO, :DESCRICAO,   " +
+                                            "  :P_QTDE, :P_QTDE * :PRECO_UNITARIO, :SALDO, :RENTAB_PRODUTO, :FATURAR,   " +
+                                            "  :UTILIZA_ESTOQUE, :VALOR_IPI, :VALOR_ICMS, :VALOR_ISS, :PERC_IPI,   " +
+                                            "  :PERC_ICMS, :PERC_ISS, :PERC_DESCONTO, :PERC_COMISSAO, :PERC_COMISSAO_PRODUTO,   " +
+                                            "  :VALOR_DESCONTO, :VALOR_ORIGEM, null,   " +
+                                            "  :QTDE_CANCELADA, :TIPO_SAIDA,   " +
+                                            "  :PERC_COMISSAO_2, :VALOR_COBRADO, :USUARIO, :FATURAR_TROCA, :FATURAR_BONIFICACAO,   " +
+                                            "  :UNIDADE_VENDA, :MARCA_RESERVA, :BASE_COMISSAO, :MOVIMENTOU_ESTOQUE, :VALOR_CUSTO,   " +
+                                            "  :PERC_ACRESCIMO, :VALOR_ACRESCIMO, :VALOR_IMPOSTO_TRIBUT, :QTDE_ENTREGUE, :QTDE_SOLICITADA,   " +
+                                            "  :LIBERADO, :PRECO_UNITARIO, :LOTE_ESTOQUE, :LOTE_VALIDADE, F_SIST_VALOR_PARAMETRODEF(:EMPRESA, :FILIAL, 345, :FILIAL))";
                         cmd.Parameters.Clear();
                         // Rows[0] throws if the copy query returned no rows. The outer catch then
                         // shows the error without reaching the commit.
-                        cmd.Parameters.AddWithValue("&EMPRESA", dsGridMasterDetail.DataTableCopy.Rows[0]["EMPRESA"]);
-                        cmd.Parameters.AddWithValue("&FILIAL", dsGridMasterDetail.DataTableCopy.Rows[0]["FILIAL"]);
-                        cmd.Parameters.AddWithValue("&PEDIDO", dsGridMasterDetail.DataTableCopy.Rows[0]["PEDIDO"]);
-                        cmd.Parameters.AddWithValue("&PRODUTO", dsGridMasterDetail.DataTableCopy.Rows[0]["PRODUTO"]);
-                        cmd.Parameters.AddWithValue("&DESCRICAO", dsGridMasterDetail.DataTableCopy.Rows[0]["DESCRICAO"]);
-                        cmd.Parameters.AddWithValue("&P_QTDE", GvApontarLote.GetRowCellValue(i,"Qtde"));
-                        cmd.Parameters.AddWithValue("&PRECO_UNITARIO", dsGridMasterDetail.DataTableCopy.Rows[0]["PRECO_UNITARIO"]);
-                        cmd.Parameters.AddWithValue("&SALDO", dsGridMasterDetail.DataTableCopy.Rows[0]["SALDO"]);
-                        cmd.Parameters.AddWithValue("&RENTAB_PRODUTO", dsGridMasterDetail.DataTableCopy.Rows[0]["RENTAB_PRODUTO"]);
-                        cmd.Parameters.AddWithValue("&FATURAR", dsGridMasterDetail.DataTableCopy.Rows[0]["FATURAR"]);
-                        cmd.Parameters.AddWithValue("&UTILIZA_ESTOQUE", dsGridMasterDetail.DataTableCopy.Rows[0]["UTILIZA_ESTOQUE"]);
-                        cmd.Parameters.AddWithValue("&VALOR_IPI", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_IPI"]);
-                        cmd.Parameters.AddWithValue("&VALOR_ICMS", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_ICMS"]);
-                        cmd.Parameters.AddWithValue("&VALOR_ISS", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_ISS"]);
-                        cmd.Parameters.AddWithValue("&PERC_IPI", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_IPI"]);
-                        cmd.Parameters.AddWithValue("&PERC_ICMS", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_ICMS"]);
-                        cmd.Parameters.AddWithValue("&PERC_ISS", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_ISS"]);
-                        cmd.Parameters.AddWithValue("&PERC_DESCONTO", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_DESCONTO"]);
-                        cmd.Parameters.AddWithValue("&PERC_COMISSAO", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_COMISSAO"]);
-                        cmd.Parameters.AddWithValue("&PERC_COMISSAO_PRODUTO", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_COMISSAO_PRODUTO"]);
-                        cmd.Parameters.AddWithValue("&VALOR_DESCONTO", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_DESCONTO"]);
-                        cmd.Parameters.AddWithValue("&VALOR_ORIGEM", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_ORIGEM"]);
-                        cmd.Parameters.AddWithValue("&QTDE_CANCELADA", dsGridMasterDetail.DataTableCopy.Rows[0]["QTDE_CANCELADA"]);
-                        cmd.Parameters.AddWithValue("&TIPO_SAIDA", dsGridMasterDetail.DataTableCopy.Rows[0]["TIPO_SAIDA"]);
-                        cmd.Parameters.AddWithValue("&PERC_COMISSAO_2", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_COMISSAO_2"]);
-                        cmd.Parameters.AddWithValue("&VALOR_COBRADO", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_COBRADO"]);
-                        cmd.Parameters.AddWithValue("&USUARIO", dsGridMasterDetail.DataTableCopy.Rows[0]["USUARIO"]);
-                        cmd.Parameters.AddWithValue("&FATURAR_TROCA", dsGridMasterDetail.DataTableCopy.Rows[0]["FATURAR_TROCA"]);
-                        cmd.Parameters.AddWithValue("&FATURAR_BONIFICACAO", dsGridMasterDetail.DataTableCopy.Rows[0]["FATURAR_BONIFICACAO"]);
-                        cmd.Parameters.AddWithValue("&UNIDADE_VENDA", dsGridMasterDetail.DataTableCopy.Rows[0]["UNIDADE_VENDA"]);
-                        cmd.Parameters.AddWithValue("&MARCA_RESERVA", dsGridMasterDetail.DataTableCopy.Rows[0]["MARCA_RESERVA"]);
-                        cmd.Parameters.AddWithValue("&BASE_COMISSAO", dsGridMasterDetail.DataTableCopy.Rows[0]["BASE_COMISSAO"]);
-                        cmd.Parameters.AddWithValue("&MOVIMENTOU_ESTOQUE", dsGridMasterDetail.DataTableCopy.Rows[0]["MOVIMENTOU_ESTOQUE"]);
-                        cmd.Parameters.AddWithValue("&VALOR_CUSTO", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_CUSTO"]);
-                        cmd.Parameters.AddWithValue("&PERC_ACRESCIMO", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_ACRESCIMO"]);
-                        cmd.Parameters.AddWithValue("&VALOR_ACRESCIMO", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_ACRESCIMO"]);
-                        cmd.Parameters.AddWithValue("&VALOR_IMPOSTO_TRIBUT", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_IMPOSTO_TRIBUT"]);
-                        cmd.Parameters.AddWithValue("&QTDE_ENTREGUE", dsGridMasterDetail.DataTableCopy.Rows[0]["QTDE_ENTREGUE"]);
-                        cmd.Parameters.AddWithValue("&QTDE_SOLICITADA", dsGridMasterDetail.DataTableCopy.Rows[0]["QTDE_SOLICITADA"]);
-                        cmd.Parameters.AddWithValue("&LIBERADO", dsGridMasterDetail.DataTableCopy.Rows[0]["LIBERADO"]);
-                        cmd.Parameters.AddWithValue("&LOTE_ESTOQUE", GvApontarLote.GetRowCellValue(i, "Lote").ToString());
+                        cmd.Parameters.AddWithValue(":EMPRESA", dsGridMasterDetail.DataTableCopy.Rows[0]["EMPRESA"]);
+                        cmd.Parameters.AddWithValue(":FILIAL", dsGridMasterDetail.DataTableCopy.Rows[0]["FILIAL"]);
+                        cmd.Parameters.AddWithValue(":PEDIDO", dsGridMasterDetail.DataTableCopy.Rows[0]["PEDIDO"]);
+                        cmd.Parameters.AddWithValue(":PRODUTO", dsGridMasterDetail.DataTableCopy.Rows[0]["PRODUTO"]);
+                        cmd.Parameters.AddWithValue(":DESCRICAO", dsGridMasterDetail.DataTableCopy.Rows[0]["DESCRICAO"]);
+                        cmd.Parameters.AddWithValue(":P_QTDE", GvApontarLote.GetRowCellValue(i,"Qtde"));
+                        cmd.Parameters.AddWithValue(":PRECO_UNITARIO", dsGridMasterDetail.DataTableCopy.Rows[0]["PRECO_UNITARIO"]);
+                        cmd.Parameters.AddWithValue(":SALDO", dsGridMasterDetail.DataTableCopy.Rows[0]["SALDO"]);
+                        cmd.Parameters.AddWithValue(":RENTAB_PRODUTO", dsGridMasterDetail.DataTableCopy.Rows[0]["RENTAB_PRODUTO"]);
+                        cmd.Parameters.AddWithValue(":FATURAR", dsGridMasterDetail.DataTableCopy.Rows[0]["FATURAR"]);
+                        cmd.Parameters.AddWithValue(":UTILIZA_ESTOQUE", dsGridMasterDetail.DataTableCopy.Rows[0]["UTILIZA_ESTOQUE"]);
+                        cmd.Parameters.AddWithValue(":VALOR_IPI", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_IPI"]);
+                        cmd.Parameters.AddWithValue(":VALOR_ICMS", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_ICMS"]);
+                        cmd.Parameters.AddWithValue(":VALOR_ISS", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_ISS"]);
+                        cmd.Parameters.AddWithValue(":PERC_IPI", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_IPI"]);
+                        cmd.Parameters.AddWithValue(":PERC_ICMS", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_ICMS"]);
+                        cmd.Parameters.AddWithValue(":PERC_ISS", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_ISS"]);
+                        cmd.Parameters.AddWithValue(":PERC_DESCONTO", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_DESCONTO"]);
+                        cmd.Parameters.AddWithValue(":PERC_COMISSAO", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_COMISSAO"]);
+                        cmd.Parameters.AddWithValue(":PERC_COMISSAO_PRODUTO", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_COMISSAO_PRODUTO"]);
+                        cmd.Parameters.AddWithValue(":VALOR_DESCONTO", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_DESCONTO"]);
+                        cmd.Parameters.AddWithValue(":VALOR_ORIGEM", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_ORIGEM"]);
+                        cmd.Parameters.AddWithValue(":QTDE_CANCELADA", dsGridMasterDetail.DataTableCopy.Rows[0]["QTDE_CANCELADA"]);
+                        cmd.Parameters.AddWithValue(":TIPO_SAIDA", dsGridMasterDetail.DataTableCopy.Rows[0]["TIPO_SAIDA"]);
+                        cmd.Parameters.AddWithValue(":PERC_COMISSAO_2", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_COMISSAO_2"]);
+                        cmd.Parameters.AddWithValue(":VALOR_COBRADO", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_COBRADO"]);
+                        cmd.Parameters.AddWithValue(":USUARIO", dsGridMasterDetail.DataTableCopy.Rows[0]["USUARIO"]);
+                        cmd.Parameters.AddWithValue(":FATURAR_TROCA", dsGridMasterDetail.DataTableCopy.Rows[0]["FATURAR_TROCA"]);
+                        cmd.Parameters.AddWithValue(":FATURAR_BONIFICACAO", dsGridMasterDetail.DataTableCopy.Rows[0]["FATURAR_BONIFICACAO"]);
+                        cmd.Parameters.AddWithValue(":UNIDADE_VENDA", dsGridMasterDetail.DataTableCopy.Rows[0]["UNIDADE_VENDA"]);
+                        cmd.Parameters.AddWithValue(":MARCA_RESERVA", dsGridMasterDetail.DataTableCopy.Rows[0]["MARCA_RESERVA"]);
+                        cmd.Parameters.AddWithValue(":BASE_COMISSAO", dsGridMasterDetail.DataTableCopy.Rows[0]["BASE_COMISSAO"]);
+                        cmd.Parameters.AddWithValue(":MOVIMENTOU_ESTOQUE", dsGridMasterDetail.DataTableCopy.Rows[0]["MOVIMENTOU_ESTOQUE"]);
+                        cmd.Parameters.AddWithValue(":VALOR_CUSTO", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_CUSTO"]);
+                        cmd.Parameters.AddWithValue(":PERC_ACRESCIMO", dsGridMasterDetail.DataTableCopy.Rows[0]["PERC_ACRESCIMO"]);
+                        cmd.Parameters.AddWithValue(":VALOR_ACRESCIMO", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_ACRESCIMO"]);
+                        cmd.Parameters.AddWithValue(":VALOR_IMPOSTO_TRIBUT", dsGridMasterDetail.DataTableCopy.Rows[0]["VALOR_IMPOSTO_TRIBUT"]);
+                        cmd.Parameters.AddWithValue(":QTDE_ENTREGUE", dsGridMasterDetail.DataTableCopy.Rows[0]["QTDE_ENTREGUE"]);
+                        cmd.Parameters.AddWithValue(":QTDE_SOLICITADA", dsGridMasterDetail.DataTableCopy.Rows[0]["QTDE_SOLICITADA"]);
+                        cmd.Parameters.AddWithValue(":LIBERADO", dsGridMasterDetail.DataTableCopy.Rows[0]["LIBERADO"]);
+                        cmd.Parameters.AddWithValue(":LOTE_ESTOQUE", GvApontarLote.GetRowCellValue(i, "Lote").ToString());
                         // Validity goes through ToString and back through DateTime.Parse, so it
                         // depends on the current culture reading its own date format.
-                        cmd.Parameters.AddWithValue("&LOTE_VALIDADE", DateTime.Parse(GvApontarLote.GetRowCellValue(i, "Validade").ToString()));
+                        cmd.Parameters.AddWithValue(":LOTE_VALIDADE", DateTime.Parse(GvApontarLote.GetRowCellValue(i, "Validade").ToString()));
 
                         cmd.ExecuteNonQuery();
                     }

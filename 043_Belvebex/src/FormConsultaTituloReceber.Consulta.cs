@@ -9,7 +9,8 @@ namespace Belvebex
     /// The query of the receivables: the titles by the filters of the screen, the payments,
     /// movements, cheques, accounting split and cost accounts of the current title, and the totals.
     /// The grid's columns keep the positions the other pieces read (0 filial, 1 titulo, 2 situacao,
-    /// 7 cliente, 8 valor, 17 titulo_padrao, 52 lote_cancto, 86 empresa, 91 credito).
+    /// 7 cliente, 8 valor, 12 total_nota: the slip button, "---" or "Gerar", 17 titulo_padrao,
+    /// 52 lote_cancto, 86 empresa, 91 credito).
     /// </summary>
     public partial class FormConsultaTituloReceber
     {
@@ -166,7 +167,7 @@ namespace Belvebex
             comando.Parameters.AddWithValue(":p_empresa", BelvebexConecta.Default.CodigoEmpresa);
             comando.CommandText = "select a.filial, a.titulo, a.situacao, a.emissao, a.vencto, a.data_custo, a.data_contabil, a.cliente, " +
                 " a.valor * F_SIST_MOEDA_VALOR(a.moeda, a.emissao) valor, a.saldo * F_SIST_MOEDA_VALOR(a.moeda, a.emissao) saldo, " +
-                " b.nome||' ('||a.situacao||')' situacao_titulo, a.cobranca, a.total_nota, a.nota_fiscal, " +
+                " b.nome||' ('||a.situacao||')' situacao_titulo, a.cobranca, '---' total_nota, a.nota_fiscal, " +
                 " a.ordem_compra, a.moeda, a.aviso, a.titulo_padrao, e.nome||' ('||a.tipo_titulo||')' desc_tipo_titulo, " +
                 " a.condicao_pagto, a.conta_banco, a.obs, a.imagem, a.bordero, a.emissao_bordero, " +
                 " a.banco, a.num_titulo_banco, a.motivo_cancto, to_char(a.data_cancto, 'dd/mm/yyyy') data_cancto, a.nr_documento, " +

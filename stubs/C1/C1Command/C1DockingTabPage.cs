@@ -22,6 +22,13 @@ namespace C1.Win.C1Command
 
         public System.Drawing.Color TabBackColorSelected { get; set; }
 
+        /// <summary>A hidden page stays on its form: its controls bind through its tab control.</summary>
+        public override BindingContext BindingContext
+        {
+            get => owner != null ? owner.BindingContext : base.BindingContext;
+            set => base.BindingContext = value;
+        }
+
         public bool TabVisible
         {
             get => owner == null;

@@ -72,6 +72,20 @@ namespace DevExpress.XtraEditors
             loading = false;
         }
 
+        /// <summary>A field of the list's row whose ValueMember is the editor's value, or null.</summary>
+        public object GetColumnValue(string fieldName)
+        {
+            IList rows = SqlDataSource.Rows(Properties.DataSource, "");
+            if (rows == null)
+                return null;
+            PropertyDescriptorCollection fields = ListBindingHelper.GetListItemProperties(rows);
+            PropertyDescriptor value = fields.Find(Properties.ValueMember, true), field = fields.Find(fieldName, true);
+            foreach (object row in rows)
+                if (value != null && field != null && Same(value.GetValue(row), editValue))
+                    return field.GetValue(row);
+            return null;
+        }
+
         /// <summary>Shows the item of that value, or none.</summary>
         private void Select(object value)
         {

@@ -10,6 +10,8 @@ namespace DevExpress.XtraEditors
 
         public ImageLocation ImageLocation { get; set; }
 
+        public IStyleController StyleController { get; set; }
+
         public string ToolTip
         {
             get => toolTip;

@@ -20,7 +20,7 @@ using DevExpress.XtraGrid.Views.Grid.ViewInfo;
 
 namespace DevExpress.XtraGrid
 {
-    public class GridControl : DataGridView
+    public partial class GridControl : DataGridView
     {
         public const int InvalidRowHandle = int.MinValue;
 
@@ -46,7 +46,11 @@ namespace DevExpress.XtraGrid
             get => dataSource;
             set
             {
+                if (dataSource is BindingSource old)
+                    old.ListChanged -= Relisted;
                 dataSource = value;
+                if (dataSource is BindingSource binding)
+                    binding.ListChanged += Relisted;
                 Rebuild();
             }
         }
@@ -85,12 +89,29 @@ namespace DevExpress.XtraGrid
 
         private void Refilled(object sender, EventArgs e) => Rebuild();
 
+        /// <summary>The rows of a list that no SqlDataSource fills (a DataSet's table) changed.</summary>
+        private void Relisted(object sender, ListChangedEventArgs e)
+        {
+            if (SqlDataSource.Behind(dataSource) == null)
+                Rebuild();
+        }
+
         private IList List() => SqlDataSource.Rows(dataSource, dataMember);
 
         /// <summary>The value of a column's field in a data row.</summary>
         internal object Value(GridRow row, GridColumn column) => Field(row.Record, column.FieldName);
 
         private object Field(object record, string fieldName) => fields.Find(fieldName, true)?.GetValue(record);
+
+        internal object FieldValue(GridRow row, string fieldName) => Field(row.Record, fieldName);
+
+        /// <summary>Puts the cursor on the row of that handle.</summary>
+        internal void FocusRow(int rowHandle)
+        {
+            foreach (DataGridViewRow row in Rows)
+                if (((GridRow)row.Tag).Handle == rowHandle && row.Cells.Count > 0)
+                    CurrentCell = row.Cells[0];
+        }
 
         /// <summary>Lays out the rows of the main view again and shows them.</summary>
         internal void Rebuild()
@@ -114,6 +135,8 @@ namespace DevExpress.XtraGrid
             if (view == null)
                 return;
             fields = list == null ? PropertyDescriptorCollection.Empty : ListBindingHelper.GetListItemProperties(list);
+            if (view.Columns.Count == 0)
+                PopulateColumns(view);
             GridColumn[] grouped = view.SortInfo.Take(view.GroupCount).Select(s => s.Column).ToArray();
             ShownColumns = view.Columns.Where(c => c.Visible && !grouped.Contains(c)).OrderBy(c => c.VisibleIndex).ToArray();
             foreach (GridColumn column in ShownColumns)

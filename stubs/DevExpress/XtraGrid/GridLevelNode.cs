@@ -5,5 +5,7 @@ namespace DevExpress.XtraGrid
     public class GridLevelNode
     {
         public string RelationName { get; set; }
+        public DevExpress.XtraGrid.Views.Base.BaseView LevelTemplate { get; set; }
+        public System.Collections.Generic.List<GridLevelNode> Nodes { get; } = new System.Collections.Generic.List<GridLevelNode>();
     }
 }

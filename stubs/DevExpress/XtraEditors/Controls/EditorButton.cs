@@ -9,6 +9,16 @@ namespace DevExpress.XtraEditors.Controls
             Kind = kind;
         }
 
+        public EditorButton(ButtonPredefines kind, string caption, int width, bool enabled, bool visible, bool isLeft, ImageLocation imageLocation,
+            System.Drawing.Image image, DevExpress.Utils.KeyShortcut shortcut, DevExpress.Utils.AppearanceObject appearance, string toolTip,
+            object tag, object superTip, bool enableImageTransparency) : this(kind)
+        {
+            Caption = caption;
+            Image = image;
+        }
+
         public ButtonPredefines Kind { get; }
+        public string Caption { get; }
+        public System.Drawing.Image Image { get; }
     }
 }

@@ -12,6 +12,7 @@ namespace DevExpress.XtraEditors.Repository
         public bool AutoHeight { get; set; } = true;
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public EditorButtonCollection Buttons { get; } = new EditorButtonCollection();
+        public bool ReadOnly { get; set; }
 
         public virtual void BeginInit() { }
         public virtual void EndInit() { }

@@ -18,6 +18,8 @@ namespace DevExpress.XtraEditors.Repository
         public bool NullValuePromptShowForEmptyValue { get; set; }
         public bool PopupSizeable { get; set; } = true;
         public int PopupWidth { get; set; }
+        public System.Drawing.Size PopupFormMinSize { get; set; }
+        public TextEditStyles TextEditStyle { get; set; }
 
         public object DataSource
         {
@@ -30,6 +32,9 @@ namespace DevExpress.XtraEditors.Repository
         }
 
         internal event EventHandler DataSourceChanged;
+
+        /// <summary>Raised when the editor of a grid cell takes another value.</summary>
+        public event EventHandler EditValueChanged;
 
         /// <summary>The form's initialisation is over: the data source is now fully set.</summary>
         public override void EndInit() => DataSourceChanged?.Invoke(this, EventArgs.Empty);

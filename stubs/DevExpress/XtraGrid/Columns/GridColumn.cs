@@ -5,7 +5,7 @@ using DevExpress.Utils;
 
 namespace DevExpress.XtraGrid.Columns
 {
-    public class GridColumn
+    public partial class GridColumn
     {
         public string Name { get; set; }
         public string FieldName { get; set; } = "";

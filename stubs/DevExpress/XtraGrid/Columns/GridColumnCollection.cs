@@ -5,5 +5,7 @@ namespace DevExpress.XtraGrid.Columns
 {
     public class GridColumnCollection : List<GridColumn>
     {
+        /// <summary>The column of that field, or null.</summary>
+        public GridColumn this[string fieldName] => Find(c => c.FieldName == fieldName);
     }
 }

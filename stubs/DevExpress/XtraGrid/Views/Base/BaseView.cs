@@ -5,7 +5,7 @@ using System.Windows.Forms;
 
 namespace DevExpress.XtraGrid.Views.Base
 {
-    public class BaseView : Component, ISupportInitialize
+    public partial class BaseView : Component, ISupportInitialize
     {
         private GridControl gridControl;
 

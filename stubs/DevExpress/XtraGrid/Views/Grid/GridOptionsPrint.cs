@@ -5,6 +5,7 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public bool EnableAppearanceEvenRow { get; set; }
         public bool EnableAppearanceOddRow { get; set; }
+        public bool ExpandAllDetails { get; set; }
         public bool UsePrintStyles { get; set; } = true;
         public string RtfPageHeader { get; set; } = "";
         public string RtfPageFooter { get; set; } = "";

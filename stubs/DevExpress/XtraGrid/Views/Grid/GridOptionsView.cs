@@ -6,6 +6,9 @@ namespace DevExpress.XtraGrid.Views.Grid
     {
         public bool ColumnAutoWidth { get; set; } = true;
         public bool EnableAppearanceEvenRow { get; set; }
+        public bool EnableAppearanceOddRow { get; set; }
+        public NewItemRowPosition NewItemRowPosition { get; set; }
+        public bool RowAutoHeight { get; set; }
         public GroupFooterShowMode GroupFooterShowMode { get; set; } = GroupFooterShowMode.VisibleIfExpanded;
         public bool ShowFooter { get; set; }
         public bool ShowGroupPanel { get; set; } = true;

@@ -12,7 +12,7 @@ using DevExpress.XtraGrid.Views.Grid.ViewInfo;
 
 namespace DevExpress.XtraGrid.Views.Grid
 {
-    public class GridView : ColumnView
+    public partial class GridView : ColumnView
     {
         public GridColumnCollection Columns { get; } = new GridColumnCollection();
         public GridColumnSortInfoCollection SortInfo { get; } = new GridColumnSortInfoCollection();
@@ -35,6 +35,28 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         /// <summary>The grid that shows this view, or null while it is not the main view.</summary>
         private GridControl Shown => GridControl != null && GridControl.MainView == this ? GridControl : null;
+
+        /// <summary>The handle of the row the cursor is on, or InvalidRowHandle.</summary>
+        public int FocusedRowHandle
+        {
+            get => Shown == null ? detailFocus : Shown.CurrentRow?.Tag is GridRow row ? row.Handle : GridControl.InvalidRowHandle;
+            set
+            {
+                if (Shown == null)
+                    FocusDetailRow(value);
+                else
+                    Shown.FocusRow(value);
+            }
+        }
+
+        /// <summary>The handle of the data source's record at that index (its index), or InvalidRowHandle.</summary>
+        public int GetRowHandle(int dataSourceIndex) =>
+            Shown != null && Shown.LaidRows.Any(r => r.Kind == GridRowKind.Data && r.Handle == dataSourceIndex) ? dataSourceIndex : GridControl.InvalidRowHandle;
+
+        /// <summary>The value of a field in the focused data row, or null.</summary>
+        public object GetFocusedRowCellValue(string fieldName) =>
+            Shown == null ? GetRowCellValue(detailFocus, fieldName) :
+            Shown.CurrentRow?.Tag is GridRow row && row.Kind == GridRowKind.Data ? Shown.FieldValue(row, fieldName) : null;
 
         public void CollapseAllGroups() => Shown?.ShowLevels(1);
 

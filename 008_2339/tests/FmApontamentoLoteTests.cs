@@ -1,0 +1,246 @@
+using System;
+using System.Data;
+using System.Data.OracleClient;
+using System.Globalization;
+using System.Linq;
+using System.Reflection;
+using System.Threading;
+using System.Windows.Forms;
+using Belvebex.Telas.Tests;
+using DevExpress.XtraEditors;
+using DevExpress.XtraGrid;
+using DevExpress.XtraGrid.Views.Grid;
+using Xunit;
+
+namespace _2339.Tests
+{
+    /// <summary>2339, lots by order, on the orders 2339001-2339003 and the lots L1-L3 of db/pending/008_seed.sql.</summary>
+    public class FmApontamentoLoteTests
+    {
+        public FmApontamentoLoteTests() => Thread.CurrentThread.CurrentCulture = new CultureInfo("pt-BR");
+
+        private static Tela Consulta(string tipo = "0,2,3,5")
+        {
+            var tela = new Tela(new FmApontamentoLote());
+            tela.Campo<RadioGroup>("RgTipo").EditValue = tipo;
+            tela.Clica("BtConsultar");
+            return tela;
+        }
+
+        private static GridView Pedidos(Tela tela) => tela.Campo<GridView>("GvApontamentoLote");
+
+        /// <summary>Opens an order's items and focuses its first, as a click on the item does.</summary>
+        private static GridView Itens(Tela tela, string pedido)
+        {
+            GridView pedidos = Pedidos(tela);
+            int linha = Enumerable.Range(0, pedidos.DataRowCount).Single(i => Convert.ToString(pedidos.GetRowCellValue(i, "PEDIDO")) == pedido);
+            pedidos.SetMasterRowExpanded(linha, true);
+            var itens = (GridView)pedidos.GetDetailView(linha, 0);
+            itens.FocusedRowHandle = 0;
+            return itens;
+        }
+
+        private static DataTable Lotes(Tela tela) => (DataTable)tela.Campo<GridControl>("GdApontarLote").DataSource;
+
+        /// <summary>
+        /// Answers the next message box of that text as a click on that button does (others with OK),
+        /// the screen's own answers held back until then.
+        /// </summary>
+        private static void Responde(Tela tela, string texto, DialogResult resposta)
+        {
+            var respostas = (System.Windows.Forms.Timer)typeof(Tela).GetField("respostas", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(tela);
+            respostas.Stop();
+            var relogio = new System.Windows.Forms.Timer { Interval = 10 };
+            relogio.Tick += (s, e) =>
+            {
+                foreach (Form aberto in Application.OpenForms.Cast<Form>().ToList())
+                    if (aberto.GetType().Name == "MessageBoxForm")
+                    {
+                        string mensagem = (string)aberto.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(aberto);
+                        tela.Mensagens.Add(mensagem);
+                        aberto.DialogResult = mensagem == texto ? resposta : DialogResult.OK;
+                        if (mensagem == texto)
+                        {
+                            relogio.Stop();
+                            respostas.Start();
+                        }
+                    }
+            };
+            relogio.Start();
+        }
+
+        private static object Banco(string sql)
+        {
+            var classe = new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" };
+            using (var conexao = new OracleConnection(classe.ConexaoString()))
+            {
+                conexao.Open();
+                return new OracleCommand(sql, conexao).ExecuteScalar();
+            }
+        }
+
+        [Fact]
+        public void LoadPutsTheUserInTheCaption()
+        {
+            using (var tela = new Tela(new FmApontamentoLote()))
+                Assert.Matches(@"^Produção de Apontamento por Lote - \[2339\]\s+v\. 1\.1.*Usuário: ADMIN$", tela.Form.Text);
+        }
+
+        [Fact]
+        public void ConsultarListsTheOrdersOfTheChosenTypeWithLotesCompletosOnlyWhereEveryItemHasItsLot()
+        {
+            using (var tela = Consulta())
+            {
+                GridView pedidos = Pedidos(tela);
+                var linhas = Enumerable.Range(0, pedidos.DataRowCount)
+                    .Select(i => pedidos.GetRowCellValue(i, "PEDIDO") + "|" + pedidos.GetRowCellValue(i, "LOTECOMP")).ToList();
+                Assert.Contains("2339001|0", linhas);
+                Assert.Contains("2339002|1", linhas);
+                tela.Campo<RadioGroup>("RgTipo").EditValue = "3";
+                tela.Clica("BtConsultar");
+                Assert.Contains("2339002|3", Enumerable.Range(0, pedidos.DataRowCount).Select(i => pedidos.GetRowCellValue(i, "PEDIDO") + "|" + pedidos.GetRowCellValue(i, "TIPO_PEDIDO")));
+                Assert.All(Enumerable.Range(0, pedidos.DataRowCount), i => Assert.Equal(3m, pedidos.GetRowCellValue(i, "TIPO_PEDIDO")));
+                tela.Campo<RadioGroup>("RgTipo").EditValue = "0,2";
+                tela.Clica("BtConsultar");
+                Assert.Contains("2339001|2", Enumerable.Range(0, pedidos.DataRowCount).Select(i => pedidos.GetRowCellValue(i, "PEDIDO") + "|" + pedidos.GetRowCellValue(i, "TIPO_PEDIDO")));
+                Assert.All(Enumerable.Range(0, pedidos.DataRowCount), i => Assert.NotEqual(3m, pedidos.GetRowCellValue(i, "TIPO_PEDIDO")));
+            }
+        }
+
+        [Fact]
+        public void AnOrdersItemsShowTheLotsAlreadyGiven()
+        {
+            using (var tela = Consulta())
+            {
+                GridView itens = Itens(tela, "2339002");
+                Assert.Equal("P2339A", itens.GetRowCellValue(0, "PRODUTO"));
+                itens.SetMasterRowExpanded(0, true);
+                var lotes = (GridView)itens.GetDetailView(0, 0);
+                Assert.Equal("L2", lotes.GetRowCellValue(0, "LOTE_ESTOQUE"));
+                Assert.Equal(1, lotes.DataRowCount);
+            }
+        }
+
+        [Fact]
+        public void ApontarLoteTakesTheOldestLotsFirstUntilTheItemIsCovered()
+        {
+            using (var tela = Consulta())
+            {
+                Itens(tela, "2339001");
+                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
+                tela.Chama("Btlote_Click");
+                Assert.Equal(new[] { "6|6|L1", "4|8|L2" }, Lotes(tela).Rows.Cast<DataRow>().Select(r => r["Qtde"] + "|" + r["Qtde. Lote"] + "|" + r["Lote"]));
+                Assert.True(tela.Campo<GridControl>("GdApontarLote").Visible);
+                Assert.False(tela.Campo<GridControl>("GdApontamentoLote").Enabled);
+            }
+        }
+
+        [Fact]
+        public void ApontarLoteTakesTheNewestLotsFirstOnNo()
+        {
+            using (var tela = Consulta())
+            {
+                Itens(tela, "2339001");
+                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.No);
+                tela.Chama("Btlote_Click");
+                Assert.Equal(new[] { "5|L3", "5|L2" }, Lotes(tela).Rows.Cast<DataRow>().Select(r => r["Qtde"] + "|" + r["Lote"]));
+            }
+        }
+
+        [Fact]
+        public void AQuantityAboveTheStockOnlyWarnsAndEditingItRecomputesTheItemsValue()
+        {
+            using (var tela = Consulta())
+            {
+                GridView itens = Itens(tela, "2339001");
+                itens.SetFocusedRowCellValue("QTDE", 20d);
+                Assert.Equal(50d, itens.GetRowCellValue(0, "VALOR_ITEM"));
+                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
+                tela.Chama("Btlote_Click");
+                Assert.Contains("Qtde. do pedido maior que o disponível no lote", tela.Mensagens);
+                Assert.False(tela.Campo<GridControl>("GdApontarLote").Visible);
+            }
+        }
+
+        [Fact]
+        public void ApontarLoteWithoutAnItemOnlyAsksForOne()
+        {
+            using (var tela = Consulta())
+            {
+                tela.Chama("Btlote_Click");
+                Assert.Equal(new[] { "Favor selecionar o pedido para inserir o lote." }, tela.Mensagens);
+            }
+        }
+
+        [Fact]
+        public void GravarRefusesALotAboveItsQuantityOrTwice()
+        {
+            using (var tela = Consulta())
+            {
+                Itens(tela, "2339001");
+                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
+                tela.Chama("Btlote_Click");
+                DataTable lotes = Lotes(tela);
+                lotes.Rows[0]["Qtde"] = 7d;
+                tela.Chama("BtGravar_Click");
+                Assert.Contains("Quantidade do lote insuficiente!", tela.Mensagens);
+                lotes.Rows[0]["Qtde"] = 6d;
+                lotes.Rows[1]["Lote"] = "L1";
+                tela.Chama("BtGravar_Click");
+                Assert.Contains("Lotes repetidos!", tela.Mensagens);
+                Assert.Equal(0m, Banco("select count(*) from coml_pedido_itens where pedido = 2339001 and lote_estoque is not null"));
+            }
+        }
+
+        [Fact]
+        public void ExcluirAndCancelarTouchOnlyTheScreen()
+        {
+            using (var tela = Consulta())
+            {
+                Itens(tela, "2339001");
+                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
+                tela.Chama("Btlote_Click");
+                tela.Campo<GridView>("GvApontarLote").FocusedRowHandle = 1;
+                tela.Chama("BtExcluir_Click");
+                Assert.Equal(new object[] { "L1" }, Lotes(tela).Rows.Cast<DataRow>().Select(r => r["Lote"]));
+                tela.Chama("BtCancelar_Click");
+                Assert.False(tela.Campo<GridControl>("GdApontarLote").Visible);
+                Assert.True(tela.Campo<GridControl>("GdApontamentoLote").Enabled);
+            }
+        }
+
+        [Fact]
+        public void GravarWritesAnItemRowALotWithItsHistory()
+        {
+            using (var tela = Consulta())
+            {
+                Itens(tela, "2339003");
+                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
+                tela.Chama("Btlote_Click");
+                tela.Chama("BtGravar_Click");
+                Assert.Equal("6|15,00|L1;1|2,50|L2", Banco(
+                    "select group_concat(concat(round(qtde), '|', ora_to_char(valor_item, 'FM990D00'), '|', lote_estoque) order by lote_estoque separator ';') " +
+                    "from coml_pedido_itens where pedido = 2339003"));
+                Assert.Equal(2m, Banco("select count(*) from esto_historico where historico like '%[2339003] 10 - Cliente Teste'"));
+                Assert.Equal(new[] { "Deseja pegar por lotes mais antigos?" }, tela.Mensagens);
+                GridView pedidos = Pedidos(tela);
+                Assert.Contains("2339003|1", Enumerable.Range(0, pedidos.DataRowCount).Select(i => pedidos.GetRowCellValue(i, "PEDIDO") + "|" + pedidos.GetRowCellValue(i, "LOTECOMP")));
+            }
+        }
+
+        [Fact]
+        public void GravarOnAnOrderWhoseItemsHadTheirLotsTurnsItIntoASaleOnYes()
+        {
+            using (var tela = Consulta())
+            {
+                Itens(tela, "2339004");
+                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
+                tela.Chama("Btlote_Click");
+                Responde(tela, "Deseja mudar o status do pedido para 'Venda'?", DialogResult.Yes);
+                tela.Chama("BtGravar_Click");
+                Assert.Equal("L1", Banco("select group_concat(lote_estoque) from coml_pedido_itens where pedido = 2339004"));
+                Assert.Equal(0m, Banco("select tipo_pedido from coml_pedido where pedido = 2339004"));
+            }
+        }
+    }
+}
