@@ -165,6 +165,8 @@ create table sist_empresa (
   pasta_xml_nfe varchar2(200),
   modelo_nfe varchar2(2),
   nfe_certificado varchar2(200),
+  ddd_fone varchar2(4),
+  fone varchar2(20),
   primary key (empresa, filial)
 )
 /
@@ -2672,7 +2674,14 @@ create table coml_nota (
   peso_liquido number(15,3),
   peso_bruto number(15,3),
   obs varchar2(4000),
-  tipo_consumidor number(1)
+  tipo_consumidor number(1),
+  lote_numero number(10),
+  titulo_padrao varchar2(20),
+  tipo_nota number(5),
+  perc_comissao_2 number(7,2),
+  tipo_sos number(5),
+  pre_nota number(10),
+  vendedor_externo number(10)
 )
 /
 
@@ -3454,7 +3463,13 @@ create table coml_nota_itens (
   valor_ipi number(15,2),
   base_icms_sub number(15,2),
   perc_icms_sub number(15,2),
-  valor_icms_sub number(15,2)
+  valor_icms_sub number(15,2),
+  descricao varchar2(200),
+  valor_desconto number(15,2),
+  valor_suframa number(15,2),
+  valor_acrescimo number(15,2),
+  peso_total_item number(15,3),
+  cfop_seq number(5)
 )
 /
 
@@ -4276,6 +4291,10 @@ create or replace package pkgNFE as
   procedure nfe_busca_lote(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2);
   -- The MDF-e sender's (045) manifests of a range not yet authorised (coml_mdfe of 045).
   procedure nfe_notas_intervalo_mdfe(p_empresa number, p_filial number, p_manifesto_inicial number, p_manifesto_final number, p_serie varchar2, p_lote number);
+  -- The voided or cancelled note's state, the company's CNPJ, state IBGE code and model, the year.
+  procedure nfe_cancto(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2);
+  -- The XMLs of the notes of a period (company, branch and customer each null for all).
+  procedure BACKUP_NFE(p_empresa number, p_filial number, p_cliente number, p_data_inicial date, p_data_final date);
 end;
 /
 
@@ -4434,6 +4453,28 @@ create or replace package body pkgNFE as
        and nvl(m.mdfe_autorizada, 'N') = 'N' and m.situacao = 0
      order by m.manifesto;
   end;
+
+  procedure nfe_cancto(p_empresa number, p_filial number, p_nota_fiscal number, p_serie varchar2) as
+  begin
+    select c.nota_fiscal, c.chave_nfe, c.nfe_autorizada, c.nfe_denegada, c.situacao, c.protocolo_nfe protocolo,
+           t.motivo_canc, to_char(c.emissao, 'YY') ano_canc, e.cnpj, n.codigo_ibge_estado codigo_ibge, e.modelo_nfe
+      from coml_nota c
+      join sist_empresa e on e.empresa = c.empresa and e.filial = c.filial
+      join nfe_empresa n on n.empresa = c.empresa and n.filial = c.filial
+      left join nfe_nota t on t.empresa = c.empresa and t.filial = c.filial and t.nota_fiscal = c.nota_fiscal and t.serie = c.serie
+     where c.empresa = p_empresa and c.filial = p_filial and c.nota_fiscal = p_nota_fiscal and c.serie = p_serie;
+  end;
+
+  procedure BACKUP_NFE(p_empresa number, p_filial number, p_cliente number, p_data_inicial date, p_data_final date) as
+  begin
+    select c.empresa, c.filial, c.situacao, c.nota_fiscal, c.serie, c.xml_protocolo_nfe, c.xml_cancelamento, c.xml_nfe
+      from coml_nota c
+     where (p_empresa is null or c.empresa = p_empresa) and (p_filial is null or c.filial = p_filial)
+       and (p_cliente is null or c.cliente = p_cliente)
+       and date(c.emissao) between p_data_inicial and p_data_final
+       and (length(c.xml_protocolo_nfe) > 0 or length(c.xml_nfe) > 0)
+     order by c.empresa, c.filial, c.nota_fiscal;
+  end;
 end;
 /
 
@@ -4459,7 +4500,8 @@ create table admm_aviso_itens (
 create table fisc_nota_tipo (
   codigo number(5) not null primary key,
   descricao varchar2(60),
-  considerar varchar2(1)
+  considerar varchar2(1),
+  nome varchar2(60)
 )
 /
 
@@ -6122,4 +6164,78 @@ create database if not exists solrotec
 begin
   execute immediate concat('create or replace view solrotec.coml_pedido as select * from ', database(), '.coml_pedido');
 end;
+/
+
+-- 043 FormAnaliseFinanceira (294): receipts and payments in one view, one row per payment and
+-- cost account of its title (a title split across cost accounts shares its payment by percentage).
+
+create or replace view v_analise_financeira as
+select a.empresa, a.filial, a.data_baixa data_pagto, a.titulo, b.cliente correntista, a.historico,
+       coalesce(a.valor_pago, 0) * coalesce(w.percentual, 100) * 0.01 valor_receber, 0 valor_pagar,
+       a.conta, b.nota_fiscal, b.serie, b.pedido, w.conta_custo, z.titulo desc_conta_custo
+  from crec_titulo_pagto a
+  join crec_titulo b on b.empresa = a.empresa and b.filial = a.filial and b.titulo = a.titulo
+  left join crec_titulo_conta_custo w on w.empresa = a.empresa and w.filial = a.filial and w.titulo = a.titulo
+  left join cust_plano_contas z on z.empresa = w.empresa and z.codigo = w.conta_custo
+union all
+select a.empresa, a.filial, a.data_baixa, a.titulo, b.fornecedor, a.historico,
+       0, coalesce(a.valor_pago, 0) * coalesce(w.percentual, 100) * 0.01,
+       a.conta, b.nota_fiscal, b.serie, b.ordem_compra, w.conta_custo, z.titulo
+  from cpag_titulo_pagto a
+  join cpag_titulo b on b.empresa = a.empresa and b.filial = a.filial and b.titulo = a.titulo
+  left join cpag_titulo_conta_custo w on w.empresa = a.empresa and w.filial = a.filial and w.titulo = a.titulo
+  left join cust_plano_contas z on z.empresa = w.empresa and z.codigo = w.conta_custo
+/
+
+create table rhum_cargo (
+  codigo number(10) primary key,
+  descricao varchar2(200)
+)
+/
+
+create table rhum_funcionario (
+  empresa number(10) not null,
+  filial number(10) not null,
+  matricula number(10) not null,
+  nome varchar2(200),
+  data_admissao date,
+  data_demissao date,
+  cargo number(10),
+  cidade number(10),
+  primary key (empresa, filial, matricula)
+)
+/
+
+create table rhum_eventos (
+  empresa number(10) not null,
+  filial number(10) not null,
+  codigo number(10) not null,
+  descricao varchar2(200),
+  primary key (empresa, filial, codigo)
+)
+/
+
+create table rhum_folha (
+  empresa number(10) not null,
+  filial number(10) not null,
+  funcionario number(10) not null,
+  data date not null,
+  primary key (empresa, filial, funcionario, data)
+)
+/
+
+create table rhum_folha_eventos (
+  empresa number(10) not null,
+  filial number(10) not null,
+  funcionario number(10) not null,
+  data date not null,
+  evento number(10) not null,
+  referencia number(15,2),
+  vencimento number(15,2),
+  desconto number(15,2),
+  primary key (empresa, filial, funcionario, data, evento)
+)
+/
+
+create or replace view v_rhum_funcionario as select * from rhum_funcionario
 /

@@ -1588,3 +1588,79 @@ insert ignore into sist_perfil_programas (perfil, programa, data_permissao, logi
 /
 insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 1047, sysdate, 1)
 /
+
+-- 043ana_seed.sql
+-- 043 FormAnaliseFinanceira (294): a receipt of 500 and a payment of 200 (on cost account 11)
+-- made today, so the analysis has a month with both.
+
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, nota_fiscal, serie, pedido, cliente, repres, situacao)
+values (1, 1, 'AF-R1', sysdate, sysdate, 500, 0, 77, '1', 1, 10, 40, 2)
+/
+insert ignore into crec_titulo_pagto (empresa, filial, titulo, cliente, data_baixa, data_sistema, valor_titulo, valor_pago, historico, filial_conta, conta)
+select 1, 1, 'AF-R1', 10, sysdate, sysdate, 500, 500, 'Recebimento AF-R1', 1, '1' from dual
+ where not exists (select 1 from crec_titulo_pagto where empresa = 1 and filial = 1 and titulo = 'AF-R1')
+/
+insert ignore into cpag_titulo (empresa, filial, titulo, titulo_padrao, emissao, vencto, situacao, valor, saldo, fornecedor, moeda, total_nota)
+values (1, 1, 'AF-P1', 'AF-P1', sysdate, sysdate, 11, 200, 0, 20, 1, 200)
+/
+insert ignore into cpag_titulo_conta_custo (empresa, filial, titulo, conta_custo, percentual)
+values (1, 1, 'AF-P1', 11, 100)
+/
+insert ignore into cpag_titulo_pagto (empresa, filial, titulo, data_baixa, data_sistema, valor_pago, historico, fornecedor, filial_conta, conta)
+select 1, 1, 'AF-P1', sysdate, sysdate, 200, 'Pagamento AF-P1', 20, 1, 1 from dual
+ where not exists (select 1 from cpag_titulo_pagto where empresa = 1 and filial = 1 and titulo = 'AF-P1')
+/
+
+-- 048b_seed.sql
+-- The customer of the NF-e sender's notes 101 and 102 (048), with the address its DANFE mail goes to.
+insert ignore into sist_correntista (codigo, nome, nome_fantasia, cpf_cnpj) values (1, 'CLIENTE TESTE LTDA', 'CLIENTE TESTE', '11222333000181')
+/
+insert ignore into coml_cliente (codigo, email_nfe) values (1, 'cliente@example.com')
+/
+-- User 25, the one user for whom the sender keeps its utilities tab (signing, protNFe, voiding).
+insert ignore into sist_usuario (codigo, login, nome_usuario, senha, email, empresa, filial, ativo, perfil_acesso, meuestilo)
+values (25, 'suporte', 'Suporte NF-e', f_senha_user('suporte', 'E'), 'suporte@localhost', 1, 1, 'S', 1, 1)
+/
+insert ignore into sist_empresa_usuario (usuario, empresa, filial) values (25, 1, 1)
+/
+
+-- 043arv_seed.sql
+-- Two employees of company 1/1 with the payrolls of March and April 2031, for the payroll tree report (2218).
+
+insert ignore into rhum_cargo (codigo, descricao) values (1, 'Vendedor')
+/
+insert ignore into rhum_funcionario (empresa, filial, matricula, nome, data_admissao, cargo) values (1, 1, 101, 'ANA', date '2020-01-02', 1)
+/
+insert ignore into rhum_funcionario (empresa, filial, matricula, nome, data_admissao, cargo) values (1, 1, 102, 'BRUNO', date '2021-05-03', 1)
+/
+insert ignore into rhum_eventos (empresa, filial, codigo, descricao) values (1, 1, 1, 'Salario')
+/
+insert ignore into rhum_eventos (empresa, filial, codigo, descricao) values (1, 1, 2, 'INSS')
+/
+insert ignore into rhum_folha (empresa, filial, funcionario, data)
+select 1, 1, f.matricula, m.data from rhum_funcionario f, (select date '2031-03-01' data from dual union all select date '2031-04-01' from dual) m
+/
+insert ignore into rhum_folha_eventos (empresa, filial, funcionario, data, evento, referencia, vencimento, desconto)
+select 1, 1, funcionario, data, 1, 30, decode(funcionario, 101, 1000, 2000), null from rhum_folha
+/
+insert ignore into rhum_folha_eventos (empresa, filial, funcionario, data, evento, referencia, vencimento, desconto)
+select 1, 1, funcionario, data, 2, 8, null, decode(funcionario, 101, 80, 160) from rhum_folha
+/
+
+-- 043arv_notas_seed.sql
+-- Needs the columns coml_nota.tipo_nota and coml_nota_itens.descricao (and the others the
+-- invoicing report reads) in db/schema.sql.
+
+-- Two sale notes of May 2031 (one per representative) for the invoicing tree report (217).
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, repres, nat_operacao, entrada_saida, situacao, tipo_nota, valor_nota, valor_item_produto)
+values (1, 1, 217001, '1', date '2031-05-10', 2334100, 40, '5102', 'S', 0, 1, 110, 100)
+/
+insert ignore into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, descricao, qtde, preco_unitario, valor_item, valor_ipi)
+values (1, 1, 217001, '1', '1001', 'Piso 60x60', 2, 50, 100, 10)
+/
+insert ignore into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, repres, nat_operacao, entrada_saida, situacao, tipo_nota, valor_nota, valor_item_produto)
+values (1, 1, 217002, '1', date '2031-05-20', 2334100, 50, '5102', 'S', 0, 1, 200, 200)
+/
+insert ignore into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, descricao, qtde, preco_unitario, valor_item)
+values (1, 1, 217002, '1', '1002', 'Piso 45x45', 1, 200, 200)
+/

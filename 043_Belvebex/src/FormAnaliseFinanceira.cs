@@ -169,7 +169,7 @@ namespace Belvebex
 			 " order by 2";
 			Belvebex.Default.PreencherCbo(cbTipoGrafico, "codigo", "nome", sql);
 			// 4 is 'Barras', which matches the Bar type given to the three series below.
-			cbTipoGrafico.SelectedValue = 4;
+			cbTipoGrafico.SelectedValue = 4M;
 			
 			
 			// The value column is the branch number (b.filial), even though it is named
@@ -184,7 +184,7 @@ namespace Belvebex
 "select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual "+
  " order by 2";
 			Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql);
-			cbFilial.SelectedValue = -1;
+			cbFilial.SelectedValue = -1M;
 			
 			
 			sql = "select codigo, descricao "+
@@ -198,7 +198,7 @@ namespace Belvebex
 			" order by 2 ";
 
 			Belvebex.Default.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", sql);
-			cbGrupoEmpresas.SelectedValue = -1;
+			cbGrupoEmpresas.SelectedValue = -1M;
 			
 			
 			

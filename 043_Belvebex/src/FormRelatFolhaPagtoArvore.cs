@@ -99,12 +99,12 @@ namespace Belvebex
                 + " union all select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql);
             // -1 is the "all" row added by the union, so the report starts unfiltered.
-            cbFilial.SelectedValue = -1;
+            cbFilial.SelectedValue = -1M;
 
             sql = " select matricula codigo, nome||' - '||matricula nome  from rhum_funcionario  where empresa = " + _empresa
                 + " group by matricula, nome||' - '||matricula union all  select -1 codigo, 'TODOS OS FUNCIONÁRIOS' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbCliente, "codigo", "nome", sql);
-            cbCliente.SelectedValue = -1;
+            cbCliente.SelectedValue = -1M;
 
             sql = " select 1 codigo, 'Mensal' nome  from dual  union all  select 2 codigo, 'Agrupado' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbTipoRel, "codigo", "nome", sql);

@@ -63,7 +63,7 @@ namespace Belvebex
             // Selecting -1 picks the sentinel row added by the union. The value's type has to
             // match the code column the query returns, which is why some lists use -1 and others
             // "-1".
-            this.cbFilial.SelectedValue = -1;
+            this.cbFilial.SelectedValue = -1M;
 
             //Verifica se tem algum parametro para representante
             repres_parametro = this.Classe.DBRetornaValor("Select valor from sist_usuario_parametro_valor where usuario = " + BelvebexConecta.Default.CodigoUsuario + " and codigo = 94");
@@ -82,7 +82,7 @@ namespace Belvebex
 
             Belvebex.Default.PreencherCbo(this.cbRepres, "codigo", "nome", sql);
 
-            this.cbRepres.SelectedValue = -1;
+            this.cbRepres.SelectedValue = -1M;
 
             // Unlike cbRepres, the external-rep list ignores the user's parameter 94 and always
             // shows every active rep.
@@ -90,7 +90,7 @@ namespace Belvebex
 
             Belvebex.Default.PreencherCbo(this.cbRepresExterno, "codigo", "nome", sql);
 
-            this.cbRepresExterno.SelectedValue = -1;
+            this.cbRepresExterno.SelectedValue = -1M;
 
             // Region codes are text, so the sentinel here is the string '-1' and line 82 selects
             // "-1" rather than -1.
@@ -105,14 +105,14 @@ namespace Belvebex
 
             Belvebex.Default.PreencherCbo(this.cbConsideraFat, "codigo", "nome", sql);
 
-            this.cbConsideraFat.SelectedValue = 1;
+            this.cbConsideraFat.SelectedValue = 1M;
 
 
             sql = "select 1 codigo, 'Sim' nome from dual  union all select 2 codigo, 'Não' nome from dual  union all  select -1 codigo, 'Todos' nome from dual  order by 1";
 
             Belvebex.Default.PreencherCbo(this.cbNotaAvulsa, "codigo", "nome", sql);
 
-            this.cbNotaAvulsa.SelectedValue = -1;
+            this.cbNotaAvulsa.SelectedValue = -1M;
 
 
             // This list has no "all" row, so one of Sim/Não is always in effect.
@@ -120,20 +120,20 @@ namespace Belvebex
 
             Belvebex.Default.PreencherCbo(this.cbNotaDevolvida, "codigo", "nome", sql);
 
-            this.cbNotaDevolvida.SelectedValue = 1;
+            this.cbNotaDevolvida.SelectedValue = 1M;
 
 
             sql = "select 'E' codigo, 'Entradas' nome from dual  union all select 'S' codigo, 'Saidas' nome from dual  union all  select '-1' codigo, 'Todas' nome from dual  order by 1";
 
             Belvebex.Default.PreencherCbo(this.cbEntradaSaida, "codigo", "nome", sql);
 
-            this.cbEntradaSaida.SelectedValue = 'S';
+            this.cbEntradaSaida.SelectedValue = "S";
 
             sql = "select codigo, codigo||'-'||nome nome  from fisc_nota_tipo  where considerar = 'F'  union all select -1 codigo, 'Todos os tipos' nome from dual  order by 2";
 
             Belvebex.Default.PreencherCbo(this.cbTipoNota, "codigo", "nome", sql);
 
-            this.cbTipoNota.SelectedValue = -1;
+            this.cbTipoNota.SelectedValue = -1M;
 
             //Verifica se tem algum parametro para grupo
             grupo_parametro = this.Classe.DBRetornaValor("Select valor from sist_usuario_parametro_valor where usuario = " + BelvebexConecta.Default.CodigoUsuario + " and codigo = 115");
@@ -184,14 +184,14 @@ namespace Belvebex
 
             Belvebex.Default.PreencherCbo(this.cbSegmento, "codigo", "nome", sql);
 
-            this.cbSegmento.SelectedValue = -1;
+            this.cbSegmento.SelectedValue = -1M;
 
 
             sql = "select produto, desc_produto||' ('||produto||')' descricao   from v_enge_produto_cadastro  where data_inativo is null  and empresa = " + this._empresa + " and tipo_produto in ('V','S') union all select '-1' produto, 'Todos os produtos' descricao from dual  order by 2";
 
             Belvebex.Default.PreencherCbo(this.cbProduto, "produto", "descricao", sql);
 
-            this.cbProduto.SelectedValue = -1;
+            this.cbProduto.SelectedValue = "-1";
 
 
             sql = "select '0' codigo, 'Normal' nome from dual  union all select '1' codigo, 'Cancelada' nome from dual  union all select '-1' codigo, 'Todas as situações' nome from dual  order by 2";
@@ -205,35 +205,35 @@ namespace Belvebex
 
             Belvebex.Default.PreencherCbo(this.cbCidade, "codigo", "nome", sql);
 
-            this.cbCidade.SelectedValue = -1;
+            this.cbCidade.SelectedValue = -1M;
 
 
             sql = " select codigo, descricao||' ('||sigla||')' nome  from sist_estado  union all  select -1 codigo, 'Todos os estados' nome from dual  order by 2";
 
             Belvebex.Default.PreencherCbo(this.cbUFCliente, "codigo", "nome", sql);
 
-            this.cbUFCliente.SelectedValue = -1;
+            this.cbUFCliente.SelectedValue = -1M;
 
 
             sql = " select codigo, descricao nome  from sist_grupo_economico  union all  select -1 codigo, 'Todos os Grupos Econômicos' nome from dual  order by 2";
 
             Belvebex.Default.PreencherCbo(this.cbGrupoEconomico, "codigo", "nome", sql);
 
-            this.cbGrupoEconomico.SelectedValue = -1;
+            this.cbGrupoEconomico.SelectedValue = -1M;
 
 
             sql = " select codigo, decode(nome,null,nome_fantasia,nome)||' ('||codigo||')' nome  from v_coml_cliente  where baixa is null  union all  select -1 codigo, 'Todos os clientes' nome from dual  order by 2";
 
             Belvebex.Default.PreencherCbo(this.cbCliente, "codigo", "nome", sql);
 
-            this.cbCliente.SelectedValue = -1;
+            this.cbCliente.SelectedValue = -1M;
 
 
             sql = "select codigo, descricao  from sist_grupo_empresa  where empresa = " + this._empresa + " and filial = " + this._filial + " union all  select -1, 'Todos' descricao from dual  order by 2 ";
 
             Belvebex.Default.PreencherCbo(this.cbGrupoEmpresas, "codigo", "descricao", sql);
 
-            this.cbGrupoEmpresas.SelectedValue = -1;
+            this.cbGrupoEmpresas.SelectedValue = -1M;
 
             // Parameter 117 limits the product families the same way as the group and segment
             // parameters.
@@ -252,14 +252,14 @@ namespace Belvebex
 
             Belvebex.Default.PreencherCbo(this.cbFamiliaConsulta, "codigo", "nome", familia_sql);
 
-            this.cbFamiliaConsulta.SelectedValue = -1;
+            this.cbFamiliaConsulta.SelectedValue = -1M;
 
 
             string marca_sql = "select codigo, codigo||'-'||descricao nome from enge_produto_marca  where empresa = " + this._empresa + " union all select -1 codigo, 'Todas as Marcas' nome from dual  order by nome";
 
             Belvebex.Default.PreencherCbo(this.cbMarcaConsulta, "codigo", "nome", marca_sql);
 
-            this.cbMarcaConsulta.SelectedValue = -1;
+            this.cbMarcaConsulta.SelectedValue = -1M;
 
 
             // Sort handlers are attached here, once per form load. Attaching them again elsewhere
@@ -281,7 +281,7 @@ namespace Belvebex
 
             // _db is what FillGridMetaSegmento uses to read the result table, so it must exist
             // before any grid refresh runs.
-            this._db = new ClasseBelvebex.BancoDados(this.Classe.ConexaoString());
+            this._db = new BancoDados(this.Classe.ConexaoString());
         }
 
         private void AtualizaGrid()

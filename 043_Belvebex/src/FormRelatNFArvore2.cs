@@ -323,6 +323,48 @@ dsTitulos = new DataSet();
         }
 
         /// <summary>
+        /// Builds the report grids in code and docks each one into its own panel; the emission grid
+        /// is a C1FlexDataTree.
+        /// </summary>
+        private void InicializaFlex()
+        {
+            this.SuspendLayout();
+            fg = CriaGrade(new C1FlexGrid(), "fg", painelGrade);
+            fgCFOP = CriaGrade(new C1FlexGrid(), "fgCFOP", painelGradeCFOP);
+            fgEmissao = CriaGrade(new DataTree.C1FlexDataTree(), "fgEmissao", painelGradeEmissao);
+            fgProdutoNFSTIPI = CriaGrade(new C1FlexGrid(), "fgProdutoNFSTIPI", painelGradeNFProdutosSTIPI);
+            fgCliente = CriaGrade(new C1FlexGrid(), "fgCliente", painelGradeCliente);
+            fgRepresentante = CriaGrade(new C1FlexGrid(), "fgRepresentante", painelGradeRepres);
+            fgCidade = CriaGrade(new C1FlexGrid(), "fgCidade", painelGradeCidade);
+            fgCidadeProduto = CriaGrade(new C1FlexGrid(), "fgCidadeProduto", painelGradeCidadeProduto);
+            fgEstado = CriaGrade(new C1FlexGrid(), "fgEstado", painelGradeEstado);
+            fgProduto = CriaGrade(new C1FlexGrid(), "fgProduto", painelGradeProdutos);
+            fgCurvaProduto = CriaGrade(new C1FlexGrid(), "fgCurvaProduto", painelGradeCurvaProdutos);
+            fgCurvaClientes = CriaGrade(new C1FlexGrid(), "fgCurvaClientes", painelGradeCurvaClientes);
+            fgCurvaRepresentante = CriaGrade(new C1FlexGrid(), "fgCurvaRepresentante", painelGradeCurvaRepres);
+            fgCurvaFamiliaProduto = CriaGrade(new C1FlexGrid(), "fgCurvaFamiliaProduto", painelGradeFamilia);
+            fgSituacao = CriaGrade(new C1FlexGrid(), "fgSituacao", painelGradeSituacao);
+            fgTipoInsc = CriaGrade(new C1FlexGrid(), "fgTipoInsc", painelGradeTipoInsc);
+            fgCurvaSegmento = CriaGrade(new C1FlexGrid(), "fgCurvaSegmento", PainelGradeCurvaSegmento);
+            fgCurvaGrupoEconomico = CriaGrade(new C1FlexGrid(), "fgCurvaGrupoEconomico", PainelCurvaGrupoEconomico);
+            this.ResumeLayout(false);
+        }
+
+        private static T CriaGrade<T>(T grade, string nome, Control painel) where T : C1FlexGrid
+        {
+            ((ISupportInitialize)grade).BeginInit();
+            grade.BackColor = System.Drawing.SystemColors.Window;
+            grade.ColumnInfo = "10,1,0,0,0,75,Columns:";
+            grade.Name = nome;
+            grade.Styles = new CellStyleCollection("Fixed{BackColor:Control;ForeColor:ControlText;Border:Flat,1,ControlDark,Both;}\tHighlight{BackColor:Highlight;ForeColor:HighlightText;}\tSearch{BackColor:Highlight;ForeColor:HighlightText;}\tFrozen{BackColor:Beige;}\tEmptyArea{BackColor:AppWorkspace;Border:Flat,1,ControlDarkDark,Both;}\tGrandTotal{BackColor:Black;ForeColor:White;}\tSubtotal0{BackColor:ControlDarkDark;ForeColor:Black;}\tSubtotal1{BackColor:ControlDarkDark;ForeColor:Black;}\tSubtotal2{BackColor:ControlDarkDark;ForeColor:Black;}\tSubtotal3{BackColor:ControlDarkDark;ForeColor:Black;}\tSubtotal4{BackColor:ControlDarkDark;ForeColor:Black;}\tSubtotal5{BackColor:ControlDarkDark;ForeColor:Black;}\t");
+            grade.Dock = DockStyle.Fill;
+            grade.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
+            painel.Controls.Add(grade);
+            ((ISupportInitialize)grade).EndInit();
+            return grade;
+        }
+
+        /// <summary>
         /// Lazily created single instance shared by callers of Default; the FormClosed handler is
         /// attached only once, when that instance is built.
         /// </summary>

@@ -72,16 +72,17 @@ namespace DorriRia.Tests
         public static void Pesquisa()
         {
             FormProduto form = Procurar("4901");
-            Tabelas(form, "consulta_produto", "enge_produto", "admm_produto_fornecedor", "esto_estoque", "enge_produto_similar");
+            Tabelas(form, "consulta_produto", "enge_produto", "admm_produto_fornecedor", "esto_estoque", "enge_produto_similar", "v_admm_aviso");
         }
 
         [Fact]
-        public void SearchingByCodeShowsTheProductWithItsVariantsSupplierStockAndSimilars()
+        public void SearchingByCodeShowsTheProductWithItsVariantsSupplierLastPurchasesStockAndSimilars()
         {
             string[] passos = Passos("Pesquisa");
             Assert.Contains("TABELA consulta_produto 4901|Parafuso sextavado 1/4", passos);
             Assert.Contains(passos, l => l.StartsWith("TABELA enge_produto ") && l.Contains("4901.1|Parafuso sextavado 1/4 zincado"));
             Assert.Contains(passos, l => l.StartsWith("TABELA admm_produto_fornecedor ") && l.Contains("4900100") && l.Contains("FS-14"));
+            Assert.Contains("TABELA v_admm_aviso 4901|1234|100,000", passos);
             Assert.Contains(passos, l => l.StartsWith("TABELA esto_estoque 100,0000"));
             Assert.Contains(passos, l => l.StartsWith("TABELA enge_produto_similar ") && l.Contains("4902"));
         }
@@ -184,6 +185,19 @@ namespace DorriRia.Tests
         {
             Assert.Equal(new[] { "MSG CFOP não cadastrado, cadastrar primeiro no programa 195." },
                 Passos("Cfop").Where(l => l.Contains("CFOP")));
+        }
+
+        public static void CodigoBarras()
+        {
+            FormProduto form = Procurar("4901");
+            Cena.Campo<TextBox>(form, "prodCodigoBarrasEAN13").Text = "7890000049025";
+        }
+
+        [Fact]
+        public void ABarcodeOfAnotherProductIsWarnedOf()
+        {
+            Executar("update enge_produto_mestre set codigo_barra = '7890000049025' where empresa = 1 and codigo = '4902'");
+            Assert.Contains("MSG Código de barras já informado no produto: 4902", Passos("CodigoBarras"));
         }
     }
 }

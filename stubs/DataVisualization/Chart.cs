@@ -12,7 +12,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
     {
         public Collection<ChartArea> ChartAreas { get; } = new Collection<ChartArea>();
         public Collection<Legend> Legends { get; } = new Collection<Legend>();
-        public Collection<Series> Series { get; } = new Collection<Series>();
+        public SeriesCollection Series { get; } = new SeriesCollection();
         public object DataSource { get; set; }
 
         public Chart()
@@ -25,7 +25,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         public void EndInit() { }
 
-        /// <summary>Reads each row of the data source into the series: X from XValueMember, Y from YValueMembers.</summary>
+        /// <summary>Reads each row of the data source into the series: X from XValueMember (else the row's number), Y from YValueMembers.</summary>
         public void DataBind()
         {
             DataView view = DataSource as DataView ?? (DataSource as DataTable)?.DefaultView;
@@ -37,7 +37,8 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 foreach (DataRowView row in view)
                 {
                     object y = row[series.YValueMembers];
-                    series.Points.Add(new DataPoint(Convert.ToString(row[series.XValueMember]),
+                    // A series with no X member numbers its points from 1, as the chart does.
+                    series.Points.Add(new DataPoint(series.XValueMember == "" ? Convert.ToString(series.Points.Count + 1) : Convert.ToString(row[series.XValueMember]),
                         y == DBNull.Value ? 0 : Convert.ToDouble(y)));
                 }
             }

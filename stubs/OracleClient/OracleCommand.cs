@@ -148,7 +148,7 @@ namespace System.Data.OracleClient
                     if (!IsOut(p))
                         command.Parameters.AddWithValue("@" + p.BindName, ToServer(p));
             }
-            command.CommandText = OracleSql.DeleteFrom(text.ToString());
+            command.CommandText = OracleSql.ReservedAliases(OracleSql.DeleteFrom(text.ToString()));
             return command;
         }
 

@@ -60,6 +60,12 @@ namespace System.Data.OracleClient
             return result.ToString();
         }
 
+        /// <summary>A column alias that Oracle allows and MariaDB reserves (ssl), quoted.</summary>
+        public static string ReservedAliases(string sql)
+        {
+            return sql == null ? null : Regex.Replace(sql, @"(?<=[\w)]\s+)ssl(?=\s*(,|from\b))", "`ssl`", RegexOptions.IgnoreCase);
+        }
+
         /// <summary>Oracle's "DELETE table WHERE ...", without FROM, which MariaDB needs.</summary>
         public static string DeleteFrom(string sql)
         {
@@ -229,6 +235,18 @@ namespace System.Data.OracleClient
                     string text = sql.Substring(i, skip - i);
                     if (Regex.IsMatch(text, @"^'\d{1,2}/\d{1,2}/\d{4}'$") && Regex.IsMatch(result.ToString(), @"(\bbetween|\band|[=<>])\s*$", RegexOptions.IgnoreCase))
                         text = "str_to_date(" + text + ", '%d/%m/%Y')";
+                    // So is a day written before a month: '01/'||TO_CHAR(x, 'mm/yyyy').
+                    Match mes = Regex.Match(sql.Substring(skip), @"^\s*\|\|\s*to_char\s*(?=\()", RegexOptions.IgnoreCase);
+                    if (mes.Success && Regex.IsMatch(text, @"^'\d{1,2}/'$") && Regex.IsMatch(result.ToString(), @"(\bbetween|\band|[=<>])\s*$", RegexOptions.IgnoreCase))
+                    {
+                        Arguments(sql, skip + mes.Length, out int fim);
+                        if (fim > 0)
+                        {
+                            result.Append("str_to_date(" + text + "||" + RewriteFunctions("to_char" + sql.Substring(skip + mes.Length, fim + 1 - skip - mes.Length), bareFunctions) + ", '%d/%m/%Y')");
+                            i = fim + 1;
+                            continue;
+                        }
+                    }
                     // Oracle ends a line at "--"; MariaDB only at "-- " ("--a.x" is minus minus a.x).
                     if (text.StartsWith("--", StringComparison.Ordinal))
                         text = "-- " + text.Substring(2);

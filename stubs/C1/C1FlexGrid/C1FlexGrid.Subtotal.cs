@@ -122,6 +122,9 @@ namespace C1.Win.C1FlexGrid
 
         public void AutoSizeCols() => AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells);
 
+        /// <summary>Sizes the columns to their contents (all rows measured, not only the first ones).</summary>
+        public void AutoSizeCols(int linhas) => AutoSizeCols();
+
         public void BeginInit() => ((ISupportInitialize)this).BeginInit();
 
         public void EndInit() => ((ISupportInitialize)this).EndInit();

@@ -156,7 +156,13 @@ namespace C1.Win.C1FlexGrid
         {
             var linha = base.Rows[row - Rows.Fixed];
             if (!(linha.Cells[col] is DataGridViewCheckBoxCell))
+            {
+                // Mono's cell collection inserts on this set instead of replacing: the old cell goes.
+                int antes = linha.Cells.Count;
                 linha.Cells[col] = new DataGridViewCheckBoxCell();
+                if (linha.Cells.Count > antes)
+                    linha.Cells.RemoveAt(col + 1);
+            }
             linha.Cells[col].Value = check == CheckEnum.Checked || check == CheckEnum.TSChecked;
         }
 

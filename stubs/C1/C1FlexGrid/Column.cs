@@ -74,5 +74,17 @@ namespace C1.Win.C1FlexGrid
             get => coluna.Visible;
             set => coluna.Visible = value;
         }
+
+        /// <summary>The column's name (its data source column's name when bound).</summary>
+        public string Name => coluna.Name;
+
+        /// <summary>The values' display texts, kept as set.</summary>
+        public System.Collections.IDictionary DataMap { get; set; }
+
+        /// <summary>How the cells' text is aligned, kept as set.</summary>
+        public TextAlignEnum TextAlign { get; set; }
+
+        /// <summary>Shows the column at that position.</summary>
+        public void Move(int index) => coluna.DisplayIndex = index;
     }
 }

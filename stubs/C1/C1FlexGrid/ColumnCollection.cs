@@ -26,6 +26,12 @@ namespace C1.Win.C1FlexGrid
 
         public Column this[int index] => new Column(grid.Columns[index]);
 
+        public System.Collections.Generic.IEnumerator<Column> GetEnumerator()
+        {
+            foreach (DataGridViewColumn coluna in grid.Columns)
+                yield return new Column(coluna);
+        }
+
         /// <summary>The column of that name (a data source's column name), in any case.</summary>
         public Column this[string name] => new Column(grid.Columns[name]
             ?? System.Linq.Enumerable.FirstOrDefault(System.Linq.Enumerable.Cast<DataGridViewColumn>(grid.Columns),
