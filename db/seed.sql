@@ -1593,8 +1593,8 @@ insert ignore into sist_perfil_programas (perfil, programa, data_permissao, logi
 -- 043 FormAnaliseFinanceira (294): a receipt of 500 and a payment of 200 (on cost account 11)
 -- made today, so the analysis has a month with both.
 
-insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, nota_fiscal, serie, pedido, cliente, repres, situacao)
-values (1, 1, 'AF-R1', sysdate, sysdate, 500, 0, 77, '1', 1, 10, 40, 2)
+insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, nota_fiscal, serie, cliente, situacao)
+values (1, 1, 'AF-R1', sysdate, sysdate, 500, 0, 77, '1', 10, 2)
 /
 insert ignore into crec_titulo_pagto (empresa, filial, titulo, cliente, data_baixa, data_sistema, valor_titulo, valor_pago, historico, filial_conta, conta)
 select 1, 1, 'AF-R1', 10, sysdate, sysdate, 500, 500, 'Recebimento AF-R1', 1, '1' from dual
@@ -1613,7 +1613,7 @@ select 1, 1, 'AF-P1', sysdate, sysdate, 200, 'Pagamento AF-P1', 20, 1, 1 from du
 
 -- 048b_seed.sql
 -- The customer of the NF-e sender's notes 101 and 102 (048), with the address its DANFE mail goes to.
-insert ignore into sist_correntista (codigo, nome, nome_fantasia, cpf_cnpj) values (1, 'CLIENTE TESTE LTDA', 'CLIENTE TESTE', '11222333000181')
+insert ignore into sist_correntista (codigo, nome, nome_fantasia, cpf_cnpj, cidade) values (1, 'CLIENTE TESTE LTDA', 'CLIENTE TESTE', '11222333000181', 3550308)
 /
 insert ignore into coml_cliente (codigo, email_nfe) values (1, 'cliente@example.com')
 /
