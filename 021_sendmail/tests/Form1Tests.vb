@@ -113,9 +113,14 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub Selecionar_PoeOArquivoEscolhidoNoAnexo()
-        Dim anexo1 = Path.GetTempFileName()
-        Dim anexo2 = Path.GetTempFileName()
+        ' The dialog opens on a folder of its own: Mono's file list fails to draw a folder of hundreds of files.
+        Dim pasta = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim anexo1 = Path.Combine(pasta, "anexo1.pdf")
+        Dim anexo2 = Path.Combine(pasta, "anexo2.pdf")
+        File.WriteAllText(anexo1, "1")
+        File.WriteAllText(anexo2, "2")
         Using f As New Form1()
+            f.OFD.InitialDirectory = pasta
             f.Show()
             Escolhe(f.Button2, anexo1)
             Escolhe(f.Button3, anexo2)
