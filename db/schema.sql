@@ -2270,6 +2270,12 @@ create table coml_pedido (
   lib_credito date,
   tipo_venda varchar2(1),
   login number(10),
+  op varchar2(20),
+  inicio_producao date,
+  previsao_coleta date,
+  data_coleta date,
+  transp number(10),
+  obs_frete varchar2(4000),
   primary key (empresa, filial, pedido)
 )
 /
@@ -2743,7 +2749,8 @@ create table coml_pedido_itens (
   liberado varchar2(1),
   lote_estoque varchar2(20),
   lote_validade date,
-  filial_estoque number(10)
+  filial_estoque number(10),
+  ordem_producao varchar2(20)
 )
 /
 

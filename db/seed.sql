@@ -1664,3 +1664,21 @@ values (1, 1, 217002, '1', date '2031-05-20', 2334100, 50, '5102', 'S', 0, 1, 20
 insert ignore into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, descricao, qtde, preco_unitario, valor_item)
 values (1, 1, 217002, '1', '1002', 'Piso 45x45', 1, 200, 200)
 /
+
+-- 043est2_seed.sql
+-- An order for production: schedule OP43, carried by supplier 20, a white paint of 30 x 20.
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao, cor, comprimento, largura)
+values (1, 'E43OP', 'E43A', 'Tinta acrílica branca sob medida', 'BR', '30', '20')
+/
+insert ignore into coml_pedido (empresa, filial, pedido, cliente, emissao, situacao, transp, op, inicio_producao, previsao_coleta, valor_frete, obs, obs_frete)
+values (1, 1, 4390, 10, trunc(sysdate) - interval 2 day, 0, 20, 'OP43', trunc(sysdate), trunc(sysdate) + interval 5 day, 150, 'Entregar pela manhã', 'FOB')
+/
+insert ignore into coml_pedido_itens (empresa, filial, pedido, produto, qtde, unidade_venda, descricao, ordem_producao, obs)
+values (1, 1, 4390, 'E43OP', 3, 'LT', 'Tinta branca sob medida', '4390-1', 'Embalar em caixa')
+/
+-- A product of no family and no lot control, with no stock yet, for the stock movement entry.
+insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, unidade_uso, grupo, sub_grupo, controla_lote, pilha)
+values (1, 'E43M', 'Massa corrida', 'V', 'LT', '43', '1', 'N', 43)
+/
+insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, 'E43MV', 'E43M', 'Massa corrida 25kg')
+/

@@ -110,7 +110,7 @@ namespace Belvebex.Estoque.Tests
                 if (Privado(f, "msgbox_text") is string texto)
                 {
                     Mensagens.Add(texto);
-                    Button sim = Sim ? f.Controls.OfType<Button>().FirstOrDefault(b => b.DialogResult == DialogResult.Yes) : null;
+                    Button sim = Sim ? f.Controls.OfType<Button>().FirstOrDefault(b => b.Text.Replace("&", "") == "Yes") : null;
                     if (sim != null)
                         sim.PerformClick();
                     else
