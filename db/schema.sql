@@ -5046,7 +5046,7 @@ create or replace package body pkgEstoque as
     values (p_empresa, p_filial, v_seq, p_produto, p_estoque, p_local_estoque, p_operacao, v_tipo, to_date(p_data, 'DD/MM/YYYY'),
       sysdate, p_qtde, v_saldo, decode(v_tipo, 'E', p_qtde, 0), decode(v_tipo, 'E', round(p_qtde * v_custo, 2), 0),
       decode(v_tipo, 'S', p_qtde, 0), decode(v_tipo, 'S', round(p_qtde * v_custo, 2), 0), v_saldo + v_sinal * p_qtde,
-      v_valor_saldo + v_sinal * round(p_qtde * v_custo, 2), p_docto, p_login, f_sist_ip, p_obs, p_local_consumo, p_lote,
+      v_valor_saldo + v_sinal * round(p_qtde * v_custo, 2), p_docto, p_login, f_sist_ip(), p_obs, p_local_consumo, p_lote,
       decode(p_lote, null, null, p_filial), to_date(p_fabricacao, 'DD/MM/YYYY'), to_date(p_validade, 'DD/MM/YYYY'),
       nullif(p_fornecedor, -1));
   end;
