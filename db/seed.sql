@@ -871,8 +871,8 @@ insert ignore into cust_plano_contas (empresa, codigo, titulo) values (1, 4301, 
 /
 
 insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, unidade_uso, grupo, sub_grupo, familia_produto, marca,
-  estoque_minimo, estoque_maximo, conta_custo, conta_ativo, classif_fiscal, controla_lote, pilha)
-values (1, 'E43A', 'Tinta acrílica', 'V', 'LT', '43', '1', 43, 43, 100, 500, 4301, 1143, '3209.10.10', 'N', 43)
+  estoque_minimo, estoque_maximo, conta_custo, conta_ativo, classif_fiscal, controla_lote, pilha, unidade, perc_ipi_venda)
+values (1, 'E43A', 'Tinta acrílica', 'V', 'LT', '43', '1', 43, 43, 100, 500, 4301, 1143, '3209.10.10', 'N', 43, 'LT', 0)
 /
 insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto, unidade_uso, grupo, sub_grupo, familia_produto, marca,
   estoque_minimo, estoque_maximo, conta_custo, conta_ativo, classif_fiscal, controla_lote, pilha)
