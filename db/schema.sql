@@ -2109,6 +2109,8 @@ create table cust_plano_contas (
   conta_pai number(10),
   nivel number(15,4),
   receita_despesa varchar2(1),
+  setor number(10),
+  tipo_dre number(2),
   primary key (empresa, codigo)
 )
 /
@@ -2276,6 +2278,11 @@ create table coml_pedido (
   data_coleta date,
   transp number(10),
   obs_frete varchar2(4000),
+  pneu varchar2(1),
+  programa number(10),
+  perc_desconto number(5,2) default 0,
+  pedido_cliente varchar2(20),
+  conveniada number(10),
   primary key (empresa, filial, pedido)
 )
 /
@@ -2581,7 +2588,9 @@ create table crec_titulo_pagto (
   titulo_permuta varchar2(100),
   filial_lote number(5),
   lote_contabil number(10),
-  lote_baixa number(10)
+  lote_baixa number(10),
+  repres number(10),
+  cartorio number
 )
 /
 
@@ -2687,7 +2696,8 @@ create table coml_nota (
   perc_comissao_2 number(7,2),
   tipo_sos number(5),
   pre_nota number(10),
-  vendedor_externo number(10)
+  vendedor_externo number(10),
+  sos number(5,2)
 )
 /
 
@@ -2832,9 +2842,14 @@ select p.produto, p.empresa, p.descricao desc_produto, m.unidade, m.classif_fisc
    and m.codigo = p.produto_mestre
 /
 
--- A payment of a receivable title, with the title's representative.
+-- A payment of a receivable title, with its representative, else the title's.
 create or replace view v_crec_titulo_pagto as
-select p.*, t.repres
+select p.empresa, p.filial, p.titulo, p.cliente, p.data_baixa, p.comissao_2, p.base_comissao,
+       p.data_sistema, p.tipo_baixa, p.valor_titulo, p.juros, p.descontos, p.despesas, p.login,
+       p.banco_cobranca, p.data_comissao, p.valor_moeda_no_pagto, p.perc_comissao_externo_fat,
+       p.conta, p.data_contabil, p.lote_controle, p.titulo_comissao, p.valor_pago, p.valor_cartorio,
+       p.multa, p.historico, p.filial_conta, p.credito, p.titulo_permuta, p.filial_lote,
+       p.lote_contabil, p.lote_baixa, p.cartorio, nvl(p.repres, t.repres) repres
   from crec_titulo_pagto p, crec_titulo t
  where t.empresa = p.empresa and t.filial = p.filial and t.titulo = p.titulo
 /
@@ -3221,6 +3236,20 @@ create table cpag_movto_conta (
   tipo_movto number(3),
   realizado_banco varchar2(1),
   docto varchar2(20),
+  conta_contabil number,
+  titulo varchar2(100),
+  conta_custo number(10),
+  dep_um_dia date,
+  data_contabil date,
+  estorno varchar2(1),
+  usuario_estorno number(10),
+  filial_pedido number(5),
+  pedido varchar2(100),
+  nota_saida number(10),
+  filial_chamada number(5),
+  chamada number(10),
+  tipo_baixa number(5),
+  pdv_sequencial number(10),
   primary key (empresa, filial, codigo)
 )
 /
@@ -3355,7 +3384,8 @@ create table cpag_titulo_pagto (
   titulo_permuta varchar2(100),
   filial_lote number(5),
   lote_contabil number(10),
-  lote_baixa number(10)
+  lote_baixa number(10),
+  cartorio number
 )
 /
 
@@ -4371,7 +4401,7 @@ create or replace package body pkgNFE as
 
   procedure nfe_notas_intervalo_dpec(p_empresa number, p_filial number, p_nota_inicial number, p_nota_final number, p_serie varchar2, p_lote number) as
   begin
-    select c.nota_fiscal, c.serie, c.cliente, c.emissao
+    select c.nota_fiscal, c.serie, c.cliente, c.emissao, c.chave_nfe
       from coml_nota c
      where c.empresa = p_empresa and c.filial = p_filial and c.serie = p_serie
        and ((p_lote = 0 and c.nota_fiscal between p_nota_inicial and p_nota_final
@@ -5110,6 +5140,34 @@ create or replace package pkgBELVEBEX as
   procedure admm_produto_fornecedor(p_empresa number, p_filial number, p_produto varchar2, p_fornecedor number,
     p_ultima_atualizacao out date, p_aviso out number, p_nota_serie out varchar2, p_data_ultima_compra out varchar2,
     p_valor_ultima_compra out number);
+  -- 043 FormFluxoCaixa (added by the cash screens): the cash flow, model 1 (cur_fluxo: empresa, filial,
+  -- fantasia, conta, desc_conta, titulo, descricao, vencto, credito, debito, tipo_conta, cod_cheque) in
+  -- due-date order: the forecasts (tipo_conta 1), the open receivables (2) and the open payables (3)
+  -- due in the period, of one branch or all (-1); an account (else -1) keeps its forecasts only.
+  procedure Fluxo_modelo_1(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial date,
+                           p_data_final date, p_conta number);
+  -- 043pd: CancelaPedido, ReabrePedido (FormPedidoLoja, FormPedidoVarejo, FormPedidoDelivery).
+  -- Cancels an order (situacao 1) or opens it again (situacao 0); p_controle_retorno 0 when done,
+  -- 1 with p_mensagem when there is no such order.
+  procedure CancelaPedido(p_empresa number, p_filial number, p_pedido varchar2, p_login number,
+    p_mensagem out varchar2, p_controle_retorno out number);
+  procedure ReabrePedido(p_empresa number, p_filial number, p_pedido varchar2, p_login number,
+    p_mensagem out varchar2, p_controle_retorno out number);
+  -- 043pd: belvebex_consulta_pedido(_itens) (FormPedidoLoja, FormPedidoVarejo, FormPedidoDelivery).
+  -- An order's header with its customer (cursor_pedido); data_faturar is its first title's due
+  -- date, else its issue date.
+  procedure belvebex_consulta_pedido(p_empresa number, p_filial number, p_pedido varchar2);
+  -- An order's items in sequence (cursor_pedido).
+  procedure belvebex_consulta_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2);
+  -- 043pd: Dorriria_pedido (FormPedidoLoja, FormPedidoVarejo, FormPedidoDelivery).
+  -- A product as an order item (cursor_produto): its price in the price table p_tabela_preco, cost,
+  -- stock and weights; situacao_retorno 1 = no such product, 3 = no price, else 0.
+  procedure Dorriria_pedido(p_empresa number, p_filial number, p_produto varchar2, p_repres number,
+    p_tabela_preco number, p_tipo_pedido number, p_cliente number);
+  -- 043pd: Belvebex_clientes (FormPedidoLoja, FormPedidoVarejo, FormPedidoDelivery).
+  -- A customer by code (p_cliente), or by CPF/CNPJ when p_cliente is -1, with its sales terms
+  -- (cursor_cliente): credito 1 = one title overdue, 2 = more than one.
+  procedure Belvebex_clientes(p_empresa number, p_filial number, p_cliente number, p_cpf_cnpj varchar2);
 end;
 /
 
@@ -5267,6 +5325,116 @@ create or replace package body pkgBELVEBEX as
       into p_nota_serie, p_data_ultima_compra, p_valor_ultima_compra
       from v_admm_aviso
      where empresa = p_empresa and filial = p_filial and aviso = p_aviso and produto = p_produto;
+  end;
+  -- 043 FormFluxoCaixa (added by the cash screens).
+  procedure Fluxo_modelo_1(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial date,
+                           p_data_final date, p_conta number) as
+  begin
+    select m.* from (
+      select a.empresa, a.filial, e.fantasia, a.conta, c.nome desc_conta, cast(a.codigo as char(20)) titulo, a.descricao,
+             a.vencto, nvl(a.credito, 0) credito, nvl(a.debito, 0) debito, 1 tipo_conta, null cod_cheque
+        from finc_fluxo_caixa_previsao a
+        left join cont_conta_banco c on c.empresa = a.empresa and c.filial = a.filial and c.codigo = a.conta
+        left join sist_empresa e on e.empresa = a.empresa and e.filial = a.filial
+       where a.empresa = p_empresa and (p_filial_escolhida = -1 or a.filial = p_filial_escolhida)
+         and (p_conta = -1 or a.conta = p_conta) and date(a.vencto) between p_data_inicial and p_data_final
+      union all
+      select t.empresa, t.filial, e.fantasia, null, 'Contas a receber', t.titulo, c.nome, t.vencto, t.saldo, 0, 2, null
+        from crec_titulo t
+        join v_coml_cliente c on c.codigo = t.cliente
+        left join sist_empresa e on e.empresa = t.empresa and e.filial = t.filial
+       where t.empresa = p_empresa and (p_filial_escolhida = -1 or t.filial = p_filial_escolhida) and p_conta = -1
+         and t.saldo > 0 and date(t.vencto) between p_data_inicial and p_data_final
+      union all
+      select t.empresa, t.filial, e.fantasia, null, 'Contas a pagar', t.titulo, f.nome, t.vencto, 0, t.saldo, 3, null
+        from cpag_titulo t
+        join v_cpag_fornecedor f on f.codigo = t.fornecedor
+        left join sist_empresa e on e.empresa = t.empresa and e.filial = t.filial
+       where t.empresa = p_empresa and (p_filial_escolhida = -1 or t.filial = p_filial_escolhida) and p_conta = -1
+         and t.saldo > 0 and date(t.vencto) between p_data_inicial and p_data_final) m
+     order by m.vencto, m.tipo_conta, m.titulo;
+  end;
+  -- 043pd: CancelaPedido, ReabrePedido.
+  procedure CancelaPedido(p_empresa number, p_filial number, p_pedido varchar2, p_login number,
+    p_mensagem out varchar2, p_controle_retorno out number) as
+  begin
+    update coml_pedido set situacao = 1, data_canc = sysdate, usuario_ultima_atualizacao = p_login
+     where empresa = p_empresa and filial = p_filial and pedido = p_pedido;
+    if sql%rowcount = 0 then
+      p_mensagem := 'Pedido não encontrado';
+      p_controle_retorno := 1;
+    else
+      p_mensagem := 'Pedido cancelado';
+      p_controle_retorno := 0;
+    end if;
+  end;
+  procedure ReabrePedido(p_empresa number, p_filial number, p_pedido varchar2, p_login number,
+    p_mensagem out varchar2, p_controle_retorno out number) as
+  begin
+    update coml_pedido set situacao = 0, data_canc = null, usuario_ultima_atualizacao = p_login
+     where empresa = p_empresa and filial = p_filial and pedido = p_pedido;
+    if sql%rowcount = 0 then
+      p_mensagem := 'Pedido não encontrado';
+      p_controle_retorno := 1;
+    else
+      p_mensagem := 'Pedido reaberto';
+      p_controle_retorno := 0;
+    end if;
+  end;
+  -- 043pd: belvebex_consulta_pedido(_itens).
+  procedure belvebex_consulta_pedido(p_empresa number, p_filial number, p_pedido varchar2) as
+  begin
+    select a.filial, a.pedido, a.emissao, nvl(a.situacao, 0) situacao, nvl(a.tipo_pedido, 0) tipo_pedido, a.cliente,
+           c.nome, c.cpf_cnpj, c.insc_estadual, c.endereco, c.numero, c.complemento, c.bairro, c.cidade, c.cep, c.e_mail,
+           c.ddd_fone, c.fone, a.repres, a.condicao_pagto forma_pagamento, c.prazo_pagto prazo, nvl(c.tabela_preco, 0) tabela_preco,
+           (select count(*) from crec_titulo t where t.empresa = a.empresa and t.filial = a.filial and t.pedido = a.pedido) parcelas_titulo,
+           nvl((select min(t.vencto) from crec_titulo t where t.empresa = a.empresa and t.filial = a.filial and t.pedido = a.pedido),
+               a.emissao) data_faturar,
+           null faturar, decode(nvl(a.valor, 0), 0, 0, round(nvl(a.desconto, 0) * 100 * power(a.valor + nvl(a.desconto, 0), -1), 2)) perc_desconto,
+           a.obs, a.cupom_fiscal, a.mesa
+      from coml_pedido a, v_coml_cliente c
+     where a.empresa = p_empresa and a.filial = p_filial and a.pedido = p_pedido and c.codigo = a.cliente;
+  end;
+  procedure belvebex_consulta_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2) as
+  begin
+    select i.sequencia, i.produto, nvl(i.descricao, p.desc_produto) descricao, nvl(i.unidade, p.unidade) unidade_uso, i.qtde,
+           i.preco_unitario, i.valor_item, i.perc_desconto, i.perc_icms, i.perc_ipi, i.valor_custo,
+           nvl(i.valor_origem, i.preco_unitario) valor_origem, i.lote_estoque, i.lote_validade, null lote_fabricacao,
+           null ordem_compra, null item_compra, null pontos, null pontos_kit
+      from coml_pedido_itens i
+      left join v_enge_produto_cadastro p on p.empresa = i.empresa and p.produto = i.produto
+     where i.empresa = p_empresa and i.filial = p_filial and i.pedido = p_pedido
+     order by i.sequencia;
+  end;
+  -- 043pd: Dorriria_pedido.
+  procedure Dorriria_pedido(p_empresa number, p_filial number, p_produto varchar2, p_repres number,
+    p_tabela_preco number, p_tipo_pedido number, p_cliente number) as
+  begin
+    select a.produto, a.desc_produto, a.unidade, f_cust_preco_venda(p_empresa, p_filial, a.produto, p_tabela_preco) preco_produto,
+           0 perc_icms, nvl(m.perc_ipi_venda, 0) perc_ipi, f_cust_preco_custo(p_empresa, p_filial, a.produto) valor_custo,
+           f_esto_qtde_estoque(p_empresa, p_filial, a.produto, null) qtde_em_estoque,
+           decode(nvl(a.controla_estoque, 'N'), 'S', 'N', 'S') permite_venda_sem_estoque,
+           a.peso_bruto, a.peso_liquido, p_filial filial_estoque,
+           case when a.produto is null then 1
+                when f_cust_preco_venda(p_empresa, p_filial, a.produto, p_tabela_preco) <= 0 then 3
+                else 0 end situacao_retorno
+      from (select 1 x) d
+      left join v_enge_produto_cadastro a on a.empresa = p_empresa and a.produto = p_produto
+      left join enge_produto_mestre m on m.empresa = a.empresa and m.codigo = a.produto_mestre;
+  end;
+  -- 043pd: Belvebex_clientes.
+  procedure Belvebex_clientes(p_empresa number, p_filial number, p_cliente number, p_cpf_cnpj varchar2) as
+  begin
+    select c.codigo, c.nome, c.nome_fantasia, c.endereco, c.numero, c.complemento, c.bairro, c.cidade, c.cep,
+           c.cpf_cnpj, c.insc_estadual, c.e_mail, c.ddd_fone, c.fone, c.comissao, c.repres, c.vendedor_externo,
+           c.condicao_pagto, c.prazo_pagto, c.sos, c.tabela_preco,
+           nvl(c.limite_credito, 0) - (select nvl(sum(t.saldo), 0) from crec_titulo t
+                                        where t.empresa = p_empresa and t.cliente = c.codigo and t.saldo > 0) limite_disponivel,
+           (select case when count(*) = 0 then 0 when count(*) = 1 then 1 else 2 end from crec_titulo t
+             where t.empresa = p_empresa and t.cliente = c.codigo and t.saldo > 0 and t.vencto < trunc(sysdate)) credito
+      from v_coml_cliente c
+     where (p_cliente <> -1 and c.codigo = p_cliente)
+        or (p_cliente = -1 and c.cpf_cnpj = p_cpf_cnpj);
   end;
 end;
 /
@@ -5667,6 +5835,8 @@ create table crec_cheque_titulo_pago (
 create table crec_tipo_baixa (
   codigo number(5) not null,
   descricao varchar2(100),
+  contabiliza varchar2(1),
+  movto_banco varchar2(1),
   primary key (codigo)
 )
 /
@@ -5863,7 +6033,7 @@ create table sist_credenciada_restricao (
 /
 
 create or replace view v_coml_conveniada as
-select a.*, b.nome, b.cpf_cnpj, b.bloqueado
+select a.*, b.nome, b.cpf_cnpj, b.bloqueado, b.baixa
   from coml_conveniada a, sist_correntista b
  where a.codigo = b.codigo
 /

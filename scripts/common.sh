@@ -98,7 +98,8 @@ load_db() {
            grant all on *.* to belvebex@'%'; grant all on *.* to belvebex@'localhost';" || return 1
     # BELVEBEX_PENDING, where set, picks the parts whose pending SQL is loaded (globs on NNN).
     local f sel schemas="" seeds=""
-    for sel in ${BELVEBEX_PENDING:-*}; do
+    for sel in ${BELVEBEX_PENDING:-ALL}; do
+        [ "$sel" = ALL ] && sel='*'
         schemas="$schemas $(ls "$ROOT"/db/pending/${sel}_*schema*.sql 2>/dev/null)"
         seeds="$seeds $(ls "$ROOT"/db/pending/${sel}_*seed*.sql 2>/dev/null)"
     done

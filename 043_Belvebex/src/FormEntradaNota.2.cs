@@ -18,6 +18,42 @@ namespace Belvebex
             base.Dispose(disposing);
         }
 
+        /// <summary>Takes the company, branch and session of the login, as the other screens do.</summary>
+        private void FormEntradaNota_Load(object sender, EventArgs e)
+        {
+            _empresa = BelvebexConecta.Default.CodigoEmpresa;
+            _filial = BelvebexConecta.Default.CodigoFilial;
+            Sessao = BelvebexConecta.Default.Sessao;
+            Classe.Sessao = Sessao;
+            descricaoPrograma = Belvebex.Default.DescricaoPrograma;
+            Text = descricaoPrograma;
+        }
+
+        // The designer wires these handlers, whose code was lost and can't be worked out from the
+        // files: the invoice entry's search, item, save and close steps do nothing until it is found.
+        private void FormEntradaNota_KeyDown(object sender, KeyEventArgs e) { }
+        private void FormEntradaNota_MaximumSizeChanged(object sender, EventArgs e) { }
+        private void FormEntradaNota_Shown(object sender, EventArgs e) { }
+        private void FormEntradaNota_SizeChanged(object sender, EventArgs e) { }
+        private void btAddProduto_Click(object sender, EventArgs e) { }
+        private void btCancelar_Click(object sender, EventArgs e) { }
+        private void btConsultaProduto_Click(object sender, EventArgs e) { }
+        private void btConsultarfornecedor_Click(object sender, EventArgs e) { }
+        private void btFinalizar_Click(object sender, EventArgs e) { }
+        private void btGravar_Click(object sender, EventArgs e) { }
+        private void btImprimir_Click(object sender, EventArgs e) { }
+        private void btNovonota_Click(object sender, EventArgs e) { }
+        private void bt_reabrir_Click(object sender, EventArgs e) { }
+        private void button3_Click(object sender, EventArgs e) { }
+        private void pdCPFCNPJ_KeyPress(object sender, KeyPressEventArgs e) { }
+        private void pdCPFCNPJ_Validating(object sender, System.ComponentModel.CancelEventArgs e) { }
+        private void pdDescontoItem_Validating(object sender, System.ComponentModel.CancelEventArgs e) { }
+        private void pdDesconto_Validating(object sender, System.ComponentModel.CancelEventArgs e) { }
+        private void pdPercDesconto_Validating(object sender, System.ComponentModel.CancelEventArgs e) { }
+        private void pdPrecoUnitario_Validating(object sender, System.ComponentModel.CancelEventArgs e) { }
+        private void pdProduto_Validating(object sender, System.ComponentModel.CancelEventArgs e) { }
+        private void pdQtde_Validating(object sender, System.ComponentModel.CancelEventArgs e) { }
+
         private void btBoleto_Click(object sender, EventArgs e)
         {
             FormGrade pesq = new FormGrade();

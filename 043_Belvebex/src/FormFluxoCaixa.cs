@@ -100,10 +100,10 @@ namespace Belvebex
             Text = tituloPrograma + " - " + c;
             // The period defaults to the current month: from the first day to the day before the
             // first of next month. For example, February of a leap year ends on the 29th.
-            DataInicial_2.Text = Convert.ToString(new DateTime(DateTime.Now.Year, DateTime.Now.Month, (1)));
-            DataInicial_1.Text = DataInicial_2.Text;
-            DataFinal_2.Text = Convert.ToString(new DateTime(DateTime.Now.Year, DateTime.Now.Month, 1).AddMonths(1).AddDays(-1));
-            DataFinal_1.Text = DataFinal_2.Text;
+            DataInicial_2.Value = new DateTime(DateTime.Now.Year, DateTime.Now.Month, (1));
+            DataInicial_1.Value = DataInicial_2.Value;
+            DataFinal_2.Value = new DateTime(DateTime.Now.Year, DateTime.Now.Month, 1).AddMonths(1).AddDays(-1);
+            DataFinal_1.Value = DataFinal_2.Value;
             // The union adds a -1 "Todas as contas" entry. Selecting -1 below makes "all accounts"
             // the default.
             string sql = "select codigo codigo, nome||' Agência: '||agencia||'-'||digito_agencia||' Conta: '||conta_corrente||'-'||digito_conta||' Código: ('||codigo||')' nome from cont_conta_banco " +
@@ -128,11 +128,11 @@ namespace Belvebex
             Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql);
             Belvebex.Default.PreencherCbo(cbFilial_2, "codigo_empresa", "nome_empresa", sql);
 
-            cbConta.SelectedValue = -1;
-            cbFilial.SelectedValue = -1;
+            cbConta.SelectedValue = -1M;
+            cbFilial.SelectedValue = -1M;
 
-            cbConta_2.SelectedValue = -1;
-            cbFilial_2.SelectedValue = -1;
+            cbConta_2.SelectedValue = -1M;
+            cbFilial_2.SelectedValue = -1M;
 
             _flex = new C1.Win.C1FlexGrid.C1FlexGrid();
             ((System.ComponentModel.ISupportInitialize)(_flex)).BeginInit();
@@ -458,7 +458,7 @@ namespace Belvebex
         /// indexes follow the column order of the fluxo_saldo table, so both must change together
         /// with their queries.
         /// </summary>
-        void c1TDBDropDownConta_SelChange(object sender, C1.Win.C1TrueDBGrid.CancelEventArgs e)
+        void c1TDBDropDownConta_SelChange(object sender, System.ComponentModel.CancelEventArgs e)
         {
  
             c1TDBGridSaldo[c1TDBGridSaldo.Row, 0] = _empresa;
@@ -467,7 +467,7 @@ namespace Belvebex
             c1TDBGridSaldo[c1TDBGridSaldo.Row, 4] = c1TDBDropDownConta.Columns[0].CellValue(c1TDBDropDownConta.Row);
         }
 
-        void c1TDBDropDownContaPrevisao_SelChange(object sender, C1.Win.C1TrueDBGrid.CancelEventArgs e)
+        void c1TDBDropDownContaPrevisao_SelChange(object sender, System.ComponentModel.CancelEventArgs e)
         {
 
 

@@ -5,7 +5,6 @@ using C1.Win.C1FlexGrid;
 using C1.Win.C1TrueDBGrid;
 using ComboBelvebex;
 using SControladoria;
-using Belvebex.Properties;
 using ClasseBelvebex;
 using SEngenharia;
 using System.Linq;

@@ -6,10 +6,8 @@ using System.Windows.Forms;
 using C1.Win.C1List;
 using C1.Win.C1Schedule;
 using C1.Win.C1TrueDBGrid;
-using ClasseComboBelvebex;
 using ClasseBelvebex;
 using Belvebex.My;
-using Belvebex.My.Resources;
 using Style = C1.Win.C1TrueDBGrid.Style;
 using C1.Win.C1Input;
 
@@ -190,13 +188,13 @@ namespace Belvebex
                     //pega o antigo
                     string Prog = "fmb1993.fmx";
                     string exeEx = "ifrun60.exe";
-                    string formtRelatorio = " module='" + Classe.PathBelvebex() + Prog + "' USERID='" + Settings.Default.StringConexao + "'  p_empresa=" + _empresa + "  p_filial=" + _filialPedido + "  p_pedido='" + pdNumero.Text +
+                    string formtRelatorio = " module='" + Classe.PathBelvebex() + Prog + "' USERID='" + Belvebex.Default.StringConexao + "'  p_empresa=" + _empresa + "  p_filial=" + _filialPedido + "  p_pedido='" + pdNumero.Text +
                                             "'";
                     System.Diagnostics.Process.Start(exeEx, formtRelatorio);
                 }
                 else
                 {
-                    string formtRelatorio2 = " module='" + Classe.PathBelvebex() + relatorioMatricial + "' USERID='" + Settings.Default.StringConexao + "'" +
+                    string formtRelatorio2 = " module='" + Classe.PathBelvebex() + relatorioMatricial + "' USERID='" + Belvebex.Default.StringConexao + "'" +
                                              "  p_empresa=" + _empresa +
                                              "  p_filial=" + _filialPedido +
                                              "  p_pedido_inicial='" + pdNumero.Text + "' p_pedido_final='" + pdNumero.Text + "' p_pedido='" + pdNumero.Text + "' p_login=" + BelvebexConecta.Default.CodigoUsuario +  "  p_titulo_programa=" + '"' + descricaoPrograma + '"' + " ";
@@ -205,7 +203,7 @@ namespace Belvebex
             }
             else
             {
-                string formtRelatorio3 = " module='" + Classe.PathBelvebex() + relatorioMatricial + "' USERID='" + Settings.Default.StringConexao + "'" +
+                string formtRelatorio3 = " module='" + Classe.PathBelvebex() + relatorioMatricial + "' USERID='" + Belvebex.Default.StringConexao + "'" +
                  "  p_empresa=" + _empresa +
                  "  p_filial=" + _filialPedido +
                  "  p_pedido_inicial='" + pdNumero.Text + "' p_pedido_final='" + pdNumero.Text + "' p_pedido='" + pdNumero.Text + "' p_login=" + BelvebexConecta.Default.CodigoUsuario +  "  p_titulo_programa=" + '"' + descricaoPrograma + '"' + " ";

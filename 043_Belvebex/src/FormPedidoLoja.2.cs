@@ -101,8 +101,8 @@ namespace Belvebex
 			// Keeping one row leaves only the header row, removing any items left in the grid.
 			fg.Rows.Count = 1;
 			fg.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Standard;
-			descricaoPrograma = Belvebex.Properties.Settings.Default.DescricaoPrograma;
-			ProgramaExecutar = Belvebex.Properties.Settings.Default.PathPrograma;
+			descricaoPrograma = Belvebex.Default.DescricaoPrograma;
+			ProgramaExecutar = Belvebex.Default.PathPrograma;
 			// Nomeia cabeçalho
 			fg[0, 1] = "Produto";
 			fg[0, 2] = "Descrição";
@@ -239,7 +239,7 @@ namespace Belvebex
 				{
 					if (enderecoIP == enderecoIPFilial)
 					{
-						Belvebex.Properties.Settings.Default.ExecutaPrograma("2401");
+						Belvebex.Default.ExecutaPrograma("2401");
 					}
 				}
 			}

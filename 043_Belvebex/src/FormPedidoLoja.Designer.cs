@@ -2613,7 +2613,7 @@ namespace Belvebex
             this.RBOrcamento.TabStop = true;
             this.RBOrcamento.Text = "Orçamento";
             this.RBOrcamento.UseVisualStyleBackColor = true;
-            this.RBOrcamento.CheckedChanged += new System.EventHandler(this.RBOrcamento_CheckedChanged);
+            this.RBOrcamento.CheckedChanged += new System.EventHandler(this.RBVenda_CheckedChanged);
             // 
             // RBConsignado
             // 

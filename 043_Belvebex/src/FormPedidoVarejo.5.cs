@@ -2,7 +2,6 @@
 
 using System;
 using System.Data;
-using Belvebex.Parametros;
 using System.Windows.Forms;
 using System.Data.OracleClient;
 using ClasseBelvebex;

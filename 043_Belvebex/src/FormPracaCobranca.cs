@@ -22,7 +22,7 @@ namespace Belvebex
         private string tituloPrograma = "";
 
         // Váriaveis de controle
-        private C1DisplayColumnCollection Cols;
+        private C1.Win.C1TrueDBGrid.C1DisplayColumnCollection Cols;
         private C1TrueDBDropdown ComboBanco;
         /// <summary>
         /// The same adapter both fills the table and writes it back in Gravar.

@@ -86,12 +86,12 @@ namespace Belvebex
         private void FormRecPag_Load(object sender, EventArgs e)
         {
             // Classe receives the session before its first query below.
-            Sessao = BelvebexConecta.Properties.Settings.Default.Sessao;
+            Sessao = BelvebexConecta.Default.Sessao;
             Classe.Sessao = Sessao;
             String sql="";
 
-            _empresa = BelvebexConecta.Properties.Settings.Default.CodigoEmpresa;
-            _filial = BelvebexConecta.Properties.Settings.Default.CodigoFilial;
+            _empresa = BelvebexConecta.Default.CodigoEmpresa;
+            _filial = BelvebexConecta.Default.CodigoFilial;
 
             // The caption gets the trading name with the company and branch codes, for the branch
             // taken from the settings.
@@ -106,18 +106,18 @@ namespace Belvebex
             fg.Rows.Count = 1;
 
             fg.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
-            descricaoPrograma= Belvebex.Properties.Settings.Default.DescricaoPrograma;
-            ProgramaExecutar = Belvebex.Properties.Settings.Default.PathPrograma;
+            descricaoPrograma= Belvebex.Default.DescricaoPrograma;
+            ProgramaExecutar = Belvebex.Default.PathPrograma;
 
             // The union adds the -1 row that stands for every branch. "order by 2" sorts by the
             // display text, so that row takes its place among the branch names by its text, not
             // always first.
-            sql = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " + BelvebexConecta.Properties.Settings.Default.CodigoUsuario + " and b.empresa = " + _empresa + " union all select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual  order by 2";
+            sql = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " + BelvebexConecta.Default.CodigoUsuario + " and b.empresa = " + _empresa + " union all select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual  order by 2";
             
-            Belvebex.Properties.Settings.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql);
+            Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql);
 
             // Starts on the all-branches row, so the first run has no branch filter.
-            cbFilial.SelectedValue=-1;
+            cbFilial.SelectedValue=-1M;
 
 
             fg.Styles.Highlight.BackColor = Color.Blue;
@@ -145,12 +145,12 @@ new System.EventHandler(this.fg_Click);
             fg.PrintParameters.FooterFont = new Font("Arial Narrow", 7, FontStyle.Italic);
 
             String titulo = "";
-            titulo = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " + _empresa + " and filial = " + BelvebexConecta.Properties.Settings.Default.CodigoFilial);
+            titulo = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " + _empresa + " and filial = " + BelvebexConecta.Default.CodigoFilial);
 
             // FlexGrid splits the header and footer at tabs into left, centre and right parts, and
             // fills {0} and {1} with the page number and page count. Here the print time goes to
             // the right of the header, and the page count to the centre of the footer.
-            fg.PrintGrid("rel2183", opcoesImpressao, titulo + "   Relatorio 2524 Periodo Inicial: " + pdBaixaIni.Value.ToString("MM/yyyy") + "\t\tImpresso em: " + System.Convert.ToDateTime(System.DateTime.Now) + "", "\tPágina {0} de {1}\tBelvebex Tecnologia");
+            fg.PrintGrid("rel2524", opcoesImpressao, titulo + "   Relatorio 2524 Periodo Inicial: " + pdBaixaIni.Value.ToString("MM/yyyy") + "\t\tImpresso em: " + System.Convert.ToDateTime(System.DateTime.Now) + "", "\tPágina {0} de {1}\tBelvebex Tecnologia");
       
         }
 
@@ -201,7 +201,7 @@ new System.EventHandler(this.fg_Click);
                     if (fg[fg.Row, 16].ToString() == ("O"))
                     {
                         fg[fg.Row, 16] = ("X");
-                        fg.SetCellImage(fg.Row, 15, My.Resources.Resources.add_small);
+                        fg.SetCellImage(fg.Row, 15, global::My.Resources.Resources.add_small);
 
                     }
                     else
@@ -209,7 +209,7 @@ new System.EventHandler(this.fg_Click);
                         if (fg[fg.Row, 16].ToString() == ("X"))
                         {
                             fg[fg.Row, 16] = ("O");
-                            fg.SetCellImage(fg.Row, 15, My.Resources.Resources.exclui);
+                            fg.SetCellImage(fg.Row, 15, global::My.Resources.Resources.exclui);
                         
                         }
                     }

@@ -270,7 +270,7 @@ namespace Belvebex
 			fg . AllowSorting = AllowSortingEnum . None ;
 			// Merging by nodes lets a subtotal row's label span across the blank cells next to it.
 			fg . AllowMerging = AllowMergingEnum . Nodes ;
-			fg . SelectionMode = SelectionModeEnum . Cell ;
+			fg . SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum . Cell ;
 			fg . Cols [ 0 ] . Width = fg . Cols . DefaultSize / 4 ;
 			fg . Tree.Style = TreeStyleFlags . Complete ;
 			fg . Tree . Column = 1 ;

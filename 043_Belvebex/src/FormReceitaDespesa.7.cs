@@ -12,28 +12,7 @@ namespace Belvebex
     #endregion
     public partial class FormReceitaDespesa : Form
     {
-        #region Fields
-        private C1.Win.C1FlexGrid.C1FlexGrid _flex;
-        private C1.Win.C1FlexGrid.C1FlexGrid fg;
-        private C1.Win.C1FlexGrid.C1FlexGrid fgAgrupador;
-        private C1.Win.C1FlexGrid.C1FlexGrid fgFinanceiro;
-        /// <summary>
-        /// Both flags start false, so the first press on a tab applies the colours rather than the
-        /// white style.
-        /// </summary>
-        private bool mostraCores = false;
-        private bool mostraCoresAgrupado = false;
-        private System.ComponentModel.IContainer components;  // Variable del diseñador requerida.
-        #endregion Fields 
         #region Methods
-
-        /// <summary>
-        /// The IsSelected state of these pages decides which grid MostrarCores touches. They are
-        /// checked in the order Analitico, Financeiro, Agrupador.
-        /// </summary>
-        private C1.Win.C1Command.C1DockingTabPage GuiaAnalitico;
-        private C1.Win.C1Command.C1DockingTabPage GuiaAgrupador;
-        private C1.Win.C1Command.C1DockingTabPage GuiaFinanceiro;
 
         /// <summary>
         /// Toggles coloured highlighting on the grid behind the selected tab. Each press repaints
@@ -352,12 +331,6 @@ namespace Belvebex
             }
         }
 
-        private CheckBox check_setor;
-        /// <summary>
-        /// Holds "S" or "N" once the checkbox has changed. Before the first change it is null, not
-        /// "N".
-        /// </summary>
-        private string mostraSetor;
 
         private void check_setor_CheckedChanged(object sender, EventArgs e)
         {

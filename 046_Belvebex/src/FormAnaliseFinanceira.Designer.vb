@@ -149,7 +149,6 @@ Partial Class FormAnaliseFinanceira
         '
         Me.RB2D.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.RB2D.AutoSize = True
-        Me.RB2D.Checked = True
         Me.RB2D.Location = New System.Drawing.Point(703, 1)
         Me.RB2D.Name = "RB2D"
         Me.RB2D.Size = New System.Drawing.Size(39, 17)
@@ -271,6 +270,7 @@ Partial Class FormAnaliseFinanceira
         ChartArea1.AxisY.TextOrientation = System.Windows.Forms.DataVisualization.Charting.TextOrientation.Rotated90
         ChartArea1.Name = "ChartArea1"
         Me.Grafico.ChartAreas.Add(ChartArea1)
+        Me.RB2D.Checked = True
         Me.Grafico.Dock = System.Windows.Forms.DockStyle.Fill
         Legend1.Font = New System.Drawing.Font("Arial Narrow", 8.0!)
         Legend1.IsTextAutoFit = False

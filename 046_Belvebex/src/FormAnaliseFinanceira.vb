@@ -101,9 +101,9 @@ Public Class FormAnaliseFinanceira
     Private Sub FormAnaliseFinanceira_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim strsql As String
 
-        Classe.Sessao = Global.Belvebex.My.BelvebexConecta.Sessao
-        _empresa = Global.Belvebex.My.BelvebexConecta.CodigoEmpresa
-        _filial = Global.Belvebex.My.BelvebexConecta.CodigoFilial
+        Classe.Sessao = BelvebexConecta.Default.Sessao
+        _empresa = BelvebexConecta.Default.CodigoEmpresa
+        _filial = BelvebexConecta.Default.CodigoFilial
 
         ' "01/01/" reads as 1 January whether the culture puts day or month first.
         Dim textoDataInicial As String = "01/01/" & Date.Now.Year.ToString
@@ -116,7 +116,7 @@ Public Class FormAnaliseFinanceira
 
         Dim DESCRICAO_EMPRESA As String = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " & _empresa & " and filial = " & _filial)
 
-        tituloPrograma = My.BelvebexControle.DescricaoPrograma
+        tituloPrograma = Belvebex.Default.DescricaoPrograma
         Me.Text = tituloPrograma & " - " & DESCRICAO_EMPRESA
 
         Dim sql As String = "select 1 codigo, 'Pontos' nome from dual " & _
@@ -131,10 +131,10 @@ Public Class FormAnaliseFinanceira
                             "union all " & _
                             "select 6 codigo, 'Área' nome from dual  order by 2"
 
-        My.BelvebexControle.PreencherCbo(cbTipoGrafico, "codigo", "nome", sql)
+        Belvebex.Default.PreencherCbo(cbTipoGrafico, "codigo", "nome", sql)
         ' The list is sorted by name, so the default is chosen by its code rather than its
         ' position.
-        cbTipoGrafico.SelectedValue = 4
+        cbTipoGrafico.SelectedValue = 4D
 
 
         'Filial 
@@ -143,24 +143,24 @@ Public Class FormAnaliseFinanceira
                     "from sist_empresa_usuario a, sist_empresa b " & _
                     "where(a.empresa = b.empresa) " & _
                     "and a.filial = b.filial " & _
-                    "and a.usuario = " & Global.Belvebex.My.BelvebexConecta.CodigoUsuario & " " & _
+                    "and a.usuario = " & BelvebexConecta.Default.CodigoUsuario & " " & _
                     "and b.empresa = " & _empresa & " " & _
                     "union all " & _
                     "select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual  " & _
                     "order by 2"
 
-        My.BelvebexControle.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", strsql)
+        Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", strsql)
         ' -1 is the "all" row added by the query, and the filter code reads -1 as "no filial
         ' filter".
-        cbFilial.SelectedValue = -1
+        cbFilial.SelectedValue = -1D
 
         'Grupo de empresas
 
         strsql = "select codigo, descricao  from sist_grupo_empresa  where empresa = " & _empresa & " and filial = " & _filial & _
                  " union all  select -1, 'Todos' descricao from dual  order by 2 "
 
-        My.BelvebexControle.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", strsql)
-        cbGrupoEmpresas.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", strsql)
+        cbGrupoEmpresas.SelectedValue = -1D
 
         ' The handler is attached only after the combo is filled and set to 4. This keeps it from
         ' running during setup, before the three series below exist.

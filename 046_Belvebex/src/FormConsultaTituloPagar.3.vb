@@ -28,7 +28,7 @@ Partial Public Class FormConsultaTituloPagar
 
         Try
             If cbFilial.SelectedValue.ToString <> "000000" Then
-                empresa = BelvebexConecta.CodigoEmpresa
+                empresa = BelvebexConecta.Default.CodigoEmpresa
                 ' A value of "000000" means all branches. Otherwise characters 3 to 5 hold the
                 ' branch, e.g. "001002" gives 2. A null selection throws, and the catch leaves the
                 ' query without a branch filter.
@@ -125,7 +125,7 @@ Partial Public Class FormConsultaTituloPagar
                        " and a.area_funcional = d.area_funcional(+) " & _
                        " and a.tipo_titulo = e.codigo(+) " & _
                        " and a.fornecedor = f.codigo(+) " & _
-                       " and a.empresa = " & BelvebexConecta.CodigoEmpresa & strWhere & _
+                       " and a.empresa = " & BelvebexConecta.Default.CodigoEmpresa & strWhere & _
                        " order by a.vencto"
 
         Me.adapterTitulos = Me.SControle.SQL_CONSULTA(Me.Sessao, Me.sqlTitulo)
@@ -438,7 +438,7 @@ Partial Public Class FormConsultaTituloPagar
             End Try
             titulo = c1TDBGridTitulos(c1TDBGridTitulos.Row, 1).ToString()
 
-            Classe.Sessao = BelvebexConecta.Sessao
+            Classe.Sessao = BelvebexConecta.Default.Sessao
             conn = Classe.ConexaoBanco()
             sqlcmt = Classe.ConexaoComando("p_cpag_cancela_titulo")
             sqlcmt.Connection = conn
@@ -447,7 +447,7 @@ Partial Public Class FormConsultaTituloPagar
             sqlcmt.Parameters.Add("p_empresa", OracleClient.OracleType.Number, 20).Value = empresa
             sqlcmt.Parameters.Add("p_filial", OracleClient.OracleType.Number, 20).Value = filial
             sqlcmt.Parameters.Add("p_motivo_cancto", OracleClient.OracleType.VarChar, 2000).Value = Me.TxtMotivoCancto.Text
-            sqlcmt.Parameters.Add("p_login", OracleClient.OracleType.Number, 5).Value = BelvebexConecta.CodigoUsuario
+            sqlcmt.Parameters.Add("p_login", OracleClient.OracleType.Number, 5).Value = BelvebexConecta.Default.CodigoUsuario
             sqlcmt.Parameters.Add("p_titulo", OracleClient.OracleType.VarChar, 20).Value = titulo
             sqlcmt.Parameters.Add("p_cancelar", OracleClient.OracleType.Number, 2).Value = cancelar
             Try
@@ -509,12 +509,12 @@ Partial Public Class FormConsultaTituloPagar
             End Try
             Titulo = c1TDBGridTitulos(c1TDBGridTitulos.Row, 1).ToString()
 
-            Classe.Sessao = BelvebexConecta.Sessao
+            Classe.Sessao = BelvebexConecta.Default.Sessao
             ' Reactivation returns the bill to status 0, clears the cancellation date and reason,
             ' and resets the balance to the full value, e.g. valor 500 gives saldo 500.
             strsql = "update cpag_titulo set situacao = 0, data_cancto = null, " & _
                      " motivo_cancto = null, saldo = valor, " & _
-                     " login = " & BelvebexConecta.CodigoUsuario & _
+                     " login = " & BelvebexConecta.Default.CodigoUsuario & _
                      " where empresa = " & empresa & _
                      " and filial = " & filial & _
                      " and titulo = '" & Titulo.Replace("'", "''") & "'"

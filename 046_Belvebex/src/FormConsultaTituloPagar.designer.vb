@@ -263,6 +263,7 @@ Partial Class FormConsultaTituloPagar
         Me.BtGravar.Break = C1.Win.C1InputPanel.BreakType.None
         Me.BtGravar.Image = CType(resources.GetObject("BtGravar.Image"), System.Drawing.Image)
         Me.BtGravar.Name = "BtGravar"
+        AddHandler Me.BtGravar.Click, AddressOf BtGravar_Click
         Me.BtGravar.Text = "Gravar"
         '
         'painelObs
@@ -402,6 +403,7 @@ Partial Class FormConsultaTituloPagar
         Me.BtReativar.Enabled = False
         Me.BtReativar.Location = New System.Drawing.Point(173, 101)
         Me.BtReativar.Name = "BtReativar"
+        AddHandler Me.BtReativar.Click, AddressOf BtReativar_Click
         Me.BtReativar.Size = New System.Drawing.Size(93, 23)
         Me.BtReativar.TabIndex = 156
         Me.BtReativar.Text = "Reativar título"
@@ -413,6 +415,7 @@ Partial Class FormConsultaTituloPagar
         Me.BtCancelar.Enabled = False
         Me.BtCancelar.Location = New System.Drawing.Point(74, 101)
         Me.BtCancelar.Name = "BtCancelar"
+        AddHandler Me.BtCancelar.Click, AddressOf BtCancelar_Click
         Me.BtCancelar.Size = New System.Drawing.Size(93, 23)
         Me.BtCancelar.TabIndex = 155
         Me.BtCancelar.Text = "Cancelar título"
@@ -571,6 +574,7 @@ Partial Class FormConsultaTituloPagar
         Me.BtInserirContas.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtInserirContas.Location = New System.Drawing.Point(530, 5)
         Me.BtInserirContas.Name = "BtInserirContas"
+        AddHandler Me.BtInserirContas.Click, AddressOf BtInserirContas_Click
         Me.BtInserirContas.Size = New System.Drawing.Size(130, 18)
         Me.BtInserirContas.TabIndex = 157
         Me.BtInserirContas.Text = "Inserir Contas do rateio"
@@ -656,6 +660,7 @@ Partial Class FormConsultaTituloPagar
         Me.NavContaCustos.MovePreviousImage = CType(resources.GetObject("NavContaCustos.MovePreviousImage"), System.Drawing.Image)
         Me.NavContaCustos.MovePreviousToolTip = "Anterior"
         Me.NavContaCustos.Name = "NavContaCustos"
+        AddHandler Me.NavContaCustos.ButtonClick, AddressOf NavContaCustos_ButtonClick
         Me.NavContaCustos.NavigatorItems = CType(255, C1.Win.C1InputPanel.InputNavigatorItems)
         Me.NavContaCustos.Padding = New System.Windows.Forms.Padding(0, 5, 0, 0)
         '
@@ -1525,6 +1530,7 @@ Partial Class FormConsultaTituloPagar
         Me.EscolhaBaixa.AutoSize = True
         Me.EscolhaBaixa.Location = New System.Drawing.Point(7, 101)
         Me.EscolhaBaixa.Name = "EscolhaBaixa"
+        AddHandler Me.EscolhaBaixa.CheckedChanged, AddressOf EscolhaBaixa_CheckedChanged
         Me.EscolhaBaixa.Size = New System.Drawing.Size(14, 13)
         Me.EscolhaBaixa.TabIndex = 174
         Me.EscolhaBaixa.UseVisualStyleBackColor = True
@@ -1595,6 +1601,7 @@ Partial Class FormConsultaTituloPagar
         Me.TxtCodigoFornecedor.Location = New System.Drawing.Point(456, 37)
         Me.TxtCodigoFornecedor.MaxLength = 10
         Me.TxtCodigoFornecedor.Name = "TxtCodigoFornecedor"
+        AddHandler Me.TxtCodigoFornecedor.Validating, AddressOf TxtCodigoFornecedor_Validating
         Me.TxtCodigoFornecedor.Size = New System.Drawing.Size(64, 18)
         Me.TxtCodigoFornecedor.TabIndex = 9
         Me.TxtCodigoFornecedor.Tag = Nothing
@@ -1689,6 +1696,7 @@ Partial Class FormConsultaTituloPagar
         Me.BtConsultar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BtConsultar.Location = New System.Drawing.Point(707, 77)
         Me.BtConsultar.Name = "BtConsultar"
+        AddHandler Me.BtConsultar.Click, AddressOf BtConsultar_Click
         Me.BtConsultar.Size = New System.Drawing.Size(89, 23)
         Me.BtConsultar.TabIndex = 11
         Me.BtConsultar.Text = "Consultar"
@@ -1779,6 +1787,8 @@ Partial Class FormConsultaTituloPagar
         Me.cbFornecedor.MaxLength = 32767
         Me.cbFornecedor.MouseCursor = System.Windows.Forms.Cursors.Default
         Me.cbFornecedor.Name = "cbFornecedor"
+        AddHandler Me.cbFornecedor.Close, AddressOf cbFornecedor_Close
+        AddHandler Me.cbFornecedor.BeforeOpen, AddressOf cbFornecedor_BeforeOpen
         Me.cbFornecedor.RowDivider.Color = System.Drawing.Color.DarkGray
         Me.cbFornecedor.RowDivider.Style = C1.Win.C1List.LineStyleEnum.None
         Me.cbFornecedor.RowSubDividerColor = System.Drawing.Color.DarkGray
@@ -1971,6 +1981,9 @@ Partial Class FormConsultaTituloPagar
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.KeyPreview = True
         Me.Name = "FormConsultaTituloPagar"
+        AddHandler Me.Load, AddressOf FormConsultaTituloPagar_Load
+        AddHandler Me.FormClosing, AddressOf FormConsultaTituloPagar_FormClosing
+        AddHandler Me.KeyDown, AddressOf FormConsultaTituloPagar_KeyDown
         Me.Text = "Contas a pagar"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.painelForm.ResumeLayout(False)

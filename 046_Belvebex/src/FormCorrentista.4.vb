@@ -53,7 +53,7 @@ Partial Public Class FormCorrentista
         ReprComissaoLiquidacao.Text = "0.00"
         ReprComissaoReduzida.Text = "0.00"
         ReprCotaVenda.Text = "0.00"
-        ReprLogin.Text = BelvebexConecta.CodigoUsuario
+        ReprLogin.Text = BelvebexConecta.Default.CodigoUsuario
         cbFerias.SelectedValue = "N"
     End Sub
 
@@ -298,8 +298,8 @@ Partial Public Class FormCorrentista
 
         Me.parametro292 = _
             Me.Classe.DBRetornaValor( _
-                "select f_sist_valor_parametrodef(" & CStr(BelvebexConecta.CodigoEmpresa) & ", " & _
-                CStr(BelvebexConecta.CodigoFilial) & ", 292, 'N')" & _
+                "select f_sist_valor_parametrodef(" & CStr(BelvebexConecta.Default.CodigoEmpresa) & ", " & _
+                CStr(BelvebexConecta.Default.CodigoFilial) & ", 292, 'N')" & _
                 " from dual")
 
         StrSql1 = ""
@@ -307,7 +307,7 @@ Partial Public Class FormCorrentista
         ' current empresa in SIST_CORRENTISTA_EMPRESA; 'N' is passed as the default.
         If Me.parametro292 = "S" Then
             StrSql1 = "AND a.CODIGO IN (SELECT CORRENTISTA FROM SIST_CORRENTISTA_EMPRESA WHERE EMPRESA = " & _
-                        CStr(BelvebexConecta.CodigoEmpresa) & ")"
+                        CStr(BelvebexConecta.Default.CodigoEmpresa) & ")"
         End If
 
         StrSql2 = ""
@@ -336,8 +336,8 @@ Partial Public Class FormCorrentista
             " decode(c.codigo,null,'Não', decode(c.baixa,null,'Sim', 'Não')) Fornecedor, " & _
             " decode(d.codigo,null,'Não', decode(d.baixa,null,'Sim', 'Não')) representante, " & _
             " decode(f.codigo,null,'Não', decode(f.baixa,null,'Sim', 'Não')) contabilista, " & _
-            " decode(f_sist_correntista_funcionario(" & CStr(BelvebexConecta.CodigoEmpresa) & ", " & _
-            CStr(BelvebexConecta.CodigoFilial) & ", a.codigo),'N','Não','Sim') funcionario " & _
+            " decode(f_sist_correntista_funcionario(" & CStr(BelvebexConecta.Default.CodigoEmpresa) & ", " & _
+            CStr(BelvebexConecta.Default.CodigoFilial) & ", a.codigo),'N','Não','Sim') funcionario " & _
             " from sist_correntista a, coml_cliente b, cpag_fornecedor c, coml_repres d, cont_contabilista f " & _
             " where a.codigo = b.codigo(+) " & _
             " and a.codigo = c.codigo(+) " & _

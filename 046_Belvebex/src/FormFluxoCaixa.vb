@@ -52,13 +52,13 @@ Public Class FormFluxoCaixa
     Dim comentarioSaldo As String = ""
 
     Private Sub FormFluxoCaixa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Classe.Sessao = BelvebexConecta.Sessao
+        Classe.Sessao = BelvebexConecta.Default.Sessao
         Dim Descricao As String
         Dim Sql As String
-        _empresa = BelvebexConecta.CodigoEmpresa
-        _filial = BelvebexConecta.CodigoFilial
+        _empresa = BelvebexConecta.Default.CodigoEmpresa
+        _filial = BelvebexConecta.Default.CodigoFilial
         Descricao = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " & _empresa & " and filial = " & _filial)
-        tituloPrograma = Belvebex.DescricaoPrograma
+        tituloPrograma = Belvebex.Default.DescricaoPrograma
         Me.Text = tituloPrograma & " - " & Descricao
         ' This is day 1 of the current month: on day 17, Day - 1 = 16 days are subtracted.
         DataInicial_2.Text = Date.Now.AddDays(-(Date.Now.Day - 1)).ToShortDateString
@@ -74,17 +74,17 @@ Public Class FormFluxoCaixa
                   "select -1 codigo, 'Todas as contas' nome from dual " & _
                   " order by nome"
         ' The union adds a -1 row meaning all accounts, and -1 is passed as-is to the procedures.
-        Belvebex.PreencherCbo(cbConta, "codigo", "nome", Sql)
-        Belvebex.PreencherCbo(cbConta_2, "codigo", "nome", Sql)
+        Belvebex.Default.PreencherCbo(cbConta, "codigo", "nome", Sql)
+        Belvebex.Default.PreencherCbo(cbConta_2, "codigo", "nome", Sql)
 
         Sql = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa " & _
             "from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and " & _
-            "a.usuario = " & BelvebexConecta.CodigoUsuario & " and b.empresa = " & _empresa & _
+            "a.usuario = " & BelvebexConecta.Default.CodigoUsuario & " and b.empresa = " & _empresa & _
             " union all " & _
             "select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual " & _
             " order by 2"
-        Belvebex.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", Sql)
-        Belvebex.PreencherCbo(cbFilial_2, "codigo_empresa", "nome_empresa", Sql)
+        Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", Sql)
+        Belvebex.Default.PreencherCbo(cbFilial_2, "codigo_empresa", "nome_empresa", Sql)
         ' -1 selects the all entries added by the unions.
         cbConta.SelectedValue = -1
         cbFilial.SelectedValue = -1
@@ -167,10 +167,10 @@ Public Class FormFluxoCaixa
         ' Two adapters on the same SQL give the saldo and previsão dropdowns separate tables.
         adapterConta = SControle.SQL_CONSULTA(Classe.Sessao, SqlConta)
         adapterContaPrevisao = SControle.SQL_CONSULTA(Classe.Sessao, SqlConta)
-        c1TDBGridSaldo = Classe.CriaGrade(BelvebexConecta.MeuEstilo)
+        c1TDBGridSaldo = Classe.CriaGrade(BelvebexConecta.Default.MeuEstilo)
         c1TDBGridSaldo.Dock = DockStyle.Fill
         painelSaldo.Controls.Add(c1TDBGridSaldo)
-        c1TDBGridPrevisao = Classe.CriaGrade(BelvebexConecta.MeuEstilo)
+        c1TDBGridPrevisao = Classe.CriaGrade(BelvebexConecta.Default.MeuEstilo)
         c1TDBGridPrevisao.Dock = DockStyle.Fill
         painelPrevisao.Controls.Add(c1TDBGridPrevisao)
         ' Tables must be filled before SetDataBinding and the column settings below, which look
@@ -193,7 +193,7 @@ Public Class FormFluxoCaixa
         c1TDBGridSaldo.Columns("saldo").NumberFormat = "##,###,###,##0.00"
         Cols("conta").Style.HorizontalAlignment = AlignHorzEnum.Center
         Cols("conta").HeadingStyle.HorizontalAlignment = AlignHorzEnum.Center
-        c1TDBDropDownConta = Classe.CriaCombo(BelvebexConecta.MeuEstilo)
+        c1TDBDropDownConta = Classe.CriaCombo(BelvebexConecta.Default.MeuEstilo)
         Controls.Add(c1TDBDropDownConta)
         c1TDBDropDownConta.DataSource = ds.Tables("cont_conta_banco")
         c1TDBGridSaldo.Columns("chave").DropDown = c1TDBDropDownConta
@@ -239,7 +239,7 @@ Public Class FormFluxoCaixa
         c1TDBGridPrevisao.Columns("debito").NumberFormat = "##,###,###,##0.00"
         Cols("conta").Style.HorizontalAlignment = AlignHorzEnum.Center
         Cols("conta").HeadingStyle.HorizontalAlignment = AlignHorzEnum.Center
-        c1TDBDropDownContaPrevisao = Classe.CriaCombo(BelvebexConecta.MeuEstilo)
+        c1TDBDropDownContaPrevisao = Classe.CriaCombo(BelvebexConecta.Default.MeuEstilo)
         Controls.Add(c1TDBDropDownContaPrevisao)
         c1TDBDropDownContaPrevisao.DataSource = ds.Tables("cont_conta_banco_previsao")
         c1TDBGridPrevisao.Columns("conta").DropDown = c1TDBDropDownContaPrevisao
@@ -390,7 +390,7 @@ Public Class FormFluxoCaixa
             Borda.Border.Color = Color.Red
 
             ' Verifica o número máximo de colunas da grade.
-            Classe.Sessao = BelvebexConecta.Sessao
+            Classe.Sessao = BelvebexConecta.Default.Sessao
             Dim Conexao As OracleConnection
 
             Conexao = Classe.ConexaoBanco()
@@ -489,7 +489,7 @@ Public Class FormFluxoCaixa
             .Rows.Fixed = 0
 
             ' Conecta a função Pkg para montar o extrato.
-            Classe.Sessao = BelvebexConecta.Sessao
+            Classe.Sessao = BelvebexConecta.Default.Sessao
             v_consulta = Classe.ConexaoComando("pkgBelvebex.Fluxo_caixa")
 
             v_consulta.Connection = Conexao
@@ -931,7 +931,7 @@ Public Class FormFluxoCaixa
         End With
         ' Configura a conexão com o banco de dados
         Dim SConexao As OracleConnection
-        Classe.Sessao = BelvebexConecta.Sessao
+        Classe.Sessao = BelvebexConecta.Default.Sessao
         SConexao = Classe.ConexaoBanco()
         Dim SqlFluxo As OracleCommand = Classe.ConexaoComando("pkgBelvebex.Fluxo_modelo_1")
 
@@ -1132,16 +1132,16 @@ Public Class FormFluxoCaixa
         ' header row holds controle and the totals row is empty, so neither reacts. Row selection
         ' mode makes _fluxo.Row the clicked line.
         If _fluxo(_fluxo.Row, 9).ToString = "3" Then ' Pagar
-            BelvebexConecta.empresaConsulta = _empresa
+            BelvebexConecta.Default.empresaConsulta = _empresa
             ' Filial and título come from columns 1 and 3 of the row, and BelvebexConecta carries
             ' them to the form created next.
-            BelvebexConecta.filialConsulta = Convert.ToInt32(_fluxo(_fluxo.Row, 1).ToString)
-            BelvebexConecta.tituloPagarConsulta = _fluxo(_fluxo.Row, 3).ToString
-            Belvebex.CriaInstancia("FormConsultaTituloPagar")
+            BelvebexConecta.Default.filialConsulta = Convert.ToInt32(_fluxo(_fluxo.Row, 1).ToString)
+            BelvebexConecta.Default.tituloPagarConsulta = _fluxo(_fluxo.Row, 3).ToString
+            Belvebex.Default.CriaInstancia("FormConsultaTituloPagar")
         ElseIf _fluxo(_fluxo.Row, 9).ToString = "5" Then ' Vendas cartao
             ' DescricaoPrograma is shared, and this form's own Load also reads it for its title.
-            Belvebex.DescricaoPrograma = "Controle de recebimentos cartão crédito/débito [0232]"
-            Belvebex.CriaInstancia("FormControleCartao")
+            Belvebex.Default.DescricaoPrograma = "Controle de recebimentos cartão crédito/débito [0232]"
+            Belvebex.Default.CriaInstancia("FormControleCartao")
         End If
     End Sub
 

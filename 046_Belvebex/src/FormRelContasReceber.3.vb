@@ -286,6 +286,170 @@ Partial Public Class FormRelContasReceber
     ''' Vencto, Emissão and Conta/banco grids sum columns 10 and 11, and the others sum columns 9
     ''' and 10. Each branch clears first, so repeated calls do not stack subtotal rows.
     ''' </summary>
+    ''' <summary>
+    ''' Builds the detail query and the chart-totals query of the selected tab, fills that tab's
+    ''' DataSet and returns its detail table; the other tabs keep their contents. Each detail query
+    ''' gives the columns in the order the tab's headings name them: the grouping column after the
+    ''' empty tree column, then the title's own columns. A combo at -1 filters nothing; the period
+    ''' is by issue or by due date; the interest box holds a monthly percentage, taken per day.
+    ''' </summary>
+    Private Function GetDataSource() As DataTable
+        Dim Juros As Double
+        Try
+            Juros = Convert.ToDouble(TxtJuros.Text) / 100 / 30
+        Catch
+            Juros = 0
+        End Try
+
+        Dim parametros As New List(Of System.Data.OracleClient.OracleParameter)
+        parametros.Add(New System.Data.OracleClient.OracleParameter("empresa", _empresa))
+        parametros.Add(New System.Data.OracleClient.OracleParameter("juros", Juros))
+        parametros.Add(New System.Data.OracleClient.OracleParameter("data_inicial", data_inicial.Text))
+        parametros.Add(New System.Data.OracleClient.OracleParameter("data_final", data_final.Text))
+        Dim Filtro As String = ""
+        Dim filtros As New List(Of KeyValuePair(Of String, ComboBox)) From {
+            New KeyValuePair(Of String, ComboBox)("a.filial", cbFilial),
+            New KeyValuePair(Of String, ComboBox)("a.repres", cbRepres),
+            New KeyValuePair(Of String, ComboBox)("a.cliente", cbCliente),
+            New KeyValuePair(Of String, ComboBox)("a.cobranca", cbCobranca),
+            New KeyValuePair(Of String, ComboBox)("b.cidade", cbCidade),
+            New KeyValuePair(Of String, ComboBox)("a.conta_banco", cbContaBanco)}
+        ' The rotulo w (the title's revenue accounts) stands only in the revenue-account query.
+        If GuiaContaReceita.IsSelected Then filtros.Add(New KeyValuePair(Of String, ComboBox)("w.conta_custo", cbContaReceita))
+        For Each campo As KeyValuePair(Of String, ComboBox) In filtros
+            If Convert.ToString(campo.Value.SelectedValue) <> "-1" Then
+                Dim coluna As String = campo.Key.Substring(2)
+                Filtro &= " and " & campo.Key & " = :" & coluna
+                parametros.Add(New System.Data.OracleClient.OracleParameter(coluna, campo.Value.SelectedValue))
+            End If
+        Next
+        ' A group of companies admits the companies and, apart, the branches of its rows.
+        If Convert.ToString(cbGrupoEmpresas.SelectedValue) <> "-1" Then
+            Filtro &= " and a.empresa in (select x.empresa from sist_grupo_empresa_item x where x.grupo_empresa = :grupo_empresa and x.empresa1 = :empresa and x.filial1 = :filial_grupo)" &
+                      " and a.filial in (select y.filial from sist_grupo_empresa_item y where y.grupo_empresa = :grupo_empresa and y.empresa1 = :empresa and y.filial1 = :filial_grupo)"
+            parametros.Add(New System.Data.OracleClient.OracleParameter("grupo_empresa", cbGrupoEmpresas.SelectedValue))
+            parametros.Add(New System.Data.OracleClient.OracleParameter("filial_grupo", _filial))
+        End If
+        If RBEmissao.Checked Then
+            Filtro &= " and trunc(a.emissao) between :data_inicial and :data_final"
+        Else
+            Filtro &= " and trunc(a.vencto) between :data_inicial and :data_final"
+        End If
+        If TxtNotaFiscal.Text.Length > 0 Then
+            Filtro &= " and a.nota_fiscal = :nota_fiscal"
+            parametros.Add(New System.Data.OracleClient.OracleParameter("nota_fiscal", TxtNotaFiscal.Text))
+        End If
+        If TxtSerie.Text.Length > 0 Then
+            Filtro &= " and a.serie = :serie"
+            parametros.Add(New System.Data.OracleClient.OracleParameter("serie", TxtSerie.Text))
+        End If
+
+        ' The columns of a title. Interest is simple and runs once the title is past due.
+        Dim titulo As String = ", a.titulo, trunc(a.vencto) vencto, trunc(a.emissao) emissao"
+        Dim cliente As String = ", b.nome nome_cliente"
+        Dim cpfCnpj As String = ", f_sist_mascara_cpf_cnpj(b.cpf_cnpj) cpf_cnpj"
+        Dim repres As String = ", c.nome nome_repres"
+        Dim valores As String = ", d.sigla moeda, a.saldo valor_aberto" &
+            ", case when trunc(sysdate) > trunc(a.vencto) then trunc(a.saldo + (a.saldo * :juros * (trunc(sysdate) - trunc(a.vencto))), 2) else a.saldo end valor_corrigido"
+        Dim contaBanco As String = ", decode(a.conta_banco, null, null, f.nome||' ('||a.conta_banco||')') conta_banco"
+        Dim documento As String = ", a.nosso_numero, a.nota_fiscal, a.serie, a.pedido"
+        Dim cobranca As String = ", e.nome||' ('||a.cobranca||')' desc_cobranca"
+        Dim fim As String = ", a.filial, case when trunc(sysdate) > trunc(a.vencto) then 'V' else 'N' end vencido"
+        Dim origem As String = " from crec_titulo a, v_coml_cliente b, v_coml_repres c, sist_moeda d, crec_cobranca e, cont_conta_banco f, sist_cidade g"
+        Dim condicoes As String = " where a.empresa = :empresa and a.situacao in (0,1,2,3,4,5,6,7,8,9,11,22) and a.data_cancto is null" &
+            " and a.cliente = b.codigo and a.repres = c.codigo and a.moeda = d.codigo and a.cobranca = e.codigo(+)" &
+            " and a.empresa = f.empresa(+) and a.filial_conta = f.filial(+) and a.conta_banco = f.codigo(+) and b.cidade = g.codigo(+)"
+
+        ' Per tab: the grouping column, the title's columns, the order, the chart's grouping and
+        ' where the rows go.
+        Dim grupo, colunas, ordem, grupoGrafico, rotulo As String
+        Dim ds As DataSet
+        Dim ordemVista As String
+        If GuiaVencto.IsSelected Then
+            grupo = "to_char(a.vencto, 'YYYY/month') quebra_vencto"
+            colunas = titulo & cliente & cpfCnpj & repres & valores & contaBanco & documento & cobranca & fim
+            ordem = "a.vencto, b.nome" : grupoGrafico = "trunc(a.vencto)" : rotulo = "vencto"
+            ds = dsVencto : ordemVista = "vencto, nome_cliente"
+        ElseIf GuiaEmissao.IsSelected Then
+            grupo = "to_char(a.emissao, 'YYYY/month') quebra_emissao"
+            colunas = titulo & cliente & cpfCnpj & repres & valores & contaBanco & documento & cobranca & fim
+            ordem = "a.emissao, b.nome" : grupoGrafico = "trunc(a.emissao)" : rotulo = "emissao"
+            ds = dsEmissao : ordemVista = "emissao, nome_cliente"
+        ElseIf GuiaContaBanco.IsSelected Then
+            grupoGrafico = "decode(a.conta_banco, null, 'Não está em banco', f.nome||' ('||a.conta_banco||')')" : rotulo = "conta_banco"
+            grupo = "'Conta: '||" & grupoGrafico & " conta_banco"
+            colunas = titulo & cliente & cpfCnpj & repres & valores & documento & cobranca & fim
+            ordem = "2, a.vencto, b.nome" : ds = dsContaBanco : ordemVista = "conta_banco, vencto, nome_cliente"
+        ElseIf GuiaCliente.IsSelected Then
+            grupo = "b.nome||' ('||a.cliente||') '||'Fone: '||b.ddd_fone||'-'||b.fone nome_cliente"
+            colunas = titulo & cpfCnpj & repres & valores & contaBanco & documento & cobranca & fim
+            ordem = "b.nome, a.vencto" : grupoGrafico = "b.nome" : rotulo = "nome_cliente"
+            ds = dsCliente : ordemVista = "nome_cliente, vencto"
+        ElseIf GuiaRepresentante.IsSelected Then
+            grupo = "c.nome||' ('||a.repres||')'||' Fone: '||c.ddd_fone||'-'||c.fone nome_repres"
+            colunas = titulo & cliente & cpfCnpj & valores & contaBanco & documento & cobranca & fim & ", a.comissao, a.comissao_2, a.valor_comissao"
+            ordem = "c.nome, a.vencto" : grupoGrafico = "c.nome" : rotulo = "nome_repres"
+            ds = dsRepresentante : ordemVista = "nome_repres, vencto"
+        ElseIf GuiaCidade.IsSelected Then
+            grupoGrafico = "g.descricao||' ('||b.cidade||')'" : rotulo = "desc_cidade"
+            grupo = grupoGrafico & " desc_cidade"
+            colunas = titulo & cliente & cpfCnpj & valores & contaBanco & documento & cobranca & fim
+            ordem = "g.descricao, a.vencto" : ds = dsCidade : ordemVista = "desc_cidade, vencto"
+        ElseIf GuiaCobranca.IsSelected Then
+            grupoGrafico = "e.nome||' ('||a.cobranca||')'" : rotulo = "desc_cobranca"
+            grupo = grupoGrafico & " desc_cobranca"
+            colunas = titulo & cliente & cpfCnpj & valores & contaBanco & documento & fim
+            ordem = "e.nome, a.vencto" : ds = dsCobranca : ordemVista = "desc_cobranca, vencto"
+        Else
+            ' A title split over several revenue accounts stands once per account, with its share
+            ' of the balance; one without accounts stands under "Sem conta de custo".
+            grupoGrafico = "decode(z.titulo, null, 'Sem conta de custo', z.titulo)||' ('||w.conta_custo||')'" : rotulo = "desc_conta_custo"
+            grupo = grupoGrafico & " desc_conta_custo"
+            colunas = (titulo & cliente & cpfCnpj & valores & contaBanco & documento & cobranca & fim).Replace("a.saldo valor_aberto", "decode(w.percentual, null, a.saldo, a.saldo * (w.percentual / 100)) valor_aberto")
+            origem &= ", crec_titulo_conta_custo w, cust_plano_contas z"
+            condicoes &= " and a.empresa = w.empresa(+) and a.filial = w.filial(+) and a.titulo = w.titulo(+) and w.empresa = z.empresa(+) and w.conta_custo = z.codigo(+)"
+            ordem = "2, a.vencto" : ds = dsContaCusto : ordemVista = "desc_conta_custo, vencto"
+        End If
+
+        Dim conexao As System.Data.OracleClient.OracleConnection = Classe.ConexaoBanco()
+        Dim comando As New System.Data.OracleClient.OracleCommand("select '' vazio, " & grupo & colunas & origem & condicoes & Filtro & " order by " & ordem, conexao)
+        Dim comandoGrafico As New System.Data.OracleClient.OracleCommand("select " & grupoGrafico & " " & rotulo & ", sum(a.saldo) valor_aberto" & origem & condicoes & Filtro &
+                                                                         " group by " & grupoGrafico & " order by 1", conexao)
+        For Each parametro As System.Data.OracleClient.OracleParameter In parametros
+            comando.Parameters.Add(New System.Data.OracleClient.OracleParameter(parametro.ParameterName, parametro.Value))
+            comandoGrafico.Parameters.Add(New System.Data.OracleClient.OracleParameter(parametro.ParameterName, parametro.Value))
+        Next
+        ' Fill adds to the rows already there: the tab's tables start empty.
+        ds.Clear()
+        Dim nome As String = rotulo
+        Call New System.Data.OracleClient.OracleDataAdapter(comando).Fill(ds, nome)
+        Call New System.Data.OracleClient.OracleDataAdapter(comandoGrafico).Fill(ds, nome & "Grafico")
+        conexao.Close()
+        Dim detalhe As DataTable = ds.Tables(nome)
+        detalhe.DefaultView.Sort = ordemVista
+        Dim grafico As DataTable = ds.Tables(nome & "Grafico")
+        grafico.DefaultView.Sort = rotulo
+
+        If GuiaVencto.IsSelected Then
+            dtVencto = detalhe : dtVenctoGrafico = grafico
+        ElseIf GuiaEmissao.IsSelected Then
+            dtEmissao = detalhe : dtEmissaoGrafico = grafico
+        ElseIf GuiaContaBanco.IsSelected Then
+            dtContaBanco = detalhe : dtContaBancoGrafico = grafico
+        ElseIf GuiaCliente.IsSelected Then
+            dtCliente = detalhe : dtClienteGrafico = grafico
+        ElseIf GuiaRepresentante.IsSelected Then
+            dtRepresentante = detalhe : dtRepresentanteGrafico = grafico
+        ElseIf GuiaCidade.IsSelected Then
+            dtCidade = detalhe : dtCidadeGrafico = grafico
+        ElseIf GuiaCobranca.IsSelected Then
+            dtCobranca = detalhe : dtCobrancaGrafico = grafico
+        Else
+            dtContaCusto = detalhe : dtContaCustoGrafico = grafico
+        End If
+        Return detalhe
+    End Function
+
     Private Sub UpdateTotals()
         If GuiaVencto.IsSelected Then
             fgVencto.Subtotal(AggregateEnum.Clear)

@@ -4,19 +4,6 @@ Imports C1.Win.C1FlexGrid
 Partial Public Class FormRelContasReceber
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Each table holds one tab's chart data and is read by BtGrafico_Click using the column names
-    ''' set there.
-    ''' </summary>
-    Dim dtEmissaoGrafico,
-        dtVenctoGrafico,
-        dtContaBancoGrafico,
-        dtClienteGrafico,
-        dtRepresentanteGrafico,
-        dtCidadeGrafico,
-        dtCobrancaGrafico,
-        dtContaCustoGrafico As DataTable
-
     Private Sub BtImprimir_1_Click(sender As System.Object, e As System.EventArgs)
         Dim strCabecalho As String = ""
         ' The header prefix is the branch name followed by company and branch, so fantasia "Loja",

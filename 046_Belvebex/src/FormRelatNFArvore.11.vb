@@ -237,11 +237,11 @@ Partial Public Class FormRelatNFArvore
                                  ByVal e As System.EventArgs)
 
         'Recebendo a sessão ativa
-        Me.Classe.Sessao = BelvebexConecta.Sessao
+        Me.Classe.Sessao = BelvebexConecta.Default.Sessao
         ' Company and branch are read here, before the title query and the combos that filter by
         ' them.
-        _empresa = BelvebexConecta.CodigoEmpresa
-        _filial = BelvebexConecta.CodigoFilial
+        _empresa = BelvebexConecta.Default.CodigoEmpresa
+        _filial = BelvebexConecta.Default.CodigoFilial
 
         ' Adding 1 minus today's day number gives day 1 of the current month. On day 17 the shift
         ' is -16.
@@ -255,14 +255,14 @@ Partial Public Class FormRelatNFArvore
         ' Lists only the branches of the current company that this user is linked to, plus a -1
         ' "all branches" row.
         _texto = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, sist_empresa b " & _
-                "where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " & BelvebexConecta.CodigoUsuario & _
+                "where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " & BelvebexConecta.Default.CodigoUsuario & _
                 " and b.empresa = " & _empresa & _
                 " union all select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual " & _
                 " order by 2"
 
-        Belvebex.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", _texto)
+        Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", _texto)
         ' Selecting -1 starts the filter at "all branches".
-        cbFilial.SelectedValue = -1
+        cbFilial.SelectedValue = -1D
 
         _texto = "select b.codigo, " & _
                 " decode(b.nome_fantasia,null,b.nome, b.nome_fantasia)||' ('||b.codigo||')' nome" & _
@@ -272,8 +272,8 @@ Partial Public Class FormRelatNFArvore
                 " select -1 codigo, 'Todos os representantes' nome from dual " & _
                 " order by 2"
 
-        Belvebex.PreencherCbo(cbRepres, "codigo", "nome", _texto)
-        cbRepres.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbRepres, "codigo", "nome", _texto)
+        cbRepres.SelectedValue = -1D
 
         _texto = "select codigo, nome " & _
                 " from fisc_nota_tipo " & _
@@ -282,8 +282,8 @@ Partial Public Class FormRelatNFArvore
                 " select -1 codigo, 'Todos os tipos' nome from dual " & _
                 " order by 2"
 
-        Belvebex.PreencherCbo(cbTipoNota, "codigo", "nome", _texto)
-        cbTipoNota.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbTipoNota, "codigo", "nome", _texto)
+        cbTipoNota.SelectedValue = -1D
 
         _texto = "select produto, desc_produto||' ('||produto||')' descricao  " & _
                  " from v_enge_produto_cadastro " & _
@@ -294,8 +294,8 @@ Partial Public Class FormRelatNFArvore
                  " select '-1' produto, 'Todos os produtos' descricao from dual " & _
                  " order by 2"
 
-        Belvebex.PreencherCbo(cbProduto, "produto", "descricao", _texto)
-        cbProduto.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbProduto, "produto", "descricao", _texto)
+        cbProduto.SelectedValue = "-1"
 
         _texto = "select '0' codigo, 'Normal' nome from dual " & _
                  " union all" & _
@@ -304,7 +304,7 @@ Partial Public Class FormRelatNFArvore
                  " select '-1' codigo, 'Todas as situações' nome from dual " & _
                  " order by 2"
 
-        Belvebex.PreencherCbo(cbSituacao, "codigo", "nome", _texto)
+        Belvebex.Default.PreencherCbo(cbSituacao, "codigo", "nome", _texto)
         ' Starts on "Normal" ('0'), so cancelled notes ('1') are left out until the user picks
         ' another status.
         cbSituacao.SelectedValue = "0"
@@ -316,8 +316,8 @@ Partial Public Class FormRelatNFArvore
                 " union all " & _
                 " select -1 codigo, 'Todas as cidades' nome from dual " & _
                 " order by " & 2
-        Belvebex.PreencherCbo(cbCidade, "codigo", "nome", _texto)
-        cbCidade.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbCidade, "codigo", "nome", _texto)
+        cbCidade.SelectedValue = -1D
 
         ' Estado
         _texto = " select codigo, descricao||' ('||sigla||')' nome " & _
@@ -325,8 +325,8 @@ Partial Public Class FormRelatNFArvore
                 " union all " & _
                 " select -1 codigo, 'Todos os estados' nome from dual " & _
                 " order by " & 2
-        Belvebex.PreencherCbo(cbUFCliente, "codigo", "nome", _texto)
-        cbUFCliente.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbUFCliente, "codigo", "nome", _texto)
+        cbUFCliente.SelectedValue = -1D
 
         ' Cliente
         _texto = " select codigo," & _
@@ -337,8 +337,8 @@ Partial Public Class FormRelatNFArvore
                 " select -1 codigo, 'Todos os clientes' nome from dual " & _
                 " order by 2"
 
-        Belvebex.PreencherCbo(cbCliente, "codigo", "nome", _texto)
-        cbCliente.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbCliente, "codigo", "nome", _texto)
+        cbCliente.SelectedValue = -1D
 
 
         ' Grupo de Empresas
@@ -348,8 +348,8 @@ Partial Public Class FormRelatNFArvore
                  " union all " & _
                  " select -1, 'Todos' descricao from dual " & _
                  " order by 2 "
-        Belvebex.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", _texto)
-        cbGrupoEmpresas.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", _texto)
+        cbGrupoEmpresas.SelectedValue = -1D
 
 
         ' The handlers are attached in code. Each AddHandler adds one more subscription, so this

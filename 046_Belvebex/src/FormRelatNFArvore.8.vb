@@ -12,7 +12,7 @@ Partial Public Class FormRelatNFArvore
     ''' tab wins. When none of the listed tabs is selected, the curve-of-products table is returned.
     ''' </summary>
     Private Function GetDataSource() As DataTable
-        Dim conn As OracleClient.OracleConnection = ConexaoBanco()
+        Dim conn As OracleClient.OracleConnection = Classe.ConexaoBanco()
         ' Three filter strings are kept because the queries join different tables. strWhere is for
         ' the invoice-with-items queries. strWhere1 is for the receivables query, which has no
         ' item table b. strWhere2 is for the third-party entry half of the CFOP union, which has

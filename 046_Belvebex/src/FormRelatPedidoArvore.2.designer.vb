@@ -286,6 +286,7 @@ Partial Class FormRelatPedidoArvore
         Me.bt_retirarCores.TabIndex = 33
         Me.bt_retirarCores.Text = "Cores"
         Me.bt_retirarCores.UseVisualStyleBackColor = True
+        AddHandler Me.bt_retirarCores.Click, New System.EventHandler(AddressOf bt_retirarCores_Click)
         '
         'label1
         '
@@ -363,6 +364,7 @@ Partial Class FormRelatPedidoArvore
         Me.bt_expandir.TabIndex = 24
         Me.bt_expandir.Text = "Expandir"
         Me.bt_expandir.UseVisualStyleBackColor = True
+        AddHandler Me.bt_expandir.Click, New System.EventHandler(AddressOf bt_expandir_Click)
         '
         'bt_contrair
         '
@@ -374,6 +376,7 @@ Partial Class FormRelatPedidoArvore
         Me.bt_contrair.TabIndex = 23
         Me.bt_contrair.Text = "Contrair"
         Me.bt_contrair.UseVisualStyleBackColor = True
+        AddHandler Me.bt_contrair.Click, New System.EventHandler(AddressOf bt_contrair_Click)
         '
         'BtImprimir_1
         '
@@ -386,6 +389,7 @@ Partial Class FormRelatPedidoArvore
         Me.BtImprimir_1.Size = New System.Drawing.Size(44, 29)
         Me.BtImprimir_1.TabIndex = 22
         Me.BtImprimir_1.UseVisualStyleBackColor = True
+        AddHandler Me.BtImprimir_1.Click, New System.EventHandler(AddressOf BtImprimir_1_Click)
         '
         'BtExportarExcel_1
         '
@@ -398,6 +402,7 @@ Partial Class FormRelatPedidoArvore
         Me.BtExportarExcel_1.TabIndex = 17
         Me.DicaRelatorio.SetToolTip(Me.BtExportarExcel_1, "Exportar a planilha selecionada para o excel")
         Me.BtExportarExcel_1.UseVisualStyleBackColor = True
+        AddHandler Me.BtExportarExcel_1.Click, New System.EventHandler(AddressOf BtExportarExcel_1_Click)
         '
         'BtGerarConsulta_1
         '
@@ -409,6 +414,7 @@ Partial Class FormRelatPedidoArvore
         Me.BtGerarConsulta_1.TabIndex = 16
         Me.BtGerarConsulta_1.Text = "Gerar Consulta"
         Me.BtGerarConsulta_1.UseVisualStyleBackColor = True
+        AddHandler Me.BtGerarConsulta_1.Click, New System.EventHandler(AddressOf BtGerarConsulta_1_Click)
         '
         'painelGrade
         '
@@ -657,6 +663,7 @@ Partial Class FormRelatPedidoArvore
         Me.Controls.Add(Me.painelParametros)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "FormRelatPedidoArvore"
+        AddHandler Me.Load, New System.EventHandler(AddressOf FormRelatPedidoArvore_Load)
         Me.Text = "Relatório de pedidos"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.painelParametros.ResumeLayout(False)

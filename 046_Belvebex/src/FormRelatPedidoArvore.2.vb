@@ -17,11 +17,11 @@ Partial Public Class FormRelatPedidoArvore
 
     Private Sub FormRelatPedidoArvore_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Informar o Objeto de conexão do ClasseBelvebex
-        Classe.Sessao = BelvebexConecta.Sessao
+        Classe.Sessao = BelvebexConecta.Default.Sessao
 
         ' Both codes are read before the queries below, which embed them.
-        _empresa = BelvebexConecta.CodigoEmpresa
-        _filial = BelvebexConecta.CodigoFilial
+        _empresa = BelvebexConecta.Default.CodigoEmpresa
+        _filial = BelvebexConecta.Default.CodigoFilial
 
         ' Going back (day - 1) days lands on the first of the month, e.g. on the 17th it goes back
         ' 16 days to the 1st.
@@ -33,49 +33,49 @@ Partial Public Class FormRelatPedidoArvore
         Dim empresa As String = Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " & _empresa & " and filial = " & _filial)
         Text += " - " & empresa
         Dim sql As String
-        sql = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " & BelvebexConecta.CodigoUsuario & " and b.empresa = " & _empresa & " union all select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual  order by 2"
-        Belvebex.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql)
+        sql = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " & BelvebexConecta.Default.CodigoUsuario & " and b.empresa = " & _empresa & " union all select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual  order by 2"
+        Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql)
         ' -1 matches the "all" row added by union all. The lists are ordered by name, so that row
         ' is sorted among the entries instead of coming first.
-        cbFilial.SelectedValue = -1
+        cbFilial.SelectedValue = -1D
 
         sql = "select b.codigo,  decode(b.nome_fantasia,null,b.nome, b.nome_fantasia)||' ('||b.codigo||')' nome from v_coml_repres b  where b.baixa is null  union all  select -1 codigo, 'Todos os representantes' nome from dual  order by 2"
-        Belvebex.PreencherCbo(cbRepres, "codigo", "nome", sql)
-        cbRepres.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbRepres, "codigo", "nome", sql)
+        cbRepres.SelectedValue = -1D
 
         sql = "select 'O' codigo, 'Orçamento' nome from dual  union all select 'B' codigo, 'Bonificado' nome from dual  union all select 'T' codigo, 'Troca em garantia' nome from dual  union all select 'C' codigo, 'Consignado' nome from dual  union all select 'P' codigo, 'Venda' nome from dual  union all select 'F' codigo, 'Pontos Fidelidade' nome from dual  union all select '-1' codigo, 'Todos os tipos' nome from dual  order by 2"
-        Belvebex.PreencherCbo(cbTipoPedido, "codigo", "nome", sql)
+        Belvebex.Default.PreencherCbo(cbTipoPedido, "codigo", "nome", sql)
         ' Type codes are strings, including '-1', so the default must be a string. "P" starts the
         ' report on sales orders.
         cbTipoPedido.SelectedValue = "P"
 
         sql = "select '0' codigo, 'Em aberto' nome from dual  union all select '1' codigo, 'Cancelado' nome from dual  union all select '2' codigo, 'Finalizado' nome from dual  union all select '5' codigo, 'Pendente' nome from dual  union all select '7' codigo, 'Parcial' nome from dual  union all select 'NC' codigo, 'Não mostrar cancelados' nome from dual  union all select '-1' codigo, 'Todas as situações' nome from dual  order by 2"
-        Belvebex.PreencherCbo(cbSituacao, "codigo", "nome", sql)
+        Belvebex.Default.PreencherCbo(cbSituacao, "codigo", "nome", sql)
         ' "NC" is a filter choice, not a status code: the report starts with every order except
         ' cancelled ones.
         cbSituacao.SelectedValue = "NC"
 
         sql = "select a.codigo,  f_sist_retorna_cidade(codigo) nome from sist_cidade a  union all  select -1 codigo, 'Todas as cidades' nome from dual  order by 2"
-        Belvebex.PreencherCbo(cbCidade, "codigo", "nome", sql)
-        cbCidade.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbCidade, "codigo", "nome", sql)
+        cbCidade.SelectedValue = -1D
 
         sql = " select codigo, descricao||' ('||sigla||')' nome  from sist_estado  union all  select -1 codigo, 'Todos os estados' nome from dual  order by 2"
-        Belvebex.PreencherCbo(cbUFCliente, "codigo", "nome", sql)
-        cbUFCliente.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbUFCliente, "codigo", "nome", sql)
+        cbUFCliente.SelectedValue = -1D
 
         sql = " select codigo, decode(nome_fantasia,null,nome,nome_fantasia) nome  from v_coml_cliente  where baixa is null  union all  select -1 codigo, 'Todos os clientes' nome from dual  order by 2"
-        Belvebex.PreencherCbo(cbCliente, "codigo", "nome", sql)
-        cbCliente.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbCliente, "codigo", "nome", sql)
+        cbCliente.SelectedValue = -1D
 
         sql = " select codigo, nome  from v_coml_conveniada  where baixa is null  union all  select -1 codigo, 'Todas as conveniadas' nome from dual  order by 2"
-        Belvebex.PreencherCbo(cbConveniada, "codigo", "nome", sql)
-        cbConveniada.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbConveniada, "codigo", "nome", sql)
+        cbConveniada.SelectedValue = -1D
 
         ' Company groups are limited to the current company and branch, while the branch list
         ' covers every branch of the company linked to the user.
         sql = "select codigo, descricao  from sist_grupo_empresa  where empresa = " & _empresa & " and filial = " & _filial & " union all  select -1, 'Todos' descricao from dual  order by 2 "
-        Belvebex.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", sql)
-        cbGrupoEmpresas.SelectedValue = -1
+        Belvebex.Default.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", sql)
+        cbGrupoEmpresas.SelectedValue = -1D
 
         AddHandler fgCurvaProduto.AfterSort, AddressOf fgCurvaProduto_AfterSort
         AddHandler fgCurvaClientes.AfterSort, AddressOf fgCurvaClientes_AfterSort

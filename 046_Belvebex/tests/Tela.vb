@@ -41,8 +41,9 @@ Friend Module Tela
         If erro IsNot Nothing Then ExceptionDispatchInfo.Capture(erro).Throw()
     End Sub
 
-    ''' <summary>Runs the step (on the forms' thread) and returns the texts of the message boxes it showed.</summary>
-    Public Function Mensagens(ByVal acao As Action) As List(Of String)
+    ''' <summary>Runs the step (on the forms' thread) and returns the texts of the message boxes it showed,
+    ''' answering each with the given button where it has one.</summary>
+    Public Function Mensagens(ByVal acao As Action, Optional ByVal resposta As DialogResult = DialogResult.Cancel) As List(Of String)
         Dim vistas As New List(Of String)
         Dim relogio As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler relogio.Tick, Sub()
@@ -50,6 +51,10 @@ Friend Module Tela
                                          If f.GetType().Name = "MessageBoxForm" Then
                                              Dim texto As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                              vistas.Add(If(texto Is Nothing, f.Text, CStr(texto.GetValue(f))))
+                                             If resposta = DialogResult.Cancel Then f.Close() Else f.DialogResult = resposta
+                                         ElseIf TypeOf f Is ThreadExceptionDialog Then
+                                             ' An error the program did not catch: its text, and the dialog closed.
+                                             vistas.Add(String.Join(" ", f.Controls.OfType(Of TextBox)().Select(Function(t) t.Text)))
                                              f.Close()
                                          End If
                                      Next

@@ -169,10 +169,15 @@ namespace QuavoVex.Tests
             string caixa = "/tmp/belvebex-mail/new";
             var antes = Directory.GetFiles(caixa);
             Assert.True(Classe.DBdml("update sist_chat_contatos set senha_email = 'admin' where contato = 'admin@localhost'"));
+            string planilha = Path.Combine(Path.GetTempPath(), "resumo-email-101.xls");
+            File.Delete(planilha);
+            List<string> mensagens;
             try
             {
-                NoFormulario(form =>
+                FormEnvioNF aberto = null;
+                mensagens = NoFormulario(form =>
                 {
+                    aberto = form;
                     CarregaAutorizadas(form);
                     Clica(form, "btXMLDanfe");
                     Liga(pasta + @"\\101_1.xml", pasta + "101_1.xml");
@@ -180,17 +185,28 @@ namespace QuavoVex.Tests
                     Clica(form, "btEnviarEmail");
                     var resumo = (C1.Win.C1FlexGrid.C1FlexGrid)Le(form, "gridEmail");
                     Assert.Equal("E-mail enviado com Sucesso!", resumo.GetData(1, 2));
-                }, dialogo: Faixa);
+                    Clica(form, "btSalvarResumoEmail");
+                    Clica(form, "btFecharResumoEmail");
+                    Assert.False(((Control)Le(form, "panelResumoEmail")).Visible);
+                }, dialogo: d =>
+                {
+                    if (d is FormConsultaNFautorizada)
+                        Faixa(d);
+                    else
+                        Salva(aberto, planilha);
+                });
             }
             finally
             {
                 Classe.DBdml("update sist_chat_contatos set senha_email = null where contato = 'admin@localhost'");
             }
-            string mensagem = File.ReadAllText(Directory.GetFiles(caixa).Except(antes).Single());
-            Assert.Contains("Subject: NFe 101_1", mensagem);
+            string mensagem = Directory.GetFiles(caixa).Except(antes).Select(File.ReadAllText).Single(m => m.Contains("Subject: NFe 101_1"));
             Assert.Contains("cliente@example.com", mensagem);
             Assert.Contains("101_1.zip", mensagem);
             Assert.NotEqual("", Classe.DBRetornaValor("select envio_email from coml_nota where nota_fiscal = 101"));
+            // The summary the user saved.
+            Assert.Contains("Conteúdo da Grade de Resumo Salvo com Sucesso!", mensagens);
+            Assert.True(File.Exists(planilha));
         }
     
         /// <summary>
@@ -242,6 +258,162 @@ namespace QuavoVex.Tests
             }, usuario: "25");
             Assert.Contains(mensagens, m => m.StartsWith("Informe um numero final para inutilização!"));
             Assert.Contains(mensagens, m => m.StartsWith("Faixa de notas inutilizadas com sucesso! 102 - Inutilização de número homologado"));
+        }
+    
+
+        /// <summary>Sends note 101 alone as lot 1 (signed, its DPEC registered), as "Gerar NFe Lote" does.</summary>
+        private static void EnviaLote()
+        {
+            Reinicia();
+            NoFormulario(form =>
+            {
+                Texto(form, "txtNFfinal", "101");
+                Clica(form, "btGerarNFeLote");
+            });
+        }
+
+        [Fact]
+        public void NovoLoteClosesTheOutputsOfTheLotSent()
+        {
+            Reinicia();
+            NoFormulario(form =>
+            {
+                Texto(form, "txtNFfinal", "101");
+                Clica(form, "btGerarNFeLote");
+                Assert.True(((Control)Le(form, "btImprimir")).Enabled);
+                Clica(form, "btNovoLote");
+                Assert.False(((Control)Le(form, "btImprimir")).Enabled);
+                Assert.False(((Control)Le(form, "btEnviarEmail")).Enabled);
+            });
+        }
+
+        [Fact]
+        public void GerarPdfStartsTheReportRunnerForEachCheckedNote()
+        {
+            Autoriza();
+            string log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rwrun60.log");
+            File.Delete(log);
+            var mensagens = NoFormulario(form =>
+            {
+                CarregaAutorizadas(form);
+                Clica(form, "btGerarPDFlote");
+            }, dialogo: Faixa);
+            Assert.Contains(mensagens, m => m.StartsWith("Os Arquivos PDF estão sendo gerados na pasta"));
+            string linha = "";
+            for (int i = 0; i < 100 && !linha.Contains("PARAMFORM"); i++, Thread.Sleep(100))
+                linha = File.Exists(log) ? File.ReadAllText(log) : "";
+            // Layout 1 of the company's NF-e settings takes the lot DANFE.
+            Assert.Contains("rel_danfe_lote.rep", linha);
+            Assert.Contains("p_nota_fiscal=101 ", linha);
+            Assert.Contains("DESFORMAT=PDF", linha);
+            Assert.Contains(@"DESNAME=c:\Belvebex\NFe\101_1.pdf", linha);
+        }
+
+        [Fact]
+        public void ConsultarAuthorisesTheNotesOfAPendingLotFromWhatWasSent()
+        {
+            EnviaLote();
+            var mensagens = NoFormulario(form =>
+            {
+                Assert.Equal("1", ((ComboBox)Le(form, "cbConsultaLote")).SelectedItem.ToString());
+                Clica(form, "btConsultaLote");
+                var grade = (C1.Win.C1FlexGrid.C1FlexGrid)Le(form, "_gridResumo");
+                Assert.Equal("101", grade.GetData(1, 0).ToString());
+            });
+            string chave = Classe.DBRetornaValor("select chave_nfe from coml_nota where nota_fiscal = 101");
+            Assert.Contains("Existem Lotes Enviados com Notas Não Autorizadas.", mensagens);
+            Assert.Contains("Lote Validado com Sucesso.", mensagens);
+            Assert.Equal("S", Classe.DBRetornaValor("select nfe_autorizada from coml_nota where nota_fiscal = 101"));
+            Assert.StartsWith("421", Classe.DBRetornaValor("select protocolo_nfe from coml_nota where nota_fiscal = 101"));
+            Assert.Contains("<chNFe>" + chave + "</chNFe>", Classe.DBRetornaValor("select xml_nfe from coml_nota where nota_fiscal = 101"));
+        }
+
+        [Fact]
+        public void ConsultarClearsANoteWhoseSentXmlIsRefused()
+        {
+            EnviaLote();
+            Assert.True(Classe.DBdml("update coml_nota set xml_protocolo_nfe = replace(xml_protocolo_nfe, chave_nfe, concat(substr(chave_nfe, 1, 43), mod(substr(chave_nfe, 44, 1) + 1, 10))) where nota_fiscal = 101"));
+            var mensagens = NoFormulario(form => Clica(form, "btConsultaLote"));
+            Assert.Contains("Lote com inconsistências.", mensagens);
+            Assert.Equal("N", Classe.DBRetornaValor("select nfe_autorizada from coml_nota where nota_fiscal = 101"));
+            Assert.Equal("", Classe.DBRetornaValor("select protocolo_nfe from coml_nota where nota_fiscal = 101"));
+        }
+
+        /// <summary>The user types the file's name into the form's save dialog and presses Save.</summary>
+        private static void Salva(FormEnvioNF form, string arquivo)
+        {
+            var caixa = (SaveFileDialog)Le(form, "DialogoBox");
+            Func<string, object> parte = nome => typeof(FileDialog).GetField(nome, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(caixa);
+            ((Control)parte("fileNameComboBox")).Text = arquivo;
+            ((Button)parte("openSaveButton")).PerformClick();
+        }
+
+        [Fact]
+        public void GerarLoteBackupWritesTheAuthorisedNotesOfTheRangeIntoOneLot()
+        {
+            Autoriza();
+            string arquivo = Path.Combine(Path.GetTempPath(), "lote-backup-101.xml");
+            File.Delete(arquivo);
+            FormEnvioNF aberto = null;
+            var mensagens = NoFormulario(form =>
+            {
+                aberto = form;
+                Mostra(form, "GuiaXml");
+                Texto(form, "txtNotaInicial", "101");
+                Clica(form, "btGerarLoteBackup");
+                Texto(form, "txtNotaFinal", "102");
+                Clica(form, "btGerarLoteBackup");
+            }, dialogo: d => Salva(aberto, arquivo));
+            Assert.Contains("Informe a Nota final para o intevalo", mensagens);
+            Assert.Contains(mensagens, m => m.StartsWith("Arquivo XML da NFe gerado com sucesso"));
+            Assert.Equal("<?xml version=\"1.0\" encoding=\"UTF-8\"?><enviNFe xmlns=\"http://www.portalfiscal.inf.br/nfe\" versao=\"2.00\">\n<NFe><infNFe Id=\"NFe101\"/></NFe></enviNFe>",
+                File.ReadAllText(arquivo));
+        }
+
+        [Fact]
+        public void User25SignsANoteOnceAndThenAddsItsProtocol()
+        {
+            EnviaLote();
+            Assert.True(Classe.DBdml("update coml_nota set xml_nfe = regexp_replace(xml_protocolo_nfe, '<Signature.*</Signature>', ''), " +
+                                     "protocolo_nfe = '421260000000101 15/12/2026 10:20:30' where nota_fiscal = 101"));
+            var mensagens = NoFormulario(form =>
+            {
+                Mostra(form, "guiaAssinatura");
+                Clica(form, "btCriarProtNFe");
+                Texto(form, "txtNFassinatura", "101");
+                Texto(form, "txtSerieAssinatura", "1");
+                Clica(form, "btCriarProtNFe");
+                Clica(form, "btAssinar");
+                Clica(form, "btAssinar");
+                Clica(form, "btCriarProtNFe");
+            }, usuario: "25");
+            Assert.Equal(new[]
+            {
+                "Informe a Nota Fiscal para a criação do protNFe.",
+                "Para a criação do protNFe, a Nota Fiscal precisa estar assinada.\nUtilize o botão 'Assinar XML' para realizar a assinatura.",
+                "Assinatura do XML criada com Sucesso!",
+                "A Nota Fiscal informada já possui a tag <Signature>.",
+                "protNFe criado com Sucesso!"
+            }, mensagens.Where(m => !m.Contains("Lotes Enviados")));
+            string xml = Classe.DBRetornaValor("select xml_nfe from coml_nota where nota_fiscal = 101");
+            Assert.Contains("<Signature", xml);
+            Assert.Contains("<dhRecbto>2026-12-15T10:20:30</dhRecbto><nProt>421260000000101</nProt><digVal>", xml);
+            Assert.EndsWith("</protNFe></NFe>", xml);
+            Assert.Equal(xml, Classe.DBRetornaValor("select xml_protocolo_nfe from coml_nota where nota_fiscal = 101"));
+        }
+
+        [Fact]
+        public void TheRibbonShowsTheLibraryTheServiceStatusAndTheCertificate()
+        {
+            var mensagens = NoFormulario(form =>
+            {
+                Clica(form, "btVersaoBib");
+                Clica(form, "btVerificarCon");
+                Clica(form, "btCertificadoDigital");
+            });
+            Assert.Contains(mensagens, m => m.StartsWith("NFe_Util:\nNFe_Util_2G 2.00"));
+            Assert.Contains(mensagens, m => m.StartsWith("Status do Serviço de Recepção de NF-e:\n107 - Serviço em Operação (SVRS, homologação)") && m.Contains("<cStat>107</cStat>"));
+            Assert.Contains(mensagens, m => m.StartsWith("Certificado: ") && m.Contains("\nTitular: "));
         }
     }
 }

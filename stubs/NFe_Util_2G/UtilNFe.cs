@@ -455,7 +455,7 @@ namespace NFe_Util_2G
         }
 
         /// <summary>
-        /// The result of a sent note (its signed XML and receipt): 100 with the protocol when the XML
+        /// The result of a sent note (its signed XML and receipt): 100 with the reply holding its protNFe when the XML
         /// holds a valid key; 6416 when there is no XML to look up (the caller then asks by key); 236
         /// for a key whose check digit fails.
         /// </summary>
@@ -486,7 +486,9 @@ namespace NFe_Util_2G
             }
             nProt = Protocolo(chave);
             motivo = "Autorizado o uso da NF-e";
-            protNFe = ProtNFe(tpAmb, chave, nProt, motivo);
+            // The receipt query's reply, the note's protNFe inside it.
+            protNFe = "<retConsReciNFe versao=\"2.00\" xmlns=\"" + Ns + "\">" + T("tpAmb", tpAmb) + T("nRec", recibo) + T("cStat", 104)
+                + T("xMotivo", "Lote processado") + ProtNFe(tpAmb, chave, nProt, motivo) + "</retConsReciNFe>";
             dhEmi = Agora();
             verAplic = "SVRS-STANDIN";
             xmlDados = protNFe;

@@ -63,6 +63,7 @@ namespace System.Data.OracleClient
                 Port = uint.TryParse(port, out uint p) ? p : 1521,
                 Database = service ?? "",
                 AllowUserVariables = true,
+                NoBackslashEscapes = true,
                 IgnoreCommandTransaction = true,
                 SslMode = MySqlSslMode.None,
                 AllowPublicKeyRetrieval = true,

@@ -207,11 +207,11 @@ namespace System.Data.OracleClient
             return parts;
         }
 
-        /// <summary>A bind holding a 'DD/MM/YYYY' text compared with a date is read in the session's date format.</summary>
+        /// <summary>A bind holding a 'DD/MM/YYYY' text compared with a date (or given to LAST_DAY) is read in the session's date format.</summary>
         public static string DateBinds(string sql, IEnumerable<(string Name, string Value)> binds)
         {
             foreach (var bind in binds.Where(b => Regex.IsMatch(b.Value, @"^\d{1,2}/\d{1,2}/\d{4}$")))
-                sql = Regex.Replace(sql, @"(\bbetween|\band|[=<>])(\s*)@" + bind.Name + @"\b", "$1$2str_to_date(@" + bind.Name + ", '%d/%m/%Y')", RegexOptions.IgnoreCase);
+                sql = Regex.Replace(sql, @"(\bbetween|\band|[=<>]|\blast_day\s*\()(\s*)@" + bind.Name + @"\b", "$1$2str_to_date(@" + bind.Name + ", '%d/%m/%Y')", RegexOptions.IgnoreCase);
             return sql;
         }
 
@@ -312,6 +312,27 @@ namespace System.Data.OracleClient
                             i = close + 1;
                             continue;
                         }
+                    }
+                    // ROWNUM = 1 in a correlated EXISTS makes MariaDB find no row; there it changes nothing, so it goes.
+                    if (string.Equals(name, "exists", StringComparison.OrdinalIgnoreCase) && open < sql.Length && sql[open] == '(')
+                    {
+                        List<string> args = Arguments(sql, open, out int close);
+                        if (close > 0 && args.Count == 1)
+                        {
+                            string inner = Regex.Replace(args[0], @"\s+and\s+rownum\s*=\s*1\s*$", " ", RegexOptions.IgnoreCase);
+                            result.Append(name).Append(" (").Append(RewriteFunctions(inner, bareFunctions)).Append(')');
+                            i = close + 1;
+                            continue;
+                        }
+                    }
+                    // LAST_DAY of a date written as text reads it in the session's date format, DD/MM/YYYY.
+                    Match texto = string.Equals(name, "last_day", StringComparison.OrdinalIgnoreCase)
+                        ? Regex.Match(sql.Substring(end), @"^\s*\(\s*('\d{1,2}/\d{1,2}/\d{4}')\s*\)") : Match.Empty;
+                    if (texto.Success)
+                    {
+                        result.Append("last_day(str_to_date(").Append(texto.Groups[1].Value).Append(", '%d/%m/%Y'))");
+                        i = end + texto.Length;
+                        continue;
                     }
                     // Oracle's date arithmetic in days: SYSDATE - 30 is MariaDB's SYSDATE - INTERVAL 30 DAY.
                     Match days = string.Equals(name, "sysdate", StringComparison.OrdinalIgnoreCase)

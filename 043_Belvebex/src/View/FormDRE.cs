@@ -1184,7 +1184,7 @@ namespace Belvebex.View
         /// </summary>
         private void FormDRE_Load(object sender, EventArgs e)
         {
-            Sessao = Belvebex.My.BelvebexConecta.Default.Sessao;
+            Sessao = BelvebexConecta.Default.Sessao;
             Classe.Sessao = Sessao;
 
             String SQL = "";
@@ -1198,8 +1198,8 @@ namespace Belvebex.View
             fg.Cols[0].Visible = false;
             fg.Rows.Count = 1;
             fg.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue;
-            descricaoPrograma = Default.DescricaoPrograma;
-            ProgramaExecutar = Default.PathPrograma;
+            descricaoPrograma = Belvebex.Default.DescricaoPrograma;
+            ProgramaExecutar = Belvebex.Default.PathPrograma;
 
             fg.Styles.Highlight.BackColor = Color.Blue;
             fg.Styles.Highlight.ForeColor = Color.White;
@@ -1207,7 +1207,7 @@ namespace Belvebex.View
             fg.SelectionMode = SelectionModeEnum.Row;
 
             fg.Enabled = true;
-            tituloPrograma = Default.DescricaoPrograma;
+            tituloPrograma = Belvebex.Default.DescricaoPrograma;
             this.Text = tituloPrograma+" - "+Classe.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = "+_empresa+" and filial = "+_filial);
             cnpj_empresa = Classe.DBRetornaValor("Select cnpj from sist_empresa where empresa = " + _empresa + " and filial = " + _filial);
             // Codes 1 to 6 are the values sent as :tipo_periodo. "order by 2" sorts by name, so
@@ -1230,7 +1230,7 @@ namespace Belvebex.View
                   " union all "+
                   " select setor codigo, descricao nome from cust_plano_contas_setor Where empresa = " + _empresa + " order by 2";
             Belvebex.Default.PreencherCbo(cbSetor, "codigo", "nome", SQL);
-            cbSetor.SelectedValue = "-1";
+            cbSetor.SelectedValue = -1M;
         }
 
         private void BtExportarExcel_1_Click(object sender, EventArgs e)

@@ -5,13 +5,10 @@ using System.Data.OracleClient;
 using System.Drawing;
 using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
-using C1.Win.C1FlexGrid.Util;
 using System.ServiceProcess;
 using System.Security.Cryptography;
 using System.Globalization;
 using System.Linq;
-using DrabeVio;
-using Belvebex.Visao;
 
 namespace Belvebex.View
 {

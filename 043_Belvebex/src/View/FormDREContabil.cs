@@ -76,7 +76,7 @@ namespace Belvebex.View
         {
             // The session and the company/branch codes must be set here before any query, since
             // every later SQL filters by _empresa and _filial.
-            Classe.Sessao = Belvebex.BelvebexConecta.Default.Sessao;
+            Classe.Sessao = BelvebexConecta.Default.Sessao;
             _empresa = BelvebexConecta.Default.CodigoEmpresa;
             _filial = BelvebexConecta.Default.CodigoFilial;
             // The window title shows the branch's fantasy name with company and branch codes,

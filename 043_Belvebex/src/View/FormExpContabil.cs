@@ -6,7 +6,6 @@ using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
-using C1.Win.C1FlexGrid.Util;
 using C1.Win.C1Command;
 using Belvebex.View;
 
@@ -531,7 +530,7 @@ namespace Belvebex.View
             Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", dbQueryStr);
             // Starts with all branches selected. This relies on -1 being a value of the list
             // loaded just above.
-            cbFilial.SelectedValue = -1;
+            cbFilial.SelectedValue = -1M;
 
             // "order by 2" sorts by name, so the display order differs from the code order that
             // the Consultar handler tests.

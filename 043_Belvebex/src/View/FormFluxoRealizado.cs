@@ -121,7 +121,7 @@ namespace Belvebex.View
             " order by 2";
             Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql);
             // Starts on all branches. The reports and the bank summary treat -1 as every branch.
-            cbFilial.SelectedValue = -1;
+            cbFilial.SelectedValue = -1M;
 
             // Attached after the grid exists. Which report is open decides what a double-click
             // does.

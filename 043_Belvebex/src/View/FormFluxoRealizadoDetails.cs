@@ -4,7 +4,6 @@ using System.Data.OracleClient;
 using System.Drawing;
 using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
-using Belvebex.Classes;
 using ClasseBelvebex;
 using System.Diagnostics.Eventing.Reader;
 using System.Data;

@@ -445,7 +445,7 @@ namespace Belvebex.View
 				+" order by 2";
 
 				Belvebex.Default.PreencherCbo(cbCliente, "codigo","nome", sql);
-				cbCliente.SelectedValue = -1;
+				cbCliente.SelectedValue = -1M;
 				// contt is reused here as the combo item count. 1 means only the blank -1 entry
 				// exists.
 				contt = cbCliente.Items.Count;

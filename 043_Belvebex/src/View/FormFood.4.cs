@@ -4,7 +4,6 @@ using System.Windows.Forms;
 using ClasseBelvebex;
 using System.Data.OracleClient;
 using C1.Win.C1InputPanel;
-using TelerikData;
 using ZXing;
 
 

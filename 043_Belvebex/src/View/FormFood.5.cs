@@ -643,7 +643,7 @@ namespace Belvebex.View
                 while (drDatabase1.Read())
                 {
                     msg = drDatabase1.GetString(0);
-                    drDatabase1.GetString(1);
+                    drDatabase1.GetValue(1);
                 }
             }
             catch (Exception ex_3)

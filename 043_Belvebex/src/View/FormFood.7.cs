@@ -3,8 +3,6 @@ using System.Windows.Forms;
 using C1.Win.C1List;
 using C1.Win.C1TrueDBGrid;
 using ClasseBelvebex;
-using DrabeVio;
-using Belvebex.View.Queries;
 using DevExpress.XtraEditors;
 using Telerik.WinControls;
 using System.Net.Http;

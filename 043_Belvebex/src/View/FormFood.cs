@@ -331,10 +331,10 @@ namespace Belvebex.View
             Belvebex.Default.PreencherCbo(cbFormaPagto, "codigo", "nome", sql);
             // Code 1 is preselected in both payment combos. If no method has code 1, the selection
             // simply does not change.
-            cbFormaPagto.SelectedValue = 1;
+            cbFormaPagto.SelectedValue = 1M;
 
             Belvebex.Default.PreencherCbo(cbFormaPagto2, "codigo", "nome", sql);
-            cbFormaPagto2.SelectedValue = 1;
+            cbFormaPagto2.SelectedValue = 1M;
 
             criatilebar();
 
@@ -413,7 +413,7 @@ namespace Belvebex.View
                 while (DBReader.Read())
                 {
                     string _sim = DBReader.GetString(0);
-                    string _pedido = DBReader.GetString(1);
+                    string _pedido = DBReader.GetValue(1).ToString();
 
                     if (_sim == "S")
                     {
@@ -480,7 +480,7 @@ namespace Belvebex.View
                 while (DBReader.Read())
                 {
                     string _sim = DBReader.GetString(0);
-                    string _pedido = DBReader.GetString(1);
+                    string _pedido = DBReader.GetValue(1).ToString();
 
                     if (_sim == "S")
                     {

@@ -38,6 +38,9 @@ namespace Belvebex.Administracao.Tests
         public static T Abre<T>(string programa) where T : Form
         {
             Entra();
+            // The program runs in the culture the login set (pt-BR); the runner may move the test
+            // classes to other threads.
+            Thread.CurrentThread.CurrentCulture = Thread.CurrentThread.CurrentUICulture = new System.Globalization.CultureInfo("pt-BR");
             foreach (Form f in Application.OpenForms.OfType<T>().ToList())
                 f.Close();
             Responde(() => Belvebex.Default.ExecutaPrograma(programa));
@@ -76,7 +79,7 @@ namespace Belvebex.Administracao.Tests
                     if (texto == null)
                         continue;
                     Mensagens.Add((string)texto.GetValue(f));
-                    Button sim = Botoes(f).FirstOrDefault(b => b.DialogResult == DialogResult.Yes);
+                    Button sim = Botoes(f).FirstOrDefault(b => b.DialogResult == DialogResult.Yes || b.Text.Replace("&", "") == "Yes");
                     if (sim != null)
                         sim.PerformClick();
                     else

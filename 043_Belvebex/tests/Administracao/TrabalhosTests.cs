@@ -12,6 +12,56 @@ namespace Belvebex.Administracao.Tests
     [Collection("Belvebex")]
     public class TrabalhosTests
     {
+        /// <summary>A profile typed in a new row of the profiles grid is saved with the company,
+        /// branch and defaults the new row takes, and gets its code on save.</summary>
+        [Fact]
+        public void ProfileTypedInTheGridIsSavedWithTheLoggedCompany()
+        {
+            Tela.Executa("delete from sist_perfil where descricao = 'Perfil de teste'");
+            Form0001 tela = Tela.Abre<Form0001>("1");
+            Tela.Campo<TabControl>(tela, "c1GuiaGeral").SelectedTab = Tela.Campo<TabPage>(tela, "c1GuiaGeralPerfil");
+            Application.DoEvents();
+            var grade = Tela.Campo<C1.Win.C1TrueDBGrid.C1TrueDBGrid>(tela, "c1TDBGridPerfil");
+            grade.Focus();
+            grade.CurrentCell = grade.Rows[grade.NewRowIndex].Cells[1];
+            grade.BeginEdit(false);
+            grade.EditingControl.Text = "Perfil de teste";
+            grade.NotifyCurrentCellDirty(true);
+            grade.EndEdit();
+            // Leaving the row commits it to the profiles table.
+            grade.CurrentCell = grade.Rows[0].Cells[1];
+            Tela.Responde(() => Tela.Chama(tela, "BtGravar_Click", tela, EventArgs.Empty));
+
+            Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal("1 1 S N N", Tela.Valor("select to_char(empresa) || ' ' || to_char(filial) || ' ' || permite_chat || ' ' || inativa_correntista || ' ' || possui_privilegios from sist_perfil where descricao = 'Perfil de teste' and codigo is not null"));
+        }
+
+        /// <summary>A contact typed in a new row of the contact log is saved for the company chosen in
+        /// the agenda, with the logged company, user and date the new row takes.</summary>
+        [Fact]
+        public void ContactTypedInTheLogIsSavedForTheChosenCompany()
+        {
+            Tela.Executa("delete from mark_empresas_atendimento where informacao = 'Retorno de teste'");
+            Form0555 tela = Tela.Abre<Form0555>("555");
+            var agenda = Tela.Campo<C1.Win.C1TrueDBGrid.C1TrueDBGrid>(tela, "c1TDBGridAgenda");
+            agenda.CurrentCell = agenda.Rows.Cast<DataGridViewRow>()
+                .First(r => r.DataBoundItem is System.Data.DataRowView v && Convert.ToString(v["codigo"]) == "555").Cells[1];
+            Application.DoEvents();
+            var grade = Tela.Campo<C1.Win.C1TrueDBGrid.C1TrueDBGrid>(tela, "c1TDBGridAtendimento");
+            grade.Focus();
+            grade.CurrentCell = grade.Rows[grade.NewRowIndex].Cells[((DataGridView)grade).Columns.Cast<DataGridViewColumn>().First(c => c.DataPropertyName.Equals("informacao", StringComparison.OrdinalIgnoreCase)).Index];
+            grade.BeginEdit(true);
+            grade.EditingControl.Text = "Retorno de teste";
+            grade.NotifyCurrentCellDirty(true);
+            grade.EndEdit();
+            // Leaving the row commits it to the log.
+            grade.CurrentCell = grade.Rows[0].Cells[grade.CurrentCell.ColumnIndex];
+            Tela.Responde(() => Tela.Chama(tela, "BtGravar_Click", null, null));
+
+            Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal("1 555 1 " + DateTime.Today.ToString("dd/MM/yyyy"), Tela.Valor("select to_char(empresa) || ' ' || to_char(codigo) || ' ' || to_char(login) || ' ' || to_char(data_contato, 'DD/MM/YYYY') from mark_empresas_atendimento where informacao = 'Retorno de teste'"));
+        }
+
         [Fact]
         public void HolidaySavedFromTheCalendarIsStoredWithItsTypeAndCity()
         {
@@ -42,6 +92,40 @@ namespace Belvebex.Administracao.Tests
 
             Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
             Assert.Equal("1 05/03/2030 09:30 1", Tela.Valor("select to_char(usuario) || ' ' || to_char(data, 'DD/MM/YYYY') || ' ' || hora_compromisso || ' ' || to_char(agendado_por) from sist_agenda_fone where compromisso = 'Reunião de teste'"));
+        }
+
+        /// <summary>Generating the month's agenda lists each customer and product group bought in the
+        /// six months before it, with the last order, the monthly quantities, their average and the
+        /// largest as potential; a note typed for a row is kept with the agenda on save.</summary>
+        [Fact]
+        public void OrderAgendaListsTheCustomersGroupsAndKeepsTheNoteOnSave()
+        {
+            Tela.Executa("delete from coml_agenda_evvanor_informe where codigo_agenda in (select codigo from coml_agenda_evvanor where cliente = 10)");
+            Tela.Executa("delete from coml_agenda_evvanor where cliente = 10");
+            Tela.Executa("delete from coml_pedido_itens where empresa = 1 and filial = 1 and pedido in (9802, 9803)");
+            Tela.Executa("delete from coml_pedido where empresa = 1 and filial = 1 and pedido in (9802, 9803)");
+            Tela.Executa("insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao) values (1, 1, 9802, 10, 40, trunc(sysdate, 'MM') - interval 20 day)");
+            Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, produto, qtde, preco_unitario) values (1, 1, 9802, '1001', 5, 20)");
+            // A cancelled order is no purchase.
+            Tela.Executa("insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, data_canc) values (1, 1, 9803, 10, 40, trunc(sysdate, 'MM') - interval 10 day, sysdate)");
+            Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, produto, qtde, preco_unitario) values (1, 1, 9803, '1002', 7, 30)");
+
+            FormAgendaEvvanor tela = Tela.Abre<FormAgendaEvvanor>("9802");
+            Tela.Responde(() => Tela.Chama(tela, "btGerarAgenda_Click", tela, EventArgs.Empty));
+            var agenda = Tela.Campo<System.Data.DataSet>(tela, "ds").Tables["Agenda"];
+            System.Data.DataRow linha = agenda.Select("cliente = 10").Single();
+            Assert.Equal("1 9802 5 20 5 0,833 5", linha["grupo_produto"] + " " + linha["ultimo_pedido"] + " " + Convert.ToDecimal(linha["ultima_qtde"]).ToString("0.###") + " " +
+                Convert.ToDecimal(linha["ultimo_preco"]).ToString("0.###") + " " + Convert.ToDecimal(linha["mes_ano_6_valor"]).ToString("0.###") + " " + Convert.ToDecimal(linha["consumo"]).ToString("0.###") + " " + Convert.ToDecimal(linha["potencial"]).ToString("0.###"));
+
+            Tela.Campo<CurrencyManager>(tela, "cm").Position = agenda.Rows.IndexOf(linha);
+            var nota = Tela.Campo<Control>(tela, "TxtAdicionarInforme");
+            nota.Text = "Ligar na segunda";
+            // Leaving the box writes its text to the row.
+            nota.DataBindings[0].WriteValue();
+            Tela.Responde(() => Tela.Chama(tela, "BtGravar_Click", tela, EventArgs.Empty));
+
+            Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal("Ligar na segunda 1", Tela.Valor("select i.informe || ' ' || to_char(i.login) from coml_agenda_evvanor_informe i, coml_agenda_evvanor a where a.cliente = 10 and i.codigo_agenda = a.codigo"));
         }
 
         /// <summary>The file's counts are added to the meters of the contract item whose serial

@@ -21,6 +21,9 @@ namespace Belvebex.Estoque.Tests
 
         /// <summary>Whether the questions of the next click are answered Yes (else they are closed).</summary>
         public static bool Sim;
+
+        /// <summary>Answers another modal window the click opens; true once it has.</summary>
+        public static Func<Form, bool> Dialogo = f => false;
         private static Form atual;
 
         public static T Abre<T>(string programa) where T : Form
@@ -121,6 +124,8 @@ namespace Belvebex.Estoque.Tests
                     Impressoes.Add(previa.Document?.DocumentName ?? previa.Text);
                     previa.Close();
                 }
+                else if (f.Modal)
+                    Dialogo(f);
             }
             if (atual == null)
                 return;

@@ -56,6 +56,9 @@ namespace C1.Win.C1FlexGrid
 
         public HighLightEnum HighLight { get; set; }
 
+        /// <summary>The border round the grid, in ComponentOne's terms: kept as set.</summary>
+        public new Util.BaseControls.BorderStyleEnum BorderStyle { get; set; }
+
         public bool AllowEditing
         {
             get => !ReadOnly;

@@ -4,5 +4,7 @@ namespace C1.Win.C1FlexGrid
     public class CellBorder
     {
         public BorderStyleEnum Style { get; set; }
+
+        public System.Drawing.Color Color { get; set; }
     }
 }

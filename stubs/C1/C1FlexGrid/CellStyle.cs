@@ -21,6 +21,9 @@ namespace C1.Win.C1FlexGrid
 
         public TextEffectEnum TextEffect { get; set; }
 
+        /// <summary>Where the cells' text stands: kept as set.</summary>
+        public TextAlignEnum TextAlign { get; set; }
+
         public Color ForeColor
         {
             get => estilo.ForeColor;

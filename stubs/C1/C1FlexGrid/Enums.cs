@@ -3,7 +3,7 @@ namespace C1.Win.C1FlexGrid
 {
     public enum CheckEnum { None, Checked, Unchecked, TSChecked, TSUnchecked, TSGrayed }
 
-    public enum VisualStyle { Custom, System, Office2007Blue, Office2007Silver, Office2007Black, Office2010Blue, Office2010Silver, Office2010Black }
+    public enum VisualStyle { Custom, System, Office2007Blue, Office2007Silver, Office2007Black, Office2010Blue, Office2010Silver, Office2010Black, Standard }
 
     public enum FocusRectEnum { None, Light, Heavy, Solid, Raised, Inset }
 
@@ -21,6 +21,8 @@ namespace C1.Win.C1FlexGrid
 
     public enum TreeStyleFlags { None = 0, Lines = 1, Symbols = 2, ButtonBar = 4, Leaf = 8, Simple = 3, Complete = 7, SimpleLeaf = 11, CompleteLeaf = 15 }
 
+    public enum AllowResizingEnum { None, Columns, Rows, Both }
+
     public enum AllowDraggingEnum { None, Columns, Rows, Both }
 
     public enum TextEffectEnum { Flat, Raised, Inset }
@@ -37,5 +39,5 @@ namespace C1.Win.C1FlexGrid
 
     public enum BorderStyleEnum { None, Flat, Double, Raised, Inset, Groove, Fillet, Dotted }
 
-    public enum SelectionModeEnum { Default, Cell, CellRange, Row, RowRange, Column, ColumnRange, ListBox, MultiRange, Free }
+    public enum SelectionModeEnum { Default, Cell, CellRange, Row, RowRange, Column, ColumnRange, ListBox, MultiRange, Free, ByRow }
 }

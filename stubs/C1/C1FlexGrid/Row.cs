@@ -12,6 +12,9 @@ namespace C1.Win.C1FlexGrid
             this.linha = linha;
         }
 
+        /// <summary>Whether the row's equal cells merge: kept as set.</summary>
+        public bool AllowMerging { get; set; }
+
         /// <summary>The style the row's cells are shown in (Nothing: the grid's own).</summary>
         public CellStyle Style
         {

@@ -19,6 +19,33 @@ namespace C1.Win.C1InputPanel
 
         public int BorderThickness { get; set; }
 
+        private bool filling;
+
+        /// <summary>A control docked to fill the panel (a grid the code puts in it) takes the room
+        /// below the panel's items: the flow layout alone would give it the items' row height.</summary>
+        protected override void OnLayout(LayoutEventArgs levent)
+        {
+            base.OnLayout(levent);
+            if (filling)
+                return;
+            filling = true;
+            try
+            {
+                int top = 0;
+                foreach (Control c in Controls)
+                    if (c.Dock != DockStyle.Fill && c.Visible)
+                        top = System.Math.Max(top, c.Bottom + c.Margin.Bottom);
+                System.Drawing.Rectangle room = DisplayRectangle;
+                foreach (Control c in Controls)
+                    if (c.Dock == DockStyle.Fill)
+                        c.SetBounds(room.X, room.Y + top, room.Width, System.Math.Max(0, room.Height - top));
+            }
+            finally
+            {
+                filling = false;
+            }
+        }
+
         public void BeginInit()
         {
         }

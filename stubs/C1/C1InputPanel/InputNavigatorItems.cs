@@ -26,6 +26,7 @@ namespace C1.Win.C1InputPanel
         AddNewButton = 64,
         DeleteButton = 128,
         Save = 256,
-        Edit = 2048
+        Edit = 2048,
+        PositionStatus = 4096
     }
 }

@@ -86,6 +86,9 @@ namespace C1.Win.C1TrueDBGrid
 
         public ValueItems ValueItems { get; } = new ValueItems();
 
+        /// <summary>The text of the column's filter bar cell, kept as set: this grid draws no filter bar.</summary>
+        public string FilterText { get; set; } = "";
+
         /// <summary>The list that the column's cells drop down in a grid.</summary>
         public C1TrueDBDropdown DropDown { get; set; }
 

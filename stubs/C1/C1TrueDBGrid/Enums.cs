@@ -11,7 +11,7 @@ namespace C1.Win.C1TrueDBGrid
 
     public enum RowSizingEnum { None, AllRows, IndividualRows }
 
-    public enum AlignHorzEnum { General, Near, Center, Far, Justify }
+    public enum AlignHorzEnum { General, Near, Center, Far, Justify, Left = Near, Right = Far }
 
     public enum PresentationEnum { Normal, RadioButton, SortedRadioButton, CheckBox, ComboBox, SortedComboBox }
 

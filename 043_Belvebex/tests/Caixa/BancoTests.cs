@@ -1,0 +1,51 @@
+using System.Data;
+using Belvebex.Estoque.Tests;
+using Xunit;
+
+namespace Belvebex.Caixa.Tests
+{
+    /// <summary>The banks and their CNAB tables (program 4602).</summary>
+    [Collection("Belvebex")]
+    public class BancoTests
+    {
+        [Fact]
+        public void SavesTheBankTablesNumberingNewRowsPerBank()
+        {
+            Tela.Executa("delete from cont_especie_titulo where banco = 1");
+            Tela.Executa("delete from cont_movto_remessa where banco = 1");
+            Tela.Executa("insert into cont_especie_titulo (banco, codigo, descricao) values (1, 4, 'Duplicata')");
+            var tela = Tela.Abre<FormBanco>("4602");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            DataSet ds = Tela.Campo<DataSet>(tela, "ds");
+            // The first bank is the current one; its kinds of title are loaded with it.
+            Assert.Single(ds.Tables["cont_especie_titulo"].Rows);
+            foreach (string descricao in new[] { "Nota promissória", "Cheque" })
+            {
+                DataRow especie = ds.Tables["cont_especie_titulo"].NewRow();
+                especie["descricao"] = descricao;
+                ds.Tables["cont_especie_titulo"].Rows.Add(especie);
+            }
+            DataRow remessa = ds.Tables["cont_movto_remessa"].NewRow();
+            remessa["descricao"] = "Entrada de títulos";
+            ds.Tables["cont_movto_remessa"].Rows.Add(remessa);
+
+            Tela.Sim = true;
+            try
+            {
+                Tela.Clica(tela, "BtGravar_Click");
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal("4 Duplicata,5 Nota promissória,6 Cheque",
+                PracaCobrancaTests.Valor("select group_concat(codigo || ' ' || descricao order by codigo separator ',') from cont_especie_titulo where banco = 1"));
+            Assert.Equal("1 Entrada de títulos", PracaCobrancaTests.Valor("select codigo || ' ' || descricao from cont_movto_remessa where banco = 1"));
+            // The save reloads the screen from the database.
+            Assert.Equal(3, ds.Tables["cont_especie_titulo"].Rows.Count);
+            Assert.Null(ds.GetChanges());
+            tela.Close();
+        }
+    }
+}

@@ -1,0 +1,69 @@
+using System;
+using System.Data;
+using System.Linq;
+using System.Windows.Forms;
+using Belvebex.Estoque.Tests;
+using C1.Win.C1TrueDBGrid;
+using Xunit;
+
+namespace Belvebex.Contabil.Tests
+{
+    /// <summary>The card receipts control (program 232), opened by number as the cash flow opens it by name.</summary>
+    [Collection("Belvebex")]
+    public class ControleCartaoTests
+    {
+        internal static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
+
+        private static void Digita(C1TrueDBGrid grade, int linha, string coluna, string texto)
+        {
+            grade.Focus();
+            grade.CurrentCell = grade.Rows[linha].Cells[coluna];
+            grade.BeginEdit(false);
+            grade.EditingControl.Text = texto;
+            grade.NotifyCurrentCellDirty(true);
+            grade.EndEdit();
+            // The user then leaves the row, which ends its edit.
+            grade.BindingContext[grade.DataSource, grade.DataMember].EndCurrentEdit();
+        }
+
+        [Fact]
+        public void CardReceiptIsCreditedOnlyWithItsAccountAndFee()
+        {
+            Tela.Executa("update crec_cartao set data_credito = null, conta = null, filial_conta = null, valor_taxa = null where empresa = 1 and codigo = 9001");
+            Tela.Executa("update crec_cartao set data_credito = null, conta = null, filial_conta = null, valor_taxa = 2 where empresa = 1 and codigo = 9002");
+            FormControleCartao tela = Tela.Abre<FormControleCartao>("232");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            DataTable cartao = Tela.Campo<DataSet>(tela, "ds").Tables["cartao"];
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridCadastro");
+            int linha = cartao.Rows.IndexOf(cartao.Select("codigo = 9001").Single());
+            // Received is the payment less the fee, and nothing while the fee is missing.
+            Assert.Equal(48m, Convert.ToDecimal(cartao.Select("codigo = 9002").Single()["valor_recebido"]));
+            Assert.Equal(0m, Convert.ToDecimal(cartao.Rows[linha]["valor_recebido"]));
+            Assert.Equal(new[] { 150d.ToString("c"), 2d.ToString("c"), 48d.ToString("c") },
+                new[] { "TxtValorVendas", "TxtValorTaxas", "TxtValorReceber" }.Select(t => Tela.Campo<TextBox>(tela, t).Text));
+
+            // Typing the fee works out what is received; choosing the account stamps the session's branch.
+            Digita(grade, linha, "valor_taxa", "3");
+            Assert.Equal(97d, Convert.ToDouble(cartao.Rows[linha]["valor_recebido"]));
+
+            // A credit date without its account is refused and nothing is written.
+            cartao.Rows[linha]["data_credito"] = new DateTime(2021, 4, 5);
+            Tela.Sim = true;
+            Tela.Clica(tela, "bt_gravar_Click");
+            Assert.Contains("Favor corrigir os erros para então efetuar a gravação", Tela.Mensagens);
+            Assert.Equal("Falta informar a conta", cartao.Rows[linha].GetColumnError(13));
+            Assert.Equal("", Valor("select to_char(data_credito, 'dd/mm/yyyy') from crec_cartao where empresa = 1 and codigo = 9001"));
+
+            Digita(grade, linha, "conta", "2");
+            Assert.Equal(1, Convert.ToInt32(cartao.Rows[linha]["filial_conta"]));
+            Tela.Clica(tela, "bt_gravar_Click");
+            Tela.Sim = false;
+            Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal("05/04/2021 3.00 2 1", Valor("select to_char(data_credito, 'dd/mm/yyyy') || ' ' || to_char(valor_taxa) || ' ' || to_char(conta) || ' ' || to_char(filial_conta) from crec_cartao where empresa = 1 and codigo = 9001"));
+            // The credited receipt leaves the list; the other stays.
+            Assert.Empty(cartao.Select("codigo = 9001"));
+            Assert.Single(cartao.Select("codigo = 9002"));
+            tela.Close();
+        }
+    }
+}

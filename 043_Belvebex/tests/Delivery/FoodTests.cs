@@ -1,0 +1,164 @@
+using System;
+using System.Drawing;
+using System.IO;
+using System.Linq;
+using System.Windows.Forms;
+using Belvebex.Estoque.Tests;
+using Belvebex.View;
+using C1.Win.C1FlexGrid;
+using DevExpress.XtraBars.Navigation;
+using Xunit;
+
+namespace Belvebex.Delivery.Tests
+{
+    /// <summary>
+    /// The restaurant's tables (program 9882) over the seeded orders: table 5 holds order 8801 (a
+    /// dish and two juices, nothing printed), table 6 order 8802 (its dish printed), table 7 none.
+    /// </summary>
+    [Collection("Belvebex")]
+    public class FoodTests
+    {
+        private static TileBarItem Mesa(FormFood tela, string mesa) =>
+            Enumerable.Range(1, 5).SelectMany(n => Tela.Campo<TileBar>(tela, "tileBar" + n).Groups.Cast<TileBarGroup>())
+                .SelectMany(g => g.Items.Cast<TileBarItem>()).Single(i => i.Text == mesa);
+
+        private static string Porta(int parametro)
+        {
+            string arquivo = Path.Combine(Path.GetTempPath(), "belvebex-porta-" + parametro + "-" + Guid.NewGuid().ToString("N") + ".txt");
+            Tela.Executa("delete from sist_parametro_item where empresa = 1 and filial = 1 and campo = " + parametro);
+            Tela.Executa("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, " + parametro + ", '" + arquivo + "')");
+            return arquivo;
+        }
+
+        /// <summary>Opens an order at a table of its own: one dish (45) and two juices (8 each).</summary>
+        private static void NovoPedido(int pedido, int mesa)
+        {
+            Tela.Executa("delete from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = " + pedido);
+            Tela.Executa("delete from coml_pedido where empresa = 1 and filial = 1 and pedido = " + pedido);
+            Tela.Executa("insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, mesa, data_sistema, valor) values (1, 1, " + pedido + ", 10, 40, sysdate, 0, " + mesa + ", sysdate, 61)");
+            Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, qtde, preco_unitario, valor_item, saldo, impresso) values (1, 1, " + pedido + ", 1, 'F101', 'Parmegiana', 1, 45, 45, 1, 'N')");
+            Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, qtde, preco_unitario, valor_item, saldo, impresso) values (1, 1, " + pedido + ", 2, 'F201', 'Suco de laranja', 2, 8, 16, 2, 'N')");
+        }
+
+        private static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
+
+        [Fact]
+        public void CounterAndKitchenPrintEachItemOnceToTheirPorts()
+        {
+            NovoPedido(8821, 21);
+            string balcao = Porta(1128), cozinha = Porta(1129);
+            FormFood tela = Tela.Abre<FormFood>("9882");
+            Tela.Campo<TextBox>(tela, "pdMesa").Text = "21";
+            Tela.Sim = true;
+            Tela.Clica(tela, "btBalcao_Click");
+            Tela.Sim = false;
+            Assert.Equal(new[] { "Deseja imprimir produtos na Retaguarda da mesa: 21 ?" }, Tela.Mensagens);
+            string textoBalcao = File.ReadAllText(balcao, System.Text.Encoding.GetEncoding("iso-8859-1"));
+            string textoCozinha = File.ReadAllText(cozinha, System.Text.Encoding.GetEncoding("iso-8859-1"));
+            Assert.Contains("Setor:   BALCAO", textoBalcao);
+            Assert.Contains("Parmegiana", textoBalcao);
+            Assert.DoesNotContain("Suco de laranja", textoBalcao);
+            Assert.Contains("Setor:   COZINHA", textoCozinha);
+            Assert.Contains("Suco de laranja", textoCozinha);
+            Assert.DoesNotContain("Parmegiana", textoCozinha);
+            Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_itens where pedido = 8821 and nvl(impresso, 'N') = 'N'"));
+            Assert.NotEqual("", Valor("select to_char(data_inicio) from coml_pedido where pedido = 8821"));
+
+            // What is printed is not printed again: the second print writes nothing.
+            Tela.Sim = true;
+            Tela.Clica(tela, "btBalcao_Click");
+            Tela.Sim = false;
+            Assert.Equal(textoBalcao, File.ReadAllText(balcao, System.Text.Encoding.GetEncoding("iso-8859-1")));
+            Assert.Equal(textoCozinha, File.ReadAllText(cozinha, System.Text.Encoding.GetEncoding("iso-8859-1")));
+            Tela.Responde(tela.Close);
+        }
+
+        [Fact]
+        public void PaymentSettlesTheItemsClosesTheOrderAndEntersTheTill()
+        {
+            NovoPedido(8822, 22);
+            FormFood tela = Tela.Abre<FormFood>("9882");
+            Tela.Campo<TextBox>(tela, "pdMesa").Text = "22";
+            Tela.Clica(tela, "btReceber_Click");
+            var fg = Tela.Campo<C1FlexGrid>(tela, "fg");
+            Assert.Equal(3, fg.Rows.Count);
+            Assert.Equal("61.00", Tela.Campo<Label>(tela, "pdValorSaldo").Text.Replace(",", "."));
+
+            // Less than what is due is refused and nothing is written.
+            Tela.Campo<TextBox>(tela, "pdRecebido").Text = "50";
+            Tela.Campo<TextBox>(tela, "pdFormaPagto1").Text = "50";
+            Tela.Clica(tela, "btEfetivar_Click");
+            Assert.Contains(Tela.Mensagens, m => m.StartsWith("Valor recebido não pode ser menor"));
+            Assert.Equal("0", Valor("select to_char(situacao) from coml_pedido where pedido = 8822"));
+
+            Tela.Campo<TextBox>(tela, "pdRecebido").Text = "70";
+            Tela.Chama(tela, "calculagrid");
+            Assert.Equal("9.00", Tela.Campo<Label>(tela, "pdTroco").Text.Replace(",", "."));
+            Tela.Campo<TextBox>(tela, "pdFormaPagto1").Text = "61";
+            Tela.Clica(tela, "btEfetivar_Click");
+            Assert.True(Tela.Mensagens.Contains("Recebimento concluido com sucesso"), string.Join("\n", Tela.Mensagens));
+            Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_itens where pedido = 8822 and saldo <> 0"));
+            Assert.NotEqual("0", Valor("select to_char(count(*)) from cpag_movto_conta where pedido = '8822' and conta = 1 and valor = 61 and tipo_baixa = 1"));
+            Assert.Equal("2", Valor("select to_char(situacao) from coml_pedido where pedido = 8822"));
+            Tela.Responde(tela.Close);
+        }
+
+        [Fact]
+        public void TableSwapMovesTheOrderOnlyToAFreeTable()
+        {
+            NovoPedido(8823, 23);
+            FormFood tela = Tela.Abre<FormFood>("9882");
+            Tela.Campo<TextBox>(tela, "pdMesa").Text = "23";
+            Assert.Contains("Mesa destino já possui pedido aberto.", Troca(tela, "5"));
+            Assert.Contains("Número máximo de mesas ultrapassado.", Troca(tela, "61"));
+            Assert.Equal("23", Valor("select to_char(mesa) from coml_pedido where pedido = 8823"));
+            Assert.Contains("Troca de Mesa realizada com sucesso.", Troca(tela, "24"));
+            Assert.Equal("24", Valor("select to_char(mesa) from coml_pedido where pedido = 8823"));
+            Tela.Responde(tela.Close);
+        }
+
+        /// <summary>Swaps the table, answering the question box with the target table.</summary>
+        private static System.Collections.Generic.List<string> Troca(FormFood tela, string destino)
+        {
+            var atendente = new Timer { Interval = 100 };
+            atendente.Tick += (s, e) =>
+            {
+                foreach (InputBoxDialog1 caixa in Application.OpenForms.OfType<InputBoxDialog1>().ToList())
+                {
+                    caixa.Controls.OfType<TextBox>().Single().Text = destino;
+                    caixa.Controls.OfType<Button>().Single(b => b.Text == "OK").PerformClick();
+                }
+            };
+            atendente.Start();
+            try
+            {
+                Tela.Clica(tela, "btTrocarMesa_Click");
+            }
+            finally
+            {
+                atendente.Stop();
+            }
+            return Tela.Mensagens.ToList();
+        }
+
+        [Fact]
+        public void DeliveryOrderEntryOpensFromItsNumber()
+        {
+            FormPedidoDelivery tela = Tela.Abre<FormPedidoDelivery>("9881");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            Tela.Responde(tela.Close);
+        }
+
+        [Fact]
+        public void TilesShowWhichTablesHoldOpenOrdersAndUnprintedItems()
+        {
+            FormFood tela = Tela.Abre<FormFood>("9882");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            Assert.Equal(60, Enumerable.Range(1, 5).Sum(n => Tela.Campo<TileBar>(tela, "tileBar" + n).Groups.Cast<TileBarGroup>().Sum(g => g.Items.Count)));
+            Assert.Equal(Color.Goldenrod, Mesa(tela, "5").Appearance.BackColor);
+            Assert.Equal(Color.Brown, Mesa(tela, "6").Appearance.BackColor);
+            Assert.Equal(Color.DarkCyan, Mesa(tela, "7").Appearance.BackColor);
+            Tela.Responde(tela.Close);
+        }
+    }
+}

@@ -1,0 +1,148 @@
+using System;
+using System.IO;
+using System.Linq;
+using System.Threading;
+using System.Windows.Forms;
+using Belvebex.Estoque.Tests;
+using Xunit;
+
+namespace Belvebex.Pedidos.Tests
+{
+    /// <summary>The store order (program 4615) opened from the main form.</summary>
+    [Collection("Belvebex")]
+    public class PedidoLojaTests
+    {
+        [Fact]
+        public void PedidoLojaAbrePeloNumero()
+        {
+            FormPedidoLoja tela = Tela.Abre<FormPedidoLoja>("4615");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            Assert.True(tela.Visible);
+            tela.Close();
+        }
+
+        [Fact]
+        public void ClienteBuscadoPeloCodigoOuPeloCnpj()
+        {
+            FormPedidoLoja tela = Tela.Abre<FormPedidoLoja>("4615");
+            Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "", "12345678000190"));
+            Assert.Equal("Mercado Bom Preço Ltda", Tela.Campo<Control>(tela, "pdNomeCliente").Text);
+            Assert.Equal("2334100", Tela.Campo<Control>(tela, "pdCodigoCliente").Text);
+            Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "10", ""));
+            Assert.Equal("Cliente Teste", Tela.Campo<Control>(tela, "pdNomeCliente").Text);
+            // An unknown customer leaves the screen blank.
+            Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "", "00000000000"));
+            Assert.Equal("", Tela.Campo<Control>(tela, "pdNomeCliente").Text);
+            tela.Close();
+        }
+
+        [Fact]
+        public void ProdutoEntraNoPedidoComPrecoDaTabela()
+        {
+            FormPedidoLoja tela = Tela.Abre<FormPedidoLoja>("4615");
+            Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "10", ""));
+            Tela.Campo<Control>(tela, "pdProduto").Text = "1001";
+            Tela.Responde(() => Tela.Chama(tela, "ChecarProduto"));
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            Assert.Equal("Piso 60x60", Tela.Campo<Control>(tela, "pdDescProduto").Text);
+            Assert.Equal("50,00000", Tela.Campo<Control>(tela, "pdPrecoUnitario").Text);
+            Tela.Campo<Control>(tela, "pdQtde").Text = "3";
+            // The user leaves the quantity box: the item's value is worked out.
+            Tela.Responde(() => Tela.Chama(tela, "pdQtde_Validating", tela, new System.ComponentModel.CancelEventArgs()));
+            Tela.Clica(tela, "btAddProduto_Click");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            var grade = Tela.Campo<C1.Win.C1FlexGrid.C1FlexGrid>(tela, "fg");
+            Assert.Equal(2, grade.Rows.Count);
+            Assert.Equal("1001", Convert.ToString(grade[1, 1]));
+            Assert.Equal(150d, Convert.ToDouble(grade[1, 6]));
+
+            // A code that is not registered is refused.
+            Tela.Campo<Control>(tela, "pdProduto").Text = "XYZ";
+            Tela.Responde(() => Tela.Chama(tela, "ChecarProduto"));
+            Assert.Contains("Produto não cadastrado", Tela.Mensagens);
+            // Closing validates the code left in the box once more.
+            Tela.Responde(tela.Close);
+        }
+
+        private static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
+
+        private static FormPedidoLoja AbrePedido(string numero)
+        {
+            FormPedidoLoja tela = Tela.Abre<FormPedidoLoja>("4615");
+            Tela.Campo<Control>(tela, "pdNumero").Text = numero;
+            Tela.Clica(tela, "button3_Click");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            return tela;
+        }
+
+        [Fact]
+        public void PedidoGravadoReabreComClienteEItens()
+        {
+            FormPedidoLoja tela = AbrePedido("4615001");
+            Assert.Equal("Mercado Bom Preço Ltda", Tela.Campo<Control>(tela, "pdNomeCliente").Text);
+            Assert.Equal(new DateTime(2031, 6, 10), Tela.Campo<DateTimePicker>(tela, "pdVencto").Value.Date);
+            var grade = Tela.Campo<C1.Win.C1FlexGrid.C1FlexGrid>(tela, "fg");
+            Assert.Equal(2, grade.Rows.Count);
+            Assert.Equal("1001", Convert.ToString(grade[1, 1]));
+            Assert.Equal(3d, Convert.ToDouble(grade[1, 4]));
+            tela.Close();
+        }
+
+        [Fact]
+        public void PedidoCanceladoEReaberto()
+        {
+            Tela.Executa("insert ignore into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, tipo_pedido, valor) values (1, 1, 4615002, 10, 40, sysdate, 0, 0, 10)");
+            FormPedidoLoja tela = AbrePedido("4615002");
+            Tela.Sim = true;
+            try
+            {
+                Tela.Clica(tela, "btCancelar_Click");
+                Assert.Contains("0-Pedido cancelado", Tela.Mensagens);
+                Assert.Equal("1", Valor("select to_char(situacao) from coml_pedido where empresa = 1 and filial = 1 and pedido = 4615002"));
+                // A cancelled order is not cancelled twice.
+                Tela.Clica(tela, "btCancelar_Click");
+                Assert.Equal(new[] { "Este pedido já está cancelado" }, Tela.Mensagens);
+                Tela.Clica(tela, "bt_reabrir_Click");
+                Assert.Equal("0", Valor("select to_char(situacao) from coml_pedido where empresa = 1 and filial = 1 and pedido = 4615002"));
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            tela.Close();
+        }
+
+        [Fact]
+        public void EmailDoPedidoLevaOPdfDoRelatorioAoCliente()
+        {
+            string log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rwrun60.log");
+            File.Delete(log);
+            // The reports runtime can't be had: the PDF it would write is laid where the mail takes it.
+            File.WriteAllText(@"C:\Belvebex\Pedidos\4615001.pdf", "%PDF-1.4");
+            FormPedidoLoja tela = AbrePedido("4615001");
+            Tela.Sim = true;
+            try
+            {
+                Tela.Clica(tela, "btEnviaEmail_Click");
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Contains("E-mail do pedido enviado com sucesso!.", Tela.Mensagens);
+            string linha = "";
+            for (int i = 0; i < 100 && !linha.Contains("DESNAME"); i++, Thread.Sleep(100))
+                linha = File.Exists(log) ? File.ReadAllText(log) : "";
+            Assert.Contains("rel1993.rep", linha);
+            Assert.Contains("p_pedido=4615001 ", linha);
+            Assert.Contains(@"DESFORMAT=PDF MODE=DEFAULT PRINTJOB=NO DESNAME=C:\Belvebex\Pedidos\4615001.pdf", linha);
+            string mensagem = "";
+            for (int i = 0; i < 50 && mensagem.Length == 0; i++, Thread.Sleep(100))
+                mensagem = Directory.GetFiles("/tmp/belvebex-mail/new").Select(File.ReadAllText).FirstOrDefault(m => m.Contains("Pedido 4615001")) ?? "";
+            Assert.Contains("compras@bompreco.example", mensagem);
+            Assert.Contains("Pedido 4615001", mensagem);
+            Assert.Contains("4615001.pdf", mensagem);
+            tela.Close();
+        }
+    }
+}

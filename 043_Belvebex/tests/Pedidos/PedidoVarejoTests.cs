@@ -1,0 +1,46 @@
+using System;
+using System.Windows.Forms;
+using Belvebex.Estoque.Tests;
+using Xunit;
+
+namespace Belvebex.Pedidos.Tests
+{
+    /// <summary>The retail counter order (program 9891) opened from the main form.</summary>
+    [Collection("Belvebex")]
+    public class PedidoVarejoTests
+    {
+        [Fact]
+        public void PedidoVarejoAbreEReabreUmPedido()
+        {
+            FormPedidoVarejo tela = Tela.Abre<FormPedidoVarejo>("9891");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            Tela.Campo<Control>(tela, "pdNumero").Text = "4615001";
+            Tela.Clica(tela, "button3_Click");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            Assert.Equal("Mercado Bom Preço Ltda", Tela.Campo<Control>(tela, "pdNomeCliente").Text);
+            var grade = Tela.Campo<C1.Win.C1FlexGrid.C1FlexGrid>(tela, "fg");
+            Assert.Equal(2, grade.Rows.Count);
+            Assert.Equal("1001", Convert.ToString(grade[1, 1]));
+            tela.Close();
+        }
+
+        [Fact]
+        public void PedidoVarejoBuscaClienteEAdicionaProduto()
+        {
+            FormPedidoVarejo tela = Tela.Abre<FormPedidoVarejo>("9891");
+            Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "", "12345678000190"));
+            Assert.Equal("2334100", Tela.Campo<Control>(tela, "pdCodigoCliente").Text);
+            Tela.Campo<Control>(tela, "pdProduto").Text = "1001";
+            Tela.Responde(() => Tela.Chama(tela, "ChecarProduto"));
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            Assert.Equal("Piso 60x60", Tela.Campo<Control>(tela, "pdDescProduto").Text);
+            Tela.Campo<Control>(tela, "pdQtde").Text = "2";
+            Tela.Responde(() => Tela.Chama(tela, "pdQtde_Validating", tela, new System.ComponentModel.CancelEventArgs()));
+            Tela.Clica(tela, "btAddProduto_Click");
+            var grade = Tela.Campo<C1.Win.C1FlexGrid.C1FlexGrid>(tela, "fg");
+            Assert.Equal("1001", Convert.ToString(grade[1, 1]));
+            Assert.Equal(100d, Convert.ToDouble(grade[1, 6]));
+            Tela.Responde(tela.Close);
+        }
+    }
+}

@@ -1,0 +1,153 @@
+Imports System.Reflection
+Imports C1.Win.C1FlexGrid
+
+''' <summary>
+''' The tree reports on C1FlexDataTree and C1FlexGrid, opened by number from the main form as the
+''' user starts them, on the rows of db/seed.sql.
+''' </summary>
+Public Class ArvoresTests
+
+    Private Function Abre(ByVal programa As String, ByVal nome As String) As Form
+        Assert.Empty(Mensagens(Sub() Global.Belvebex.Belvebex.Default.ExecutaPrograma(programa)))
+        Dim tela As Form = Aberto(nome)
+        Assert.NotNull(tela)
+        Return tela
+    End Function
+
+    ''' <summary>A control or field of the form; a WithEvents control is a property.</summary>
+    Private Function Campo(Of T)(ByVal tela As Form, ByVal nome As String) As T
+        Dim achados As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+        Dim membro As FieldInfo = tela.GetType().GetField(nome, achados)
+        If membro Is Nothing Then Return DirectCast(tela.GetType().GetProperty(nome, achados).GetValue(tela), T)
+        Return DirectCast(membro.GetValue(tela), T)
+    End Function
+
+    ''' <summary>Runs a button's handler as its click does; returns the messages shown.</summary>
+    Private Function Clica(ByVal tela As Form, ByVal metodo As String) As List(Of String)
+        Return Mensagens(Sub() tela.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance) _
+                                  .Invoke(tela, New Object() {tela, EventArgs.Empty}))
+    End Function
+
+    ''' <summary>The visible rows of the grid, each as the given columns joined by "|".</summary>
+    Private Function Linhas(ByVal grade As C1FlexGrid, ByVal ParamArray colunas As Integer()) As String()
+        Return Enumerable.Range(1, grade.Rows.Count - 1).Where(Function(i) DirectCast(grade, DataGridView).Rows(i - 1).Visible) _
+            .Select(Function(i) String.Join("|", colunas.Select(Function(c) Convert.ToString(grade(i, c))))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub FaturamentoAgrupaAsNotasPorRepresentanteMesECliente()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("217", "FormRelatNFArvore")
+                    Campo(Of DateTimePicker)(tela, "data_inicial").Value = New DateTime(2032, 5, 1)
+                    Campo(Of DateTimePicker)(tela, "data_final").Value = New DateTime(2032, 5, 31)
+                    Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
+                    Dim grade As C1FlexGrid = Campo(Of C1FlexGrid)(tela, "fg")
+                    ' Representative, month, client and note levels, each with its quantity, sale and note values and share.
+                    Assert.Equal({"Total Geral|3|300|310|100", "Representante: Supervisor Teste Fone: -|1|200|200|66,6666666666666", _
+                                  "Representante: Vendedor Teste Fone: -|2|100|110|33,3333333333333"}, Linhas(grade, 1, 9, 10, 11, 12))
+                    For i As Integer = 1 To 4
+                        Clica(tela, "bt_expandir_Click")
+                    Next
+                    Dim linhasNotas As String() = Linhas(grade, 1, 6, 9, 10, 11)
+                    Assert.Equal(11, linhasNotas.Length)
+                    Assert.Equal("NF: 46001-46 emitida em: 2032-05-10 00:00:00 Tipo de nota: Venda - NORMAL||2|100|110", linhasNotas(9))
+                    Assert.Equal("|1001|2,000000000|100,00|110,00", linhasNotas(10))
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PedidosAgrupaPorRepresentanteMesClienteEPedidoComMargem()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("142", "FormRelatPedidoArvore")
+                    Campo(Of DateTimePicker)(tela, "data_inicial").Value = New DateTime(2032, 5, 1)
+                    Campo(Of DateTimePicker)(tela, "data_final").Value = New DateTime(2032, 5, 31)
+                    Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
+                    Dim grade As C1FlexGrid = Campo(Of C1FlexGrid)(tela, "fg")
+                    ' Per representative: quantity, gross, discount, sale, cost, margin and share of the sales.
+                    Assert.Equal({"Total Geral|3|300|0|300|230|100", "Representante: Supervisor Teste|1|200|0|200|150|66,6666666666666", _
+                                  "Representante: Vendedor Teste|2|100|0|100|80|33,3333333333333"}, Linhas(grade, 1, 8, 9, 10, 11, 12, 14))
+                    For i As Integer = 1 To 4
+                        Clica(tela, "bt_expandir_Click")
+                    Next
+                    Dim linhasPedidos As String() = Linhas(grade, 1, 6, 7, 8, 11, 12, 13)
+                    Assert.Equal(11, linhasPedidos.Length)
+                    Assert.Equal("Pedido: 46001 emitido em: 2032-05-10 00:00:00 Tipo do pedido: VENDA|||2|100|80|25", linhasPedidos(9))
+                    Assert.Equal("|1001|Piso 60x60|2,0000|100,00000000|80,00000000|25,00", linhasPedidos(10))
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    ''' <summary>Receipts of March and April 2021 and a payment of March, made here.</summary>
+    Private Sub Pagamentos()
+        Grava("delete from crec_titulo_pagto where titulo like 'AFV-%'")
+        Grava("delete from crec_titulo where titulo like 'AFV-%'")
+        Grava("delete from cpag_titulo_pagto where titulo like 'AFV-%'")
+        Grava("delete from cpag_titulo_conta_custo where titulo like 'AFV-%'")
+        Grava("delete from cpag_titulo where titulo like 'AFV-%'")
+        For Each recebido In {Tuple.Create("AFV-R1", "2021-03-10", 500), Tuple.Create("AFV-R2", "2021-04-05", 50)}
+            Grava("insert into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, cliente, situacao) values (1, 1, '" & recebido.Item1 & "', date '" & recebido.Item2 & "', date '" & recebido.Item2 & "', " & recebido.Item3 & ", 0, 10, 2)")
+            Grava("insert into crec_titulo_pagto (empresa, filial, titulo, cliente, data_baixa, valor_pago, historico, conta) values (1, 1, '" & recebido.Item1 & "', 10, timestamp '" & recebido.Item2 & " 15:30:00', " & recebido.Item3 & ", 'Recebido', '1')")
+        Next
+        Grava("insert into cpag_titulo (empresa, filial, titulo, titulo_padrao, emissao, vencto, situacao, valor, saldo, fornecedor, moeda) values (1, 1, 'AFV-P1', 'AFV-P1', date '2021-03-20', date '2021-03-20', 11, 200, 0, 20, 1)")
+        Grava("insert into cpag_titulo_conta_custo (empresa, filial, titulo, conta_custo, percentual) values (1, 1, 'AFV-P1', 11, 100)")
+        Grava("insert into cpag_titulo_pagto (empresa, filial, titulo, data_baixa, valor_pago, historico, fornecedor, conta) values (1, 1, 'AFV-P1', date '2021-03-20', 200, 'Pago', 20, 1)")
+    End Sub
+
+    Private Sub Gera(ByVal tela As Form, ByVal guia As String)
+        Campo(Of TabControl)(tela, "GuiasRelatorio").SelectedTab = Campo(Of TabPage)(tela, guia)
+        Campo(Of DateTimePicker)(tela, "data_inicial").Value = New DateTime(2021, 1, 1)
+        Campo(Of DateTimePicker)(tela, "data_final").Value = New DateTime(2021, 12, 31)
+        Assert.Empty(Clica(tela, "BtGerar_Click"))
+    End Sub
+
+    <Fact>
+    Public Sub AnaliseFinanceiraSomaRecebidoPagoELucroPorMesEArvoreDosRecebimentos()
+        Pagamentos()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("294", "FormAnaliseFinanceira")
+                    Assert.Equal("Barras", Campo(Of ComboBox)(tela, "cbTipoGrafico").Text)
+                    Gera(tela, "GuiaGrafico")
+                    Dim meses As List(Of String) = Campo(Of DataTable)(tela, "dt").Rows.Cast(Of DataRow) _
+                        .Select(Function(m) Convert.ToDouble(m("recebido")) & "|" & Convert.ToDouble(m("pago")) & "|" & Convert.ToDouble(m("lucro"))).ToList()
+                    Assert.Equal(New List(Of String) From {"500|200|300", "50|0|50"}, meses)
+
+                    Gera(tela, "GuiaRecebimento")
+                    Dim recebimento As C1FlexGrid = Campo(Of C1FlexGrid)(tela, "fgRecebimento")
+                    Dim nos As List(Of String) = Enumerable.Range(0, recebimento.Rows.Count).Where(Function(r) Convert.ToString(recebimento(r, 1)) <> "") _
+                        .Select(Function(r) CStr(recebimento(r, 1)) & "=" & Convert.ToDouble(recebimento(r, 6))).ToList()
+                    Assert.Equal(New List(Of String) From {"Total Geral=550", "Mês recebimento: 2021/03=500", "Mês recebimento: 2021/04=50"}, nos)
+                    tela.Close()
+                End Sub)
+    End Sub
+    <Fact>
+    Public Sub ContasAReceberAgrupaOsTitulosAbertosPorMesDeVencimentoEMostraOGrafico()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("952", "FormRelContasReceber")
+                    Campo(Of DateTimePicker)(tela, "data_inicial").Value = New DateTime(2031, 3, 1)
+                    Campo(Of DateTimePicker)(tela, "data_final").Value = New DateTime(2031, 4, 30)
+                    Dim pagina As C1.Win.C1Command.C1DockingTabPage = Campo(Of C1.Win.C1Command.C1DockingTabPage)(tela, "GuiaVencto")
+                    DirectCast(pagina.Parent, TabControl).SelectedTab = pagina
+                    Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
+                    Dim grade As C1FlexGrid = Campo(Of C1FlexGrid)(tela, "fgVencto")
+                    Assert.Equal({"Total Geral|||700|700", "2031/March|||300|300", "|2031/March|R952-1|100,0000|100,0000", "|2031/March|R952-2|200,0000|200,0000",
+                                  "2031/April|||400|400", "|2031/April|R952-3|400,0000|400,0000"}, Linhas(grade, 1, 2, 3, 10, 11))
+                    ' The chart of the tab: the open amount per due day, drawn from the tab's chart table.
+                    Assert.Empty(Clica(tela, "BtGrafico_Click"))
+                    Dim grafico As Form = Aberto("FormGrafico")
+                    Dim serie = Campo(Of System.Windows.Forms.DataVisualization.Charting.Chart)(grafico, "Grafico").Series(0)
+                    Assert.Equal({100.0, 200.0, 400.0}, serie.Points.Select(Function(p) p.YValue))
+                    grafico.Close()
+                    tela.Close()
+                End Sub)
+    End Sub
+
+End Class
