@@ -13,6 +13,9 @@ find "$MAIL_DIR" -mindepth 1 -delete && mkdir -p "$MAIL_DIR/new" "$MAIL_DIR/cur"
 load_db || exit 1
 build || exit 1
 start_display || exit 1
+# Mono's file dialogs open in the folder a dialog last used, else in the user's Desktop, and stop
+# on a message box when neither exists (the NF-e tests leave the Windows path c:\Belvebex\NFe\ there).
+mkdir -p "$HOME/Desktop"
 
 RUNNER=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 passed=0 failed=0 skipped=0

@@ -8,7 +8,7 @@ using Xunit;
 
 namespace Belvebex.Contabil.Tests
 {
-    /// <summary>The income statement by cost plan (program 9521) over the receivable due in March 2021.</summary>
+    /// <summary>The income statement by cost plan (program 9521) over the receivable due in March 2019.</summary>
     [Collection("Belvebex")]
     public class DRETests
     {
@@ -21,8 +21,8 @@ namespace Belvebex.Contabil.Tests
         {
             FormDRE tela = Tela.Abre<FormDRE>("9521");
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
-            Tela.Campo<DateTimePicker>(tela, "pdBaixaIni").Value = new DateTime(2021, 3, 1);
-            Tela.Campo<DateTimePicker>(tela, "pdBaixaFin").Value = new DateTime(2021, 3, 31);
+            Tela.Campo<DateTimePicker>(tela, "pdBaixaIni").Value = new DateTime(2019, 3, 1);
+            Tela.Campo<DateTimePicker>(tela, "pdBaixaFin").Value = new DateTime(2019, 3, 31);
             Tela.Clica(tela, "btTitulosEmitidos_Click");
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
             string[] linhas = Linhas(Tela.Campo<C1FlexGrid>(tela, "fg"));

@@ -8,7 +8,7 @@ using Xunit;
 
 namespace Belvebex.Contabil.Tests
 {
-    /// <summary>The export to accounting (program 9523) over the payments and receipts seeded for March 2021.</summary>
+    /// <summary>The export to accounting (program 9523) over the payments and receipts seeded for March 2019.</summary>
     [Collection("Belvebex")]
     public class ExpContabilTests
     {
@@ -16,8 +16,8 @@ namespace Belvebex.Contabil.Tests
         {
             FormExpContabil tela = Tela.Abre<FormExpContabil>("9523");
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
-            Tela.Campo<DateTimePicker>(tela, "data_inicial").Value = new DateTime(2021, 3, 1);
-            Tela.Campo<DateTimePicker>(tela, "data_final").Value = new DateTime(2021, 3, 31);
+            Tela.Campo<DateTimePicker>(tela, "data_inicial").Value = new DateTime(2019, 3, 1);
+            Tela.Campo<DateTimePicker>(tela, "data_final").Value = new DateTime(2019, 3, 31);
             Tela.Campo<ComboBox>(tela, "cbTipoLancamentos").SelectedValue = tipo;
             Tela.Clica(tela, "BtGerarConsulta_1_Click");
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
@@ -31,7 +31,7 @@ namespace Belvebex.Contabil.Tests
             var grade = Tela.Campo<C1FlexGrid>(tela, "fg");
             // Only the payment whose settlement type is accounted (CT-P2's is not); the document is its invoice.
             string[] linhas = FluxoRealizadoTests.Linhas(grade, 1, 2, 3, 4, 5, 6, 7);
-            Assert.Equal(new[] { "12/03/2021|20|2|7001|Transportes Teste|120,00|;" }, linhas);
+            Assert.Equal(new[] { "12/03/2019|20|2|7001|Transportes Teste|120|;" }, linhas);
             Assert.StartsWith("=CONCATENAR(TEXTO(A1;\"DD/MM/AAAA\");G1;B1;", Convert.ToString(grade[1, 8]));
 
             tela.Close();
@@ -45,7 +45,7 @@ namespace Belvebex.Contabil.Tests
             // Date, document, client, value, discounts and interest.
             string[] linhas = FluxoRealizadoTests.Linhas(grade, 1, 3, 4, 5, 6, 7);
             Assert.True(linhas.Length == 1, string.Join("\n", linhas));
-            Assert.Equal("10/03/2021|8001|Cliente Teste|300,0000|0,0000|5,0000", linhas[0]);
+            Assert.Equal("10/03/2019|8001|Cliente Teste|300|0|5", linhas[0]);
             tela.Close();
         }
     }

@@ -9,7 +9,7 @@ using Xunit;
 
 namespace Belvebex.Contabil.Tests
 {
-    /// <summary>The realised cash flow (program 9524) over the bank movements seeded for March and April 2021.</summary>
+    /// <summary>The realised cash flow (program 9524) over the bank movements seeded for March and April 2019.</summary>
     [Collection("Belvebex")]
     public class FluxoRealizadoTests
     {
@@ -45,8 +45,8 @@ namespace Belvebex.Contabil.Tests
         {
             FormFluxoRealizado tela = Tela.Abre<FormFluxoRealizado>("9524");
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
-            Tela.Campo<DateTimePicker>(tela, "data_inicial").Value = new DateTime(2021, 3, 1);
-            Tela.Campo<DateTimePicker>(tela, "data_final").Value = new DateTime(2021, 3, 31);
+            Tela.Campo<DateTimePicker>(tela, "data_inicial").Value = new DateTime(2019, 3, 1);
+            Tela.Campo<DateTimePicker>(tela, "data_final").Value = new DateTime(2019, 3, 31);
             Tela.Clica(tela, "btFluxoPeriodo_Click");
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
             var grade = Tela.Campo<C1FlexGrid>(tela, "fg");
@@ -57,9 +57,9 @@ namespace Belvebex.Contabil.Tests
             Assert.Contains("|RESULTADO|145,00", linhas);
 
             // The detail of a cost account lists its share of each movement of the period.
-            Assert.Equal(new[] { "2 - Itaú Movimento|12/03/2021|-120,00|CT-P1", "|TOTAL|-120,00|" }, Detalhe(tela, grade, "11", 2));
-            Assert.Equal(new[] { "2 - Itaú Movimento|15/03/2021|-30,00|CT-P2", "|TOTAL|-30,00|" }, Detalhe(tela, grade, "Títulos sem Conta de Custos", 2));
-            Assert.Equal(new[] { "2 - Itaú Movimento|20/03/2021|-10,00|", "|TOTAL|-10,00|" }, Detalhe(tela, grade, "Movimentos sem Conta de Custos", 2));
+            Assert.Equal(new[] { "2 - Itaú Movimento|12/03/2019|-120,00|CT-P1", "|TOTAL|-120,00|" }, Detalhe(tela, grade, "11", 2));
+            Assert.Equal(new[] { "2 - Itaú Movimento|15/03/2019|-30,00|CT-P2", "|TOTAL|-30,00|" }, Detalhe(tela, grade, "Títulos sem Conta de Custos", 2));
+            Assert.Equal(new[] { "2 - Itaú Movimento|20/03/2019|-10,00|", "|TOTAL|-10,00|" }, Detalhe(tela, grade, "Movimentos sem Conta de Custos", 2));
             tela.Close();
         }
 
@@ -67,14 +67,14 @@ namespace Belvebex.Contabil.Tests
         public void YearFlowSplitsTheMonthsAndDrillsDownByMonth()
         {
             FormFluxoRealizado tela = Tela.Abre<FormFluxoRealizado>("9524");
-            Tela.Campo<TextBox>(tela, "tbAno").Text = "2021";
+            Tela.Campo<TextBox>(tela, "tbAno").Text = "2019";
             Tela.Clica(tela, "btDREFinanceiro_Click");
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
             var grade = Tela.Campo<C1FlexGrid>(tela, "fg");
             // Code, title, March, April and the year.
             Assert.Equal("11|Energia|-120,00|-5,00|-125,00", Linhas(grade, 1, 2, 6, 7, 16).Single(l => l.StartsWith("11|")));
             // April (column 7) of the account holds only the fee booked to it.
-            Assert.Equal(new[] { "2 - Itaú Movimento|02/04/2021|-5,00|", "|TOTAL|-5,00|" }, Detalhe(tela, grade, "11", 7));
+            Assert.Equal(new[] { "2 - Itaú Movimento|02/04/2019|-5,00|", "|TOTAL|-5,00|" }, Detalhe(tela, grade, "11", 7));
             tela.Close();
         }
     }
