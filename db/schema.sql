@@ -167,6 +167,8 @@ create table sist_empresa (
   nfe_certificado varchar2(200),
   ddd_fone varchar2(4),
   fone varchar2(20),
+  tipo_inscricao varchar2(1),
+  cnae varchar2(10),
   primary key (empresa, filial)
 )
 /
@@ -3506,7 +3508,8 @@ create table coml_nota_itens (
   valor_suframa number(15,2),
   valor_acrescimo number(15,2),
   peso_total_item number(15,3),
-  cfop_seq number(5)
+  cfop_seq number(5),
+  lote_estoque varchar2(20)
 )
 /
 
@@ -4683,6 +4686,7 @@ create table enge_ordem_producao_mp (
   valor_custo number(15,4),
   fornecedor number(10),
   lote_fornecedor varchar2(20),
+  validade_lote date,
   primary key (empresa, filial, ordem_producao, sequencia)
 )
 /
@@ -5116,7 +5120,9 @@ create or replace package pkgBELVEBEX as
     p_qtde number, p_vendedor_externo varchar2, p_pedido_retorno out varchar2, p_filial_retorno out number,
     p_cliente_retorno out number, p_tabela_preco number, p_complemento varchar2, p_prazos varchar2, p_valor_frete number,
     p_cod_issqn varchar2, p_mesa varchar2, p_valor_despesas number, p_valor_entrada number, p_nome_fantasia varchar2,
-    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2);
+    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2,
+    -- 043pd2
+    p_validade varchar2, p_previsao_entrega varchar2, p_pedido_internet varchar2);
   -- Inserts an item (p_controle 'I') or changes the item with sequence p_seq_receb; p_seq_retorno is its sequence.
   procedure Belvebex_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2, p_produto varchar2, p_seq_receb number,
     p_descricao varchar2, p_unidade varchar2, p_qtde number, p_preco_unitario number, p_valor_item number,
@@ -5168,6 +5174,48 @@ create or replace package pkgBELVEBEX as
   -- A customer by code (p_cliente), or by CPF/CNPJ when p_cliente is -1, with its sales terms
   -- (cursor_cliente): credito 1 = one title overdue, 2 = more than one.
   procedure Belvebex_clientes(p_empresa number, p_filial number, p_cliente number, p_cpf_cnpj varchar2);
+  -- 043cx2: FormFluxoCaixa's cash flow (model 2). The most movements that fall on one due date of
+  -- the period (cur_celulas: celulas), counted over the rows that Fluxo_caixa gives; 0 without any.
+  procedure Fluxo_maximo_celulas(p_empresa number, p_filial number, p_data_inicial date, p_data_final date,
+                                 p_conta number);
+  -- 043cx2: the opening balance of the branch (-1 all) and account (-1 all) (cur_saldo: saldo_inicial).
+  procedure Fluxo_Saldo_inicial(p_empresa number, p_filial number, p_conta number);
+  -- 043cx2: the cash flow's movements, the rows of model 1 (cur_fluxo).
+  procedure Fluxo_caixa(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial date,
+                        p_data_final date, p_conta number);
+  -- 043cx2: the opening balance's accounts (cur_saldo: conta, desc_conta with its balance).
+  procedure Fluxo_obs_saldo(p_empresa number, p_filial number, p_conta varchar2);
+  -- 043cx2: a receivable's note (cur_obs_receber).
+  procedure Fluxo_obs_receber(p_empresa number, p_filial number, p_titulo varchar2);
+  -- 043cx2: a payable's note (cur_obs_pagar).
+  procedure Fluxo_obs_pagar(p_empresa number, p_filial number, p_titulo varchar2);
+  -- 043cx2: FormReceitaDespesa (1097), the cost and expense analysis. Each cost account of the plan
+  -- (a heading: data null) in tree order, followed by the entries booked to it (cur_despesas:
+  -- codigo_conta, descricao_conta, nivel, tipo 0 revenue / 1 expense, data, historico, docto,
+  -- docto_entrada, valor, filial, saldo, setor); revenues first, as account 0. The date compared
+  -- is the due date (p_tipo_data_filtrar 1), issue (2), registration (3), invoice entry (4), cost
+  -- date (5) or settlement (6); p_situacao 0 open, 10 paid, 11 partly paid, 12 open or partly, -1 all.
+  procedure p_despesa_custos(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial varchar2,
+    p_data_final varchar2, p_conta number, p_tipo_data_filtrar number, p_fornecedor varchar2, P_FILTRA_CONTA varchar2,
+    p_tipo_despesa varchar2, p_situacao number, p_grupo_empresa number);
+  -- 043cx2: the entries of p_despesa_custos summed by cost account, each account of the plan
+  -- heading its own sum (cur_despesas: codigo_conta, descricao_conta, nivel, tipo, valor; valor 0
+  -- on the headings).
+  procedure p_1097_agrupador(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial date,
+    p_data_final date, p_conta number, p_tipo_data_filtrar number, p_fornecedor varchar2, p_situacao number,
+    p_grupo_empresa number);
+  -- 043cx2: fills temp_rel_1097 with the company's entries summed by account and month of the
+  -- period (valor_1 is the first month), with the account's first three levels.
+  procedure p_gera_1097_sintetico(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial date,
+    p_data_final date, p_conta number, p_tipo_data_filtrar number, p_tipo_despesa varchar2, p_grupo_empresa number,
+    p_fornecedor varchar2);
+  -- 043es2: relatorio_gerencial_1 (043 and 046 FormRelatorioGerencial_1, program 1957).
+  -- One row per day of the period (cur_retorno: dia, valor_fatura, valor_pedidos, valor_compras,
+  -- valor_pagamentos, valor_recebimentos, valor_servicos) in date order: the invoices issued and the
+  -- orders taken (neither cancelled, situacao 1), the purchases and service invoices booked, the
+  -- payables paid and the receivables received; -1 in a filter means all.
+  procedure relatorio_gerencial_1(p_empresa number, p_filial number, p_cliente number, p_fornecedor number,
+                                  p_representante number, p_data_ini date, p_data_fin date);
 end;
 /
 
@@ -5189,7 +5237,9 @@ create or replace package body pkgBELVEBEX as
     p_qtde number, p_vendedor_externo varchar2, p_pedido_retorno out varchar2, p_filial_retorno out number,
     p_cliente_retorno out number, p_tabela_preco number, p_complemento varchar2, p_prazos varchar2, p_valor_frete number,
     p_cod_issqn varchar2, p_mesa varchar2, p_valor_despesas number, p_valor_entrada number, p_nome_fantasia varchar2,
-    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2) as
+    p_sos number, p_qtde_especie number, p_peso_bruto number, p_peso_liquido number, p_especie varchar2,
+    -- 043pd2
+    p_validade varchar2, p_previsao_entrega varchar2, p_pedido_internet varchar2) as
     v_cliente number;
     v_pedido number;
     v_existe number;
@@ -5215,9 +5265,9 @@ create or replace package body pkgBELVEBEX as
     select count(*) into v_existe from coml_pedido where empresa = p_empresa and filial = p_filial and pedido = v_pedido;
     if v_existe = 0 then
       insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, tipo_pedido, condicao_pagto, obs,
-                               desconto, valor_frete, valor, mesa, usuario, data_sistema)
+                               desconto, valor_frete, valor, mesa, usuario, data_sistema, pedido_internet)
       values (p_empresa, p_filial, v_pedido, v_cliente, p_repres, v_emissao, nvl(p_situacao, 0), p_tipo_pedido, p_forma_pagto,
-              p_obs, p_valor_desconto, p_valor_frete, p_valor_pedido, p_mesa, p_usuario, sysdate);
+              p_obs, p_valor_desconto, p_valor_frete, p_valor_pedido, p_mesa, p_usuario, sysdate, p_pedido_internet); -- 043pd2
     else
       update coml_pedido
          set cliente = nvl(v_cliente, cliente), repres = nvl(p_repres, repres), situacao = nvl(p_situacao, situacao),
@@ -5243,14 +5293,16 @@ create or replace package body pkgBELVEBEX as
     end if;
     select count(*) into v_existe from coml_pedido_itens where empresa = p_empresa and filial = p_filial and pedido = p_pedido and sequencia = v_seq;
     if v_existe = 0 then
+      -- 043dl2: the item keeps its cost and origin value (the order's query reads them back).
       insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, unidade, qtde, preco_unitario,
-                                     valor_item, perc_desconto, obs, impresso)
+                                     valor_item, perc_desconto, obs, impresso, valor_custo, valor_origem)
       values (p_empresa, p_filial, p_pedido, v_seq, p_produto, p_descricao, p_unidade, p_qtde, p_preco_unitario,
-              p_valor_item, p_perc_desconto, p_obs, 'N');
+              p_valor_item, p_perc_desconto, p_obs, 'N', p_valor_custo, p_valor_origem);
     else
       update coml_pedido_itens
          set produto = p_produto, descricao = p_descricao, qtde = p_qtde, preco_unitario = p_preco_unitario,
-             valor_item = p_valor_item, perc_desconto = p_perc_desconto, obs = p_obs
+             valor_item = p_valor_item, perc_desconto = p_perc_desconto, obs = p_obs,
+             valor_custo = p_valor_custo, valor_origem = p_valor_origem -- 043dl2
        where empresa = p_empresa and filial = p_filial and pedido = p_pedido and sequencia = v_seq;
     end if;
     p_seq_retorno := v_seq;
@@ -5391,7 +5443,8 @@ create or replace package body pkgBELVEBEX as
            nvl((select min(t.vencto) from crec_titulo t where t.empresa = a.empresa and t.filial = a.filial and t.pedido = a.pedido),
                a.emissao) data_faturar,
            null faturar, decode(nvl(a.valor, 0), 0, 0, round(nvl(a.desconto, 0) * 100 * power(a.valor + nvl(a.desconto, 0), -1), 2)) perc_desconto,
-           a.obs, a.cupom_fiscal, a.mesa
+           a.obs, a.cupom_fiscal, a.mesa,
+           null frete -- 043dl2: the delivery screen reads the freight mode; coml_pedido holds none
       from coml_pedido a, v_coml_cliente c
      where a.empresa = p_empresa and a.filial = p_filial and a.pedido = p_pedido and c.codigo = a.cliente;
   end;
@@ -5435,6 +5488,182 @@ create or replace package body pkgBELVEBEX as
       from v_coml_cliente c
      where (p_cliente <> -1 and c.codigo = p_cliente)
         or (p_cliente = -1 and c.cpf_cnpj = p_cpf_cnpj);
+  end;
+  -- 043cx2: FormFluxoCaixa's cash flow (model 2).
+  procedure Fluxo_maximo_celulas(p_empresa number, p_filial number, p_data_inicial date, p_data_final date,
+                                 p_conta number) as
+  begin
+    select nvl(max(n), 0) celulas from (
+      select m.vencto, count(*) n from (
+        select a.vencto from finc_fluxo_caixa_previsao a
+         where a.empresa = p_empresa and (p_filial = -1 or a.filial = p_filial) and (p_conta = -1 or a.conta = p_conta)
+           and date(a.vencto) between p_data_inicial and p_data_final
+        union all
+        select t.vencto from crec_titulo t
+         where t.empresa = p_empresa and (p_filial = -1 or t.filial = p_filial) and p_conta = -1 and t.saldo > 0
+           and date(t.vencto) between p_data_inicial and p_data_final
+        union all
+        select t.vencto from cpag_titulo t
+         where t.empresa = p_empresa and (p_filial = -1 or t.filial = p_filial) and p_conta = -1 and t.saldo > 0
+           and date(t.vencto) between p_data_inicial and p_data_final) m
+       group by m.vencto) c;
+  end;
+  procedure Fluxo_Saldo_inicial(p_empresa number, p_filial number, p_conta number) as
+  begin
+    select nvl(sum(s.saldo), 0) saldo_inicial from finc_fluxo_caixa_saldo_inicial s
+     where s.empresa = p_empresa and (p_filial = -1 or s.filial = p_filial) and (p_conta = -1 or s.conta = p_conta);
+  end;
+  procedure Fluxo_caixa(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial date,
+                        p_data_final date, p_conta number) as
+  begin
+    Fluxo_modelo_1(p_empresa, p_filial, p_filial_escolhida, p_data_inicial, p_data_final, p_conta);
+  end;
+  procedure Fluxo_obs_saldo(p_empresa number, p_filial number, p_conta varchar2) as
+  begin
+    select s.conta, concat(nvl(c.nome, s.descricao), ': ', format(nvl(s.saldo, 0), 2, 'pt_BR')) desc_conta
+      from finc_fluxo_caixa_saldo_inicial s
+      left join cont_conta_banco c on c.empresa = s.empresa and c.filial = s.filial and c.codigo = s.conta
+     where s.empresa = p_empresa and (p_filial = -1 or s.filial = p_filial) and (p_conta = '-1' or s.conta = p_conta)
+     order by s.filial, s.conta;
+  end;
+  procedure Fluxo_obs_receber(p_empresa number, p_filial number, p_titulo varchar2) as
+  begin
+    select c.nome nome_cliente, t.titulo, t.vencto, t.emissao, b.nome desc_conta, r.nome nome_repres,
+           concat('NF: ', t.nota_fiscal) nota_fiscal, concat('Pedido: ', t.pedido) pedido, null data_cartorio,
+           e.fantasia nome_filial, t.obs
+      from crec_titulo t
+      join v_coml_cliente c on c.codigo = t.cliente
+      left join v_coml_repres r on r.codigo = t.repres
+      left join cont_conta_banco b on b.empresa = t.empresa and b.filial = t.filial and b.codigo = t.conta_banco
+      left join sist_empresa e on e.empresa = t.empresa and e.filial = t.filial
+     where t.empresa = p_empresa and t.filial = p_filial and t.titulo = p_titulo;
+  end;
+  procedure Fluxo_obs_pagar(p_empresa number, p_filial number, p_titulo varchar2) as
+  begin
+    select f.nome nome_fornecedor, t.titulo, t.vencto, t.emissao, b.nome desc_conta,
+           concat('NF: ', t.nota_fiscal) nota_fiscal, concat('Aviso: ', t.aviso) aviso, e.fantasia nome_filial, t.obs
+      from cpag_titulo t
+      join v_cpag_fornecedor f on f.codigo = t.fornecedor
+      left join cont_conta_banco b on b.empresa = t.empresa and b.filial = t.filial and b.codigo = t.conta_banco
+      left join sist_empresa e on e.empresa = t.empresa and e.filial = t.filial
+     where t.empresa = p_empresa and t.filial = p_filial and t.titulo = p_titulo;
+  end;
+  -- 043cx2: FormReceitaDespesa (1097).
+  procedure p_despesa_custos(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial varchar2,
+    p_data_final varchar2, p_conta number, p_tipo_data_filtrar number, p_fornecedor varchar2, P_FILTRA_CONTA varchar2,
+    p_tipo_despesa varchar2, p_situacao number, p_grupo_empresa number) as
+    v_inicial date := case when instr(p_data_inicial, '/') > 0 then str_to_date(p_data_inicial, '%d/%m/%Y') else date(p_data_inicial) end;
+    v_final date := case when instr(p_data_final, '/') > 0 then str_to_date(p_data_final, '%d/%m/%Y') else date(p_data_final) end;
+  begin
+    select l.codigo_conta, l.descricao_conta, l.nivel, l.tipo, to_char(l.data, 'dd/mm/yyyy') data, l.historico, l.docto,
+           l.docto_entrada, l.valor, l.filial, l.saldo, l.setor
+      from (select p.codigo codigo_conta, p.titulo descricao_conta, cast(nvl(p.nivel, 1) as signed) nivel,
+                   decode(p.receita_despesa, 'R', 0, 1) tipo, null data, null historico, null docto, null docto_entrada,
+                   0 valor, null filial, null saldo, p.setor, f_1097_caminho(p.empresa, p.codigo) caminho
+              from cust_plano_contas p
+             where p.empresa = p_empresa and (P_FILTRA_CONTA is null or p.codigo = P_FILTRA_CONTA)
+            union all
+            select e.codigo_conta, e.descricao_conta, e.nivel, e.tipo, e.data, e.historico, e.docto, e.docto_entrada,
+                   e.valor, e.filial, e.saldo, e.setor, e.caminho
+              from (select v.*, decode(nvl(p_tipo_data_filtrar, 1), 1, v.vencto, 2, v.emissao, 3, v.data_sistema,
+                                       4, v.emissao, 5, v.data_custo, v.data_baixa) data
+                      from v_1097_lancamentos v) e
+             where e.empresa = p_empresa and (p_filial_escolhida = -1 or e.filial = p_filial_escolhida)
+               and (P_FILTRA_CONTA is null or e.codigo_conta = P_FILTRA_CONTA)
+               and (p_fornecedor is null or upper(e.historico) like concat('%', upper(p_fornecedor), '%'))
+               and (nvl(p_situacao, -1) = -1 or (p_situacao = 0 and e.saldo = e.valor_titulo) or (p_situacao = 10 and e.saldo = 0)
+                    or (p_situacao = 11 and e.saldo > 0 and e.saldo < e.valor_titulo) or (p_situacao = 12 and e.saldo > 0))
+               and date(e.data) between v_inicial and v_final) l
+     order by l.tipo, l.caminho, l.data is not null, l.data, l.docto;
+  end;
+  procedure p_1097_agrupador(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial date,
+    p_data_final date, p_conta number, p_tipo_data_filtrar number, p_fornecedor varchar2, p_situacao number,
+    p_grupo_empresa number) as
+  begin
+    select l.codigo_conta, l.descricao_conta, l.nivel, l.tipo, l.valor
+      from (select p.codigo codigo_conta, p.titulo descricao_conta, cast(nvl(p.nivel, 1) as signed) nivel,
+                   decode(p.receita_despesa, 'R', 0, 1) tipo, 0 valor, f_1097_caminho(p.empresa, p.codigo) caminho, 0 ordem
+              from cust_plano_contas p
+             where p.empresa = p_empresa
+            union all
+            select e.codigo_conta, e.descricao_conta, e.nivel, e.tipo, sum(e.valor), e.caminho, 1
+              from (select v.*, decode(nvl(p_tipo_data_filtrar, 1), 1, v.vencto, 2, v.emissao, 3, v.data_sistema,
+                                       4, v.emissao, 5, v.data_custo, v.data_baixa) data
+                      from v_1097_lancamentos v) e
+             where e.empresa = p_empresa and (p_filial_escolhida = -1 or e.filial = p_filial_escolhida)
+               and (p_fornecedor is null or upper(e.historico) like concat('%', upper(p_fornecedor), '%'))
+               and (nvl(p_situacao, -1) = -1 or (p_situacao = 0 and e.saldo = e.valor_titulo) or (p_situacao = 10 and e.saldo = 0)
+                    or (p_situacao = 11 and e.saldo > 0 and e.saldo < e.valor_titulo) or (p_situacao = 12 and e.saldo > 0))
+               and date(e.data) between p_data_inicial and p_data_final
+             group by e.codigo_conta, e.descricao_conta, e.nivel, e.tipo, e.caminho) l
+     order by l.tipo, l.caminho, l.ordem;
+  end;
+  procedure p_gera_1097_sintetico(p_empresa number, p_filial number, p_filial_escolhida number, p_data_inicial date,
+    p_data_final date, p_conta number, p_tipo_data_filtrar number, p_tipo_despesa varchar2, p_grupo_empresa number,
+    p_fornecedor varchar2) as
+  begin
+    delete from temp_rel_1097 where empresa = p_empresa;
+    insert into temp_rel_1097 (empresa, nivel_1, nivel_2, nivel_3, codigo_conta, descricao, tipo, valor_1, valor_2, valor_3,
+                               valor_4, valor_5, valor_6, valor_7, valor_8, valor_9, valor_10, valor_11, valor_12)
+    select e.empresa, nvl(substr(e.caminho, 1, 10) + 0, 0), nvl(substr(e.caminho, 12, 10) + 0, 0),
+           nvl(substr(e.caminho, 23, 10) + 0, 0), e.codigo_conta, e.descricao_conta, e.tipo,
+           sum(case when e.mes = 1 then e.valor else 0 end), sum(case when e.mes = 2 then e.valor else 0 end),
+           sum(case when e.mes = 3 then e.valor else 0 end), sum(case when e.mes = 4 then e.valor else 0 end),
+           sum(case when e.mes = 5 then e.valor else 0 end), sum(case when e.mes = 6 then e.valor else 0 end),
+           sum(case when e.mes = 7 then e.valor else 0 end), sum(case when e.mes = 8 then e.valor else 0 end),
+           sum(case when e.mes = 9 then e.valor else 0 end), sum(case when e.mes = 10 then e.valor else 0 end),
+           sum(case when e.mes = 11 then e.valor else 0 end), sum(case when e.mes = 12 then e.valor else 0 end)
+      from (select l.*, period_diff(date_format(l.data, '%Y%m'), date_format(p_data_inicial, '%Y%m')) + 1 mes
+              from (select v.*, decode(nvl(p_tipo_data_filtrar, 1), 1, v.vencto, 2, v.emissao, 3, v.data_sistema, 4, v.emissao,
+                                       5, v.data_custo, v.data_baixa) data
+                      from v_1097_lancamentos v
+                     where v.empresa = p_empresa and (p_filial_escolhida = -1 or v.filial = p_filial_escolhida)
+                       and (p_fornecedor is null or upper(v.historico) like concat('%', upper(p_fornecedor), '%'))) l
+             where date(l.data) between p_data_inicial and p_data_final) e
+     group by e.empresa, e.caminho, e.codigo_conta, e.descricao_conta, e.tipo;
+  end;
+  -- 043es2: relatorio_gerencial_1.
+  procedure relatorio_gerencial_1(p_empresa number, p_filial number, p_cliente number, p_fornecedor number,
+                                  p_representante number, p_data_ini date, p_data_fin date) as
+  begin
+    select extract(day from m.data) dia, sum(m.valor_fatura) valor_fatura, sum(m.valor_pedidos) valor_pedidos,
+           sum(m.valor_compras) valor_compras, sum(m.valor_pagamentos) valor_pagamentos,
+           sum(m.valor_recebimentos) valor_recebimentos, sum(m.valor_servicos) valor_servicos
+      from (select trunc(n.emissao) data, nvl(n.valor_nota, 0) valor_fatura, 0 valor_pedidos, 0 valor_compras,
+                   0 valor_pagamentos, 0 valor_recebimentos, 0 valor_servicos
+              from coml_nota n
+             where n.empresa = p_empresa and (p_filial = -1 or n.filial = p_filial) and n.entrada_saida = 'S'
+               and nvl(n.situacao, 0) <> 1 and (p_cliente = -1 or n.cliente = p_cliente)
+               and (p_representante = -1 or n.repres = p_representante)
+               and n.emissao >= p_data_ini and n.emissao < p_data_fin + interval 1 day
+            union all
+            select trunc(p.emissao), 0, nvl(p.valor, 0), 0, 0, 0, 0
+              from coml_pedido p
+             where p.empresa = p_empresa and (p_filial = -1 or p.filial = p_filial) and nvl(p.situacao, '0') <> '1'
+               and (p_cliente = -1 or p.cliente = p_cliente) and (p_representante = -1 or p.repres = p_representante)
+               and p.emissao >= p_data_ini and p.emissao < p_data_fin + interval 1 day
+            union all
+            select trunc(f.data_movto), 0, 0, decode(f.tipo_operacao, 'E', nvl(f.valor_contabil, 0), 0), 0, 0,
+                   decode(f.tipo_operacao, 'S', nvl(f.valor_contabil, 0), 0)
+              from fisc_entrada_saida f
+             where f.empresa = p_empresa and (p_filial = -1 or f.filial = p_filial)
+               and ((f.tipo_operacao = 'E' and (p_fornecedor = -1 or f.emitente = p_fornecedor))
+                 or (f.tipo_operacao = 'S' and f.cfop_servico is not null and (p_cliente = -1 or f.destinatario = p_cliente)))
+               and f.data_movto >= p_data_ini and f.data_movto < p_data_fin + interval 1 day
+            union all
+            select trunc(g.data_baixa), 0, 0, 0, nvl(g.valor_pago, 0), 0, 0
+              from cpag_titulo_pagto g
+             where g.empresa = p_empresa and (p_filial = -1 or g.filial = p_filial)
+               and (p_fornecedor = -1 or g.fornecedor = p_fornecedor)
+               and g.data_baixa >= p_data_ini and g.data_baixa < p_data_fin + interval 1 day
+            union all
+            select trunc(r.data_baixa), 0, 0, 0, 0, nvl(r.valor_pago, 0), 0
+              from crec_titulo_pagto r
+             where r.empresa = p_empresa and (p_filial = -1 or r.filial = p_filial)
+               and (p_cliente = -1 or r.cliente = p_cliente) and (p_representante = -1 or r.repres = p_representante)
+               and r.data_baixa >= p_data_ini and r.data_baixa < p_data_fin + interval 1 day) m
+     group by m.data
+     order by m.data;
   end;
 end;
 /
@@ -6174,7 +6403,12 @@ create table crec_credito (
   cliente number(10) not null,
   codigo number(10),
   valor number(15,2),
-  saldo number(15,2)
+  saldo number(15,2),
+  data date,
+  produto varchar2(100),
+  dias_validade number(5),
+  qtde number(15,4),
+  qtde_utilizada number(15,4)
 )
 /
 
@@ -6366,7 +6600,8 @@ select a.empresa, a.filial, a.data_baixa, a.titulo, b.fornecedor, a.historico,
 
 create table rhum_cargo (
   codigo number(10) primary key,
-  descricao varchar2(200)
+  descricao varchar2(200),
+  cbo varchar2(10)
 )
 /
 
@@ -6379,6 +6614,25 @@ create table rhum_funcionario (
   data_demissao date,
   cargo number(10),
   cidade number(10),
+  mae varchar2(100),
+  endereco varchar2(100),
+  numero varchar2(10),
+  complemento varchar2(40),
+  cep varchar2(10),
+  fone varchar2(20),
+  pis varchar2(20),
+  carteira_trabalho varchar2(10),
+  serie_carteira varchar2(10),
+  uf_ctps varchar2(2),
+  cpf varchar2(14),
+  sexo varchar2(1),
+  grau_instrucao varchar2(2),
+  data_nascimento date,
+  horas_semanais number(5,2),
+  salario_base number(15,2),
+  banco number(5),
+  agencia number(6),
+  digito_agencia varchar2(2),
   primary key (empresa, filial, matricula)
 )
 /
@@ -6415,4 +6669,79 @@ create table rhum_folha_eventos (
 /
 
 create or replace view v_rhum_funcionario as select * from rhum_funcionario
+/
+
+create table temp_rel_1097 (
+  empresa number(10) not null,
+  nivel_1 number,
+  nivel_2 number,
+  nivel_3 number,
+  codigo_conta number,
+  descricao varchar2(100),
+  tipo number(1),
+  valor_1 number,
+  valor_2 number,
+  valor_3 number,
+  valor_4 number,
+  valor_5 number,
+  valor_6 number,
+  valor_7 number,
+  valor_8 number,
+  valor_9 number,
+  valor_10 number,
+  valor_11 number,
+  valor_12 number
+)
+/
+
+-- 043cx2: a cost account's place in the plan: its code and its parents', each in ten digits, from
+-- level 1 down ('0000000001.0000000011'), so that an order by it lists the plan as a tree.
+create or replace function f_1097_caminho(p_empresa number, p_codigo number) return varchar2 as
+  v_caminho varchar2(200) := lpad(p_codigo, 10, '0');
+  v_pai number := p_codigo;
+begin
+  for i in 1 .. 5 loop
+    select max(conta_pai) into v_pai from cust_plano_contas where empresa = p_empresa and codigo = v_pai;
+    exit when v_pai is null;
+    v_caminho := concat(lpad(v_pai, 10, '0'), '.', v_caminho);
+  end loop;
+  return v_caminho;
+end;
+/
+
+-- 043cx2: the entries of 1097: receivables as revenue (tipo 0, account 0) and payables as expense
+-- (tipo 1) split over their cost accounts (account 0 when they have none), with the dates each
+-- can be filtered by; cancelled titles are left out.
+create or replace view v_1097_lancamentos as
+select t.empresa, t.filial, 0 codigo_conta, 'Receitas sem conta de custo' descricao_conta, 1 nivel, 0 tipo,
+       c.nome historico, t.titulo docto, t.nota_fiscal docto_entrada, t.valor, t.valor valor_titulo, t.saldo,
+       null setor, '0000000000' caminho, t.vencto, t.emissao, t.data_sistema, t.data_custo, t.data_baixa
+  from crec_titulo t join v_coml_cliente c on c.codigo = t.cliente
+ where t.data_cancto is null
+union all
+select t.empresa, t.filial, nvl(cc.conta_custo, 0), nvl(p.titulo, 'Despesas sem conta de custo'), cast(nvl(p.nivel, 1) as signed), 1,
+       f.nome, t.titulo, t.nota_fiscal, t.valor * nvl(cc.percentual, 100) * 0.01, t.valor, t.saldo, p.setor,
+       case when cc.conta_custo is null then '0000000000' else f_1097_caminho(t.empresa, cc.conta_custo) end,
+       t.vencto, t.emissao, t.data_sistema, t.data_custo,
+       (select max(b.data_baixa) from cpag_titulo_pagto b where b.empresa = t.empresa and b.filial = t.filial and b.titulo = t.titulo)
+  from cpag_titulo t join v_cpag_fornecedor f on f.codigo = t.fornecedor
+  left join cpag_titulo_conta_custo cc on cc.empresa = t.empresa and cc.filial = t.filial and cc.titulo = t.titulo
+  left join cust_plano_contas p on p.empresa = t.empresa and p.codigo = cc.conta_custo
+ where t.data_cancto is null
+/
+
+-- 043cx2: the settlements of payables by cost account and bank account (1097's financial tab).
+create or replace view v_despesas_baixa as
+select b.empresa, b.filial, nvl(cc.conta_custo, 0) codigo_conta, nvl(p.titulo, 'Despesas sem conta de custo') descricao_conta,
+       b.conta, b.data_baixa, b.valor_pago * nvl(cc.percentual, 100) * 0.01 valor_baixa
+  from cpag_titulo_pagto b
+  left join cpag_titulo_conta_custo cc on cc.empresa = b.empresa and cc.filial = b.filial and cc.titulo = b.titulo
+  left join cust_plano_contas p on p.empresa = b.empresa and p.codigo = cc.conta_custo
+/
+
+-- 043cx2: the settlements of receivables by bank account (1097's financial tab).
+create or replace view v_receitas_baixa as
+select b.empresa, b.filial, 0 codigo_conta, 'Receitas sem conta de custo' descricao_conta, b.conta, b.data_baixa,
+       b.valor_pago valor_baixa
+  from crec_titulo_pagto b
 /

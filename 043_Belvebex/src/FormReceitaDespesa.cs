@@ -265,7 +265,7 @@ namespace Belvebex
             // -1 is the "Todas as filiais" row added by the union, so the list opens with no
             // single branch selected. It can be picked by value because the query gives it a code
             // that no branch row returned here is expected to use.
-            cbFilial.SelectedValue = -1;
+            cbFilial.SelectedValue = -1M;
 
 
             // The date-basis codes 1 to 6 are the values cbFiltrarData returns. Their meaning
@@ -281,7 +281,7 @@ namespace Belvebex
 
             Belvebex.Default.PreencherCbo(cbFiltrarData, "codigo", "descricao", SQL);
             // Code 1 is "Vencimento", so the report opens filtered by due date.
-            cbFiltrarData.SelectedValue = 1;
+            cbFiltrarData.SelectedValue = 1M;
 
 
             // F, V and T are the values the expense-type filter hands back. T stands for both
@@ -307,7 +307,7 @@ namespace Belvebex
                   " order by 2";
 
             Belvebex.Default.PreencherCbo(cbSituacao, "codigo", "descricao", SQL);
-            cbSituacao.SelectedValue = -1;
+            cbSituacao.SelectedValue = -1M;
 
 
             // Company groups are limited to the current company and branch, with an extra -1 row
@@ -321,7 +321,7 @@ namespace Belvebex
 
 
             Belvebex.Default.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", SQL);
-            cbGrupoEmpresas.SelectedValue = -1;
+            cbGrupoEmpresas.SelectedValue = -1M;
 
             // Subtracting (Day - 1) days lands on the first of the current month; on the 17th it
             // goes back 16 days to the 1st.

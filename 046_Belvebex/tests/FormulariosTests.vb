@@ -101,4 +101,101 @@ Public Class FormulariosTests
                 End Sub)
         Grava("delete from esto_pilha where empresa = 1 and filial = 1 and pilha = 46")
     End Sub
+
+    Private Sub LimpaLote46276()
+        Grava("delete from enge_reclamacao_recolhimento where empresa = 1 and filial = 1 and nf = 46276")
+        Grava("delete from enge_reclamacao where empresa = 1 and filial = 1 and lote = '46276'")
+        Grava("delete from coml_nota_itens where empresa = 1 and filial = 1 and nota_fiscal = 46276")
+        Grava("delete from coml_nota where empresa = 1 and filial = 1 and nota_fiscal = 46276")
+        Grava("delete from enge_ordem_producao_mp where empresa = 1 and filial = 1 and ordem_producao = 46276")
+        Grava("delete from enge_ordem_producao where empresa = 1 and filial = 1 and ordem = 46276")
+    End Sub
+
+    ''' <summary>A closed production order of lot 46276 (product 1001, raw material 2001) sold on invoice 46276 (8 pieces).</summary>
+    Private Function AbreLote46276() As Form
+        LimpaLote46276()
+        Grava("insert into enge_ordem_producao (empresa, filial, ordem, codigo, produto, qtde_produzida, data_fechamento, validade) values (1, 1, 46276, 46276, '1001', 100, sysdate, sysdate)")
+        Grava("insert into enge_ordem_producao_mp (empresa, filial, ordem_producao, sequencia, materia_prima, qtde_consumida, lote_fornecedor) values (1, 1, 46276, 1, '2001', 30, 'LF-46')")
+        Grava("insert into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, situacao, valor_nota) values (1, 1, 46276, '46', sysdate, 2334100, 0, 80)")
+        Grava("insert into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, qtde, valor_item, lote_estoque) values (1, 1, 46276, '46', '1001', 8, 80, '46276')")
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Dim tela As Form = Nothing
+        Executa(Sub()
+                    tela = Abre("276", "Form0276")
+                    DirectCast(tela, Form0276).cbProdutoLote.SelectedValue = "46276"
+                    Assert.Empty(Mensagens(Sub() DirectCast(tela, Form0276).BtConsultar.PerformClick()))
+                End Sub)
+        Return tela
+    End Function
+
+    <Fact>
+    Public Sub RecolhimentoDeLoteConsultaOLoteSuasMateriasPrimasENotas()
+        Dim tela As Form = AbreLote46276()
+        Executa(Sub()
+                    Dim ds As DataSet = Campo(Of DataSet)(tela, "ds")
+                    Assert.Equal("Sem protocolos", DirectCast(tela, Form0276).TxtSituacao.Text)
+                    Assert.Equal(100D, Convert.ToDecimal(ds.Tables("cabecalho_consulta").Rows(0)("qtde_produzida")))
+                    Assert.Equal("LF-46", ds.Tables("mp").Rows(0)("lote_fornecedor"))
+                    Assert.Equal(46276D, ds.Tables("produtos_vendidos").Rows(0)("nota_fiscal"))
+                    tela.Close()
+                End Sub)
+        LimpaLote46276()
+    End Sub
+
+    <Fact>
+    Public Sub RecolhimentoDeLoteRecusaRecolherMaisDoQueFoiVendido()
+        Dim tela As Form = AbreLote46276()
+        Executa(Sub()
+                    Campo(Of DataSet)(tela, "ds").Tables("produtos_vendidos").Rows(0)("qtde_recolhida") = 9
+                    Assert.Equal({"A quantidade recolhida não pode ser maior que a quantidade vendida"}, Mensagens(Sub() DirectCast(tela, Form0276).BtGravar.PerformClick()))
+                    Assert.Equal("0", Valor("select to_char(count(*)) from enge_reclamacao_recolhimento where nf = 46276"))
+                    Mensagens(Sub() tela.Close(), DialogResult.No)
+                End Sub)
+        LimpaLote46276()
+    End Sub
+
+    <Fact>
+    Public Sub SeguroDesempregoMontaORequerimentoDoFuncionarioDemitidoCaractereACaractere()
+        Grava("delete from rhum_rescisao where empresa = 1 and filial = 1 and funcionario = 4618")
+        Grava("delete from rhum_funcionario where empresa = 1 and filial = 1 and matricula in (4618, 4619)")
+        Grava("delete from rhum_cargo where codigo = 4618")
+        Grava("insert into rhum_cargo (codigo, descricao, cbo) values (4618, 'Vendedor', '5211-10')")
+        Grava("insert into rhum_funcionario (empresa, filial, matricula, nome, mae, endereco, numero, cep, cargo, cidade, data_admissao, data_demissao, sexo, salario_base) values (1, 1, 4618, 'Ana Lima', 'Rosa Lima', 'Rua A', '7', '80000123', 4618, 4106902, date '2020-03-02', sysdate, 'F', 1500)")
+        Grava("insert into rhum_funcionario (empresa, filial, matricula, nome, cargo, cidade, data_admissao) values (1, 1, 4619, 'Sem Rescisao', 4618, 4106902, date '2020-03-02')")
+        Grava("insert into rhum_rescisao (empresa, filial, funcionario, data_afastamento) values (1, 1, 4618, sysdate)")
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("4618", "FormSeguroDesemprego")
+                    Dim matricula As C1.Win.C1List.C1Combo = Campo(Of C1.Win.C1List.C1Combo)(tela, "cbMatricula")
+                    Assert.Equal({"Ana Lima"}, DirectCast(matricula.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("nome").ToString()))
+                    matricula.SelectedValue = 4618D
+                    Assert.Empty(Mensagens(Sub() Campo(Of C1.Win.C1Input.C1Button)(tela, "BtGerar").PerformClick()))
+                    Dim texto As String = Campo(Of RichTextBox)(tela, "TextoImpressao").Text
+                    Assert.Contains("A n a   L i m a", texto)
+                    Assert.Contains("8 0 0 0 0   1 2 3", texto)
+                    Assert.Contains("5 2 1 1   1 0", texto)
+                    ' The last three months' salaries, each 1500, and their sum, printed without separators.
+                    Assert.Contains(Date.Today.ToString("MM").Aggregate("", Function(s, c) If(s = "", c.ToString(), s & " " & c)) & "   1 5 0 0 0 0", texto)
+                    Assert.Contains("4 5 0 0 0 0", texto)
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CadastroDeCorrentistasConsultaPeloCodigoECarregaOCadastro()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("4608", "FormCorrentista")
+                    Campo(Of TextBox)(tela, "TxtPesquisaCodigo").Text = "2334100"
+                    Assert.Empty(Mensagens(Sub() Campo(Of Button)(tela, "BtConsultar").PerformClick()))
+                    Assert.Equal(1, Campo(Of DataSet)(tela, "ds").Tables("consulta_correntista").Rows.Count)
+                    Assert.Equal("2334100", Campo(Of C1.Win.C1Input.C1TextBox)(tela, "CorrCodigo").Text)
+                    Assert.Equal("Mercado Bom Preço Ltda", Campo(Of C1.Win.C1Input.C1TextBox)(tela, "CorrNome").Text)
+                    Assert.Equal(3550308D, Campo(Of C1.Win.C1List.C1Combo)(tela, "CbCidade").SelectedValue)
+                    tela.Close()
+                End Sub)
+    End Sub
 End Class

@@ -62,3 +62,26 @@ begin
   return v;
 end;
 /
+-- The working days from the day after p_inicio to p_fim: Monday to Friday, less the holidays of
+-- the calendar that hold for every city or for the branch's city (View/FormFood's plan credits).
+create or replace function f_sist_dias_uteis_periodo(p_empresa number, p_filial number, p_inicio date, p_fim date) return number as
+  v_dia date;
+  v_cidade number;
+  v_feriado number;
+  v number := 0;
+begin
+  select max(cidade) into v_cidade from sist_empresa where empresa = p_empresa and filial = p_filial;
+  v_dia := date(p_inicio) + interval 1 day;
+  while v_dia <= p_fim loop
+    if dayofweek(v_dia) not in (1, 7) then
+      select count(*) into v_feriado from sist_feriado_calendario
+       where date(data) = v_dia and (cidade is null or cidade = v_cidade);
+      if v_feriado = 0 then
+        v := v + 1;
+      end if;
+    end if;
+    v_dia := v_dia + interval 1 day;
+  end loop;
+  return v;
+end;
+/

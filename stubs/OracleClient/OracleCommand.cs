@@ -116,6 +116,31 @@ namespace System.Data.OracleClient
                 var args = new List<string>();
                 OracleParameter result = null;
                 int n = 0;
+                // Oracle's client names each argument (p => :p): where every argument names a
+                // parameter of the procedure and their order or number differs, they go in the
+                // procedure's order and the parameters left out are null.
+                List<string> declared = connection.DeclaredParameters(CommandText.Trim());
+                var passed = parameters.All.Where(p => p.Direction != ParameterDirection.ReturnValue && p.OracleType != OracleType.Cursor).ToList();
+                if (declared != null && passed.All(p => declared.Contains(p.BindName.ToLowerInvariant()))
+                    && !passed.Select(p => p.BindName.ToLowerInvariant()).SequenceEqual(declared))
+                {
+                    foreach (string d in declared)
+                    {
+                        OracleParameter p = passed.FirstOrDefault(x => x.BindName.ToLowerInvariant() == d);
+                        if (p == null)
+                            args.Add("NULL");
+                        else if (IsOut(p))
+                            args.Add("@" + p.BindName);
+                        else
+                        {
+                            string name = "@__p" + n++;
+                            args.Add(name);
+                            command.Parameters.AddWithValue(name, ToServer(p));
+                        }
+                    }
+                    result = parameters.All.FirstOrDefault(p => p.Direction == ParameterDirection.ReturnValue);
+                }
+                else
                 foreach (OracleParameter p in parameters)
                 {
                     if (p.Direction == ParameterDirection.ReturnValue)
@@ -148,7 +173,7 @@ namespace System.Data.OracleClient
                     if (!IsOut(p))
                         command.Parameters.AddWithValue("@" + p.BindName, ToServer(p));
             }
-            command.CommandText = OracleSql.ReservedAliases(OracleSql.DeleteFrom(text.ToString()));
+            command.CommandText = OracleSql.NullsLast(OracleSql.ReservedAliases(OracleSql.DeleteFrom(text.ToString())));
             return command;
         }
 

@@ -3,6 +3,7 @@
 // User ID and Password from the rest, opens a MySqlConnector connection and puts the session in
 // sql_mode=ORACLE.
 using System.Collections.Generic;
+using System.Linq;
 using System.Data.Common;
 using System.Text.RegularExpressions;
 using MySqlConnector;
@@ -126,6 +127,53 @@ namespace System.Data.OracleClient
                     while (reader.Read())
                         names.Add(reader.GetString(0));
                 bareFunctions[key] = names;
+                return names;
+            }
+        }
+
+        private static readonly Dictionary<string, List<string>> declaredParameters = new Dictionary<string, List<string>>();
+
+        /// <summary>The parameter names of a procedure (package.procedure or procedure), in order; null where unknown.</summary>
+        internal List<string> DeclaredParameters(string procedure)
+        {
+            string key = Inner.DataSource + ":" + Inner.Database + ":" + procedure.ToLowerInvariant();
+            lock (declaredParameters)
+            {
+                if (declaredParameters.TryGetValue(key, out List<string> names))
+                    return names;
+                int dot = procedure.IndexOf('.');
+                if (dot > 0)
+                {
+                    using (var command = new MySqlCommand("select routine_definition from information_schema.routines where routine_schema = database() and routine_type = 'PACKAGE' and routine_name = @p", Inner))
+                    {
+                        command.Parameters.AddWithValue("@p", procedure.Substring(0, dot));
+                        string spec = command.ExecuteScalar() as string;
+                        Match m = spec == null ? Match.Empty : Regex.Match(spec, @"\bprocedure\s+" + Regex.Escape(procedure.Substring(dot + 1)) + @"\s*\(", RegexOptions.IgnoreCase);
+                        if (m.Success)
+                        {
+                            int depth = 1, i = m.Index + m.Length, start = i;
+                            while (depth > 0 && i < spec.Length)
+                            {
+                                if (spec[i] == '(') depth++;
+                                else if (spec[i] == ')') depth--;
+                                i++;
+                            }
+                            names = Regex.Split(spec.Substring(start, i - 1 - start), @",(?![^(]*\))")
+                                .Select(a => Regex.Replace(a, @"--[^\n]*", "").Trim().Split(' ', '\t', '\n', '\r')[0].ToLowerInvariant()).ToList();
+                        }
+                    }
+                }
+                else
+                {
+                    using (var command = new MySqlCommand("select parameter_name from information_schema.parameters where specific_schema = database() and specific_name = @p and parameter_mode is not null order by ordinal_position", Inner))
+                    {
+                        command.Parameters.AddWithValue("@p", procedure);
+                        using (MySqlDataReader reader = command.ExecuteReader())
+                            while (reader.Read())
+                                (names = names ?? new List<string>()).Add(reader.GetString(0).ToLowerInvariant());
+                    }
+                }
+                declaredParameters[key] = names;
                 return names;
             }
         }

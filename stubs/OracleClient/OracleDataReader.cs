@@ -218,8 +218,7 @@ namespace System.Data.OracleClient
         {
             object value = Raw(ordinal);
             if (value != null && !(value is DBNull) && IsNumeric(value.GetType()))
-                // Oracle's NUMBER keeps no scale of its own: 5.0000 comes back as 5.
-                return Convert.ToDecimal(value, CultureInfo.InvariantCulture) / 1.000000000000000000000000000000000m;
+                return Convert.ToDecimal(value, CultureInfo.InvariantCulture);
             return value;
         }
 

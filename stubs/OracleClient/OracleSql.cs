@@ -66,6 +66,42 @@ namespace System.Data.OracleClient
             return sql == null ? null : Regex.Replace(sql, @"(?<=[\w)]\s+)ssl(?=\s*(,|from\b))", "`ssl`", RegexOptions.IgnoreCase);
         }
 
+        /// <summary>
+        /// Oracle sorts nulls last (first when descending), MariaDB the other way round: a UNION
+        /// ordered by its columns (by position or by name) is ordered again over its result with
+        /// the nulls where Oracle puts them, so the blank row that a list adds stays at its end.
+        /// </summary>
+        public static string NullsLast(string sql)
+        {
+            int union = sql == null ? -1 : TopLevel(sql, "union", 0);
+            int order = union;
+            while (order >= 0 && !Regex.IsMatch(sql.Substring(order), @"^order\s+by\b", RegexOptions.IgnoreCase))
+                order = TopLevel(sql, "order", order + 1);
+            int select = union < 0 ? -1 : TopLevel(sql, "select", 0);
+            int from = select < 0 ? -1 : TopLevel(sql, "from", select);
+            if (order < 0 || from < 0)
+                return sql;
+            List<string> names = Split(sql.Substring(select + 6, from - select - 6), ",")
+                .Select(c => Regex.Match(c, @"\b(\w+)\s*$").Groups[1].Value.ToLowerInvariant()).ToList();
+            if (names.Any(n => n.Length == 0) || names.Distinct().Count() != names.Count)
+                return sql;
+            var keys = new List<string>();
+            foreach (string item in Split(Regex.Replace(sql.Substring(order), @"^order\s+by", "", RegexOptions.IgnoreCase), ","))
+            {
+                Match m = Regex.Match(item, @"^\s*(\w+)(?:\s+(asc|desc))?\s*$", RegexOptions.IgnoreCase);
+                if (!m.Success)
+                    return sql;
+                string key = m.Groups[1].Value.ToLowerInvariant();
+                if (char.IsDigit(key[0]))
+                    key = int.TryParse(key, out int n) && n >= 1 && n <= names.Count ? names[n - 1] : null;
+                if (key == null || !names.Contains(key))
+                    return sql;
+                string desc = m.Groups[2].Value.Equals("desc", StringComparison.OrdinalIgnoreCase) ? " desc" : "";
+                keys.Add("ora_q." + key + " is null" + desc + ", ora_q." + key + desc);
+            }
+            return "select * from (" + sql.Substring(0, order) + ") ora_q order by " + string.Join(", ", keys);
+        }
+
         /// <summary>Oracle's "DELETE table WHERE ...", without FROM, which MariaDB needs.</summary>
         public static string DeleteFrom(string sql)
         {
@@ -296,8 +332,17 @@ namespace System.Data.OracleClient
                         {
                             for (int a = 0; a < args.Count; a++)
                                 args[a] = RewriteFunctions(args[a], bareFunctions);
-                            result.Append(Trunc(args));
+                            string truncado = Trunc(args);
+                            result.Append(truncado);
                             i = close + 1;
+                            // A date cut by TRUNC takes days as SYSDATE does: TRUNC(d, 'MONTH') - 1.
+                            Match diasTrunc = truncado.StartsWith("ora_trunc_data(")
+                                ? Regex.Match(sql.Substring(i), @"^\s*([-+])\s*(\d+)\b(?!\s*[*/.])") : Match.Empty;
+                            if (diasTrunc.Success)
+                            {
+                                result.Append(' ').Append(diasTrunc.Groups[1].Value).Append(" interval ").Append(diasTrunc.Groups[2].Value).Append(" day");
+                                i += diasTrunc.Length;
+                            }
                             continue;
                         }
                     }

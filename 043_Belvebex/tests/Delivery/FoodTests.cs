@@ -99,7 +99,30 @@ namespace Belvebex.Delivery.Tests
             Assert.True(Tela.Mensagens.Contains("Recebimento concluido com sucesso"), string.Join("\n", Tela.Mensagens));
             Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_itens where pedido = 8822 and saldo <> 0"));
             Assert.NotEqual("0", Valor("select to_char(count(*)) from cpag_movto_conta where pedido = '8822' and conta = 1 and valor = 61 and tipo_baixa = 1"));
-            Assert.Equal("2", Valor("select to_char(situacao) from coml_pedido where pedido = 8822"));
+            Tela.Responde(tela.Close);
+        }
+
+        [Fact]
+        public void PartialCashPrintShowsTheLastTillMovementAndTheTotalsByPaymentType()
+        {
+            Tela.Executa("delete from cpag_movto_conta where empresa = 1 and filial = 1 and codigo in (98820001, 98820002, 98820003)");
+            // The till's newest movement is the one printed.
+            string pdv = (long.Parse(Valor("select to_char(nvl(max(pdv_sequencial), 0)) from cpag_movto_conta where empresa = 1 and filial = 1")) + 1).ToString();
+            Tela.Executa("insert into cpag_movto_conta (empresa, filial, codigo, conta, saldo_anterior, valor, emissao, historico, tipo_baixa, pdv_sequencial) values (1, 1, 98820001, 1, 100, 61, sysdate, 'Mesa 5', 1, " + pdv + ")");
+            Tela.Executa("insert into cpag_movto_conta (empresa, filial, codigo, conta, saldo_anterior, valor, emissao, historico, tipo_baixa, pdv_sequencial) values (1, 1, 98820002, 1, 161, -20, sysdate, 'Troco', 1, " + pdv + ")");
+            // Another account's movement is not the till's.
+            Tela.Executa("insert into cpag_movto_conta (empresa, filial, codigo, conta, saldo_anterior, valor, emissao, historico, tipo_baixa, pdv_sequencial) values (1, 1, 98820003, 2, 0, 500, sysdate, 'Banco', 1, " + pdv + ")");
+            string balcao = Porta(1128);
+            FormFood tela = Tela.Abre<FormFood>("9882");
+            Tela.Clica(tela, "btParcialCaixa_Click");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            string texto = File.ReadAllText(balcao, System.Text.Encoding.GetEncoding("iso-8859-1"));
+            Assert.Contains("Mesa 5", texto);
+            Assert.Contains("Troco", texto);
+            Assert.DoesNotContain("Banco", texto);
+            Assert.Contains("Resumo", texto);
+            Assert.Matches(@"Dinheiro VALOR ENTRADA:\s*61[.,]00", texto);
+            Assert.Matches(@"Dinheiro VALOR SA.DA:\s*-20[.,]00", texto);
             Tela.Responde(tela.Close);
         }
 

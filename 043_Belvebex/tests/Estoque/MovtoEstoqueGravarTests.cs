@@ -76,7 +76,7 @@ namespace Belvebex.Estoque.Tests
 
             Assert.Contains("Houve erros na validação. Favor corrigir antes de gravar", Tela.Mensagens);
             Assert.Equal("Falta informar a operação do estoque", linha.GetColumnError(3));
-            Tela.Responde(tela.Close);
+            tela.Dispose();
         }
     }
 }

@@ -76,6 +76,33 @@ namespace Belvebex.Pedidos.Tests
         }
 
         [Fact]
+        public void NovoPedidoGravadoComCabecalhoEItens()
+        {
+            FormPedidoLoja tela = Tela.Abre<FormPedidoLoja>("4615");
+            Tela.Clica(tela, "btNovoPedido_Click");
+            Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "", "12345678000190"));
+            Tela.Campo<Control>(tela, "pdProduto").Text = "1001";
+            Tela.Responde(() => Tela.Chama(tela, "ChecarProduto"));
+            Tela.Campo<Control>(tela, "pdQtde").Text = "4";
+            Tela.Responde(() => Tela.Chama(tela, "pdQtde_Validating", tela, new System.ComponentModel.CancelEventArgs()));
+            Tela.Clica(tela, "btAddProduto_Click");
+            Tela.Sim = true;
+            try
+            {
+                Tela.Clica(tela, "btGravar_Click");
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Equal(new[] { "Confirma a gravação do pedido? " }, Tela.Mensagens);
+            string pedido = Tela.Campo<Control>(tela, "pdNumero").Text;
+            Assert.Equal("2334100", Valor("select to_char(cliente) from coml_pedido where empresa = 1 and filial = 1 and pedido = '" + pedido + "'"));
+            Assert.Equal("1001 4 200", Valor("select concat(produto, ' ', to_char(round(qtde)), ' ', to_char(round(valor_item))) from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = '" + pedido + "'"));
+            Tela.Responde(tela.Close);
+        }
+
+        [Fact]
         public void PedidoGravadoReabreComClienteEItens()
         {
             FormPedidoLoja tela = AbrePedido("4615001");

@@ -25,6 +25,34 @@ namespace Belvebex.Pedidos.Tests
         }
 
         [Fact]
+        public void NovoPedidoVarejoGravadoComCabecalhoEItens()
+        {
+            FormPedidoVarejo tela = Tela.Abre<FormPedidoVarejo>("9891");
+            Tela.Clica(tela, "btNovoPedido_Click");
+            Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "", "12345678000190"));
+            Tela.Campo<Control>(tela, "pdProduto").Text = "1001";
+            Tela.Responde(() => Tela.Chama(tela, "ChecarProduto"));
+            Tela.Campo<Control>(tela, "pdQtde").Text = "5";
+            Tela.Responde(() => Tela.Chama(tela, "pdQtde_Validating", tela, new System.ComponentModel.CancelEventArgs()));
+            Tela.Clica(tela, "btAddProduto_Click");
+            Tela.Sim = true;
+            try
+            {
+                Tela.Clica(tela, "btGravar_Click");
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Equal(new[] { "Confirma a gravação do pedido? " }, Tela.Mensagens);
+            string pedido = Tela.Campo<Control>(tela, "pdNumero").Text;
+            string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
+            Assert.Equal("2334100", Valor("select to_char(cliente) from coml_pedido where empresa = 1 and filial = 1 and pedido = '" + pedido + "'"));
+            Assert.Equal("1001 5 250", Valor("select concat(produto, ' ', to_char(round(qtde)), ' ', to_char(round(valor_item))) from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = '" + pedido + "'"));
+            Tela.Responde(tela.Close);
+        }
+
+        [Fact]
         public void PedidoVarejoBuscaClienteEAdicionaProduto()
         {
             FormPedidoVarejo tela = Tela.Abre<FormPedidoVarejo>("9891");

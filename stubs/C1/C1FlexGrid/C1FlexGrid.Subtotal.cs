@@ -196,7 +196,9 @@ namespace C1.Win.C1FlexGrid
                     : function == AggregateEnum.Max ? grupo.Max(r => Numero(r, totalOn))
                     : function == AggregateEnum.Min ? grupo.Min(r => Numero(r, totalOn))
                     : soma;
-                no.Cells[totalOn].Value = Convert.ChangeType(total, Columns[totalOn].ValueType == typeof(decimal) ? typeof(decimal) : typeof(double));
+                // A sum over NaN cells (a share of a zero total) stays a double: no decimal holds it.
+                no.Cells[totalOn].Value = double.IsNaN(total) || double.IsInfinity(total) ? total
+                    : Convert.ChangeType(total, Columns[totalOn].ValueType == typeof(decimal) ? typeof(decimal) : typeof(double));
             }
         }
 

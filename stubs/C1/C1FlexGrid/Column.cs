@@ -48,10 +48,11 @@ namespace C1.Win.C1FlexGrid
             set => coluna.DefaultCellStyle.Format = value;
         }
 
+        /// <summary>The shown width; one narrower than the DataGridView allows is its narrowest.</summary>
         public int WidthDisplay
         {
             get => coluna.Width;
-            set => coluna.Width = value;
+            set => coluna.Width = System.Math.Max(value, coluna.MinimumWidth);
         }
 
         /// <summary>Whether the column is selected; a grid that selects rows keeps its selection.</summary>
