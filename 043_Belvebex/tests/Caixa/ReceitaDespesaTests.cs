@@ -8,7 +8,7 @@ using Xunit;
 
 namespace Belvebex.Caixa.Tests
 {
-    /// <summary>Cost and expense for the year (program 1097) over titles of 2031.</summary>
+    /// <summary>Cost and expense for the year (program 1097) over titles of 2017.</summary>
     [Collection("Belvebex")]
     public class ReceitaDespesaTests
     {
@@ -18,21 +18,21 @@ namespace Belvebex.Caixa.Tests
             Tela.Executa("delete from cpag_titulo_conta_custo where titulo like 'RD-%'");
             Tela.Executa("delete from cpag_titulo where titulo like 'RD-%'");
             Tela.Executa("delete from crec_titulo where titulo like 'RD-%'");
-            Tela.Executa("insert into crec_titulo (empresa, filial, titulo, cliente, emissao, vencto, valor, saldo) values (1, 1, 'RD-R1', 10, to_date('01/03/2031','dd/mm/yyyy'), to_date('12/03/2031','dd/mm/yyyy'), 900, 900)");
-            foreach (var (titulo, dia, valor) in new[] { ("RD-P1", "10/03/2031", 200), ("RD-P2", "15/04/2031", 300) })
+            Tela.Executa("insert into crec_titulo (empresa, filial, titulo, cliente, emissao, vencto, valor, saldo) values (1, 1, 'RD-R1', 10, to_date('01/03/2017','dd/mm/yyyy'), to_date('12/03/2017','dd/mm/yyyy'), 900, 900)");
+            foreach (var (titulo, dia, valor) in new[] { ("RD-P1", "10/03/2017", 200), ("RD-P2", "15/04/2017", 300) })
             {
                 Tela.Executa("insert into cpag_titulo (empresa, filial, titulo, titulo_padrao, fornecedor, emissao, vencto, situacao, valor, saldo, moeda, total_nota) values (1, 1, '" + titulo + "', '" + titulo + "', 20, to_date('" + dia + "','dd/mm/yyyy'), to_date('" + dia + "','dd/mm/yyyy'), 0, " + valor + ", " + valor + ", 1, " + valor + ")");
                 Tela.Executa("insert into cpag_titulo_conta_custo (empresa, filial, titulo, conta_custo, percentual) values (1, 1, '" + titulo + "', 11, 100)");
             }
-            Tela.Executa("insert into cpag_titulo_pagto (empresa, filial, titulo, fornecedor, data_baixa, data_sistema, valor_pago, juros, multa, descontos, despesas, cartorio, filial_conta, conta, tipo_baixa, login) values (1, 1, 'RD-P1', 20, to_date('10/03/2031','dd/mm/yyyy'), sysdate, 200, 0, 0, 0, 0, 0, 1, 2, 1, 1)");
+            Tela.Executa("insert into cpag_titulo_pagto (empresa, filial, titulo, fornecedor, data_baixa, data_sistema, valor_pago, juros, multa, descontos, despesas, cartorio, filial_conta, conta, tipo_baixa, login) values (1, 1, 'RD-P1', 20, to_date('10/03/2017','dd/mm/yyyy'), sysdate, 200, 0, 0, 0, 0, 0, 1, 2, 1, 1)");
         }
 
         private static FormReceitaDespesa Gera(string guia, decimal filtrarData = 1)
         {
             var tela = Tela.Abre<FormReceitaDespesa>("1097");
             Tela.Campo<C1DockingTab>(tela, "c1DockingTab1").SelectedTab = Tela.Campo<C1DockingTabPage>(tela, guia);
-            Tela.Campo<DateTimePicker>(tela, "data_inicial").Value = new DateTime(2031, 1, 1);
-            Tela.Campo<DateTimePicker>(tela, "data_final").Value = new DateTime(2031, 12, 31);
+            Tela.Campo<DateTimePicker>(tela, "data_inicial").Value = new DateTime(2017, 1, 1);
+            Tela.Campo<DateTimePicker>(tela, "data_final").Value = new DateTime(2017, 12, 31);
             Tela.Campo<ComboBox>(tela, "cbFiltrarData").SelectedValue = filtrarData;
             Tela.Clica(tela, "BtGerarConsulta_1_Click");
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
@@ -76,7 +76,7 @@ namespace Belvebex.Caixa.Tests
             var tela = Gera("GuiaAnalitico");
             var flex = Tela.Campo<C1FlexGrid>(tela, "_flex");
             int linha = Enumerable.Range(1, flex.Rows.Count - 1).Single(i => Convert.ToString(flex[i, 8]) == "RD-P1");
-            Assert.Equal("11 - Energia|11 - Energia|Transportes Teste|10/03/2031|200,00|1|1",
+            Assert.Equal("11 - Energia|11 - Energia|Transportes Teste|10/03/2017|200,00|1|1",
                 string.Join("|", new[] { 2, 6, 7, 9, 11, 13, 14 }.Select(c => Convert.ToString(flex[linha, c]))));
             flex.Select(linha, 8);
             Tela.Responde(() => Tela.Chama(tela, "ReceitaDespesa_BeforeDoubleClick", flex, null));

@@ -29,8 +29,10 @@ namespace Belvebex.Contabil.Tests
         [Fact]
         public void CardReceiptIsCreditedOnlyWithItsAccountAndFee()
         {
-            Tela.Executa("update crec_cartao set data_credito = null, conta = null, filial_conta = null, valor_taxa = null where empresa = 1 and codigo = 9001");
-            Tela.Executa("update crec_cartao set data_credito = null, conta = null, filial_conta = null, valor_taxa = 2 where empresa = 1 and codigo = 9002");
+            // The card receipts of the seed, laid again: other parts' tests clear the table.
+            Tela.Executa("delete from crec_cartao where empresa = 1 and codigo in (9001, 9002)");
+            Tela.Executa("insert into crec_cartao (empresa, filial, codigo, data, data_prevista, tipo, cliente, titulo, nota_fiscal, valor_pagto) values (1, 1, 9001, to_date('05/03/2019','dd/mm/yyyy'), to_date('05/04/2019','dd/mm/yyyy'), 'C', 10, 'CT-9001', 9001, 100)");
+            Tela.Executa("insert into crec_cartao (empresa, filial, codigo, data, data_prevista, tipo, cliente, titulo, nota_fiscal, valor_pagto, valor_taxa) values (1, 1, 9002, to_date('06/03/2019','dd/mm/yyyy'), to_date('07/03/2019','dd/mm/yyyy'), 'D', 10, 'CT-9002', 9002, 50, 2)");
             FormControleCartao tela = Tela.Abre<FormControleCartao>("232");
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
             DataTable cartao = Tela.Campo<DataSet>(tela, "ds").Tables["cartao"];

@@ -25,6 +25,7 @@ namespace Belvebex.Estoque.Tests
         {
             DataTable movto = Tela.Campo<DataSet>(tela, "ds").Tables["Movto"];
             DataRow linha = movto.Rows.Add("E43MV", 1, "43", operacao, 0, 0, qtde, null, "AJ43", "L43MV", DateTime.Today, DateTime.Today.AddYears(1));
+            Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridMovtoEstoque").Row = movto.Rows.IndexOf(linha);
             Tela.Responde(() => Tela.Chama(tela, "VerificaQtdeEstoque"));
             return linha;
         }

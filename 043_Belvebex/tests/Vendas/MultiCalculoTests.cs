@@ -40,6 +40,9 @@ namespace Belvebex.Vendas.Tests
         {
             Tela.Executa("insert ignore into coml_pedido (empresa, filial, pedido, cliente, emissao) values (1, 1, 1, 10, sysdate)");
             FormMultiCalculo tela = Tela.Abre<FormMultiCalculo>("2183");
+            // All representatives and managers: the lists' blank row (Oracle sorts it last).
+            Tela.Campo<C1.Win.C1List.C1Combo>(tela, "cbRepres").SelectedValue = DBNull.Value;
+            Tela.Campo<C1.Win.C1List.C1Combo>(tela, "cbGerente").SelectedValue = DBNull.Value;
             var grade = Tela.Campo<C1FlexGrid>(tela, "fg");
             string mes = "01/" + DateTime.Today.ToString("MM/yyyy");
 
