@@ -23,7 +23,12 @@ while IFS= read -r dll; do
     dir=$(dirname "$dll")
     lay_settings "$dir"
     log=$(mktemp)
-    (cd "$dir" && with_display timeout 900 mono "$RUNNER" "$(basename "$dll")" -noshadow -parallel none -verbose) 2>&1 | tee "$log"
+    for attempt in 1 2; do
+        (cd "$dir" && with_display timeout 900 mono "$RUNNER" "$(basename "$dll")" -noshadow -parallel none -verbose) 2>&1 | tee "$log"
+        # Mono may abort the runner in the middle of the tests (a native crash in libgdiplus, not
+        # a test's failure): such a run is made once more.
+        grep -qE "Total: [0-9]+|^  Finished: " "$log" && break
+    done
     line=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" "$log" | tail -1)
     if [ -z "$line" ] && grep -q "^  Finished: " "$log"; then
         # Mono may end the runner while it unloads the tests' domain (a window's finalizer meets
