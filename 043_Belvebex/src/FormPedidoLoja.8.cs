@@ -1153,48 +1153,7 @@ namespace Belvebex
                     , "Cancelar pedido", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1);
                 if (Resultado == DialogResult.Yes)
                 {
-                    OracleConnection conn = this.Classe.ConexaoBanco();
-
-                    OracleCommand comm = this.Classe.ConexaoComando("pkgBelvebex.CancelaPedido");
-                    try
-                    {
-                        comm.Connection = conn;
-                        comm.CommandType = CommandType.StoredProcedure;
-                        comm.Parameters.Add("p_empresa", OracleType.Number, 5).Value = this._empresa;
-                        comm.Parameters.Add("p_filial", OracleType.Number, 5).Value = this._filialPedido;
-                        comm.Parameters.Add("p_pedido", OracleType.VarChar, 20).Value = this.TxtPedidoGravar.Text;
-                        comm.Parameters.Add("p_login", OracleType.Number, 10).Value = BelvebexConecta.Default.CodigoUsuario;
-                        comm.Parameters.Add("p_mensagem", OracleType.VarChar, 500).Direction = ParameterDirection.Output;
-                        comm.Parameters.Add("p_controle_retorno", OracleType.Number, 20).Direction = ParameterDirection.Output;
-
-                        conn.Open();
-                        comm.ExecuteNonQuery();
-                        conn.Close();
-
-                        String msgretorno = comm.Parameters["p_mensagem"].Value.ToString();
-                        int codretorno = Convert.ToInt32(comm.Parameters["p_controle_retorno"].Value.ToString());
-
-                        MessageBox.Show(codretorno + "-" + msgretorno);
-                        // The local situation is updated only on return code 0, so the screen
-                        // matches what the database accepted.
-                        if (codretorno == 0)
-                        {
-                            this.pdSituacao = 1;
-                            this.pdDescSituacao.Text = this.ControleSituacaoPedido(this.pdSituacao);
-                            this.Desabilita();
-                            this.AtualizaConsultaPedido();
-                        }
-                    }
-                    catch (Exception er)
-                    {
-                        MessageBox.Show("Erro: " + er);
-                        comm.Dispose();
-                        conn.Dispose();
-                        conn.Close();
-                    }
-                    comm.Dispose();
-                    conn.Dispose();
-                    conn.Close();
+                    this.MudaSituacaoPedido("pkgBelvebex.CancelaPedido", 1, this.Desabilita);
                 }
             }
         }
@@ -1216,47 +1175,55 @@ namespace Belvebex
                     MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1);
                 if (Resultado == DialogResult.Yes)
                 {
-                    OracleConnection conn = this.Classe.ConexaoBanco();
-                    OracleCommand comm = this.Classe.ConexaoComando("pkgBelvebex.ReabrePedido");
-                    try
-                    {
-                        comm.Connection = conn;
-                        comm.CommandType = CommandType.StoredProcedure;
-                        comm.Parameters.Add("p_empresa", OracleType.Number, 5).Value = this._empresa;
-                        comm.Parameters.Add("p_filial", OracleType.Number, 5).Value = this._filialPedido;
-                        comm.Parameters.Add("p_pedido", OracleType.VarChar, 20).Value = this.TxtPedidoGravar.Text;
-                        comm.Parameters.Add("p_login", OracleType.Number, 10).Value = BelvebexConecta.Default.CodigoUsuario;
-                        comm.Parameters.Add("p_mensagem", OracleType.VarChar, 500).Direction = ParameterDirection.Output;
-                        comm.Parameters.Add("p_controle_retorno", OracleType.Number, 20).Direction = ParameterDirection.Output;
-
-                        conn.Open();
-                        comm.ExecuteNonQuery();
-                        conn.Close();
-
-                        String msgretorno = comm.Parameters["p_mensagem"].Value.ToString();
-                        int codretorno = Convert.ToInt32(comm.Parameters["p_controle_retorno"].Value.ToString());
-
-                        MessageBox.Show(codretorno + "-" + msgretorno);
-                        if (codretorno == 0)
-                        {
-                            this.pdSituacao = 0;
-                            this.pdDescSituacao.Text = this.ControleSituacaoPedido(this.pdSituacao);
-                            this.HabilitaCampos();
-                            this.AtualizaConsultaPedido();
-                        }
-                    }
-                    catch (Exception er)
-                    {
-                        MessageBox.Show("Erro: " + er);
-                        comm.Dispose();
-                        conn.Dispose();
-                        conn.Close();
-                    }
-                    comm.Dispose();
-                    conn.Dispose();
-                    conn.Close();
+                    this.MudaSituacaoPedido("pkgBelvebex.ReabrePedido", 0, this.HabilitaCampos);
                 }
             }
+        }
+
+        /// <summary>Cancels (CancelaPedido, situation 1) or reopens (ReabrePedido, situation 0) the
+        /// order; the local situation is updated only on return code 0, so the screen matches what
+        /// the database accepted, and the fields follow it (Desabilita or HabilitaCampos).</summary>
+        private void MudaSituacaoPedido(string procedimento, int situacao, Action campos)
+        {
+            OracleConnection conn = this.Classe.ConexaoBanco();
+            OracleCommand comm = this.Classe.ConexaoComando(procedimento);
+            try
+            {
+                comm.Connection = conn;
+                comm.CommandType = CommandType.StoredProcedure;
+                comm.Parameters.Add("p_empresa", OracleType.Number, 5).Value = this._empresa;
+                comm.Parameters.Add("p_filial", OracleType.Number, 5).Value = this._filialPedido;
+                comm.Parameters.Add("p_pedido", OracleType.VarChar, 20).Value = this.TxtPedidoGravar.Text;
+                comm.Parameters.Add("p_login", OracleType.Number, 10).Value = BelvebexConecta.Default.CodigoUsuario;
+                comm.Parameters.Add("p_mensagem", OracleType.VarChar, 500).Direction = ParameterDirection.Output;
+                comm.Parameters.Add("p_controle_retorno", OracleType.Number, 20).Direction = ParameterDirection.Output;
+
+                conn.Open();
+                comm.ExecuteNonQuery();
+                conn.Close();
+
+                String msgretorno = comm.Parameters["p_mensagem"].Value.ToString();
+                int codretorno = Convert.ToInt32(comm.Parameters["p_controle_retorno"].Value.ToString());
+
+                MessageBox.Show(codretorno + "-" + msgretorno);
+                if (codretorno == 0)
+                {
+                    this.pdSituacao = situacao;
+                    this.pdDescSituacao.Text = this.ControleSituacaoPedido(this.pdSituacao);
+                    campos();
+                    this.AtualizaConsultaPedido();
+                }
+            }
+            catch (Exception er)
+            {
+                MessageBox.Show("Erro: " + er);
+                comm.Dispose();
+                conn.Dispose();
+                conn.Close();
+            }
+            comm.Dispose();
+            conn.Dispose();
+            conn.Close();
         }
 
         private void cbTabelaPreco_Validated(object sender, EventArgs e)
