@@ -424,6 +424,7 @@ create table fisc_nat_operacao (
   credito_imobilizado varchar2(1),
   especie_nf number,
   finalidade varchar2(100),
+  pedido_compra number(5),
   primary key (codigo, sequencial)
 )
 /
@@ -469,6 +470,7 @@ create table agen_telefone (
 create table coml_tipo_cliente (
   codigo number(10) not null,
   descricao varchar2(100),
+  perc_meta number(7,2),
   primary key (codigo)
 )
 /
@@ -555,6 +557,7 @@ create table sist_correntista (
   cep varchar2(9),
   fone varchar2(15),
   celular varchar2(15),
+  whatsapp varchar2(30),
   fax varchar2(15),
   e_mail varchar2(200),
   banco number,
@@ -2131,6 +2134,7 @@ create table cont_plano_contas (
   titulo varchar2(100),
   nivel number(15,4),
   reduzido varchar2(100),
+  tipo_dre number(2),
   primary key (empresa, codigo)
 )
 /
@@ -2194,6 +2198,8 @@ create table coml_condicoes_pagto (
   empresa number(10) not null,
   codigo number(10) not null,
   descricao varchar2(200),
+  tipo_baixa number(5),
+  considera_faturamento varchar2(1),
   primary key (empresa, codigo)
 )
 /
@@ -2208,6 +2214,7 @@ create table cpag_veiculo (
 create table sist_correntista_empresa (
   correntista number(10) not null,
   empresa number(10) not null,
+  replicar_registro varchar2(1),
   primary key (correntista, empresa)
 )
 /
@@ -2285,6 +2292,23 @@ create table coml_pedido (
   perc_desconto number(5,2) default 0,
   pedido_cliente varchar2(20),
   conveniada number(10),
+  frete varchar2(3),
+  faturar varchar2(1),
+  parcelas number(3),
+  vencto_primeira date,
+  tipo varchar2(1),
+  forma_pagamento number(10),
+  prazo varchar2(50),
+  pedido_fechamento number(10),
+  filial_pedido_fechamento number(10),
+  data_aprovacao date,
+  bloqueado date,
+  login_lib_bloqueio varchar2(30),
+  data_fechamento date,
+  lib_comercial date,
+  supervisor number(10),
+  vendedor_externo number(10),
+  moeda number(10),
   primary key (empresa, filial, pedido)
 )
 /
@@ -2310,7 +2334,7 @@ create table if not exists atualizacao.tabela_erros (
 
 -- A customer is a party of sist_correntista with its commercial data in coml_cliente.
 create or replace view v_coml_cliente as
-select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b.celular, b.fax, b.e_mail, b.banco, b.agencia, b.conta, b.obs, b.insc_estadual, b.bloqueado, b.data_cadastro, b.nome_fantasia, b.digito_conta, b.digito_agencia, b.grupo_economico, b.pessoa_contato, b.motivo_bloqueio, b.data_bloqueio, b.usuario_bloqueio, b.numero, b.complemento, b.insc_municipal, b.ddd_celular, b.ddd_fax, b.ddd_fone, b.fone_2, b.ddd_fone_2, b.nome_titulo_conta, b.caixa_postal, b.rg, b.comissao, b.usuario_cadastro, b.data_alteracao, b.optante_simples, b.banco_2, b.agencia_2, b.digito_agencia_2, b.conta_2, b.digito_conta_2, b.nome_titular_conta_2,
+select a.*, b.cpf_cnpj, b.nome, b.endereco, b.bairro, b.cidade, b.cep, b.fone, b.celular, b.whatsapp, b.fax, b.e_mail, b.banco, b.agencia, b.conta, b.obs, b.insc_estadual, b.bloqueado, b.data_cadastro, b.nome_fantasia, b.digito_conta, b.digito_agencia, b.grupo_economico, b.pessoa_contato, b.motivo_bloqueio, b.data_bloqueio, b.usuario_bloqueio, b.numero, b.complemento, b.insc_municipal, b.ddd_celular, b.ddd_fax, b.ddd_fone, b.fone_2, b.ddd_fone_2, b.nome_titulo_conta, b.caixa_postal, b.rg, b.comissao, b.usuario_cadastro, b.data_alteracao, b.optante_simples, b.banco_2, b.agencia_2, b.digito_agencia_2, b.conta_2, b.digito_conta_2, b.nome_titular_conta_2,
        b.endereco || ', ' || b.numero endereco_com_numero,
        a.ende_cob || ', ' || a.numero_cob ende_cobranca_com_numero,
        a.ende_entrega || ', ' || a.numero_entrega ende_entrega_com_numero,
@@ -2762,7 +2786,8 @@ create table coml_pedido_itens (
   lote_estoque varchar2(20),
   lote_validade date,
   filial_estoque number(10),
-  ordem_producao varchar2(20)
+  ordem_producao varchar2(20),
+  valor_troca number(15,2)
 )
 /
 
@@ -5157,11 +5182,19 @@ create or replace package pkgBELVEBEX as
   -- 1 with p_mensagem when there is no such order.
   procedure CancelaPedido(p_empresa number, p_filial number, p_pedido varchar2, p_login number,
     p_mensagem out varchar2, p_controle_retorno out number);
+  -- 043fp: finishes an open order (situacao 2): one receivable an instalment (titulo pedido/n, one
+  -- a month from the order's first due date, the order's value split in whole cents, the last
+  -- taking the cents left over), all under one standard title (the branch's crec_titulo sequence,
+  -- returned in p_titulo_padrao_retorno), and the instalments in coml_pedido_titulo.
+  -- p_controle_retorno 0 when done; 1 no such order, 2 not open, 3 billed (parameter 814 'S',
+  -- branch below 500) without a CFOP, each with p_mensagem.
+  procedure FinalizaPedido(p_empresa number, p_filial number, p_pedido varchar2, p_login number, p_titulo_padrao number,
+    p_tipo_pedido number, p_titulo_padrao_retorno out number, p_mensagem out varchar2, p_controle_retorno out number);
   procedure ReabrePedido(p_empresa number, p_filial number, p_pedido varchar2, p_login number,
     p_mensagem out varchar2, p_controle_retorno out number);
   -- 043pd: belvebex_consulta_pedido(_itens) (FormPedidoLoja, FormPedidoVarejo, FormPedidoDelivery).
-  -- An order's header with its customer (cursor_pedido); data_faturar is its first title's due
-  -- date, else its issue date.
+  -- An order's header with its customer (cursor_pedido); data_faturar is the first due date it was
+  -- saved with, else its first title's due date, else its issue date (043fp).
   procedure belvebex_consulta_pedido(p_empresa number, p_filial number, p_pedido varchar2);
   -- An order's items in sequence (cursor_pedido).
   procedure belvebex_consulta_pedido_itens(p_empresa number, p_filial number, p_pedido varchar2);
@@ -5216,6 +5249,15 @@ create or replace package pkgBELVEBEX as
   -- payables paid and the receivables received; -1 in a filter means all.
   procedure relatorio_gerencial_1(p_empresa number, p_filial number, p_cliente number, p_fornecedor number,
                                   p_representante number, p_data_ini date, p_data_fin date);
+  -- 043cr: whether a CPF (11 digits) or CNPJ (14 digits) is well formed, its check digits right
+  -- and not registered on another correntista with the same state registration (p_erro 'S' and
+  -- the reason in p_mensagem; 'N' when it may be saved). 043 and 046 FormCorrentista.
+  procedure p_valida_cpf_cnpj(p_empresa number, p_filial number, p_cpf_cnpj varchar2, p_codigo varchar2,
+    p_insc_estadual varchar2, p_mensagem out varchar2, p_erro out varchar2);
+  -- 043cr: whether a state registration is ISENTO or 8 to 14 digits (dots, dashes, slashes and
+  -- spaces aside); out_insc_estadual gives it without them, the message names the city's state.
+  procedure p_valida_insc_estadual(p_empresa number, p_filial number, p_insc_estadual varchar2,
+    out_insc_estadual out varchar2, p_mensagem out varchar2, p_erro out varchar2, p_cidade number);
 end;
 /
 
@@ -5265,14 +5307,20 @@ create or replace package body pkgBELVEBEX as
     select count(*) into v_existe from coml_pedido where empresa = p_empresa and filial = p_filial and pedido = v_pedido;
     if v_existe = 0 then
       insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, tipo_pedido, condicao_pagto, obs,
-                               desconto, valor_frete, valor, mesa, usuario, data_sistema, pedido_internet)
+                               desconto, valor_frete, valor, mesa, usuario, data_sistema, pedido_internet,
+                               frete, faturar, parcelas, vencto_primeira) -- 043fp
       values (p_empresa, p_filial, v_pedido, v_cliente, p_repres, v_emissao, nvl(p_situacao, 0), p_tipo_pedido, p_forma_pagto,
-              p_obs, p_valor_desconto, p_valor_frete, p_valor_pedido, p_mesa, p_usuario, sysdate, p_pedido_internet); -- 043pd2
+              p_obs, p_valor_desconto, p_valor_frete, p_valor_pedido, p_mesa, p_usuario, sysdate, p_pedido_internet, -- 043pd2
+              p_frete, p_fatura_nfe, p_parcelas, to_date(p_vencto_primeira, 'dd/mm/yyyy')); -- 043fp
     else
       update coml_pedido
          set cliente = nvl(v_cliente, cliente), repres = nvl(p_repres, repres), situacao = nvl(p_situacao, situacao),
              obs = nvl(p_obs, obs), desconto = nvl(p_valor_desconto, desconto), valor_frete = nvl(p_valor_frete, valor_frete),
-             mesa = nvl(p_mesa, mesa), usuario_ultima_atualizacao = p_usuario
+             mesa = nvl(p_mesa, mesa), usuario_ultima_atualizacao = p_usuario,
+             -- 043fp: what the screen shows now: its total, payment form, freight, billing and instalments.
+             valor = nvl(p_valor_pedido, valor), condicao_pagto = nvl(p_forma_pagto, condicao_pagto), frete = nvl(p_frete, frete),
+             faturar = nvl(p_fatura_nfe, faturar), parcelas = nvl(p_parcelas, parcelas),
+             vencto_primeira = nvl(to_date(p_vencto_primeira, 'dd/mm/yyyy'), vencto_primeira)
        where empresa = p_empresa and filial = p_filial and pedido = v_pedido;
     end if;
     p_pedido_retorno := v_pedido;
@@ -5406,6 +5454,58 @@ create or replace package body pkgBELVEBEX as
          and t.saldo > 0 and date(t.vencto) between p_data_inicial and p_data_final) m
      order by m.vencto, m.tipo_conta, m.titulo;
   end;
+  -- 043fp: FinalizaPedido.
+  procedure FinalizaPedido(p_empresa number, p_filial number, p_pedido varchar2, p_login number, p_titulo_padrao number,
+    p_tipo_pedido number, p_titulo_padrao_retorno out number, p_mensagem out varchar2, p_controle_retorno out number) as
+    v_existe number;
+    v_situacao number;
+    v_cfop number;
+    v_parcelas number;
+    v_valor number(15,2);
+    v_parcela number(15,2);
+    v_vencto date;
+    v_padrao number := p_titulo_padrao;
+  begin
+    select count(*), max(nvl(situacao, 0)), max(nvl(nat_operacao, 0)), max(greatest(nvl(parcelas, 1), 1)), max(nvl(valor, 0)),
+           max(nvl(vencto_primeira, emissao))
+      into v_existe, v_situacao, v_cfop, v_parcelas, v_valor, v_vencto
+      from coml_pedido where empresa = p_empresa and filial = p_filial and pedido = p_pedido;
+    if v_existe = 0 then
+      p_mensagem := 'Pedido não encontrado';
+      p_controle_retorno := 1;
+    elsif v_situacao <> 0 then
+      p_mensagem := 'Somente pedidos em aberto podem ser finalizados';
+      p_controle_retorno := 2;
+    elsif f_sist_valor_parametro(p_empresa, p_filial, 814) = 'S' and p_filial < 500 and v_cfop = 0 then
+      p_mensagem := 'CFOP não informada no pedido';
+      p_controle_retorno := 3;
+    else
+      if v_padrao is null then
+        insert ignore into sist_sequencias_filial (empresa, filial, crec_titulo) values (p_empresa, p_filial, 1);
+        select crec_titulo into v_padrao from sist_sequencias_filial where empresa = p_empresa and filial = p_filial for update;
+        update sist_sequencias_filial set crec_titulo = crec_titulo + 1 where empresa = p_empresa and filial = p_filial;
+      end if;
+      v_parcela := (v_valor * 100 div v_parcelas) * 0.01;
+      for i in 1 .. v_parcelas loop
+        insert ignore into coml_pedido_titulo (empresa, filial, pedido, parcela, condicao_pagto, vencto, valor_titulo, titulo, situacao)
+        select empresa, filial, pedido, i, condicao_pagto, add_months(v_vencto, i - 1),
+               case when i = v_parcelas then v_valor - v_parcela * (v_parcelas - 1) else v_parcela end, pedido || '/' || i, 0
+          from coml_pedido where empresa = p_empresa and filial = p_filial and pedido = p_pedido;
+        insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao,
+                                        login, condicao_pagto, titulo_padrao, data_sistema)
+        select t.empresa, t.filial, t.titulo, trunc(sysdate), t.vencto, t.valor_titulo, t.valor_titulo, t.pedido, p.cliente, p.repres,
+               0, p_login, t.condicao_pagto, v_padrao, sysdate
+          from coml_pedido p, coml_pedido_titulo t
+         where p.empresa = p_empresa and p.filial = p_filial and p.pedido = p_pedido
+           and t.empresa = p.empresa and t.filial = p.filial and t.pedido = p.pedido and t.parcela = i;
+      end loop;
+      update coml_pedido set situacao = 2, usuario_ultima_atualizacao = p_login
+       where empresa = p_empresa and filial = p_filial and pedido = p_pedido;
+      p_titulo_padrao_retorno := v_padrao;
+      p_mensagem := 'Pedido finalizado';
+      p_controle_retorno := 0;
+    end if;
+  end;
   -- 043pd: CancelaPedido, ReabrePedido.
   procedure CancelaPedido(p_empresa number, p_filial number, p_pedido varchar2, p_login number,
     p_mensagem out varchar2, p_controle_retorno out number) as
@@ -5439,12 +5539,16 @@ create or replace package body pkgBELVEBEX as
     select a.filial, a.pedido, a.emissao, nvl(a.situacao, 0) situacao, nvl(a.tipo_pedido, 0) tipo_pedido, a.cliente,
            c.nome, c.cpf_cnpj, c.insc_estadual, c.endereco, c.numero, c.complemento, c.bairro, c.cidade, c.cep, c.e_mail,
            c.ddd_fone, c.fone, a.repres, a.condicao_pagto forma_pagamento, c.prazo_pagto prazo, nvl(c.tabela_preco, 0) tabela_preco,
-           (select count(*) from crec_titulo t where t.empresa = a.empresa and t.filial = a.filial and t.pedido = a.pedido) parcelas_titulo,
-           nvl((select min(t.vencto) from crec_titulo t where t.empresa = a.empresa and t.filial = a.filial and t.pedido = a.pedido),
-               a.emissao) data_faturar,
-           null faturar, decode(nvl(a.valor, 0), 0, 0, round(nvl(a.desconto, 0) * 100 * power(a.valor + nvl(a.desconto, 0), -1), 2)) perc_desconto,
+           nvl(a.parcelas, (select count(*) from crec_titulo t where t.empresa = a.empresa and t.filial = a.filial and t.pedido = a.pedido)) parcelas_titulo, -- 043fp
+           nvl(a.vencto_primeira, nvl((select min(t.vencto) from crec_titulo t where t.empresa = a.empresa and t.filial = a.filial and t.pedido = a.pedido),
+               a.emissao)) data_faturar, -- 043fp
+           a.faturar, -- 043fp
+           decode(nvl(a.valor, 0), 0, 0, round(nvl(a.desconto, 0) * 100 * power(a.valor + nvl(a.desconto, 0), -1), 2)) perc_desconto,
            a.obs, a.cupom_fiscal, a.mesa,
-           null frete -- 043dl2: the delivery screen reads the freight mode; coml_pedido holds none
+           a.frete, -- 043fp
+           -- 046pl: 046's store order (FormPedidoLoja) also reads the carrier's plate, the carrier and the
+           -- outside seller; coml_pedido holds the carrier only
+           null placa, a.transp, null vendedor_externo
       from coml_pedido a, v_coml_cliente c
      where a.empresa = p_empresa and a.filial = p_filial and a.pedido = p_pedido and c.codigo = a.cliente;
   end;
@@ -5664,6 +5768,50 @@ create or replace package body pkgBELVEBEX as
                and r.data_baixa >= p_data_ini and r.data_baixa < p_data_fin + interval 1 day) m
      group by m.data
      order by m.data;
+  end;
+  -- 043cr
+  procedure p_valida_cpf_cnpj(p_empresa number, p_filial number, p_cpf_cnpj varchar2, p_codigo varchar2,
+    p_insc_estadual varchar2, p_mensagem out varchar2, p_erro out varchar2) as
+    v_outro number;
+  begin
+    p_erro := 'N';
+    p_mensagem := null;
+    if not p_cpf_cnpj regexp '^([0-9]{11}|[0-9]{14})$' then
+      p_erro := 'S';
+      p_mensagem := 'Informe o CPF (11 dígitos) ou o CNPJ (14 dígitos), só os números';
+    elsif length(p_cpf_cnpj) = 11 and (f_sist_digito_modulo11(substr(p_cpf_cnpj, 1, 9), 11) <> substr(p_cpf_cnpj, 10, 1)
+          or f_sist_digito_modulo11(substr(p_cpf_cnpj, 1, 10), 11) <> substr(p_cpf_cnpj, 11, 1)) then
+      p_erro := 'S';
+      p_mensagem := 'CPF inválido';
+    elsif length(p_cpf_cnpj) = 14 and (f_sist_digito_modulo11(substr(p_cpf_cnpj, 1, 12), 9) <> substr(p_cpf_cnpj, 13, 1)
+          or f_sist_digito_modulo11(substr(p_cpf_cnpj, 1, 13), 9) <> substr(p_cpf_cnpj, 14, 1)) then
+      p_erro := 'S';
+      p_mensagem := 'CNPJ inválido';
+    else
+      select min(codigo) into v_outro from sist_correntista
+       where cpf_cnpj = p_cpf_cnpj and (p_codigo is null or codigo <> p_codigo)
+         and nvl(insc_estadual, '-') = nvl(p_insc_estadual, '-');
+      if v_outro is not null then
+        p_erro := 'S';
+        p_mensagem := 'CPF/CNPJ já cadastrado no correntista ' || v_outro;
+      end if;
+    end if;
+  end;
+  -- 043cr
+  procedure p_valida_insc_estadual(p_empresa number, p_filial number, p_insc_estadual varchar2,
+    out_insc_estadual out varchar2, p_mensagem out varchar2, p_erro out varchar2, p_cidade number) as
+    v_inscricao varchar2(20) := upper(regexp_replace(p_insc_estadual, '[-./ ]', ''));
+    v_estado varchar2(10);
+  begin
+    p_erro := 'N';
+    p_mensagem := null;
+    out_insc_estadual := v_inscricao;
+    if v_inscricao <> 'ISENTO' and not v_inscricao regexp '^[0-9]{8,14}$' then
+      select max(b.sigla) into v_estado from sist_cidade a, sist_estado b where a.codigo = p_cidade and a.estado = b.codigo;
+      p_erro := 'S';
+      p_mensagem := 'Inscrição estadual inválida' || case when v_estado is not null then ' para ' || v_estado end
+        || ': informe ISENTO ou de 8 a 14 dígitos';
+    end if;
   end;
 end;
 /

@@ -139,7 +139,7 @@ insert ignore into cpag_tipo_fornecedor (codigo, descricao) values (1, 'Matéria
 /
 insert ignore into cpag_modalidade_fornecedor (codigo, descricao) values (1, 'Nacional')
 /
-insert ignore into coml_condicoes_pagto (empresa, codigo, descricao) values (1, 1, 'À vista')
+insert ignore into coml_condicoes_pagto (empresa, codigo, descricao, tipo_baixa) values (1, 1, 'À vista', 1)
 /
 insert ignore into cpag_veiculo (placa, nome_motorista) values ('ABC1234', 'José')
 /

@@ -28,8 +28,8 @@ namespace _2334.Tests
                 var linhas = tela.Linhas("GdMargemContrib");
                 Assert.Equal(2, linhas.Count);
                 Assert.StartsWith("Ana Vendedora|2334100|Mercado Bom Preço Ltda|Bom Preço|Rua das Flores, 100|Centro|01001-000|São Paulo|SP|Rua do Depósito, 5", linhas[0]);
-                Assert.EndsWith("|10.000|140.00", linhas[0]);
-                Assert.EndsWith("|15.000|75.00", linhas[1]);
+                Assert.EndsWith("|10|140", linhas[0]);
+                Assert.EndsWith("|15|75", linhas[1]);
                 Assert.Empty(tela.Mensagens);
             }
         }

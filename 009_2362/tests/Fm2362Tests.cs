@@ -38,13 +38,13 @@ namespace _2362.Tests
 
         [Theory]
         [InlineData("tbRelatorio", "GdMargemContrib", "1|1|2362002|2362100|502|", 3000, 0)]
-        [InlineData("tbRelatorio2", "gridControl1", "PR|Construtora Sul Ltda|Curitiba|{0:c2}|{1:0.00}", 3000, 75)]
-        [InlineData("tbRelatorio3", "gridControl2", "PR|Construtora Sul Ltda|Curitiba|{0:c2}|{1:0.00}", 3000, 75)]
-        [InlineData("tbRelatorio4", "gridControl3", "Açúcar Cristal 1kg|{0:c2}|{1:0.00}", 3000, 75)]
-        [InlineData("tbRelatorio5", "gridControl4", "Grupo Sul|{0:c2}|{1:0.00}", 3000, 100)]
-        [InlineData("tbRelatorio6", "gridControl5", "FIXO|{0:c2}|{1:c2}|60.00", 600, 0)]
-        [InlineData("tbRelatorio7", "gridControl6", "2362100|Construtora Sul Ltda|Curitiba|{0:c2}|{1:0.00}", 600, 60)]
-        [InlineData("tbRelatorio8", "gridControl7", "SP|Mercado Bom Preço Ltda|São Paulo|{0:0.00}|{1:0.00}", 1000, 100)]
+        [InlineData("tbRelatorio2", "gridControl1", "PR|Construtora Sul Ltda|Curitiba|{0:c2}|{1}", 3000, 75)]
+        [InlineData("tbRelatorio3", "gridControl2", "PR|Construtora Sul Ltda|Curitiba|{0:c2}|{1}", 3000, 75)]
+        [InlineData("tbRelatorio4", "gridControl3", "Açúcar Cristal 1kg|{0:c2}|{1}", 3000, 75)]
+        [InlineData("tbRelatorio5", "gridControl4", "Grupo Sul|{0:c2}|{1}", 3000, 100)]
+        [InlineData("tbRelatorio6", "gridControl5", "FIXO|{0:c2}|{1:c2}|60", 600, 0)]
+        [InlineData("tbRelatorio7", "gridControl6", "2362100|Construtora Sul Ltda|Curitiba|{0:c2}|{1}", 600, 60)]
+        [InlineData("tbRelatorio8", "gridControl7", "SP|Mercado Bom Preço Ltda|São Paulo|{0}|{1}", 1000, 100)]
         public void ConsultarFillsTheGridOfTheTab(string aba, string grade, string linha, double valor, double percentual)
         {
             using (var tela = Aba(aba))
@@ -115,7 +115,7 @@ namespace _2362.Tests
                 Define(tela, "CbCliente", 2334101m);
                 tela.Clica("BtConsulta");
                 var linhas = tela.Linhas("gridControl1").Where(l => l.Contains("|Campinas|") || l.Contains("|São Paulo|") || l.Contains("|Curitiba|")).ToArray();
-                Assert.Equal(new[] { "SP|Padaria Central ME|Campinas|" + 1000m.ToString("c2") + "|100.00" }, linhas);
+                Assert.Equal(new[] { "SP|Padaria Central ME|Campinas|" + 1000m.ToString("c2") + "|100" }, linhas);
             }
         }
 

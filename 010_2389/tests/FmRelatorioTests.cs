@@ -16,7 +16,7 @@ namespace _2389.Tests
                 Assert.Contains("Café Torrado 500g (P2334A)", tela.Campo<LookUpEdit>("CbProduto").Items.Cast<object>().Select(i => i.ToString()));
                 tela.Campo<LookUpEdit>("CbProduto").EditValue = "P2334A";
                 tela.Clica("BtConsulta");
-                Assert.Equal(new[] { "P2334A|Café Torrado 500g|UN|50|200|40.0000|¤9.50|¤14.00|" + System.DateTime.Today + "|¤9.80" }, tela.Linhas("GdMargemContrib"));
+                Assert.Equal(new[] { "P2334A|Café Torrado 500g|UN|50|200|40|¤9.50|¤14.00|" + System.DateTime.Today + "|¤9.80" }, tela.Linhas("GdMargemContrib"));
             }
         }
 

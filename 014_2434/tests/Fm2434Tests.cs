@@ -18,12 +18,12 @@ namespace _2434.Tests
                     "Supervisor: Carlos Supervisor|||||¤230.00|¤215.00|¤215.00||¤4.30",
                     "Vendedor: Ana Vendedora|||||¤230.00|¤215.00|¤215.00||¤4.30",
                     "Nome Filial: Belvebex|||||¤230.00|¤215.00|¤215.00||¤4.30",
-                    "1|" + System.DateTime.Today + "|2334002|5102|Padaria Central ME|80.00|75.00|75.00|2|1.5",
-                    "1|" + System.DateTime.Today + "|2334001|5102|Mercado Bom Preço Ltda|150.00|140.00|140.00|2|2.8",
+                    "1|" + System.DateTime.Today + "|2334002|5102|Padaria Central ME|80|75|75|2|1.5",
+                    "1|" + System.DateTime.Today + "|2334001|5102|Mercado Bom Preço Ltda|150|140|140|2|2.8",
                     "|||||¤230.00|¤215.00|¤215.00||¤4.30"
                 }, tela.Linhas("GdMargemContrib"));
-                Assert.Equal(new[] { "Vendedor: Ana Vendedora|¤230.00|¤215.00|¤215.00|¤4.30", "1|230.00|215.00|215.00|4.3", "|¤230.00|¤215.00|¤215.00|¤4.30" }, tela.Linhas("gridControl1"));
-                Assert.Contains("1|230.00|215.00|215.00|4.3", tela.Linhas("gridControl2"));
+                Assert.Equal(new[] { "Vendedor: Ana Vendedora|¤230.00|¤215.00|¤215.00|¤4.30", "1|230|215|215|4.3", "|¤230.00|¤215.00|¤215.00|¤4.30" }, tela.Linhas("gridControl1"));
+                Assert.Contains("1|230|215|215|4.3", tela.Linhas("gridControl2"));
             }
         }
     }

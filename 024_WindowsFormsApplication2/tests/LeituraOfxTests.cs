@@ -75,7 +75,7 @@ CHARSET:1252
             Assert.Equal(new[] { "Arquivo importado." }, mensagens);
             Assert.Equal(new[]
             {
-                "1|0|01/02/2024 09:30:00|C002|10/01/2024 00:00|200.00|CREDIT|Deposito|S|N",
+                "1|0|01/02/2024 09:30:00|C002|10/01/2024 00:00|200|CREDIT|Deposito|S|N",
                 "1|0|01/02/2024 09:30:00|D001|05/01/2024 12:00|-1234.56|DEBIT|Tarifa d'agua|S|N"
             }, Linhas(conta));
         }

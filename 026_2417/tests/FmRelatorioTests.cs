@@ -17,7 +17,7 @@ namespace _2417.Tests
                 {
                     "TIPO: Corretiva|||||||150|",
                     "TÉCNICO: Técnico João|||||||150|",
-                    "1|Mercado Bom Preço Ltda|PD-77|2417001|Frete|300.00|2.000|150.00|ABERTA"
+                    "1|Mercado Bom Preço Ltda|PD-77|2417001|Frete|300|2|150|ABERTA"
                 }, tela.Linhas("GdMargemContrib"));
             }
         }

@@ -14,7 +14,7 @@ namespace _2480.Tests
                 tela.Clica("BtConsulta");
                 Assert.Equal(new[]
                 {
-                    "1|" + System.DateTime.Today + "|2480001|1|AUTORIZADA|NORMAL|Mercado Bom Preço Ltda|12345678000190|35000012345678000190570010024800011000000010|950.00|São Paulo/SP|Campinas/SP|NORMAL|EVENTUAL|"
+                    "1|" + System.DateTime.Today + "|2480001|1|AUTORIZADA|NORMAL|Mercado Bom Preço Ltda|12345678000190|35000012345678000190570010024800011000000010|950|São Paulo/SP|Campinas/SP|NORMAL|EVENTUAL|"
                 }, tela.Linhas("GdMargemContrib"));
             }
         }

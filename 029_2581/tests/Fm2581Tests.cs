@@ -14,7 +14,7 @@ namespace _2581.Tests
             {
                 tela.Campo<LookUpEdit>("CbProduto").EditValue = "P2334A";
                 tela.Clica("BtConsulta");
-                Assert.Equal(new[] { "P2334A|Café Torrado 500g|UN|40.0000|14.000|14.000|4.67|1.08|200|5.6|40.000|0|0|" + System.DateTime.Today }, tela.Linhas("GdMargemContrib"));
+                Assert.Equal(new[] { "P2334A|Café Torrado 500g|UN|40|14|14|4.67|1.08|200|5.6|40|0|0|" + System.DateTime.Today }, tela.Linhas("GdMargemContrib"));
             }
         }
     }

@@ -56,7 +56,7 @@ namespace Belvebex
                   // "order by 2" it sorts by its label among the real names, not at the top.
                   sql = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " + BelvebexConecta.Default.CodigoUsuario + " and b.empresa = " + _empresa + " union all select -1 codigo_empresa, 'TODAS AS FILIAIS' nome_empresa from dual  order by 2";
                   Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sql);
-                  cbFilial.SelectedValue = -1;
+                  cbFilial.SelectedValue = -1M;
               }
 
               // preenche o combobox de Representantes
@@ -64,7 +64,7 @@ namespace Belvebex
                   // Only representatives with no baixa are listed. -1 stands for all of them.
                   sql = "select b.codigo,  decode(b.nome_fantasia,null,b.nome, b.nome_fantasia)||' ('||b.codigo||')' nome from v_coml_repres b  where b.baixa is null  union all  select -1 codigo, 'Todos os representantes' nome from dual  order by 2";
                   Belvebex.Default.PreencherCbo(cbRepres, "codigo", "nome", sql);
-                  cbRepres.SelectedValue = -1;
+                  cbRepres.SelectedValue = -1M;
               }
 
               // preenche o combobox de Familia dos Produtos
@@ -80,7 +80,7 @@ namespace Belvebex
               {
                   sql = "select codigo, descricao||' ('||codigo||')' nome  from coml_tipo_cliente  union all select -1 codigo, 'Todos os segmentos' nome from dual  order by 2";
                   Belvebex.Default.PreencherCbo(cbSegmento, "codigo", "nome", sql);
-                  cbSegmento.SelectedValue = -1;
+                  cbSegmento.SelectedValue = -1M;
               }
 
               // preenche o combobox de Forma Pagamento
@@ -89,21 +89,21 @@ namespace Belvebex
                   // them in alphabetical order of the text.
                   sql = "select 1 codigo, 'Sim' nome from dual union all select 2 codigo, 'Não' nome from dual union all select -1 codigo, 'Todas' nome from dual order by 2 ";
                   Belvebex.Default.PreencherCbo(cbFormaPagto, "codigo", "nome", sql);
-                  cbFormaPagto.SelectedValue = -1;
+                  cbFormaPagto.SelectedValue = -1M;
               }
 
               // preenche o combobox de Pedido Internet
               {
                   sql = "select 1 codigo, 'Sim' nome from dual union all select 2 codigo, 'Não' nome from dual union all select -1 codigo, 'Todos' nome from dual order by 2 ";
                   Belvebex.Default.PreencherCbo(cbPedidoInternet, "codigo", "nome", sql);
-                  cbPedidoInternet.SelectedValue = -1;
+                  cbPedidoInternet.SelectedValue = -1M;
               }
 
               // preenche o combobox de Moedas
               {
                   sql = "select b.codigo,  b.sigla||' '||b.descricao nome from sist_moeda b  union all  select -1 codigo, 'Todas as moedas' nome from dual  order by 2";
                   Belvebex.Default.PreencherCbo(cbMoeda, "codigo", "nome", sql);
-                  cbMoeda.SelectedValue = -1;
+                  cbMoeda.SelectedValue = -1M;
               }
 
               //preenche o combox de Representantes Externos
@@ -112,7 +112,7 @@ namespace Belvebex
                   // chosen from the same list.
                   sql = "select b.codigo,  decode(b.nome_fantasia,null,b.nome, b.nome_fantasia)||' ('||b.codigo||')' nome from v_coml_repres b  where b.baixa is null  union all  select -1 codigo, 'Todos os representantes' nome from dual  order by 2";
                   Belvebex.Default.PreencherCbo(cbRepresExt, "codigo", "nome", sql);
-                  cbRepresExt.SelectedValue = -1;
+                  cbRepresExt.SelectedValue = -1M;
               }
  
 
@@ -215,28 +215,28 @@ namespace Belvebex
               {
                   sql = "select a.codigo,  f_sist_retorna_cidade(codigo) nome from sist_cidade a  union all  select -1 codigo, 'Todas as cidades' nome from dual  order by 2";
                   Belvebex.Default.PreencherCbo(cbCidade, "codigo", "nome", sql);
-                  cbCidade.SelectedValue = -1;
+                  cbCidade.SelectedValue = -1M;
               }
 
               // preenche o combbobox de Estados
               {
                   sql = " select codigo, descricao||' ('||sigla||')' nome  from sist_estado  union all  select -1 codigo, 'Todos os estados' nome from dual  order by 2";
                   Belvebex.Default.PreencherCbo(cbUFCliente, "codigo", "nome", sql);
-                  cbUFCliente.SelectedValue = -1;
+                  cbUFCliente.SelectedValue = -1M;
               }
 
               // preenche o combbobox de Grupo Economico
               {
                   sql = " select codigo, descricao nome  from sist_grupo_economico  union all  select -1 codigo, 'Todos os Grupos Econômicos' nome from dual  order by 2";
                   Belvebex.Default.PreencherCbo(cbGrupoEconomico, "codigo", "nome", sql);
-                  cbGrupoEconomico.SelectedValue = -1;
+                  cbGrupoEconomico.SelectedValue = -1M;
               }
 
               // preenche o combbobox de Clientes
               {
                   sql = " select codigo, nome||' ('||decode(nome_fantasia,null,nome,nome_fantasia)||') - '||codigo nome  from v_coml_cliente  where baixa is null  union all  select -1 codigo, 'Todos os clientes' nome from dual  order by 2";
                   Belvebex.Default.PreencherCbo(cbCliente, "codigo", "nome", sql);
-                  cbCliente.SelectedValue = -1;
+                  cbCliente.SelectedValue = -1M;
               }
 
               // preenche o combbobox de Grupo Empresas
@@ -250,7 +250,7 @@ namespace Belvebex
                             " select -1, 'Todos' descricao from dual " +
                             " order by 2 ";
                   Belvebex.Default.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", sql);
-                  cbGrupoEmpresas.SelectedValue = -1;
+                  cbGrupoEmpresas.SelectedValue = -1M;
               }
 
 

@@ -499,6 +499,8 @@ Public Class Form0276
 
 
                     TxtProtocolo.Text = _numerosequencial.ToString
+                    ' A label never validates: its number goes into the new row now (Mono's EndCurrentEdit copies no bound value).
+                    TxtProtocolo.DataBindings("Text").WriteValue()
 
                     _situacao = 0
                     ' The hidden bound text boxes carry situation, company, branch, product and

@@ -60,7 +60,7 @@ Partial Public Class FormPedidoLoja
         ' columns needs the same change in fg_BeforeEdit and fg_AfterEdit.
         fg.Cols.Count = 20
         fg.Rows.Count = 1
-        fg.VisualStyle = VisualStyle.Office2007Blue
+        fg.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue
 
         descricaoPrograma = Belvebex.Default.DescricaoPrograma
         ProgramaExecutar = Belvebex.Default.PathPrograma
@@ -125,7 +125,7 @@ Partial Public Class FormPedidoLoja
 
         fg.Cols(10).ImageAlign = ImageAlignEnum.CenterCenter
         fg.Dock = DockStyle.Fill
-        fg.VisualStyle = VisualStyle.Office2007Blue
+        fg.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue
 
         fg.Cols(5).Format = "###,###,##0.00"
         fg.Cols(6).Format = "###,###,##0.00"
@@ -342,7 +342,7 @@ Partial Public Class FormPedidoLoja
             btBoleto.Visible = False
         End If
 
-        fg.VisualStyle = VisualStyle.Office2007Blue
+        fg.VisualStyle = C1.Win.C1FlexGrid.VisualStyle.Office2007Blue
 
     End Sub
 

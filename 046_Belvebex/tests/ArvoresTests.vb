@@ -53,7 +53,7 @@ Public Class ArvoresTests
                     Dim linhasNotas As String() = Linhas(grade, 1, 6, 9, 10, 11)
                     Assert.Equal(11, linhasNotas.Length)
                     Assert.Equal("NF: 46001-46 emitida em: 2032-05-10 00:00:00 Tipo de nota: Venda - NORMAL||2|100|110", linhasNotas(9))
-                    Assert.Equal("|1001|2,000000000|100,00|110,00", linhasNotas(10))
+                    Assert.Equal("|1001|2|100|110", linhasNotas(10))
                     tela.Close()
                 End Sub)
     End Sub
@@ -77,7 +77,7 @@ Public Class ArvoresTests
                     Dim linhasPedidos As String() = Linhas(grade, 1, 6, 7, 8, 11, 12, 13)
                     Assert.Equal(11, linhasPedidos.Length)
                     Assert.Equal("Pedido: 46001 emitido em: 2032-05-10 00:00:00 Tipo do pedido: VENDA|||2|100|80|25", linhasPedidos(9))
-                    Assert.Equal("|1001|Piso 60x60|2,0000|100,00000000|80,00000000|25,00", linhasPedidos(10))
+                    Assert.Equal("|1001|Piso 60x60|2|100|80|25", linhasPedidos(10))
                     tela.Close()
                 End Sub)
     End Sub
@@ -138,8 +138,8 @@ Public Class ArvoresTests
                     DirectCast(pagina.Parent, TabControl).SelectedTab = pagina
                     Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
                     Dim grade As C1FlexGrid = Campo(Of C1FlexGrid)(tela, "fgVencto")
-                    Assert.Equal({"Total Geral|||700|700", "2031/March|||300|300", "|2031/March|R952-1|100,0000|100,0000", "|2031/March|R952-2|200,0000|200,0000",
-                                  "2031/April|||400|400", "|2031/April|R952-3|400,0000|400,0000"}, Linhas(grade, 1, 2, 3, 10, 11))
+                    Assert.Equal({"Total Geral|||700|700", "2031/March|||300|300", "|2031/March|R952-1|100|100", "|2031/March|R952-2|200|200",
+                                  "2031/April|||400|400", "|2031/April|R952-3|400|400"}, Linhas(grade, 1, 2, 3, 10, 11))
                     ' The chart of the tab: the open amount per due day, drawn from the tab's chart table.
                     Assert.Empty(Clica(tela, "BtGrafico_Click"))
                     Dim grafico As Form = Aberto("FormGrafico")

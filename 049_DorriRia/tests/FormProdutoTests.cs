@@ -82,8 +82,8 @@ namespace DorriRia.Tests
             Assert.Contains("TABELA consulta_produto 4901|Parafuso sextavado 1/4", passos);
             Assert.Contains(passos, l => l.StartsWith("TABELA enge_produto ") && l.Contains("4901.1|Parafuso sextavado 1/4 zincado"));
             Assert.Contains(passos, l => l.StartsWith("TABELA admm_produto_fornecedor ") && l.Contains("4900100") && l.Contains("FS-14"));
-            Assert.Contains("TABELA v_admm_aviso 4901|1234|100,000", passos);
-            Assert.Contains(passos, l => l.StartsWith("TABELA esto_estoque 100,0000"));
+            Assert.Contains("TABELA v_admm_aviso 4901|1234|100", passos);
+            Assert.Contains(passos, l => l.StartsWith("TABELA esto_estoque 100;"));
             Assert.Contains(passos, l => l.StartsWith("TABELA enge_produto_similar ") && l.Contains("4902"));
         }
 

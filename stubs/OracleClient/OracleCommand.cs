@@ -167,13 +167,13 @@ namespace System.Data.OracleClient
             else
             {
                 var names = parameters.All.Select(p => p.BindName).ToList();
-                text.Append(OracleSql.DateBinds(OracleSql.RewriteBinds(OracleSql.RewriteFunctions(OracleSql.RewriteOuterJoins(CommandText), connection.BareFunctions()), names),
+                text.Append(OracleSql.DateBinds(OracleSql.RewriteBinds(OracleSql.DateArithmetic(OracleSql.RewriteFunctions(OracleSql.RewriteOuterJoins(CommandText), connection.BareFunctions()), connection.Columns), names),
                     parameters.All.Where(p => p.OracleType != OracleType.DateTime && p.OracleType != OracleType.Timestamp && p.Value is string).Select(p => (p.BindName, (string)p.Value))));
                 foreach (OracleParameter p in parameters)
                     if (!IsOut(p))
                         command.Parameters.AddWithValue("@" + p.BindName, ToServer(p));
             }
-            command.CommandText = OracleSql.NullsLast(OracleSql.ReservedAliases(OracleSql.DeleteFrom(text.ToString())));
+            command.CommandText = OracleSql.NullsLast(OracleSql.OrderByNames(OracleSql.ReservedAliases(OracleSql.DeleteFrom(text.ToString()))));
             return command;
         }
 
@@ -223,7 +223,7 @@ namespace System.Data.OracleClient
                 case OracleType.Number:
                 case OracleType.Double:
                 case OracleType.Float:
-                    return Convert.ToDecimal(value, CultureInfo.InvariantCulture);
+                    return OracleDataReader.Number(value);
                 case OracleType.Int16:
                     return Convert.ToInt16(value, CultureInfo.InvariantCulture);
                 case OracleType.Int32:

@@ -131,6 +131,30 @@ namespace System.Data.OracleClient
             }
         }
 
+        private static readonly Dictionary<string, Dictionary<string, Dictionary<string, bool>>> columns = new Dictionary<string, Dictionary<string, Dictionary<string, bool>>>();
+
+        /// <summary>The columns of this database's tables and views, by table: true for a column of dates.</summary>
+        internal Dictionary<string, Dictionary<string, bool>> Columns()
+        {
+            string key = Inner.DataSource + ":" + Inner.Database;
+            lock (columns)
+            {
+                if (columns.TryGetValue(key, out Dictionary<string, Dictionary<string, bool>> tables))
+                    return tables;
+                tables = new Dictionary<string, Dictionary<string, bool>>(StringComparer.OrdinalIgnoreCase);
+                using (var command = new MySqlCommand("select table_name, column_name, data_type in ('date', 'datetime', 'timestamp') from information_schema.columns where table_schema = database()", Inner))
+                using (MySqlDataReader reader = command.ExecuteReader())
+                    while (reader.Read())
+                    {
+                        if (!tables.TryGetValue(reader.GetString(0), out Dictionary<string, bool> table))
+                            tables[reader.GetString(0)] = table = new Dictionary<string, bool>(StringComparer.OrdinalIgnoreCase);
+                        table[reader.GetString(1)] = Convert.ToInt32(reader.GetValue(2)) != 0;
+                    }
+                columns[key] = tables;
+                return tables;
+            }
+        }
+
         private static readonly Dictionary<string, List<string>> declaredParameters = new Dictionary<string, List<string>>();
 
         /// <summary>The parameter names of a procedure (package.procedure or procedure), in order; null where unknown.</summary>

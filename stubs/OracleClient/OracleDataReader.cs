@@ -1,8 +1,9 @@
 // Stand-in for System.Data.OracleClient.OracleDataReader over a MySqlConnector reader. Numbers come
-// back as decimal and type names as Oracle's (NUMBER, VARCHAR2, DATE, CLOB, BLOB), as the Oracle
-// client gives them. Oracle lets a connection run other commands while a reader is still open;
-// MariaDB does not, so before another command runs on the connection the open reader reads the
-// rest of its rows into memory (Detach) and goes on from there.
+// back as decimal without the trailing zeros of MariaDB's scale (Oracle's NUMBER keeps none) and
+// type names as Oracle's (NUMBER, VARCHAR2, DATE, CLOB, BLOB), as the Oracle client gives them.
+// Oracle lets a connection run other commands while a reader is still open; MariaDB does not, so
+// before another command runs on the connection the open reader reads the rest of its rows into
+// memory (Detach) and goes on from there.
 using System.Collections;
 using System.Collections.Generic;
 using System.Data.Common;
@@ -218,9 +219,12 @@ namespace System.Data.OracleClient
         {
             object value = Raw(ordinal);
             if (value != null && !(value is DBNull) && IsNumeric(value.GetType()))
-                return Convert.ToDecimal(value, CultureInfo.InvariantCulture);
+                return Number(value);
             return value;
         }
+
+        /// <summary>A number as Oracle gives it: 1.5000 read from a DECIMAL(12,4) is 1.5.</summary>
+        internal static decimal Number(object value) => Convert.ToDecimal(value, CultureInfo.InvariantCulture) / 1.000000000000000000000000000000000m;
 
         public override int GetValues(object[] values)
         {

@@ -3,7 +3,8 @@
 // "@name"; an OUT bind assigned in a PL/SQL block (":name := x") becomes "SET @name = x".
 // Oracle built-ins that MariaDB lacks or takes otherwise are called through the schema's own
 // functions or its own (see RewriteFunctions: TO_CHAR, TRUNC, SYSDATE +/- days); Oracle's (+) outer
-// joins become LEFT JOINs (RewriteOuterJoins).
+// joins become LEFT JOINs (RewriteOuterJoins); a date plus or minus days, or minus a date, is
+// counted in days as Oracle does (DateArithmetic).
 // Text inside quotes and comments is left alone.
 using System.Collections.Generic;
 using System.Linq;
@@ -100,6 +101,29 @@ namespace System.Data.OracleClient
                 keys.Add("ora_q." + key + " is null" + desc + ", ora_q." + key + desc);
             }
             return "select * from (" + sql.Substring(0, order) + ") ora_q order by " + string.Join(", ", keys);
+        }
+
+        /// <summary>
+        /// Oracle reads a bare name in ORDER BY as the select list's column of that name first;
+        /// MariaDB finds it ambiguous where two joined tables hold it: such a name is qualified as
+        /// the select list's "alias.name" it stands for.
+        /// </summary>
+        public static string OrderByNames(string sql)
+        {
+            int select = sql == null ? -1 : TopLevel(sql, "select", 0);
+            int from = select < 0 ? -1 : TopLevel(sql, "from", select);
+            int order = from < 0 ? -1 : TopLevel(sql, "order", from);
+            if (order < 0 || TopLevel(sql, "union", 0) >= 0)
+                return sql;
+            var qualified = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+            foreach (string item in Split(sql.Substring(select + 6, from - select - 6), ","))
+            {
+                Match m = Regex.Match(item, @"^\s*(\w+)\.(\w+)\s*$");
+                if (m.Success)
+                    qualified[m.Groups[2].Value] = m.Groups[1].Value + "." + m.Groups[2].Value;
+            }
+            return sql.Substring(0, order) + Regex.Replace(sql.Substring(order), @"(?<![\w.@:])\w+(?![\w.(])",
+                m => qualified.TryGetValue(m.Value, out string name) ? name : m.Value);
         }
 
         /// <summary>Oracle's "DELETE table WHERE ...", without FROM, which MariaDB needs.</summary>
@@ -251,8 +275,162 @@ namespace System.Data.OracleClient
             return sql;
         }
 
+        private enum Kind { None, Unknown, Number, Date }
+
+        private static readonly Regex Operator = new Regex(@"^\s*([-+])(?!-)\s*"), Product = new Regex(@"^\s*[*/]");
+
+        private const string Keywords = "interval|case|when|then|else|end|and|or|not|null|select|from|where|on|in|is|as|like|between|exists|distinct|prior|day";
+
         /// <summary>
-        /// MariaDB's TO_CHAR takes dates only: TO_CHAR(x) becomes CONCAT(x), and TO_CHAR(x, format)
+        /// Oracle counts dates in days, MariaDB doesn't (there a date plus a number is a number): a
+        /// date plus or minus a number becomes the date plus or minus an INTERVAL of days, and a
+        /// date minus a date the days between them. A date is SYSDATE, a call that gives one (DATE,
+        /// which TRUNC of a date became, the schema's ora_trunc_data and to_date, STR_TO_DATE,
+        /// LAST_DAY, ADD_MONTHS) or a column of dates of the tables the statement names (by their
+        /// aliases, from information_schema); a number is a numeric literal or another column of
+        /// those tables. What can't be told apart stays as written.
+        /// </summary>
+        public static string DateArithmetic(string sql, Func<Dictionary<string, Dictionary<string, bool>>> columns)
+        {
+            if (string.IsNullOrEmpty(sql) || sql.IndexOf('+') < 0 && sql.IndexOf('-') < 0)
+                return sql;
+            Dictionary<string, Dictionary<string, bool>> tables = null;
+            Dictionary<string, HashSet<string>> aliases = null;
+            Kind Column(string name)
+            {
+                if (aliases == null)
+                {
+                    tables = columns();
+                    aliases = new Dictionary<string, HashSet<string>>(StringComparer.OrdinalIgnoreCase);
+                    foreach (Match m in Regex.Matches(sql, @"(?<![\w$#.])([a-z_][\w$#]*)(?![\w$#]*\s*[.(])(?=(\s+(?:as\s+)?([a-z_][\w$#]*))?)", RegexOptions.IgnoreCase))
+                        if (tables.ContainsKey(m.Groups[1].Value))
+                            foreach (string alias in new[] { m.Groups[1].Value, m.Groups[3].Value })
+                                if (alias.Length > 0 && !Regex.IsMatch(alias, "^(" + Keywords + "|left|right|inner|outer|full|cross|join|order|group|union|having|connect|start|for|set|values|using|minus|intersect|into)$", RegexOptions.IgnoreCase))
+                                {
+                                    if (!aliases.TryGetValue(alias, out HashSet<string> named))
+                                        aliases[alias] = named = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+                                    named.Add(m.Groups[1].Value);
+                                }
+                }
+                int dot = name.LastIndexOf('.');
+                IEnumerable<string> candidates = dot < 0 ? aliases.Values.SelectMany(t => t)
+                    : aliases.TryGetValue(name.Substring(0, dot), out HashSet<string> found) ? found : Enumerable.Empty<string>();
+                string column = name.Substring(dot + 1);
+                var kinds = candidates.Distinct(StringComparer.OrdinalIgnoreCase).Where(t => tables[t].ContainsKey(column)).Select(t => tables[t][column]).Distinct().ToList();
+                return kinds.Count != 1 ? Kind.Unknown : kinds[0] ? Kind.Date : Kind.Number;
+            }
+            return DateArithmetic(sql, 0, sql.Length, Column);
+        }
+
+        private static string DateArithmetic(string sql, int start, int end, Func<string, Kind> column)
+        {
+            var result = new StringBuilder(end - start + 16);
+            int i = start;
+            while (i < end)
+            {
+                int skip = SkipQuotedOrComment(sql, i);
+                if (skip > i)
+                {
+                    result.Append(sql, i, Math.Min(skip, end) - i);
+                    i = skip;
+                    continue;
+                }
+                int after = Term(sql, i, end, column, out string text, out Kind kind, out string name);
+                if (after == i)
+                {
+                    result.Append(sql[i]);
+                    i++;
+                    continue;
+                }
+                // A date, then each "+ x" or "- x" that follows it, left to right as Oracle reads them.
+                Match op;
+                while ((op = Operator.Match(sql, after, end - after)).Success)
+                {
+                    if (name != null)
+                        kind = column(name);
+                    if (kind != Kind.Date)
+                        break;
+                    int next = Term(sql, after + op.Length, end, column, out string right, out Kind rightKind, out string rightName);
+                    if (next == after + op.Length || Product.Match(sql, next, end - next).Success)
+                        break;
+                    if (rightName != null)
+                        rightKind = column(rightName);
+                    if (op.Groups[1].Value == "-" && rightKind == Kind.Date)
+                    {
+                        text = text.StartsWith("date(") && right.StartsWith("date(") ? "datediff(" + text + ", " + right + ")"
+                            : "(timestampdiff(second, " + right + ", " + text + ") / 86400e0)";
+                        after = next;
+                        break;
+                    }
+                    if (rightKind != Kind.Number && (op.Groups[1].Value == "-" || rightKind != Kind.Unknown))
+                        break;
+                    text += " " + op.Groups[1].Value + " interval (" + right + ") day";
+                    name = null;
+                    after = next;
+                }
+                result.Append(text);
+                i = after;
+            }
+            return result.ToString();
+        }
+
+        /// <summary>
+        /// The term at i (a name, a call, a number, a bind or a parenthesis, whose insides are
+        /// rewritten), its end, and what it gives; name is set where a column's type decides it.
+        /// </summary>
+        private static int Term(string sql, int i, int end, Func<string, Kind> column, out string text, out Kind kind, out string name)
+        {
+            text = name = null;
+            kind = Kind.Unknown;
+            char c = sql[i];
+            if (c == '(')
+            {
+                Arguments(sql, i, out int close);
+                if (close < 0 || close >= end)
+                    return i;
+                text = "(" + DateArithmetic(sql, i + 1, close, column) + ")";
+                return close + 1;
+            }
+            if (i > 0 && (IsNamePart(sql[i - 1]) || sql[i - 1] == '.'))
+                return i;
+            int n = i + 1;
+            if (c == ':' && n < end && IsNameStart(sql[n]) || char.IsDigit(c))
+            {
+                while (n < end && (IsNamePart(sql[n]) || char.IsDigit(c) && sql[n] == '.'))
+                    n++;
+                text = sql.Substring(i, n - i);
+                kind = char.IsDigit(c) ? Kind.Number : Kind.Unknown;
+                return n;
+            }
+            if (!IsNameStart(c))
+                return i;
+            while (n < end && (IsNamePart(sql[n]) || sql[n] == '.' && n + 1 < end && IsNameStart(sql[n + 1])))
+                n++;
+            text = sql.Substring(i, n - i);
+            int open = n;
+            while (open < end && char.IsWhiteSpace(sql[open]))
+                open++;
+            if (open < end && sql[open] == '(')
+            {
+                Arguments(sql, open, out int close);
+                if (close < 0 || close >= end)
+                    return i;
+                kind = Regex.IsMatch(text, "^(sysdate|date|ora_trunc_data|to_date|str_to_date|last_day|add_months)$", RegexOptions.IgnoreCase) ? Kind.Date : Kind.Unknown;
+                text = sql.Substring(i, open - i) + "(" + DateArithmetic(sql, open + 1, close, column) + ")";
+                return close + 1;
+            }
+            if (text.Equals("sysdate", StringComparison.OrdinalIgnoreCase))
+                kind = Kind.Date;
+            else if (Regex.IsMatch(text, "^(" + Keywords + ")$", RegexOptions.IgnoreCase))
+                kind = Kind.None;
+            else
+                name = text;
+            return n;
+        }
+
+        /// <summary>
+        /// MariaDB's TO_CHAR takes dates only: TO_CHAR(x) becomes CONCAT(x), a number's text without
+        /// the trailing zeros of its scale as Oracle writes it ("1.5000" is "1.5"), and TO_CHAR(x, format)
         /// the schema's ora_to_char, which formats numbers and dates as Oracle does. A function
         /// without arguments named without parentheses (Oracle allows it) gets them.
         /// </summary>
@@ -320,7 +498,7 @@ namespace System.Data.OracleClient
                         {
                             for (int a = 0; a < args.Count; a++)
                                 args[a] = RewriteFunctions(args[a], bareFunctions);
-                            result.Append(args.Count == 1 ? "concat(" + args[0] + ")" : "ora_to_char(" + args[0] + ", " + args[1] + ")");
+                            result.Append(args.Count == 1 ? "regexp_replace(concat(" + args[0] + "), '^(-?[0-9]+)(?:[.]0*|([.][0-9]*[1-9])0*)$', '\\1\\2')" : "ora_to_char(" + args[0] + ", " + args[1] + ")");
                             i = close + 1;
                             continue;
                         }

@@ -291,6 +291,7 @@ namespace Belvebex.View
                     string.Format(CultureInfo.GetCultureInfo("pt-BR"), "{0:N}", mes11) + "\t" +
                     string.Format(CultureInfo.GetCultureInfo("pt-BR"), "{0:N}", mes12) + "\t" +
                     string.Format(CultureInfo.GetCultureInfo("pt-BR"), "{0:N}", total);
+            fg.AddItem(texto);
         }
         #endregion
         

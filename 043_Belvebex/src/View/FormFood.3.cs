@@ -490,7 +490,7 @@ namespace Belvebex.View
 				
 				fg.Cols[7].Visible=false;
 				fg.Cols[8].Visible=false;
-				fg.Cols[9].Visible=false;
+				fg.Cols[9].Visible=true;
 				
 				if (contt == 1) {
 					fg.Cols[9].Visible=false;

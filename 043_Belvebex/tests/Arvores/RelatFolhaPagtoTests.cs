@@ -33,8 +33,8 @@ namespace Belvebex.Arvores.Tests
             Assert.Equal(new[]
             {
                 "Total Geral|||6000|480|5520",
-                "101 - ANA|||2000|160|1840", "|101 - ANA|1|2000,00||2000,00", "|101 - ANA|2||160,00|-160,00",
-                "102 - BRUNO|||4000|320|3680", "|102 - BRUNO|1|4000,00||4000,00", "|102 - BRUNO|2||320,00|-320,00",
+                "101 - ANA|||2000|160|1840", "|101 - ANA|1|2000||2000", "|101 - ANA|2||160|-160",
+                "102 - BRUNO|||4000|320|3680", "|102 - BRUNO|1|4000||4000", "|102 - BRUNO|2||320|-320",
             }, Linhas(grade, 1, 2, 6, 9, 10, 11));
 
             // Monthly view of one employee, from March only: the events of each month it covers.
@@ -44,7 +44,7 @@ namespace Belvebex.Arvores.Tests
             Tela.Clica(tela, "BtGerarConsulta_1_Click");
             Tela.Clica(tela, "bt_expandir_Click");
             Tela.Clica(tela, "bt_expandir_Click");
-            Assert.Equal(new[] { "Total Geral||||1000|80|920", "101 - ANA||||1000|80|920", "|101 - ANA|03/2031|1|1000,00||1000,00", "|101 - ANA|03/2031|2||80,00|-80,00" },
+            Assert.Equal(new[] { "Total Geral||||1000|80|920", "101 - ANA||||1000|80|920", "|101 - ANA|03/2031|1|1000||1000", "|101 - ANA|03/2031|2||80|-80" },
                 Linhas(grade, 1, 2, 5, 6, 9, 10, 11));
             tela.Close();
         }

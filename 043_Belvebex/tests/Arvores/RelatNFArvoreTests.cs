@@ -29,7 +29,7 @@ namespace Belvebex.Arvores.Tests
             string[] linhas = RelatFolhaPagtoTests.Linhas(grade, 1, 6, 9, 11, 12);
             Assert.Equal(11, linhas.Length);
             Assert.Equal(new[] { "2031/05||2|100|110", "Cliente: Mercado Bom Preço Ltda||2|100|110" }, linhas.Skip(7).Take(2));
-            Assert.Equal("|1001|2,000|100,00|110,00", linhas[10]);
+            Assert.Equal("|1001|2|100|110", linhas[10]);
             tela.Close();
         }
     }

@@ -60,7 +60,7 @@ namespace Belvebex.Caixa.Tests
         public void PaymentsOfThePeriodWithTheirTotals()
         {
             var tela = Consulta("btTitulosPagos_Click");
-            Assert.Equal("RP-2|11/05/2018|300,00|300,00|Transportes Teste|3,00|Itaú Movimento", Linhas(tela, 1, 3, 4, 5, 7, 12, 16)[0]);
+            Assert.Equal("RP-2|11/05/2018|300,00|300,00|Transportes Teste|3|Itaú Movimento", Linhas(tela, 1, 3, 4, 5, 7, 12, 16)[0]);
             Assert.Equal("TOTAIS", Linhas(tela, 1).Last());
             tela.Close();
         }

@@ -61,7 +61,7 @@ namespace Belvebex.Contabil.Tests
             Tela.Clica(tela, "bt_gravar_Click");
             Tela.Sim = false;
             Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
-            Assert.Equal("05/04/2019 3.00 2 1", Valor("select to_char(data_credito, 'dd/mm/yyyy') || ' ' || to_char(valor_taxa) || ' ' || to_char(conta) || ' ' || to_char(filial_conta) from crec_cartao where empresa = 1 and codigo = 9001"));
+            Assert.Equal("05/04/2019 3 2 1", Valor("select to_char(data_credito, 'dd/mm/yyyy') || ' ' || to_char(valor_taxa) || ' ' || to_char(conta) || ' ' || to_char(filial_conta) from crec_cartao where empresa = 1 and codigo = 9001"));
             // The credited receipt leaves the list; the other stays.
             Assert.Empty(cartao.Select("codigo = 9001"));
             Assert.Single(cartao.Select("codigo = 9002"));

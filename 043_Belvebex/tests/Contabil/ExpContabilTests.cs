@@ -31,7 +31,7 @@ namespace Belvebex.Contabil.Tests
             var grade = Tela.Campo<C1FlexGrid>(tela, "fg");
             // Only the payment whose settlement type is accounted (CT-P2's is not); the document is its invoice.
             string[] linhas = FluxoRealizadoTests.Linhas(grade, 1, 2, 3, 4, 5, 6, 7);
-            Assert.Equal(new[] { "12/03/2019|20|2|7001|Transportes Teste|120,00|;" }, linhas);
+            Assert.Equal(new[] { "12/03/2019|20|2|7001|Transportes Teste|120|;" }, linhas);
             Assert.StartsWith("=CONCATENAR(TEXTO(A1;\"DD/MM/AAAA\");G1;B1;", Convert.ToString(grade[1, 8]));
 
             tela.Close();
@@ -45,7 +45,7 @@ namespace Belvebex.Contabil.Tests
             // Date, document, client, value, discounts and interest.
             string[] linhas = FluxoRealizadoTests.Linhas(grade, 1, 3, 4, 5, 6, 7);
             Assert.True(linhas.Length == 1, string.Join("\n", linhas));
-            Assert.Equal("10/03/2019|8001|Cliente Teste|300,0000|0,0000|5,0000", linhas[0]);
+            Assert.Equal("10/03/2019|8001|Cliente Teste|300|0|5", linhas[0]);
             tela.Close();
         }
     }

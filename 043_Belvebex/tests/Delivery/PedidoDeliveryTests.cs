@@ -78,7 +78,7 @@ namespace Belvebex.Delivery.Tests
             Assert.True(Tela.Mensagens.Count == 1, string.Join("\n", Tela.Mensagens));
             string pedido = Tela.Campo<Control>(tela, "pdNumero").Text;
             Assert.Equal("2334100", Valor("select to_char(cliente) from coml_pedido where empresa = 1 and filial = 1 and pedido = '" + pedido + "'"));
-            Assert.Equal("90.00", Valor("select to_char(sum(valor_item)) from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = '" + pedido + "' and produto = 'F101'"));
+            Assert.Equal("90", Valor("select to_char(sum(valor_item)) from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = '" + pedido + "' and produto = 'F101'"));
             Assert.Equal(2, Tela.Campo<C1FlexGrid>(tela, "fg").Rows.Count);
             Tela.Responde(tela.Close);
         }

@@ -72,8 +72,8 @@ namespace Belvebex.Vendas.Tests
             sales.buscar_comandas(Cnpj);
 
             Assert.Equal("7", classe.DBRetornaValor("select to_char(mesa) from coml_pedido where empresa = 1 and filial = 1"));
-            Assert.Equal("10.3300|3.0000|i1", classe.DBRetornaValor("select to_char(preco_unitario) || '|' || to_char(qtde) || '|' || id_sales from coml_pedido_itens where produto = 'P1'"));
-            Assert.Equal("31.00", classe.DBRetornaValor("select to_char(valor) from coml_pedido"));
+            Assert.Equal("10.33|3|i1", classe.DBRetornaValor("select to_char(preco_unitario) || '|' || to_char(qtde) || '|' || id_sales from coml_pedido_itens where produto = 'P1'"));
+            Assert.Equal("31", classe.DBRetornaValor("select to_char(valor) from coml_pedido"));
             Assert.Equal(0, (int)servidor.Colecao("sales/comanda")[0]["status"]);
             Assert.Equal(classe.DBRetornaValor("select to_char(pedido) from coml_pedido"), (string)servidor.Colecao("sales/comanda")[0]["codigo"]);
         }
@@ -107,9 +107,9 @@ namespace Belvebex.Vendas.Tests
 
             sales.buscar_pedidos_bling();
 
-            Assert.Equal("Maria Bling|52998224725|20.00", classe.DBRetornaValor(
+            Assert.Equal("Maria Bling|52998224725|20", classe.DBRetornaValor(
                 "select c.nome || '|' || c.cpf_cnpj || '|' || to_char(p.valor) from coml_pedido p, sist_correntista c where p.pedido = 501 and c.codigo = p.cliente"));
-            Assert.Equal("P9|2.0000|20.00", classe.DBRetornaValor("select produto || '|' || to_char(qtde) || '|' || to_char(valor_item) from coml_pedido_itens where pedido = 501"));
+            Assert.Equal("P9|2|20", classe.DBRetornaValor("select produto || '|' || to_char(qtde) || '|' || to_char(valor_item) from coml_pedido_itens where pedido = 501"));
         }
 
         [Fact]

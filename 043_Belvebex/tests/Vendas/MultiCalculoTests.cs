@@ -63,8 +63,8 @@ namespace Belvebex.Vendas.Tests
             Assert.Equal(new[] { "Deve ser estornado o cálculo antes de ser recalculado!" }, Tela.Mensagens);
             Tela.Clica(tela, "btConsultaComissoes_Click");
             string[] linhas = Linhas(grade);
-            Assert.Contains(linhas, l => l.StartsWith("MC1|1|") && l.Contains("|40|Vendedor Teste|") && l.Contains("|1|Prata|1.000,00|1.000,00|5,0000|50,00||O|"));
-            Assert.Contains(linhas, l => l.Contains("|50|Supervisor Teste|") && l.Contains("|2|Bronze|1.000,00|1.000,00|1,0000|10,00||O|"));
+            Assert.Contains(linhas, l => l.StartsWith("MC1|1|") && l.Contains("|40|Vendedor Teste|") && l.Contains("|1|Prata|1.000,00|1.000,00|5|50,00||O|"));
+            Assert.Contains(linhas, l => l.Contains("|50|Supervisor Teste|") && l.Contains("|2|Bronze|1.000,00|1.000,00|1|10,00||O|"));
             Assert.StartsWith("TOTAIS|", linhas.Last());
             Assert.Contains("|2.000,00|2.000,00||60,00|", linhas.Last());
 
@@ -76,8 +76,8 @@ namespace Belvebex.Vendas.Tests
             {
                 Tela.Clica(tela, "btComissaoTodas_Click");
                 Assert.Contains("Titulos gerados com sucesso!", Tela.Mensagens);
-                Assert.Equal("50.00", Valor("select to_char(valor) from cpag_titulo where fornecedor = 40 and titulo like 'COM%'"));
-                Assert.Equal("10.00", Valor("select to_char(valor) from cpag_titulo where fornecedor = 50 and titulo like 'COM%'"));
+                Assert.Equal("50", Valor("select to_char(valor) from cpag_titulo where fornecedor = 40 and titulo like 'COM%'"));
+                Assert.Equal("10", Valor("select to_char(valor) from cpag_titulo where fornecedor = 50 and titulo like 'COM%'"));
                 Assert.Equal("2", Valor("select to_char(count(*)) from coml_multi_plano_comissao where titulo_comissao_gerado = 'S' and competencia = '" + mes + "'"));
 
                 Tela.Clica(tela, "bt_reabrir_Click");

@@ -88,7 +88,7 @@ namespace Belvebex.Vendas.Tests
             string arquivo = Path.Combine(pasta, "nota_galrovio" + DateTime.Today.Day + DateTime.Today.Month + DateTime.Today.Year + ".xml");
             string xml = File.ReadAllText(arquivo);
             Assert.Contains("ROMANEIO=\"501\"", xml);
-            Assert.Contains("TOTAL=\"200.0000\"", xml);
+            Assert.Contains("TOTAL=\"200\"", xml);
             Assert.Contains("<PRODUTOS PRODUTO=\"1001\"", xml);
             Assert.DoesNotContain("PRODUTO=\"2001\"", xml);
             Assert.Contains("CFOP=\"5.102\"", xml);

@@ -32,6 +32,34 @@ namespace C1.Win.C1Input
                 DataBindings.Add("Text", dataSource, dataField, true);
         }
 
+        /// <summary>
+        /// A text set by the code or the user reaches the box's bound row at once, as .NET's
+        /// CurrencyManager.EndCurrentEdit writes every bound control into its row; Mono's writes none
+        /// (only the box's validation does). A text that shows the row's own value is not written back.
+        /// </summary>
+        protected override void OnTextChanged(System.EventArgs e)
+        {
+            base.OnTextChanged(e);
+            foreach (Binding binding in DataBindings)
+            {
+                if (binding.PropertyName != "Text" || !binding.IsBinding) continue;
+                try
+                {
+                    object row = binding.BindingManagerBase.Current;
+                    PropertyDescriptor field = TypeDescriptor.GetProperties(row).Find(binding.BindingMemberInfo.BindingField, true);
+                    object value = field?.GetValue(row);
+                    if (field == null || (value == null || value is System.DBNull ? Text.Length == 0
+                        : System.Convert.ToString(value) == Text || value.Equals(TypeDescriptor.GetConverter(field.PropertyType).ConvertFromString(Text))))
+                        continue;
+                    binding.WriteValue();
+                }
+                catch (System.Exception)
+                {
+                    // A text the row's column can't take stays in the box only, as after a failed validation.
+                }
+            }
+        }
+
         /// <summary>The box's value: its text.</summary>
         public object Value
         {

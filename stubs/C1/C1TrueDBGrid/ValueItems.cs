@@ -10,6 +10,7 @@ namespace C1.Win.C1TrueDBGrid
 
         // How the column's list of values behaves, kept as set.
         public int MaxComboItems { get; set; }
+        public object DefaultItem { get; set; }
         public bool CycleOnClick { get; set; }
 
         public PresentationEnum Presentation { get; set; }
