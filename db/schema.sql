@@ -5258,6 +5258,10 @@ create or replace package pkgBELVEBEX as
   -- spaces aside); out_insc_estadual gives it without them, the message names the city's state.
   procedure p_valida_insc_estadual(p_empresa number, p_filial number, p_insc_estadual varchar2,
     out_insc_estadual out varchar2, p_mensagem out varchar2, p_erro out varchar2, p_cidade number);
+  -- 046v2
+  -- The next EAN-13 bar code for a product group of the company: the twelve digits after the
+  -- highest group code yet (from 789000000000, the prefix of Brazil), and their check digit.
+  procedure codigo_barras_ean(p_empresa number, p_filial number, p_codigo_barras out varchar2, p_mensagem out varchar2);
 end;
 /
 
@@ -5812,6 +5816,19 @@ create or replace package body pkgBELVEBEX as
       p_mensagem := 'Inscrição estadual inválida' || case when v_estado is not null then ' para ' || v_estado end
         || ': informe ISENTO ou de 8 a 14 dígitos';
     end if;
+  end;
+  -- 046v2
+  procedure codigo_barras_ean(p_empresa number, p_filial number, p_codigo_barras out varchar2, p_mensagem out varchar2) as
+    v_base varchar2(12);
+    v_soma number := 0;
+  begin
+    p_mensagem := null;
+    select lpad(nvl(max(cast(substr(codigo_barra, 1, 12) as decimal(12))), 789000000000) + 1, 12, '0') into v_base
+      from admm_grupo where empresa = p_empresa and codigo_barra regexp '^[0-9]{13}$';
+    for i in 1 .. 12 loop
+      v_soma := v_soma + cast(substr(v_base, i, 1) as decimal(1)) * case when mod(i, 2) = 0 then 3 else 1 end;
+    end loop;
+    p_codigo_barras := v_base || mod(10 - mod(v_soma, 10), 10);
   end;
 end;
 /

@@ -80,9 +80,9 @@ namespace Belvebex
             GuiaFornecedorBaixaCredito.TabVisible = false;
 
             // Inicializa Variaveis
-            codigoPrograma = Convert.ToInt32(Properties.Settings.Default.CodigoPrograma);
+            codigoPrograma = Convert.ToInt32(Belvebex.Default.CodigoPrograma);
 
-            this.Text = Properties.Settings.Default.DescricaoPrograma;
+            this.Text = Belvebex.Default.DescricaoPrograma;
 
             // The list always holds 1 to 31 as strings, whatever the month.
             for (int i = 1; i <= 31; i++)
@@ -257,7 +257,7 @@ namespace Belvebex
 
             Cols["veiculo"].Width = 300;
 
-            ComboVeiculoFornecedor = ComboBelvebex.DropDownCpagVeiculo(Sessao, MeuEstilo, Properties.Settings.Default.CodigoEmpresa, this);
+            ComboVeiculoFornecedor = ComboBelvebex.DropDownCpagVeiculo(Sessao, MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, this);
 
             c1TDBGridVeiculosFornecedor.Columns["veiculo"].DropDown = ComboVeiculoFornecedor;
             c1TDBGridVeiculosFornecedor.Columns["veiculo"].ValueItems.DefaultItem = -1;
@@ -291,7 +291,7 @@ namespace Belvebex
 
             Cols["regiao"].Width = 300;
 
-            ComboRegiaoRepres = ComboBelvebex.DropDownRegiao(Sessao, MeuEstilo, Properties.Settings.Default.CodigoEmpresa, this);
+            ComboRegiaoRepres = ComboBelvebex.DropDownRegiao(Sessao, MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, this);
 
             c1TDBGridRegioesRepresentante.Columns["regiao"].DropDown = ComboRegiaoRepres;
             c1TDBGridRegioesRepresentante.Columns["regiao"].ValueItems.DefaultItem = -1;
@@ -327,7 +327,7 @@ namespace Belvebex
             Cols["fornecedor"].Visible = false;
             Cols["fornecedor_lib"].Width = 300;
 
-            ComboFornecedoresCredito = ComboBelvebex.DropDownFornecedor(Sessao, MeuEstilo, Properties.Settings.Default.CodigoEmpresa, this);
+            ComboFornecedoresCredito = ComboBelvebex.DropDownFornecedor(Sessao, MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, this);
 
             c1TDBGridFornecedoresCredito.Columns["fornecedor_lib"].DropDown = ComboFornecedoresCredito;
             c1TDBGridFornecedoresCredito.Columns["fornecedor_lib"].ValueItems.DefaultItem = -1;
@@ -341,83 +341,83 @@ namespace Belvebex
 
             this.ComboBelvebex.ComboGrupoEconomico(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 cbGrupoEconomico);
 
             this.ComboBelvebex.ComboCidade(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CbCidade);
 
             this.ComboBelvebex.ComboBanco(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CbBanco);
 
             this.ComboBelvebex = new ComboBelvebex.ComboBelvebex();
             this.ComboBelvebex.ComboBanco(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CbBancoAlternativo);
 
             this.ComboBelvebex.ComboTipoFornecedor(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CbFornTipo);
 
             this.ComboBelvebex.ComboCpagModalidadeFornecedor(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CbFornModalidade);
 
             this.ComboBelvebex.ComboComlCondicoesPagto(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CbFornCondicaoPagto, false);
 
             this.ComboBelvebex.ComboSimNao(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CbFornVeiculoProprio);
 
             this.ComboBelvebex.ComboSimNao(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 cbFornAtivo);
 
             this.ComboBelvebex.ComboContaContabil(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CbFornContaContabil);
 
 
             this.ComboBelvebex.ComboSimNao(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CbContAtivo);
 
             this.ComboBelvebex.ComboSimNao(
                 Sessao,
-                Properties.Settings.Default.MeuEstilo,
-                Properties.Settings.Default.CodigoEmpresa,
+                BelvebexConecta.Default.MeuEstilo,
+                BelvebexConecta.Default.CodigoEmpresa,
                 CorrCbOptanteSimples);
 
 
             // This is a fixed list of state codes built in Oracle from dual, with code and name
             // equal. The "order by 2" sorts the whole union by the name column.
             String sql = @"select 'AC' codigo, 'AC' nome from dual   union all select 'AL' codigo, 'AL' nome from dual   union all select 'AM' codigo, 'AM' nome from dual   union all select 'AP' codigo, 'AP' nome from dual   union all select 'BA' codigo, 'BA' nome from dual   union all select 'CE' codigo, 'CE' nome from dual   union all select 'DF' codigo, 'DF' nome from dual   union all select 'ES' codigo, 'ES' nome from dual   union all select 'GO' codigo, 'GO' nome from dual   union all select 'MA' codigo, 'MA' nome from dual   union all select 'MG' codigo, 'MG' nome from dual   union all select 'MS' codigo, 'MS' nome from dual   union all select 'MT' codigo, 'MT' nome from dual   union all select 'PA' codigo, 'PA' nome from dual   union all select 'PB' codigo, 'PB' nome from dual   union all select 'PE' codigo, 'PE' nome from dual   union all select 'PI' codigo, 'PI' nome from dual   union all select 'PR' codigo, 'PR' nome from dual   union all select 'RJ' codigo, 'RJ' nome from dual   union all select 'RN' codigo, 'RN' nome from dual   union all select 'RO' codigo, 'RO' nome from dual   union all select 'RR' codigo, 'RR' nome from dual   union all select 'RS' codigo, 'RS' nome from dual   union all select 'SC' codigo, 'SC' nome from dual   union all select 'SE' codigo, 'SE' nome from dual   union all select 'SP' codigo, 'SP' nome from dual   union all select 'TO' codigo, 'TO' nome from dual   order by 2";
-            Default.PreencherCbo(
+            Belvebex.Default.PreencherCbo(
                 cbEstado,
                 "codigo",
                 "nome",
@@ -434,58 +434,58 @@ namespace Belvebex
             {
                 this.ComboBelvebex.ComboSimNao(
                     Sessao,
-                    Properties.Settings.Default.MeuEstilo,
-                    Properties.Settings.Default.CodigoEmpresa,
+                    BelvebexConecta.Default.MeuEstilo,
+                    BelvebexConecta.Default.CodigoEmpresa,
                     CbReprAtivo);
 
                 this.ComboBelvebex.ComboContaContabil(
                     Sessao,
-                    Properties.Settings.Default.MeuEstilo,
-                    Properties.Settings.Default.CodigoEmpresa,
+                    BelvebexConecta.Default.MeuEstilo,
+                    BelvebexConecta.Default.CodigoEmpresa,
                     CbReprContaContabil);
 
                 this.ComboBelvebex.ComboTipoRepresentante(
                     Sessao,
-                    Properties.Settings.Default.MeuEstilo,
-                    Properties.Settings.Default.CodigoEmpresa,
+                    BelvebexConecta.Default.MeuEstilo,
+                    BelvebexConecta.Default.CodigoEmpresa,
                     CbReprTipo);
 
                 this.ComboBelvebex.ComboTipoComissao(
                     Sessao,
-                    Properties.Settings.Default.MeuEstilo,
-                    Properties.Settings.Default.CodigoEmpresa,
+                    BelvebexConecta.Default.MeuEstilo,
+                    BelvebexConecta.Default.CodigoEmpresa,
                     CbReprTipoComissao);
 
                 this.ComboBelvebex.ComboSupervisorVendas(
                     Sessao,
-                    Properties.Settings.Default.MeuEstilo,
-                    Properties.Settings.Default.CodigoEmpresa,
+                    BelvebexConecta.Default.MeuEstilo,
+                    BelvebexConecta.Default.CodigoEmpresa,
                     CbReprSupervisor);
 
                 this.ComboBelvebex.ComboGerenteVendas(
                     Sessao,
-                    Properties.Settings.Default.MeuEstilo,
-                    Properties.Settings.Default.CodigoEmpresa,
+                    BelvebexConecta.Default.MeuEstilo,
+                    BelvebexConecta.Default.CodigoEmpresa,
                     CbReprGerente);
 
                 this.ComboBelvebex.ComboUsuario(
                     Sessao,
-                    Properties.Settings.Default.MeuEstilo,
-                    Properties.Settings.Default.CodigoEmpresa,
+                    BelvebexConecta.Default.MeuEstilo,
+                    BelvebexConecta.Default.CodigoEmpresa,
                     CbReprUsuario);
 
                 // Unlike the other lookups, the price table list is also filtered by branch.
                 this.ComboBelvebex.ComboTabelaPreco(
                     Sessao,
-                    Properties.Settings.Default.MeuEstilo,
-                    Properties.Settings.Default.CodigoEmpresa,
-                    Properties.Settings.Default.CodigoFilial,
+                    BelvebexConecta.Default.MeuEstilo,
+                    BelvebexConecta.Default.CodigoEmpresa,
+                    BelvebexConecta.Default.CodigoFilial,
                     CbReprTabelaPreco);
 
                 this.ComboBelvebex.ComboSimNao(
                     Sessao,
-                    Properties.Settings.Default.MeuEstilo,
-                    Properties.Settings.Default.CodigoEmpresa,
+                    BelvebexConecta.Default.MeuEstilo,
+                    BelvebexConecta.Default.CodigoEmpresa,
                     cbFerias);
             }
 

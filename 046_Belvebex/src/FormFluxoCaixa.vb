@@ -61,12 +61,12 @@ Public Class FormFluxoCaixa
         tituloPrograma = Belvebex.Default.DescricaoPrograma
         Me.Text = tituloPrograma & " - " & Descricao
         ' This is day 1 of the current month: on day 17, Day - 1 = 16 days are subtracted.
-        DataInicial_2.Text = Date.Now.AddDays(-(Date.Now.Day - 1)).ToShortDateString
-        DataInicial_1.Text = DataInicial_2.Text
+        DataInicial_2.Value = Date.Today.AddDays(-(Date.Now.Day - 1))
+        DataInicial_1.Value = DataInicial_2.Value
         ' This is the last day of the current month: one month after day 1, minus one day, so day
         ' 28 to 31.
-        DataFinal_2.Text = Date.Now.AddDays(-(Date.Now.Day - 1)).AddMonths(1).AddDays(-1).ToShortDateString
-        DataFinal_1.Text = DataFinal_2.Text
+        DataFinal_2.Value = Date.Today.AddDays(-(Date.Now.Day - 1)).AddMonths(1).AddDays(-1)
+        DataFinal_1.Value = DataFinal_2.Value
 
         Sql = "select codigo codigo, nome||' Agência: '||agencia||'-'||digito_agencia||' Conta: '||conta_corrente||'-'||digito_conta||' Código: ('||codigo||')' nome from cont_conta_banco " & _
                   " where data_inativo is null " & _
@@ -86,10 +86,10 @@ Public Class FormFluxoCaixa
         Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", Sql)
         Belvebex.Default.PreencherCbo(cbFilial_2, "codigo_empresa", "nome_empresa", Sql)
         ' -1 selects the all entries added by the unions.
-        cbConta.SelectedValue = -1
-        cbFilial.SelectedValue = -1
-        cbConta_2.SelectedValue = -1
-        cbFilial_2.SelectedValue = -1
+        cbConta.SelectedValue = -1D
+        cbFilial.SelectedValue = -1D
+        cbConta_2.SelectedValue = -1D
+        cbFilial_2.SelectedValue = -1D
 
         ' Programa de fluxo modelo 2
         _flex = New C1FlexGrid

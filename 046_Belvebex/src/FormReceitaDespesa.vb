@@ -172,7 +172,7 @@ Public Class FormReceitaDespesa
         Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", sqlFilial)
         ' -1 is the Todas as filiais row of the union above. It is passed on as
         ' p_filial_escolhida.
-        cbFilial.SelectedValue = -1
+        cbFilial.SelectedValue = -1D
 
         nome_empresa = "select 1 codigo, 'Vencimento' descricao from dual " & _
                 "union all " & _
@@ -186,7 +186,7 @@ Public Class FormReceitaDespesa
                 " order by 2"
         Belvebex.Default.PreencherCbo(cbFiltrarData, "codigo", "descricao", nome_empresa)
         ' 1 is the Vencimento entry.
-        cbFiltrarData.SelectedValue = 1
+        cbFiltrarData.SelectedValue = 1D
 
         ' Subtracting Day - 1 days lands on the 1st of the current month, e.g. the 17th minus 16
         ' days.

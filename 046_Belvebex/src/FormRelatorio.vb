@@ -83,17 +83,17 @@ Public Class FormRelatorio
                         If DirectCast(c1Painel.Controls.Item(IndexControle), C1.Win.C1List.C1Combo).SelectedValue.ToString = "1" Then
 
                             MeuArquivo = Classe.PathBelvebex & "Relatorios\rel" & codigoPrograma & ".pdf"
-                            parametros &= " DESTYPE=FILE  DESFORMAT=PDF MODE=DEFAULT  PRINTJOB=NO DESNAME=" & MeuArquivo
+                            parametros &= " DESTYPE=FILE  DESFORMAT=PDF MODE=DEFAULT  PRINTJOB=NO DESNAME=" & MeuArquivo & " "
 
                         ElseIf DirectCast(c1Painel.Controls.Item(IndexControle), C1.Win.C1List.C1Combo).SelectedValue.ToString = "2" Then
 
                             MeuArquivo = Classe.PathBelvebex & "Relatorios\rel" & codigoPrograma & ".rtf"
-                            parametros &= " DESTYPE=FILE  DESFORMAT=RTF MODE=DEFAULT  DESNAME=" & MeuArquivo
+                            parametros &= " DESTYPE=FILE  DESFORMAT=RTF MODE=DEFAULT  DESNAME=" & MeuArquivo & " "
 
                         ElseIf DirectCast(c1Painel.Controls.Item(IndexControle), C1.Win.C1List.C1Combo).SelectedValue.ToString = "3" Then
 
                             MeuArquivo = Classe.PathBelvebex & "Relatorios\rel" & codigoPrograma & ".html"
-                            parametros &= " DESTYPE=FILE  DESFORMAT=HTML MODE=DEFAULT  DESNAME=" & MeuArquivo
+                            parametros &= " DESTYPE=FILE  DESFORMAT=HTML MODE=DEFAULT  DESNAME=" & MeuArquivo & " "
 
                         End If
 

@@ -79,6 +79,8 @@ namespace C1.Win.C1TrueDBGrid
             set
             {
                 DataGridViewRow row = Grid?.CurrentRow;
+                if (row != null && row.IsNewRow && Grid is C1TrueDBGrid grid)
+                    row = Grid.Rows[grid.RowFor(row.Index)];
                 if (row != null && GridColumn != null)
                     row.Cells[GridColumn.Index].Value = value;
             }
