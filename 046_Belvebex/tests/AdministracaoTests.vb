@@ -188,6 +188,9 @@ Public Class AdministracaoTests
                         Fecha(tela)
                     End Sub)
         Assert.Equal("Ligar na terça 1", Valor("select i.informe || ' ' || to_char(i.login) from coml_agenda_evvanor_informe i, coml_agenda_evvanor a where a.cliente = 10 and i.codigo_agenda = a.codigo"))
+        ' Customer 10's orders also feed 043's agenda test: this test's orders go.
+        Grava("delete from coml_pedido_itens where empresa = 1 and filial = 1 and pedido in (4601, 4602)")
+        Grava("delete from coml_pedido where empresa = 1 and filial = 1 and pedido in (4601, 4602)")
     End Sub
 
     <Fact>
