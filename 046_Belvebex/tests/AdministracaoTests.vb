@@ -10,20 +10,6 @@ Public Class AdministracaoTests
 
     Private Shared ReadOnly Membros As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
-    Private Function Abre(ByVal programa As String, ByVal nome As String) As Form
-        Assert.Empty(Mensagens(Sub() Global.Belvebex.Belvebex.Default.ExecutaPrograma(programa)))
-        Dim tela As Form = Aberto(nome)
-        Assert.NotNull(tela)
-        Return tela
-    End Function
-
-    ''' <summary>A control or field of the form by its name (a WithEvents one is a property).</summary>
-    Private Function Campo(Of T)(ByVal tela As Form, ByVal nome As String) As T
-        Dim membro As FieldInfo = tela.GetType().GetField(nome, Membros)
-        If membro Is Nothing Then Return DirectCast(tela.GetType().GetProperty(nome, Membros).GetValue(tela), T)
-        Return DirectCast(membro.GetValue(tela), T)
-    End Function
-
     ''' <summary>Runs a handler of the form as its button does, answering its questions with the given button.</summary>
     Private Function Clica(ByVal tela As Form, ByVal metodo As String, Optional ByVal resposta As DialogResult = DialogResult.Cancel) As List(Of String)
         Dim m As MethodInfo = tela.GetType().GetMethod(metodo, Membros)

@@ -7,21 +7,6 @@ Imports C1.Win.C1FlexGrid
 ''' </summary>
 Public Class ArvoresTests
 
-    Private Function Abre(ByVal programa As String, ByVal nome As String) As Form
-        Assert.Empty(Mensagens(Sub() Global.Belvebex.Belvebex.Default.ExecutaPrograma(programa)))
-        Dim tela As Form = Aberto(nome)
-        Assert.NotNull(tela)
-        Return tela
-    End Function
-
-    ''' <summary>A control or field of the form; a WithEvents control is a property.</summary>
-    Private Function Campo(Of T)(ByVal tela As Form, ByVal nome As String) As T
-        Dim achados As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-        Dim membro As FieldInfo = tela.GetType().GetField(nome, achados)
-        If membro Is Nothing Then Return DirectCast(tela.GetType().GetProperty(nome, achados).GetValue(tela), T)
-        Return DirectCast(membro.GetValue(tela), T)
-    End Function
-
     ''' <summary>Runs a button's handler as its click does; returns the messages shown.</summary>
     Private Function Clica(ByVal tela As Form, ByVal metodo As String) As List(Of String)
         Return Mensagens(Sub() tela.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance) _

@@ -6,21 +6,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class CadastrosTests
 
-    Private Function Abre(ByVal programa As String, ByVal nome As String) As Form
-        Assert.Empty(Mensagens(Sub() Global.Belvebex.Belvebex.Default.ExecutaPrograma(programa)))
-        Dim tela As Form = Aberto(nome)
-        Assert.NotNull(tela)
-        Return tela
-    End Function
-
-    ''' <summary>A control of the form by its name (a WithEvents one is a property).</summary>
-    Private Function Campo(Of T)(ByVal tela As Form, ByVal nome As String) As T
-        Dim achados As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-        Dim membro As FieldInfo = tela.GetType().GetField(nome, achados)
-        If membro Is Nothing Then Return DirectCast(tela.GetType().GetProperty(nome, achados).GetValue(tela), T)
-        Return DirectCast(membro.GetValue(tela), T)
-    End Function
-
     ''' <summary>Raw material 46139M1 (master 46139M, with a second product 46139M2) in the formula of
     ''' product 46139P beside 7.5 of resin E4303, made last on production order 46139.</summary>
     Private Sub MateriaPrima46139()

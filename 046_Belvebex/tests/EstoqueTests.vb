@@ -24,19 +24,6 @@ Public Class EstoqueTests
                 End Sub)
     End Sub
 
-    Private Function Abre(ByVal programa As String, ByVal nome As String) As Form
-        Assert.Empty(Mensagens(Sub() Global.Belvebex.Belvebex.Default.ExecutaPrograma(programa)))
-        Dim tela As Form = Aberto(nome)
-        Assert.NotNull(tela)
-        Return tela
-    End Function
-
-    Private Function Campo(Of T)(ByVal tela As Form, ByVal nome As String) As T
-        Dim membro As FieldInfo = tela.GetType().GetField(nome, Membros)
-        If membro Is Nothing Then Return DirectCast(tela.GetType().GetProperty(nome, Membros).GetValue(tela), T)
-        Return DirectCast(membro.GetValue(tela), T)
-    End Function
-
     ''' <summary>Runs a method of the form (an event handler gets the form and empty arguments) and returns
     ''' the messages it showed, answered with the given button.</summary>
     Private Function Chama(ByVal tela As Form, ByVal metodo As String, Optional ByVal resposta As DialogResult = DialogResult.Cancel, Optional ByVal argumentos As Object() = Nothing) As List(Of String)

@@ -25,20 +25,6 @@ Public Class FinancasTests
 
     Private Const Membros As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
-    Private Function Abre(ByVal programa As String, ByVal nome As String) As Form
-        Dim vistas As List(Of String) = Mensagens(Sub() Global.Belvebex.Belvebex.Default.ExecutaPrograma(programa))
-        Assert.True(vistas.Count = 0, String.Join(vbLf, vistas))
-        Dim tela As Form = Aberto(nome)
-        Assert.NotNull(tela)
-        Return tela
-    End Function
-
-    Private Function Campo(Of T)(ByVal tela As Object, ByVal nome As String) As T
-        Dim membro As FieldInfo = tela.GetType().GetField(nome, Membros)
-        If membro Is Nothing Then Return DirectCast(tela.GetType().GetProperty(nome, Membros).GetValue(tela), T)
-        Return DirectCast(membro.GetValue(tela), T)
-    End Function
-
     Private Sub Fecha(ByVal tela As Form)
         Mensagens(Sub() tela.Close(), DialogResult.No)
     End Sub

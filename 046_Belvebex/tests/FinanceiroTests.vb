@@ -6,13 +6,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class FinanceiroTests
 
-    Private Function Campo(Of T)(ByVal tela As Form, ByVal nome As String) As T
-        Dim achados As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-        Dim membro As FieldInfo = tela.GetType().GetField(nome, achados)
-        If membro Is Nothing Then Return DirectCast(tela.GetType().GetProperty(nome, achados).GetValue(tela), T)
-        Return DirectCast(membro.GetValue(tela), T)
-    End Function
-
     ''' <summary>Raises the button's Click as a click does (the button may sit on a page not shown).</summary>
     Private Sub Clica(ByVal botao As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(botao, New Object() {EventArgs.Empty})

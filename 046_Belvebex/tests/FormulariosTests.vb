@@ -6,18 +6,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class FormulariosTests
 
-    ''' <summary>Starts a program by number and returns the form it opened; no message may be shown.</summary>
-    Private Function Abre(ByVal programa As String, ByVal nome As String) As Form
-        Assert.Empty(Mensagens(Sub() Global.Belvebex.Belvebex.Default.ExecutaPrograma(programa)))
-        Dim tela As Form = Aberto(nome)
-        Assert.NotNull(tela)
-        Return tela
-    End Function
-
-    Private Function Campo(Of T)(ByVal tela As Form, ByVal nome As String) As T
-        Return DirectCast(tela.GetType().GetField(nome, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(tela), T)
-    End Function
-
     <Fact>
     Public Sub AgendaCorporativaAbreNoUsuarioComOsCompromissosDoMes()
         Grava("delete from sist_agenda_fone where usuario = 1")

@@ -11,10 +11,6 @@ Public Class PedidoLojaTests
 
     Private Const Membros As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
-    Private Function Campo(Of T)(ByVal tela As Form, ByVal nome As String) As T
-        Return DirectCast(tela.GetType().GetField(nome, Membros).GetValue(tela), T)
-    End Function
-
     Private Function Texto(ByVal tela As Form, ByVal nome As String) As String
         Return Campo(Of Control)(tela, nome).Text
     End Function

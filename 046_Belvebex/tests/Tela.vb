@@ -116,6 +116,22 @@ Friend Module Tela
         Return Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = nome)
     End Function
 
+    ''' <summary>Opens a program by its number as the program box does, with no message, and gives its form.</summary>
+    Public Function Abre(ByVal programa As String, ByVal nome As String) As Form
+        Assert.Empty(Mensagens(Sub() Global.Belvebex.Belvebex.Default.ExecutaPrograma(programa)))
+        Dim tela As Form = Aberto(nome)
+        Assert.NotNull(tela)
+        Return tela
+    End Function
+
+    ''' <summary>A control or field of a form by its name (a WithEvents one is a property).</summary>
+    Public Function Campo(Of T)(ByVal tela As Object, ByVal nome As String) As T
+        Dim membros As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+        Dim membro As FieldInfo = tela.GetType().GetField(nome, membros)
+        If membro Is Nothing Then Return DirectCast(tela.GetType().GetProperty(nome, membros).GetValue(tela), T)
+        Return DirectCast(membro.GetValue(tela), T)
+    End Function
+
     ''' <summary>The text of the log file a stand-in Oracle runtime writes beside itself, once it holds the text looked for.</summary>
     Public Function Registro(ByVal programa As String, ByVal procurado As String) As String
         Dim arquivo As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, programa & ".log")
