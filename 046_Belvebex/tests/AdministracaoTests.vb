@@ -279,28 +279,6 @@ Public Class AdministracaoTests
         Assert.Equal("0", Valor("select to_char(count(*)) from sist_feriado_calendario where codigo = 4691"))
     End Sub
 
-    ''' <summary>Runs the step and answers the save dialog it opens with the given file.</summary>
-    Private Function SalvaComo(ByVal tela As Form, ByVal arquivo As String, ByVal acao As Action) As List(Of String)
-        Dim relogio As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler relogio.Tick, Sub()
-                                     For Each campo As FieldInfo In tela.GetType().GetFields(Membros)
-                                         Dim dialogo As FileDialog = TryCast(campo.GetValue(tela), FileDialog)
-                                         If dialogo Is Nothing Then Continue For
-                                         Dim janela As Form = TryCast(GetType(FileDialog).GetField("form", Membros).GetValue(dialogo), Form)
-                                         If janela Is Nothing OrElse Not janela.Visible Then Continue For
-                                         DirectCast(GetType(FileDialog).GetField("fileNameComboBox", Membros).GetValue(dialogo), ComboBox).Text = arquivo
-                                         GetType(FileDialog).GetMethod("OnClickOpenSaveButton", Membros).Invoke(dialogo, {dialogo, EventArgs.Empty})
-                                     Next
-                                 End Sub
-        relogio.Start()
-        Try
-            Return Mensagens(acao)
-        Finally
-            relogio.Stop()
-            relogio.Dispose()
-        End Try
-    End Function
-
     <Fact>
     Public Sub RelatorioGerencialAvaliaOEstoqueVendavelPorFamiliaEExporta()
         Dim arquivo As String = Path.Combine(Path.GetTempPath(), "avaliacao-" & Guid.NewGuid().ToString("N") & ".xls")
@@ -314,7 +292,7 @@ Public Class AdministracaoTests
                         Assert.True(linhas.Length > 0 AndAlso linhas(0).StartsWith("Total Geral|"), String.Join(vbLf, linhas))
                         Assert.Contains(linhas, Function(l) l.StartsWith("|E4301|"))
                         Dim exportar As MethodInfo = tela.GetType().GetMethod("BtExportarExcel_1_Click", Membros)
-                        Assert.Equal({"Relatório exportado com sucesso"}, SalvaComo(tela, arquivo, Sub() exportar.Invoke(tela, {tela, EventArgs.Empty})))
+                        Assert.Equal({"Relatório exportado com sucesso"}, ComArquivo(tela, arquivo, Sub() exportar.Invoke(tela, {tela, EventArgs.Empty})))
                         Fecha(tela)
                     End Sub)
         Assert.Contains("E4301", File.ReadAllText(arquivo))

@@ -40,32 +40,10 @@ Public Class EstoqueTests
         Return tabela.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", colunas.Select(Function(c) If(TypeOf r(c) Is Decimal, CDec(r(c)).ToString("0.##", Globalization.CultureInfo.InvariantCulture), Convert.ToString(r(c)))))).ToArray()
     End Function
 
-    ''' <summary>Runs a handler of the form; a save dialog it opens is answered with the file, a print
-    ''' preview is closed and its document's name kept after the messages.</summary>
+    ''' <summary>Runs a handler of the form through ComArquivo.</summary>
     Private Function Dialogos(ByVal tela As Form, ByVal arquivo As String, ByVal metodo As String) As List(Of String)
-        Dim previas As New List(Of String)
-        Dim relogio As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler relogio.Tick, Sub()
-                                     For Each previa As PrintPreviewDialog In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
-                                         previas.Add(previa.Document.DocumentName)
-                                         previa.Close()
-                                     Next
-                                     For Each campo As FieldInfo In tela.GetType().GetFields(Membros)
-                                         Dim dialogo As FileDialog = TryCast(campo.GetValue(tela), FileDialog)
-                                         If dialogo Is Nothing Then Continue For
-                                         Dim janela As Form = TryCast(GetType(FileDialog).GetField("form", Membros).GetValue(dialogo), Form)
-                                         If janela Is Nothing OrElse Not janela.Visible Then Continue For
-                                         DirectCast(GetType(FileDialog).GetField("fileNameComboBox", Membros).GetValue(dialogo), ComboBox).Text = arquivo
-                                         GetType(FileDialog).GetMethod("OnClickOpenSaveButton", Membros).Invoke(dialogo, {dialogo, EventArgs.Empty})
-                                     Next
-                                 End Sub
-        relogio.Start()
-        Try
-            Return Chama(tela, metodo, argumentos:={tela, EventArgs.Empty}).Concat(previas).ToList()
-        Finally
-            relogio.Stop()
-            relogio.Dispose()
-        End Try
+        Dim m As MethodInfo = tela.GetType().GetMethod(metodo, Membros)
+        Return ComArquivo(tela, arquivo, Sub() m.Invoke(tela, {tela, EventArgs.Empty}))
     End Function
 
     <Fact>

@@ -367,28 +367,6 @@ Public Class FinancasTests
         Assert.Equal("", Valor("select lote_boleto from crec_titulo where titulo = 'BL46/1'"))
     End Sub
 
-    ''' <summary>Runs the step and answers the file dialog it opens with the given file.</summary>
-    Private Function Escolhe(ByVal tela As Form, ByVal arquivo As String, ByVal acao As Action) As List(Of String)
-        Dim relogio As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler relogio.Tick, Sub()
-                                     For Each membro As FieldInfo In tela.GetType().GetFields(Membros)
-                                         Dim dialogo As FileDialog = TryCast(membro.GetValue(tela), FileDialog)
-                                         If dialogo Is Nothing Then Continue For
-                                         Dim janela As Form = TryCast(GetType(FileDialog).GetField("form", Membros).GetValue(dialogo), Form)
-                                         If janela Is Nothing OrElse Not janela.Visible Then Continue For
-                                         DirectCast(GetType(FileDialog).GetField("fileNameComboBox", Membros).GetValue(dialogo), ComboBox).Text = arquivo
-                                         GetType(FileDialog).GetMethod("OnClickOpenSaveButton", Membros).Invoke(dialogo, {dialogo, EventArgs.Empty})
-                                     Next
-                                 End Sub
-        relogio.Start()
-        Try
-            Return Mensagens(acao)
-        Finally
-            relogio.Stop()
-            relogio.Dispose()
-        End Try
-    End Function
-
     <Fact>
     Public Sub BancosGuardamALogomarcaEscolhidaComDuploClique()
         Banco946()
@@ -401,7 +379,7 @@ Public Class FinancasTests
                     Dim tela As Form = Abre("4602", "FormBanco")
                     Mensagens(Sub() VaiPara(Campo(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(tela, "c1TDBGridContBanco"), "codigo", "946"))
                     Dim duplo As MethodInfo = tela.GetType().GetMethod("ImgLogomarca_DoubleClick", Membros)
-                    Escolhe(tela, figura, Sub() duplo.Invoke(tela, New Object() {tela, EventArgs.Empty}))
+                    ComArquivo(tela, figura, Sub() duplo.Invoke(tela, New Object() {tela, EventArgs.Empty}))
                     Assert.Contains("Cadastro salvo com sucesso", Mensagens(Sub() Campo(Of C1.Win.C1InputPanel.InputButton)(tela, "BtGravar").PerformClick(), DialogResult.Yes))
                     Fecha(tela)
                 End Sub)
@@ -415,7 +393,7 @@ Public Class FinancasTests
         File.Delete(arquivo)
         Executa(Sub()
                     Dim tela As Form = Abre("4610", "FormFluxoCaixa")
-                    Assert.Equal({"Planilha exportada com sucesso"}, Escolhe(tela, arquivo, Sub() Campo(Of Button)(tela, "BtExportarExcel_1").PerformClick()))
+                    Assert.Equal({"Planilha exportada com sucesso"}, ComArquivo(tela, arquivo, Sub() Campo(Of Button)(tela, "BtExportarExcel_1").PerformClick()))
                     Fecha(tela)
                 End Sub)
         Assert.True(File.Exists(arquivo))
@@ -431,7 +409,7 @@ Public Class FinancasTests
                     Campo(Of C1.Win.C1List.C1Combo)(tela, "cbCliente").SelectedValue = 10D
                     Mensagens(Sub() Campo(Of Button)(tela, "BtGerarConsulta_1").PerformClick())
                     Dim exportar As MethodInfo = tela.GetType().GetMethod("BtExportarExcel_1_Click", Membros)
-                    Assert.Equal({"Relatório exportado com sucesso"}, Escolhe(tela, arquivo, Sub() exportar.Invoke(tela, New Object() {tela, EventArgs.Empty})))
+                    Assert.Equal({"Relatório exportado com sucesso"}, ComArquivo(tela, arquivo, Sub() exportar.Invoke(tela, New Object() {tela, EventArgs.Empty})))
                     Fecha(tela)
                 End Sub)
         Assert.True(File.Exists(arquivo))
@@ -453,7 +431,7 @@ Public Class FinancasTests
                     Fecha(pagar)
                     Dim arquivo As String = Path.Combine(Path.GetTempPath(), "DespesasAnalitico046.xls")
                     File.Delete(arquivo)
-                    Assert.Equal({"Planilha exportada com sucesso"}, Escolhe(tela, arquivo, Sub() Campo(Of Button)(tela, "BtExportarExcel_1").PerformClick()))
+                    Assert.Equal({"Planilha exportada com sucesso"}, ComArquivo(tela, arquivo, Sub() Campo(Of Button)(tela, "BtExportarExcel_1").PerformClick()))
                     Assert.True(File.Exists(arquivo))
                     Fecha(tela)
                 End Sub)

@@ -132,6 +132,35 @@ Friend Module Tela
         Return DirectCast(membro.GetValue(tela), T)
     End Function
 
+    ''' <summary>Runs the step and answers the file dialog it opens with the given file; a print
+    ''' preview it opens is closed and its document's name kept after the step's messages.</summary>
+    Public Function ComArquivo(ByVal tela As Form, ByVal arquivo As String, ByVal acao As Action) As List(Of String)
+        Dim membros As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+        Dim previas As New List(Of String)
+        Dim relogio As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler relogio.Tick, Sub()
+                                     For Each previa As PrintPreviewDialog In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
+                                         previas.Add(previa.Document.DocumentName)
+                                         previa.Close()
+                                     Next
+                                     For Each campo As FieldInfo In tela.GetType().GetFields(membros)
+                                         Dim dialogo As FileDialog = TryCast(campo.GetValue(tela), FileDialog)
+                                         If dialogo Is Nothing Then Continue For
+                                         Dim janela As Form = TryCast(GetType(FileDialog).GetField("form", membros).GetValue(dialogo), Form)
+                                         If janela Is Nothing OrElse Not janela.Visible Then Continue For
+                                         DirectCast(GetType(FileDialog).GetField("fileNameComboBox", membros).GetValue(dialogo), ComboBox).Text = arquivo
+                                         GetType(FileDialog).GetMethod("OnClickOpenSaveButton", membros).Invoke(dialogo, {dialogo, EventArgs.Empty})
+                                     Next
+                                 End Sub
+        relogio.Start()
+        Try
+            Return Mensagens(acao).Concat(previas).ToList()
+        Finally
+            relogio.Stop()
+            relogio.Dispose()
+        End Try
+    End Function
+
     ''' <summary>The text of the log file a stand-in Oracle runtime writes beside itself, once it holds the text looked for.</summary>
     Public Function Registro(ByVal programa As String, ByVal procurado As String) As String
         Dim arquivo As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, programa & ".log")
