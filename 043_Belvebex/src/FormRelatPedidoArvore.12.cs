@@ -433,85 +433,38 @@ namespace Belvebex
             adapter.SelectCommand = comando;
 
             if (GuiaPedidos.IsSelected)
-            {
-                adapter.Fill(ds, "PEDIDOS");
-                dt = ds.Tables["PEDIDOS"];
-                dt.DefaultView.Sort = "nome_repres, mes_ano, nome_cliente, data_emissao, pedido, descricao";
-                return dt;
-            }
+                return dt = Preenche(ds, "PEDIDOS", "nome_repres, mes_ano, nome_cliente, data_emissao, pedido, descricao");
             if (GuiaPedidosEmissao.IsSelected)
-            {
-                adapter.Fill(dsEmissao, "PEDIDOSEMISSAO");
-                dtEmissao = dsEmissao.Tables["PEDIDOSEMISSAO"];
-                dtEmissao.DefaultView.Sort = "data_emissao, nome_cliente";
-                return dtEmissao;
-            }
+                return dtEmissao = Preenche(dsEmissao, "PEDIDOSEMISSAO", "data_emissao, nome_cliente");
             if (GuiaPedidosCliente.IsSelected)
-            {
-                adapter.Fill(dsPedidoCliente, "PEDIDOSCLIENTE");
-                dtPedidoCliente = dsPedidoCliente.Tables["PEDIDOSCLIENTE"];
-                dtPedidoCliente.DefaultView.Sort = "nome_cliente, data_emissao ";
-                return dtPedidoCliente;
-            }
+                return dtPedidoCliente = Preenche(dsPedidoCliente, "PEDIDOSCLIENTE", "nome_cliente, data_emissao ");
             if (GuiaPedidosSituacao.IsSelected)
-            {
-                adapter.Fill(dsSituacao, "PEDIDOSSITUACAO");
-                dtSituacao = dsSituacao.Tables["PEDIDOSSITUACAO"];
-                dtSituacao.DefaultView.Sort = "situacao, data_emissao, nome_cliente ";
-                return dtSituacao;
-            }
+                return dtSituacao = Preenche(dsSituacao, "PEDIDOSSITUACAO", "situacao, data_emissao, nome_cliente ");
             if (GuiaPedidosMoeda.IsSelected)
-            {
-                adapter.Fill(dsMoeda, "PEDIDOSMOEDA");
-                dtMoeda = dsMoeda.Tables["PEDIDOSMOEDA"];
-                return dtMoeda;
-            }
+                return dtMoeda = Preenche(dsMoeda, "PEDIDOSMOEDA");
             if (GuiaPedidosCidade.IsSelected)
-            {
-                adapter.Fill(dsCidade, "PEDIDOSCIDADE");
-                dtCidade = dsCidade.Tables["PEDIDOSCIDADE"];
-                dtCidade.DefaultView.Sort = "nome_cidade, nome_cliente, data_emissao ";
-                return dtCidade;
-            }
+                return dtCidade = Preenche(dsCidade, "PEDIDOSCIDADE", "nome_cidade, nome_cliente, data_emissao ");
             if (GuiaPedidosEstado.IsSelected)
-            {
-                adapter.Fill(dsEstado, "PEDIDOSESTADO");
-                dtEstado = dsEstado.Tables["PEDIDOSESTADO"];
-                dtEstado.DefaultView.Sort = "nome_estado, nome_cliente, data_emissao ";
-                return dtEstado;
-            }
+                return dtEstado = Preenche(dsEstado, "PEDIDOSESTADO", "nome_estado, nome_cliente, data_emissao ");
             if (GuiaPedidosRepresentante.IsSelected)
-            {
-                adapter.Fill(dsRepresentante, "PEDIDOSREPRESENTANTE");
-                dtRepresentante = dsRepresentante.Tables["PEDIDOSREPRESENTANTE"];
-                dtRepresentante.DefaultView.Sort = "grupo_repres, nome_cliente, data_emissao ";
-                return dtRepresentante;
-            }
+                return dtRepresentante = Preenche(dsRepresentante, "PEDIDOSREPRESENTANTE", "grupo_repres, nome_cliente, data_emissao ");
             if (GuiaProdutos.IsSelected)
-            {
-                adapter.Fill(dsProduto, "PRODUTOS");
-                dtProduto = dsProduto.Tables["PRODUTOS"];
-                dtProduto.DefaultView.Sort = "desc_produto, nome_repres, mes_ano, nome_cliente, pedido";
-                return dtProduto;
-            }
+                return dtProduto = Preenche(dsProduto, "PRODUTOS", "desc_produto, nome_repres, mes_ano, nome_cliente, pedido");
             if (GuiaCurvaABCCliente.IsSelected)
-            {
-                adapter.Fill(dsCurvaClientes, "CURVA_CLIENTES");
-                dtCurvaClientes = dsCurvaClientes.Tables["CURVA_CLIENTES"];
-                dtCurvaClientes.DefaultView.Sort = "valor_venda desc, nome_cliente asc";
-                return dtCurvaClientes;
-            }
+                return dtCurvaClientes = Preenche(dsCurvaClientes, "CURVA_CLIENTES", "valor_venda desc, nome_cliente asc");
             if (GuiaAnaliseFamilia.IsSelected)
+                return dtCurvaFamiliaProduto = Preenche(dsCurvaFamiliaProduto, "CURVA_FAMILIA_PRODUTOS", "desc_familia_produto asc, desc_produto asc");
+            return dtCurvaProduto = Preenche(dsCurvaProduto, "CURVA_PRODUTOS", "valor_venda desc, desc_produto asc");
+
+            // Fills the tab's own table from the query and sets the order its tree is built in.
+            DataTable Preenche(DataSet dados, string tabela, string ordem = null)
             {
-                adapter.Fill(dsCurvaFamiliaProduto, "CURVA_FAMILIA_PRODUTOS");
-                dtCurvaFamiliaProduto = dsCurvaFamiliaProduto.Tables["CURVA_FAMILIA_PRODUTOS"];
-                dtCurvaFamiliaProduto.DefaultView.Sort = "desc_familia_produto asc, desc_produto asc";
-                return dtCurvaFamiliaProduto;
+                adapter.Fill(dados, tabela);
+                DataTable resultado = dados.Tables[tabela];
+                if (ordem != null)
+                    resultado.DefaultView.Sort = ordem;
+                return resultado;
             }
-            adapter.Fill(dsCurvaProduto, "CURVA_PRODUTOS");
-            dtCurvaProduto = dsCurvaProduto.Tables["CURVA_PRODUTOS"];
-            dtCurvaProduto.DefaultView.Sort = "valor_venda desc, desc_produto asc";
-            return dtCurvaProduto;
         }
 
         /// <summary>
