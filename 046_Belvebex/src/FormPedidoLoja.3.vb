@@ -304,17 +304,7 @@ Partial Public Class FormPedidoLoja
         Dim _tabelaPreco As String = "0"
         ' These are the order type codes sent as p_tipo_pedido: 5 bonus, 3 quote, 4 consignment, 6
         ' loyalty, 0 for any other choice.
-        If RBBonificado.Checked Then
-            _tipoPedido = 5
-        ElseIf RBOrcamento.Checked Then
-            _tipoPedido = 3
-        ElseIf RBConsignado.Checked Then
-            _tipoPedido = 4
-        ElseIf RBFidelidade.Checked Then
-            _tipoPedido = 6
-        Else
-            _tipoPedido = 0
-        End If
+        MarcaTipoPedido()
         If pdParcelas.Text.Length > 0 Then
             _parcelas = Convert.ToInt32(pdParcelas.Text)
         End If

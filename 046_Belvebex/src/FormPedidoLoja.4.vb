@@ -481,17 +481,7 @@ Partial Public Class FormPedidoLoja
         End If
         If varContinua Then
             'verifica tipo pedido
-            If RBBonificado.Checked Then
-                _tipoPedido = 5
-            ElseIf RBOrcamento.Checked Then
-                _tipoPedido = 3
-            ElseIf RBConsignado.Checked Then
-                _tipoPedido = 4
-            ElseIf RBFidelidade.Checked Then
-                _tipoPedido = 6
-            Else
-                _tipoPedido = 0
-            End If
+            MarcaTipoPedido()
 
             Dim varGravar As DialogResult
             varGravar = Windows.Forms.DialogResult.No

@@ -392,7 +392,8 @@ Partial Public Class FormPedidoLoja
     ''' p_controle_item 0 it fills the product fields; otherwise it only refreshes cost and stock
     ''' (fg_AfterEdit checks an edited row with them).
     ''' </summary>
-    Private Sub VerificarProduto(ByVal p_produto As String, ByVal p_controle_item As Integer)
+    ''' <summary>The order type of the checked option: 5 bonus, 3 quote, 4 consigned, 6 loyalty, 0 sale.</summary>
+    Private Sub MarcaTipoPedido()
         If RBBonificado.Checked Then
             _tipoPedido = 5
         ElseIf RBOrcamento.Checked Then
@@ -404,6 +405,10 @@ Partial Public Class FormPedidoLoja
         Else
             _tipoPedido = 0
         End If
+    End Sub
+
+    Private Sub VerificarProduto(ByVal p_produto As String, ByVal p_controle_item As Integer)
+        MarcaTipoPedido()
         Try
             If cbRepres.SelectedValue.ToString.Length = 0 Then
                 MessageBox.Show("Favor informar o representante")
