@@ -16,6 +16,7 @@ need_packages || exit 1
 start_db || exit 1
 start_mail || exit 1
 start_pop || exit 1
+start_printer || exit 1
 load_db if-missing || exit 1
 
 # A program built into its own folder out/NNN (the Visual Basic editions of Belvebex) is named
@@ -40,13 +41,17 @@ dir=$(dirname "$exe")
 lay_settings "$dir"
 # The web services some programs call stand in on this machine, at the addresses their settings name.
 serve() {
-    (exec 3<>/dev/tcp/127.0.0.1/$2) 2>/dev/null && return 0
-    (cd "$OUT" && setsid mono "$1.exe" "http://127.0.0.1:$2/$3/" </dev/null >/dev/null 2>&1 &)
+    local port=$1
+    shift
+    (exec 3<>/dev/tcp/127.0.0.1/$port) 2>/dev/null && return 0
+    (cd "$OUT" && setsid mono "$@" </dev/null >/dev/null 2>&1 &)
     sleep 2
 }
 case "$program" in
-    DownloadXml) serve FocusNFe 18431 v2 ;;
-    GeraGnre) serve Gnre 18432 gnre; certmgr -add -c My "$OUT/certificado.cer" >/dev/null 2>&1 ;;
+    DownloadXml) serve 18431 FocusNFe.exe http://127.0.0.1:18431/v2/ ;;
+    GeraGnre) serve 18432 Gnre.exe http://127.0.0.1:18432/gnre/; certmgr -add -c My "$OUT/certificado.cer" >/dev/null 2>&1 ;;
+    # The main form's sales timers (parametros.xml: UrlSales, UrlBling, ...).
+    Belvebex) serve 18433 SalesApi.exe 18433 /tmp/belvebex-sales ;;
 esac
 # The programs read and write numbers and dates the Brazilian way.
 export LANG=pt_BR.UTF-8

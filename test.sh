@@ -8,6 +8,7 @@ need_packages || exit 1
 start_db || exit 1
 start_mail || exit 1
 start_pop || exit 1
+start_printer || exit 1
 # Each run reads only the mail it sends.
 find "$MAIL_DIR" -mindepth 1 -delete && mkdir -p "$MAIL_DIR/new" "$MAIL_DIR/cur" "$MAIL_DIR/tmp" && chmod 0777 "$MAIL_DIR"/*
 load_db || exit 1

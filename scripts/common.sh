@@ -7,7 +7,7 @@ OUT=${BELVEBEX_OUT:-$ROOT/out}
 DB_NAME=${BELVEBEX_DB:-belvebex}
 DB_DIR=${BELVEBEX_DB_DIR:-/tmp/belvebex-db}
 DB_PORT=1521
-PACKAGES="mono-devel libgdiplus xvfb xauth mariadb-server mariadb-client python3-aiosmtpd dovecot-pop3d"
+PACKAGES="mono-devel libgdiplus xvfb xauth mariadb-server mariadb-client python3-aiosmtpd dovecot-pop3d cups printer-driver-cups-pdf"
 MAIL_DIR=${BELVEBEX_MAIL_DIR:-/tmp/belvebex-mail}
 MAIL_PORT=2525
 
@@ -87,6 +87,17 @@ start_pop() {
     return 1
 }
 
+# The default printer that page settings and print previews ask for (Mono has none without one):
+# Debian's CUPS, started here, with a cups-pdf queue "PDF" (its pages land as PDF files in ~/PDF).
+start_printer() {
+    if ! lpstat -r 2>/dev/null | grep -q "is running"; then
+        cupsd || return 1
+        for _ in $(seq 1 30); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.5; done
+    fi
+    lpstat -d 2>/dev/null | grep -q ': PDF$' && return 0
+    lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null && lpadmin -d PDF
+}
+
 # Loads db/ into a new database; with "if-missing", only where there is none yet.
 load_db() {
     if [ "${1:-}" = "if-missing" ] && db -e "use $DB_NAME" 2>/dev/null; then
@@ -119,8 +130,9 @@ lay_settings() {
     local dir=${1:-$OUT}
     sed "s|<SID>belvebex</SID>|<SID>$DB_NAME</SID>|" "$ROOT/settings/sessaodba.xml" \
         >"$dir/c:\\belvebex\\erp\\tabelas\\sessaodba.xml"
-    # The main program reads <StartupPath>\parametros.xml: under Mono a file beside its folder.
-    cp "$ROOT/043_Belvebex/src/parametros.xml" "$(dirname "$dir")/$(basename "$dir")\\parametros.xml"
+    # The main program reads <StartupPath>\parametros.xml through DataSet.ReadXml, which opens it as
+    # a URI: <StartupPath>/parametros.xml under Mono.
+    cp "$ROOT/043_Belvebex/src/parametros.xml" "$dir/parametros.xml"
     # pedidoweb's settings name the ERP's database.
     [ -f "$dir/pedidoweb.exe.config" ] && sed -i "s|(SID=[a-z0-9_]*)|(SID=$DB_NAME)|" "$dir/pedidoweb.exe.config"
     # webservice (042) starts the PDV integrator and reads what it exports; both under Windows paths.
@@ -153,7 +165,7 @@ start_display() {
     [ -n "${DISPLAY:-}" ] && return 0
     local n=99
     while [ -e "/tmp/.X$n-lock" ] || [ -e "/tmp/.X11-unix/X$n" ]; do n=$((n + 1)); done
-    Xvfb ":$n" -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+    Xvfb ":$n" -screen 0 1920x1200x24 -nolisten tcp >/dev/null 2>&1 &
     XVFB_PID=$!
     trap 'kill $XVFB_PID 2>/dev/null' EXIT
     for _ in $(seq 1 50); do
@@ -169,6 +181,6 @@ with_display() {
     if [ -n "${DISPLAY:-}" ]; then
         "$@"
     else
-        xvfb-run -a -s "-screen 0 1280x1024x24" "$@"
+        xvfb-run -a -s "-screen 0 1920x1200x24" "$@"
     fi
 }

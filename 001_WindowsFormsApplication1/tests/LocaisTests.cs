@@ -46,13 +46,12 @@ namespace WindowsFormsApplication1.Tests
         [Fact]
         public void OpeningListsEveryTableAndPrintPreviewsAGridInPortuguese()
         {
-            // Mono's preview then says that this machine has no printer.
             Assert.Equal(new[]
             {
                 "LINHA 1|Rua Direita", "LINHA 1|Centro", "LINHA SE|Sudeste", "LINHA 1058|BR|1058|Brasil",
                 "LINHA 3550308|São Paulo|Sudeste|São Paulo|3550308", "LINHA 35|São Paulo|SP|Brasil|35|18|0|12|NÃO",
                 "ITENS 2 True", "PREVIEW Visualização de Impressão"
-            }, Passos("LocaisTests.Abre").Where(l => l != "MSG No printers are installed."));
+            }, Passos("LocaisTests.Abre"));
         }
 
         // Without -s, -u, -e and -f the screen says so and closes.

@@ -78,7 +78,7 @@ namespace _2339
         {
             public TdLoteDataTable() : base("TdLote",
                 "EMPRESA", typeof(int), "FILIAL", typeof(int), "PEDIDO", typeof(string), "PRODUTO", typeof(string),
-                "QTDE", typeof(double), "LOTE_ESTOQUE", typeof(string), "LOTE_VALIDADE", typeof(DateTime)) { }
+                "QTDE", typeof(double), "LOTE", typeof(string), "FABRICACAO", typeof(DateTime), "VALIDADE", typeof(DateTime)) { }
         }
 
         public class DataTableCopyDataTable : Tabela

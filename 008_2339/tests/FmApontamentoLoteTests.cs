@@ -1,6 +1,7 @@
 using System;
 using System.Data;
 using System.Data.OracleClient;
+using System.Drawing;
 using System.Globalization;
 using System.Linq;
 using System.Reflection;
@@ -29,15 +30,35 @@ namespace _2339.Tests
 
         private static GridView Pedidos(Tela tela) => tela.Campo<GridView>("GvApontamentoLote");
 
-        /// <summary>Opens an order's items and focuses its first, as a click on the item does.</summary>
-        private static GridView Itens(Tela tela, string pedido)
+        /// <summary>Clicks a cell of a grid as the mouse does: pressed, clicked and let go at its middle.</summary>
+        private static void ClicaCelula(DataGridView grade, int linha, int coluna)
         {
-            GridView pedidos = Pedidos(tela);
-            int linha = Enumerable.Range(0, pedidos.DataRowCount).Single(i => Convert.ToString(pedidos.GetRowCellValue(i, "PEDIDO")) == pedido);
-            pedidos.SetMasterRowExpanded(linha, true);
-            var itens = (GridView)pedidos.GetDetailView(linha, 0);
-            itens.FocusedRowHandle = 0;
-            return itens;
+            Rectangle celula = grade.GetCellDisplayRectangle(coluna, linha, false);
+            var clique = new MouseEventArgs(MouseButtons.Left, 1, celula.X + celula.Width / 2, celula.Y + celula.Height / 2, 0);
+            foreach (string evento in new[] { "OnMouseDown", "OnMouseClick", "OnMouseUp" })
+                typeof(DataGridView).GetMethod(evento, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grade, new object[] { clique });
+        }
+
+        /// <summary>Opens a row's detail with a click on its "+" and gives back the grid it opens in.</summary>
+        private static GridControl Abre(GridControl grade, int linha)
+        {
+            ClicaCelula(grade, linha, 0);
+            return grade.Controls.OfType<GridControl>().Single();
+        }
+
+        /// <summary>Opens an order's items with a click on the "+" of its row.</summary>
+        private static GridControl Itens(Tela tela, string pedido)
+        {
+            var pedidos = tela.Campo<GridControl>("GdApontamentoLote");
+            return Abre(pedidos, pedidos.Rows.Cast<DataGridViewRow>().First(r => r.Cells.Cast<DataGridViewCell>().Any(c => Equals(c.Value, pedido))).Index);
+        }
+
+        /// <summary>Clicks "Alterar Lote" on the order's first item, answering which lots go first.</summary>
+        private static void ApontaLote(Tela tela, string pedido, DialogResult antigos)
+        {
+            GridControl itens = Itens(tela, pedido);
+            Responde(tela, "Deseja pegar por lotes mais antigos?", antigos);
+            ClicaCelula(itens, 0, itens.Columns["colBUTTOMLOTE"].Index);
         }
 
         private static DataTable Lotes(Tela tela) => (DataTable)tela.Campo<GridControl>("GdApontarLote").DataSource;
@@ -112,12 +133,10 @@ namespace _2339.Tests
         {
             using (var tela = Consulta())
             {
-                GridView itens = Itens(tela, "2339002");
-                Assert.Equal("P2339A", itens.GetRowCellValue(0, "PRODUTO"));
-                itens.SetMasterRowExpanded(0, true);
-                var lotes = (GridView)itens.GetDetailView(0, 0);
-                Assert.Equal("L2", lotes.GetRowCellValue(0, "LOTE_ESTOQUE"));
-                Assert.Equal(1, lotes.DataRowCount);
+                GridControl itens = Itens(tela, "2339002");
+                Assert.Equal("P2339A", itens.Rows[0].Cells["colPRODUTO"].Value);
+                GridControl lotes = Abre(itens, 0);
+                Assert.Equal(new object[] { "L2" }, lotes.Rows.Cast<DataGridViewRow>().Select(r => r.Cells["colLOTE"].Value));
             }
         }
 
@@ -126,9 +145,7 @@ namespace _2339.Tests
         {
             using (var tela = Consulta())
             {
-                Itens(tela, "2339001");
-                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
-                tela.Chama("Btlote_Click");
+                ApontaLote(tela, "2339001", DialogResult.Yes);
                 Assert.Equal(new[] { "6|6|L1", "4|8|L2" }, Lotes(tela).Rows.Cast<DataRow>().Select(r => r["Qtde"] + "|" + r["Qtde. Lote"] + "|" + r["Lote"]));
                 Assert.True(tela.Campo<GridControl>("GdApontarLote").Visible);
                 Assert.False(tela.Campo<GridControl>("GdApontamentoLote").Enabled);
@@ -140,9 +157,7 @@ namespace _2339.Tests
         {
             using (var tela = Consulta())
             {
-                Itens(tela, "2339001");
-                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.No);
-                tela.Chama("Btlote_Click");
+                ApontaLote(tela, "2339001", DialogResult.No);
                 Assert.Equal(new[] { "5|L3", "5|L2" }, Lotes(tela).Rows.Cast<DataRow>().Select(r => r["Qtde"] + "|" + r["Lote"]));
             }
         }
@@ -152,11 +167,12 @@ namespace _2339.Tests
         {
             using (var tela = Consulta())
             {
-                GridView itens = Itens(tela, "2339001");
-                itens.SetFocusedRowCellValue("QTDE", 20d);
-                Assert.Equal(50d, itens.GetRowCellValue(0, "VALOR_ITEM"));
+                GridControl itens = Itens(tela, "2339001");
+                var item = (GridView)itens.MainView;
+                item.SetFocusedRowCellValue("QTDE", 20d);
+                Assert.Equal(50d, item.GetRowCellValue(0, "VALOR_ITEM"));
                 Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
-                tela.Chama("Btlote_Click");
+                ClicaCelula(itens, 0, itens.Columns["colBUTTOMLOTE"].Index);
                 Assert.Contains("Qtde. do pedido maior que o disponível no lote", tela.Mensagens);
                 Assert.False(tela.Campo<GridControl>("GdApontarLote").Visible);
             }
@@ -177,16 +193,14 @@ namespace _2339.Tests
         {
             using (var tela = Consulta())
             {
-                Itens(tela, "2339001");
-                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
-                tela.Chama("Btlote_Click");
+                ApontaLote(tela, "2339001", DialogResult.Yes);
                 DataTable lotes = Lotes(tela);
                 lotes.Rows[0]["Qtde"] = 7d;
-                tela.Chama("BtGravar_Click");
+                tela.Clica("BtGravar");
                 Assert.Contains("Quantidade do lote insuficiente!", tela.Mensagens);
                 lotes.Rows[0]["Qtde"] = 6d;
                 lotes.Rows[1]["Lote"] = "L1";
-                tela.Chama("BtGravar_Click");
+                tela.Clica("BtGravar");
                 Assert.Contains("Lotes repetidos!", tela.Mensagens);
                 Assert.Equal(0m, Banco("select count(*) from coml_pedido_itens where pedido = 2339001 and lote_estoque is not null"));
             }
@@ -197,13 +211,10 @@ namespace _2339.Tests
         {
             using (var tela = Consulta())
             {
-                Itens(tela, "2339001");
-                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
-                tela.Chama("Btlote_Click");
-                tela.Campo<GridView>("GvApontarLote").FocusedRowHandle = 1;
-                tela.Chama("BtExcluir_Click");
+                ApontaLote(tela, "2339001", DialogResult.Yes);
+                ClicaCelula(tela.Campo<GridControl>("GdApontarLote"), 1, 4);
                 Assert.Equal(new object[] { "L1" }, Lotes(tela).Rows.Cast<DataRow>().Select(r => r["Lote"]));
-                tela.Chama("BtCancelar_Click");
+                tela.Clica("BtCancelar");
                 Assert.False(tela.Campo<GridControl>("GdApontarLote").Visible);
                 Assert.True(tela.Campo<GridControl>("GdApontamentoLote").Enabled);
             }
@@ -214,10 +225,8 @@ namespace _2339.Tests
         {
             using (var tela = Consulta())
             {
-                Itens(tela, "2339003");
-                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
-                tela.Chama("Btlote_Click");
-                tela.Chama("BtGravar_Click");
+                ApontaLote(tela, "2339003", DialogResult.Yes);
+                tela.Clica("BtGravar");
                 Assert.Equal("6|15,00|L1;1|2,50|L2", Banco(
                     "select group_concat(concat(round(qtde), '|', ora_to_char(valor_item, 'FM990D00'), '|', lote_estoque) order by lote_estoque separator ';') " +
                     "from coml_pedido_itens where pedido = 2339003"));
@@ -233,11 +242,9 @@ namespace _2339.Tests
         {
             using (var tela = Consulta())
             {
-                Itens(tela, "2339004");
-                Responde(tela, "Deseja pegar por lotes mais antigos?", DialogResult.Yes);
-                tela.Chama("Btlote_Click");
+                ApontaLote(tela, "2339004", DialogResult.Yes);
                 Responde(tela, "Deseja mudar o status do pedido para 'Venda'?", DialogResult.Yes);
-                tela.Chama("BtGravar_Click");
+                tela.Clica("BtGravar");
                 Assert.Equal("L1", Banco("select group_concat(lote_estoque) from coml_pedido_itens where pedido = 2339004"));
                 Assert.Equal(0m, Banco("select tipo_pedido from coml_pedido where pedido = 2339004"));
             }

@@ -96,6 +96,16 @@ namespace FormRelatAvisoArvore.Tests
         }
 
         [Fact]
+        public void ExcelKeepsTheMonthAsItsText()
+        {
+            using (var tela = Aba(1))
+            {
+                tela.Clica("BtConsultar");
+                Assert.Contains(tela.Excel(), l => l.Contains("|" + DateTime.Today.ToString("MM/yyyy") + "|"));
+            }
+        }
+
+        [Fact]
         public void WithoutTheLauncherArgumentsItWarnsThenFails()
         {
             using (var tela = new Tela(new FmRelatorio(), usuario: "", empresa: "", filial: "", abrir: false))

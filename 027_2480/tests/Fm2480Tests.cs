@@ -18,5 +18,16 @@ namespace _2480.Tests
                 }, tela.Linhas("GdMargemContrib"));
             }
         }
+
+        [Fact]
+        public void ExcelKeepsTheKeyAndTheCnpjAsTheirDigits()
+        {
+            using (var tela = new Tela(new Fm2480()))
+            {
+                tela.Clica("BtConsulta");
+                Assert.Contains(tela.Excel(), l => l.Contains("|12345678000190|35000012345678000190570010024800011000000010|"));
+                Assert.Equal(new[] { "Relatório exportado com sucesso" }, tela.Mensagens);
+            }
+        }
     }
 }

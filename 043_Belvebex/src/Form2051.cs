@@ -385,9 +385,9 @@ namespace Belvebex
                                 // Same rule as for the representative: longer than 14 characters
                                 // is written as CNPJ/PJ, otherwise as CPF/PF.
                                 if (cli_cnpj.Length > 14)
-                                    tag = "      <GERADORES NOME=\"" + cli_nome + "\" CNPJ=\"" + cli_cnpj + "\" PF_PJ=\"PJ\" IE=\"" + cli_insc_estadual + "\" UFIE=\"" + cli_estado + "\"";
+                                    tag = "      <GERADORES NOME=\"" + cli_nome + "\" CNPJ=\"" + cli_cnpj + "\" PF_PJ=\"PJ\" IE=\"" + cli_insc_estadual + "\" UFIE=\"" + cli_estado;
                                 else
-                                    tag = "      <GERADORES NOME=\"" + cli_nome + "\" CPF=\"" + cli_cnpj + "\" PF_PJ=\"PF\" IE=\"" + cli_insc_estadual + "\" UFIE=\"" + cli_estado + "\"";
+                                    tag = "      <GERADORES NOME=\"" + cli_nome + "\" CPF=\"" + cli_cnpj + "\" PF_PJ=\"PF\" IE=\"" + cli_insc_estadual + "\" UFIE=\"" + cli_estado;
 
 
                                 // The Simples flag takes precedence over the PJ/PF split when

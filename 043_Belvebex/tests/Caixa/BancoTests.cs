@@ -47,5 +47,15 @@ namespace Belvebex.Caixa.Tests
             Assert.Null(ds.GetChanges());
             tela.Close();
         }
+
+        [Fact]
+        public void PrintsAGridToItsPreview()
+        {
+            var tela = Tela.Abre<FormBanco>("4602");
+            Tela.Impressoes.Clear();
+            Tela.Clica(tela, "BtImprimirEspecieTitulos_Click");
+            Assert.Single(Tela.Impressoes);
+            tela.Close();
+        }
     }
 }

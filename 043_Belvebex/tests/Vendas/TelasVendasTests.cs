@@ -3,6 +3,7 @@ using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Threading;
+using System.Xml.Linq;
 using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
 using C1.Win.C1Input;
@@ -87,13 +88,18 @@ namespace Belvebex.Vendas.Tests
 
             string arquivo = Path.Combine(pasta, "nota_galrovio" + DateTime.Today.Day + DateTime.Today.Month + DateTime.Today.Year + ".xml");
             string xml = File.ReadAllText(arquivo);
-            Assert.Contains("ROMANEIO=\"501\"", xml);
-            Assert.Contains("TOTAL=\"200\"", xml);
-            Assert.Contains("<PRODUTOS PRODUTO=\"1001\"", xml);
-            Assert.DoesNotContain("PRODUTO=\"2001\"", xml);
-            Assert.Contains("CFOP=\"5.102\"", xml);
-            Assert.Contains("DOCUMENTO=\"501-1\"", xml);
-            Assert.Contains("<CAD_CLIENTE COD_CLIENTE=\"10\">", xml);
+            // The whole file is XML: one ROW for invoice 501 with its licensed item, its title, the
+            // customer and the representative with his phone.
+            XElement nota = XDocument.Parse(xml).Root.Elements("ROW").Single(r => (string)r.Attribute("ROMANEIO") == "501");
+            Assert.Equal("200", (string)nota.Attribute("TOTAL"));
+            XElement item = nota.Elements("PRODUTOS").Single();
+            Assert.Equal("1001|2|5.102", item.Attribute("PRODUTO").Value + "|" + item.Attribute("QUANTIDADE").Value + "|" + item.Attribute("CFOP").Value);
+            Assert.Equal("501-1", (string)nota.Element("LANCAMENTOS").Attribute("DOCUMENTO"));
+            Assert.Equal("PF", (string)nota.Element("CAD_CLIENTE").Element("GERADORES").Attribute("PF_PJ"));
+            XElement repres = nota.Element("CAD_REPRESENTANTE");
+            Assert.Equal("40", (string)repres.Attribute("COD_REPRESENTANTE"));
+            Assert.Equal("41", (string)repres.Element("GERADORES").Element("ENDERECOS").Attribute("DDD"));
+            Assert.DoesNotContain(Tela.Mensagens, m => m.StartsWith("Erro"));
 
             // A second run on the same day replaces the file.
             Tela.Clica(tela, "BtGerar_Click");

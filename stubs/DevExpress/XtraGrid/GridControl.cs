@@ -2,7 +2,7 @@
 // DataSource/DataMember through its main GridView: the view's visible columns in order, the
 // records sorted and grouped by the view's sort columns (group rows carry the group summaries),
 // and a footer row with the columns' summaries. It lays the rows out again whenever the
-// SqlDataSource it shows is filled.
+// SqlDataSource it shows is filled. A master row opens its detail (GridControl.Detail.cs).
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -13,6 +13,7 @@ using System.Windows.Forms;
 using DevExpress.DataAccess.Sql;
 using DevExpress.LookAndFeel;
 using DevExpress.Utils;
+using DevExpress.XtraEditors.Repository;
 using DevExpress.XtraGrid.Columns;
 using DevExpress.XtraGrid.Views.Base;
 using DevExpress.XtraGrid.Views.Grid;
@@ -125,6 +126,8 @@ namespace DevExpress.XtraGrid
                 if (watched != null)
                     watched.Filled += Refilled;
             }
+            ClosePane();
+            (mainView as GridView)?.Collapse();
             CurrentCell = null;
             Rows.Clear();
             Columns.Clear();
@@ -134,18 +137,22 @@ namespace DevExpress.XtraGrid
             IList list = List();
             if (view == null)
                 return;
+            view.Host = this;
             fields = list == null ? PropertyDescriptorCollection.Empty : ListBindingHelper.GetListItemProperties(list);
             if (view.Columns.Count == 0)
                 PopulateColumns(view);
             GridColumn[] grouped = view.SortInfo.Take(view.GroupCount).Select(s => s.Column).ToArray();
             ShownColumns = view.Columns.Where(c => c.Visible && !grouped.Contains(c)).OrderBy(c => c.VisibleIndex).ToArray();
+            Expander = IsMaster(view, list);
+            if (Expander)
+                Columns.Add(new DataGridViewTextBoxColumn { Name = "", HeaderText = "", SortMode = DataGridViewColumnSortMode.NotSortable, Width = 20 });
             foreach (GridColumn column in ShownColumns)
                 Columns.Add(new DataGridViewTextBoxColumn
                 {
                     Name = column.Name ?? column.FieldName,
                     HeaderText = column.Header,
                     SortMode = DataGridViewColumnSortMode.NotSortable,
-                    Width = column.Width > 0 ? column.Width : 100
+                    Width = Math.Max(column.Width > 0 ? column.Width : 100, column.ColumnEdit is RepositoryItemButtonEdit ? TextRenderer.MeasureText(ButtonText(column), Font).Width + 12 : 0)
                 });
             if (list == null || ShownColumns.Length == 0)
                 return;
@@ -177,9 +184,9 @@ namespace DevExpress.XtraGrid
 
             foreach (GridRow row in LaidRows)
             {
-                object[] cells = ShownColumns.Select(c => (object)Display(row, c)).ToArray();
+                object[] cells = (Expander ? new[] { row.Kind == GridRowKind.Data ? "+" : "" } : new string[0]).Concat(ShownColumns.Select(c => Display(row, c))).ToArray();
                 if (row.Kind == GridRowKind.Group)
-                    cells[0] = string.Join(" ", new[] { row.Text, row.Cell(ShownColumns[0]) }.Where(t => !string.IsNullOrEmpty(t)));
+                    cells[Offset] = string.Join(" ", new[] { row.Text, row.Cell(ShownColumns[0]) }.Where(t => !string.IsNullOrEmpty(t)));
                 Rows[Rows.Add(cells)].Tag = row;
             }
         }
@@ -248,7 +255,7 @@ namespace DevExpress.XtraGrid
         {
             HitTestInfo hit = HitTest(point.X, point.Y);
             if (hit.Type == DataGridViewHitTestType.Cell && hit.RowIndex >= 0 && Rows[hit.RowIndex].Tag is GridRow row)
-                return new GridHitInfo(row.Kind == GridRowKind.Data, row.Kind == GridRowKind.Footer ? InvalidRowHandle : row.Handle, ShownColumns[hit.ColumnIndex]);
+                return new GridHitInfo(row.Kind == GridRowKind.Data, row.Kind == GridRowKind.Footer ? InvalidRowHandle : row.Handle, ColumnAt(hit.ColumnIndex));
             return new GridHitInfo(false, InvalidRowHandle, null);
         }
 
@@ -263,7 +270,7 @@ namespace DevExpress.XtraGrid
         protected override void OnCellFormatting(DataGridViewCellFormattingEventArgs e)
         {
             base.OnCellFormatting(e);
-            if (!(mainView is GridView view) || e.RowIndex < 0 || e.ColumnIndex < 0 || !(Rows[e.RowIndex].Tag is GridRow row))
+            if (!(mainView is GridView view) || e.RowIndex < 0 || ColumnAt(e.ColumnIndex) == null || !(Rows[e.RowIndex].Tag is GridRow row) || row.Kind == GridRowKind.Detail)
                 return;
             var look = new AppearanceObject();
             if (row.Kind == GridRowKind.Data)
@@ -271,7 +278,7 @@ namespace DevExpress.XtraGrid
                 AppearanceObject even = view.Appearance.EvenRow;
                 if (e.RowIndex % 2 == 0 && view.OptionsView.EnableAppearanceEvenRow && even.Options.UseBackColor)
                     look.BackColor = even.BackColor;
-                view.RaiseRowCellStyle(new RowCellStyleEventArgs(row.Handle, ShownColumns[e.ColumnIndex], look));
+                view.RaiseRowCellStyle(new RowCellStyleEventArgs(row.Handle, ColumnAt(e.ColumnIndex), look));
             }
             else if (row.Kind == GridRowKind.Group)
             {
@@ -281,7 +288,7 @@ namespace DevExpress.XtraGrid
             else
             {
                 look.Font = view.Appearance.FooterPanel.Font;
-                view.RaiseCustomDrawFooterCell(new FooterCellCustomDrawEventArgs(ShownColumns[e.ColumnIndex], look));
+                view.RaiseCustomDrawFooterCell(new FooterCellCustomDrawEventArgs(ColumnAt(e.ColumnIndex), look));
             }
             if (!look.BackColor.IsEmpty)
                 e.CellStyle.BackColor = look.BackColor;

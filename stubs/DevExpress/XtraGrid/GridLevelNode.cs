@@ -1,5 +1,5 @@
 // Stand-in for DevExpress.XtraGrid.GridLevelNode: a detail level of a master-detail grid, named by
-// the data relation it shows; kept as set (the stand-in grid shows the master level).
+// the data relation it shows, with the view its detail rows open in.
 namespace DevExpress.XtraGrid
 {
     public class GridLevelNode

@@ -1,7 +1,8 @@
 // Stand-in for DevExpress.XtraGrid.Views.Grid.GridView (continued): the rows' values by handle
 // (a handle is the record's index in the view's list), their editing and deleting, and
 // master-detail: a master row opens its level's view (the level's LevelTemplate, one master row
-// open a view) on the child rows its data relation gives.
+// open a view) on the child rows its data relation gives, and the grid that shows the view lays
+// the detail out under that row.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -26,11 +27,19 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public event CellValueChangedEventHandler CellValueChanged;
 
+        /// <summary>The grid that lays this view's rows out: its GridControl, or the grid a detail opened in.</summary>
+        internal GridControl Host { get; set; }
+
+        /// <summary>The handle of the master row whose detail is open, or InvalidRowHandle.</summary>
+        internal int ExpandedRow => expandedRow;
+
+        internal void Collapse() => expandedRow = GridControl.InvalidRowHandle;
+
         /// <summary>The records shown: the grid's list for its main view, a master row's child rows for a detail view.</summary>
-        private IList Records => Shown != null ? Shown.Records : IsDetailView ? detailRecords : null;
+        internal IList Records => Shown != null ? Shown.Records : IsDetailView ? detailRecords : null;
 
         /// <summary>The detail levels under this view's rows.</summary>
-        private List<GridLevelNode> Levels => Shown != null ? Shown.LevelTree.Nodes : level?.Nodes ?? new List<GridLevelNode>();
+        internal List<GridLevelNode> Levels => Shown != null ? Shown.LevelTree.Nodes : level?.Nodes ?? new List<GridLevelNode>();
 
         public int DataRowCount => Records?.Count ?? 0;
 
@@ -82,13 +91,16 @@ namespace DevExpress.XtraGrid.Views.Grid
         {
             GridLevelNode node = Levels.ElementAtOrDefault(relationIndex);
             expandedRow = expanded && Record(rowHandle) is DataRowView ? rowHandle : GridControl.InvalidRowHandle;
-            if (expandedRow == GridControl.InvalidRowHandle || !(node?.LevelTemplate is GridView detail))
-                return;
-            detail.level = node;
-            detail.ParentView = this;
-            detail.SourceRowHandle = rowHandle;
-            detail.detailRecords = ((DataRowView)Record(rowHandle)).CreateChildView(node.RelationName);
-            detail.detailFocus = detail.detailRecords.Count > 0 ? 0 : GridControl.InvalidRowHandle;
+            if (expandedRow != GridControl.InvalidRowHandle && node?.LevelTemplate is GridView detail)
+            {
+                detail.level = node;
+                detail.ParentView = this;
+                detail.SourceRowHandle = rowHandle;
+                detail.detailRecords = ((DataRowView)Record(rowHandle)).CreateChildView(node.RelationName);
+                detail.detailFocus = detail.detailRecords.Count > 0 ? 0 : GridControl.InvalidRowHandle;
+            }
+            if (Host != null && !Host.IsDisposed)
+                Host.LayDetail();
         }
 
         /// <summary>The view open under that master row, or null while the row is not expanded.</summary>

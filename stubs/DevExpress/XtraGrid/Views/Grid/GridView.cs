@@ -73,7 +73,7 @@ namespace DevExpress.XtraGrid.Views.Grid
         }
 
         /// <summary>Writes the shown columns' titles, then every row: a group row's text, a data
-        /// row's values (numbers and dates as such) and the footer summaries.</summary>
+        /// row's values (numbers and dates as such, texts as text) and the footer summaries.</summary>
         public void ExportToXlsx(string filePath)
         {
             GridControl grid = Shown ?? throw new InvalidOperationException("A view que não está numa grade não pode ser exportada.");
@@ -82,7 +82,7 @@ namespace DevExpress.XtraGrid.Views.Grid
                 IXLWorksheet sheet = book.Worksheets.Add("Sheet1");
                 GridColumn[] columns = grid.ShownColumns;
                 for (int c = 0; c < columns.Length; c++)
-                    sheet.Cell(1, c + 1).Value = columns[c].Header;
+                    sheet.Cell(1, c + 1).SetValue(columns[c].Header);
                 sheet.Row(1).Style.Font.Bold = true;
                 int r = 2;
                 foreach (GridRow row in grid.LaidRows)
@@ -95,7 +95,12 @@ namespace DevExpress.XtraGrid.Views.Grid
                     for (int c = 0; c < columns.Length; c++)
                     {
                         object value = row.Kind == GridRowKind.Data ? grid.Value(row, columns[c]) : (object)row.Cell(columns[c]);
-                        if (value != null && !(value is DBNull) && !(row.Kind == GridRowKind.Group && c == 0 && value is string s && s.Length == 0))
+                        if (value is string text)
+                        {
+                            if (!(row.Kind == GridRowKind.Group && c == 0 && text.Length == 0))
+                                sheet.Cell(r, c + 1).SetValue(text);
+                        }
+                        else if (value != null && !(value is DBNull))
                             sheet.Cell(r, c + 1).Value = value;
                     }
                     r++;
