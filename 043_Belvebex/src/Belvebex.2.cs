@@ -285,7 +285,7 @@ namespace Belvebex
 					string str13 = "-s" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34)) + " -p" + ProgramaExecutar + " -e" + BelvebexConecta.Default.CodigoEmpresa + " -f" + BelvebexConecta.Default.CodigoFilial + " -u" + BelvebexConecta.Default.CodigoUsuario;
 					try
 					{
-						string str14 = Application.StartupPath + @"\";
+						string str14 = Application.StartupPath + Path.DirectorySeparatorChar;
 						Process.Start(str14 + str11, str12 + " " + str13);
 					}
 					catch (Exception)

@@ -72,7 +72,7 @@ namespace Belvebex
             try
             {
                 Process p = new Process();
-                p.StartInfo.FileName = Application.StartupPath + "\\RoboBelvebex.exe";
+                p.StartInfo.FileName = System.IO.Path.Combine(Application.StartupPath, "RoboBelvebex.exe");
                 char dblQuote = '"';
                 p.StartInfo.Arguments = "-s" + dblQuote + BelvebexConecta.Default.Sessao + dblQuote + " -u" + BelvebexConecta.Default.CodigoUsuario + " -e" + BelvebexConecta.Default.EmailContato;
                 p.Start();

@@ -128,7 +128,7 @@ public partial class Belvebex {
                 {
                     System.Diagnostics.Process exec_compras = new System.Diagnostics.Process();
 
-                    exec_compras.StartInfo.FileName = Application.StartupPath + "\\BelvebexCompras.exe";
+                    exec_compras.StartInfo.FileName = System.IO.Path.Combine(Application.StartupPath, "BelvebexCompras.exe");
                     char d = '"';
                     // The session is wrapped in double quotes so it can hold spaces as a single
                     // argument. The result has the form -s"<session>" -u<user> -e<company>

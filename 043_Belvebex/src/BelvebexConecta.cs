@@ -811,6 +811,11 @@ namespace Belvebex
             MenusCentroControle.Items.Add(MenuSup[6]);
             Belvebex.Default.BotaoCentroControle.ContextMenuStrip = Belvebex.Default.MenuCentroControleCS;
 
+            // The bars above are never placed on a form: each context menu drops from its button, owned by no bar item.
+            for (int X = 1; X <= 6; X++) {
+                MenuSup[X].DropDown.OwnerItem = null;
+            }
+
             // Must run after the module loop, because AlimentaBelvebex fills the submenu items
             // created there.
             AlimentaBelvebex();

@@ -326,7 +326,7 @@ namespace Belvebex
             try
             {
               // Solução para rodar programas da pasta executáveis
-              String parDir = Application.StartupPath + "\\";
+              String parDir = Application.StartupPath + System.IO.Path.DirectorySeparatorChar;
 
               System.Diagnostics.Process wini = System.Diagnostics.Process.Start(parDir + wsProgramaToExec, wsParamToExec + " " + wsComando);
             }

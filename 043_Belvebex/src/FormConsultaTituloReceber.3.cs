@@ -444,7 +444,7 @@ namespace Belvebex
                             string comando = "-s" + Convert.ToChar(34) + BelvebexConecta.Default.Sessao + Convert.ToChar(34) +
     " -p" + programa + " -e" + CodigoEmpresa + " -f" + BelvebexConecta.Default.CodigoFilial + " -u" + BelvebexConecta.Default.CodigoUsuario + " -x" + tituloContr + " -z" + _filial;
                             
-                            string linha2 = System.Windows.Forms.Application.StartupPath + "\\";
+                            string linha2 = System.Windows.Forms.Application.StartupPath + System.IO.Path.DirectorySeparatorChar;
                             path = linha2 + x;
 
                             try

@@ -309,7 +309,7 @@ namespace Belvebex
 
                 try
                 {
-                    var str_caminho_programa = Application.StartupPath + "\\";
+                    var str_caminho_programa = Application.StartupPath + System.IO.Path.DirectorySeparatorChar;
                     // The executable is looked up next to the application. If the process cannot
                     // start, the user sees a message and loading continues.
                     Process.Start(str_caminho_programa + "webcupom.exe", " " + valores);

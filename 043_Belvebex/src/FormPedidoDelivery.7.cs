@@ -486,7 +486,7 @@ namespace Belvebex
                                 var argumento = "-s" + Convert.ToChar(34) + BelvebexConecta.Default.Sessao + Convert.ToChar(34) + " -p" + ProgramaExecutar + " -e" + _empresa + " -f" + _filialPedido + " -u" + BelvebexConecta.Default.CodigoUsuario;
                                 try
                                 {
-                                    var directory = Application.StartupPath + @"\";
+                                    var directory = Application.StartupPath + System.IO.Path.DirectorySeparatorChar;
                                     System.Diagnostics.Process.Start(directory + @"QuavoVex.exe", " " + argumento);
                                 }
                                 catch

@@ -1031,7 +1031,7 @@ namespace Belvebex
                                     + this.ProgramaExecutar + " -e" + this._empresa + " -f" + this._filialPedido + " -u" + BelvebexConecta.Default.CodigoUsuario;
                                 try
                                 {
-                                    string relat = Application.StartupPath + "\\";
+                                    string relat = Application.StartupPath + System.IO.Path.DirectorySeparatorChar;
                                     // Process.Start returns right away; the screen does not wait
                                     // for the invoicing program.
                                     System.Diagnostics.Process.Start(relat + "QuavoVex.exe", " " + arquivoNome);

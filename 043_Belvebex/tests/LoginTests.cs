@@ -17,9 +17,9 @@ namespace Belvebex.Tests
     [Collection("Belvebex")]
     public class LoginTests
     {
-        private static readonly List<string> Mensagens = new List<string>();
+        internal static readonly List<string> Mensagens = new List<string>();
 
-        private static void Clica(string usuario, string senha)
+        internal static void Clica(string usuario, string senha)
         {
             BelvebexConecta conecta = BelvebexConecta.Default;
             if (!conecta.Created)
@@ -40,7 +40,7 @@ namespace Belvebex.Tests
         }
 
         /// <summary>Runs the action with a timer that closes each message box and keeps its text.</summary>
-        private static void ComMensagens(Action acao)
+        internal static void ComMensagens(Action acao)
         {
             Mensagens.Clear();
             var fechador = new System.Windows.Forms.Timer { Interval = 100 };
@@ -69,15 +69,6 @@ namespace Belvebex.Tests
             }
         }
 
-        private static void Aguarda(Func<bool> condicao)
-        {
-            for (int i = 0; i < 100 && !condicao(); i++)
-            {
-                Application.DoEvents();
-                Thread.Sleep(100);
-            }
-        }
-
         private static string Valor(string sql)
         {
             var classe = new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" };
@@ -91,7 +82,7 @@ namespace Belvebex.Tests
         }
 
         /// <summary>A program of the given type and path that the administrator's profile may start.</summary>
-        private static void Programa(int codigo, int tipo, string path)
+        internal static void Programa(int codigo, int tipo, string path)
         {
             Executa("delete from sist_perfil_programas where programa = " + codigo);
             Executa("delete from sist_programas where codigo = " + codigo);
@@ -154,29 +145,6 @@ namespace Belvebex.Tests
             Assert.Contains(Application.OpenForms.Cast<Form>(), f => f is FormBuscaProgramas);
             Assert.Equal("1", Valor("select to_char(count(*)) from sist_log_acesso where programa = 9991 and login = 'ADMIN' and browser = '.NET'"));
             Assert.Equal("1", Valor("select to_char(count(*)) from sist_ultimos_acessos where programa = 9991 and usuario = 1"));
-        }
-
-        [Fact]
-        public void Type4StartsTheExecutableWithSessionProgramCompanyBranchAndUser()
-        {
-            // The launcher starts the path beside its own executable; the recorder, a script that
-            // writes down its arguments, stands beside this test, so the path climbs from the one
-            // to the other.
-            string pasta = AppDomain.CurrentDomain.BaseDirectory.TrimEnd('/');
-            string registro = Path.Combine(pasta, "registra4.txt");
-            string script = Path.Combine(pasta, "registra4.sh");
-            File.WriteAllText(script, "#!/bin/sh\necho \"$@\" > " + registro + "\n");
-            System.Diagnostics.Process.Start("/bin/chmod", "+x " + script).WaitForExit();
-            File.Delete(registro);
-            string subida = string.Concat(Application.StartupPath.Trim('/').Split('/').Select(p => "../"));
-            Programa(9990, 4, subida + script.TrimStart('/'));
-            Clica("ADMIN", "admin");
-
-            ComMensagens(() => Belvebex.Default.ExecutaPrograma("9990"));
-            Aguarda(() => File.Exists(registro));
-
-            string linha = File.ReadAllText(registro);
-            Assert.Equal("-sBELVEBEX -p9990 -e1 -f1 -u1", linha.Trim());
         }
     }
 }

@@ -57,8 +57,11 @@ Partial Public Class Belvebex
     End Sub
 
     Public Sub toolStripDropDownItem_DropDownClosed(sender As Object, e As EventArgs)
-        ExecutaPrograma(CodigoPrograma)
-        CodigoPrograma = ""
+        ' Runs once the menus have closed, so that the module's menu it shows again is an open menu.
+        BeginInvoke(New MethodInvoker(Sub()
+                                          ExecutaPrograma(CodigoPrograma)
+                                          CodigoPrograma = ""
+                                      End Sub))
     End Sub
 
     Sub AjustaAlturaModulo()

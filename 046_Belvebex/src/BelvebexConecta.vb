@@ -572,6 +572,11 @@ Public Class BelvebexConecta
         menuCentroControle.Items.Add(Tandem(6))
         Belvebex.Default.BotaoCentroControle.ContextMenuStrip = Belvebex.Default.MenuCentroControleCS
 
+        ' The bars above are never placed on a form: each context menu drops from its button, owned by no bar item.
+        For Contador = 1 To 6
+            Tandem(Contador).DropDown.OwnerItem = Nothing
+        Next
+
         ' Must run after the module loop, because it adds programs to the submenus created there.
         AlimentaBelvebex()
 

@@ -393,17 +393,17 @@ namespace QuavoVex
 				// The message object is reused for every note, so old attachments are cleared
 				// first.
 				email.Attachments.Clear();
-				Attachment caminhoNFXML = new Attachment(_pastaNFE + "\\" + nota + "_" + serie + ".xml");
+				Attachment caminhoNFXML = new Attachment(_pastaNFE + nota + "_" + serie + ".xml");
 				email.Attachments.Add(caminhoNFXML);
-				Attachment caminhoNFPDF = new Attachment(_pastaNFE + "\\" + nota + "_" + serie + ".pdf");
+				Attachment caminhoNFPDF = new Attachment(_pastaNFE + nota + "_" + serie + ".pdf");
 				email.Attachments.Add(caminhoNFPDF);
 				if (EnviaBoleto == "Checked") 
 				{					
-					Attachment caminhoBoletoPDF = new Attachment(_pastaNFE + "\\" + nota + "_" + serie + "_BoletoNF .pdf");
+					Attachment caminhoBoletoPDF = new Attachment(_pastaNFE + nota + "_" + serie + "_BoletoNF .pdf");
 					email.Attachments.Add(caminhoBoletoPDF);
 				}
 				// The zip is attached in addition to the loose files, not instead of them.
-				Attachment dadosZip = new Attachment(_pastaNFE + "\\ArquivosZip\\" + nota + "_" + serie + ".zip");
+				Attachment dadosZip = new Attachment(_pastaNFE + "ArquivosZip\\" + nota + "_" + serie + ".zip");
 				email.Attachments.Add(dadosZip);				
 				smtp.Send(email);
 				return true;

@@ -397,7 +397,7 @@ namespace QuavoVex
             String _valor = string.Empty;
             String _valorBoleto = string.Empty;
             bool flag = false;
-            string _caminho = _pastaNFE + "\\";
+            string _caminho = _pastaNFE.TrimEnd('\\');
             int _contador = 0;
             if (!criaPastaArquivosZip())
             {
@@ -445,8 +445,6 @@ namespace QuavoVex
 
                             lbMensagemStatus.Text = "Preparando Arquivos para o E-mail...";
 
-                            // _caminho already ends with a backslash, so the path contains a
-                            // doubled separator; Windows file APIs accept this.
                             if (!File.Exists(_caminho + "\\" + _nota + "_" + _serie + ".pdf"))
                             {
                                 gridEmail.SetData(_contador, 2, "Falha no Envio. É necessária a geração do arquivo PDF desta nota para o envio do E-mail.");

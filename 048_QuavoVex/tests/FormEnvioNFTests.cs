@@ -91,6 +91,41 @@ namespace QuavoVex.Tests
             Assert.Contains(mensagens, m => m.Contains("Falha na Validação do lote"));
         }
 
+        /// <summary>
+        /// Invoices 103 and 104 as the ERP writes them, in coml_nota and coml_nota_itens alone: the
+        /// lot signs them with their customer and item.
+        /// </summary>
+        [Fact]
+        public void GerarNFeLoteSendsTheInvoicesWrittenThroughComlNota()
+        {
+            Reinicia();
+            try
+            {
+                Assert.True(Classe.DBdml("insert into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, nat_operacao, situacao, valor_nota, nfe_autorizada) " +
+                                         "select 1, 1, n, '1', sysdate, 1, '5102', 0, 100, 'N' from (select 103 n from dual union all select 104 from dual) t"));
+                Assert.True(Classe.DBdml("insert into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, qtde, preco_unitario, valor_item, unidade, cfop) " +
+                                         "select 1, 1, n, '1', '1001', 2, 50, 100, 'M2', '5102' from (select 103 n from dual union all select 104 from dual) t"));
+                NoFormulario(form =>
+                {
+                    Texto(form, "txtNFfinal", "104");
+                    Clica(form, "btGerarNFeLote");
+                });
+                Assert.Equal(44, Classe.DBRetornaValor("select chave_nfe from coml_nota where empresa = 1 and filial = 1 and nota_fiscal = 104").Length);
+                string xml = Classe.DBRetornaValor("select xml_protocolo_nfe from coml_nota where empresa = 1 and filial = 1 and nota_fiscal = 103");
+                Assert.Contains("<Signature", xml);
+                Assert.Contains("<CNPJ>11222333000181</CNPJ>", xml);
+                Assert.Contains("<cProd>1001</cProd>", xml);
+                Assert.Contains("<xProd>Piso 60x60</xProd>", xml);
+            }
+            finally
+            {
+                Classe.DBdml("delete from coml_nota_itens where empresa = 1 and filial = 1 and nota_fiscal in (103, 104)");
+                Classe.DBdml("delete from coml_nota where empresa = 1 and filial = 1 and nota_fiscal in (103, 104)");
+                Classe.DBdml("delete from nfe_nota_item where empresa = 1 and filial = 1 and nota_fiscal in (103, 104)");
+                Classe.DBdml("delete from nfe_nota where empresa = 1 and filial = 1 and nota_fiscal in (103, 104)");
+            }
+        }
+
         [Fact]
         public void TestEnvironmentSendsNothingWhenTheUserSaysNo()
         {
@@ -147,25 +182,13 @@ namespace QuavoVex.Tests
             Assert.Contains(mensagens, m => m.StartsWith("DANFE da NF-e " + chave + " (DPEC 9"));
         }
     
-        /// <summary>
-        /// The sender names one file of the folder with one, two or three backslashes (all one
-        /// file on Windows, three under Mono): the names it reads are linked to those it writes
-        /// (hard links where the zip reads them, as it takes a symbolic link's own size).
-        /// </summary>
-        private static void Liga(string nome, string alvo, bool simbolico = false)
-        {
-            File.Delete(nome);
-            System.Diagnostics.Process.Start(new System.Diagnostics.ProcessStartInfo("/bin/ln", (simbolico ? "-s '" : "'") + alvo + "' '" + nome + "'") { UseShellExecute = false }).WaitForExit();
-        }
-
+        /// <summary>The DANFE's PDF is the one Gerar PDF has the report runtime write; the XML the one the XML export writes.</summary>
         [Fact]
         public void EnviarEmailZipsTheNoteAndMailsItToTheCustomer()
         {
             Autoriza();
             string pasta = @"c:\Belvebex\NFe\";
-            File.WriteAllText(pasta + @"\\101_1.pdf", "%PDF-1.4 DANFE 101");
-            Liga(pasta + @"\101_1.pdf", pasta + @"\\101_1.pdf");
-            Liga(pasta + @"\ArquivosZip\101_1.zip", pasta + @"\\ArquivosZip\101_1.zip", true);
+            File.Delete(pasta + "101_1.pdf");
             string caixa = "/tmp/belvebex-mail/new";
             var antes = Directory.GetFiles(caixa);
             Assert.True(Classe.DBdml("update sist_chat_contatos set senha_email = 'admin' where contato = 'admin@localhost'"));
@@ -180,8 +203,7 @@ namespace QuavoVex.Tests
                     aberto = form;
                     CarregaAutorizadas(form);
                     Clica(form, "btXMLDanfe");
-                    Liga(pasta + @"\\101_1.xml", pasta + "101_1.xml");
-                    Liga(pasta + @"\101_1.xml", pasta + "101_1.xml");
+                    Clica(form, "btGerarPDFlote");
                     Clica(form, "btEnviarEmail");
                     var resumo = (C1.Win.C1FlexGrid.C1FlexGrid)Le(form, "gridEmail");
                     Assert.Equal("E-mail enviado com Sucesso!", resumo.GetData(1, 2));
@@ -203,6 +225,8 @@ namespace QuavoVex.Tests
             string mensagem = Directory.GetFiles(caixa).Except(antes).Select(File.ReadAllText).Single(m => m.Contains("Subject: NFe 101_1"));
             Assert.Contains("cliente@example.com", mensagem);
             Assert.Contains("101_1.zip", mensagem);
+            Assert.Contains(Convert.ToBase64String(File.ReadAllBytes(pasta + "101_1.pdf")), mensagem.Replace("\r\n", "").Replace("\n", ""));
+            Assert.Contains("p_nota_fiscal=101", File.ReadAllText(pasta + "101_1.pdf"));
             Assert.NotEqual("", Classe.DBRetornaValor("select envio_email from coml_nota where nota_fiscal = 101"));
             // The summary the user saved.
             Assert.Contains("Conteúdo da Grade de Resumo Salvo com Sucesso!", mensagens);

@@ -3,7 +3,8 @@
 // them in each API's reply shape:
 //   /[version-test/]api/1.1/obj/<type>/[id]  the "Sales" data API: GET with ?constraints=[{key,
 //        constraint_type "equals", value}] -> {response:{cursor,results,remaining,count}}; GET id ->
-//        {response:record}; POST -> {status,id} (the record gets _id); PATCH id merges; DELETE id.
+//        {response:record}; POST -> {status,id} (the record gets _id); PATCH id merges; DELETE id;
+//        a field sent empty ("" or null) is dropped, as the service leaves empty fields out.
 //   /bling/Api/v2/pedido/<numero>/json/ and /bling/Api/v2/pedidos/json/?filters=dataEmissao[d TO d]
 //        -> {retorno:{pedidos:[{pedido}]}}; POST /bling/Api/v2/pedido/ adds an order.
 //   /monetizze/transactions -> {status,dados,recordCount,pages}; POST adds a sale.
@@ -135,6 +136,12 @@ namespace SalesApi
             {
                 Envia(contexto.Response, 404, new JObject { ["status"] = "NOT_FOUND" });
                 return;
+            }
+            // As the service, an empty field is not kept: it is left out of what the reads answer.
+            foreach (JProperty vazio in registro?.Properties().Where(p => Texto(p.Value) == "").ToList() ?? new List<JProperty>())
+            {
+                registro.Remove(vazio.Name);
+                achado?.Remove(vazio.Name);
             }
             switch (metodo)
             {

@@ -266,7 +266,7 @@ namespace Belvebex.View
                         " -u" + BelvebexConecta.Default.CodigoUsuario;
                     try
                     {
-                        string pasta = Application.StartupPath + "\\";
+                        string pasta = Application.StartupPath + System.IO.Path.DirectorySeparatorChar;
                         // The executable is resolved relative to the application folder, not the
                         // system path.
                         Process.Start(pasta + executavel, parametros + " " + argumentos);

@@ -92,13 +92,39 @@ namespace Belvebex.Vendas.Tests
         }
 
         [Fact]
+        public void PedidoOnlineFaturadoVoltaComSuaNotaEOCanceladoComoCancelado()
+        {
+            // Two online orders the ERP took in as orders 9701 (invoiced by note 9701) and 9702 (cancelled).
+            foreach (string codigo in new[] { "W1", "W2" })
+                servidor.Colecao("sales/pedido").Add(JObject.FromObject(new { _id = "id" + codigo, codigo, docto_empresa = Cnpj, status = 4, tipo = "P" }));
+            classe.DBdml("delete from coml_pedido_online where pedido in (9701, 9702)");
+            classe.DBdml("delete from coml_nota where nota_fiscal = 9701");
+            Assert.True(classe.DBdml("insert into coml_pedido_online (empresa, pedido, pedido_cliente, pedido_erp, filial_pedido, situacao) values (1, 9701, 'W1', 9701, 1, 1)"), classe.DBErro);
+            Assert.True(classe.DBdml("insert into coml_pedido_online (empresa, pedido, pedido_cliente, pedido_erp, filial_pedido, situacao) values (1, 9702, 'W2', 9702, 1, 1)"), classe.DBErro);
+            Assert.True(classe.DBdml("insert into coml_pedido (empresa, filial, pedido, situacao) values (1, 1, 9701, 2)"), classe.DBErro);
+            Assert.True(classe.DBdml("insert into coml_pedido (empresa, filial, pedido, situacao) values (1, 1, 9702, 1)"), classe.DBErro);
+            Assert.True(classe.DBdml("insert into coml_nota (empresa, filial, nota_fiscal, serie, pedido, filial_pedido, situacao, emissao) values (1, 1, 9701, '1', 9701, 1, 0, to_date('10/05/2024', 'dd/mm/yyyy'))"), classe.DBErro);
+
+            // Two runs of the timer: the second finds the company's products the first sent.
+            sales.envia_pedidos_online(Cnpj);
+            sales.envia_pedidos_online(Cnpj);
+
+            JObject faturado = servidor.Colecao("sales/pedido").Single(p => (string)p["codigo"] == "W1");
+            JObject cancelado = servidor.Colecao("sales/pedido").Single(p => (string)p["codigo"] == "W2");
+            Assert.Equal("Faturado|Faturado|9701|9701|2", string.Join("|", new[] { "situacao", "situacao_belvebex", "pedido_belvebex", "nota_fiscal", "status" }.Select(c => (string)faturado[c])));
+            Assert.Equal(new DateTimeOffset(2024, 5, 10, 0, 0, 0, TimeSpan.FromHours(-3)), (DateTimeOffset)faturado["faturamento"]);
+            Assert.Equal("Cancelado|Cancelado|1", (string)cancelado["situacao"] + "|" + (string)cancelado["situacao_belvebex"] + "|" + (string)cancelado["status"]);
+            classe.DBdml("delete from coml_nota where nota_fiscal = 9701");
+        }
+
+        [Fact]
         public void PedidoDoBlingDeHojeEGravadoComClienteNovoEItens()
         {
             servidor.Colecao("bling/pedido").Add(JObject.FromObject(new
             {
                 numero = "501", numeroPedidoLoja = "9001", data = DateTime.Today, situacao = "Em Aberto", desconto = "0",
                 observacoes = "entregar", valorfrete = "1000", totalprodutos = "2000", totalvenda = "2000",
-                cliente = new { nome = "Maria Bling", cnpj = "529.982.247-25", endereco = "Rua A", numero = "10", bairro = "Centro", cep = "80000000", cidade = "Curitiba", uf = "PR", email = "m@x", celular = "4199" },
+                cliente = new { nome = "Maria Bling", cnpj = "390.533.447-05", endereco = "Rua A", numero = "10", bairro = "Centro", cep = "80000000", cidade = "Curitiba", uf = "PR", email = "m@x", celular = "4199" },
                 transporte = new { cnpj = "", tipo_frete = "R" },
                 itens = new[] { new { item = new { codigo = "P9", descricao = "Caneca", descricaoDetalhada = "", quantidade = "2", valorunidade = "10" } } }
             }));
@@ -107,7 +133,7 @@ namespace Belvebex.Vendas.Tests
 
             sales.buscar_pedidos_bling();
 
-            Assert.Equal("Maria Bling|52998224725|20", classe.DBRetornaValor(
+            Assert.Equal("Maria Bling|39053344705|20", classe.DBRetornaValor(
                 "select c.nome || '|' || c.cpf_cnpj || '|' || to_char(p.valor) from coml_pedido p, sist_correntista c where p.pedido = 501 and c.codigo = p.cliente"));
             Assert.Equal("P9|2|20", classe.DBRetornaValor("select produto || '|' || to_char(qtde) || '|' || to_char(valor_item) from coml_pedido_itens where pedido = 501"));
         }
