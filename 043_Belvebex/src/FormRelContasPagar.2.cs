@@ -61,7 +61,7 @@ namespace Belvebex
             Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", strSql);
             // SelectedValue can only pick -1 after the list has been filled, so each fill must
             // come before its selection.
-            cbFilial.SelectedValue = -1;
+            cbFilial.SelectedValue = -1M;
 
              strSql = "select codigo, descricao||' ('||codigo||')' nome " +
                      " from coml_condicoes_pagto " +
@@ -70,7 +70,7 @@ namespace Belvebex
                      " select -1 codigo, 'Todas as formas de pagamento' nome from dual " +
                      " order by 2";
             Belvebex.Default.PreencherCbo(cbCondPagto, "codigo", "nome", strSql);
-            cbCondPagto.SelectedValue = -1;
+            cbCondPagto.SelectedValue = -1M;
 
              strSql = "select a.codigo, " +
                      " f_sist_retorna_cidade(codigo) nome" +
@@ -79,7 +79,7 @@ namespace Belvebex
                      " select -1 codigo, 'Todas as cidades' nome from dual " +
                      " order by 2";
             Belvebex.Default.PreencherCbo(cbCidade, "codigo", "nome", strSql);
-            cbCidade.SelectedValue = -1;
+            cbCidade.SelectedValue = -1M;
 
             strSql = "select b.codigo, " +
                 " b.sigla||' '||b.descricao nome" +
@@ -88,7 +88,7 @@ namespace Belvebex
                 " select -1 codigo, 'Todas as moedas' nome from dual " +
                 " order by 2";
             Belvebex.Default.PreencherCbo(cbMoeda, "codigo", "nome", strSql);
-            cbMoeda.SelectedValue = -1;
+            cbMoeda.SelectedValue = -1M;
 
             // Only suppliers whose baixa is null are listed. When there is no trade name, the
             // legal name is shown instead.
@@ -99,7 +99,7 @@ namespace Belvebex
                       " select -1 codigo, 'Todos os fornecedores' nome from dual " +
                       " order by 2";
             Belvebex.Default.PreencherCbo(cbCliente, "codigo", "nome", strSql);
-            cbCliente.SelectedValue = -1;
+            cbCliente.SelectedValue = -1M;
 
             strSql = "select codigo, descricao " +
                      " from sist_grupo_empresa " +
@@ -115,7 +115,7 @@ namespace Belvebex
                      " union all select -1 codigo, 'Todas as cobranças' nome from dual " +
                      " order by 2";
             Belvebex.Default.PreencherCbo(cbCobranca, "codigo", "nome", strSql);
-            cbCobranca.SelectedValue = -1;
+            cbCobranca.SelectedValue = -1M;
 
             strSql = "select codigo, nome from cont_conta_banco " +
                      " where data_inativo is null " +
@@ -125,7 +125,7 @@ namespace Belvebex
                      " select -1 codigo, 'Todas as contas' nome from dual " +
                      " order by 2";
             Belvebex.Default.PreencherCbo(cbContaBanco, "codigo", "nome", strSql);
-            cbContaBanco.SelectedValue = -1;
+            cbContaBanco.SelectedValue = -1M;
 
             // The option text reuses "Todas as contas", the same wording as in the bank account
             // list.
@@ -134,7 +134,7 @@ namespace Belvebex
                      " union all  select -1 codigo, 'Todas as contas' titulo from dual " +
                      " order by 2";
             Belvebex.Default.PreencherCbo(cbContaReceita, "codigo", "titulo", strSql);
-            cbContaReceita.SelectedValue = -1;
+            cbContaReceita.SelectedValue = -1M;
 
             // Parameter 362 is read for the current company and branch. Whatever text comes back,
             // even empty, is shown as the interest rate.

@@ -325,59 +325,59 @@ namespace Belvebex
             Belvebex.Default.PreencherCbo(cbFilial, "codigo_empresa", "nome_empresa", SQL);
             // Each list adds a -1 row that means "all", and that row is selected by default. Code
             // that reads these filters must treat -1 as "no filter", not as a real code.
-            cbFilial.SelectedValue = -1;
+            cbFilial.SelectedValue = -1M;
 
             // Only representatives with no baixa are listed. Customers are filtered the same way
             // further down.
             SQL = @"select b.codigo,  b.nome||' ('||decode(b.nome_fantasia,null,b.nome, b.nome_fantasia)||' - '||b.codigo||')' nome from v_coml_repres b  where b.baixa is null  union all  select -1 codigo, 'Todos os representantes' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbRepres, "codigo", "nome", SQL);
-            cbRepres.SelectedValue = -1;
+            cbRepres.SelectedValue = -1M;
 
             SQL = "select codigo, descricao||' ('||codigo||')' nome  from coml_condicoes_pagto  where empresa = " + _empresa + " union all  select -1 codigo, 'Todas as formas de pagamento' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbCondPagto, "codigo", "nome", SQL);
-            cbCondPagto.SelectedValue = -1;
+            cbCondPagto.SelectedValue = -1M;
 
             // The city name comes from a database function per code. Sorting by column 2 sorts by
             // that returned name.
             SQL = @"select a.codigo,  f_sist_retorna_cidade(codigo) nome from sist_cidade a  union all  select -1 codigo, 'Todas as cidades' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbCidade, "codigo", "nome", SQL);
-            cbCidade.SelectedValue = -1;
+            cbCidade.SelectedValue = -1M;
 
 
             SQL = @"select b.codigo,  b.sigla||' '||b.descricao nome from sist_moeda b  union all  select -1 codigo, 'Todas as moedas' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbMoeda, "codigo", "nome", SQL);
-            cbMoeda.SelectedValue = -1;
+            cbMoeda.SelectedValue = -1M;
 
 
             SQL = @" select codigo, nome||' ('||decode(nome_fantasia,null,nome,nome_fantasia)||' - '||codigo||')' nome  from v_coml_cliente  where baixa is null  union all  select -1 codigo, 'Todos os clientes' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbCliente, "codigo", "nome", SQL);
-            cbCliente.SelectedValue = -1;
+            cbCliente.SelectedValue = -1M;
 
             // The all-option row here has no alias on its code column. The union takes its column
             // names from the first select, so the "codigo" name still binds.
             SQL = "select codigo, descricao  from sist_grupo_empresa  where empresa = " + _empresa + " and filial = " + _filial + " union all  select -1, 'Todos' descricao from dual  order by 2 ";
             Belvebex.Default.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", SQL);
-            cbGrupoEmpresas.SelectedValue = -1;
+            cbGrupoEmpresas.SelectedValue = -1M;
 
             SQL = "select codigo, nome from crec_cobranca  union all select -1 codigo, 'Todas as cobranças' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbCobranca, "codigo", "nome", SQL);
-            cbCobranca.SelectedValue = -1;
+            cbCobranca.SelectedValue = -1M;
 
             // Only bank accounts with no inactive date for the current company and branch are
             // listed.
             SQL = "select codigo, nome from cont_conta_banco  where data_inativo is null  and empresa = " + _empresa + " and filial = " + _filial + " union all  select -1 codigo, 'Todas as contas' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbContaBanco, "codigo", "nome", SQL);
-            cbContaBanco.SelectedValue = -1;
+            cbContaBanco.SelectedValue = -1M;
 
             // Accounts are filtered by company only, not by branch. Sorting on the "code - title"
             // text orders them by code as text, not as a number.
             SQL = "select codigo, codigo||' - '||titulo titulo from cust_plano_contas  where empresa = " + _empresa + " union all  select -1 codigo, 'Todas as contas' titulo from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbContaReceita, "codigo", "titulo", SQL);
-            cbContaReceita.SelectedValue = -1;
+            cbContaReceita.SelectedValue = -1M;
 
             SQL = @" select codigo, descricao nome  from sist_grupo_economico  union all  select -1 codigo, 'Todos os Grupos Econômicos' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbGrupoEconomico, "codigo", "nome", SQL);
-            cbGrupoEconomico.SelectedValue = -1;
+            cbGrupoEconomico.SelectedValue = -1M;
 
 
             // Interest rate default comes from company parameter 362 for this company and branch.

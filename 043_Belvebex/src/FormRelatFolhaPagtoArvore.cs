@@ -109,7 +109,7 @@ namespace Belvebex
             sql = " select 1 codigo, 'Mensal' nome  from dual  union all  select 2 codigo, 'Agrupado' nome from dual  order by 2";
             Belvebex.Default.PreencherCbo(cbTipoRel, "codigo", "nome", sql);
             // Starts in the grouped view (2); 1 selects the monthly view.
-            cbTipoRel.SelectedValue = 2;
+            cbTipoRel.SelectedValue = 2M;
 
             GuiaFolha.Select();
         }

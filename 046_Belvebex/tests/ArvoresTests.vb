@@ -30,8 +30,8 @@ Public Class ArvoresTests
                     Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
                     Dim grade As C1FlexGrid = Campo(Of C1FlexGrid)(tela, "fg")
                     ' Representative, month, client and note levels, each with its quantity, sale and note values and share.
-                    Assert.Equal({"Total Geral|3|300|310|100", "Representante: Supervisor Teste Fone: -|1|200|200|66,6666666666666", _
-                                  "Representante: Vendedor Teste Fone: -|2|100|110|33,3333333333333"}, Linhas(grade, 1, 9, 10, 11, 12))
+                    Assert.Equal({"Total Geral|3|300|310|100", "Representante: Supervisor Teste Fone: 41-3333-0050|1|200|200|66,6666666666666", _
+                                  "Representante: Vendedor Teste Fone: 41-3333-0040|2|100|110|33,3333333333333"}, Linhas(grade, 1, 9, 10, 11, 12))
                     For i As Integer = 1 To 4
                         Clica(tela, "bt_expandir_Click")
                     Next

@@ -126,8 +126,9 @@ Public Class EstoqueTests
                    Campo(Of C1.Win.C1Input.C1TextBox)(tela, "TxtObs").Text = "ENTRADA 046"
                    Assert.Contains("Movimentação efetuada com sucesso", Chama(tela, "btGravar_Click", DialogResult.Yes, {tela, EventArgs.Empty}))
                    Assert.Empty(movto.Rows)
-                   ' Closing validates the grid's current row, which the C1 stand-in can't move past the last.
-                   tela.Dispose()
+                   ' Closing validates the emptied grid, moving its row past the last; the program stays.
+                   Assert.Empty(Mensagens(Sub() tela.Close()))
+                   Assert.NotNull(Aberto("Belvebex"))
                End Sub)
         Assert.Equal({antes(0) + 5, antes(1) + 5}, EstoqueDaMassa())
     End Sub
@@ -150,7 +151,9 @@ Public Class EstoqueTests
                    Assert.Equal("Falta informar a operação do estoque", semOperacao.GetColumnError(3))
                    semOperacao.Delete()
                    Assert.Contains("Movimentação efetuada com sucesso", Chama(tela, "btGravar_Click", DialogResult.Yes, {tela, EventArgs.Empty}))
-                   tela.Dispose()
+                   Assert.Empty(movto.Rows)
+                   Assert.Empty(Mensagens(Sub() tela.Close()))
+                   Assert.NotNull(Aberto("Belvebex"))
                End Sub)
         Assert.Equal({antes(0) + 7, antes(1) + 7}, EstoqueDaMassa())
         Assert.Equal("S|5|AJ46", Valor("select tipo_movto || '|' || to_char(qtde) || '|' || documento from esto_entrada_saida where empresa = 1 and filial = 1 and seq_entrada_saida = (select max(seq_entrada_saida) from esto_entrada_saida where empresa = 1 and filial = 1 and produto = 'E46MV')"))

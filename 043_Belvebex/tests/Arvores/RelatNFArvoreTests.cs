@@ -22,7 +22,7 @@ namespace Belvebex.Arvores.Tests
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
             var grade = Tela.Campo<C1FlexGrid>(tela, "fg");
             // Representative, month, client and note levels, each with its quantities, sale and note values and share.
-            Assert.Equal(new[] { "Total Geral|3|300|310|100", "Representante: Supervisor Teste Fone: -|1|200|200|66,6666666666666", "Representante: Vendedor Teste Fone: -|2|100|110|33,3333333333333" },
+            Assert.Equal(new[] { "Total Geral|3|300|310|100", "Representante: Supervisor Teste Fone: 41-3333-0050|1|200|200|66,6666666666666", "Representante: Vendedor Teste Fone: 41-3333-0040|2|100|110|33,3333333333333" },
                 RelatFolhaPagtoTests.Linhas(grade, 1, 9, 11, 12, 13));
             for (int i = 0; i < 4; i++)
                 Tela.Clica(tela, "bt_expandir_Click");

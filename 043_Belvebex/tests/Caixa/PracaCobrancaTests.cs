@@ -1,32 +1,58 @@
-using System.Data;
 using System.Linq;
+using System.Windows.Forms;
 using Belvebex.Estoque.Tests;
+using C1.Win.C1TrueDBGrid;
 using Xunit;
 
 namespace Belvebex.Caixa.Tests
 {
-    /// <summary>The bank collection places (program 4616): a place added and one moved to another postcode, saved.</summary>
+    /// <summary>The bank collection places (program 4616): a place moved to another postcode and one added, typed in the grid and saved.</summary>
     [Collection("Belvebex")]
     public class PracaCobrancaTests
     {
         internal static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
 
-        [Fact]
-        public void SavesNewAndChangedPlaces()
+        /// <summary>Clicks a cell of the grid, as the mouse does.</summary>
+        private static void Clica(DataGridView grade, int linha, string campo)
         {
-            Tela.Executa("delete from cont_banco_praca_cobranca where banco in (901, 902)");
+            grade.Focus();
+            int coluna = grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, System.StringComparison.OrdinalIgnoreCase)).Index;
+            grade.CurrentCell = grade[coluna, linha];
+            Tela.Chama(grade, "OnCellClick", new DataGridViewCellEventArgs(coluna, linha));
+        }
+
+        /// <summary>Clicks a cell of the grid and types the text into it.</summary>
+        private static void Digita(DataGridView grade, int linha, string campo, string texto)
+        {
+            Clica(grade, linha, campo);
+            grade.BeginEdit(true);
+            grade.EditingControl.Text = texto;
+        }
+
+        [Fact]
+        public void SavesThePlacesTypedInTheGrid()
+        {
+            Tela.Executa("delete from cont_banco_praca_cobranca where banco = 901 or (banco = 756 and cep = 1310100)");
             Tela.Executa("insert into cont_banco_praca_cobranca (banco, cep) values (901, 89000000)");
             var tela = Tela.Abre<FormPracaCobranca>("4616");
-            DataTable pracas = Tela.Campo<DataSet>(tela, "ds").Tables["CONT_BANCO_PRACA_COBRANCA"];
-            pracas.Rows.Cast<DataRow>().Single(r => r["banco"].ToString() == "901")["cep"] = 89010000;
-            DataRow nova = pracas.NewRow();
-            nova["banco"] = 902;
-            nova["cep"] = 1310100;
-            pracas.Rows.Add(nova);
-            Tela.Clica(tela, "BtGravarPracaCobranca_Click");
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridPracaCobranca");
+            int existente = grade.Rows.Cast<DataGridViewRow>().Single(r => r.Cells[0].Value?.ToString() == "901").Index;
+            Digita(grade, existente, "cep", "89010000");
+
+            // The new row's bank list opens under the cell, which keeps the focus: the code is typed there.
+            Clica(grade, grade.Rows.Count - 1, "banco");
+            Assert.True(Tela.Campo<C1TrueDBDropdown>(tela, "ComboBanco").Visible);
+            Assert.True(grade.ContainsFocus);
+            Digita(grade, grade.CurrentCell.RowIndex, "banco", "756");
+            Digita(grade, grade.CurrentCell.RowIndex, "cep", "1310100");
+
+            // The user clicks Gravar at once: the focus leaves the grid for the button.
+            Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
+            gravar.Focus();
+            Tela.Responde(gravar.PerformClick);
             Assert.Equal(new[] { "Cadastro salvo com sucesso" }, Tela.Mensagens);
             Assert.Equal("89010000", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 901"));
-            Assert.Equal("1310100", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 902"));
+            Assert.Equal("1310100", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 756 and cep = 1310100"));
             tela.Close();
         }
     }

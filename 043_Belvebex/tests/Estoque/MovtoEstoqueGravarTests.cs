@@ -1,5 +1,6 @@
 using System;
 using System.Data;
+using System.Linq;
 using System.Windows.Forms;
 using C1.Win.C1TrueDBGrid;
 using Xunit;
@@ -20,28 +21,65 @@ namespace Belvebex.Estoque.Tests
         private static decimal Numero(string expressao, string resto) =>
             decimal.Parse(Valor("select nvl(" + expressao + ", 0)||'' " + resto), System.Globalization.CultureInfo.InvariantCulture);
 
-        /// <summary>Types a row as the user does: product, stock and location, then operation, quantity and lot.</summary>
-        private static DataRow Digita(Form tela, int operacao, decimal qtde)
+        /// <summary>Clicks a cell of the grid, as the mouse does.</summary>
+        private static void Clica(DataGridView grade, int linha, string campo)
         {
-            DataTable movto = Tela.Campo<DataSet>(tela, "ds").Tables["Movto"];
-            DataRow linha = movto.Rows.Add("E43MV", 1, "43", operacao, 0, 0, qtde, null, "AJ43", "L43MV", DateTime.Today, DateTime.Today.AddYears(1));
-            Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridMovtoEstoque").Row = movto.Rows.IndexOf(linha);
-            Tela.Responde(() => Tela.Chama(tela, "VerificaQtdeEstoque"));
-            return linha;
+            grade.Focus();
+            int coluna = grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase)).Index;
+            grade.CurrentCell = grade[coluna, linha];
+            Tela.Chama(grade, "OnCellClick", new DataGridViewCellEventArgs(coluna, linha));
+        }
+
+        /// <summary>Clicks a cell and picks a row of the list it opens by a double click.</summary>
+        private static void Escolhe(Form tela, DataGridView grade, int linha, string campo, string lista, string codigo)
+        {
+            Clica(grade, linha, campo);
+            DataGridView itens = Tela.Campo<C1TrueDBDropdown>(tela, lista);
+            Assert.True(itens.Visible);
+            int escolha = itens.Rows.Cast<DataGridViewRow>().Single(r => Convert.ToString(r.Cells[0].Value) == codigo).Index;
+            itens.CurrentCell = itens[0, escolha];
+            Tela.Chama(itens, "OnCellDoubleClick", new DataGridViewCellEventArgs(0, escolha));
+        }
+
+        /// <summary>Clicks a cell and types the text into it.</summary>
+        private static void Digita(DataGridView grade, int linha, string campo, string texto)
+        {
+            Clica(grade, linha, campo);
+            grade.BeginEdit(true);
+            grade.EditingControl.Text = texto;
+        }
+
+        /// <summary>Enters a row as the user does: product, stock, location and operation from their
+        /// lists (the operation where given), then quantity and document typed (parameter 920 hides
+        /// the lot columns); no message comes up on the way.</summary>
+        private static void Lanca(Form tela, string operacao, string qtde)
+        {
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridMovtoEstoque");
+            int linha = grade.Rows.Count - 1;
+            Tela.Responde(() =>
+            {
+                Escolhe(tela, grade, linha, "codigo", "ComboProduto", "E43MV");
+                Escolhe(tela, grade, linha, "tipo_estoque", "ComboEstoque", "1");
+                Escolhe(tela, grade, linha, "local_estoque", "ComboLocalEstoque", "43");
+                if (operacao != null)
+                    Escolhe(tela, grade, linha, "operacao", "ComboOperacao", operacao);
+                Digita(grade, linha, "qtde", qtde);
+                Digita(grade, linha, "docto", "AJ43");
+            });
+            Assert.Empty(Tela.Mensagens);
         }
 
         [Fact]
-        public void SavePostsEachRowToTheStockTheLotAndTheLedger()
+        public void SavePostsEachRowToTheStockAndTheLedger()
         {
             const string doProduto = "where empresa = 1 and filial = 1 and produto = 'E43MV'";
             decimal estoque = Numero("sum(qtde)", "from esto_estoque " + doProduto + " and estoque = 1");
             decimal pilha = Numero("sum(qtde)", "from esto_produto_pilha " + doProduto + " and pilha = 43");
-            decimal lote = Numero("sum(qtde)", "from esto_lote " + doProduto + " and lote = 'L43MV'");
 
             FormMovtoEstoque tela = Tela.Abre<FormMovtoEstoque>("9861");
             Tela.Campo<C1.Win.C1Input.C1TextBox>(tela, "TxtObs").Text = "AJUSTE DE INVENTÁRIO";
-            Digita(tela, 43, 12);
-            Digita(tela, 44, 5);
+            Lanca(tela, "43", "12");
+            Lanca(tela, "44", "5");
             Tela.Sim = true;
             try
             {
@@ -56,28 +94,28 @@ namespace Belvebex.Estoque.Tests
             Assert.Equal(0, Tela.Campo<DataSet>(tela, "ds").Tables["Movto"].Rows.Count);
             Assert.Equal(estoque + 7, Numero("sum(qtde)", "from esto_estoque " + doProduto + " and estoque = 1"));
             Assert.Equal(pilha + 7, Numero("sum(qtde)", "from esto_produto_pilha " + doProduto + " and pilha = 43"));
-            Assert.Equal(lote + 7, Numero("sum(qtde)", "from esto_lote " + doProduto + " and lote = 'L43MV'"));
             // The ledger's last row is the exit (operation 44 is of type S), its balance after both rows.
             string ultima = "from esto_entrada_saida " + doProduto + " and seq_entrada_saida = (select max(seq_entrada_saida) from esto_entrada_saida " + doProduto + ")";
             Assert.Equal(estoque + 7, Numero("qtde_saldo", ultima));
-            Assert.Equal("S|5.0000|AJ43|AJUSTE DE INVENTÁRIO|L43MV", Valor("select tipo_movto||'|'||qtde_saida||'|'||documento||'|'||obs||'|'||lote_fabricacao " + ultima));
-            // Closing validates the grid's current row, which the C1 stand-in reads as null once
-            // the grid is empty; the screen is let go without that check.
-            tela.Dispose();
+            Assert.Equal("S|5.0000|AJ43|AJUSTE DE INVENTÁRIO", Valor("select tipo_movto||'|'||qtde_saida||'|'||documento||'|'||obs " + ultima));
+            // Closing validates the emptied grid's row.
+            Tela.Responde(tela.Close);
+            Assert.Empty(Tela.Mensagens);
+            Assert.True(tela.IsDisposed);
         }
 
         [Fact]
         public void SaveRefusesARowWithoutItsOperation()
         {
             FormMovtoEstoque tela = Tela.Abre<FormMovtoEstoque>("9861");
-            DataRow linha = Digita(tela, 43, 3);
-            linha["operacao"] = DBNull.Value;
+            Lanca(tela, null, "3");
+            DataRow linha = Tela.Campo<DataSet>(tela, "ds").Tables["Movto"].Rows[0];
 
             Tela.Clica(tela, "btGravar_Click");
 
             Assert.Contains("Houve erros na validação. Favor corrigir antes de gravar", Tela.Mensagens);
             Assert.Equal("Falta informar a operação do estoque", linha.GetColumnError(3));
-            tela.Dispose();
+            Tela.Responde(tela.Close);
         }
     }
 }

@@ -17,11 +17,6 @@ namespace Belvebex.Relatorios.Tests
         {
             T tela = Tela.Abre<T>(programa);
             Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens.Select(x => x.Split(new[] { "   at" }, StringSplitOptions.None)[0])));
-            // The user picks the "all" entry (-1) of each list: the form's own -1 (an Int32) does not
-            // match the lists' decimal codes under Mono.
-            foreach (var campo in typeof(T).GetFields(System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).Where(f => f.FieldType == typeof(ComboBox)))
-                if (campo.Name.StartsWith("cb"))
-                    ((ComboBox)campo.GetValue(tela)).SelectedValue = -1m;
             Tela.Campo<DateTimePicker>(tela, "data_inicial").Value = new DateTime(2031, 3, 1);
             Tela.Campo<DateTimePicker>(tela, "data_final").Value = new DateTime(2031, 4, 30);
             var pagina = Tela.Campo<C1DockingTabPage>(tela, guia);

@@ -36,7 +36,10 @@ namespace Belvebex.Relatorios.Tests
             Campo("p_obs").Text = "urgente";
             ((CheckedListBox)Campo("p_tipo_fornecedor")).SetItemChecked(0, true);
             ((C1.Win.C1List.C1Combo)Campo("p_exporta_relatorio")).SelectedValue = "1";
-            Tela.Clica(tela, "bt_gerar_Click");
+            // The button lies within the window, where the user clicks it.
+            var gerar = (Button)Campo("bt_gerar");
+            Assert.True(tela.ClientRectangle.Contains(tela.RectangleToClient(gerar.RectangleToScreen(gerar.ClientRectangle))), gerar.Bounds.ToString());
+            Tela.Responde(gerar.PerformClick);
             Assert.StartsWith("Gerando o relatório ", Tela.Mensagens.Single());
 
             string linha = "";

@@ -31,10 +31,13 @@ namespace C1.Win.C1InputPanel
             set => Control.Enabled = value;
         }
 
+        private bool visible = true;
+
+        /// <summary>Whether the item shows when its panel does.</summary>
         public bool Visible
         {
-            get => Control.Visible;
-            set => Control.Visible = value;
+            get => visible;
+            set => Control.Visible = visible = value;
         }
 
         public int Width
@@ -58,6 +61,7 @@ namespace C1.Win.C1InputPanel
         /// <summary>The tip of the item, kept as set.</summary>
         public string ToolTipText { get; set; }
 
-        public BreakType Break { get; set; }
+        /// <summary>Whether the item ends its row (by default it does).</summary>
+        public BreakType Break { get; set; } = BreakType.Row;
     }
 }

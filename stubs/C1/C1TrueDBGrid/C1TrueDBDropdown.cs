@@ -1,7 +1,8 @@
 // Stand-in for C1.Win.C1TrueDBGrid.C1TrueDBDropdown: the list a grid column drops down, a grid
 // of its own that is hidden until shown. A cell of that column shows the display text of the row
 // whose value it holds; a click on the cell shows the list under it, and a double click or Enter
-// on a row puts that row's value in the cell.
+// on a row puts that row's value in the cell, as the user's update of the cell. The list takes no
+// focus: the grid keeps it, and its edit, while the list is open.
 using System;
 using System.Collections;
 using System.ComponentModel;
@@ -13,11 +14,13 @@ namespace C1.Win.C1TrueDBGrid
     public class C1TrueDBDropdown : C1TrueDBGrid
     {
         private DataGridViewCell target;
+        private DataGridView grid;
 
         public C1TrueDBDropdown()
         {
             AllowUserToAddRows = false;
             ReadOnly = true;
+            SetStyle(ControlStyles.Selectable, false);
             CellDoubleClick += (s, e) => { if (e.RowIndex >= 0) Pick(); };
             KeyDown += (s, e) =>
             {
@@ -58,13 +61,15 @@ namespace C1.Win.C1TrueDBGrid
         /// <summary>Shows the list under a grid's cell, for the user to pick the cell's value.</summary>
         internal void ShowFor(DataGridViewCell cell)
         {
+            // The list closes as the grid moves to another cell.
+            if (grid != cell.DataGridView)
+                (grid = cell.DataGridView).CurrentCellChanged += (s, e) => { if (grid.CurrentCell != target) Visible = false; };
             target = cell;
             Rectangle bounds = cell.DataGridView.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, false);
             Point below = cell.DataGridView.PointToScreen(new Point(bounds.Left, bounds.Bottom));
             Location = Parent != null ? Parent.PointToClient(below) : below;
             Visible = true;
             BringToFront();
-            Focus();
         }
 
         private void Pick()
@@ -76,6 +81,7 @@ namespace C1.Win.C1TrueDBGrid
                 target.DataGridView.CurrentCell = target;
                 target.Value = key.Value;
                 target.DataGridView.NotifyCurrentCellDirty(true);
+                ((C1TrueDBGrid)target.DataGridView).ColUpdated(target.ColumnIndex);
             }
             Visible = false;
             DropDownClose?.Invoke(this, EventArgs.Empty);
