@@ -109,7 +109,7 @@ namespace Belvebex
                      " select -1, 'Todos' descricao from dual " +
                      " order by 2 ";
             Belvebex.Default.PreencherCbo(cbGrupoEmpresas, "codigo", "descricao", strSql);
-            cbGrupoEmpresas.SelectedValue =-1;
+            cbGrupoEmpresas.SelectedValue = -1M;
 
             strSql = "select codigo, nome from crec_cobranca " +
                      " union all select -1 codigo, 'Todas as cobranças' nome from dual " +

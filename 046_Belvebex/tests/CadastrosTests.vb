@@ -77,7 +77,7 @@ Public Class CadastrosTests
 
     Private culturaDosTestes As Globalization.CultureInfo
 
-    ''' <summary>Lot 46277 of product 1001 (production order 46277) sold on invoice 46277 (8 pieces), with
+    ''' <summary>Lot 46277 of product 1001 (production order 46277) sold two days ago on invoice 46277 (8 pieces), with
     ''' a protocol of the given number and situation (0 open, 1 closed); the screen consults the lot.</summary>
     Private Function Lote46277(ByVal protocolo As String, ByVal situacao As Integer, ByVal mostrada As String) As Form0276
         Grava("delete from enge_reclamacao_recolhimento where empresa = 1 and filial = 1 and nf = 46277")
@@ -86,7 +86,7 @@ Public Class CadastrosTests
         Grava("delete from coml_nota where empresa = 1 and filial = 1 and nota_fiscal = 46277")
         Grava("delete from enge_ordem_producao where empresa = 1 and filial = 1 and ordem = 46277")
         Grava("insert into enge_ordem_producao (empresa, filial, ordem, codigo, produto, qtde_produzida, data_fechamento, validade) values (1, 1, 46277, 46277, '1001', 100, sysdate, sysdate)")
-        Grava("insert into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, situacao, valor_nota) values (1, 1, 46277, '46', sysdate, 2334100, 0, 80)")
+        Grava("insert into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, situacao, valor_nota) values (1, 1, 46277, '46', sysdate - 2, 2334100, 0, 80)")
         Grava("insert into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, qtde, valor_item, lote_estoque) values (1, 1, 46277, '46', '1001', 8, 80, '46277')")
         Grava("insert into enge_reclamacao (empresa, filial, protocolo, lote, produto, situacao, data_reclame, reclamacao) values (1, 1, " & protocolo & ", '46277', '1001', " & situacao & ", sysdate, 'Cor manchada')")
         Sai()
