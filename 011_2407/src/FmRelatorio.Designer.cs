@@ -411,22 +411,22 @@ namespace _2407
             // 
             // GroupData
             // 
-            this.GroupData.Location = new System.Drawing.Point(650, 10);
+            this.GroupData.Location = new System.Drawing.Point(970, 10);
             this.GroupData.Name = "GroupData";
-            this.GroupData.Size = new System.Drawing.Size(220, 90);
+            this.GroupData.Size = new System.Drawing.Size(190, 90);
             this.GroupData.Text = "Período";
             this.labelControl1.Location = new System.Drawing.Point(10, 30);
             this.labelControl1.Name = "labelControl1";
             this.labelControl1.Text = "De:";
             this.EdDataIni.Location = new System.Drawing.Point(50, 27);
             this.EdDataIni.Name = "EdDataIni";
-            this.EdDataIni.Size = new System.Drawing.Size(150, 22);
+            this.EdDataIni.Size = new System.Drawing.Size(130, 22);
             this.labelControl6.Location = new System.Drawing.Point(10, 60);
             this.labelControl6.Name = "labelControl6";
             this.labelControl6.Text = "Até:";
             this.EdDataFim.Location = new System.Drawing.Point(50, 57);
             this.EdDataFim.Name = "EdDataFim";
-            this.EdDataFim.Size = new System.Drawing.Size(150, 22);
+            this.EdDataFim.Size = new System.Drawing.Size(130, 22);
             this.GroupData.Controls.Add(this.labelControl1);
             this.GroupData.Controls.Add(this.EdDataIni);
             this.GroupData.Controls.Add(this.labelControl6);
@@ -435,45 +435,45 @@ namespace _2407
             // 
             // BtConsulta
             // 
-            this.BtConsulta.Location = new System.Drawing.Point(890, 10);
+            this.BtConsulta.Location = new System.Drawing.Point(1170, 10);
             this.BtConsulta.Name = "BtConsulta";
-            this.BtConsulta.Size = new System.Drawing.Size(110, 26);
+            this.BtConsulta.Size = new System.Drawing.Size(100, 26);
             this.BtConsulta.Text = "Consultar";
             this.BtConsulta.Click += new System.EventHandler(this.BtConsulta_Click);
             this.PainelFiltro.Controls.Add(this.BtConsulta);
             // 
             // BtExcel
             // 
-            this.BtExcel.Location = new System.Drawing.Point(890, 40);
+            this.BtExcel.Location = new System.Drawing.Point(1170, 40);
             this.BtExcel.Name = "BtExcel";
-            this.BtExcel.Size = new System.Drawing.Size(110, 26);
+            this.BtExcel.Size = new System.Drawing.Size(100, 26);
             this.BtExcel.Text = "Gerar Excel";
             this.BtExcel.Click += new System.EventHandler(this.BtExcel_Click);
             this.PainelFiltro.Controls.Add(this.BtExcel);
             // 
             // simpleButton1
             // 
-            this.simpleButton1.Location = new System.Drawing.Point(890, 70);
+            this.simpleButton1.Location = new System.Drawing.Point(1170, 70);
             this.simpleButton1.Name = "simpleButton1";
-            this.simpleButton1.Size = new System.Drawing.Size(110, 26);
+            this.simpleButton1.Size = new System.Drawing.Size(100, 26);
             this.simpleButton1.Text = "Imprimir";
             this.simpleButton1.Click += new System.EventHandler(this.simpleButton1_Click);
             this.PainelFiltro.Controls.Add(this.simpleButton1);
             // 
             // BtAgrupar
             // 
-            this.BtAgrupar.Location = new System.Drawing.Point(890, 100);
+            this.BtAgrupar.Location = new System.Drawing.Point(1170, 100);
             this.BtAgrupar.Name = "BtAgrupar";
-            this.BtAgrupar.Size = new System.Drawing.Size(110, 26);
+            this.BtAgrupar.Size = new System.Drawing.Size(100, 26);
             this.BtAgrupar.Text = "Contrair";
             this.BtAgrupar.Click += new System.EventHandler(this.BtAgrupar_Click);
             this.PainelFiltro.Controls.Add(this.BtAgrupar);
             // 
             // BtDesagrupar
             // 
-            this.BtDesagrupar.Location = new System.Drawing.Point(890, 130);
+            this.BtDesagrupar.Location = new System.Drawing.Point(1170, 130);
             this.BtDesagrupar.Name = "BtDesagrupar";
-            this.BtDesagrupar.Size = new System.Drawing.Size(110, 26);
+            this.BtDesagrupar.Size = new System.Drawing.Size(100, 26);
             this.BtDesagrupar.Text = "Expandir";
             this.BtDesagrupar.Click += new System.EventHandler(this.BtDesagrupar_Click);
             this.PainelFiltro.Controls.Add(this.BtDesagrupar);
