@@ -737,7 +737,7 @@ create table coml_cliente (
   numero_cob varchar2(6),
   exibe_vencto_fatura varchar2(1),
   consumidor_final varchar2(1),
-  tabela_preco number,
+  tabela_preco number default 0, -- 0: the general table (Tabela geral), as the order screens read it
   liberacao_pedido date,
   login number,
   tipo_cliente number,
@@ -2316,13 +2316,13 @@ create table coml_pedido (
 create table cust_produto_venda (
   empresa number(10) not null,
   filial number(10) not null,
-  codigo_tabela number(10) not null,
+  codigo_tabela number(10),
   produto varchar2(20) not null,
   valor_liquido number(15,4),
   preco_vista number(15,4),
   valor_liquido_sos number(15,4),
   idsales varchar2(100),
-  primary key (empresa, filial, codigo_tabela, produto)
+  unique (empresa, filial, codigo_tabela, produto)
 )
 /
 
@@ -2380,7 +2380,7 @@ end;
 -- A product (enge_produto) with the data of its master product; desc_produto is the product's own
 -- description, else the master's.
 create or replace view v_enge_produto_cadastro as
-select a.*, nvl(a.descricao, b.descricao) desc_produto, b.portifolio, b.controla_estoque, b.vende_unitario, b.linha, b.formato, b.estoque_minimo, b.estoque_maximo, b.grupo, b.sub_grupo, b.pei, b.m3, b.classif_fiscal, b.colecao, b.unidade, b.tipo_produto, b.estoque, b.data_fabricacao, b.aplicacao, b.qtde_por_caixa, b.situacao_tributaria, b.nom_abreviado, b.marca, b.prazo_garantia, b.conta_custo, b.conta_ativo, b.unidade_uso, b.qtde_por_pallets, b.tolerancia_nota, b.fator_conversao, b.familia_produto, b.obs, b.codigo_fabricante_mestre, b.local_estoque, b.pilha, b.filial_pilha, b.codigo_nbm, b.limite_estoque_negativo, b.lote_minimo_compra, b.tipo_material, b.revisao, b.posicao, b.modelo, b.local_modelo, b.grau_dificuldade, b.m2, b.conjunto, b.dimensoes, b.litros, b.pecas, b.atualiza_custo_ficha, b.imagem, b.desenho, b.dureza, b.materia_prima, b.tipo_embalagem, b.embalagem_especial, b.genero_produto, b.extipi, b.fator, b.peso_estimado, b.peso_bruto_1, b.peso_bruto_2, b.peso_bruto_3, b.peso_usinado_1, b.peso_usinado_2, b.peso_usinado_3, b.polegada, b.espessura, b.comissao_embalamento, b.comissao_mesa, b.comissao_despenca, b.peso, b.cst_ipi, b.cfop_venda, b.cfop_compra, b.origem_situacao_tributaria, b.excecao_ibpt, b.lote_multiplo, b.processo, b.certificado_pcp, b.peso_realbolo_1, b.peso_realbolo_2, b.peso_realbolo_3, b.peso_realbrutoalim_1, b.peso_realbrutoalim_2, b.peso_realbrutoalim_3, b.certif_analise_quimica, b.certif_tratamento_termico, b.certif_particulas_magneticas, b.certif_outros, b.certif_dureza_em_hb, b.certif_balanceamento, b.certif_liquido_penetrante, b.certif_dimensional, b.certif_ultra_som, b.certif_ensaio_mecanico, b.tipo_processo, b.protecao, b.inci, b.controla_lote, b.kit, b.unidade_exp, b.fator_exp, b.cest, b.data_alteracao, b.figura, b.modelo_tipo, b.luva_exo_tipo, b.qtde_luva, b.caixa_macho_tipo, b.qtde_macho, b.indic_prop_estoque, b.cod_prop_estoque, b.codigo_barra_proprio, b.conta_custo_receita, b.sif, b.exige_ctacusto_entr_nota, b.origem_produto, b.codigo_licenciado,
+select a.*, nvl(a.descricao, b.descricao) desc_produto, b.portifolio, b.controla_estoque, b.vende_unitario, b.linha, b.formato, b.estoque_minimo, b.estoque_maximo, b.grupo, b.sub_grupo, b.pei, b.m3, b.classif_fiscal, b.colecao, b.unidade, b.tipo_produto, b.estoque, b.data_fabricacao, b.aplicacao, b.qtde_por_caixa, b.situacao_tributaria, b.nom_abreviado, b.marca, b.prazo_garantia, b.conta_custo, b.conta_ativo, b.unidade_uso, b.qtde_por_pallets, b.tolerancia_nota, b.fator_conversao, b.familia_produto, b.obs, b.codigo_fabricante_mestre, b.local_estoque, b.pilha, b.filial_pilha, b.codigo_nbm, b.limite_estoque_negativo, b.lote_minimo_compra, b.tipo_material, b.revisao, b.posicao, b.modelo, b.local_modelo, b.grau_dificuldade, b.m2, b.conjunto, b.dimensoes, b.litros, b.pecas, b.atualiza_custo_ficha, b.imagem, b.desenho, b.dureza, b.materia_prima, b.tipo_embalagem, b.embalagem_especial, b.genero_produto, b.extipi, b.fator, b.peso_estimado, b.peso_bruto_1, b.peso_bruto_2, b.peso_bruto_3, b.peso_usinado_1, b.peso_usinado_2, b.peso_usinado_3, b.polegada, b.espessura, b.comissao_embalamento, b.comissao_mesa, b.comissao_despenca, b.peso, b.cst_ipi, b.cfop_venda, b.cfop_compra, b.origem_situacao_tributaria, b.excecao_ibpt, b.lote_multiplo, b.processo, b.certificado_pcp, b.peso_realbolo_1, b.peso_realbolo_2, b.peso_realbolo_3, b.peso_realbrutoalim_1, b.peso_realbrutoalim_2, b.peso_realbrutoalim_3, b.certif_analise_quimica, b.certif_tratamento_termico, b.certif_particulas_magneticas, b.certif_outros, b.certif_dureza_em_hb, b.certif_balanceamento, b.certif_liquido_penetrante, b.certif_dimensional, b.certif_ultra_som, b.certif_ensaio_mecanico, b.tipo_processo, b.protecao, b.inci, b.controla_lote, b.kit, b.unidade_exp, b.fator_exp, b.cest, b.data_alteracao, b.figura, b.modelo_tipo, b.luva_exo_tipo, b.qtde_luva, b.caixa_macho_tipo, b.qtde_macho, b.indic_prop_estoque, b.cod_prop_estoque, b.codigo_barra_proprio, b.conta_custo_receita, b.sif, b.exige_ctacusto_entr_nota, b.origem_produto, b.codigo_licenciado, b.imagem imagem_mestre,
        a.codigo_barra_14 codigo_barra_14_produto,
        (select c.descricao from enge_produto_cor c where c.empresa = a.empresa and c.cor = a.cor) desc_cor
   from enge_produto a, enge_produto_mestre b
@@ -3067,7 +3067,7 @@ create table sist_agenda_fone (
 create table sist_feriado_calendario (
   codigo number(10) not null primary key,
   descricao varchar2(100),
-  data date,
+  data date not null,
   tipo_feriado varchar2(1),
   cidade number(10)
 )
@@ -3248,6 +3248,16 @@ create table coml_romaneio_pedido (
   filial_pedido number(5) not null,
   pedido number(10) not null,
   primary key (empresa, filial, romaneio, filial_pedido, pedido)
+)
+/
+
+-- A receiving list (romaneio de entrada) and the payable title (titulo_padrao) that closed it.
+create table coml_romaneio_entrada (
+  empresa number(5) not null,
+  filial number(5) not null,
+  romaneio number(10) not null,
+  titulo_padrao varchar2(100),
+  primary key (empresa, filial, romaneio)
 )
 /
 
@@ -5347,9 +5357,9 @@ create or replace package body pkgBELVEBEX as
     if v_existe = 0 then
       -- 043dl2: the item keeps its cost and origin value (the order's query reads them back).
       insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, unidade, qtde, preco_unitario,
-                                     valor_item, perc_desconto, obs, impresso, valor_custo, valor_origem)
+                                     valor_item, perc_desconto, obs, impresso, valor_custo, valor_origem, saldo)
       values (p_empresa, p_filial, p_pedido, v_seq, p_produto, p_descricao, p_unidade, p_qtde, p_preco_unitario,
-              p_valor_item, p_perc_desconto, p_obs, 'N', p_valor_custo, p_valor_origem);
+              p_valor_item, p_perc_desconto, p_obs, 'N', p_valor_custo, p_valor_origem, p_qtde);
     else
       update coml_pedido_itens
          set produto = p_produto, descricao = p_descricao, qtde = p_qtde, preco_unitario = p_preco_unitario,

@@ -103,9 +103,9 @@ insert ignore into sist_correntista (codigo, nome, cidade) values (20, 'Transpor
 /
 insert ignore into sist_correntista (codigo, nome, cidade, baixa) values (30, 'Correntista Baixado', 4106902, sysdate)
 /
-insert ignore into sist_correntista (codigo, nome, cidade) values (40, 'Vendedor Teste', 4106902)
+insert ignore into sist_correntista (codigo, nome, cidade, ddd_fone, fone) values (40, 'Vendedor Teste', 4106902, 41, '3333-0040')
 /
-insert ignore into sist_correntista (codigo, nome, cidade) values (50, 'Supervisor Teste', 4106902)
+insert ignore into sist_correntista (codigo, nome, cidade, ddd_fone, fone) values (50, 'Supervisor Teste', 4106902, 41, '3333-0050')
 /
 insert ignore into sist_correntista_empresa (correntista, empresa) values (50, 1)
 /
@@ -389,9 +389,9 @@ insert ignore into coml_regiao (regiao, nome) values ('SPC', 'São Paulo Capital
 /
 insert ignore into coml_tipo_cliente (codigo, descricao) values (901, 'Varejo')
 /
-insert ignore into sist_correntista (codigo, nome, cpf_cnpj, cidade, data_cadastro) values (2334010, 'Carlos Supervisor', '11111111111', 3550308, sysdate)
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, cidade, ddd_fone, fone, data_cadastro) values (2334010, 'Carlos Supervisor', '11111111111', 3550308, 11, '3333-2010', sysdate)
 /
-insert ignore into sist_correntista (codigo, nome, cpf_cnpj, cidade, data_cadastro) values (2334011, 'Ana Vendedora', '22222222222', 3550308, sysdate)
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, cidade, ddd_fone, fone, data_cadastro) values (2334011, 'Ana Vendedora', '22222222222', 3550308, 11, '3333-2011', sysdate)
 /
 insert ignore into sist_correntista (codigo, nome, nome_fantasia, cpf_cnpj, insc_estadual, endereco, numero, bairro, cidade, cep, ddd_fone, fone, e_mail, pessoa_contato, optante_simples, data_cadastro)
 values (2334100, 'Mercado Bom Preço Ltda', 'Bom Preço', '12345678000190', '110042490114', 'Rua das Flores', '100', 'Centro', 3550308, '01001-000', 11, '33334444', 'compras@bompreco.example', 'Marta', 'N', sysdate)
@@ -893,6 +893,9 @@ insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) va
 -- hold it); the resin 40.
 insert ignore into esto_estoque (empresa, filial, estoque, produto, qtde, preco_medio) values (1, 1, 1, 'E4301', 70, 10)
 /
+-- Its sale price in no price table (codigo_tabela null), as 1957's stock tab reads it.
+insert ignore into cust_produto_venda (empresa, filial, codigo_tabela, produto, valor_liquido) values (1, 1, null, 'E4301', 25)
+/
 insert ignore into esto_estoque (empresa, filial, estoque, produto, qtde, preco_medio) values (1, 1, 43, 'E4301', 5, 10)
 /
 insert ignore into esto_estoque (empresa, filial, estoque, produto, qtde) values (1, 1, 1, 'E4302', 0)
@@ -1172,7 +1175,7 @@ insert ignore into cpag_fornecedor (codigo, ramo_atividade) values (4700001, 1)
 insert ignore into sist_usuario_credenciada (usuario, credenciada) values (1, 4700001)
 /
 
-insert ignore into sist_correntista (codigo, nome, cpf_cnpj, data_cadastro) values (4700010, 'Vera Vendedora', '47000100010', sysdate)
+insert ignore into sist_correntista (codigo, nome, cpf_cnpj, ddd_fone, fone, data_cadastro) values (4700010, 'Vera Vendedora', '47000100010', 11, '3333-7010', sysdate)
 /
 insert ignore into coml_repres (codigo, empresa, tipo, comissao) values (4700010, 1, 'R', 1)
 /
@@ -1681,4 +1684,37 @@ insert ignore into enge_produto_mestre (empresa, codigo, descricao, tipo_produto
 values (1, 'E43M', 'Massa corrida', 'V', 'LT', '43', '1', 'N', 43)
 /
 insert ignore into enge_produto (empresa, produto, produto_mestre, descricao) values (1, 'E43MV', 'E43M', 'Massa corrida 25kg')
+/
+
+-- Programs the code starts by number: FormFood's table order (2500) opens the retail order screen,
+-- which reads the held table; 022's order cancel (9022, its Administrativo button); the others name
+-- modules of the Oracle Forms runtime (type 1): 047's Financeiro (7007), the store order's fiscal
+-- coupon (2401), production (2582) and load order (568), a new payable title (339) and its payment
+-- (713, with the chosen title).
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2500, 'Pedido da comanda / mesa', 7, 'P', 0, 3, 'FormPedidoVarejo', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (9022, 'Cancelamento de pedido', 7, 'P', 0, 3, 'FormCancelaPedido', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (7007, 'Financeiro', 5, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2401, 'Cupom fiscal', 7, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (2582, 'Produção', 7, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (568, 'Ordem de carga', 7, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (339, 'Novo título a pagar', 5, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_programas (codigo, titulo, modulo_05, tipo, tipo_negocio, tipo_programa, path, ativo)
+values (713, 'Pagamento de títulos', 5, 'P', 0, 1, 'form_transicao.fmx', 'S')
+/
+insert ignore into sist_perfil_programas (perfil, programa, data_permissao, login)
+select 1, codigo, sysdate, 1 from sist_programas where codigo in (2500, 9022, 7007, 2401, 2582, 568, 339, 713)
 /

@@ -96,6 +96,7 @@ Public Class Belvebex
     End Sub
 
     Private Sub BotaoAdm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotaoAdm.Click
+        ExecutaPrograma("9022")
     End Sub
 
     Private Sub BotaoComercial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotaoComercial.Click

@@ -219,4 +219,12 @@ Public Class VendasCartaoTests
         Assert.Contains("Esta venda já foi cancelada!", vistas)
         Assert.Contains("Venda não emitida por esta credenciada!", vistas)
     End Sub
+    <Fact>
+    Public Sub FinanceiroPedeOVendedorEAbreOProgramaNoForms()
+        EntraComoCredenciada()
+        Dim vistas As List(Of String) = Nothing
+        Executa(Sub() vistas = Responde(Sub() Dispara(Global.Belvebex.Belvebex.Default, "BotaoFinanceiro_Click")))
+        Assert.Empty(vistas)
+        Assert.Contains("P_PROGRAMA=7007 ", Registro("ifrun60", "P_PROGRAMA=7007 "))
+    End Sub
 End Class

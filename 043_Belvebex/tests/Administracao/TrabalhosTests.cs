@@ -76,6 +76,16 @@ namespace Belvebex.Administracao.Tests
 
             Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
             Assert.Equal("07/09/2030 U 4106902", Tela.Valor("select to_char(data, 'DD/MM/YYYY') || ' ' || tipo_feriado || ' ' || to_char(cidade) from sist_feriado_calendario where descricao = 'Dia do Teste'"));
+
+            // The date is the calendar's key: a holiday without one is refused.
+            Tela.Chama(tela, "NovoRegistro");
+            Tela.Campo<TextBox>(tela, "TxtTitulo").Text = "Dia sem Data";
+            Tela.Campo<MaskedTextBox>(tela, "TxtData").Text = "";
+            Tela.Campo<ComboBox>(tela, "CBTipo").SelectedItem = "Unico";
+            Tela.Responde(() => Tela.Chama(tela, "SalvarCadastro"));
+            Assert.DoesNotContain("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal("0", Tela.Valor("select to_char(count(*)) from sist_feriado_calendario where descricao = 'Dia sem Data'"));
+            Tela.Responde(tela.Close);
         }
 
         [Fact]

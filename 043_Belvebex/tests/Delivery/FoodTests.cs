@@ -30,14 +30,42 @@ namespace Belvebex.Delivery.Tests
             return arquivo;
         }
 
-        /// <summary>Opens an order at a table of its own: one dish (45) and two juices (8 each).</summary>
-        private static void NovoPedido(int pedido, int mesa)
+        /// <summary>
+        /// Opens the order of a free table from the tables screen (Abrir pedido: the order screen,
+        /// program 2500) and saves there a new order of customer 8831: one dish (45) and, with suco,
+        /// two juices (8 each); returns the order's number.
+        /// </summary>
+        internal static string PedidoDaMesa(int mesa, bool suco)
         {
-            Tela.Executa("delete from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = " + pedido);
-            Tela.Executa("delete from coml_pedido where empresa = 1 and filial = 1 and pedido = " + pedido);
-            Tela.Executa("insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, mesa, data_sistema, valor) values (1, 1, " + pedido + ", 10, 40, sysdate, 0, " + mesa + ", sysdate, 61)");
-            Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, qtde, preco_unitario, valor_item, saldo, impresso) values (1, 1, " + pedido + ", 1, 'F101', 'Parmegiana', 1, 45, 45, 1, 'N')");
-            Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, qtde, preco_unitario, valor_item, saldo, impresso) values (1, 1, " + pedido + ", 2, 'F201', 'Suco de laranja', 2, 8, 16, 2, 'N')");
+            Tela.Executa("delete from coml_pedido_itens where empresa = 1 and filial = 1 and pedido in (select pedido from coml_pedido where empresa = 1 and filial = 1 and mesa = " + mesa + ")");
+            Tela.Executa("delete from coml_pedido where empresa = 1 and filial = 1 and mesa = " + mesa);
+            FormFood mesas = Tela.Abre<FormFood>("9882");
+            Tela.Responde(() => Application.OpenForms.OfType<FormPedidoVarejo>().ToList().ForEach(f => f.Close()));
+            Tela.Campo<TextBox>(mesas, "pdMesa").Text = mesa.ToString();
+            Tela.Sim = true;
+            Tela.Clica(mesas, "btChamaMesa_Click");
+            Tela.Sim = false;
+            Assert.Equal(new[] { "Deseja abrir pedido da Comanda / Mesa " + mesa }, Tela.Mensagens);
+            FormPedidoVarejo pedido = Application.OpenForms.OfType<FormPedidoVarejo>().Single();
+            Tela.Clica(pedido, "btNovoPedido_Click");
+            Tela.Responde(() => Tela.Chama(pedido, "ConsultaCliente", "8831", ""));
+            foreach (var item in suco ? new[] { "F101 1", "F201 2" } : new[] { "F101 1" })
+            {
+                Tela.Campo<Control>(pedido, "pdProduto").Text = item.Split(' ')[0];
+                Tela.Responde(() => Tela.Chama(pedido, "ChecarProduto"));
+                Tela.Campo<Control>(pedido, "pdQtde").Text = item.Split(' ')[1];
+                Tela.Responde(() => Tela.Chama(pedido, "pdQtde_Validating", pedido, new System.ComponentModel.CancelEventArgs()));
+                Tela.Clica(pedido, "btAddProduto_Click");
+            }
+            Tela.Sim = true;
+            Tela.Clica(pedido, "btGravar_Click");
+            Tela.Sim = false;
+            Assert.Equal(new[] { "Confirma a gravação do pedido? " }, Tela.Mensagens);
+            string numero = Tela.Campo<Control>(pedido, "pdNumero").Text;
+            Assert.Equal(mesa.ToString(), Valor("select to_char(mesa) from coml_pedido where empresa = 1 and filial = 1 and pedido = '" + numero + "'"));
+            Tela.Responde(pedido.Close);
+            Tela.Responde(mesas.Close);
+            return numero;
         }
 
         private static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
@@ -45,7 +73,7 @@ namespace Belvebex.Delivery.Tests
         [Fact]
         public void CounterAndKitchenPrintEachItemOnceToTheirPorts()
         {
-            NovoPedido(8821, 21);
+            string pedido = PedidoDaMesa(21, true);
             string balcao = Porta(1128), cozinha = Porta(1129);
             FormFood tela = Tela.Abre<FormFood>("9882");
             Tela.Campo<TextBox>(tela, "pdMesa").Text = "21";
@@ -61,8 +89,8 @@ namespace Belvebex.Delivery.Tests
             Assert.Contains("Setor:   COZINHA", textoCozinha);
             Assert.Contains("Suco de laranja", textoCozinha);
             Assert.DoesNotContain("Parmegiana", textoCozinha);
-            Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_itens where pedido = 8821 and nvl(impresso, 'N') = 'N'"));
-            Assert.NotEqual("", Valor("select to_char(data_inicio) from coml_pedido where pedido = 8821"));
+            Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_itens where pedido = " + pedido + " and nvl(impresso, 'N') = 'N'"));
+            Assert.NotEqual("", Valor("select to_char(data_inicio) from coml_pedido where pedido = " + pedido));
 
             // What is printed is not printed again: the second print writes nothing.
             Tela.Sim = true;
@@ -76,7 +104,7 @@ namespace Belvebex.Delivery.Tests
         [Fact]
         public void PaymentSettlesTheItemsClosesTheOrderAndEntersTheTill()
         {
-            NovoPedido(8822, 22);
+            string pedido = PedidoDaMesa(22, true);
             FormFood tela = Tela.Abre<FormFood>("9882");
             Tela.Campo<TextBox>(tela, "pdMesa").Text = "22";
             Tela.Clica(tela, "btReceber_Click");
@@ -89,7 +117,7 @@ namespace Belvebex.Delivery.Tests
             Tela.Campo<TextBox>(tela, "pdFormaPagto1").Text = "50";
             Tela.Clica(tela, "btEfetivar_Click");
             Assert.Contains(Tela.Mensagens, m => m.StartsWith("Valor recebido não pode ser menor"));
-            Assert.Equal("0", Valor("select to_char(situacao) from coml_pedido where pedido = 8822"));
+            Assert.Equal("0", Valor("select to_char(situacao) from coml_pedido where pedido = " + pedido));
 
             Tela.Campo<TextBox>(tela, "pdRecebido").Text = "70";
             Tela.Chama(tela, "calculagrid");
@@ -97,8 +125,8 @@ namespace Belvebex.Delivery.Tests
             Tela.Campo<TextBox>(tela, "pdFormaPagto1").Text = "61";
             Tela.Clica(tela, "btEfetivar_Click");
             Assert.True(Tela.Mensagens.Contains("Recebimento concluido com sucesso"), string.Join("\n", Tela.Mensagens));
-            Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_itens where pedido = 8822 and saldo <> 0"));
-            Assert.NotEqual("0", Valor("select to_char(count(*)) from cpag_movto_conta where pedido = '8822' and conta = 1 and valor = 61 and tipo_baixa = 1"));
+            Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_itens where pedido = " + pedido + " and saldo <> 0"));
+            Assert.NotEqual("0", Valor("select to_char(count(*)) from cpag_movto_conta where pedido = '" + pedido + "' and conta = 1 and valor = 61 and tipo_baixa = 1"));
             Tela.Responde(tela.Close);
         }
 
@@ -129,14 +157,14 @@ namespace Belvebex.Delivery.Tests
         [Fact]
         public void TableSwapMovesTheOrderOnlyToAFreeTable()
         {
-            NovoPedido(8823, 23);
+            string pedido = PedidoDaMesa(23, true);
             FormFood tela = Tela.Abre<FormFood>("9882");
             Tela.Campo<TextBox>(tela, "pdMesa").Text = "23";
             Assert.Contains("Mesa destino já possui pedido aberto.", Troca(tela, "5"));
             Assert.Contains("Número máximo de mesas ultrapassado.", Troca(tela, "61"));
-            Assert.Equal("23", Valor("select to_char(mesa) from coml_pedido where pedido = 8823"));
+            Assert.Equal("23", Valor("select to_char(mesa) from coml_pedido where pedido = " + pedido));
             Assert.Contains("Troca de Mesa realizada com sucesso.", Troca(tela, "24"));
-            Assert.Equal("24", Valor("select to_char(mesa) from coml_pedido where pedido = 8823"));
+            Assert.Equal("24", Valor("select to_char(mesa) from coml_pedido where pedido = " + pedido));
             Tela.Responde(tela.Close);
         }
 

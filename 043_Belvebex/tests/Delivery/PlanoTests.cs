@@ -29,18 +29,13 @@ namespace Belvebex.Delivery.Tests
         }
 
         /// <summary>
-        /// Opens table mesa's order pedido (a dish and, with suco, two juices), lays customer 8831's
-        /// plan credit, and writes one dish off it through the form.
+        /// Saves table mesa's order (a dish and, with suco, two juices) through its order screen,
+        /// lays customer 8831's plan credit, and writes one dish off it through the form.
         /// </summary>
-        private static FormFood BaixaUmPrato(int pedido, int mesa, bool suco)
+        private static FormFood BaixaUmPrato(int mesa, bool suco, out string pedido)
         {
+            pedido = FoodTests.PedidoDaMesa(mesa, suco);
             Tela.Executa("delete from coml_pedido_credito where empresa = 1 and filial = 1 and pedido = " + pedido);
-            Tela.Executa("delete from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = " + pedido);
-            Tela.Executa("delete from coml_pedido where empresa = 1 and filial = 1 and pedido = " + pedido);
-            Tela.Executa("insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, mesa, data_sistema, valor) values (1, 1, " + pedido + ", 8831, 40, sysdate, 0, " + mesa + ", sysdate, 61)");
-            Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, qtde, preco_unitario, valor_item, saldo, impresso) values (1, 1, " + pedido + ", 1, 'F101', 'Parmegiana', 1, 45, 45, 1, 'N')");
-            if (suco)
-                Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, qtde, preco_unitario, valor_item, saldo, impresso) values (1, 1, " + pedido + ", 2, 'F201', 'Suco de laranja', 2, 8, 16, 2, 'N')");
             Tela.Executa("delete from crec_credito where cliente in (8831, 8832)");
             Tela.Executa("insert into crec_credito (empresa, filial, cliente, codigo, valor, saldo, data, produto, dias_validade, qtde, qtde_utilizada) values (1, 1, 8831, 88311, 100, 80, sysdate - interval 2 day, 'F101', 30, 10, 2)");
 
@@ -60,33 +55,29 @@ namespace Belvebex.Delivery.Tests
         [Fact]
         public void PlanWriteOffRecordsTheUseAndLowersTheLineAndTheCredit()
         {
-            FormFood tela = BaixaUmPrato(8824, 25, true);
+            FormFood tela = BaixaUmPrato(25, true, out string pedido);
             Assert.Equal(new[] { "Baixa concluida com sucesso" }, Tela.Mensagens);
-            Assert.Equal("88311 8831 1", Valor("select to_char(credito) || ' ' || to_char(cliente) || ' ' || to_char(qtde) from coml_pedido_credito where empresa = 1 and filial = 1 and pedido = 8824"));
-            Assert.Equal("0 2", Valor("select to_char(sum(case when sequencia = 1 then saldo else 0 end)) || ' ' || to_char(sum(case when sequencia = 2 then saldo else 0 end)) from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = 8824"));
+            Assert.Equal("88311 8831 1", Valor("select to_char(credito) || ' ' || to_char(cliente) || ' ' || to_char(qtde) from coml_pedido_credito where empresa = 1 and filial = 1 and pedido = " + pedido));
+            Assert.Equal("0 2", Valor("select to_char(sum(case when sequencia = 1 then saldo else 0 end)) || ' ' || to_char(sum(case when sequencia = 2 then saldo else 0 end)) from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = " + pedido));
             Assert.Equal("3 70", Valor("select to_char(qtde_utilizada) || ' ' || to_char(saldo) from crec_credito where codigo = 88311"));
             // The juices are still owed: the table stays open.
-            Assert.Equal("0", Valor("select to_char(situacao) from coml_pedido where empresa = 1 and filial = 1 and pedido = 8824"));
+            Assert.Equal("0", Valor("select to_char(situacao) from coml_pedido where empresa = 1 and filial = 1 and pedido = " + pedido));
             Tela.Responde(tela.Close);
         }
 
         [Fact]
         public void PlanWriteOffOfAllThatIsOwedClosesTheTable()
         {
-            FormFood tela = BaixaUmPrato(8825, 26, false);
+            FormFood tela = BaixaUmPrato(26, false, out string pedido);
             Assert.Equal(new[] { "Baixa concluida com sucesso" }, Tela.Mensagens);
-            Assert.Equal("2", Valor("select to_char(situacao) from coml_pedido where empresa = 1 and filial = 1 and pedido = 8825"));
+            Assert.Equal("2", Valor("select to_char(situacao) from coml_pedido where empresa = 1 and filial = 1 and pedido = " + pedido));
             Tela.Responde(tela.Close);
         }
 
         [Fact]
         public void PlanWriteOffOffersOnlyTheCustomersWhoseCreditIsStillValid()
         {
-            Tela.Executa("delete from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = 8824");
-            Tela.Executa("delete from coml_pedido where empresa = 1 and filial = 1 and pedido = 8824");
-            Tela.Executa("insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, mesa, data_sistema, valor) values (1, 1, 8824, 8831, 40, sysdate, 0, 25, sysdate, 61)");
-            Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, qtde, preco_unitario, valor_item, saldo, impresso) values (1, 1, 8824, 1, 'F101', 'Parmegiana', 1, 45, 45, 1, 'N')");
-            Tela.Executa("insert into coml_pedido_itens (empresa, filial, pedido, sequencia, produto, descricao, qtde, preco_unitario, valor_item, saldo, impresso) values (1, 1, 8824, 2, 'F201', 'Suco de laranja', 2, 8, 16, 2, 'N')");
+            FoodTests.PedidoDaMesa(25, true);
             Tela.Executa("delete from crec_credito where cliente in (8831, 8832)");
             Tela.Executa("insert into crec_credito (empresa, filial, cliente, codigo, valor, saldo, data, produto, dias_validade, qtde, qtde_utilizada) values (1, 1, 8831, 88311, 100, 80, sysdate - interval 2 day, 'F101', 30, 10, 2)");
             Tela.Executa("insert into crec_credito (empresa, filial, cliente, codigo, valor, saldo, data, produto, dias_validade, qtde, qtde_utilizada) values (1, 1, 8832, 88321, 100, 100, sysdate - interval 60 day, 'F101', 5, 10, 0)");

@@ -1,6 +1,8 @@
 using System;
 using System.Data;
+using System.IO;
 using System.Linq;
+using System.Threading;
 using System.Windows.Forms;
 using C1.Win.C1TrueDBGrid;
 using Xunit;
@@ -57,6 +59,9 @@ namespace Belvebex.Financeiro.Tests
             Titulo("PT-2", "PAD-2");
             Titulo("PT-3", "PAD-2");
             Tela.Executa("update cpag_titulo set situacao = 0, saldo = valor where titulo = 'PT-3'");
+            // A receiving list closed by the title's padrão is reopened with it.
+            Tela.Executa("delete from coml_romaneio_entrada where romaneio = 952");
+            Tela.Executa("insert into coml_romaneio_entrada (empresa, filial, romaneio, titulo_padrao) values (1, 1, 952, 'PAD-2')");
             var form = Consulta("PT-2");
 
             Tela.Campo<TextBox>(form, "TxtMotivoCancto").Text = "";
@@ -68,6 +73,9 @@ namespace Belvebex.Financeiro.Tests
             Tela.ComMensagens(() => Tela.Chama(form, "BtCancelar_Click", null, null));
 
             Assert.Contains("Título cancelado com sucesso", Tela.Mensagens);
+            Assert.Contains("Romaneio reaberto com sucesso", Tela.Mensagens);
+            Assert.DoesNotContain(Tela.Mensagens, m => m.StartsWith("Erro"));
+            Assert.Equal("", Tela.Valor("select titulo_padrao from coml_romaneio_entrada where romaneio = 952"));
             Assert.Equal("20 0 Nota devolvida", Tela.Valor("select situacao || ' ' || floor(saldo) || ' ' || motivo_cancto from cpag_titulo where titulo = 'PT-2'"));
             Assert.Equal("20", Tela.Valor("select to_char(situacao) from cpag_titulo where titulo = 'PT-3'"));
         }
@@ -121,6 +129,50 @@ namespace Belvebex.Financeiro.Tests
             finally
             {
                 Tela.Executa("delete from sist_parametro_usuario where usuario = 1 and campo = 130");
+            }
+        }
+
+        /// <summary>The Oracle Forms stand-in's log lines of program codigo, waited for a while.</summary>
+        private static string Forms(string codigo)
+        {
+            string log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ifrun60.log"), linhas = "";
+            for (int i = 0; i < 100 && !linhas.Contains("P_PROGRAMA=" + codigo + " "); i++, Thread.Sleep(100))
+                linhas = File.Exists(log) ? File.ReadAllText(log) : "";
+            return linhas;
+        }
+
+        [Fact]
+        public void ProgramasChamadosPeloNumeroAbremOFormsDoModulo()
+        {
+            // The payables screen's Novo Titulo (339) and Baixar Titulo (713, with the current title).
+            Titulo("PT-6", "PT-6");
+            var form = Consulta("PT-6");
+            Tela.ComMensagens(() => Tela.Chama(form, "btNovoTitulo_Click", null, EventArgs.Empty));
+            Assert.Empty(Tela.Mensagens);
+            Assert.Contains("P_PROGRAMA=339 ", Forms("339"));
+            Tela.ComMensagens(() => Tela.Chama(form, "btBaixarTitulo_Click", null, EventArgs.Empty));
+            Assert.Empty(Tela.Mensagens);
+            Assert.Contains("P_PROGRAMA=713 p_empresa=1 p_filial=1 p_filial_titulo=1 p_titulo=PT-6 ", Forms("713"));
+
+            // The store order: its fiscal coupon (2401) on a branch that bills by coupon at its own
+            // terminal, then Produção (2582) and Ordem de Carga (568).
+            Tela.Executa("delete from sist_parametro_item where empresa = 1 and filial = 1 and campo in (930, 959)");
+            Tela.Executa("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 930, 'C')");
+            Tela.Executa("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 959, '" + new ClasseBelvebex.ClasseBelvebex().EnderecoIP() + "')");
+            try
+            {
+                var loja = Tela.Abre<FormPedidoLoja>("4615");
+                Assert.Contains("P_PROGRAMA=2401 ", Forms("2401"));
+                Tela.ComMensagens(() => Tela.Chama(loja, "btProducao_Click", null, EventArgs.Empty));
+                Tela.ComMensagens(() => Tela.Chama(loja, "btOrdemCarga_Click", null, EventArgs.Empty));
+                Assert.Empty(Tela.Mensagens);
+                Assert.Contains("P_PROGRAMA=2582 ", Forms("2582"));
+                Assert.Contains("P_PROGRAMA=568 ", Forms("568"));
+                Tela.ComMensagens(loja.Close);
+            }
+            finally
+            {
+                Tela.Executa("delete from sist_parametro_item where empresa = 1 and filial = 1 and campo in (930, 959)");
             }
         }
     }

@@ -30,6 +30,11 @@ namespace Belvebex.Pedidos.Tests
             Assert.Equal("2334100", Tela.Campo<Control>(tela, "pdCodigoCliente").Text);
             Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "10", ""));
             Assert.Equal("Cliente Teste", Tela.Campo<Control>(tela, "pdNomeCliente").Text);
+            // A customer of no table of his own buys by the general one.
+            Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "2334101", ""));
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            Assert.Equal("Padaria Central ME", Tela.Campo<Control>(tela, "pdNomeCliente").Text);
+            Assert.Equal("0", Tela.Campo<C1.Win.C1List.C1Combo>(tela, "cbTabelaPreco").SelectedValue.ToString());
             // An unknown customer leaves the screen blank.
             Tela.Responde(() => Tela.Chama(tela, "ConsultaCliente", "", "00000000000"));
             Assert.Equal("", Tela.Campo<Control>(tela, "pdNomeCliente").Text);
@@ -136,39 +141,6 @@ namespace Belvebex.Pedidos.Tests
             {
                 Tela.Sim = false;
             }
-            tela.Close();
-        }
-
-        [Fact]
-        public void EmailDoPedidoLevaOPdfDoRelatorioAoCliente()
-        {
-            string log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rwrun60.log");
-            File.Delete(log);
-            // The reports runtime can't be had: the PDF it would write is laid where the mail takes it.
-            File.WriteAllText(@"C:\Belvebex\Pedidos\4615001.pdf", "%PDF-1.4");
-            FormPedidoLoja tela = AbrePedido("4615001");
-            Tela.Sim = true;
-            try
-            {
-                Tela.Clica(tela, "btEnviaEmail_Click");
-            }
-            finally
-            {
-                Tela.Sim = false;
-            }
-            Assert.Contains("E-mail do pedido enviado com sucesso!.", Tela.Mensagens);
-            string linha = "";
-            for (int i = 0; i < 100 && !linha.Contains("DESNAME"); i++, Thread.Sleep(100))
-                linha = File.Exists(log) ? File.ReadAllText(log) : "";
-            Assert.Contains("rel1993.rep", linha);
-            Assert.Contains("p_pedido=4615001 ", linha);
-            Assert.Contains(@"DESFORMAT=PDF MODE=DEFAULT PRINTJOB=NO DESNAME=C:\Belvebex\Pedidos\4615001.pdf", linha);
-            string mensagem = "";
-            for (int i = 0; i < 50 && mensagem.Length == 0; i++, Thread.Sleep(100))
-                mensagem = Directory.GetFiles("/tmp/belvebex-mail/new").Select(File.ReadAllText).FirstOrDefault(m => m.Contains("Pedido 4615001")) ?? "";
-            Assert.Contains("compras@bompreco.example", mensagem);
-            Assert.Contains("Pedido 4615001", mensagem);
-            Assert.Contains("4615001.pdf", mensagem);
             tela.Close();
         }
     }

@@ -61,6 +61,10 @@ namespace Belvebex.Relatorios.Tests
                 .Select(i => string.Join("|", new[] { 1, 4, 7 }.Select(c => Convert.ToString(grade[i, c])))).ToArray();
             Assert.True(linhas.Length > 0 && linhas[0].StartsWith("Total Geral|"), string.Join("\n", linhas));
             Assert.Contains(linhas, l => l.StartsWith("|E4301|"));
+            // Its price is the one of no price table (seeded 25): value and total are shown.
+            int tinta = Enumerable.Range(1, grade.Rows.Count - 1).Single(i => Convert.ToString(grade[i, 4]) == "E4301");
+            Assert.Equal(25m, Convert.ToDecimal(grade[tinta, 8]));
+            Assert.Equal(Convert.ToDecimal(grade[tinta, 7]) * 25m, Convert.ToDecimal(grade[tinta, 9]));
 
             Tela.Arquivo = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "gerencial-" + Guid.NewGuid().ToString("N") + ".xls");
             Tela.Clica(tela, "BtExportarExcel_1_Click");
