@@ -12,23 +12,6 @@ namespace Belvebex.Caixa.Tests
     {
         internal static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
 
-        /// <summary>Clicks a cell of the grid, as the mouse does.</summary>
-        private static void Clica(DataGridView grade, int linha, string campo)
-        {
-            grade.Focus();
-            int coluna = grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, System.StringComparison.OrdinalIgnoreCase)).Index;
-            grade.CurrentCell = grade[coluna, linha];
-            Tela.Chama(grade, "OnCellClick", new DataGridViewCellEventArgs(coluna, linha));
-        }
-
-        /// <summary>Clicks a cell of the grid and types the text into it.</summary>
-        private static void Digita(DataGridView grade, int linha, string campo, string texto)
-        {
-            Clica(grade, linha, campo);
-            grade.BeginEdit(true);
-            grade.EditingControl.Text = texto;
-        }
-
         [Fact]
         public void SavesThePlacesTypedInTheGrid()
         {
@@ -37,14 +20,14 @@ namespace Belvebex.Caixa.Tests
             var tela = Tela.Abre<FormPracaCobranca>("4616");
             var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridPracaCobranca");
             int existente = grade.Rows.Cast<DataGridViewRow>().Single(r => r.Cells[0].Value?.ToString() == "901").Index;
-            Digita(grade, existente, "cep", "89010000");
+            Tela.Digita(grade, existente, "cep", "89010000");
 
             // The new row's bank list opens under the cell, which keeps the focus: the code is typed there.
-            Clica(grade, grade.Rows.Count - 1, "banco");
+            Tela.Clica(grade, grade.Rows.Count - 1, "banco");
             Assert.True(Tela.Campo<C1TrueDBDropdown>(tela, "ComboBanco").Visible);
             Assert.True(grade.ContainsFocus);
-            Digita(grade, grade.CurrentCell.RowIndex, "banco", "756");
-            Digita(grade, grade.CurrentCell.RowIndex, "cep", "1310100");
+            Tela.Digita(grade, grade.CurrentCell.RowIndex, "banco", "756");
+            Tela.Digita(grade, grade.CurrentCell.RowIndex, "cep", "1310100");
 
             // The user clicks Gravar at once: the focus leaves the grid for the button.
             Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");

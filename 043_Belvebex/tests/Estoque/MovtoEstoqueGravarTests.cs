@@ -21,32 +21,15 @@ namespace Belvebex.Estoque.Tests
         private static decimal Numero(string expressao, string resto) =>
             decimal.Parse(Valor("select nvl(" + expressao + ", 0)||'' " + resto), System.Globalization.CultureInfo.InvariantCulture);
 
-        /// <summary>Clicks a cell of the grid, as the mouse does.</summary>
-        private static void Clica(DataGridView grade, int linha, string campo)
-        {
-            grade.Focus();
-            int coluna = grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase)).Index;
-            grade.CurrentCell = grade[coluna, linha];
-            Tela.Chama(grade, "OnCellClick", new DataGridViewCellEventArgs(coluna, linha));
-        }
-
         /// <summary>Clicks a cell and picks a row of the list it opens by a double click.</summary>
         private static void Escolhe(Form tela, DataGridView grade, int linha, string campo, string lista, string codigo)
         {
-            Clica(grade, linha, campo);
+            Tela.Clica(grade, linha, campo);
             DataGridView itens = Tela.Campo<C1TrueDBDropdown>(tela, lista);
             Assert.True(itens.Visible);
             int escolha = itens.Rows.Cast<DataGridViewRow>().Single(r => Convert.ToString(r.Cells[0].Value) == codigo).Index;
             itens.CurrentCell = itens[0, escolha];
             Tela.Chama(itens, "OnCellDoubleClick", new DataGridViewCellEventArgs(0, escolha));
-        }
-
-        /// <summary>Clicks a cell and types the text into it.</summary>
-        private static void Digita(DataGridView grade, int linha, string campo, string texto)
-        {
-            Clica(grade, linha, campo);
-            grade.BeginEdit(true);
-            grade.EditingControl.Text = texto;
         }
 
         /// <summary>Enters a row as the user does: product, stock, location and operation from their
@@ -63,8 +46,8 @@ namespace Belvebex.Estoque.Tests
                 Escolhe(tela, grade, linha, "local_estoque", "ComboLocalEstoque", "43");
                 if (operacao != null)
                     Escolhe(tela, grade, linha, "operacao", "ComboOperacao", operacao);
-                Digita(grade, linha, "qtde", qtde);
-                Digita(grade, linha, "docto", "AJ43");
+                Tela.Digita(grade, linha, "qtde", qtde);
+                Tela.Digita(grade, linha, "docto", "AJ43");
             });
             Assert.Empty(Tela.Mensagens);
         }

@@ -75,6 +75,23 @@ namespace Belvebex.Estoque.Tests
         }
 
         /// <summary>Runs a click handler of the open screen with a timer that answers what it opens.</summary>
+        /// <summary>Clicks a cell of the grid, as the mouse does.</summary>
+        public static void Clica(DataGridView grade, int linha, string campo)
+        {
+            grade.Focus();
+            int coluna = grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase)).Index;
+            grade.CurrentCell = grade[coluna, linha];
+            Chama(grade, "OnCellClick", new DataGridViewCellEventArgs(coluna, linha));
+        }
+
+        /// <summary>Clicks a cell of the grid and types the text into it.</summary>
+        public static void Digita(DataGridView grade, int linha, string campo, string texto)
+        {
+            Clica(grade, linha, campo);
+            grade.BeginEdit(true);
+            grade.EditingControl.Text = texto;
+        }
+
         public static void Clica(Form tela, string metodo) => Responde(() => Chama(tela, metodo, tela, EventArgs.Empty));
 
         public static void Responde(Action acao)
