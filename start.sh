@@ -44,12 +44,17 @@ serve() {
     local port=$1
     shift
     (exec 3<>/dev/tcp/127.0.0.1/$port) 2>/dev/null && return 0
-    (cd "$OUT" && setsid mono "$@" </dev/null >/dev/null 2>&1 &)
+    mkdir -p "$SERVE_DIR"
+    (cd "$OUT" && setsid sh -c 'echo $$ >"$0"; exec mono "$@"' "$SERVE_DIR/$port.pid" "$@" </dev/null >/dev/null 2>&1 &)
     sleep 2
 }
+serve_focus() { serve 18431 FocusNFe.exe http://127.0.0.1:18431/v2/; }
+serve_gnre() { serve 18432 Gnre.exe http://127.0.0.1:18432/gnre/; certmgr -add -c My "$OUT/certificado.cer" >/dev/null 2>&1; }
 case "$program" in
-    DownloadXml) serve 18431 FocusNFe.exe http://127.0.0.1:18431/v2/ ;;
-    GeraGnre) serve 18432 Gnre.exe http://127.0.0.1:18432/gnre/; certmgr -add -c My "$OUT/certificado.cer" >/dev/null 2>&1 ;;
+    DownloadXml) serve_focus ;;
+    GeraGnre) serve_gnre ;;
+    # The main program's editions start DownloadXml (9020) and GeraGnre (9030) as type 4 programs.
+    Belvebex*) serve_focus; serve_gnre ;;&
     # The main form's sales timers (parametros.xml: UrlSales, UrlBling, ...).
     Belvebex) serve 18433 SalesApi.exe 18433 /tmp/belvebex-sales ;;
 esac

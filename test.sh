@@ -13,6 +13,7 @@ start_printer || exit 1
 find "$MAIL_DIR" -mindepth 1 -delete && mkdir -p "$MAIL_DIR/new" "$MAIL_DIR/cur" "$MAIL_DIR/tmp" && chmod 0777 "$MAIL_DIR"/*
 load_db || exit 1
 build || exit 1
+stop_served
 start_display || exit 1
 # Mono's file dialogs open in the folder a dialog last used, else in the user's Desktop, and stop
 # on a message box when neither exists (the NF-e tests leave the Windows path c:\Belvebex\NFe\ there).

@@ -10,6 +10,8 @@ DB_PORT=1521
 PACKAGES="mono-devel libgdiplus xvfb xauth mariadb-server mariadb-client python3-aiosmtpd dovecot-pop3d cups printer-driver-cups-pdf"
 MAIL_DIR=${BELVEBEX_MAIL_DIR:-/tmp/belvebex-mail}
 MAIL_PORT=2525
+# The web services' stand-ins start.sh leaves running note their process here.
+SERVE_DIR=/tmp/belvebex-serve
 
 need_packages() {
     local missing=""
@@ -183,4 +185,15 @@ with_display() {
     else
         xvfb-run -a -s "-screen 0 1920x1200x24" "$@"
     fi
+}
+
+# Stops the stand-ins start.sh left running: the tests open their own servers on those ports.
+stop_served() {
+    local f
+    for f in "$SERVE_DIR"/*.pid; do
+        [ -f "$f" ] || continue
+        kill "$(cat "$f")" 2>/dev/null
+        rm -f "$f"
+    done
+    sleep 1
 }
