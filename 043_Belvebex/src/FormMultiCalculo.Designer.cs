@@ -169,6 +169,7 @@ namespace Belvebex
             this.btConsultaComGerentes.Text = "Consultar gerentes";
             this.btConsultaComGerentes.Click += new System.EventHandler(this.btConsultaComGerentes_Click);
             this.groupBox2.Controls.Add(this.btConsultaComGerentes);
+            this.pdVencimento.Format = System.Windows.Forms.DateTimePickerFormat.Short;
             this.pdVencimento.Location = new System.Drawing.Point(90, 74);
             this.pdVencimento.Size = new System.Drawing.Size(100, 22);
             this.groupBox2.Controls.Add(this.pdVencimento);
@@ -190,6 +191,7 @@ namespace Belvebex
             this.label8.Size = new System.Drawing.Size(40, 22);
             this.label8.Text = "De";
             this.groupBox3.Controls.Add(this.label8);
+            this.pdBaixaIni.Format = System.Windows.Forms.DateTimePickerFormat.Short;
             this.pdBaixaIni.Location = new System.Drawing.Point(50, 18);
             this.pdBaixaIni.Size = new System.Drawing.Size(100, 22);
             this.groupBox3.Controls.Add(this.pdBaixaIni);
@@ -197,6 +199,7 @@ namespace Belvebex
             this.label9.Size = new System.Drawing.Size(30, 22);
             this.label9.Text = "Até";
             this.groupBox3.Controls.Add(this.label9);
+            this.pdBaixaFin.Format = System.Windows.Forms.DateTimePickerFormat.Short;
             this.pdBaixaFin.Location = new System.Drawing.Point(186, 18);
             this.pdBaixaFin.Size = new System.Drawing.Size(100, 22);
             this.groupBox3.Controls.Add(this.pdBaixaFin);
@@ -224,6 +227,7 @@ namespace Belvebex
             this.groupBox4.Location = new System.Drawing.Point(1340, 4);
             this.groupBox4.Size = new System.Drawing.Size(200, 150);
             this.groupBox4.Text = "Percentuais";
+            this.pdDataBase.Format = System.Windows.Forms.DateTimePickerFormat.Short;
             this.pdDataBase.Location = new System.Drawing.Point(80, 18);
             this.pdDataBase.Size = new System.Drawing.Size(110, 22);
             this.groupBox4.Controls.Add(this.pdDataBase);

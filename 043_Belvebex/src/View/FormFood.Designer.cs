@@ -96,13 +96,13 @@ namespace Belvebex.View
             this.btBalcao.Text = "Balcão";
             this.btBalcao.Click += new System.EventHandler(this.btBalcao_Click);
             this.btConfere.Name = "btConfere";
-            this.btConfere.Location = new System.Drawing.Point(8, 160);
-            this.btConfere.Size = new System.Drawing.Size(110, 32);
+            this.btConfere.Location = new System.Drawing.Point(550, 6);
+            this.btConfere.Size = new System.Drawing.Size(110, 26);
             this.btConfere.Text = "Conferência";
             this.btConfere.Click += new System.EventHandler(this.btConfere_Click);
             this.btReceber.Name = "btReceber";
-            this.btReceber.Location = new System.Drawing.Point(123, 160);
-            this.btReceber.Size = new System.Drawing.Size(110, 32);
+            this.btReceber.Location = new System.Drawing.Point(665, 6);
+            this.btReceber.Size = new System.Drawing.Size(110, 26);
             this.btReceber.Text = "Receber";
             this.btReceber.Click += new System.EventHandler(this.btReceber_Click);
             this.tabControl1.Name = "tabControl1";
@@ -335,8 +335,8 @@ namespace Belvebex.View
             this.panel1.Controls.Add(this.pdMesa);
             this.tabPage3.Controls.Add(this.panel2);
             this.panel1.Controls.Add(this.btBalcao);
-            this.panel2.Controls.Add(this.btConfere);
-            this.panel2.Controls.Add(this.btReceber);
+            this.panel1.Controls.Add(this.btConfere);
+            this.panel1.Controls.Add(this.btReceber);
             this.tabControl1.TabPages.Add(this.tabPage1);
             this.tabPage1.Controls.Add(this.tileBar5);
             this.tabPage1.Controls.Add(this.tileBar4);

@@ -105,9 +105,10 @@ namespace Belvebex.Delivery.Tests
         public void PaymentSettlesTheItemsClosesTheOrderAndEntersTheTill()
         {
             string pedido = PedidoDaMesa(22, true);
+            PedidoDaMesa(27, false);
             FormFood tela = Tela.Abre<FormFood>("9882");
-            Tela.Campo<TextBox>(tela, "pdMesa").Text = "22";
-            Tela.Clica(tela, "btReceber_Click");
+            Mesa(tela, "22").PerformItemClick();
+            Tela.Responde(Tela.Campo<Button>(tela, "btReceber").PerformClick);
             var fg = Tela.Campo<C1FlexGrid>(tela, "fg");
             Assert.Equal(3, fg.Rows.Count);
             Assert.Equal("61.00", Tela.Campo<Label>(tela, "pdValorSaldo").Text.Replace(",", "."));
@@ -127,6 +128,13 @@ namespace Belvebex.Delivery.Tests
             Assert.True(Tela.Mensagens.Contains("Recebimento concluido com sucesso"), string.Join("\n", Tela.Mensagens));
             Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_itens where pedido = " + pedido + " and saldo <> 0"));
             Assert.NotEqual("0", Valor("select to_char(count(*)) from cpag_movto_conta where pedido = '" + pedido + "' and conta = 1 and valor = 61 and tipo_baixa = 1"));
+
+            // Back on Mesas, the next table is chosen and received in the same opening.
+            Assert.Equal("Mesas", Tela.Campo<TabControl>(tela, "tabControl1").SelectedTab.Text);
+            Mesa(tela, "27").PerformItemClick();
+            Tela.Responde(Tela.Campo<Button>(tela, "btReceber").PerformClick);
+            Assert.Equal(2, fg.Rows.Count);
+            Assert.Equal("45.00", Tela.Campo<Label>(tela, "pdValorSaldo").Text.Replace(",", "."));
             Tela.Responde(tela.Close);
         }
 

@@ -1,5 +1,6 @@
 using System;
 using System.Data;
+using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using C1.Win.C1FlexGrid;
@@ -60,6 +61,15 @@ namespace Belvebex.Financeiro.Tests
             var grafico = Tela.Campo<Charting.Chart>(form, "Grafico");
             Assert.Equal(new[] { 0.0, 200.0 }, grafico.Series[0].Points.Select(p => p.YValue));
             Assert.Equal(new[] { 50.0, 300.0 }, grafico.Series[2].Points.Select(p => p.YValue));
+
+            // Each of the three series is drawn in a colour of its own, its columns and its mark in the legend.
+            using (var imagem = new Bitmap(grafico.Width, grafico.Height))
+            {
+                grafico.DrawToBitmap(imagem, new Rectangle(0, 0, imagem.Width, imagem.Height));
+                var cores = Enumerable.Range(0, imagem.Width * imagem.Height).Select(i => imagem.GetPixel(i % imagem.Width, i / imagem.Width))
+                    .Where(c => c.GetSaturation() > 0.3 && c.GetBrightness() < 0.9).GroupBy(c => (int)(c.GetHue() / 30));
+                Assert.Equal(3, cores.Count(cor => cor.Count() > 100));
+            }
         }
 
         [Fact]

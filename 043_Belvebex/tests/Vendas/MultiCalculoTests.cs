@@ -98,5 +98,14 @@ namespace Belvebex.Vendas.Tests
             }
             tela.Close();
         }
+
+        [Fact]
+        public void DatasMostramDiaMesEAno()
+        {
+            FormMultiCalculo tela = Tela.Abre<FormMultiCalculo>("2183");
+            foreach (string data in new[] { "pdVencimento", "pdBaixaIni", "pdBaixaFin", "pdDataBase" })
+                Assert.Equal(DateTime.Today.ToString("dd/MM/yyyy"), Tela.Campo<DateTimePicker>(tela, data).Text);
+            tela.Close();
+        }
     }
 }
