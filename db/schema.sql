@@ -5322,10 +5322,13 @@ create or replace package body pkgBELVEBEX as
     if v_existe = 0 then
       insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, tipo_pedido, condicao_pagto, obs,
                                desconto, valor_frete, valor, mesa, usuario, data_sistema, pedido_internet,
-                               frete, faturar, parcelas, vencto_primeira) -- 043fp
+                               frete, faturar, parcelas, vencto_primeira, tipo_venda) -- 043fp
       values (p_empresa, p_filial, v_pedido, v_cliente, p_repres, v_emissao, nvl(p_situacao, 0), p_tipo_pedido, p_forma_pagto,
               p_obs, p_valor_desconto, p_valor_frete, p_valor_pedido, p_mesa, p_usuario, sysdate, p_pedido_internet, -- 043pd2
-              p_frete, p_fatura_nfe, p_parcelas, to_date(p_vencto_primeira, 'dd/mm/yyyy')); -- 043fp
+              p_frete, p_fatura_nfe, p_parcelas, to_date(p_vencto_primeira, 'dd/mm/yyyy'), -- 043fp
+              -- The type as 142 names it: the screens' 3 Orçamento, 5 Bonificado, 4 Consignado, 6 Pontos
+              -- fidelidade and 20 Delivery; a sale (0, and 1 of the services and the card sales) is 'P'.
+              decode(p_tipo_pedido, 3, 'O', 5, 'B', 4, 'C', 6, 'F', 20, 'D', 'P'));
     else
       update coml_pedido
          set cliente = nvl(v_cliente, cliente), repres = nvl(p_repres, repres), situacao = nvl(p_situacao, situacao),
@@ -5506,9 +5509,9 @@ create or replace package body pkgBELVEBEX as
                case when i = v_parcelas then v_valor - v_parcela * (v_parcelas - 1) else v_parcela end, pedido || '/' || i, 0
           from coml_pedido where empresa = p_empresa and filial = p_filial and pedido = p_pedido;
         insert ignore into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao,
-                                        login, condicao_pagto, titulo_padrao, data_sistema)
+                                        login, condicao_pagto, titulo_padrao, data_sistema, moeda)
         select t.empresa, t.filial, t.titulo, trunc(sysdate), t.vencto, t.valor_titulo, t.valor_titulo, t.pedido, p.cliente, p.repres,
-               0, p_login, t.condicao_pagto, v_padrao, sysdate
+               0, p_login, t.condicao_pagto, v_padrao, sysdate, nvl(p.moeda, 1)
           from coml_pedido p, coml_pedido_titulo t
          where p.empresa = p_empresa and p.filial = p_filial and p.pedido = p_pedido
            and t.empresa = p.empresa and t.filial = p.filial and t.pedido = p.pedido and t.parcela = i;
@@ -6511,9 +6514,10 @@ create or replace procedure P_COML_PEDIDO_CARD(p_empresa number, p_filial number
   v_parcela number(15,2) := (p_total_pedido * 100 div p_parcelas) * 0.01;
 begin
   insert into coml_pedido (empresa, filial, pedido, cliente, repres, emissao, situacao, obs, condicao_pagto,
-                           data_sistema, usuario_ultima_atualizacao, nr_cartao, valor, credenciada)
+                           data_sistema, usuario_ultima_atualizacao, nr_cartao, valor, credenciada, tipo_venda)
   values (p_empresa, p_filial, p_pedido, p_codigo_cliente, p_repres, to_date(p_emissao, 'DD/MM/YYYY'), p_situacao,
-          p_obs, p_forma_pagto, sysdate, p_usuario, p_cartao, p_valor_pedido, p_credenciada);
+          p_obs, p_forma_pagto, sysdate, p_usuario, p_cartao, p_valor_pedido, p_credenciada,
+          decode(p_tipo_pedido, 3, 'O', 5, 'B', 4, 'C', 6, 'F', 20, 'D', 'P'));
   for i in 1 .. p_parcelas loop
     insert into coml_pedido_titulo (empresa, filial, pedido, parcela, condicao_pagto, vencto, valor_titulo, situacao)
     values (p_empresa, p_filial, p_pedido, i, p_forma_pagto,
@@ -6527,9 +6531,9 @@ end;
 -- an instalment, for those that have none yet.
 create or replace procedure P_COML_GERA_TITULO_CARD as
 begin
-  insert into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao, login)
+  insert into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, pedido, cliente, repres, situacao, login, moeda)
   select p.empresa, p.filial, p.pedido || '/' || t.parcela, p.emissao, t.vencto, t.valor_titulo, t.valor_titulo,
-         p.pedido, p.cliente, p.repres, 0, p.usuario_ultima_atualizacao
+         p.pedido, p.cliente, p.repres, 0, p.usuario_ultima_atualizacao, nvl(p.moeda, 1)
     from coml_pedido p, coml_pedido_titulo t, coml_card_associado a, coml_conveniada c
    where t.empresa = p.empresa and t.filial = p.filial and t.pedido = p.pedido
      and p.nr_cartao is not null and p.situacao = 0

@@ -13,6 +13,12 @@ Public Class ArvoresTests
                                   .Invoke(tela, New Object() {tela, EventArgs.Empty}))
     End Function
 
+    ''' <summary>Runs a member of the form as its event or caller does, answering Yes; returns the messages shown.</summary>
+    Private Function Chama(ByVal tela As Form, ByVal metodo As String, ByVal ParamArray argumentos() As Object) As List(Of String)
+        Return Mensagens(Sub() tela.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance) _
+                                  .Invoke(tela, argumentos), DialogResult.Yes)
+    End Function
+
     ''' <summary>The visible rows of the grid, each as the given columns joined by "|".</summary>
     Private Function Linhas(ByVal grade As C1FlexGrid, ByVal ParamArray colunas As Integer()) As String()
         Return Enumerable.Range(1, grade.Rows.Count - 1).Where(Function(i) DirectCast(grade, DataGridView).Rows(i - 1).Visible) _
@@ -63,6 +69,53 @@ Public Class ArvoresTests
                     Assert.Equal(11, linhasPedidos.Length)
                     Assert.Equal("Pedido: 46001 emitido em: 2032-05-10 00:00:00 Tipo do pedido: VENDA|||2|100|80|25", linhasPedidos(9))
                     Assert.Equal("|1001|Piso 60x60|2|100|80|25", linhasPedidos(10))
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PedidoGravadoEFinalizadoNa4615ApareceComoVendaEComSeusTitulos()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    ' A new order of two instalments from 10/04/2036, saved and finished in 4615.
+                    Dim pedidoLoja As Form = Abre("4615", "FormPedidoLoja")
+                    Chama(pedidoLoja, "btNovoPedido_Click", pedidoLoja, EventArgs.Empty)
+                    Chama(pedidoLoja, "ConsultaCliente", "", "12345678000190")
+                    Campo(Of Control)(pedidoLoja, "pdProduto").Text = "1001"
+                    Chama(pedidoLoja, "pdProduto_Validating", pedidoLoja, New ComponentModel.CancelEventArgs())
+                    Campo(Of Control)(pedidoLoja, "pdQtde").Text = "2"
+                    Chama(pedidoLoja, "pdQtde_Validating", pedidoLoja, New ComponentModel.CancelEventArgs())
+                    Chama(pedidoLoja, "btAddProduto_Click", pedidoLoja, EventArgs.Empty)
+                    Campo(Of Control)(pedidoLoja, "pdParcelas").Text = "2"
+                    Campo(Of DateTimePicker)(pedidoLoja, "pdVencto").Value = New DateTime(2036, 4, 10)
+                    Assert.Equal({"Confirma a gravação do pedido? "}, Chama(pedidoLoja, "btGravar_Click", pedidoLoja, EventArgs.Empty))
+                    Assert.StartsWith("0-Pedido finalizado", Chama(pedidoLoja, "btFinalizar_Click", pedidoLoja, EventArgs.Empty).Last())
+                    Dim pedido As String = Campo(Of Control)(pedidoLoja, "pdNumero").Text
+                    Mensagens(AddressOf pedidoLoja.Close)
+
+                    ' 142 lists it under its default type, Venda.
+                    Dim tela As Form = Abre("142", "FormRelatPedidoArvore")
+                    Assert.Equal("P", Campo(Of ComboBox)(tela, "cbTipoPedido").SelectedValue)
+                    Campo(Of DateTimePicker)(tela, "data_inicial").Value = DateTime.Today.AddDays(1 - DateTime.Today.Day)
+                    Campo(Of DateTimePicker)(tela, "data_final").Value = DateTime.Today
+                    Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
+                    For i As Integer = 1 To 4
+                        Clica(tela, "bt_expandir_Click")
+                    Next
+                    Assert.Contains(Linhas(Campo(Of C1FlexGrid)(tela, "fg"), 1), _
+                                    Function(l) l.StartsWith("Pedido: " & pedido & " emitido em: ") AndAlso l.EndsWith(" Tipo do pedido: VENDA"))
+                    tela.Close()
+
+                    ' 952 lists its titles by their due months.
+                    tela = Abre("952", "FormRelContasReceber")
+                    Campo(Of DateTimePicker)(tela, "data_inicial").Value = New DateTime(2036, 4, 1)
+                    Campo(Of DateTimePicker)(tela, "data_final").Value = New DateTime(2036, 5, 31)
+                    Dim pagina As C1.Win.C1Command.C1DockingTabPage = Campo(Of C1.Win.C1Command.C1DockingTabPage)(tela, "GuiaVencto")
+                    DirectCast(pagina.Parent, TabControl).SelectedTab = pagina
+                    Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
+                    Assert.Equal({"|2036/April|" & pedido & "/1|50", "|2036/May|" & pedido & "/2|50"}, _
+                                 Linhas(Campo(Of C1FlexGrid)(tela, "fgVencto"), 1, 2, 3, 10).Where(Function(l) l.Contains("|" & pedido & "/")))
                     tela.Close()
                 End Sub)
     End Sub

@@ -102,6 +102,42 @@ namespace Belvebex.Arvores.Tests
             Tela.Responde(tela.Close);
         }
 
+        [Fact]
+        public void OrderSavedInTheStoreOrderScreenIsListedAsASale()
+        {
+            FormPedidoLoja pedidoLoja = Tela.Abre<FormPedidoLoja>("4615");
+            Tela.Clica(pedidoLoja, "btNovoPedido_Click");
+            Tela.Responde(() => Tela.Chama(pedidoLoja, "ConsultaCliente", "", "12345678000190"));
+            Tela.Campo<Control>(pedidoLoja, "pdProduto").Text = "1001";
+            Tela.Responde(() => Tela.Chama(pedidoLoja, "ChecarProduto"));
+            Tela.Campo<Control>(pedidoLoja, "pdQtde").Text = "2";
+            Tela.Responde(() => Tela.Chama(pedidoLoja, "pdQtde_Validating", pedidoLoja, new System.ComponentModel.CancelEventArgs()));
+            Tela.Clica(pedidoLoja, "btAddProduto_Click");
+            Tela.Sim = true;
+            try
+            {
+                Tela.Clica(pedidoLoja, "btGravar_Click");
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Equal(new[] { "Confirma a gravação do pedido? " }, Tela.Mensagens);
+            string pedido = Tela.Campo<Control>(pedidoLoja, "pdNumero").Text;
+            Tela.Responde(pedidoLoja.Close);
+
+            // The report opens on the sales (Venda) of the month.
+            FormRelatPedidoArvore tela = Abre("GuiaPedidos", DateTime.Today.Year, DateTime.Today.Month);
+            Assert.Equal("P", Tela.Campo<ComboBox>(tela, "cbTipoPedido").SelectedValue);
+            Tela.Clica(tela, "BtGerarConsulta_1_Click");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            for (int i = 0; i < 4; i++)
+                Tela.Clica(tela, "bt_expandir_Click");
+            Assert.Contains(RelatFolhaPagtoTests.Linhas(Tela.Campo<C1FlexGrid>(tela, "fg"), 1),
+                l => l.StartsWith("Pedido: " + pedido + " emitido em: ") && l.EndsWith(" Tipo do pedido: VENDA"));
+            Tela.Responde(tela.Close);
+        }
+
         // The grid's rows whose key column holds one of the 2035 customers or orders (codes 1421...).
         private static string[] Linhas(RadGridView grade, int chave, params int[] colunas) =>
             grade.Rows.Where(r => Convert.ToString(r.Cells[chave].Value).Contains("1421"))

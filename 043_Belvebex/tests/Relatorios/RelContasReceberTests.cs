@@ -50,5 +50,44 @@ namespace Belvebex.Relatorios.Tests
             Assert.Equal(6, Linhas(grade, 1).Length);
             tela.Close();
         }
+
+        [Fact]
+        public void TitlesOfAnOrderFinishedInTheStoreOrderScreenAreListed()
+        {
+            // A new order of two instalments from 10/02/2036, saved and finished in 4615.
+            FormPedidoLoja pedidoLoja = Tela.Abre<FormPedidoLoja>("4615");
+            Tela.Clica(pedidoLoja, "btNovoPedido_Click");
+            Tela.Responde(() => Tela.Chama(pedidoLoja, "ConsultaCliente", "", "12345678000190"));
+            Tela.Campo<Control>(pedidoLoja, "pdProduto").Text = "1001";
+            Tela.Responde(() => Tela.Chama(pedidoLoja, "ChecarProduto"));
+            Tela.Campo<Control>(pedidoLoja, "pdQtde").Text = "2";
+            Tela.Responde(() => Tela.Chama(pedidoLoja, "pdQtde_Validating", pedidoLoja, new System.ComponentModel.CancelEventArgs()));
+            Tela.Clica(pedidoLoja, "btAddProduto_Click");
+            Tela.Campo<C1.Win.C1List.C1Combo>(pedidoLoja, "cbFaturar").SelectedValue = "3";
+            Tela.Campo<Control>(pedidoLoja, "pdParcelas").Text = "2";
+            Tela.Campo<DateTimePicker>(pedidoLoja, "pdVencto").Value = new DateTime(2036, 2, 10);
+            Tela.Sim = true;
+            try
+            {
+                Tela.Clica(pedidoLoja, "btGravar_Click");
+                Tela.Clica(pedidoLoja, "btFinalizar_Click");
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.StartsWith("0-Pedido finalizado", Tela.Mensagens.Last());
+            string pedido = Tela.Campo<Control>(pedidoLoja, "pdNumero").Text;
+            Tela.Responde(pedidoLoja.Close);
+
+            FormRelContasReceber tela = Abre<FormRelContasReceber>("952", "GuiaVencto");
+            Tela.Campo<DateTimePicker>(tela, "data_inicial").Value = new DateTime(2036, 2, 1);
+            Tela.Campo<DateTimePicker>(tela, "data_final").Value = new DateTime(2036, 3, 31);
+            Tela.Clica(tela, "BtGerarConsulta_1_Click");
+            Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+            Assert.Equal(new[] { "|2036/February|" + pedido + "/1|50|R$", "|2036/March|" + pedido + "/2|50|R$" },
+                Linhas(Tela.Campo<C1FlexDataTree>(tela, "fgVencto"), 1, 2, 3, 10, 9).Where(l => l.Contains("|" + pedido + "/")));
+            tela.Close();
+        }
     }
 }
