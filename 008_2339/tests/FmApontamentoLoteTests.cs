@@ -61,6 +61,15 @@ namespace _2339.Tests
             ClicaCelula(itens, 0, itens.Columns["colBUTTOMLOTE"].Index);
         }
 
+        /// <summary>Opens a cell's editor with a press of the mouse, works it as the user does and ends it with Enter.</summary>
+        private static void Edita(GridControl grade, int linha, int coluna, Action<Control> acao)
+        {
+            ClicaCelula(grade, linha, coluna);
+            Control editor = grade.Controls.Cast<Control>().Single(c => !(c is GridControl) && !(c is ScrollBar));
+            acao(editor);
+            typeof(Control).GetMethod("ProcessCmdKey", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(editor, new object[] { new Message(), Keys.Enter });
+        }
+
         private static DataTable Lotes(Tela tela) => (DataTable)tela.Campo<GridControl>("GdApontarLote").DataSource;
 
         /// <summary>
@@ -207,12 +216,30 @@ namespace _2339.Tests
         }
 
         [Fact]
+        public void ALotAddedInTheNewItemRowIsCheckedAndSavedByGravar()
+        {
+            using (var tela = Consulta())
+            {
+                ApontaLote(tela, "2339003", DialogResult.Yes);
+                GridControl lotes = tela.Campo<GridControl>("GdApontarLote");
+                ClicaCelula(lotes, 2, 4);
+                Edita(lotes, 0, 2, lote => ((ComboBox)lote).SelectedItem = ((ComboBox)lote).Items.Cast<object>().Single(i => i.ToString() == "L3"));
+                Edita(lotes, 2, 0, qtde => qtde.Text = "9");
+                tela.Clica("BtGravar");
+                Assert.Equal(new[] { "Deseja pegar por lotes mais antigos?", "Quantidade do lote insuficiente!" }, tela.Mensagens);
+                Edita(lotes, 2, 0, qtde => qtde.Text = "1");
+                tela.Clica("BtGravar");
+                Assert.Equal("6|L1;1|L3", Banco("select group_concat(concat(round(qtde), '|', lote_estoque) order by lote_estoque separator ';') from coml_pedido_itens where pedido = 2339003"));
+            }
+        }
+
+        [Fact]
         public void ExcluirAndCancelarTouchOnlyTheScreen()
         {
             using (var tela = Consulta())
             {
                 ApontaLote(tela, "2339001", DialogResult.Yes);
-                ClicaCelula(tela.Campo<GridControl>("GdApontarLote"), 1, 4);
+                ClicaCelula(tela.Campo<GridControl>("GdApontarLote"), 2, 4);
                 Assert.Equal(new object[] { "L1" }, Lotes(tela).Rows.Cast<DataRow>().Select(r => r["Lote"]));
                 tela.Clica("BtCancelar");
                 Assert.False(tela.Campo<GridControl>("GdApontarLote").Visible);
@@ -226,11 +253,13 @@ namespace _2339.Tests
             using (var tela = Consulta())
             {
                 ApontaLote(tela, "2339003", DialogResult.Yes);
+                const string historico = "select count(*) from esto_historico where historico like '%[2339003] 10 - Cliente Teste'";
+                decimal antes = (decimal)Banco(historico);
                 tela.Clica("BtGravar");
                 Assert.Equal("6|15,00|L1;1|2,50|L2", Banco(
                     "select group_concat(concat(round(qtde), '|', ora_to_char(valor_item, 'FM990D00'), '|', lote_estoque) order by lote_estoque separator ';') " +
                     "from coml_pedido_itens where pedido = 2339003"));
-                Assert.Equal(2m, Banco("select count(*) from esto_historico where historico like '%[2339003] 10 - Cliente Teste'"));
+                Assert.Equal(antes + 2, Banco(historico));
                 Assert.Equal(new[] { "Deseja pegar por lotes mais antigos?" }, tela.Mensagens);
                 GridView pedidos = Pedidos(tela);
                 Assert.Contains("2339003|1", Enumerable.Range(0, pedidos.DataRowCount).Select(i => pedidos.GetRowCellValue(i, "PEDIDO") + "|" + pedidos.GetRowCellValue(i, "LOTECOMP")));

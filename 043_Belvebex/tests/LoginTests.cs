@@ -69,7 +69,7 @@ namespace Belvebex.Tests
             }
         }
 
-        private static string Valor(string sql)
+        internal static string Valor(string sql)
         {
             var classe = new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" };
             return classe.DBRetornaValor(sql);

@@ -44,5 +44,30 @@ namespace Belvebex.Tests
             tela.Close();
             menu.Close();
         }
+
+        [Fact]
+        public void AFinanceiroTileStartsItsProgramOnce()
+        {
+            LoginTests.Clica("ADMIN", "admin");
+            Belvebex principal = Belvebex.Default;
+            BindingFlags membros = BindingFlags.NonPublic | BindingFlags.Instance;
+            var botao = (Control)typeof(Belvebex).GetField("BotaoFinanceiro", membros).GetValue(principal);
+            typeof(Control).GetMethod("OnMouseDown", membros).Invoke(botao, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0) });
+            typeof(Control).GetMethod("OnClick", membros).Invoke(botao, new object[] { EventArgs.Empty });
+            Application.DoEvents();
+            principal.MenuFinanceiroCS.Close();
+            var tiles = (Control)typeof(Belvebex).GetField("tileBarProgramas", membros).GetValue(principal);
+            Button tile = tiles.Controls.OfType<Button>().Single(b => b.Text.StartsWith("0339"));
+            string sql = "select to_char(count(*)) from sist_log_acesso where programa = 339";
+            int antes = int.Parse(LoginTests.Valor(sql));
+
+            // The window system presses and lets go of the mouse button on the tile.
+            MethodInfo mensagem = typeof(Control).GetMethod("WndProc", membros);
+            foreach (int tipo in new[] { 0x0201, 0x0202 })
+                mensagem.Invoke(tile, new object[] { Message.Create(tile.Handle, tipo, (IntPtr)(tipo == 0x0201 ? 1 : 0), (IntPtr)((10 << 16) | 10)) });
+            Application.DoEvents();
+
+            Assert.Equal(antes + 1, int.Parse(LoginTests.Valor(sql)));
+        }
     }
 }

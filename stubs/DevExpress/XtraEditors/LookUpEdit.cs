@@ -18,13 +18,18 @@ namespace DevExpress.XtraEditors
         private bool loading;
         private SqlDataSource source;
 
-        public LookUpEdit()
+        public LookUpEdit() : this(new RepositoryItemLookUpEdit()) { }
+
+        /// <summary>An editor on settings it shares: a grid cell's, on its column's repository item.</summary>
+        internal LookUpEdit(RepositoryItemLookUpEdit properties)
         {
             DropDownStyle = ComboBoxStyle.DropDownList;
-            Properties.DataSourceChanged += (s, e) => Watch();
+            Properties = properties;
+            Properties.DataSourceChanged += Watch;
+            Watch(this, EventArgs.Empty);
         }
 
-        public RepositoryItemLookUpEdit Properties { get; } = new RepositoryItemLookUpEdit();
+        public RepositoryItemLookUpEdit Properties { get; }
 
         public event EventHandler EditValueChanged;
 
@@ -42,7 +47,7 @@ namespace DevExpress.XtraEditors
         }
 
         /// <summary>Follows the SqlDataSource the data source reads from, directly or through a BindingSource.</summary>
-        private void Watch()
+        private void Watch(object sender, EventArgs e)
         {
             if (source != null)
                 source.Filled -= Reload;
@@ -70,6 +75,17 @@ namespace DevExpress.XtraEditors
             EndUpdate();
             Select(editValue);
             loading = false;
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing)
+            {
+                Properties.DataSourceChanged -= Watch;
+                if (source != null)
+                    source.Filled -= Reload;
+            }
+            base.Dispose(disposing);
         }
 
         /// <summary>A field of the list's row whose ValueMember is the editor's value, or null.</summary>

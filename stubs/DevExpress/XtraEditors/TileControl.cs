@@ -52,16 +52,19 @@ namespace DevExpress.XtraEditors
             ResumeLayout();
         }
 
+        /// <summary>A tile's button: a click raises ItemClick, the second click of a double click
+        /// ItemDoubleClick (the button raises one Click a press; the control's own StandardClick would
+        /// raise a second one under Mono).</summary>
         private sealed class TileButton : Button
         {
             private readonly TileItem item;
+            private bool second;
 
             public TileButton(TileItem item, int width, int height)
             {
                 this.item = item;
                 Text = item.Text;
                 Size = new Size(width, height);
-                SetStyle(ControlStyles.StandardClick | ControlStyles.StandardDoubleClick, true);
                 if (item.Appearance.BackColor != Color.Empty)
                 {
                     BackColor = item.Appearance.BackColor;
@@ -72,16 +75,21 @@ namespace DevExpress.XtraEditors
                 }
             }
 
+            protected override void OnMouseDown(MouseEventArgs e)
+            {
+                second = e.Clicks > 1;
+                base.OnMouseDown(e);
+            }
+
             protected override void OnClick(System.EventArgs e)
             {
                 base.OnClick(e);
-                item.PerformItemClick();
-            }
-
-            protected override void OnDoubleClick(System.EventArgs e)
-            {
-                base.OnDoubleClick(e);
-                item.PerformItemDoubleClick();
+                bool doubled = second;
+                second = false;
+                if (doubled)
+                    item.PerformItemDoubleClick();
+                else
+                    item.PerformItemClick();
             }
         }
     }

@@ -2,7 +2,8 @@
 // DataSource/DataMember through its main GridView: the view's visible columns in order, the
 // records sorted and grouped by the view's sort columns (group rows carry the group summaries),
 // and a footer row with the columns' summaries. It lays the rows out again whenever the
-// SqlDataSource it shows is filled. A master row opens its detail (GridControl.Detail.cs).
+// SqlDataSource it shows is filled. A master row opens its detail (GridControl.Detail.cs); a
+// cell is edited in its column's editor (GridControl.Edit.cs).
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -93,7 +94,7 @@ namespace DevExpress.XtraGrid
         /// <summary>The rows of a list that no SqlDataSource fills (a DataSet's table) changed.</summary>
         private void Relisted(object sender, ListChangedEventArgs e)
         {
-            if (SqlDataSource.Behind(dataSource) == null)
+            if (SqlDataSource.Behind(dataSource) == null && editor == null && newRecord == null)
                 Rebuild();
         }
 
@@ -102,7 +103,7 @@ namespace DevExpress.XtraGrid
         /// <summary>The value of a column's field in a data row.</summary>
         internal object Value(GridRow row, GridColumn column) => Field(row.Record, column.FieldName);
 
-        private object Field(object record, string fieldName) => fields.Find(fieldName, true)?.GetValue(record);
+        private object Field(object record, string fieldName) => record == null ? null : fields.Find(fieldName, true)?.GetValue(record);
 
         internal object FieldValue(GridRow row, string fieldName) => Field(row.Record, fieldName);
 
@@ -126,6 +127,7 @@ namespace DevExpress.XtraGrid
                 if (watched != null)
                     watched.Filled += Refilled;
             }
+            CloseEditor(false);
             ClosePane();
             (mainView as GridView)?.Collapse();
             CurrentCell = null;
@@ -169,6 +171,9 @@ namespace DevExpress.XtraGrid
             }
             groups = 0;
             Lay(view, (ordered ?? records).ToList(), grouped, 0);
+            GridRow newItem = NewItemRow(view, list);
+            if (newItem != null)
+                LaidRows.Insert(view.OptionsView.NewItemRowPosition == NewItemRowPosition.Top ? 0 : LaidRows.Count, newItem);
 
             if (view.OptionsView.ShowFooter && ShownColumns.Any(c => c.Summary.Count > 0))
             {
@@ -231,7 +236,7 @@ namespace DevExpress.XtraGrid
         }
 
         private string Display(GridRow row, GridColumn column) =>
-            row.Kind == GridRowKind.Data ? column.DisplayFormat.Format(Value(row, column)) : row.Cell(column);
+            row.Kind == GridRowKind.Data || row.Kind == GridRowKind.NewItem ? column.DisplayFormat.Format(Value(row, column)) : row.Cell(column);
 
         /// <summary>Shows the rows above that group depth (1: the outer group rows only), and the footer.</summary>
         internal void ShowLevels(int depth)
@@ -244,11 +249,16 @@ namespace DevExpress.XtraGrid
             }
         }
 
+        /// <summary>Shows a data row's values again.</summary>
         internal void RefreshRow(int rowHandle)
         {
             foreach (DataGridViewRow row in Rows)
-                if (((GridRow)row.Tag).Handle == rowHandle)
+                if (row.Tag is GridRow laid && laid.Handle == rowHandle && (laid.Kind == GridRowKind.Data || laid.Kind == GridRowKind.NewItem))
+                {
+                    for (int c = 0; c < ShownColumns.Length; c++)
+                        row.Cells[c + Offset].Value = Display(laid, ShownColumns[c]);
                     InvalidateRow(row.Index);
+                }
         }
 
         internal GridHitInfo CalcHitInfo(Point point)

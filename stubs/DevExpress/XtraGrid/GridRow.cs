@@ -1,12 +1,12 @@
 // Part of the DevExpress grid stand-in, no DevExpress type: one row the grid lays out, a group
-// row, a data row, the footer or the row an open detail lies over, with its row handle (data
-// rows: the record's index in the data source; group rows: -1, -2, ...).
+// row, a data row, the footer, the row an open detail lies over or the new item row, with its row
+// handle (data rows: the record's index in the data source; group rows: -1, -2, ...).
 using System.Collections.Generic;
 using DevExpress.XtraGrid.Columns;
 
 namespace DevExpress.XtraGrid
 {
-    internal enum GridRowKind { Data, Group, Footer, Detail }
+    internal enum GridRowKind { Data, Group, Footer, Detail, NewItem }
 
     internal class GridRow
     {

@@ -33,8 +33,10 @@ namespace DevExpress.XtraEditors.Repository
 
         internal event EventHandler DataSourceChanged;
 
-        /// <summary>Raised when the editor of a grid cell takes another value.</summary>
+        /// <summary>Raised when the editor of a grid cell takes another value (the editor is the sender).</summary>
         public event EventHandler EditValueChanged;
+
+        internal void RaiseEditValueChanged(object editor) => EditValueChanged?.Invoke(editor, EventArgs.Empty);
 
         /// <summary>The form's initialisation is over: the data source is now fully set.</summary>
         public override void EndInit() => DataSourceChanged?.Invoke(this, EventArgs.Empty);

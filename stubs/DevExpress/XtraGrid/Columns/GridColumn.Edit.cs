@@ -1,5 +1,5 @@
-// Stand-in for DevExpress.XtraGrid.Columns.GridColumn (continued): a column's cell editor, its
-// editing options, cell looks and tool tip, kept as set.
+// Stand-in for DevExpress.XtraGrid.Columns.GridColumn (continued): a column's cell editor and its
+// editing options (the grid edits a cell through them), cell looks and tool tip, kept as set.
 using DevExpress.Utils;
 using DevExpress.XtraEditors.Repository;
 

@@ -1,5 +1,5 @@
 // Stand-in for DevExpress.XtraGrid.Columns.OptionsColumn: whether a column's cells may be edited
-// and its caption shown, kept as set.
+// (the grid opens no editor where not) and its caption shown.
 namespace DevExpress.XtraGrid.Columns
 {
     public class OptionsColumn

@@ -1,5 +1,6 @@
 // Stand-in for DevExpress.XtraGrid.Views.Grid.GridView (continued): the rows' values by handle
-// (a handle is the record's index in the view's list), their editing and deleting, and
+// (a handle is the record's index in the view's list; the new item row's is the record it adds),
+// their editing and deleting, and
 // master-detail: a master row opens its level's view (the level's LevelTemplate, one master row
 // open a view) on the child rows its data relation gives, and the grid that shows the view lays
 // the detail out under that row.
@@ -43,8 +44,11 @@ namespace DevExpress.XtraGrid.Views.Grid
 
         public int DataRowCount => Records?.Count ?? 0;
 
-        private object Record(int rowHandle)
+        /// <summary>The record of a row; the new item row's is the record it adds (made when asked).</summary>
+        private object Record(int rowHandle, bool make = false)
         {
+            if (rowHandle == GridControl.NewItemRowHandle)
+                return Host != null && Host.MainView == this ? Host.AddingRecord(make) : null;
             IList records = Records;
             return records != null && rowHandle >= 0 && rowHandle < records.Count ? records[rowHandle] : null;
         }
@@ -62,13 +66,14 @@ namespace DevExpress.XtraGrid.Views.Grid
         /// <summary>Writes a field of a row and raises CellValueChanged.</summary>
         public void SetRowCellValue(int rowHandle, string fieldName, object value)
         {
-            object record = Record(rowHandle);
+            object record = Record(rowHandle, true);
             PropertyDescriptor field = record == null ? null : Field(fieldName);
             if (field == null)
                 return;
             field.SetValue(record, value ?? DBNull.Value);
             (record as DataRowView)?.EndEdit();
-            Shown?.RefreshRow(rowHandle);
+            if (Host != null && !Host.IsDisposed)
+                Host.RefreshRow(rowHandle);
             CellValueChanged?.Invoke(this, new CellValueChangedEventArgs(rowHandle, Columns[fieldName] ?? new GridColumn { FieldName = fieldName }, value));
         }
 
