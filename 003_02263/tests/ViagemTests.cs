@@ -44,6 +44,32 @@ namespace _02263.Tests
             Assert.Equal(500m, Classe.RetornaNumero("select sum(valor) from cpag_movto_conta where conta = 3 and docto = '" + viagem + "'"));
         }
 
+        // A trip leaving tomorrow, printed (under Mono the written PDF is not opened: see the README).
+        public static void ImprimeViagem()
+        {
+            Form1 form = Abrir();
+            Console.WriteLine("VIAGEM " + Cena.Campo<TextBox>(form, "txtCode").Text);
+            Cena.Campo<ComboBox>(form, "cbxDriver").SelectedValue = 700m;
+            Cena.Campo<MaskedTextBox>(form, "txtDateExit").Text = DateTime.Today.AddDays(1).ToString("dd/MM/yyyy");
+            try
+            {
+                Cena.Clicar(form, "cmdPrintTrip_Click");
+            }
+            catch (System.Reflection.TargetInvocationException e) when (e.InnerException is System.ComponentModel.Win32Exception)
+            {
+            }
+        }
+
+        [Fact]
+        public void ThePrintedTripShowsItsDepartureDate()
+        {
+            string saida = Cena.Rodar("ViagemTests.ImprimeViagem", "-sBELVEBEX", "-u1", "-e1", "-f1", "-p2263");
+            string viagem = saida.Substring(saida.IndexOf("VIAGEM ") + 7, 5);
+            var pdf = new iTextSharp.text.pdf.PdfReader(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FR" + viagem + ".pdf"));
+            string pagina = System.Text.Encoding.ASCII.GetString(pdf.GetPageContent(1));
+            Assert.Contains("(Data Saida: " + DateTime.Today.AddDays(1).ToString("dd/MM/yyyy") + ")", pagina);
+        }
+
         // Without -s, -u, -e and -f the screen says so and closes.
         public static void SemArgumentos()
         {

@@ -74,7 +74,8 @@ Public Class FormCadastroSessao
     Private Sub FormCadastroSessao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
 
-        DS.Clear() 'limpar Datase para evitar linhas fantasmas',
+        ' Its tables go too: the login's CriaTnsnames may have read the file into DS already.
+        DS.Reset() 'limpar Datase para evitar linhas fantasmas',
         Desabilita() 'DESABILITAR CONTROLES PARA IMPEDIR EDIÇÃO'
 
         Dim local As String = Classe.VerificaArquivoDBA
@@ -371,18 +372,17 @@ Public Class FormCadastroSessao
 
         Me.TxtUsuarioBanco.DataBindings.Add("Text", Me.DS, "sessao.usuario_banco")
         ' The encrypted password is bound to the hidden txtSenhaGravar. The two visible password
-        ' boxes are unbound and are filled from it.
-        txtSenhaGravar.DataBindings.Add("Text", Me.DS, "sessao.senha_banco")
+        ' boxes are unbound and are filled from it. Never focused, it writes the row as it changes.
+        txtSenhaGravar.DataBindings.Add("Text", Me.DS, "sessao.senha_banco", False, DataSourceUpdateMode.OnPropertyChanged)
         Me.txtPastaObjetos.DataBindings.Add("Text", Me.DS, "sessao.pasta_objetos")
-        Me.TxtTnsnames.DataBindings.Add("Text", Me.DS, "Sessao.apelido_tnsnames")
+        Me.TxtTnsnames.DataBindings.Add("Text", Me.DS, "sessao.apelido_tnsnames")
         ' The combo binds SelectedItem, so a stored protocol other than "TCP" or "UDP" shows no
         ' selection.
         Me.CBProtocolo.DataBindings.Add("SelectedItem", Me.DS, "sessao.protocolo")
 
-        ' All controls bind through the same "Sessao" list, so this one CurrencyManager moves them
-        ' together. The lookups match "sessao", "Sessao" and "NOME" case-insensitively because
-        ' each name is unique.
-        cm = Me.BindingContext.Item(Me.DS, "Sessao")
+        ' All controls bind through the same "sessao" list, so this one CurrencyManager moves them
+        ' together.
+        cm = Me.BindingContext.Item(Me.DS, "sessao")
     End Sub
 
 

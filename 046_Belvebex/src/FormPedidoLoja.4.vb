@@ -626,9 +626,10 @@ Partial Public Class FormPedidoLoja
                                 ' branch.
                                 varParamFilho = "-s" & Convert.ToChar(34) & BelvebexConecta.Default.Sessao & Convert.ToChar(34) & " -p" & ProgramaExecutar & " -e" & _empresa & " -f" & _filialPedido & " -u" & BelvebexConecta.Default.CodigoUsuario
                                 Try
-                                    ' The executable is looked up next to this application. If it
-                                    ' is missing, the start fails into the Catch.
-                                    Dim varPathBelvebex As String = System.Windows.Forms.Application.StartupPath.ToString() & "\"
+                                    ' The executable is looked up in the programs' folder, as the
+                                    ' type 4 programs are. If it is missing, the start fails into
+                                    ' the Catch.
+                                    Dim varPathBelvebex As String = IO.Path.Combine(System.Windows.Forms.Application.StartupPath, My.Settings.PastaProgramas) & IO.Path.DirectorySeparatorChar
                                     System.Diagnostics.Process.Start(varPathBelvebex & "QuavoVex.exe", " " & varParamFilho)
                                 Catch
                                     MessageBox.Show("O programa 3000, QuavoVex.exe não foi encontrado no sistema operacional")

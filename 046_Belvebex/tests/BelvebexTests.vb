@@ -164,4 +164,46 @@ Public Class BelvebexTests
         Executa(Sub() FormAlteraSenha.Default.AlteraSenha("nova", "consulta", "consulta"))
         Sai()
     End Sub
+
+    <Fact>
+    Public Sub CadastroDeSessoesDaTelaDeLoginGravaUmaSessaoNovaAoLadoDasOutras()
+        Dim arquivo As String = Classe.VerificaArquivoDBA
+        Dim original As String = File.ReadAllText(arquivo)
+        Sai()
+        Try
+            Executa(Sub()
+                        Dim conecta As BelvebexConecta = BelvebexConecta.Default
+                        If Not conecta.Visible Then conecta.Show()
+                        ' The register, opened modal by the right arrow in the user box: a new session typed in
+                        ' box by box (the repeated password emptied first, as the boxes come with the shown
+                        ' session's) and saved.
+                        Dim cadastro As New Windows.Forms.Timer With {.Interval = 100}
+                        AddHandler cadastro.Tick, Sub()
+                                                      Dim tela As Form = Aberto("FormCadastroSessao")
+                                                      If tela Is Nothing OrElse Not tela.Visible Then Exit Sub
+                                                      cadastro.Stop()
+                                                      Campo(Of ToolStripMenuItem)(tela, "MenuNovoRegistro").PerformClick()
+                                                      For Each caixa As String() In {({"TxtNome", "FILIAL2"}), ({"TxtEnderecoIP", "127.0.0.1"}), ({"TxtSID", "filial2"}),
+                                                                                     ({"TxtTnsnames", "filial2"}), ({"TxtRepetirSenha", ""}), ({"TxtSenhaBanco", "SENHA2"}),
+                                                                                     ({"TxtRepetirSenha", "SENHA2"}), ({"TxtNome", "FILIAL2"})}
+                                                          Campo(Of Control)(tela, caixa(0)).Focus()
+                                                          Campo(Of Control)(tela, caixa(0)).Text = caixa(1)
+                                                      Next
+                                                      Campo(Of ToolStripMenuItem)(tela, "MenuSalvar").PerformClick()
+                                                      Campo(Of ToolStripMenuItem)(tela, "MenuSair").PerformClick()
+                                                  End Sub
+                        cadastro.Start()
+                        Mensagens(Sub() conecta.GetType().GetMethod("TxtUsuario_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(conecta, {conecta.TxtUsuario, New KeyEventArgs(Keys.Right)}))
+                        cadastro.Dispose()
+                    End Sub)
+            Dim sessoes As New DataSet
+            sessoes.ReadXml(arquivo)
+            Assert.Equal({"BELVEBEX", "FILIAL2"}, sessoes.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r("NOME").ToString).OrderBy(Function(n) n))
+            Dim nova As DataRow = sessoes.Tables(0).Select("NOME = 'FILIAL2'")(0)
+            Assert.Equal("filial2", nova("APELIDO_TNSNAMES"))
+            Assert.Equal("SENHA2", Classe.CriptaSenha(nova("SENHA_BANCO").ToString, "D"))
+        Finally
+            File.WriteAllText(arquivo, original)
+        End Try
+    End Sub
 End Class

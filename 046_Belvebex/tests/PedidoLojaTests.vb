@@ -5,7 +5,7 @@ Imports System.Reflection
 ''' The store order (FormPedidoLoja, program 4615) opened from the main form: customer and product
 ''' lookup, a new order saved with its items, an order queried by its number, cancelled and reopened,
 ''' finished, printed, and its slip printed.
-''' Its own orders are 4646001 to 4646005 of branch 1.
+''' Its own orders are 4646001 to 4646006 of branch 1.
 ''' </summary>
 Public Class PedidoLojaTests
 
@@ -205,6 +205,49 @@ Public Class PedidoLojaTests
         Fecha(tela)
         Assert.Equal("2", Valor("select to_char(situacao) from coml_pedido where empresa = 1 and filial = 1 and pedido = 4646003"))
         Assert.Equal("100", Valor("select to_char(round(sum(valor))) from crec_titulo where empresa = 1 and filial = 1 and pedido = '4646003'"))
+    End Sub
+
+    <Fact>
+    Public Sub PedidoFaturadoFinalizadoAbreOEmissorDeNotas()
+        ' Branch 1 invoices its orders (814) through program 3000 (813).
+        Grava("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 813, 'S')")
+        Grava("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 814, 'S')")
+        Dim programas As Object = Global.Belvebex.My.MySettings.Default("PastaProgramas")
+        Try
+            Grava("delete from crec_titulo where empresa = 1 and filial = 1 and pedido = '4646006'")
+            Grava("delete from coml_pedido_titulo where empresa = 1 and filial = 1 and pedido = 4646006")
+            Pedido("4646006", 0)
+            Dim vistas As List(Of String) = Nothing
+            Dim tela As Form = Abre()
+            ' The programs' folder, above this edition's (the setting is relative to the runner's folder here).
+            Global.Belvebex.My.MySettings.Default("PastaProgramas") = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..")
+            Executa(Sub()
+                        Assert.Empty(Consulta(tela, "4646006"))
+                        Campo(Of C1.Win.C1List.C1Combo)(tela, "cbFaturar").SelectedValue = "S"
+                        vistas = Chama(tela, "btFinalizar_Click", DialogResult.Yes, tela, EventArgs.Empty)
+                    End Sub)
+            Fecha(tela)
+            Assert.True(vistas.Count = 2, String.Join(" | ", vistas))
+            Assert.StartsWith("0-Pedido finalizado", vistas(1))
+            ' QuavoVex.exe, started from the programs' folder for the order's branch.
+            Dim emissor As Integer = 0
+            For i As Integer = 1 To 100
+                For Each pasta As String In Directory.GetDirectories("/proc").Where(Function(p) Path.GetFileName(p).All(AddressOf Char.IsDigit))
+                    Try
+                        Dim linha As String() = File.ReadAllText(pasta & "/cmdline").Split(ChrW(0))
+                        If linha.Contains(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "QuavoVex.exe")) AndAlso linha.Contains("-f1") Then emissor = CInt(Path.GetFileName(pasta))
+                    Catch ex As IOException
+                    End Try
+                Next
+                If emissor <> 0 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.NotEqual(0, emissor)
+            Process.GetProcessById(emissor).Kill()
+        Finally
+            Global.Belvebex.My.MySettings.Default("PastaProgramas") = programas
+            Grava("delete from sist_parametro_item where empresa = 1 and filial = 1 and campo in (813, 814)")
+        End Try
     End Sub
 
     <Fact>

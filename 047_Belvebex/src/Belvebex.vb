@@ -1305,7 +1305,7 @@ ByVal DataHoraChat As String, ByVal ChatContatoRemetente As String, ByVal ChatMe
     Public Shared Function LoginVendedor() As String
         Dim formUsuario As New FormUsuarioVenda
         Dim codigoVendedor As String
-        Dim login As String = "erro"
+        Dim login As String = Nothing
 
         formUsuario.ShowDialog()
         codigoVendedor = formUsuario.CodigoVendedor

@@ -227,4 +227,31 @@ Public Class VendasCartaoTests
         Assert.Empty(vistas)
         Assert.Contains("P_PROGRAMA=7007 ", Registro("ifrun60", "P_PROGRAMA=7007 "))
     End Sub
+
+    <Fact>
+    Public Sub FinanceiroCanceladoNoVendedorPedeOUsuarioENaoAbreOPrograma()
+        EntraComoCredenciada()
+        Dim log As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ifrun60.log")
+        File.Delete(log)
+        Dim vistas As New List(Of String)
+        Executa(Sub()
+                    ' Cancelar in the seller dialog; each message box read and closed.
+                    Dim relogio As New Windows.Forms.Timer With {.Interval = 100}
+                    AddHandler relogio.Tick, Sub()
+                                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                     If TypeOf f Is FormUsuarioVenda Then CType(Membro(f, "BtCancelar"), Button).PerformClick()
+                                                     If f.GetType().Name = "MessageBoxForm" Then
+                                                         vistas.Add(CStr(Membro(f, "msgbox_text")))
+                                                         f.Close()
+                                                     End If
+                                                 Next
+                                             End Sub
+                    relogio.Start()
+                    Dispara(Global.Belvebex.Belvebex.Default, "BotaoFinanceiro_Click")
+                    relogio.Dispose()
+                End Sub)
+        Assert.Equal({"É necessário informar um usuário!"}, vistas)
+        Threading.Thread.Sleep(2000)
+        Assert.False(File.Exists(log))
+    End Sub
 End Class

@@ -412,7 +412,7 @@ namespace _02263.Controller
                 addCell(cabecalho, "Data Finalização: " + sDataFim, conteudo, 2, 0);
 
                 addCell(cabecalho, "Situação: " + sSituacao, conteudo, 0, 0);
-                addCell(cabecalho, "Data Saida: " + sDataInicio, conteudo, 2, 0);
+                addCell(cabecalho, "Data Saida: " + sDataIda, conteudo, 2, 0);
 
                 addCell(cabecalho, "Destino: " + sDestino, conteudo, 0, 0);
                 addCell(cabecalho, "Data Retorno: " + sDataVolta, conteudo, 2, 0);
