@@ -133,6 +133,26 @@ Public Class EstoqueTests
         Assert.Equal({antes(0) + 5, antes(1) + 5}, EstoqueDaMassa())
     End Sub
 
+    ''' <summary>A product typed in the grid before the stock is chosen, then Tab: the screen asks for the
+    ''' stock, sends the focus to it and moves the grid's cursor to the new row; the program goes on.</summary>
+    <Fact>
+    Public Sub MovimentacaoPedeOEstoqueESegueAposOTab()
+        Passos(Sub()
+                   Dim tela As Form = Abre("4609", "FormEstoque")
+                   Dim grade As DataGridView = Campo(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(tela, "c1TDBGridMovtoEstoque")
+                   Assert.Equal({"Favor informar o estoque"}, Mensagens(Sub()
+                                                                          grade.Focus()
+                                                                          grade.CurrentCell = grade(0, grade.Rows.Count - 1)
+                                                                          grade.BeginEdit(True)
+                                                                          grade.EditingControl.Text = "E46MV"
+                                                                          grade.GetType().GetMethod("ProcessDialogKey", Membros).Invoke(grade, {Keys.Tab})
+                                                                      End Sub))
+                   Assert.Equal("E46MV", Linhas(Tabela(tela, "Movto"), "codigo")(0))
+                   Assert.Same(tela, Aberto("FormEstoque"))
+                   tela.Close()
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub MovimentacaoEInventarioGravaEntradasESaidasDaGrade()
         Dim antes As Decimal() = EstoqueDaMassa()

@@ -48,6 +48,33 @@ namespace Belvebex.Caixa.Tests
             tela.Close();
         }
 
+        /// <summary>A click on the banks grid's new row, a description typed there and the save: the
+        /// new bank gets the next code.</summary>
+        [Fact]
+        public void ANewBankTypedOnTheNewRowIsSavedWithTheNextCode()
+        {
+            Tela.Executa("delete from cont_banco where descricao = 'Banco da linha nova'");
+            string proximo = PracaCobrancaTests.Valor("select nvl(max(codigo), 0) + 1 || '' from cont_banco");
+            var tela = Tela.Abre<FormBanco>("4602");
+            var grade = Tela.Campo<C1.Win.C1TrueDBGrid.C1TrueDBGrid>(tela, "c1TDBGridContBanco");
+            Tela.Responde(() => Tela.Digita(grade, grade.Rows.Count - 1, "descricao", "Banco da linha nova"));
+            Assert.Empty(Tela.Mensagens);
+
+            Tela.Sim = true;
+            try
+            {
+                Tela.Clica(tela, "BtGravar_Click");
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal(proximo, PracaCobrancaTests.Valor("select codigo || '' from cont_banco where descricao = 'Banco da linha nova'"));
+            tela.Close();
+            Tela.Executa("delete from cont_banco where descricao = 'Banco da linha nova'");
+        }
+
         [Fact]
         public void PrintsAGridToItsPreview()
         {

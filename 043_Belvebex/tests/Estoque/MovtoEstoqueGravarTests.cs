@@ -87,6 +87,57 @@ namespace Belvebex.Estoque.Tests
             Assert.True(tela.IsDisposed);
         }
 
+        /// <summary>A click on "Efetuar movimentação" takes the focus from the grid, whose cursor
+        /// goes to the new row, where it stays after the save: the next movement is picked from the
+        /// lists on that row, as the first one was, and both are saved.</summary>
+        [Fact]
+        public void AMovementIsPickedOnTheNewRowWhereTheCursorStays()
+        {
+            const string doProduto = "where empresa = 1 and filial = 1 and produto = 'E43MV' and estoque = 1";
+            decimal estoque = Numero("sum(qtde)", "from esto_estoque " + doProduto);
+            FormMovtoEstoque tela = Tela.Abre<FormMovtoEstoque>("9861");
+            Button efetuar = Tela.Campo<Control>(tela, "painelOperacaoMovto").Controls.OfType<Button>().Single(b => b.Text == "Efetuar movimentação");
+            Lanca(tela, "43", "1");
+            Tela.Responde(() => efetuar.Focus());
+            Lanca(tela, "43", "2");
+            efetuar.Focus();
+            Tela.Sim = true;
+            try
+            {
+                Tela.Responde(efetuar.PerformClick);
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+
+            Assert.Contains("Movimentação efetuada com sucesso", Tela.Mensagens);
+            Assert.Equal(estoque + 3, Numero("sum(qtde)", "from esto_estoque " + doProduto));
+            Tela.Responde(tela.Close);
+        }
+
+        /// <summary>A press of the mouse on the observation box leaves the row half filled: the
+        /// required-fields message shows; once it is closed the mouse is free again, and the next
+        /// click goes into the grid's row to mend it.</summary>
+        [Fact]
+        public void TheMouseIsFreeAfterTheRequiredFieldsMessage()
+        {
+            FormMovtoEstoque tela = Tela.Abre<FormMovtoEstoque>("9861");
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridMovtoEstoque");
+            Tela.Responde(() => Escolhe(tela, grade, grade.Rows.Count - 1, "codigo", "ComboProduto", "E43MV"));
+            Control obs = Tela.Campo<Control>(tela, "TxtObs");
+            var botao = Message.Create(obs.Handle, 0x201, (IntPtr)1, IntPtr.Zero);
+            Tela.Responde(() => Tela.Chama(obs, "WndProc", botao));
+            Assert.Contains("Você precisa informar todos os campos obrigatórios", Tela.Mensagens);
+            for (int i = 0; i < 10 && obs.Capture; i++)
+            {
+                System.Threading.Thread.Sleep(50);
+                Application.DoEvents();
+            }
+            Assert.False(obs.Capture);
+            Tela.Responde(tela.Close);
+        }
+
         [Fact]
         public void SaveRefusesARowWithoutItsOperation()
         {

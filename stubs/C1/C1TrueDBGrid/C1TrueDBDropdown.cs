@@ -78,10 +78,14 @@ namespace C1.Win.C1TrueDBGrid
             SelChange?.Invoke(this, choice);
             if (target != null && CurrentRow != null && !choice.Cancel && Columns[ValueMember] is C1DataColumn key)
             {
-                target.DataGridView.CurrentCell = target;
+                var owner = (C1TrueDBGrid)target.DataGridView;
+                int column = target.ColumnIndex;
+                owner.CurrentCell = target;
+                // A pick on the new row starts a row of the data, as a typed value does.
+                target = owner.Rows[owner.RowFor(target.RowIndex, true)].Cells[column];
                 target.Value = key.Value;
-                target.DataGridView.NotifyCurrentCellDirty(true);
-                ((C1TrueDBGrid)target.DataGridView).ColUpdated(target.ColumnIndex);
+                owner.NotifyCurrentCellDirty(true);
+                owner.ColUpdated(target.ColumnIndex);
             }
             Visible = false;
             DropDownClose?.Invoke(this, EventArgs.Empty);
