@@ -79,8 +79,7 @@ namespace DorriRia.Tests
                     if (form.GetType().Name == "MessageBoxForm" && form.Visible)
                     {
                         string texto = Convert.ToString(form.GetType().GetField("msgbox_text", Membros)?.GetValue(form));
-                        // Mono's bindings write an empty text back into the row as it loads, so
-                        // the form asks to save a product that was not changed: it is declined.
+                        // The question to save a changed product before leaving it is declined.
                         Console.WriteLine("MSG " + texto);
                         form.DialogResult = texto.StartsWith("Deseja gravar antes") ? DialogResult.No : DialogResult.Yes;
                     }

@@ -103,6 +103,8 @@ namespace DorriRia.Tests
             string[] passos = Passos("Grava");
             Assert.Contains("CODIGO " + esperado, passos);
             Assert.Equal("Arruela lisa 1/4", Valor("select descricao from enge_produto_mestre where empresa = 1 and codigo = '" + esperado + "'"));
+            // [F6]'s defaults of the combos are saved with it.
+            Assert.Equal("N N S S S", Valor("select concat_ws(' ', portifolio, kit, controla_estoque, vende_unitario, atualiza_custo_ficha) from enge_produto_mestre where empresa = 1 and codigo = '" + esperado + "'"));
         }
 
         // User 2 may not save products (user parameter 14).
@@ -233,14 +235,20 @@ namespace DorriRia.Tests
                 Cena.Clicar(form, botao);
                 Console.WriteLine("CODIGO " + botao + " " + Cena.Campo<TextBox>(form, "prodCodigo").Text);
             }
+            Cena.Clicar(form, "BtGravar");
         }
 
         [Fact]
         public void TheNavigatorWalksTheProductsFound()
         {
-            Executar("update enge_produto_mestre set imagem = null where empresa = 1 and codigo in ('4901', '4902')");
+            Executar("update enge_produto_mestre set imagem = null, data_alteracao = null where empresa = 1 and codigo in ('4901', '4902')");
+            Executar("update enge_produto_mestre set data_alteracao = sysdate where empresa = 1 and codigo = '4902'");
+            string[] passos = Passos("Navegacao");
             Assert.Equal(new[] { "CODIGO BtUltimo 4902", "CODIGO BtAnterior 4901", "CODIGO BtProximo 4902", "CODIGO BtPrimeiro 4901" },
-                Passos("Navegacao").Where(l => l.StartsWith("CODIGO ")));
+                passos.Where(l => l.StartsWith("CODIGO ")));
+            // A product only shown is unchanged, and its empty date stays empty when it is saved.
+            Assert.DoesNotContain(passos, l => l.StartsWith("MSG Deseja gravar antes"));
+            Assert.Equal("", Valor("select data_alteracao from enge_produto_mestre where empresa = 1 and codigo = '4901'"));
         }
 
         /// <summary>Types the readings into the weight boxes and leaves each, as the user does.</summary>

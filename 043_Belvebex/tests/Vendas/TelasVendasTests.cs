@@ -56,6 +56,19 @@ namespace Belvebex.Vendas.Tests
         }
 
         [Fact]
+        public void UmCodigoDeProdutoForaDaListaEAvisadoEOProdutoVoltaATodos()
+        {
+            FormConsultaPedidoLote tela = Tela.Abre<FormConsultaPedidoLote>("2174");
+            var codigo = Tela.Campo<C1TextBox>(tela, "TxtCodigoProduto");
+            codigo.Text = "XYZ-404";
+            Tela.Responde(() => Tela.Chama(codigo, "OnValidating", new System.ComponentModel.CancelEventArgs()));
+            Assert.Equal(new[] { "Código de produto não existe." }, Tela.Mensagens);
+            Assert.Equal("-1", Convert.ToString(Tela.Campo<C1Combo>(tela, "cbProduto").SelectedValue));
+            Assert.Equal("", codigo.Text);
+            tela.Close();
+        }
+
+        [Fact]
         public void ExtratoDoClienteListaOsMovimentosEOSaldoComOsAjustes()
         {
             FormControleFidelidade tela = Tela.Abre<FormControleFidelidade>("4606");

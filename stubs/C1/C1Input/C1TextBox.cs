@@ -9,6 +9,41 @@ namespace C1.Win.C1Input
     {
         public bool TextDetached { get; set; }
 
+        public C1TextBox()
+        {
+            // The box writes its text into the bound row itself (OnTextChanged); Mono's binding
+            // would also write back each text it shows, so that a row only shown is changed, and an
+            // empty date shown is written as 01/01/0001 (its DateTimeConverter reads "" so).
+            DataBindings.CollectionChanged += (s, e) =>
+            {
+                if (e.Element is Binding binding && binding.PropertyName == "Text")
+                {
+                    binding.DataSourceUpdateMode = DataSourceUpdateMode.Never;
+                    binding.Format -= Mostra;
+                    binding.Format += Mostra;
+                }
+            };
+        }
+
+        // Set as the binding formats the row's value for the box, until it sets the text; that text
+        // shows the row and is not written back.
+        private bool mostrando;
+        private bool daLinha;
+
+        private void Mostra(object sender, ConvertEventArgs e) => mostrando = true;
+
+        public override string Text
+        {
+            get => base.Text;
+            set
+            {
+                daLinha = mostrando;
+                mostrando = false;
+                try { base.Text = value; }
+                finally { daLinha = false; }
+            }
+        }
+
         private object dataSource;
         private string dataField = "";
 
@@ -34,12 +69,15 @@ namespace C1.Win.C1Input
 
         /// <summary>
         /// A text set by the code or the user reaches the box's bound row at once, as .NET's
-        /// CurrencyManager.EndCurrentEdit writes every bound control into its row; Mono's writes none
-        /// (only the box's validation does). A text that shows the row's own value is not written back.
+        /// CurrencyManager.EndCurrentEdit writes every bound control into its row; Mono's writes none.
+        /// The text the binding shows, or one that shows the row's own value, is not written back;
+        /// an empty text writes no value (DBNull), as .NET's binding parses the null text.
         /// </summary>
         protected override void OnTextChanged(System.EventArgs e)
         {
             base.OnTextChanged(e);
+            if (daLinha)
+                return;
             foreach (Binding binding in DataBindings)
             {
                 if (binding.PropertyName != "Text" || !binding.IsBinding) continue;
@@ -48,10 +86,14 @@ namespace C1.Win.C1Input
                     object row = binding.BindingManagerBase.Current;
                     PropertyDescriptor field = TypeDescriptor.GetProperties(row).Find(binding.BindingMemberInfo.BindingField, true);
                     object value = field?.GetValue(row);
-                    if (field == null || (value == null || value is System.DBNull ? Text.Length == 0
-                        : System.Convert.ToString(value) == Text || value.Equals(TypeDescriptor.GetConverter(field.PropertyType).ConvertFromString(Text))))
+                    bool vazio = value == null || value is System.DBNull;
+                    if (field == null || (Text.Length == 0 ? vazio : !vazio && (System.Convert.ToString(value) == Text
+                        || value.Equals(TypeDescriptor.GetConverter(field.PropertyType).ConvertFromString(Text)))))
                         continue;
-                    binding.WriteValue();
+                    if (Text.Length == 0)
+                        field.SetValue(row, System.DBNull.Value);
+                    else
+                        binding.WriteValue();
                 }
                 catch (System.Exception)
                 {

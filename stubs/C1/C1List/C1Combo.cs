@@ -24,6 +24,13 @@ namespace C1.Win.C1List
             Splits = new SplitCollection(columns);
             DropDown += (s, e) => BeforeOpen?.Invoke(this, new CancelEventArgs());
             DropDownClosed += (s, e) => Close?.Invoke(this, e);
+            // The combo writes its value into the bound row itself (OnSelectedIndexChanged); Mono's
+            // binding would also write back the value it shows as the form validates its controls.
+            DataBindings.CollectionChanged += (s, e) =>
+            {
+                if (e.Element is Binding binding && binding.PropertyName == "SelectedValue")
+                    binding.DataSourceUpdateMode = DataSourceUpdateMode.Never;
+            };
         }
 
         /// <summary>Raised as the list opens (it opens whatever the handler says).</summary>
@@ -76,9 +83,41 @@ namespace C1.Win.C1List
         /// <summary>Raised when another row of the list becomes the current one.</summary>
         public event System.EventHandler RowChange;
 
+        // Set while the list is left with no row: the index then reads once as the list's position.
+        private bool semLinha;
+
+        /// <summary>The index of the current row of the list; -1, none.</summary>
+        public override int SelectedIndex
+        {
+            get
+            {
+                if (!semLinha)
+                    return base.SelectedIndex;
+                semLinha = false;
+                return DataManager.Position;
+            }
+        }
+
+        /// <summary>
+        /// A value that is not in the list leaves the combo with no row, as ComponentOne's does: Mono's
+        /// ListControl would move the list's CurrencyManager to the index -1, which it takes as the
+        /// first row, and the combo with it, unless the index it compares with the position reads as
+        /// the position. A row picked or set by the code writes its value into the combo's bound row
+        /// at once, as the C1TextBox's text does, also before the combo is first shown.
+        /// </summary>
         protected override void OnSelectedIndexChanged(System.EventArgs e)
         {
+            semLinha = DataManager != null && SelectedIndex == -1;
             base.OnSelectedIndexChanged(e);
+            semLinha = false;
+            foreach (Binding binding in DataBindings)
+                if (SelectedIndex >= 0 && binding.PropertyName == "SelectedValue" && binding.BindingManagerBase?.Position >= 0)
+                {
+                    object row = binding.BindingManagerBase.Current;
+                    PropertyDescriptor field = TypeDescriptor.GetProperties(row).Find(binding.BindingMemberInfo.BindingField, true);
+                    if (field != null && System.Convert.ToString(field.GetValue(row)) != System.Convert.ToString(SelectedValue))
+                        field.SetValue(row, SelectedValue);
+                }
             RowChange?.Invoke(this, e);
             SelChange?.Invoke(this, new CancelEventArgs());
         }
