@@ -13,19 +13,24 @@ namespace Belvebex.Tests
     [Collection("Belvebex")]
     public class ModulosTests
     {
-        [Fact]
-        public void FinanceiroButtonShowsTheFinancialProgramsAndOpensTheOneChosen()
+        /// <summary>Logs in as ADMIN; the mouse presses and clicks the Financeiro button, and its menu paints.</summary>
+        private static Belvebex ClicaFinanceiro()
         {
             LoginTests.Clica("ADMIN", "admin");
             Belvebex principal = Belvebex.Default;
             BindingFlags membros = BindingFlags.NonPublic | BindingFlags.Instance;
             var botao = (Control)typeof(Belvebex).GetField("BotaoFinanceiro", membros).GetValue(principal);
-            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f is FormConsultaTituloPagar).ToList()) f.Close();
-
-            // The mouse presses and clicks the button; the menu paints.
             typeof(Control).GetMethod("OnMouseDown", membros).Invoke(botao, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0) });
             typeof(Control).GetMethod("OnClick", membros).Invoke(botao, new object[] { EventArgs.Empty });
             Application.DoEvents();
+            return principal;
+        }
+
+        [Fact]
+        public void FinanceiroButtonShowsTheFinancialProgramsAndOpensTheOneChosen()
+        {
+            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f is FormConsultaTituloPagar).ToList()) f.Close();
+            Belvebex principal = ClicaFinanceiro();
 
             ContextMenuStrip menu = principal.MenuFinanceiroCS;
             Assert.True(menu.Visible);
@@ -48,13 +53,8 @@ namespace Belvebex.Tests
         [Fact]
         public void AFinanceiroTileStartsItsProgramOnce()
         {
-            LoginTests.Clica("ADMIN", "admin");
-            Belvebex principal = Belvebex.Default;
+            Belvebex principal = ClicaFinanceiro();
             BindingFlags membros = BindingFlags.NonPublic | BindingFlags.Instance;
-            var botao = (Control)typeof(Belvebex).GetField("BotaoFinanceiro", membros).GetValue(principal);
-            typeof(Control).GetMethod("OnMouseDown", membros).Invoke(botao, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0) });
-            typeof(Control).GetMethod("OnClick", membros).Invoke(botao, new object[] { EventArgs.Empty });
-            Application.DoEvents();
             principal.MenuFinanceiroCS.Close();
             var tiles = (Control)typeof(Belvebex).GetField("tileBarProgramas", membros).GetValue(principal);
             Button tile = tiles.Controls.OfType<Button>().Single(b => b.Text.StartsWith("0339"));
