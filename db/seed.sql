@@ -37,9 +37,9 @@ insert ignore into esto_tipo (estoque, nome, permite_movto) values (1, 'Almoxari
 /
 insert ignore into esto_tipo (estoque, nome, permite_movto) values (99, 'Bloqueado', 'N')
 /
-insert ignore into esto_operacao (codigo, nome, permitir_movto_usuario) values (1, 'Entrada', 'S')
+insert ignore into esto_operacao (codigo, nome, tipo_movto, permitir_movto_usuario) values (1, 'Entrada', 'E', 'S')
 /
-insert ignore into esto_operacao (codigo, nome, permitir_movto_usuario) values (2, 'Saída', 'S')
+insert ignore into esto_operacao (codigo, nome, tipo_movto, permitir_movto_usuario) values (2, 'Saída', 'S', 'S')
 /
 insert ignore into rhum_setor (empresa, codigo, descricao) values (1, 1, 'Produção')
 /

@@ -70,6 +70,13 @@ namespace _2339.Tests
             typeof(Control).GetMethod("ProcessCmdKey", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(editor, new object[] { new Message(), Keys.Enter });
         }
 
+        /// <summary>Clicks Gravar as the mouse does: the button takes the focus, then its click.</summary>
+        private static void Grava(Tela tela)
+        {
+            tela.Campo<Button>("BtGravar").Focus();
+            tela.Clica("BtGravar");
+        }
+
         private static DataTable Lotes(Tela tela) => (DataTable)tela.Campo<GridControl>("GdApontarLote").DataSource;
 
         /// <summary>
@@ -224,11 +231,11 @@ namespace _2339.Tests
                 GridControl lotes = tela.Campo<GridControl>("GdApontarLote");
                 ClicaCelula(lotes, 2, 4);
                 Edita(lotes, 0, 2, lote => ((ComboBox)lote).SelectedItem = ((ComboBox)lote).Items.Cast<object>().Single(i => i.ToString() == "L3"));
-                Edita(lotes, 2, 0, qtde => qtde.Text = "9");
-                tela.Clica("BtGravar");
+                Edita(lotes, 0, 0, qtde => qtde.Text = "9");
+                Grava(tela);
                 Assert.Equal(new[] { "Deseja pegar por lotes mais antigos?", "Quantidade do lote insuficiente!" }, tela.Mensagens);
                 Edita(lotes, 2, 0, qtde => qtde.Text = "1");
-                tela.Clica("BtGravar");
+                Grava(tela);
                 Assert.Equal("6|L1;1|L3", Banco("select group_concat(concat(round(qtde), '|', lote_estoque) order by lote_estoque separator ';') from coml_pedido_itens where pedido = 2339003"));
             }
         }

@@ -46,7 +46,7 @@ namespace Belvebex
 			}
 			if ( cbGerente.SelectedValue != null && cbGerente.SelectedValue.ToString().Length > 0 )
 			{
-				str_filtrorepres += " and D.CLIENTE in (select codigo from coml_cliente where vendedor_externo = :gerente) ";
+				str_filtrorepres += " and e.codigo in (select codigo from coml_cliente where vendedor_externo = :gerente) ";
 			}
 			if ( tbTitulo.Text.Length > 0 )
 			{ str_filtrorepres += " and a.titulo = :titulo"; }
@@ -241,7 +241,7 @@ namespace Belvebex
 			}
 			if ( cbGerente.SelectedValue != null && cbGerente.SelectedValue.ToString().Length > 0 )
 			{
-				str_filtrorepres += " and D.CLIENTE in (select codigo from coml_cliente where vendedor_externo = :gerente) ";
+				str_filtrorepres += " and e.codigo in (select codigo from coml_cliente where vendedor_externo = :gerente) ";
 			}
 			if ( tbTitulo.Text.Length > 0 )
 			{ str_filtrorepres += " and a.titulo = :titulo"; }

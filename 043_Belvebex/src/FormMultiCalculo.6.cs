@@ -95,7 +95,7 @@ namespace Belvebex
             {
                 // Restricts to customers whose vendedor_externo is the chosen manager, rather than
                 // matching the representative column.
-                filtro = filtro + " and D.CLIENTE in (select codigo from coml_cliente where vendedor_externo = :gerente) ";
+                filtro = filtro + " and e.codigo in (select codigo from coml_cliente where vendedor_externo = :gerente) ";
             }
             if (tbTitulo.Text.Length != 0)
             {
@@ -260,7 +260,7 @@ namespace Belvebex
             }
             if (cbGerente.SelectedValue != null && cbGerente.SelectedValue.ToString().Length != 0)
             {
-                filtro = filtro + " and D.CLIENTE in (select codigo from coml_cliente where vendedor_externo = :gerente) ";
+                filtro = filtro + " and e.codigo in (select codigo from coml_cliente where vendedor_externo = :gerente) ";
             }
             if (tbTitulo.Text.Length != 0)
             {

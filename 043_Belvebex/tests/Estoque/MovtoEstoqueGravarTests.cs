@@ -61,8 +61,8 @@ namespace Belvebex.Estoque.Tests
 
             FormMovtoEstoque tela = Tela.Abre<FormMovtoEstoque>("9861");
             Tela.Campo<C1.Win.C1Input.C1TextBox>(tela, "TxtObs").Text = "AJUSTE DE INVENTÁRIO";
-            Lanca(tela, "43", "12");
-            Lanca(tela, "44", "5");
+            Lanca(tela, "1", "12");
+            Lanca(tela, "2", "5");
             Tela.Sim = true;
             try
             {
@@ -77,7 +77,7 @@ namespace Belvebex.Estoque.Tests
             Assert.Equal(0, Tela.Campo<DataSet>(tela, "ds").Tables["Movto"].Rows.Count);
             Assert.Equal(estoque + 7, Numero("sum(qtde)", "from esto_estoque " + doProduto + " and estoque = 1"));
             Assert.Equal(pilha + 7, Numero("sum(qtde)", "from esto_produto_pilha " + doProduto + " and pilha = 43"));
-            // The ledger's last row is the exit (operation 44 is of type S), its balance after both rows.
+            // The ledger's last row is the exit (the seeded operation 2 is of type S), its balance after both rows.
             string ultima = "from esto_entrada_saida " + doProduto + " and seq_entrada_saida = (select max(seq_entrada_saida) from esto_entrada_saida " + doProduto + ")";
             Assert.Equal(estoque + 7, Numero("qtde_saldo", ultima));
             Assert.Equal("S|5.0000|AJ43|AJUSTE DE INVENTÁRIO", Valor("select tipo_movto||'|'||qtde_saida||'|'||documento||'|'||obs " + ultima));

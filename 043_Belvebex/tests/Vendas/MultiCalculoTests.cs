@@ -99,6 +99,38 @@ namespace Belvebex.Vendas.Tests
             tela.Close();
         }
 
+        /// <summary>With a manager chosen, the four title lists keep the titles of that manager's
+        /// clients (coml_cliente.vendedor_externo, here client 10 of MC1 and MC2) and their totals;
+        /// MC1's payment is given the title's representative, amount and commission date.</summary>
+        [Fact]
+        public void TitulosComGerenteListamOsTitulosDosClientesDoGerente()
+        {
+            Tela.Executa("update coml_cliente set vendedor_externo = 50 where codigo = 10");
+            Tela.Executa("update crec_titulo_pagto set repres = 40, valor_pago = 1000, data_comissao = sysdate where titulo = 'MC1'");
+            try
+            {
+                FormMultiCalculo tela = Tela.Abre<FormMultiCalculo>("2183");
+                Tela.Campo<C1.Win.C1List.C1Combo>(tela, "cbRepres").SelectedValue = DBNull.Value;
+                Tela.Campo<C1.Win.C1List.C1Combo>(tela, "cbGerente").SelectedValue = 50;
+                var grade = Tela.Campo<C1FlexGrid>(tela, "fg");
+                foreach (string botao in new[] { "btTitulosRecebidos_Click", "btTitulosRecebidosCompetencia_Click", "btTitulosEmitidos_Click", "btTitulosRecebidosDataComissao_Click" })
+                {
+                    Tela.Clica(tela, botao);
+                    Assert.Empty(Tela.Mensagens);
+                    string[] linhas = Linhas(grade);
+                    Assert.Contains(linhas, l => l.StartsWith("MC1|"));
+                    Assert.All(linhas.Take(linhas.Length - 1), l => Assert.Contains("|Cliente Teste - 10|", l));
+                    Assert.StartsWith("TOTAIS|", linhas.Last());
+                }
+                tela.Close();
+            }
+            finally
+            {
+                Tela.Executa("update coml_cliente set vendedor_externo = null where codigo = 10");
+                Tela.Executa("update crec_titulo_pagto set repres = null, valor_pago = null, data_comissao = null where titulo = 'MC1'");
+            }
+        }
+
         [Fact]
         public void DatasMostramDiaMesEAno()
         {

@@ -5,7 +5,8 @@
 // RepositoryItemSpinEdit, else a TextEdit; the item's EditValueChanged and Spin are raised with the
 // editor as sender. Enter, or leaving the editor, writes its value through the view (which raises
 // CellValueChanged); Escape drops it. A view with a NewItemRowPosition shows its new item row there
-// with NewItemRowText: a value given in it adds a record to the data.
+// with NewItemRowText: the values given in it make one record, which the row keeps until it is
+// left (a press on another row, or the focus leaving the grid) and then adds to the data.
 using System;
 using System.Collections;
 using System.ComponentModel;
@@ -92,7 +93,8 @@ namespace DevExpress.XtraGrid
                 spinBox.Select(typed == null ? 0 : spinBox.Text.Length, typed == null ? spinBox.Text.Length : 0);
         }
 
-        /// <summary>Closes the open editor, writing its value into the row when asked and it changed.</summary>
+        /// <summary>Closes the open editor, writing its value into the row when asked and it changed;
+        /// dropped in the new item row, it drops the record that row adds.</summary>
         private void CloseEditor(bool commit)
         {
             if (editor == null)
@@ -105,17 +107,23 @@ namespace DevExpress.XtraGrid
             PropertyDescriptor field = fields.Find(editColumn.FieldName, true);
             if (commit && field != null && ToField(value, field.PropertyType, out object written) && !Equals(Value(editRow, editColumn) ?? DBNull.Value, written))
                 ((GridView)mainView).SetRowCellValue(editRow.Handle, editColumn.FieldName, written);
-            if (editRow.Kind == GridRowKind.NewItem && newRecord != null)
-            {
-                object added = newRecord;
-                newRecord = null;
-                if (commit)
-                    (added as IEditableObject)?.EndEdit();
-                else
-                    Records.Remove(added);
-                Rebuild();
-                FocusRow(Records.IndexOf(added));
-            }
+            if (!commit && editRow.Kind == GridRowKind.NewItem)
+                EndNewRecord(false);
+        }
+
+        /// <summary>Ends the record the new item row adds, into the data or out of it, and lays the rows out again.</summary>
+        private void EndNewRecord(bool keep)
+        {
+            if (newRecord == null)
+                return;
+            object added = newRecord;
+            newRecord = null;
+            if (keep)
+                (added as IEditableObject)?.EndEdit();
+            else
+                Records.Remove(added);
+            Rebuild();
+            FocusRow(Records.IndexOf(added));
         }
 
         /// <summary>The editor's value as the field's type (an empty one as DBNull), or false where it is no such value.</summary>
@@ -138,10 +146,20 @@ namespace DevExpress.XtraGrid
         protected override void OnMouseDown(MouseEventArgs e)
         {
             CloseEditor(true);
-            base.OnMouseDown(e);
             HitTestInfo hit = HitTest(e.X, e.Y);
+            if (!(hit.RowIndex >= 0 && Rows[hit.RowIndex].Tag is GridRow pressed && pressed.Kind == GridRowKind.NewItem))
+                EndNewRecord(true);
+            base.OnMouseDown(e);
+            hit = HitTest(e.X, e.Y);
             if (e.Button == MouseButtons.Left && hit.Type == DataGridViewHitTestType.Cell)
                 OpenEditor(hit.RowIndex, hit.ColumnIndex, null);
+        }
+
+        /// <summary>The focus leaving the grid ends the new item row's record.</summary>
+        protected override void OnLeave(EventArgs e)
+        {
+            base.OnLeave(e);
+            EndNewRecord(true);
         }
 
         /// <summary>A character typed on a cell opens its editor with it.</summary>
