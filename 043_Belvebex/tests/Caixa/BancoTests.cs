@@ -1,4 +1,6 @@
 using System.Data;
+using System.Linq;
+using System.Windows.Forms;
 using Belvebex.Estoque.Tests;
 using Xunit;
 
@@ -73,6 +75,38 @@ namespace Belvebex.Caixa.Tests
             Assert.Equal(proximo, PracaCobrancaTests.Valor("select codigo || '' from cont_banco where descricao = 'Banco da linha nova'"));
             tela.Close();
             Tela.Executa("delete from cont_banco where descricao = 'Banco da linha nova'");
+        }
+
+        /// <summary>Two banks typed on the new row and saved one after the other, the second clicked
+        /// into after the first's message: each gets the next code.</summary>
+        [Fact]
+        public void ASecondBankIsTypedAfterTheFirstOnesMessage()
+        {
+            Tela.Executa("delete from cont_banco where descricao like 'Banco seguinte %'");
+            int proximo = int.Parse(PracaCobrancaTests.Valor("select nvl(max(codigo), 0) + 1 || '' from cont_banco"));
+            var tela = Tela.Abre<FormBanco>("4602");
+            var grade = Tela.Campo<C1.Win.C1TrueDBGrid.C1TrueDBGrid>(tela, "c1TDBGridContBanco");
+            Button gravar = Tela.Campo<Control>(tela, "painelNavegaBanco").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
+            Tela.Sim = true;
+            try
+            {
+                foreach (string descricao in new[] { "Banco seguinte 1", "Banco seguinte 2" })
+                {
+                    Tela.Responde(() => Tela.CliqueDoMouse(grade, grade.Rows.Count - 1, "descricao"));
+                    Assert.True(grade.ContainsFocus);
+                    Tela.Responde(() => Tela.Digita(grade, grade.CurrentCell.RowIndex, "descricao", descricao));
+                    gravar.Focus();
+                    Tela.Responde(gravar.PerformClick);
+                    Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+                }
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Equal(proximo + "," + (proximo + 1), PracaCobrancaTests.Valor("select group_concat(codigo order by codigo separator ',') from cont_banco where descricao like 'Banco seguinte %'"));
+            tela.Close();
+            Tela.Executa("delete from cont_banco where descricao like 'Banco seguinte %'");
         }
 
         [Fact]

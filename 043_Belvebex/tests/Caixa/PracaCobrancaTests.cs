@@ -38,5 +38,28 @@ namespace Belvebex.Caixa.Tests
             Assert.Equal("1310100", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 756 and cep = 1310100"));
             tela.Close();
         }
+
+        /// <summary>After the save's message, one click into the new row's bank cell gives the grid
+        /// the focus: the second place typed there is saved as the first was.</summary>
+        [Fact]
+        public void AClickAfterTheSaveMessageTypesTheNextPlace()
+        {
+            Tela.Executa("delete from cont_banco_praca_cobranca where cep in (1310100, 1310200)");
+            var tela = Tela.Abre<FormPracaCobranca>("4616");
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridPracaCobranca");
+            Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
+            foreach (string[] praca in new[] { new[] { "756", "1310100" }, new[] { "341", "1310200" } })
+            {
+                Tela.CliqueDoMouse(grade, grade.Rows.Count - 1, "banco");
+                Assert.True(grade.ContainsFocus);
+                Tela.Digita(grade, grade.CurrentCell.RowIndex, "banco", praca[0]);
+                Tela.Digita(grade, grade.CurrentCell.RowIndex, "cep", praca[1]);
+                gravar.Focus();
+                Tela.Responde(gravar.PerformClick);
+                Assert.Equal(new[] { "Cadastro salvo com sucesso" }, Tela.Mensagens);
+            }
+            Assert.Equal("341", Valor("select cast(banco as char(10)) from cont_banco_praca_cobranca where cep = 1310200"));
+            tela.Close();
+        }
     }
 }

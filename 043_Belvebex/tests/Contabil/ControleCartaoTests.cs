@@ -67,5 +67,39 @@ namespace Belvebex.Contabil.Tests
             Assert.Single(cartao.Select("codigo = 9002"));
             tela.Close();
         }
+
+        /// <summary>Two fees typed and saved one after the other, the second clicked into after the
+        /// first's message: Gravar takes each from the grid.</summary>
+        [Fact]
+        public void ASecondFeeIsTypedAfterTheFirstOnesMessage()
+        {
+            Tela.Executa("delete from crec_cartao where empresa = 1 and codigo in (9001, 9002)");
+            Tela.Executa("insert into crec_cartao (empresa, filial, codigo, data, data_prevista, tipo, cliente, titulo, nota_fiscal, valor_pagto) values (1, 1, 9001, to_date('05/03/2019','dd/mm/yyyy'), to_date('05/04/2019','dd/mm/yyyy'), 'C', 10, 'CT-9001', 9001, 100)");
+            Tela.Executa("insert into crec_cartao (empresa, filial, codigo, data, data_prevista, tipo, cliente, titulo, nota_fiscal, valor_pagto) values (1, 1, 9002, to_date('06/03/2019','dd/mm/yyyy'), to_date('07/03/2019','dd/mm/yyyy'), 'D', 10, 'CT-9002', 9002, 50)");
+            FormControleCartao tela = Tela.Abre<FormControleCartao>("232");
+            DataTable cartao = Tela.Campo<DataSet>(tela, "ds").Tables["cartao"];
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridCadastro");
+            Button gravar = Tela.Campo<Button>(tela, "bt_gravar");
+            Tela.Sim = true;
+            try
+            {
+                foreach (string codigo in new[] { "9001", "9002" })
+                {
+                    int linha = cartao.Rows.IndexOf(cartao.Select("codigo = " + codigo).Single());
+                    Tela.CliqueDoMouse(grade, linha, "valor_taxa");
+                    Assert.True(grade.ContainsFocus);
+                    Tela.Digita(grade, linha, "valor_taxa", codigo.Substring(3));
+                    gravar.Focus();
+                    Tela.Responde(gravar.PerformClick);
+                    Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+                }
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Equal("1 2", Valor("select group_concat(to_char(valor_taxa) order by codigo separator ' ') from crec_cartao where empresa = 1 and codigo in (9001, 9002)"));
+            tela.Close();
+        }
     }
 }

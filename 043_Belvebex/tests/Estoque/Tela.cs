@@ -84,6 +84,17 @@ namespace Belvebex.Estoque.Tests
             Chama(grade, "OnCellClick", new DataGridViewCellEventArgs(coluna, linha));
         }
 
+        /// <summary>Presses and releases the mouse on a cell of the grid scrolled into view, as the user's click does.</summary>
+        public static void CliqueDoMouse(DataGridView grade, int linha, string campo)
+        {
+            int coluna = grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase)).Index;
+            grade.FirstDisplayedScrollingColumnIndex = coluna;
+            System.Drawing.Rectangle celula = grade.GetCellDisplayRectangle(coluna, linha, false);
+            var ponto = (IntPtr)((celula.Top + celula.Height / 2) << 16 | (celula.Left + celula.Width / 2));
+            Chama(grade, "WndProc", Message.Create(grade.Handle, 0x201, (IntPtr)1, ponto));
+            Chama(grade, "WndProc", Message.Create(grade.Handle, 0x202, IntPtr.Zero, ponto));
+        }
+
         /// <summary>Clicks a cell of the grid and types the text into it.</summary>
         public static void Digita(DataGridView grade, int linha, string campo, string texto)
         {
