@@ -75,11 +75,15 @@ namespace Belvebex.Estoque.Tests
         }
 
         /// <summary>Runs a click handler of the open screen with a timer that answers what it opens.</summary>
+        /// <summary>The index of the grid's column bound to the field.</summary>
+        private static int Coluna(DataGridView grade, string campo) =>
+            grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase)).Index;
+
         /// <summary>Clicks a cell of the grid, as the mouse does.</summary>
         public static void Clica(DataGridView grade, int linha, string campo)
         {
             grade.Focus();
-            int coluna = grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase)).Index;
+            int coluna = Coluna(grade, campo);
             grade.CurrentCell = grade[coluna, linha];
             Chama(grade, "OnCellClick", new DataGridViewCellEventArgs(coluna, linha));
         }
@@ -87,7 +91,7 @@ namespace Belvebex.Estoque.Tests
         /// <summary>Presses and releases the mouse on a cell of the grid scrolled into view, as the user's click does.</summary>
         public static void CliqueDoMouse(DataGridView grade, int linha, string campo)
         {
-            int coluna = grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase)).Index;
+            int coluna = Coluna(grade, campo);
             grade.FirstDisplayedScrollingColumnIndex = coluna;
             System.Drawing.Rectangle celula = grade.GetCellDisplayRectangle(coluna, linha, false);
             var ponto = (IntPtr)((celula.Top + celula.Height / 2) << 16 | (celula.Left + celula.Width / 2));
