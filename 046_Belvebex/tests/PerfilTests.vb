@@ -71,7 +71,7 @@ Public Class PerfilTests
         Dim lista As C1TrueDBDropdown = grade.Columns.Cast(Of C1DataColumn)().First(Function(c) c.DataField.Equals(campo, StringComparison.OrdinalIgnoreCase)).DropDown
         Dim escolhida As Integer = lista.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells(Coluna(lista, lista.ValueMember)).Value) = valor).Index
         lista.CurrentCell = lista.Rows(escolhida).Cells(0)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Membros).Invoke(lista, {New DataGridViewCellEventArgs(0, escolhida)})
+        GetType(DataGridView).GetMethod("OnCellClick", Membros).Invoke(lista, {New DataGridViewCellEventArgs(0, escolhida)})
     End Sub
 
     ''' <summary>Makes the profile's row current in the profiles grid; the other grids and the tree follow it.</summary>

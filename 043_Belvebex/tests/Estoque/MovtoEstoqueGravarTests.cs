@@ -21,7 +21,7 @@ namespace Belvebex.Estoque.Tests
         private static decimal Numero(string expressao, string resto) =>
             decimal.Parse(Valor("select nvl(" + expressao + ", 0)||'' " + resto), System.Globalization.CultureInfo.InvariantCulture);
 
-        /// <summary>Clicks a cell and picks a row of the list it opens by a double click.</summary>
+        /// <summary>Clicks a cell and picks a row of the list it opens by one click of the mouse; the list closes.</summary>
         private static void Escolhe(Form tela, DataGridView grade, int linha, string campo, string lista, string codigo)
         {
             Tela.Clica(grade, linha, campo);
@@ -29,7 +29,8 @@ namespace Belvebex.Estoque.Tests
             Assert.True(itens.Visible);
             int escolha = itens.Rows.Cast<DataGridViewRow>().Single(r => Convert.ToString(r.Cells[0].Value) == codigo).Index;
             itens.CurrentCell = itens[0, escolha];
-            Tela.Chama(itens, "OnCellDoubleClick", new DataGridViewCellEventArgs(0, escolha));
+            Tela.CliqueDoMouse(itens, escolha, itens.Columns[0].DataPropertyName);
+            Assert.False(itens.Visible);
         }
 
         /// <summary>Enters a row as the user does: product, stock, location and operation from their
@@ -113,6 +114,31 @@ namespace Belvebex.Estoque.Tests
 
             Assert.Contains("Movimentação efetuada com sucesso", Tela.Mensagens);
             Assert.Equal(estoque + 3, Numero("sum(qtde)", "from esto_estoque " + doProduto));
+            Tela.Responde(tela.Close);
+        }
+
+        /// <summary>With a cell's list open, the keys typed go on to the grid: the down arrow moves
+        /// in the list and Enter takes that row into the cell, and the list closes.</summary>
+        [Fact]
+        public void TheArrowAndEnterTypedInTheGridPickARowOfTheOpenList()
+        {
+            FormMovtoEstoque tela = Tela.Abre<FormMovtoEstoque>("9861");
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridMovtoEstoque");
+            DataGridView estoques = Tela.Campo<C1TrueDBDropdown>(tela, "ComboEstoque");
+            int linha = grade.Rows.Count - 1;
+            Tela.Responde(() =>
+            {
+                Escolhe(tela, grade, linha, "codigo", "ComboProduto", "E43MV");
+                Tela.Clica(grade, linha, "tipo_estoque");
+                foreach (Keys tecla in new[] { Keys.Down, Keys.Enter })
+                {
+                    var mensagem = Message.Create(grade.Handle, 0x100, (IntPtr)tecla, IntPtr.Zero);
+                    grade.PreProcessMessage(ref mensagem);
+                }
+            });
+
+            Assert.False(estoques.Visible);
+            Assert.Equal(Convert.ToString(estoques.Rows[1].Cells[0].Value), Convert.ToString(Tela.Campo<DataSet>(tela, "ds").Tables["Movto"].Rows[0]["tipo_estoque"]));
             Tela.Responde(tela.Close);
         }
 

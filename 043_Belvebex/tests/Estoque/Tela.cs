@@ -74,7 +74,6 @@ namespace Belvebex.Estoque.Tests
             }
         }
 
-        /// <summary>Runs a click handler of the open screen with a timer that answers what it opens.</summary>
         /// <summary>The index of the grid's column bound to the field.</summary>
         private static int Coluna(DataGridView grade, string campo) =>
             grade.Columns.Cast<DataGridViewColumn>().Single(c => string.Equals(c.DataPropertyName, campo, StringComparison.OrdinalIgnoreCase)).Index;
@@ -107,6 +106,7 @@ namespace Belvebex.Estoque.Tests
             grade.EditingControl.Text = texto;
         }
 
+        /// <summary>Runs a click handler of the open screen with a timer that answers what it opens.</summary>
         public static void Clica(Form tela, string metodo) => Responde(() => Chama(tela, metodo, tela, EventArgs.Empty));
 
         public static void Responde(Action acao)

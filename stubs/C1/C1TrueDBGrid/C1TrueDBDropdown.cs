@@ -1,8 +1,8 @@
 // Stand-in for C1.Win.C1TrueDBGrid.C1TrueDBDropdown: the list a grid column drops down, a grid
 // of its own that is hidden until shown. A cell of that column shows the display text of the row
-// whose value it holds; a click on the cell shows the list under it, and a double click or Enter
-// on a row puts that row's value in the cell, as the user's update of the cell. The list takes no
-// focus: the grid keeps it, and its edit, while the list is open.
+// whose value it holds; a click on the cell shows the list under it, and a click or Enter on a
+// row puts that row's value in the cell, as the user's update of the cell, and closes the list.
+// The list takes no focus: the grid keeps it, and its edit, while the list is open.
 using System;
 using System.Collections;
 using System.ComponentModel;
@@ -21,13 +21,21 @@ namespace C1.Win.C1TrueDBGrid
             AllowUserToAddRows = false;
             ReadOnly = true;
             SetStyle(ControlStyles.Selectable, false);
-            CellDoubleClick += (s, e) => { if (e.RowIndex >= 0) Pick(); };
-            KeyDown += (s, e) =>
-            {
-                if (e.KeyCode == Keys.Enter) { Pick(); e.Handled = true; }
-                else if (e.KeyCode == Keys.Escape) Visible = false;
-            };
+            CellClick += (s, e) => { if (e.RowIndex >= 0) Pick(); };
             Leave += (s, e) => Visible = false;
+        }
+
+        /// <summary>A key typed in the grid while the list is open: the arrows move in the list,
+        /// Enter picks its row and Escape closes it; false for any other key.</summary>
+        internal bool Key(Keys key)
+        {
+            if (key == Keys.Enter) Pick();
+            else if (key == Keys.Escape) Visible = false;
+            else if ((key == Keys.Down || key == Keys.Up) && CurrentCell != null)
+                CurrentCell = Rows[Math.Max(0, Math.Min(RowCount - 1, CurrentCell.RowIndex + (key == Keys.Down ? 1 : -1)))].Cells[CurrentCell.ColumnIndex];
+            else
+                return false;
+            return true;
         }
 
         public C1DisplayColumnCollection DisplayColumns => Splits[0].DisplayColumns;
