@@ -39,6 +39,34 @@ namespace Belvebex.Caixa.Tests
             tela.Close();
         }
 
+        /// <summary>A second click on a place's bank cell edits it and opens the list again: the bank
+        /// clicked there goes into the cell, a click on its postcode moves on, and it is saved.</summary>
+        [Fact]
+        public void ABankPickedForTheCellBeingEditedIsSaved()
+        {
+            Tela.Executa("delete from cont_banco_praca_cobranca where cep = 89020000");
+            Tela.Executa("insert into cont_banco_praca_cobranca (banco, cep) values (341, 89020000)");
+            var tela = Tela.Abre<FormPracaCobranca>("4616");
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridPracaCobranca");
+            DataGridView bancos = Tela.Campo<C1TrueDBDropdown>(tela, "ComboBanco");
+            int linha = grade.Rows.Cast<DataGridViewRow>().Single(r => r.Cells[1].Value?.ToString() == "89020000").Index;
+            Tela.CliqueDoMouse(grade, linha, "banco");
+            Tela.CliqueDoMouse(grade, linha, "banco");
+            Assert.True(grade.IsCurrentCellInEditMode && bancos.Visible);
+            int sicoob = bancos.Rows.Cast<DataGridViewRow>().Single(r => r.Cells[0].Value?.ToString() == "756").Index;
+            bancos.CurrentCell = bancos[0, sicoob];
+            Tela.CliqueDoMouse(bancos, sicoob, bancos.Columns[0].DataPropertyName);
+            Tela.CliqueDoMouse(grade, linha, "cep");
+            Assert.Equal("CEP", grade.CurrentCell.OwningColumn.DataPropertyName);
+
+            Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
+            gravar.Focus();
+            Tela.Responde(gravar.PerformClick);
+            Assert.Equal(new[] { "Cadastro salvo com sucesso" }, Tela.Mensagens);
+            Assert.Equal("756", Valor("select cast(banco as char(10)) from cont_banco_praca_cobranca where cep = 89020000"));
+            tela.Close();
+        }
+
         /// <summary>After the save's message, one click into the new row's bank cell gives the grid
         /// the focus: the second place typed there is saved as the first was.</summary>
         [Fact]

@@ -92,6 +92,9 @@ namespace C1.Win.C1TrueDBGrid
                 // A pick on the new row starts a row of the data, as a typed value does.
                 target = owner.Rows[owner.RowFor(target.RowIndex, true)].Cells[column];
                 target.Value = key.Value;
+                // A cell being edited shows the row picked in its edit box.
+                if (owner.IsCurrentCellInEditMode)
+                    owner.RefreshEdit();
                 owner.NotifyCurrentCellDirty(true);
                 owner.ColUpdated(target.ColumnIndex);
             }
