@@ -12,6 +12,15 @@ namespace Belvebex.Caixa.Tests
     {
         internal static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
 
+        /// <summary>The user clicks Gravar: the focus leaves the grid for the button; the save's message shows.</summary>
+        private static void Grava(Form tela)
+        {
+            Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
+            gravar.Focus();
+            Tela.Responde(gravar.PerformClick);
+            Assert.Equal(new[] { "Cadastro salvo com sucesso" }, Tela.Mensagens);
+        }
+
         [Fact]
         public void SavesThePlacesTypedInTheGrid()
         {
@@ -29,11 +38,8 @@ namespace Belvebex.Caixa.Tests
             Tela.Digita(grade, grade.CurrentCell.RowIndex, "banco", "756");
             Tela.Digita(grade, grade.CurrentCell.RowIndex, "cep", "1310100");
 
-            // The user clicks Gravar at once: the focus leaves the grid for the button.
-            Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
-            gravar.Focus();
-            Tela.Responde(gravar.PerformClick);
-            Assert.Equal(new[] { "Cadastro salvo com sucesso" }, Tela.Mensagens);
+            // The user clicks Gravar at once.
+            Grava(tela);
             Assert.Equal("89010000", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 901"));
             Assert.Equal("1310100", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 756 and cep = 1310100"));
             tela.Close();
@@ -53,16 +59,10 @@ namespace Belvebex.Caixa.Tests
             Tela.CliqueDoMouse(grade, linha, "banco");
             Tela.CliqueDoMouse(grade, linha, "banco");
             Assert.True(grade.IsCurrentCellInEditMode && bancos.Visible);
-            int sicoob = bancos.Rows.Cast<DataGridViewRow>().Single(r => r.Cells[0].Value?.ToString() == "756").Index;
-            bancos.CurrentCell = bancos[0, sicoob];
-            Tela.CliqueDoMouse(bancos, sicoob, bancos.Columns[0].DataPropertyName);
+            Tela.EscolheNaLista(bancos, "756");
             Tela.CliqueDoMouse(grade, linha, "cep");
             Assert.Equal("CEP", grade.CurrentCell.OwningColumn.DataPropertyName);
-
-            Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
-            gravar.Focus();
-            Tela.Responde(gravar.PerformClick);
-            Assert.Equal(new[] { "Cadastro salvo com sucesso" }, Tela.Mensagens);
+            Grava(tela);
             Assert.Equal("756", Valor("select cast(banco as char(10)) from cont_banco_praca_cobranca where cep = 89020000"));
             tela.Close();
         }
@@ -75,16 +75,13 @@ namespace Belvebex.Caixa.Tests
             Tela.Executa("delete from cont_banco_praca_cobranca where cep in (1310100, 1310200)");
             var tela = Tela.Abre<FormPracaCobranca>("4616");
             var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridPracaCobranca");
-            Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
             foreach (string[] praca in new[] { new[] { "756", "1310100" }, new[] { "341", "1310200" } })
             {
                 Tela.CliqueDoMouse(grade, grade.Rows.Count - 1, "banco");
                 Assert.True(grade.ContainsFocus);
                 Tela.Digita(grade, grade.CurrentCell.RowIndex, "banco", praca[0]);
                 Tela.Digita(grade, grade.CurrentCell.RowIndex, "cep", praca[1]);
-                gravar.Focus();
-                Tela.Responde(gravar.PerformClick);
-                Assert.Equal(new[] { "Cadastro salvo com sucesso" }, Tela.Mensagens);
+                Grava(tela);
             }
             Assert.Equal("341", Valor("select cast(banco as char(10)) from cont_banco_praca_cobranca where cep = 1310200"));
             tela.Close();

@@ -27,9 +27,7 @@ namespace Belvebex.Estoque.Tests
             Tela.Clica(grade, linha, campo);
             DataGridView itens = Tela.Campo<C1TrueDBDropdown>(tela, lista);
             Assert.True(itens.Visible);
-            int escolha = itens.Rows.Cast<DataGridViewRow>().Single(r => Convert.ToString(r.Cells[0].Value) == codigo).Index;
-            itens.CurrentCell = itens[0, escolha];
-            Tela.CliqueDoMouse(itens, escolha, itens.Columns[0].DataPropertyName);
+            Tela.EscolheNaLista(itens, codigo);
             Assert.False(itens.Visible);
         }
 

@@ -98,6 +98,15 @@ namespace Belvebex.Estoque.Tests
             Chama(grade, "WndProc", Message.Create(grade.Handle, 0x202, IntPtr.Zero, ponto));
         }
 
+        /// <summary>Moves the open list of a grid's column to the row whose first column holds the
+        /// code and clicks it, as the user picks it.</summary>
+        public static void EscolheNaLista(DataGridView lista, string codigo)
+        {
+            int escolha = lista.Rows.Cast<DataGridViewRow>().Single(r => Convert.ToString(r.Cells[0].Value) == codigo).Index;
+            lista.CurrentCell = lista[0, escolha];
+            CliqueDoMouse(lista, escolha, lista.Columns[0].DataPropertyName);
+        }
+
         /// <summary>Clicks a cell of the grid and types the text into it.</summary>
         public static void Digita(DataGridView grade, int linha, string campo, string texto)
         {
