@@ -134,10 +134,11 @@ namespace WindowsFormsApplication1.Controller
         }
 
         /// <summary>
-        /// This grid is not cleared first, so a second call adds the rows again.
+        /// This grid is cleared first, so a second call replaces the rows.
         /// </summary>
         public void FillGridCity( RadGridView gridView)
         {
+            gridView.Rows.Clear();
             // The left join keeps cities with no region, whose region cell is then empty; the
             // inner join drops cities whose state is missing.
             string sql = @"SELECT C.CODIGO, E.DESCRICAO AS ESTADO, R.NOME AS REGIAO,  C.DESCRICAO AS CIDADE, C.IBGE FROM SIST_CIDADE C
