@@ -148,8 +148,10 @@ namespace _02259
             String sSQL = "SELECT * FROM COML_CONTRATO_LEITURA WHERE EMPRESA = " + sEmpresa + " AND FILIAL = " + sFilial + " AND CONTRATO = " + Contrato + " AND REFERENCIA = '" + _referencia.Date.ToString("d") + "' AND DATA_LEITURA = '" + _leitura.Date.ToString("d") + "'";
 
             OracleDataReader rs = _db.DataReader(sSQL);
+            bool existe = rs.HasRows;
+            rs.Close();
 
-            if (rs.HasRows)
+            if (existe)
             {
                 return true;
             }
@@ -279,7 +281,7 @@ namespace _02259
                         value.dtReferencia.Date + "','DD/MM/YYYY HH24:MI:SS'),'" + Escape(value.sSerie) + "','" +
                         Escape(value.sSuporte) + "'," + value.iSequencial + "," + value.iContrato + "," + value.iCliente + "," +
                         value.iClienteFaturar + ",'" + Escape(value.Produto) + "',TO_DATE('" + value.dtReferencia.Date + 
-                        "','DD/MM/YYYY HH24:MI:SS'),TO_DATE(sysdate,'DD/MM/YYYY HH24:MI:SS')," +
+                        "','DD/MM/YYYY HH24:MI:SS'),sysdate," +
                         value.iBlackAnterior + "," + value.iBlackAtual + "," + value.iBlackContador + "," +
                         value.iColorAnterior + "," + value.iColorAtual + "," + value.iColorContador + "," +
                         value.iFaturado + "," + value.iUnificado + ",'" + Escape(value.sUnificado) + "','" + Escape(value.sSetor) + "'," + sUsuario + ")";
@@ -338,7 +340,7 @@ namespace _02259
                                ",CONTADOR_PT = " + value.iBlackContador + ",LEITURA_ANTERIOR_COLOR = " + value.iColorAnterior + ",LEITURA_ATUAL_COLOR = " + 
                                value.iColorAtual + ",CONTADOR_COLOR = " + value.iColorContador + @",FATURADO = 'N',SUPORTE ='" + Escape(value.sSuporte) + "',CLIENTE_FATURAR = " +
                                value.iClienteFaturar + @",UNIFICAR_CONTRATO = " + value.iUnificado + @" ,CONTRATO_UNIFICADO = '" + Escape(value.sUnificado) + 
-                               "',DATA_LEITURA = TO_DATE(sysdate,'DD/MM/YYYY HH24:MI:SS') WHERE EMPRESA = " + sEmpresa + " AND FILIAL = " + sFilial + " AND CODIGO = " + chave;
+                               "',DATA_LEITURA = sysdate WHERE EMPRESA = " + sEmpresa + " AND FILIAL = " + sFilial + " AND CODIGO = " + chave;
                         
                         if (_db.ExecuteNonQuerry(sSQL) == false)
                         {
@@ -356,7 +358,7 @@ namespace _02259
                         CONTADOR_PT,LEITURA_ANTERIOR_COLOR,LEITURA_ATUAL_COLOR,CONTADOR_COLOR,FATURADO,SEQUENCIAL,SUPORTE,DESCONTO,DESCONTO_TOTAL,CLIENTE_FATURAR,UNIFICAR_CONTRATO,CONTRATO_UNIFICADO,ACRESCIMO,SETOR)
                         VALUES
                        (" + Chave + "," + sEmpresa + "," + sFilial + "," + value.iContrato + "," + value.iCliente + ",'" + Escape(value.Produto) +
-                        "',TO_DATE('" + value.dtReferencia.Date + "','DD/MM/YYYY HH24:MI:SS'),TO_DATE(sysdate,'DD/MM/YYYY HH24:MI:SS')," +
+                        "',TO_DATE('" + value.dtReferencia.Date + "','DD/MM/YYYY HH24:MI:SS'),sysdate," +
                         value.iBlackAnterior + "," + value.iBlackAtual + "," + value.iBlackContador + "," + value.iColorAnterior + "," +
                         value.iColorAtual + "," + value.iColorContador + ",'N'," + value.iSequencial + ",'" + Escape(value.sSuporte) + "',0,0," + 
                         value.iClienteFaturar + "," + value.iUnificado + ",'" + Escape(value.sUnificado) + "',0,'" + Escape(value.sSetor) + "')";
