@@ -13,13 +13,13 @@ namespace _02259
         private ControllerCarga ctrlCarga;
         /// <summary>
         /// Holds the rows sent to ImportValues. It is a separate list from the grid's data source,
-        /// so every row removed from the grid has to be removed here at the same index.
+        /// so every row removed from the grid has to be removed here as well.
         /// </summary>
         private ArrayList arr = new ArrayList();
 
         /// <summary>
-        /// Row index of the last clicked cell, or -1 until a cell is clicked. UserDeletedRow uses
-        /// it to find which entry of arr to remove.
+        /// Row index of the last clicked cell, or -1 until a cell is clicked. UserDeletedRow finds
+        /// the entry of arr to remove by the deleted row's bound item instead.
         /// </summary>
         private int indexRow = -1;
 
@@ -78,6 +78,8 @@ namespace _02259
             // Display order is company, contract, support, serial, the colour counters, the black
             // counters, then sector. Only Colorido and Preto show a group header. That header is
             // what tells apart the repeated captions Leit.Ant., Leit.Atual and Contador.
+            if (this.radGridView1.Columns.Count == 0)
+                return;
             ColumnGroupsViewDefinition definition = new ColumnGroupsViewDefinition();
 
             definition.ColumnGroups.Add(new GridViewColumnGroup("0"));
@@ -209,9 +211,9 @@ namespace _02259
         {
             try
             {
-                // If no cell has been clicked yet, indexRow is -1 and RemoveAt throws. The empty
-                // catch then leaves arr unchanged.
-                arr.RemoveAt(indexRow);
+                // The deleted row is removed from arr by its bound item, so sorting, filtering
+                // or keyboard navigation do not affect which entry is removed.
+                arr.Remove(e.Row.DataBoundItem);
             }
             catch
             {

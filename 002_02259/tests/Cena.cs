@@ -99,6 +99,18 @@ namespace _02259.Tests
                 Console.WriteLine("LINHA " + string.Join("|", colunas.Select(c => Convert.ToString(row.Cells[c].Value))));
         }
 
+        /// <summary>Selects the grid's row by a click on its header and presses Delete, as the message loop hands them to the grid.</summary>
+        public static void Apagar(frmData form, int linha)
+        {
+            var grade = ((Control)typeof(frmData).GetField("radGridView1", Membros).GetValue(form)).Controls.OfType<DataGridView>().Single();
+            System.Drawing.Rectangle bounds = grade.GetRowDisplayRectangle(linha, false);
+            var ponto = (IntPtr)((bounds.Top + bounds.Height / 2) << 16 | grade.RowHeadersWidth / 2);
+            var mensagens = new[] { Message.Create(grade.Handle, 0x201, (IntPtr)1, ponto), Message.Create(grade.Handle, 0x202, IntPtr.Zero, ponto), Message.Create(grade.Handle, 0x100, (IntPtr)Keys.Delete, IntPtr.Zero) };
+            for (int i = 0; i < mensagens.Length; i++)
+                if (!grade.PreProcessMessage(ref mensagens[i]))
+                    typeof(Control).GetMethod("WndProc", Membros).Invoke(grade, new object[] { mensagens[i] });
+        }
+
         public static void Clicar(frmData form, string botao)
         {
             object controle = typeof(frmData).GetField(botao, Membros).GetValue(form);

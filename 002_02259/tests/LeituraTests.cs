@@ -42,7 +42,7 @@ namespace _02259.Tests
         private static void Limpar()
         {
             Classe.DBdml("delete from coml_contrato_leitura where contrato = 10");
-            Classe.DBdml("delete from coml_contrato_leitura_carga where serie in ('SER001', 'FALHA')");
+            Classe.DBdml("delete from coml_contrato_leitura_carga where serie in ('SER001', 'FALHA', 'APAGADA')");
         }
 
         // The readings shown, then the window closed.
@@ -97,6 +97,28 @@ namespace _02259.Tests
             Assert.Contains("MSG Todos os arquivos foram importados com sucesso!", Rodar("LeituraTests.SalvaSim", LeituraDoMes));
             Assert.Equal(1300m, Classe.RetornaNumero("select leitura_atual_pt from coml_contrato_leitura where codigo = 9001 and faturado = 'N'"));
             Assert.Equal(1m, Classe.RetornaNumero("select count(*) from coml_contrato_leitura where contrato = 10"));
+        }
+
+        // The first row deleted in the grid with the keyboard, then the rest saved.
+        public static void ApagaESalva()
+        {
+            Cena.Executar(form =>
+            {
+                Cena.Apagar(form, 0);
+                Cena.Linhas(form);
+                Cena.Clicar(form, "btnSalvar");
+            });
+        }
+
+        [Fact]
+        public void ARowDeletedInTheGridIsNotSaved()
+        {
+            Limpar();
+            string saida = Rodar("LeituraTests.ApagaESalva", Hoje + ";" + Hoje + ";1;APAGADA;Modelo B;10;10;0;0;S;c.prn", LeituraDoMes);
+            Assert.Contains("MSG Todos os arquivos foram importados com sucesso!", saida);
+            Assert.Equal(0m, Classe.RetornaNumero("select count(*) from coml_contrato_leitura_carga where serie = 'APAGADA'"));
+            Assert.Equal(1m, Classe.RetornaNumero("select count(*) from coml_contrato_leitura_carga where serie = 'SER001' and " + Mes));
+            Assert.Equal(1m, Classe.RetornaNumero("select count(*) from coml_contrato_leitura where contrato = 10 and leitura_atual_pt = 1300 and " + Mes));
         }
 
         // A save the database refuses at a row: the rows before it leave the grid, then the window closes.

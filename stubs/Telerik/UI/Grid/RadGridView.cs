@@ -17,7 +17,6 @@ namespace Telerik.WinControls.UI
     {
         internal readonly DataGridView View = new DataGridView();
         private bool syncing;
-        private int deletingIndex = -1;
         private object dataSource;
 
         public RadGridView()
@@ -48,8 +47,7 @@ namespace Telerik.WinControls.UI
                 CellEditorInitialized?.Invoke(this, Args(View.CurrentCell.RowIndex, View.CurrentCell.ColumnIndex, editor));
             };
             View.RowValidating += ViewRowValidating;
-            View.UserDeletingRow += (s, e) => deletingIndex = e.Row.Index;
-            View.UserDeletedRow += ViewUserDeletedRow;
+            View.RowsRemoved += ViewRowsRemoved;
             View.DataError += (s, e) => e.ThrowException = false;
             View.DoubleClick += (s, e) => OnDoubleClick(e);
             View.Paint += (s, e) =>
@@ -327,14 +325,19 @@ namespace Telerik.WinControls.UI
             UserAddedRow?.Invoke(this, new GridViewRowEventArgs(row));
         }
 
-        private void ViewUserDeletedRow(object sender, DataGridViewRowEventArgs e)
+        /// <summary>
+        /// Rows the DataGridView removes itself, not through Rows, are rows the user deleted (Mono's
+        /// DataGridView deletes them on the Delete key without raising UserDeletingRow or
+        /// UserDeletedRow): they leave Rows too and are raised as UserDeletedRow.
+        /// </summary>
+        private void ViewRowsRemoved(object sender, DataGridViewRowsRemovedEventArgs e)
         {
-            if (deletingIndex < 0 || deletingIndex >= Rows.Count)
-                return;
-            GridViewRowInfo row = Rows[deletingIndex];
-            Rows.Detach(row);
-            deletingIndex = -1;
-            UserDeletedRow?.Invoke(this, new GridViewRowEventArgs(row));
+            for (int i = 0; !syncing && i < e.RowCount && e.RowIndex < Rows.Count; i++)
+            {
+                GridViewRowInfo row = Rows[e.RowIndex];
+                Rows.Detach(row);
+                UserDeletedRow?.Invoke(this, new GridViewRowEventArgs(row));
+            }
         }
     }
 }
