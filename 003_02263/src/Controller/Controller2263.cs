@@ -1460,7 +1460,7 @@ namespace _02263.Controller
                  + "       AND (C.PEDIDO = B.PEDIDO)"
                  + "  LEFT OUTER JOIN COML_PEDIDO_ITENS D "
                  + "        ON (D.EMPRESA = B.EMPRESA)"
-                 + "       AND (D.FILIAL  = B.FILIAL)"
+                 + "       AND (D.FILIAL  = B.FILIAL_PEDIDO)"
                  + "       AND (D.PEDIDO  = B.PEDIDO)"
                  + "  LEFT OUTER JOIN V_ENGE_PRODUTO_CADASTRO E "
                  + "        ON (E.EMPRESA = D.EMPRESA)"
