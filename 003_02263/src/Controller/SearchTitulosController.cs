@@ -45,9 +45,9 @@ namespace _02263.Controller
 
             if (!beginDate.Equals("  /  /") && !endDate.Equals("  /  /"))
             {
-                // The dates are compared as quoted text, so the database converts them with its
-                // session date format rather than an explicit format as in the other searches.
-                build.Append(" and a.vencto between '" + Sql(beginDate) + "' and '" + Sql(endDate) + "'");
+                // The dates are converted with an explicit day/month/year format, as in the
+                // other searches, rather than the session date format of the database.
+                build.Append(" and a.vencto between to_date('" + Sql(beginDate) + "', 'DD/MM/RRRR') and to_date('" + Sql(endDate) + "', 'DD/MM/RRRR')");
             }
 
             // Null or empty customer skips the filter and lists titles of all customers.
@@ -58,7 +58,7 @@ namespace _02263.Controller
 
 
 
-            OracleDataReader rd = _db.DataReader(build.ToString());
+            using (OracleDataReader rd = _db.DataReader(build.ToString()))
 
             if (!rd.HasRows)
                 MessageBox.Show("Não existem registros no periodo selecionado!", "Atenção", MessageBoxButtons.OK, MessageBoxIcon.Warning);
