@@ -650,6 +650,7 @@ namespace _02263
             lblTotalDespesasKM.Text = "0000,00";
             lblTotalDespesasLitros.Text = "0000,00";
             lblTotalespesasValor.Text = "0000,00";
+            LbTotalCTF.Text = "0000,00";
 
         }
 
