@@ -884,7 +884,7 @@ namespace FormRelatAvisoArvore
             this.colVALOR_PRODUTO.Caption = "(Produto+IPI+ST)";
             this.colVALOR_PRODUTO.DisplayFormat.FormatString = "{0:c2}";
             this.colVALOR_PRODUTO.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric;
-            this.colVALOR_PRODUTO.FieldName = "TOTAL_ST";
+            this.colVALOR_PRODUTO.FieldName = "VALOR_PRODUTO";
             this.colVALOR_PRODUTO.Name = "colVALOR_PRODUTO";
             this.colVALOR_PRODUTO.Summary.AddRange(new DevExpress.XtraGrid.GridSummaryItem[] {
             new DevExpress.XtraGrid.GridColumnSummaryItem(DevExpress.Data.SummaryItemType.Sum, "VALOR_PRODUTO", "{0:c2}")});
