@@ -106,9 +106,8 @@ namespace _2328
                 _empresa = Convert.ToInt32(empresaAmbiente);
                 _filial = Convert.ToInt32(filialAmbiente);
                 _usuario = Convert.ToInt32(usuarioAmbiente);
-                // Convert.ToInt32 of an empty string throws, so the -z argument is needed in both
-                // modes. Otherwise the remaining steps of this try block are skipped.
-                _FilialTit = Convert.ToInt32(FilialTitAmbiente);
+                // Without the -z argument the title's filial defaults to the session filial.
+                _FilialTit = FilialTitAmbiente == "" ? _filial : Convert.ToInt32(FilialTitAmbiente);
                 // With no title argument, the notice number is required and the form works per
                 // notice. With a title and no notice, the form works per title. If both are given,
                 // neither _Aviso nor _Titulo is set.
