@@ -92,6 +92,7 @@ namespace _2334
             if ((sessaoAmbiente.Length < 1) || (usuarioAmbiente.Length < 1) || (empresaAmbiente.Length < 1) || (filialAmbiente.Length < 1))
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
 
 
