@@ -55,8 +55,8 @@ namespace _2334
 
         private void Fm2333_Load(object sender, EventArgs e)
         {
-            // These take the field initial values, because the command-line arguments are parsed
-            // only after this point.
+            // These take the field initial values first; they are set again once the
+            // command-line arguments have been parsed below.
             BelvebexConecta.Default.Sessao = sessaoAmbiente;
             BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
             BelvebexConecta.Default.CodigoEmpresa = _empresa;
@@ -103,10 +103,15 @@ namespace _2334
                 empresaAmbiente.Length < 1 || filialAmbiente.Length < 1)
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
             _empresa = Convert.ToInt32(empresaAmbiente);
             _filial = Convert.ToInt32(filialAmbiente);
             _usuario = Convert.ToInt32(usuarioAmbiente);
+            BelvebexConecta.Default.Sessao = sessaoAmbiente;
+            BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
+            BelvebexConecta.Default.CodigoEmpresa = _empresa;
+            BelvebexConecta.Default.CodigoFilial = _filial;
             Sessao = sessaoAmbiente;
             Classe.Sessao = Sessao;
 

@@ -92,12 +92,12 @@ namespace _2334.Tests
         }
 
         [Fact]
-        public void WithoutTheLauncherArgumentsItWarnsThenFails()
+        public void WithoutTheLauncherArgumentsItWarnsAndStops()
         {
             using (var tela = new Tela(new Fm2334(), usuario: "", empresa: "", filial: "", abrir: false))
             {
-                var erro = Assert.Throws<TargetInvocationException>(() => tela.Chama("Fm2333_Load"));
-                Assert.IsType<FormatException>(erro.InnerException);
+                tela.Chama("Fm2333_Load");
+                Assert.False(tela.Form.IsDisposed);
                 Assert.Equal(new[] { "O programa Belvebex não está ativo!" }, tela.Mensagens);
             }
         }
