@@ -44,6 +44,10 @@ namespace Oracle.ManagedDataAccess.Client
             set => Transaction = (OracleTransaction)value;
         }
 
+        /// <summary>Oracle's client binds by position unless this is set; this stand-in always binds by name,
+        /// as the System.Data.OracleClient stand-in it hands on to does.</summary>
+        public bool BindByName { get; set; }
+
         public override bool DesignTimeVisible { get; set; } = true;
 
         public override UpdateRowSource UpdatedRowSource { get; set; } = UpdateRowSource.Both;

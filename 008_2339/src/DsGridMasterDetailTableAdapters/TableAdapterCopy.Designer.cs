@@ -241,16 +241,17 @@ VALUES
     :P_QTDE, :P_QTDE * :PRECO_UNITARIO, :SALDO, :RENTAB_PRODUTO, :FATURAR, 
     :UTILIZA_ESTOQUE, :VALOR_IPI, :VALOR_ICMS, :VALOR_ISS, :PERC_IPI, 
     :PERC_ICMS, :PERC_ISS, :PERC_DESCONTO, :PERC_COMISSAO, :PERC_COMISSAO_PRODUTO, 
-    :VALOR_DESCONTO, :VALOR_ORIGEM, (SELECT MAX(SEQUENCIA) +1 FROM COML_PEDIDO_ITENS WHERE EMPRESA = :P_EMPRESA
-                                                                                     AND FILIAL = :P_FILIAL
-                                                                                     AND PEDIDO = :P_PEDIDO
-                                                                                     AND PRODUTO = :P_PRODUTO),
+    :VALOR_DESCONTO, :VALOR_ORIGEM, (SELECT MAX(SEQUENCIA) +1 FROM COML_PEDIDO_ITENS WHERE EMPRESA = :EMPRESA
+                                                                                     AND FILIAL = :FILIAL
+                                                                                     AND PEDIDO = :PEDIDO
+                                                                                     AND PRODUTO = :PRODUTO),
     :QTDE_CANCELADA, :TIPO_SAIDA, 
     :PERC_COMISSAO_2, :VALOR_COBRADO, :USUARIO, :FATURAR_TROCA, :FATURAR_BONIFICACAO, 
     :UNIDADE_VENDA, :MARCA_RESERVA, :BASE_COMISSAO, :MOVIMENTOU_ESTOQUE, :VALOR_CUSTO, 
     :PERC_ACRESCIMO, :VALOR_ACRESCIMO, :VALOR_IMPOSTO_TRIBUT, :QTDE_ENTREGUE, :QTDE_SOLICITADA, 
     :LIBERADO, :PRECO_UNITARIO, :LOTE_ESTOQUE, :LOTE_VALIDADE)";
             this._commandCollection[1].CommandType = global::System.Data.CommandType.Text;
+            this._commandCollection[1].BindByName = true;
             param = new global::Oracle.ManagedDataAccess.Client.OracleParameter();
             param.ParameterName = "EMPRESA";
             param.DbType = global::System.Data.DbType.Decimal;
