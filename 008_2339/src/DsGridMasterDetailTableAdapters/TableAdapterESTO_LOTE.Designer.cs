@@ -265,6 +265,7 @@ namespace _2339.DsGridMasterDetailTableAdapters {
                 " * PRECO_UNITARIO\r\nWHERE EMPRESA = :P_EMPRESA\r\n      AND FILIAL = :P_FIL" +
                 "IAL\r\n      AND PEDIDO = :P_PEDIDO\r\n      AND PRODUTO = :P_PRODUTO";
             this._commandCollection[3].CommandType = global::System.Data.CommandType.Text;
+            this._commandCollection[3].BindByName = true;
             param = new global::Oracle.ManagedDataAccess.Client.OracleParameter();
             param.ParameterName = ":P_QTDE";
             param.DbType = global::System.Data.DbType.Double;
