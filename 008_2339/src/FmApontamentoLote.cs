@@ -90,6 +90,7 @@ namespace _2339
                 filialAmbiente.Length < 1)
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
 
             // Company, branch and user must be numeric; Convert.ToInt32 throws on anything else.
@@ -338,9 +339,9 @@ namespace _2339
                 qtdeTotal += (double)GvApontarLote.GetRowCellValue(i, "Qtde");
 
                 psglote += GvApontarLote.GetRowCellValue(i, "Lote") + ",";
-                // Each lot is appended with a trailing comma, so a second match of this row's lot
-                // followed by a comma aborts the save with "Lotes repetidos".
-                int conta = Regex.Matches(psglote, GvApontarLote.GetRowCellValue(i, "Lote") + ",").Count;
+                // Each lot is appended with a trailing comma, so a second entry equal to this
+                // row's lot aborts the save with "Lotes repetidos".
+                int conta = psglote.Split(',').Count(x => x == Convert.ToString(GvApontarLote.GetRowCellValue(i, "Lote")));
                 if (conta > 1)
                 {
                     MessageBox.Show("Lotes repetidos!", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Warning);
@@ -545,7 +546,13 @@ namespace _2339
                 }
                 catch (Exception ex)
                 {
+                    if (trans.Connection != null)
+                        trans.Rollback();
                     MessageBox.Show("Ocorreu um erro ao gravar o(s) Lote(s) selecionado(s): " + ex.Message);                    
+                }
+                finally
+                {
+                    Conn.Dispose();
                 }
             }
             finally

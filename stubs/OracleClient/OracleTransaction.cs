@@ -6,7 +6,7 @@ namespace System.Data.OracleClient
 {
     public sealed class OracleTransaction : DbTransaction
     {
-        private readonly OracleConnection connection;
+        private OracleConnection connection;
         internal readonly MySqlTransaction Inner;
 
         internal OracleTransaction(OracleConnection connection, MySqlTransaction inner)
@@ -15,15 +15,24 @@ namespace System.Data.OracleClient
             Inner = inner;
         }
 
+        /// <summary>Null once the transaction is committed or rolled back, as in the real client.</summary>
         public new OracleConnection Connection => connection;
 
         protected override DbConnection DbConnection => connection;
 
         public override IsolationLevel IsolationLevel => Inner.IsolationLevel;
 
-        public override void Commit() => Inner.Commit();
+        public override void Commit()
+        {
+            Inner.Commit();
+            connection = null;
+        }
 
-        public override void Rollback() => Inner.Rollback();
+        public override void Rollback()
+        {
+            Inner.Rollback();
+            connection = null;
+        }
 
         protected override void Dispose(bool disposing)
         {
