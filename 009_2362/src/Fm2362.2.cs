@@ -19,10 +19,9 @@ namespace _2362
 
         private void BtConsulta_Click(object sender, EventArgs e)
         {
-            // Either date being filled is enough to run the report. The warning appears only when
-            // both date boxes are empty. A date box left empty still passes its DateTime to the
-            // query.
-            if(EdDataIni.Text != "" || EdDataFim.Text != "") {
+            // Both dates must be filled to run the report. The warning appears when either date
+            // box is empty.
+            if(EdDataIni.Text != "" && EdDataFim.Text != "") {
                 // Each branch compares the selected page position with the tab page's TabIndex. A
                 // report's parameters are set only if its page's TabIndex equals its position in
                 // tcRelatorio. If no branch matches, Fill still runs with whatever values the
@@ -197,7 +196,7 @@ namespace _2362
                 // successful load and after a caught error.
                 DevExpress.XtraSplashScreen.SplashScreenManager.CloseDefaultWaitForm();
             } else {
-                // Reached only when both date boxes are empty. Nothing is queried and the grid is
+                // Reached when either date box is empty. Nothing is queried and the grid is
                 // left unchanged.
                 MessageBox.Show("Favor informar as datas!", "Aviso",
                     MessageBoxButtons.OK, MessageBoxIcon.Warning);
