@@ -83,16 +83,22 @@ namespace _2389
             if ((sessaoAmbiente.Length < 1) || (usuarioAmbiente.Length < 1) || (empresaAmbiente.Length < 1) || (filialAmbiente.Length < 1))
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
 
-            // An empty value makes Convert.ToInt32 throw FormatException. The warning above does
-            // not return, so a missing argument still reaches this line.
+            // An empty value would make Convert.ToInt32 throw FormatException. The warning above
+            // returns first, so a missing argument does not reach this line.
             _empresa = Convert.ToInt32(empresaAmbiente);
             _filial = Convert.ToInt32(filialAmbiente);
             _usuario = Convert.ToInt32(usuarioAmbiente);
 
             Sessao = sessaoAmbiente;
             Classe.Sessao = Sessao;
+
+            Belvebex.BelvebexConecta.Default.Sessao = sessaoAmbiente;
+            Belvebex.BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
+            Belvebex.BelvebexConecta.Default.CodigoEmpresa = _empresa;
+            Belvebex.BelvebexConecta.Default.CodigoFilial = _filial;
 
 
             // The three values are ints, so only digits enter the text. The result is appended to
