@@ -102,10 +102,9 @@ namespace _2407
              }
 
 
-            // The fill runs when at least one date box has text. The blank box still sends
-            // whatever its DateTime holds. Only when both are blank is the fill skipped, and the
-            // grid then keeps the rows it already had.
-            if ((EdDataIni.Text != "") || (EdDataFim.Text != ""))
+            // The fill runs only when both date boxes have text. When either is blank the fill
+            // is skipped, and the grid then keeps the rows it already had.
+            if ((EdDataIni.Text != "") && (EdDataFim.Text != ""))
             {
                 if (tcRelatorio.SelectedTabPageIndex == tbRelatorio.TabIndex)
                 {
