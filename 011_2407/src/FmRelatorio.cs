@@ -195,10 +195,13 @@ namespace _2407
 
             //validar parametros
             if (sessaoAmbiente.Length < 1 || usuarioAmbiente.Length < 1 || empresaAmbiente.Length < 1 || filialAmbiente.Length < 1)
+            {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
+            }
 
-            // These must be integer text; Convert.ToInt32 throws on empty or non-numeric strings
-            // and nothing here catches it.
+            // These must be integer text; Convert.ToInt32 throws on non-numeric strings and
+            // nothing here catches it.
             _empresa = Convert.ToInt32(empresaAmbiente);
             _filial = Convert.ToInt32(filialAmbiente);
             _usuario = Convert.ToInt32(usuarioAmbiente);
@@ -206,6 +209,11 @@ namespace _2407
             //Atribuir o session
             Sessao = sessaoAmbiente;
             Classe.Sessao = Sessao;
+
+            Belvebex.BelvebexConecta.Default.Sessao = sessaoAmbiente;
+            Belvebex.BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
+            Belvebex.BelvebexConecta.Default.CodigoEmpresa = _empresa;
+            Belvebex.BelvebexConecta.Default.CodigoFilial = _filial;
 
             //buscar o usuario que esta logado no belvebex  
             string comandoSql;
