@@ -1163,7 +1163,7 @@ namespace FormRelatAvisoArvore
             // gridColumn4
             // 
             this.gridColumn4.Caption = "Mês/Ano";
-            this.gridColumn4.DisplayFormat.FormatString = "yyyy/mm";
+            this.gridColumn4.DisplayFormat.FormatString = "yyyy/MM";
             this.gridColumn4.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime;
             this.gridColumn4.FieldName = "MES_ANO";
             this.gridColumn4.Name = "gridColumn4";
@@ -1651,7 +1651,7 @@ namespace FormRelatAvisoArvore
             // colMES_ANO
             // 
             this.colMES_ANO.Caption = "Mês/Ano";
-            this.colMES_ANO.DisplayFormat.FormatString = "yyyy/mm";
+            this.colMES_ANO.DisplayFormat.FormatString = "yyyy/MM";
             this.colMES_ANO.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime;
             this.colMES_ANO.FieldName = "MES_ANO";
             this.colMES_ANO.Name = "colMES_ANO";
