@@ -404,20 +404,25 @@ namespace FormRelatAvisoArvore
                 }
             }
 
-            ((CustomSqlQuery)Ds.Queries[Qry]).Sql = ((CustomSqlQuery)Ds.Queries[Qry]).Sql + S2;
+            try
+            {
+                ((CustomSqlQuery)Ds.Queries[Qry]).Sql = ((CustomSqlQuery)Ds.Queries[Qry]).Sql + S2;
 
-            IParameter prmEmpresa = ParameterHelper.GetByName(Ds.Queries[Qry].Parameters, "empresa");
-            prmEmpresa.Value = _empresa;
+                IParameter prmEmpresa = ParameterHelper.GetByName(Ds.Queries[Qry].Parameters, "empresa");
+                prmEmpresa.Value = _empresa;
 
-            IParameter prmDataInicial = ParameterHelper.GetByName(Ds.Queries[Qry].Parameters, "data_inicial");
-            prmDataInicial.Value = EdDataInicial.DateTime;
+                IParameter prmDataInicial = ParameterHelper.GetByName(Ds.Queries[Qry].Parameters, "data_inicial");
+                prmDataInicial.Value = EdDataInicial.DateTime;
 
-            IParameter prmDataFinal = ParameterHelper.GetByName(Ds.Queries[Qry].Parameters, "data_final");
-            prmDataFinal.Value = EdDataFinal.DateTime;
+                IParameter prmDataFinal = ParameterHelper.GetByName(Ds.Queries[Qry].Parameters, "data_final");
+                prmDataFinal.Value = EdDataFinal.DateTime;
 
-            Ds.Fill();
-
-            ((CustomSqlQuery)Ds.Queries[Qry]).Sql = SqlOrigem;
+                Ds.Fill();
+            }
+            finally
+            {
+                ((CustomSqlQuery)Ds.Queries[Qry]).Sql = SqlOrigem;
+            }
         }
     }
 }
