@@ -312,6 +312,7 @@ namespace FormRelatAvisoArvore
                 string.IsNullOrEmpty(this.empresaAmbiente) || string.IsNullOrEmpty(this.filialAmbiente))
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
             this._empresa = Convert.ToInt32(this.empresaAmbiente);
             this._filial = Convert.ToInt32(this.filialAmbiente);

@@ -111,12 +111,11 @@ namespace FormRelatAvisoArvore.Tests
         }
 
         [Fact]
-        public void WithoutTheLauncherArgumentsItWarnsThenFails()
+        public void WithoutTheLauncherArgumentsItWarnsAndStops()
         {
             using (var tela = new Tela(new FmRelatorio(), usuario: "", empresa: "", filial: "", abrir: false))
             {
-                var erro = Assert.Throws<TargetInvocationException>(() => tela.Chama("FmRelatorio_Load"));
-                Assert.IsType<FormatException>(erro.InnerException);
+                tela.Chama("FmRelatorio_Load");
                 Assert.Equal(new[] { "O programa Belvebex não está ativo!" }, tela.Mensagens);
             }
         }

@@ -248,11 +248,12 @@ namespace _2362
             catch
             {
             }
-            // The missing-environment message is only shown. Execution carries on into the
-            // conversions below whatever the outcome.
+            // The missing-environment message is shown and the load stops before the conversions
+            // below.
             if (((this.sessaoAmbiente.Length < 1) || (this.usuarioAmbiente.Length < 1)) || ((this.empresaAmbiente.Length < 1) || (this.filialAmbiente.Length < 1)))
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
             // Empresa, filial and usuario must arrive as integer text. They are converted once
             // here and then reused in the SQL text and the window caption.

@@ -119,11 +119,12 @@ namespace FormRelatAvisoArvore
                 // ignora
             }
 
-            // The message only warns and does not stop the load, so the conversions below still
-            // run with whatever values were parsed.
+            // The message warns and stops the load, so the conversions below are not reached
+            // with a missing value.
             if (string.IsNullOrEmpty(sessaoAmbiente) || string.IsNullOrEmpty(usuarioAmbiente) || string.IsNullOrEmpty(empresaAmbiente) || string.IsNullOrEmpty(filialAmbiente))
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
 
             // Convert.ToInt32 gives 0 for a null string and throws FormatException for non-numeric

@@ -60,8 +60,8 @@ namespace _2433
 
         private void Fm2333_Load(object sender, EventArgs e)
         {
-            // These run before the arguments are parsed, so they get the field initial values, not
-            // the command-line ones.
+            // These run before the arguments are parsed, so they get the field initial values; they
+            // are set again below from the command-line ones.
             Belvebex.BelvebexConecta.Default.Sessao = sessaoAmbiente;
             Belvebex.BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
             Belvebex.BelvebexConecta.Default.CodigoEmpresa = _empresa;
@@ -102,10 +102,11 @@ namespace _2433
             {
             };
 
-            // This only warns. Loading carries on to the conversions below either way.
+            // This warns and stops loading when a switch is missing.
             if (sessaoAmbiente.Length < 1 || usuarioAmbiente.Length < 1 || empresaAmbiente.Length < 1 || filialAmbiente.Length < 1)
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
 
             // The empresa, filial and usuario values must be numeric text. They are later sent as
@@ -113,6 +114,11 @@ namespace _2433
             _empresa = Convert.ToInt32(empresaAmbiente);
             _filial = Convert.ToInt32(filialAmbiente);
             _usuario = Convert.ToInt32(usuarioAmbiente);
+
+            Belvebex.BelvebexConecta.Default.Sessao = sessaoAmbiente;
+            Belvebex.BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
+            Belvebex.BelvebexConecta.Default.CodigoEmpresa = _empresa;
+            Belvebex.BelvebexConecta.Default.CodigoFilial = _filial;
 
             Sessao = sessaoAmbiente;
             Classe.Sessao = Sessao;
