@@ -75,9 +75,10 @@ namespace _2434 {
                 //Se executado fora do ambiente, dá erro e continua
             }
 
-            // This only warns. Execution still goes on to the conversions below.
+            // This warns and stops the load before the conversions below.
             if (sessaoAmbiente.Length < 1 || usuarioAmbiente.Length < 1 || empresaAmbiente.Length < 1 || filialAmbiente.Length < 1) {
                 System.Windows.Forms.MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
             _empresa = Convert.ToInt32(empresaAmbiente);
             _filial = Convert.ToInt32(filialAmbiente);
@@ -85,6 +86,10 @@ namespace _2434 {
 
             Sessao = sessaoAmbiente;
             Classe.Sessao = Sessao;
+            Belvebex.BelvebexConecta.Default.Sessao = sessaoAmbiente;
+            Belvebex.BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
+            Belvebex.BelvebexConecta.Default.CodigoEmpresa = _empresa;
+            Belvebex.BelvebexConecta.Default.CodigoFilial = _filial;
 
             string strCon = Classe.ConexaoString();
             // The Oracle provider prefix goes in front of the session string. The one parameters
