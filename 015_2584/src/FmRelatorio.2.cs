@@ -130,9 +130,9 @@ namespace _2584
             }
             
             
-            // The fill only runs when at least one of the two date boxes holds text. If neither
-            // does, the user gets the warning and no query is executed.
-            if (EdDataIni.Text != "" || EdDataFim.Text != "")
+            // The fill only runs when both date boxes hold text. If either is empty, the user
+            // gets the warning and no query is executed.
+            if (EdDataIni.Text != "" && EdDataFim.Text != "")
             {
                 // The dates are routed by the same tab rules as the filters above, so each query
                 // gets the range together with its own filters.
@@ -185,7 +185,7 @@ namespace _2584
             }
             else
             {
-                // The warning is shown only when both date boxes are empty.
+                // The warning is shown when either date box is empty.
                 MessageBox.Show("Favor informar as datas!", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Warning);
             }
         }
