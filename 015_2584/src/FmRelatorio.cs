@@ -162,7 +162,7 @@ namespace _2584
             Belvebex.BelvebexConecta.Default.Sessao = sessaoAmbiente;
             // This runs before the command line is parsed, so the default connection gets the
             // field initial values (user 25, company 1, branch 0, the built-in session name). The
-            // parsed values are never written back to it in this method.
+            // parsed values are written to it once the command line has been read.
             Belvebex.BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
             Belvebex.BelvebexConecta.Default.CodigoEmpresa = _empresa;
             Belvebex.BelvebexConecta.Default.CodigoFilial = _filial;
@@ -207,12 +207,12 @@ namespace _2584
                 
             }
 
-            // This check only shows the message and does not return. Loading continues into the
-            // conversions below with whatever text was parsed.
+            // This check shows the message and stops loading when any required value is
+            // missing, so the conversions below are not reached.
             if (sessaoAmbiente.Length < 1 || usuarioAmbiente.Length < 1 || empresaAmbiente.Length < 1 || filialAmbiente.Length < 1)
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
-                
+                return;
             }
 
     
@@ -222,6 +222,11 @@ namespace _2584
             _empresa = Convert.ToInt32(empresaAmbiente);
             _filial = Convert.ToInt32(filialAmbiente);
             _usuario = Convert.ToInt32(usuarioAmbiente);
+
+            Belvebex.BelvebexConecta.Default.Sessao = sessaoAmbiente;
+            Belvebex.BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
+            Belvebex.BelvebexConecta.Default.CodigoEmpresa = _empresa;
+            Belvebex.BelvebexConecta.Default.CodigoFilial = _filial;
 
             #endregion
 
