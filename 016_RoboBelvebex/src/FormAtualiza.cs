@@ -474,7 +474,13 @@ namespace RoboBelvebex
                                                 //Isso executará o arquivo sql
                                                 try
                                                 {
-                                                    System.Diagnostics.Process.Start("c:\\Belvebex\\oracle\\bin\\plus80w.exe", "-silent " + Classe.DBUsuario + @"/" + Classe.DBSenha + "@" + Classe.DBBanco + " @" + appDirectory + "baixados\\SQL\\" + NomeArquivoServer);
+                                                    using (System.Diagnostics.Process processoSql = System.Diagnostics.Process.Start("c:\\Belvebex\\oracle\\bin\\plus80w.exe", "-silent " + Classe.DBUsuario + @"/" + Classe.DBSenha + "@" + Classe.DBBanco + " @" + appDirectory + "baixados\\SQL\\" + NomeArquivoServer))
+                                                    {
+                                                        while (!processoSql.WaitForExit(200))
+                                                        {
+                                                            Application.DoEvents();
+                                                        }
+                                                    }
                                                 }
                                                 catch
                                                 {
@@ -483,7 +489,6 @@ namespace RoboBelvebex
                                                 }
                                                 //Testa antes de mover
                                                 this.Refresh();
-                                                System.Threading.Thread.Sleep(12000);
                                                 bool TesteSQL = false;
                                                 TesteSQL = VerificaAtualizacaoSQL(NomeArquivoServer.ToLower());
                                                 GravarLogArquivo("Retorno do Teste se já foi executado o arquivo: " + NomeArquivoServer.ToLower() + ". Retorno: " + TesteSQL);
@@ -930,7 +935,6 @@ namespace RoboBelvebex
                 this.ShowInTaskbar = false;
                 this.Visible = false;
                 this.Hide();
-                Close();
             }
         }
         /// <summary>
