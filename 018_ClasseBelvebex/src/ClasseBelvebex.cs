@@ -888,7 +888,7 @@ namespace ClasseBelvebex
 				oracleCommand.CommandType = CommandType.StoredProcedure;
 				try
 				{
-					oracleCommand.Parameters.Add("p_codigo_in", OracleType.Int16).Value = CodigoExcluir;
+					oracleCommand.Parameters.Add("p_codigo_in", OracleType.Number).Value = CodigoExcluir;
 					oracleConnection.Open();
 					oracleCommand.ExecuteNonQuery();
 					oracleConnection.Close();
@@ -1336,7 +1336,7 @@ namespace ClasseBelvebex
 			{
 				try
 				{
-					text = this.SaveData(Sessao, adapter, dataSet, dataTable);
+					text = this.SaveData(Sessao, adapter, dsOrigem, da);
 				}
 				catch (Exception ex)
 				{
