@@ -85,11 +85,18 @@ namespace ComboBelvebex
         }
 
         /// <summary>
-        /// Fill appends to a table that already exists under descTabela. This method does not clear
-        /// the table first, so a second call with the same name adds the rows again.
+        /// Fill appends to a table that already exists under descTabela. This method clears the
+        /// table first, so a second call with the same name replaces the rows.
         /// </summary>
         private void PreencheCor(string Sessao, int CodigoEmpresa, string descTabela)
         {
+            try
+            {
+                ds.Tables[descTabela].Clear();
+            }
+            catch
+            { }
+
             // In Oracle '' is NULL, so the blank row's descricao is null. Ascending order puts
             // nulls last, so the blank row appears at the end of the list.
             string strSql = "select cor, descricao " +
@@ -924,7 +931,7 @@ namespace ComboBelvebex
         {
             PreencheContaCusto(Sessao, CodigoEmpresa);
 
-            CB.DataSource = ds.Tables["cust_plano_contas"];
+            CB.DataSource = ds.Tables["cust_plano_contas_combo"];
             // Name das propriedades
             CB.ValueMember = "codigo";
             CB.DisplayMember = "titulo";
@@ -1318,9 +1325,9 @@ namespace ComboBelvebex
         {
             // sql is run as given. It must return columns named codigo and descricao, in that
             // order, for the bindings and the column indexes below.
-            PreencheSQLAvulso(Sessao, sql, CB.ToString());
+            PreencheSQLAvulso(Sessao, sql, CB.Name.ToString());
 
-            CB.DataSource = ds.Tables[CB.ToString()];
+            CB.DataSource = ds.Tables[CB.Name.ToString()];
             // Name das propriedades
             CB.ValueMember = "codigo";
             CB.DisplayMember = "descricao";
@@ -2891,7 +2898,7 @@ namespace ComboBelvebex
                             " select null codigo, '' titulo from dual " +
                             " order by titulo";
             adapter = SControle.SQL_CONSULTA(Sessao, strSql);
-            adapter.Fill(ds, "cust_plano_contas");
+            adapter.Fill(ds, "cust_plano_contas_combo");
         }
 
         #endregion
@@ -3193,8 +3200,6 @@ namespace ComboBelvebex
                 strSql = strSql + " union all select -1 codigo, 'Todos' nome from dual ";
             else
                 strSql = strSql + " union all select null codigo, '' nome from dual ";
-
-            strSql = strSql + " union all select -1 codigo, 'Todos' nome from dual ";
 
             strSql += " order by 2 ";
 

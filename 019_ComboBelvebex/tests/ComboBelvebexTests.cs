@@ -198,6 +198,7 @@ namespace ComboBelvebex.Tests
                 ("Representante", (c, cb, f) => c.ComboRepresentante(Sessao, 1, 1, cb, f), 40, "Todos"),
                 ("RepresentantePedidos", (c, cb, f) => c.ComboRepresentantePedidos(Sessao, 1, 1, 1, cb, f), 40, "Todos"),
                 ("Correntista", (c, cb, f) => c.ComboCorrentista(Sessao, 1, 1, cb, f), 10, "Todos"),
+                ("Cliente", (c, cb, f) => c.ComboCliente(Sessao, 1, 1, cb, f), 10, "Todos"),
                 ("SituacaoTitulo", (c, cb, f) => c.ComboSituacaoTitulo(Sessao, 1, 1, cb, f), 2, "Todas situações"),
                 ("ComlCondicoesPagto", (c, cb, f) => c.ComboComlCondicoesPagto(Sessao, 1, 1, cb, f), 1, "Todas"),
             };
