@@ -199,6 +199,7 @@ namespace DownloadXml
                                     MessageBoxButtons.OK, MessageBoxIcon.Stop);
                     Dispose();
                     Application.Exit();
+                    return;
                 }
 
 
@@ -320,7 +321,6 @@ namespace DownloadXml
             {
                 _pastaNFE += @"\";
             }
-            _pastaNFE = @"c:\Belvebex\NFe\";
             try
             {
                 if (!Directory.Exists(_pastaNFE))
@@ -337,6 +337,8 @@ namespace DownloadXml
 
 
 
+            try
+            {
             // Step 1: post the receipt confirmation for the invoice key in _chaveNFE.
             url_envio = url_focus + "nfes_recebidas/" + _chaveNFE + "/manifesto";
             Nfe nfe = new Nfe();
@@ -387,10 +389,6 @@ namespace DownloadXml
             var xmlRetorno = _pastaNFE + _chaveNFE + ".xml"; 
             // GravaArquivo opens the file with FileMode.Append, so an existing copy is removed
             // first. Otherwise the new XML would be appended to the old one.
-            if(File.Exists(xmlRetorno))
-            {
-                File.Delete(xmlRetorno);
-            }
 
             using (var client = new System.Net.Http.HttpClient())
             {
@@ -399,7 +397,24 @@ namespace DownloadXml
                        Convert.ToBase64String(byteArray));
                 var stream = client.GetAsync(url_envio);
                 var stream2 = stream.Result.Content.ReadAsStringAsync().Result;
-                GravaArquivo(_pastaNFE, _chaveNFE + ".xml", stream2);
+                if (stream.Result.IsSuccessStatusCode)
+                {
+                    if (File.Exists(xmlRetorno))
+                    {
+                        File.Delete(xmlRetorno);
+                    }
+                    GravaArquivo(_pastaNFE, _chaveNFE + ".xml", stream2);
+                }
+                else
+                {
+                    MessageBox.Show(_chaveNFE + "\n" + stream2);
+                }
+            }
+            }
+            catch (Exception ex)
+            {
+                MessageBox.Show("Não foi possível consultar o serviço.\n\n" + ex.GetBaseException().Message,
+                                "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Stop);
             }
 
 
