@@ -123,11 +123,13 @@ namespace WindowsFormsApplication2
 
 
                     v_erro = 7;
-                    // A previous import only shows a warning; execution carries on and inserts
-                    // every transaction again.
+                    // A previous import shows a warning and ends the run without inserting
+                    // anything.
                     if (qtdArquivoRegcnab > 0)
                     {
                         MessageBox.Show("Este arquivo já foi importado.", "Importação Arquivo", MessageBoxButtons.OK, MessageBoxIcon.Warning);
+                        Application.Exit();
+                        return;
                     }
 
 
@@ -222,7 +224,7 @@ namespace WindowsFormsApplication2
                 return;
             }
 
-            // Reached even after the "already imported" warning or after single insert failures;
+            // Reached even after single insert failures;
             // the application then closes in every case.
             MessageBox.Show("Arquivo importado.", "Importação Arquivo", MessageBoxButtons.OK, MessageBoxIcon.Information);
             Application.Exit();

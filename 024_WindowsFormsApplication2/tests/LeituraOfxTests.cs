@@ -89,7 +89,8 @@ CHARSET:1252
 
             List<string> mensagens = Importa(arquivo, conta);
 
-            Assert.Equal(new[] { "Este arquivo já foi importado.", "Arquivo importado." }, mensagens);
+            Assert.Equal(new[] { "Este arquivo já foi importado." }, mensagens);
+            Assert.Equal(2, Linhas(conta).Count);
             Assert.Empty(Importa(Extrato("20240301080001"), conta).FindAll(m => m.Contains("já foi importado")));
         }
 
