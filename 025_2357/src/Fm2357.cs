@@ -89,10 +89,11 @@ namespace _2357
             if (sessaoAmbiente.Length < 1 || usuarioAmbiente.Length < 1 || empresaAmbiente.Length < 1
                 || filialAmbiente.Length < 1)
             {
-                // This is only a warning. Execution continues into the conversions below.
+                // The warning is shown and the load stops before the conversions below.
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
-            // An empty or non-numeric -e, -f or -u value throws here, and the form load is
+            // A non-numeric -e, -f or -u value throws here, and the form load is
             // aborted.
             _empresa = Convert.ToInt32(empresaAmbiente);
             _filial = Convert.ToInt32(filialAmbiente);

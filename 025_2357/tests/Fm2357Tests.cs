@@ -78,12 +78,11 @@ namespace _2357.Tests
         }
 
         [Fact]
-        public void WithoutTheLauncherArgumentsItWarnsThenFails()
+        public void WithoutTheLauncherArgumentsItWarnsAndStops()
         {
             using (var tela = new Tela(new Fm2357(), usuario: "", empresa: "", filial: "", abrir: false))
             {
-                var erro = Assert.Throws<System.Reflection.TargetInvocationException>(() => tela.Chama("Fm2333_Load"));
-                Assert.IsType<FormatException>(erro.InnerException);
+                tela.Chama("Fm2333_Load");
                 Assert.Equal(new[] { "O programa Belvebex não está ativo!" }, tela.Mensagens);
             }
         }
