@@ -93,6 +93,7 @@ namespace _2417
             if ((sessaoAmbiente.Length < 1) || (usuarioAmbiente.Length < 1) || (empresaAmbiente.Length < 1) || (filialAmbiente.Length < 1))
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
             _empresa = Convert.ToInt32(empresaAmbiente);
             _filial = Convert.ToInt32(filialAmbiente);
@@ -201,8 +202,8 @@ namespace _2417
                 DevExpress.XtraReports.Parameters.ParameterHelper.GetByName(((DevExpress.DataAccess.Sql.CustomSqlQuery)DsGrid.Queries["QryRelatorio"]).Parameters, "P_TECNICO").Value = Convert.ToDecimal(CbTecnico.EditValue);
                 DevExpress.XtraReports.Parameters.ParameterHelper.GetByName(((DevExpress.DataAccess.Sql.CustomSqlQuery)DsGrid.Queries["QryRelatorio"]).Parameters, "P_TIPO").Value = Convert.ToDecimal(CbTipo.EditValue);
             }
-            // The query runs when at least one of the two date boxes has text.
-            if (EdDataIni.Text != "" || EdDataFim.Text != "")
+            // The query runs when both date boxes have text.
+            if (EdDataIni.Text != "" && EdDataFim.Text != "")
             {
                 if (tcRelatorio.SelectedTabPageIndex == tbRelatorio.TabIndex)
                 {
