@@ -60,13 +60,6 @@ namespace _2480
         {
 
 
-            // These values are set before the command line is read, so the connection gets the
-            // field defaults (user 25, company 1, branch 0), not the parsed arguments.
-            BelvebexConecta.Default.Sessao = sessaoAmbiente;
-            BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
-            BelvebexConecta.Default.CodigoEmpresa = _empresa;
-            BelvebexConecta.Default.CodigoFilial = _filial;
-
             String[] Args = Environment.GetCommandLineArgs();
 
             try
@@ -95,12 +88,20 @@ namespace _2480
             if (sessaoAmbiente.Length < 1 || usuarioAmbiente.Length < 1 || empresaAmbiente.Length < 1 || filialAmbiente.Length < 1)
             {
                 MessageBox.Show("O programa Vexora não está ativo!");
+                return;
             }
 
             // Non-numeric text in these arguments makes Convert.ToInt32 throw.
             _empresa = Convert.ToInt32(empresaAmbiente);
             _filial = Convert.ToInt32(filialAmbiente);
             _usuario = Convert.ToInt32(usuarioAmbiente);
+
+            // These values are set after the command line is read, so the connection gets the
+            // parsed arguments.
+            BelvebexConecta.Default.Sessao = sessaoAmbiente;
+            BelvebexConecta.Default.CodigoUsuario = _usuario.ToString();
+            BelvebexConecta.Default.CodigoEmpresa = _empresa;
+            BelvebexConecta.Default.CodigoFilial = _filial;
 
 
             /* Atribuir aos controles ... */
@@ -194,9 +195,9 @@ namespace _2480
         }
         private void BtConsulta_Click(object sender, EventArgs e)
         {
-            // The warning appears only when both date fields are empty. If just one is filled, the
-            // query still runs.
-            if (EdDataIni.Text != "" || EdDataFim.Text != "")
+            // The warning appears when either date field is empty. The query runs only when both
+            // are filled.
+            if (EdDataIni.Text != "" && EdDataFim.Text != "")
             {
                 if (tcRelatorio.SelectedTabPageIndex == tbRelatorio.TabIndex)
                 {
