@@ -84,10 +84,11 @@ namespace _2581
 
             }
 
-            // Only a message is shown here. Execution continues to the conversions below.
+            // A message is shown here and the rest of the load is skipped.
             if (sessaoAmbiente.Length < 1 || usuarioAmbiente.Length < 1 || empresaAmbiente.Length < 1 || filialAmbiente.Length < 1)
             {
                 MessageBox.Show("O programa Belvebex não está ativo!");
+                return;
             }
 
             _empresa = Convert.ToInt32(empresaAmbiente);
@@ -187,8 +188,8 @@ namespace _2581
 
         private void BtConsulta_Click(object sender, EventArgs e)
         {
-            // The query runs when at least one of the two date editors has text.
-            if (EdDataIni.Text != "" || EdDataFim.Text != "")
+            // The query runs when both date editors have text.
+            if (EdDataIni.Text != "" && EdDataFim.Text != "")
             {
                 if (tcRelatorio.SelectedTabPageIndex == tbRelatorio.TabIndex)
                 {
