@@ -245,6 +245,7 @@ namespace GeraGnre {
                     conBH.Dispose();
                     conBH.Close();
                     Application.Exit();
+                    return;
                 }
 
                 cmdNFESERVER.Dispose();
@@ -335,6 +336,8 @@ namespace GeraGnre {
                     // A document shorter than 14 characters is taken as an 11-digit CPF, and
                     // anything longer as a 14-digit CNPJ. Only one of cpf and cnpj is filled per
                     // row.
+                    cpf = "";
+                    cnpj = "";
                     if (srreadNFE["CPF_CNPJ_DESTINATARIO"].ToString().Length < 14) {
                         cpf = srreadNFE["CPF_CNPJ_DESTINATARIO"].ToString();
                     } else {
@@ -426,10 +429,9 @@ namespace GeraGnre {
                               "  <contribuinteDestinatario>" +
                               "  <identificacao> ";
 
-                        // For RJ the recipient is identified by CNPJ whenever an IE is present,
-                        // and by CPF otherwise. The choice follows the IE, not which of cpf and
-                        // cnpj was filled above.
-                        if (dest_inscricaoEstadualDestinatario.Length > 0) {
+                        // For RJ the recipient is identified by CNPJ when one was read above,
+                        // and by CPF otherwise.
+                        if (cnpj.Length > 0) {
                             xml = xml + " <CNPJ>" + cnpj + "</CNPJ> ";
                         } else {
                             xml = xml + " <CPF>" + cpf + "</CPF> ";
@@ -487,7 +489,7 @@ namespace GeraGnre {
                               "  <valor tipo=\"11\">" + vst + "</valor>" +
                               "  <contribuinteDestinatario>" +
                               "  <identificacao>" +
-                              "  <CNPJ>" + cnpj + "</CNPJ> ";
+                              (cnpj.Length > 0 ? "  <CNPJ>" + cnpj + "</CNPJ> " : "  <CPF>" + cpf + "</CPF> ");
                         if (dest_inscricaoEstadualDestinatario.Length > 0) {
                             xml = xml + " <IE>" + dest_inscricaoEstadualDestinatario + "</IE>";
                         }
@@ -527,7 +529,7 @@ namespace GeraGnre {
                               "  <valor tipo=\"11\">" + vst + "</valor>" +
                               "  <contribuinteDestinatario>" +
                               "  <identificacao>" +
-                              "  <CNPJ>" + cnpj + "</CNPJ> ";
+                              (cnpj.Length > 0 ? "  <CNPJ>" + cnpj + "</CNPJ> " : "  <CPF>" + cpf + "</CPF> ");
                         if (dest_inscricaoEstadualDestinatario.Length > 0) {
                             xml = xml + " <IE>" + dest_inscricaoEstadualDestinatario + "</IE>";
                         }

@@ -84,6 +84,23 @@ namespace GeraGnre.Tests
         }
 
         [Fact]
+        public void MGGuideForAPersonCarriesItsCPF()
+        {
+            try
+            {
+                Assert.True(Classe.DBdml("update nfe_nota set cpf_cnpj_destinatario = '12345678909' where empresa = 1 and filial = 1 and nota_fiscal = 2"));
+                Programa.Roda(new Form1(), "-sBELVEBEX", "-u1", "-e1", "-f1", "-n2", "-o1");
+            }
+            finally
+            {
+                Classe.DBdml("update nfe_nota set cpf_cnpj_destinatario = '44555666000199' where empresa = 1 and filial = 1 and nota_fiscal = 2");
+            }
+            XElement destinatario = Guia().Descendants(Ns + "contribuinteDestinatario").Single();
+            Assert.Equal("12345678909", Valor(destinatario, "CPF"));
+            Assert.Equal("", Valor(destinatario, "CNPJ"));
+        }
+
+        [Fact]
         public void SendsNothingWithAMissingOrForeignCertificate()
         {
             try
