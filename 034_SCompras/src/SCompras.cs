@@ -111,6 +111,7 @@ namespace SCompras
             adapter.UpdateCommand = UpdateCommand;
             adapter.DeleteCommand = DeleteCommand;
             adapter.InsertCommand = InsertCommand;
+            adapter.RowUpdated += new OracleRowUpdatedEventHandler(AtualizaFornecedorOld);
 
             return adapter;
 
@@ -118,6 +119,13 @@ namespace SCompras
 
         public SCompras()
         {
+        }
+
+        private void AtualizaFornecedorOld(object sender, OracleRowUpdatedEventArgs e)
+        {
+            if (e.Status == UpdateStatus.Continue && e.Row != null &&
+                (e.StatementType == StatementType.Update || e.StatementType == StatementType.Insert))
+                e.Row["fornecedor_old"] = e.Row["fornecedor"];
         }
     }
 }
