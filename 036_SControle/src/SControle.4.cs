@@ -28,8 +28,8 @@ namespace SControle
 			System.Data.OracleClient.OracleCommand deleteCommand1;
 			System.Data.OracleClient.OracleConnection conexao = Classe.ConexaoBanco();
 			
-			// The select also returns campo a second time as campo_orig, so the update can change
-			// campo and still find the row by the value that was loaded. ChavePK joins both key
+			// The select also returns campo a second time as campo_orig. The update finds the row by
+			// the original version of campo, so campo can still be changed. ChavePK joins both key
 			// parts into one fixed-width text key. For example, programa 12 and campo 'NOME' give
 			// '00012' followed by 46 zeros and then 'NOME', 55 characters in all. A value longer
 			// than the pad width is cut down to it by lpad.
@@ -64,10 +64,10 @@ namespace SControle
             updateCommand1.Parameters.Add(new System.Data.OracleClient.OracleParameter(":campo_label", System.Data.OracleClient.OracleType.VarChar, 50, "campo_label"));
             updateCommand1.Parameters.Add(new System.Data.OracleClient.OracleParameter(":descricao", System.Data.OracleClient.OracleType.VarChar, 100, "descricao"));
             updateCommand1.Parameters.Add(new System.Data.OracleClient.OracleParameter(":mostrar", System.Data.OracleClient.OracleType.VarChar, 1, "mostrar"));
-            // campo_orig is read from the row's campo_orig column. That column keeps the campo
-            // value that was loaded, which lets a renamed campo be matched to its old row in the
-            // where clause.
-            updateCommand1.Parameters.Add(new System.Data.OracleClient.OracleParameter(":campo_orig", System.Data.OracleClient.OracleType.VarChar, 50, "campo_orig"));
+            // campo_orig is read from the original version of the row's campo column. That version
+            // keeps the campo value last loaded or saved, which lets a renamed campo be matched to
+            // its old row in the where clause.
+            updateCommand1.Parameters.Add(new System.Data.OracleClient.OracleParameter(":campo_orig", System.Data.OracleClient.OracleType.VarChar, 50, "campo")).SourceVersion = System.Data.DataRowVersion.Original;
 			
 			// The insert leaves out campo_orig and ChavePK. Both are computed in the select and
 			// are not table columns.
