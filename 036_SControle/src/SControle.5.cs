@@ -211,12 +211,13 @@ namespace SControle
 			vSQL = "update cpag_fornecedor_baixa_credito " 
 				   + " set fornecedor_lib = :fornecedor_lib " 
 				   + "where fornecedor = :fornecedor " 
-				   + " and fornecedor_lib = :fornecedor_lib";
+				   + " and fornecedor_lib = :fornecedor_lib_orig";
 			cmdUpdate = null;
 			cmdUpdate = new OracleCommand(vSQL, Conexao);
 			cmdUpdate.CommandType = System.Data.CommandType.Text;
 			cmdUpdate.Parameters.Add(new OracleParameter(":fornecedor", OracleType.Number, 10, "fornecedor"));
 			cmdUpdate.Parameters.Add(new OracleParameter(":fornecedor_lib", OracleType.Number, 10, "fornecedor_lib"));
+			cmdUpdate.Parameters.Add(new OracleParameter(":fornecedor_lib_orig", OracleType.Number, 10, "fornecedor_lib")).SourceVersion = DataRowVersion.Original;
 			
 			vSQL = "INSERT INTO cpag_fornecedor_baixa_credito " 
 				   + " (fornecedor, fornecedor_lib) " 
