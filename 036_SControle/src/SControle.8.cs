@@ -305,14 +305,15 @@ namespace SControle
             selectCommand.CommandType = CommandType.Text;
             selectCommand.Parameters.Add(new OracleParameter(":codigo", OracleType.Number, 10));
 
-            // The update matches on codigo only, so every note sharing that codigo receives the
-            // same informacao, data_contato and login.
+            // The update matches on codigo and the row's original data_contato, the same key the
+            // delete uses, so only that note receives the new informacao, data_contato and login.
             SQL =
             "update coml_cliente_atendimento " +
             "   set informacao = :informacao, " +
             "   data_contato = :data_contato, " +
             "   login = :login " +
-            " where codigo = :codigo ";
+            " where codigo = :codigo " +
+            " and data_contato = :data_contato_original ";
             updateCommand = null;
             updateCommand = new OracleCommand(SQL, Conexao);
             updateCommand.CommandType = CommandType.Text;
@@ -322,6 +323,7 @@ namespace SControle
             updateCommand.Parameters.Add(new OracleParameter(":informacao", OracleType.VarChar, 4000, "informacao"));
             updateCommand.Parameters.Add(new OracleParameter(":data_contato", OracleType.DateTime, 10, "data_contato"));
             updateCommand.Parameters.Add(new OracleParameter(":login", OracleType.Number, 5, "login"));
+            updateCommand.Parameters.Add(new OracleParameter(":data_contato_original", OracleType.DateTime, 10, "data_contato")).SourceVersion = DataRowVersion.Original;
 
             // The insert is the only statement that writes empresa, which means the row must carry
             // an empresa value when it is added.
