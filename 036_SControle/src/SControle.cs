@@ -63,7 +63,7 @@ namespace SControle
             CommandUpdate.Parameters.Add(new OracleParameter(":CREDITO", OracleType.Double, 15, "CREDITO"));
             CommandUpdate.Parameters.Add(new OracleParameter(":DEBITO", OracleType.Double, 15, "DEBITO"));
             CommandUpdate.Parameters.Add(new OracleParameter(":LOGIN", OracleType.Int16, 5, "LOGIN"));
-            CommandUpdate.Parameters.Add(new OracleParameter(":CODIGO", OracleType.Int16, 15, "CODIGO"));
+            CommandUpdate.Parameters.Add(new OracleParameter(":CODIGO", OracleType.Number, 15, "CODIGO"));
 
             // codigo is not sent on insert, so the key of a new entry is produced on the database
             // side. Other statements that use it, such as update and delete, need codigo to be
@@ -92,7 +92,7 @@ namespace SControle
             CommandDelete = new OracleCommand(sqlPrincipal, ora); CommandDelete.CommandType = CommandType.Text;
 
             CommandDelete.Parameters.Add(new OracleParameter(":LOGIN", OracleType.Int16, 5, "LOGIN"));
-            CommandDelete.Parameters.Add(new OracleParameter(":CODIGO", OracleType.Int16, 10, "CODIGO"));
+            CommandDelete.Parameters.Add(new OracleParameter(":CODIGO", OracleType.Number, 10, "CODIGO"));
 
             // adapter is a member of the class, not a local. Each of these methods replaces it, so
             // a reference held from an earlier call is not the same object as the current adapter
@@ -339,8 +339,8 @@ namespace SControle
 
 
             // The three *_original columns repeat cfop, cfop_seq and tipo_saida as they were
-            // fetched. Because the update below changes those same fields, it needs these copies
-            // to find the row that was loaded. Edit the plain columns in the grid, not the
+            // fetched. The update below finds the row through the original version of the plain
+            // columns instead. Edit the plain columns in the grid, not the
             // *_original ones.
             sqlPrincipal = "select empresa, " +
                             "estado, " +
@@ -377,18 +377,17 @@ namespace SControle
             CommandUpdate = null;
             CommandUpdate = new OracleCommand(sqlPrincipal, ora); CommandUpdate.CommandType = CommandType.Text;
 
-            // Each parameter reads the DataRow column named as its source column. cfop_original,
-            // cfop_seq_original and tipo_saida_original must therefore exist in the filled table,
-            // which the select above guarantees.
+            // Each parameter reads the DataRow column named as its source column. The three
+            // *_original parameters read the original version of cfop, cfop_seq and tipo_saida.
             CommandUpdate.Parameters.Add(new OracleParameter(":empresa", OracleType.Number, 10, "Empresa"));
             CommandUpdate.Parameters.Add(new OracleParameter(":filial", OracleType.Number, 10, "Filial"));
             CommandUpdate.Parameters.Add(new OracleParameter(":estado", OracleType.Number, 4, "Estado"));
             CommandUpdate.Parameters.Add(new OracleParameter(":cfop", OracleType.Number, 5, "Cfop"));
             CommandUpdate.Parameters.Add(new OracleParameter(":cfop_seq", OracleType.Number, 2, "Cfop_seq"));
             CommandUpdate.Parameters.Add(new OracleParameter(":Tipo_saida", OracleType.Number, 3, "Tipo_saida"));
-            CommandUpdate.Parameters.Add(new OracleParameter(":cfop_original", OracleType.Number, 5, "cfop_original"));
-            CommandUpdate.Parameters.Add(new OracleParameter(":cfop_seq_original", OracleType.Number, 2, "cfop_seq_original"));
-            CommandUpdate.Parameters.Add(new OracleParameter(":Tipo_saida_original", OracleType.Number, 3, "Tipo_saida_original"));
+            CommandUpdate.Parameters.Add(new OracleParameter(":cfop_original", OracleType.Number, 5, "Cfop")).SourceVersion = DataRowVersion.Original;
+            CommandUpdate.Parameters.Add(new OracleParameter(":cfop_seq_original", OracleType.Number, 2, "Cfop_seq")).SourceVersion = DataRowVersion.Original;
+            CommandUpdate.Parameters.Add(new OracleParameter(":Tipo_saida_original", OracleType.Number, 3, "Tipo_saida")).SourceVersion = DataRowVersion.Original;
 
             // The insert does not use the *_original columns. For a new row, their values do not
             // matter when it is saved.
@@ -407,14 +406,15 @@ namespace SControle
             CommandInsert.Parameters.Add(new OracleParameter(":Cfop_seq", OracleType.Number, 2, "Cfop_seq"));
             CommandInsert.Parameters.Add(new OracleParameter(":Tipo_saida", OracleType.Number, 3, "Tipo_saida"));
 
-            // The delete does not filter on tipo_saida. Every row that shares the same empresa,
-            // filial, estado, cfop and cfop_seq is removed, whatever its tipo_saida.
+            // The delete also filters on tipo_saida, so only the row with the same empresa,
+            // filial, estado, cfop, cfop_seq and tipo_saida is removed.
             sqlPrincipal = "DELETE from sist_estado_cfop " +
                             " WHERE empresa = :empresa " +
                             " and filial = :filial " +
                             " and estado = :estado " +
                             " and cfop = :cfop " +
-                            " and cfop_seq = :cfop_seq ";
+                            " and cfop_seq = :cfop_seq " +
+                            " and tipo_saida = :tipo_saida ";
 
             CommandDelete = null;
             CommandDelete = new OracleCommand(sqlPrincipal, ora); CommandDelete.CommandType = CommandType.Text;
@@ -426,6 +426,7 @@ namespace SControle
             CommandDelete.Parameters.Add(new OracleParameter(":Estado", OracleType.Number, 4, "Estado"));
             CommandDelete.Parameters.Add(new OracleParameter(":Cfop", OracleType.Number, 5, "Cfop"));
             CommandDelete.Parameters.Add(new OracleParameter(":Cfop_seq", OracleType.Number, 2, "Cfop_seq"));
+            CommandDelete.Parameters.Add(new OracleParameter(":Tipo_saida", OracleType.Number, 3, "Tipo_saida"));
 
             adapter = new OracleDataAdapter();
             adapter.SelectCommand = CommandSelect;

@@ -166,5 +166,33 @@ namespace SControle.Tests
             tabela.Rows[0]["descricao"] = "Outro";
             Assert.Throws<DBConcurrencyException>(() => adapter.Update(tabela));
         }
+
+        [Fact]
+        public void DeletingAStateCfopLeavesTheOneOfAnotherOutputType()
+        {
+            Classe.DBdml("delete from sist_estado_cfop where empresa = 99");
+            OracleDataAdapter adapter = new SControle().SIST_ESTADO_CFOP(Sessao);
+            DataTable tabela = Fill(adapter, "empresa", 99, "filial", 1);
+            foreach (int tipoSaida in new[] { 1, 2 })
+            {
+                DataRow novo = tabela.NewRow();
+                novo["empresa"] = 99;
+                novo["filial"] = 1;
+                novo["estado"] = 42;
+                novo["cfop"] = 5102;
+                novo["cfop_seq"] = 1;
+                novo["tipo_saida"] = tipoSaida;
+                tabela.Rows.Add(novo);
+            }
+            adapter.Update(tabela);
+
+            tabela = Fill(adapter, "empresa", 99, "filial", 1);
+            tabela.Select("tipo_saida = 1")[0].Delete();
+            adapter.Update(tabela);
+            tabela = Fill(adapter, "empresa", 99, "filial", 1);
+            Assert.Single(tabela.Rows);
+            Assert.Equal(2m, tabela.Rows[0]["tipo_saida"]);
+            Classe.DBdml("delete from sist_estado_cfop where empresa = 99");
+        }
     }
 }
