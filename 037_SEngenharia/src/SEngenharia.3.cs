@@ -112,9 +112,9 @@ namespace SEngenharia
             #region UPDATE
 
             // Rewrites every listed column of one product. The row is located by the current
-            // values of empresa and codigo. If a row's codigo is edited in the DataTable, the
-            // update aims at the product that has the new code, and zero rows are affected when
-            // that code does not exist. The adapter reports zero affected rows as a concurrency
+            // empresa and the original codigo. If a row's codigo is edited in the DataTable, the
+            // update still aims at the product as it was loaded, and the new code is not written.
+            // The adapter reports zero affected rows as a concurrency
             // error. data_alteracao and login_alteracao are taken from the row as it stands, so
             // the caller must set them before Update. Nothing in this statement stamps them.
             strSql = "UPDATE enge_produto_mestre " +
@@ -259,6 +259,7 @@ namespace SEngenharia
             // to send.
             oCommUpdate.Parameters.Add(new OracleParameter(":empresa", OracleType.Number, 10, "empresa"));
             oCommUpdate.Parameters.Add(new OracleParameter(":codigo", OracleType.VarChar, 20, "codigo"));
+            oCommUpdate.Parameters[":codigo"].SourceVersion = DataRowVersion.Original;
             oCommUpdate.Parameters.Add(new OracleParameter(":codigo_barra", OracleType.VarChar, 15, "codigo_barra"));
             oCommUpdate.Parameters.Add(new OracleParameter(":descricao", OracleType.VarChar, 100, "descricao"));
             // data_cadastro can be overwritten on update with whatever value the row holds. The
@@ -420,7 +421,7 @@ namespace SEngenharia
                 " controla_estoque, linha, formato, estoque_minimo, estoque_maximo, grupo, sub_grupo, pei, m3, " +
                 " classif_fiscal, colecao, unidade, tipo_produto, estoque, data_fabricacao, aplicacao, qtde_por_caixa, " +
                 " vende_unitario, situacao_tributaria, nom_abreviado, marca, prazo_garantia, conta_custo, conta_ativo, " +
-                " unidade_uso, qtde_por_pallets, tolerancia_nota, familia_produto, complemento, " +
+                " unidade_uso, qtde_por_pallets, tolerancia_nota, fator_conversao, familia_produto, complemento, " +
                 " obs, codigo_fabricante_mestre, login, local_estoque, pilha, filial_pilha, codigo_nbm, limite_estoque_negativo, " +
                 " lote_minimo_compra, largura, altura, tipo_material, peso_bruto, peso_liquido, revisao, posicao, modelo, " +
                 " local_modelo, grau_dificuldade, comprimento, m2, conjunto, dimensoes, bitola, litros, tonalidade, " +
@@ -437,7 +438,7 @@ namespace SEngenharia
                 " :controla_estoque, :linha, :formato, :estoque_minimo, :estoque_maximo, :grupo, :sub_grupo, :pei, :m3, " +
                 " :classif_fiscal, :colecao, :unidade, :tipo_produto, :estoque, :data_fabricacao, :aplicacao, :qtde_por_caixa, " +
                 " :vende_unitario, :situacao_tributaria, :nom_abreviado, :marca, :prazo_garantia, :conta_custo, :conta_ativo, " +
-                " :unidade_uso, :qtde_por_pallets, :tolerancia_nota, :familia_produto, :complemento, " +
+                " :unidade_uso, :qtde_por_pallets, :tolerancia_nota, :fator_conversao, :familia_produto, :complemento, " +
                 " :obs, :codigo_fabricante_mestre, :login, :local_estoque, :pilha, :filial_pilha, :codigo_nbm, :limite_estoque_negativo, " +
                 " :lote_minimo_compra, :largura, :altura, :tipo_material, :peso_bruto, :peso_liquido, :revisao, :posicao, :modelo, " +
                 " :local_modelo, :grau_dificuldade, :comprimento, :m2, :conjunto, :dimensoes, :bitola, :litros, :tonalidade, " +
@@ -498,6 +499,7 @@ namespace SEngenharia
             oCommInsert.Parameters.Add(new OracleParameter(":unidade_uso", OracleType.VarChar, 10, "unidade_uso"));
             oCommInsert.Parameters.Add(new OracleParameter(":qtde_por_pallets", OracleType.Number, 10, "qtde_por_pallets"));
             oCommInsert.Parameters.Add(new OracleParameter(":tolerancia_nota", OracleType.Number, 10, "tolerancia_nota"));
+            oCommInsert.Parameters.Add(new OracleParameter(":fator_conversao", OracleType.Number, 20, "fator_conversao"));
             oCommInsert.Parameters.Add(new OracleParameter(":login_alteracao", OracleType.Number, 10, "login_alteracao"));
             oCommInsert.Parameters.Add(new OracleParameter(":familia_produto", OracleType.Number, 10, "familia_produto"));
             oCommInsert.Parameters.Add(new OracleParameter(":complemento", OracleType.VarChar, 150, "complemento"));
