@@ -281,9 +281,9 @@ namespace SEngenharia {
             UpdateCommand.Parameters.Add(new OracleParameter(":produto", OracleType.VarChar, 20, "produto"));
             UpdateCommand.Parameters.Add(new OracleParameter(":unidade", OracleType.VarChar, 6, "unidade"));
             UpdateCommand.Parameters.Add(new OracleParameter(":fator", OracleType.Number, 20, "fator"));
-            // This is bound from the unidade_old column of the row, which the select fills. Tables
-            // built without that alias column cannot be updated or deleted through this adapter.
-            UpdateCommand.Parameters.Add(new OracleParameter(":unidade_old", OracleType.VarChar, 6, "unidade_old"));
+            // This is bound from the original value of the unidade column of the row, which
+            // follows each accepted save.
+            UpdateCommand.Parameters.Add(new OracleParameter(":unidade_old", OracleType.VarChar, 6, "unidade")).SourceVersion = DataRowVersion.Original;
 
             #endregion
 
@@ -319,7 +319,7 @@ namespace SEngenharia {
             DeleteCommand.CommandType = CommandType.Text;
             DeleteCommand.Parameters.Add(new OracleParameter(":empresa", OracleType.Number, 10, "empresa"));
             DeleteCommand.Parameters.Add(new OracleParameter(":produto", OracleType.VarChar, 20, "produto"));
-            DeleteCommand.Parameters.Add(new OracleParameter(":unidade_old", OracleType.VarChar, 6, "unidade_old"));
+            DeleteCommand.Parameters.Add(new OracleParameter(":unidade_old", OracleType.VarChar, 6, "unidade")).SourceVersion = DataRowVersion.Original;
 
             #endregion
 
