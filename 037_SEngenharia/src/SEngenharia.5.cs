@@ -106,7 +106,7 @@ cmdInsert.CommandType = CommandType.Text;
 cmdInsert.Parameters.Add(new OracleParameter(":codigo", OracleType.VarChar, 10, "codigo"));
 cmdInsert.Parameters.Add(new OracleParameter(":descricao", OracleType.VarChar, 100, "descricao"));
 strSql = "DELETE FROM enge_tamanho " +
-"WHERE codigo = :codigo";
+"WHERE upper(codigo) = upper(:codigo)";
 cmdDelete = null;
 cmdDelete = new OracleCommand(strSql, myConnection);
 cmdDelete.CommandType = CommandType.Text;
