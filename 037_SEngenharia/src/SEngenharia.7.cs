@@ -644,7 +644,7 @@ namespace SEngenharia
 			updateCommand.Parameters.Add(new OracleParameter(":tipo", OracleType.VarChar, 10, "tipo"));
 			// estoque is bound as Number with size 2, matching estoque_old below.
 			updateCommand.Parameters.Add(new OracleParameter(":estoque", OracleType.Number, 2, "estoque"));
-			updateCommand.Parameters.Add(new OracleParameter(":estoque_old", OracleType.Number, 2, "estoque_old"));
+			updateCommand.Parameters.Add(new OracleParameter(":estoque_old", OracleType.Number, 2, "estoque")).SourceVersion = DataRowVersion.Original;
 
 			// The insert ignores estoque_old, so new rows need only tipo and estoque.
 			vSQL = "INSERT INTO enge_produto_tipo_estoque (tipo, estoque) VALUES " +
