@@ -245,15 +245,15 @@ namespace SEngenharia
             OracleCommand Cmd_Select, Cmd_Update, Cmd_Delete, Cmd_Insert;
             OracleConnection Oconexao = Classe.ConexaoBanco();
 
-            // The description comes from v_enge_produto_cadastro joined on the main product, not
-            // on the similar, so every row shows the same desc_produto. Rows without a match in
-            // the view are dropped. order by 2 sorts by PRODUTO, which is fixed by the filter, so
-            // the row order is left open.
+            // The description comes from v_enge_produto_cadastro joined on the similar, so each
+            // row shows the similar's desc_produto. A similar without a match in the view is
+            // kept with no description. order by 2 sorts by PRODUTO, which is fixed by the
+            // filter, so the row order is left open.
             SQLSelect = " SELECT a.empresa, a.PRODUTO, a.SIMILAR, b.desc_produto, " +
                 " a.QUALIDADE, a.COMENTARIO " +
                 " FROM ENGE_PRODUTO_SIMILAR a, v_enge_produto_cadastro b " +
-                " where a.produto = b.produto " +
-                " and a.empresa = b.empresa " +
+                " where a.similar = b.produto(+) " +
+                " and a.empresa = b.empresa(+) " +
                 " and a.empresa = :empresa " +
                 " and a.produto = :produto " +
                 " order by 2";
@@ -265,17 +265,16 @@ namespace SEngenharia
             Cmd_Select.Parameters.Add(new OracleParameter(":empresa", OracleType.Number, 10));
             Cmd_Select.Parameters.Add(new OracleParameter(":produto", OracleType.VarChar, 20));
 
-            // :similar appears in both SET and WHERE but is bound once from the current "similar"
-            // column, so the WHERE matches the new value, not the original one. Changing the
-            // similar of an existing row finds no row unless the new value is already in the
-            // table.
+            // :similar in SET is bound from the current "similar" column and :similar_old in WHERE
+            // from its original value, so the WHERE matches the row as it was read. Changing the
+            // similar of an existing row updates that row.
             SQLSelect = " UPDATE ENGE_PRODUTO_SIMILAR " +
                 " SET    SIMILAR    = :similar, " +
                 " QUALIDADE  = :qualidade, " +
                 " COMENTARIO = :comentario " +
                 " where EMPRESA    = :empresa " +
                 " and   PRODUTO    = :produto " +
-                " and   SIMILAR    = :similar";
+                " and   SIMILAR    = :similar_old";
             Cmd_Update = null;
             Cmd_Update = new OracleCommand(SQLSelect, Oconexao);
             Cmd_Update.CommandType = CommandType.Text;
@@ -284,6 +283,7 @@ namespace SEngenharia
             Cmd_Update.Parameters.Add(new OracleParameter(":similar", OracleType.VarChar, 20, "similar"));
             Cmd_Update.Parameters.Add(new OracleParameter(":qualidade", OracleType.VarChar, 20, "qualidade"));
             Cmd_Update.Parameters.Add(new OracleParameter(":comentario", OracleType.VarChar, 1000, "comentario"));
+            Cmd_Update.Parameters.Add(new OracleParameter(":similar_old", OracleType.VarChar, 20, "similar")).SourceVersion = DataRowVersion.Original;
 
             SQLSelect = " INSERT INTO ENGE_PRODUTO_SIMILAR " +
                 " (  EMPRESA, PRODUTO, SIMILAR,  QUALIDADE, COMENTARIO)  VALUES " +

@@ -79,7 +79,7 @@ namespace SEngenharia.Tests
             Assert.Equal("Administrador", variantes.Rows[0]["cadastrado_por"]);
             Assert.Single(Fill(produtos, "empresa", 1, "produto_mestre", "M9901", "produto", "T9902").Rows);
 
-            // A similar product is listed with the description of the product it is registered for.
+            // A similar product is listed with its own description.
             OracleDataAdapter similares = engenharia.ENGE_PRODUTO_SIMILAR(Sessao);
             DataTable lista = Fill(similares, "empresa", 1, "produto", "T9901");
             DataRow similar = lista.NewRow();
@@ -88,7 +88,7 @@ namespace SEngenharia.Tests
             similar["similar"] = "T9902";
             lista.Rows.Add(similar);
             similares.Update(lista);
-            Assert.Equal("Variante T9901", Fill(similares, "empresa", 1, "produto", "T9901").Rows[0]["desc_produto"]);
+            Assert.Equal("Variante T9902", Fill(similares, "empresa", 1, "produto", "T9901").Rows[0]["desc_produto"]);
 
             Classe.DBdml("delete from enge_produto_similar where empresa = 1 and produto like 'T99%'");
             Classe.DBdml("delete from enge_produto where empresa = 1 and produto_mestre = 'M9901'");
