@@ -149,9 +149,9 @@ namespace SFinanceiro
                    "  despesas_administrativa = :despesas_administrativa, " +
                    "  baixa = :baixa, " +
                    "  condicao_pagto = :condicao_pagto, " +
-                   "  replicar_registro = :replicar_registro, " +
-                   "  veiculo_proprio = :veiculo_proprio, " +
-                   "  replicar_atualizacao = :replicar_atualizacao, " +
+                   "  replicar_registro = nvl(:replicar_registro, replicar_registro), " +
+                   "  veiculo_proprio = nvl(:veiculo_proprio, veiculo_proprio), " +
+                   "  replicar_atualizacao = nvl(:replicar_atualizacao, replicar_atualizacao), " +
                    "  modalidade = :modalidade " +
                    " where codigo = :codigo";
 
@@ -175,9 +175,9 @@ namespace SFinanceiro
             // value.
             oUpdCmd.Parameters.Add(new OracleParameter(":baixa", OracleType.DateTime, 20, "baixa"));
             oUpdCmd.Parameters.Add(new OracleParameter(":condicao_pagto", OracleType.Number, 2, "condicao_pagto"));
-            oUpdCmd.Parameters.Add(new OracleParameter(":replicar_registro", OracleType.VarChar, 1, "replicar_registro"));
-            oUpdCmd.Parameters.Add(new OracleParameter(":veiculo_proprio", OracleType.VarChar, 1, "veiculo_proprio"));
-            oUpdCmd.Parameters.Add(new OracleParameter(":replicar_atualizacao", OracleType.VarChar, 1, "replicar_atualizacao"));
+            oUpdCmd.Parameters.Add(new OracleParameter(":replicar_registro", OracleType.VarChar, 1)).Value = DBNull.Value;
+            oUpdCmd.Parameters.Add(new OracleParameter(":veiculo_proprio", OracleType.VarChar, 1)).Value = DBNull.Value;
+            oUpdCmd.Parameters.Add(new OracleParameter(":replicar_atualizacao", OracleType.VarChar, 1)).Value = DBNull.Value;
 		oUpdCmd.Parameters.Add(new OracleParameter(":modalidade", OracleType.Number, 5, "modalidade"));
 
 
@@ -235,8 +235,8 @@ namespace SFinanceiro
 
         /// <summary>
         /// Adapter for cash-flow opening balances. A row is identified by empresa, filial and
-        /// conta, and filial and conta can be edited. The select therefore carries copies of the
-        /// original values so the update can still find the row.
+        /// conta, and filial and conta can be edited. The update therefore matches on the original
+        /// row values of filial and conta so it can still find the row.
         /// </summary>
         public OracleDataAdapter FINC_FLUXO_CAIXA_SALDO_INICIAL(string Sessao)
         {
@@ -282,10 +282,10 @@ namespace SFinanceiro
             oUpdCmd.Parameters.Add(new OracleParameter(":descricao", OracleType.VarChar, 100, "descricao"));
             oUpdCmd.Parameters.Add(new OracleParameter(":saldo", OracleType.Number, 15, "saldo"));
             oUpdCmd.Parameters.Add(new OracleParameter(":conta", OracleType.Number, 5, "conta"));
-            oUpdCmd.Parameters.Add(new OracleParameter(":filial_origem", OracleType.Number, 10, "filial_origem"));
+            oUpdCmd.Parameters.Add(new OracleParameter(":filial_origem", OracleType.Number, 10, "filial")).SourceVersion = DataRowVersion.Original;
             // conta_origem is declared with size 10 while conta uses 5. The sizes only limit the
             // values sent.
-            oUpdCmd.Parameters.Add(new OracleParameter(":conta_origem", OracleType.Number, 10, "conta_origem"));
+            oUpdCmd.Parameters.Add(new OracleParameter(":conta_origem", OracleType.Number, 10, "conta")).SourceVersion = DataRowVersion.Original;
 
             //Insert do Adapter
             sSql = "INSERT INTO FINC_FLUXO_CAIXA_SALDO_INICIAL " +
@@ -845,7 +845,7 @@ namespace SFinanceiro
                     " and a.empresa = c.empresa(+) " +
                     " and a.filial = c.filial(+) " +
                     " and a.codigo = c.conta(+) " +
-                    " and (c.campo is null or b.campo = c.campo) " +
+                    " and b.campo = c.campo(+) " +
                     " and (a.empresa = :empresa and a.filial = :filial and (:conta is null or a.codigo = :conta)) " +
                     " order by a.codigo, b.campo ";
 

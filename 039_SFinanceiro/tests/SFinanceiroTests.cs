@@ -87,9 +87,11 @@ namespace SFinanceiro.Tests
             Assert.Equal("Numérico", tabela.Rows[1]["tipo_conteudo"]);
 
             Classe.DBdml("insert into cont_banco_layout (empresa, filial, conta, campo, valor) values (1, 1, 99, 'CEDENTE', '12345')");
+            // A value set for one field leaves the other standard fields listed without one.
             tabela = Fill(adapter, "empresa", 1, "filial", 1, "conta", 99);
-            Assert.Single(tabela.Rows);
-            Assert.Equal("12345", tabela.Rows[0]["valor"]);
+            Assert.Equal(2, tabela.Rows.Count);
+            Assert.Equal(DBNull.Value, tabela.Rows[0]["valor"]);
+            Assert.Equal("12345", tabela.Rows[1]["valor"]);
             Classe.DBdml("delete from cont_banco_layout where empresa = 1 and conta = 99");
             Classe.DBdml("delete from cont_banco_layout_padrao where banco = 999");
             Classe.DBdml("delete from cont_conta_banco where empresa = 1 and codigo = 99");
