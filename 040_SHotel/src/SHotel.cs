@@ -810,8 +810,8 @@ namespace SHotel
             oraDeleteCommand = new OracleCommand(strSql, Cn);
             oraDeleteCommand.CommandType = CommandType.Text;
 
-            oraDeleteCommand.Parameters.Add(new OracleParameter(":proforma", OracleType.Number, 10));
-            oraDeleteCommand.Parameters.Add(new OracleParameter(":quarto", OracleType.VarChar, 3));
+            oraDeleteCommand.Parameters.Add(new OracleParameter(":proforma", OracleType.Number, 10, "proforma"));
+            oraDeleteCommand.Parameters.Add(new OracleParameter(":quarto", OracleType.VarChar, 3, "quarto"));
 
             adapter = new OracleDataAdapter();
             adapter.SelectCommand = oraSelectCommand;
