@@ -152,5 +152,37 @@ namespace SControle.Tests
             Classe.DBdml("delete from mark_empresas_atendimento where codigo = 9901");
             Classe.DBdml("delete from mark_empresas where codigo = 9901");
         }
+
+        [Fact]
+        public void EditingOneContactOfAProspectLeavesItsOtherContacts()
+        {
+            Classe.DBdml("delete from mark_empresas_atendimento where codigo = 9902");
+            Classe.DBdml("delete from mark_empresas where codigo = 9902");
+            Classe.DBdml("insert into mark_empresas (empresa, codigo, nome_fantasia) values (1, 9902, 'Prospecto')");
+            OracleDataAdapter atendimentos = new SMarketing.SMarketing().MARK_EMPRESAS_ATENDIMENTO(Sessao);
+            DataTable contatos = Fill(atendimentos, "empresa", 1, "codigo", 9902);
+            foreach (int dia in new[] { 1, 2 })
+            {
+                DataRow contato = contatos.NewRow();
+                contato["empresa"] = 1;
+                contato["codigo"] = 9902;
+                contato["data_contato"] = new DateTime(2024, 3, dia, 10, 0, 0);
+                contato["login"] = 1;
+                contato["informacao"] = "Contato " + dia;
+                contatos.Rows.Add(contato);
+            }
+            atendimentos.Update(contatos);
+
+            // Newest first: the contact of the 2nd is edited, the one of the 1st stays as it was.
+            contatos = Fill(atendimentos, "empresa", 1, "codigo", 9902);
+            contatos.Rows[0]["informacao"] = "Retorno";
+            atendimentos.Update(contatos);
+            contatos = Fill(atendimentos, "empresa", 1, "codigo", 9902);
+            Assert.Equal("Retorno", contatos.Rows[0]["informacao"]);
+            Assert.Equal("Contato 1", contatos.Rows[1]["informacao"]);
+            Assert.Equal(new DateTime(2024, 3, 1, 10, 0, 0), contatos.Rows[1]["data_contato"]);
+            Classe.DBdml("delete from mark_empresas_atendimento where codigo = 9902");
+            Classe.DBdml("delete from mark_empresas where codigo = 9902");
+        }
     }
 }

@@ -136,7 +136,8 @@ namespace SMarketing
                     " informacao = :informacao, " +
                     " login = :login " +
                     " WHERE codigo = :codigo " +
-                    " and empresa = :empresa "; 
+                    " and empresa = :empresa " +
+                    " and data_contato = :old_data_contato "; 
 
             OracleCommand UpdCommand;
             UpdCommand = new OracleCommand(_SQL, conn);
@@ -146,10 +147,11 @@ namespace SMarketing
             // cannot be sent in full.
             UpdCommand.Parameters.Add(new OracleParameter(":INFORMACAO", OracleType.VarChar, 4000, "INFORMACAO"));    
             UpdCommand.Parameters.Add(new OracleParameter(":LOGIN", OracleType.Number, 5, "LOGIN"));
-            // Update and delete match a row on both empresa and codigo, so both columns must be
-            // filled in the DataTable.
+            // Update and delete match a row on empresa, codigo and the original data_contato, so
+            // these columns must be filled in the DataTable.
             UpdCommand.Parameters.Add(new OracleParameter(":EMPRESA", OracleType.Number, 5, "EMPRESA"));
             UpdCommand.Parameters.Add(new OracleParameter(":CODIGO", OracleType.Number, 15, "CODIGO"));
+            UpdCommand.Parameters.Add(new OracleParameter(":OLD_DATA_CONTATO", OracleType.DateTime, 20, "DATA_CONTATO")).SourceVersion = DataRowVersion.Original;
             
 
             _SQL = "INSERT INTO mark_empresas_atendimento " +
@@ -168,13 +170,14 @@ namespace SMarketing
            
 
             _SQL = "DELETE from mark_empresas_atendimento " +
-                    " WHERE empresa = :empresa and codigo = :codigo ";
+                    " WHERE empresa = :empresa and codigo = :codigo and data_contato = :old_data_contato ";
 
             OracleCommand DelCommand;
             DelCommand = new OracleCommand(_SQL, conn);
             DelCommand.CommandType = CommandType.Text;        
             DelCommand.Parameters.Add(new OracleParameter(":empresa", OracleType.Number, 5, "empresa"));
             DelCommand.Parameters.Add(new OracleParameter(":CODIGO", OracleType.Number, 15, "CODIGO"));
+            DelCommand.Parameters.Add(new OracleParameter(":OLD_DATA_CONTATO", OracleType.DateTime, 20, "DATA_CONTATO")).SourceVersion = DataRowVersion.Original;
 
             adapter = new OracleDataAdapter();
             adapter.SelectCommand = comm;
