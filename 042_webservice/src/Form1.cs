@@ -88,6 +88,8 @@ namespace webservice
         private void gerar_retorno()
         {
             timer_retorno.Enabled = false;
+            try
+            {
             var erro = false;
             //caso do DALRORIX.
             var v_valor_titulo = string.Empty;
@@ -491,7 +493,11 @@ namespace webservice
                     }
                 }
             }
-            timer_retorno.Enabled = true;
+            }
+            finally
+            {
+                timer_retorno.Enabled = true;
+            }
         }
 
         private void verificar_remessa()
@@ -1367,6 +1373,7 @@ namespace webservice
                     v_conexao.Dispose();
                     v_conexao.Close();
                     auxFile.Close();
+                    return;
                 }
 
                 v_comm.Dispose();
@@ -1378,6 +1385,7 @@ namespace webservice
             catch
             {
                 auxFile.Close();
+                return;
             }
             auxFile.Close();
 
@@ -1568,7 +1576,14 @@ namespace webservice
 
             var tot_nomeArquivo = auxNomeArquivo.ToString("D10");
             a1 = "099" + tot_nomeArquivo;
-            auxFile.WriteLine(a1);
+            try
+            {
+                auxFile.WriteLine(a1);
+            }
+            catch (ObjectDisposedException)
+            {
+                return;
+            }
 
             auxFile.Close();
 
@@ -2425,6 +2440,7 @@ namespace webservice
                     v_conexao.Dispose();
                     v_conexao.Close();
                     auxFile.Close();
+                    return;
                 }
 
                 v_comm.Dispose();
@@ -2438,6 +2454,7 @@ namespace webservice
             catch
             {
                 auxFile.Close();
+                return;
             }
 
             auxFile.Close();
@@ -2918,6 +2935,8 @@ namespace webservice
                             v_tipo_cupom = dbreader["tipo_cupom"].ToString();
                             if (v_codigo_pedido.Length != 0)
                             {
+                                gerar_prevenda_dalrorix();
+
                                 OracleConnection v_conexao2 = Classe.ConexaoBanco();
                                 OracleCommand v_comm2 = Classe.ConexaoComando(cmd);
 
@@ -2926,12 +2945,23 @@ namespace webservice
                                                                 "delete from coml_cupom_integra " +
                                                                 "where empresa = " + _empresa + " " +
                                                                 "and filial = " + _filial + " " +
-                                                                "and pedido = '" + v_codigo_pedido + "'");
+                                                                "and pedido = '" + v_codigo_pedido + "' " +
+                                                                "and exists (select 1 from coml_arquivo_ecf " +
+                                                                "where empresa = :p_empresa " +
+                                                                "and filial = :p_filial " +
+                                                                "and tipo_arquivo = 'REM' " +
+                                                                "and sequencia = 1 " +
+                                                                "and codigo = to_number(:p_arquivo) " +
+                                                                "and pedido = :p_pedido)");
 
                                 #region
 
                                 try
                                 {
+                                    v_comm2.Parameters.AddWithValue("p_empresa", _empresa);
+                                    v_comm2.Parameters.AddWithValue("p_filial", _filial);
+                                    v_comm2.Parameters.AddWithValue("p_arquivo", v_cod_arquivo);
+                                    v_comm2.Parameters.AddWithValue("p_pedido", v_codigo_pedido);
                                     v_comm2.Connection = v_conexao2;
                                     v_comm2.CommandType = CommandType.Text;
                                     v_conexao2.Open();
@@ -2951,8 +2981,6 @@ namespace webservice
                                 v_conexao2.Close();
 
                                 #endregion
-
-                                gerar_prevenda_dalrorix();
 
                                 Thread.Sleep(7000);
 
@@ -3349,7 +3377,7 @@ namespace webservice
                         Content = content_status
                     };
 
-                    var response = client1.SendAsync(patch);
+                    var response = client_status.SendAsync(patch);
                     if (response.Result.IsSuccessStatusCode)
                     {
                         try
@@ -3426,7 +3454,7 @@ namespace webservice
                 var v_numero = "0";
                 try
                 {
-                    v_numero = v_cli.numero.ToString();
+                    v_numero = onlyNumbers(v_cli.numero.ToString());
                 }
                 catch
                 {
@@ -3440,7 +3468,9 @@ namespace webservice
                 try
                 {
                     var aux = v_cli.fone;
-                    v_tel = aux.ToString();
+                    v_tel = onlyNumbers(aux.ToString());
+                    if (v_tel.Length == 0)
+                        v_tel = "0";
                 }
                 catch
                 {
@@ -3451,7 +3481,9 @@ namespace webservice
                 try
                 {
                     var aux = v_cli.celular;
-                    v_cel = aux.ToString();
+                    v_cel = onlyNumbers(aux.ToString());
+                    if (v_cel.Length == 0)
+                        v_cel = "0";
                 }
                 catch
                 {
