@@ -30,7 +30,8 @@ namespace Belvebex.Atualização
                 WebClient client = new WebClient();
                 client.UseDefaultCredentials = true;
                 client.Credentials = new NetworkCredential("suporte","<PASSWORD>");
-                client.DownloadFileAsync(new Uri(http), file);
+                client.DownloadFile(new Uri(http), file);
+                CompareVersion();
                 client.DownloadFileCompleted += new AsyncCompletedEventHandler(Compare);
             }
             catch
