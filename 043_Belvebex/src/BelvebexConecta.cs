@@ -286,11 +286,15 @@ namespace Belvebex
                 MessageBox.Show(excep.Message);
                 Conexao.Close();
 
-                strSQL =
-                    "UPDATE SIST_USUARIO SET USUARIO_CONECTADO = 'N' WHERE LOGIN = '"
-                    + this.TxtUsuario.Text.ToString().Replace("'", "''") + "' AND CODIGO ="
-                    + _with20.Parameters["p_codigo"].Value.ToString();
-                _db.ExecuteNonQuerry(strSQL);
+                string codigoSaida = Convert.ToString(_with20.Parameters["p_codigo"].Value);
+                if (codigoSaida.Length > 0)
+                {
+                    strSQL =
+                        "UPDATE SIST_USUARIO SET USUARIO_CONECTADO = 'N' WHERE LOGIN = '"
+                        + this.TxtUsuario.Text.ToString().Replace("'", "''") + "' AND CODIGO ="
+                        + codigoSaida;
+                    _db.ExecuteNonQuerry(strSQL);
+                }
 
                 FormBarraProgresso.Default.Close();
                 this.Close();
@@ -305,14 +309,14 @@ namespace Belvebex
                 var _with23 = Belvebex.Default;
                 _with23.TxtUsuario.Text = Convert.ToString(_with20.Parameters["p_nome_usuario"].Value);
                 this.CodigoUsuario = Convert.ToString(_with20.Parameters["p_codigo"].Value);
-                // Convert.ToInt16 limits company, branch, business type and chat contact to
-                // -32768..32767, even though the parameters are declared as Number(10).
-                this.CodigoEmpresa = Convert.ToInt16(_with20.Parameters["p_empresa"].Value);
-                this.CodigoFilial = Convert.ToInt16(_with20.Parameters["p_filial"].Value);
-                this.TipoNegocio = Convert.ToInt16(_with20.Parameters["p_tipo_negocio"].Value);
+                // Company, branch, business type and chat contact are read as 32-bit integers,
+                // matching the int fields.
+                this.CodigoEmpresa = Convert.ToInt32(_with20.Parameters["p_empresa"].Value);
+                this.CodigoFilial = Convert.ToInt32(_with20.Parameters["p_filial"].Value);
+                this.TipoNegocio = Convert.ToInt32(_with20.Parameters["p_tipo_negocio"].Value);
                 this.CnpjContrato = Convert.ToString(_with20.Parameters["p_cnpj_contrato"].Value);
                 this.EmailContato = Convert.ToString(_with20.Parameters["p_email_contato"].Value);
-                this.CodigoContatoChat = Convert.ToInt16(_with20.Parameters["p_codigo_contato_chat"].Value);
+                this.CodigoContatoChat = Convert.ToInt32(_with20.Parameters["p_codigo_contato_chat"].Value);
                 this.ApelidoContatoChat = Convert.ToString(_with20.Parameters["p_apelido_contato_chat"].Value);
                 this.PermiteUsarSQL = Convert.ToString(_with20.Parameters["p_permite_usar_sql"].Value);
             }
@@ -397,7 +401,7 @@ namespace Belvebex
         {
             // Stores the chosen session before any other step, so the connection made in
             // VerificaAcesso uses it.
-            Sessao = CbSessao.SelectedValue.ToString();
+            Sessao = Convert.ToString(CbSessao.SelectedValue);
             Classe.Sessao = Sessao;
             
             DialogResult = System.Windows.Forms.DialogResult.OK;
