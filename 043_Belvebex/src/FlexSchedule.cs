@@ -45,12 +45,12 @@ namespace Belvebex
            int  Rows = this.Rows.Count;
            int Rows_Fixas = this.Rows.Fixed;
 
-           // This compares column r.c1, which has already moved left, so vertical merging follows
-           // only the leftmost column of the row run.
+           // This compares every column from r.c1 to r.c2, so vertical merging needs the whole
+           // row run to match.
            for (int i = r.r1; i < Rows-1; i++)
            {
 
-               if (this.GetDataDisplay(i, r.c1) != this.GetDataDisplay(i+1,r.c1))
+               if (!RowsMatch(i, i + 1, r.c1, r.c2))
                {
                    break;
                    
@@ -62,7 +62,7 @@ namespace Belvebex
            //Testa a célula abaixo como celula de origem
            for (int i = r.r1; i > Rows_Fixas; i--)
            {
-               if (this.GetDataDisplay(i, r.c1) != this.GetDataDisplay(i-1, r.c1))
+               if (!RowsMatch(i, i - 1, r.c1, r.c2))
                {
                    break;
                }
@@ -75,6 +75,18 @@ namespace Belvebex
 
 
            return r;
+       }
+
+       private bool RowsMatch(int ra, int rb, int c1, int c2)
+       {
+           for (int c = c1; c <= c2; c++)
+           {
+               if (this.GetDataDisplay(ra, c) != this.GetDataDisplay(rb, c))
+               {
+                   return false;
+               }
+           }
+           return true;
        }
 
 
