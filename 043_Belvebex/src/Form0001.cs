@@ -1160,8 +1160,8 @@ namespace Belvebex
 			c1TDBComboPerfilUsuario.Columns["descricao"].Caption = "Descrição";
 			c1TDBGridUsuario.Columns["perfil_acesso"].DropDown = c1TDBComboPerfilUsuario;
 			c1TDBComboPerfilUsuario.ValueMember = "codigo";
-			// DisplayMember is "Descrição", but the query column is "descricao".
-			c1TDBComboPerfilUsuario.DisplayMember = "Descrição";
+			// DisplayMember is the query column "descricao".
+			c1TDBComboPerfilUsuario.DisplayMember = "descricao";
 			(c1TDBGridUsuario.Columns["perfil_acesso"] as C1DataColumn).ValueItems.Translate = true;
 			c1TDBComboPerfilUsuario.ValueTranslate = true;
 			c1TDBComboPerfilUsuario.ExtendRightColumn = true;
@@ -1177,7 +1177,7 @@ namespace Belvebex
 			c1TDBComboSetorUsuario.Columns["descricao"].Caption = "Descrição";
 			c1TDBGridUsuario.Columns["setor"].DropDown = c1TDBComboSetorUsuario;
 			c1TDBComboSetorUsuario.ValueMember = "codigo";
-			c1TDBComboSetorUsuario.DisplayMember = "Descrição";
+			c1TDBComboSetorUsuario.DisplayMember = "descricao";
 			(c1TDBGridUsuario.Columns["setor"] as C1DataColumn).ValueItems.Translate = true;
 			c1TDBComboSetorUsuario.ValueTranslate = true;
 			c1TDBComboSetorUsuario.ExtendRightColumn = true;
@@ -1324,10 +1324,10 @@ namespace Belvebex
 				if (findRow != null || procurar != -1) {
 					if (checado == false) {
 						try {
-							// Rows.Remove drops the row outright instead of marking it deleted.
+							// Delete marks the row deleted so the adapter removes it on save.
 							// When procurar matched but findRow is null, this throws and the
 							// exception is swallowed.
-							ds.Tables["sist_perfil_programas"].Rows.Remove(findRow);
+							findRow.Delete();
 						} catch {
 							
 						}
@@ -1631,9 +1631,9 @@ namespace Belvebex
 		void c1TDBDropDownEmpresaPerfil_SelChange(object sender, CancelEventArgs e)
 		{
 			//liberando filial e empresa na migrida do perfil
-			c1TDBGridPerfil[c1TDBGridPerfil.Row, 4] = c1TDBDropDownEmpresaPerfil.Columns[3].CellValue(c1TDBDropDownEmpresa.Row);
-			c1TDBGridPerfil[c1TDBGridPerfil.Row, 5] = c1TDBDropDownEmpresaPerfil.Columns[0].CellValue(c1TDBDropDownEmpresa.Row);
-			c1TDBGridPerfil[c1TDBGridPerfil.Row, 6] = c1TDBDropDownEmpresaPerfil.Columns[1].CellValue(c1TDBDropDownEmpresa.Row);
+			c1TDBGridPerfil[c1TDBGridPerfil.Row, 4] = c1TDBDropDownEmpresaPerfil.Columns[3].CellValue(c1TDBDropDownEmpresaPerfil.Row);
+			c1TDBGridPerfil[c1TDBGridPerfil.Row, 5] = c1TDBDropDownEmpresaPerfil.Columns[0].CellValue(c1TDBDropDownEmpresaPerfil.Row);
+			c1TDBGridPerfil[c1TDBGridPerfil.Row, 6] = c1TDBDropDownEmpresaPerfil.Columns[1].CellValue(c1TDBDropDownEmpresaPerfil.Row);
 			c1TDBGridPerfil.UpdateData();
 		}
 		void c1TDBGridParametros_AfterColEdit(object sender, ColEventArgs e)

@@ -36,6 +36,31 @@ namespace Belvebex.Administracao.Tests
             Assert.Equal("1 1 S N N", Tela.Valor("select to_char(empresa) || ' ' || to_char(filial) || ' ' || permite_chat || ' ' || inativa_correntista || ' ' || possui_privilegios from sist_perfil where descricao = 'Perfil de teste' and codigo is not null"));
         }
 
+        /// <summary>A program unticked in the profile's program tree loses its permission on save.</summary>
+        [Fact]
+        public void ProgramUntickedInTheTreeLosesItsPermissionOnSave()
+        {
+            Form0001 tela = Tela.Abre<Form0001>("1");
+            try
+            {
+                Assert.Equal(1m, tela.PerfilConsultado);
+                TreeNode programa = Tela.Campo<TreeView>(tela, "ArvoreProgramas").Nodes.Cast<TreeNode>()
+                    .SelectMany(m => m.Nodes.Cast<TreeNode>()).SelectMany(t => t.Nodes.Cast<TreeNode>())
+                    .Single(n => Equals(n.Tag, "PRG9866"));
+                Assert.True(programa.Checked);
+                programa.Checked = false;
+                Tela.Responde(() => Tela.Chama(tela, "BtGravar_Click", tela, EventArgs.Empty));
+
+                Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+                Assert.Equal("0", Tela.Valor("select to_char(count(*)) from sist_perfil_programas where perfil = 1 and programa = 9866"));
+            }
+            finally
+            {
+                Tela.Executa("delete from sist_perfil_programas where perfil = 1 and programa = 9866");
+                Tela.Executa("insert into sist_perfil_programas (perfil, programa, data_permissao, login) values (1, 9866, sysdate, 1)");
+            }
+        }
+
         /// <summary>A contact typed in a new row of the contact log is saved for the company chosen in
         /// the agenda, with the logged company, user and date the new row takes.</summary>
         [Fact]
