@@ -43,6 +43,9 @@ namespace Belvebex {
             adapterMark_situacao_concluido.SelectCommand.Parameters[":codigo"].Value = DBNull.Value;
            
             Preenche();
+            if (IsDisposed) {
+                return;
+            }
             NavV_MARK_EMPRESAS.SetDataBinding(ds, "v_mark_empresas");
             c1TDBGridAgenda.SetDataBinding(ds, "v_mark_empresas");
 
@@ -91,6 +94,9 @@ namespace Belvebex {
             Cols[8].Width = 200;
 
             PreencheAtendimento();
+            if (ds.Tables["mark_empresas_atendimento"] == null) {
+                return;
+            }
             // The relation is added only after PreencheAtendimento, because both tables must
             // already exist in ds. It enforces constraints by default: each v_mark_empresas codigo
             // must be unique, and every loaded log row's codigo must match a loaded company, or
