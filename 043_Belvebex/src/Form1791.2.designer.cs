@@ -290,6 +290,9 @@ public partial class Form1791 {
 	// Excluir o registro passado.
 	public void ExcluirCadastro()
 	{
+		if (this.TxtCodigo.Text.Length == 0) {
+			return;
+		}
 		Classe.ExcluirCadastro("P_EXCLUI_SIST_FERIADO_CALEND", decimal.Parse(this.TxtCodigo.Text));
 		Classe.MontaGrade(Classe.FiltrarRegistro);
 		this.ControleRegistro = 0;
