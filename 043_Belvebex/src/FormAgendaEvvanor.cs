@@ -374,9 +374,16 @@ public class FormAgendaEvvanor : System.Windows.Forms.Form
                 c1TDBGridAgenda.Columns["mes_ano_5_valor"].Caption = ODataReader.GetString(4);
                 c1TDBGridAgenda.Columns["mes_ano_6_valor"].Caption = ODataReader.GetString(5);
             }
+            ODataReader.Close();
 
         }
         catch { }
+        finally
+        {
+            cmd.Dispose();
+            conn.Close();
+            conn.Dispose();
+        }
 	}
 
 	private void btGerarAgenda_Click(System.Object sender, System.EventArgs e)
@@ -478,6 +485,7 @@ public class FormAgendaEvvanor : System.Windows.Forms.Form
 
         int i;
         bool retorno;
+        bool falhou = false;
         string Sql_Insert;
         // Commits text typed in TxtAdicionarInforme to the current row before the loop reads the
         // notes.
@@ -518,12 +526,15 @@ public class FormAgendaEvvanor : System.Windows.Forms.Form
                 if ((retorno == false))
                 {
                     System.Windows.Forms.MessageBox.Show("Não inseriu");
+                    falhou = true;
                 }
-
-                // Clearing the note marks the row as Modified, so the adapter Update below also
-                // writes data_agenda for that row. The note is cleared whether or not the insert
-                // succeeded.
-                ds.Tables["Agenda"].Rows[i]["adicionar_informacao"] = DBNull.Value;
+                else
+                {
+                    // Clearing the note marks the row as Modified, so the adapter Update below also
+                    // writes data_agenda for that row. The note is cleared only when the insert
+                    // succeeded, so a note that failed stays on screen to be saved again.
+                    ds.Tables["Agenda"].Rows[i]["adicionar_informacao"] = DBNull.Value;
+                }
             }
         }
 
@@ -534,13 +545,16 @@ public class FormAgendaEvvanor : System.Windows.Forms.Form
         ds.Tables["Agenda"].AcceptChanges();
 
         conexao.Dispose();
+        if (falhou)
+        {
+            return;
+        }
         // Fill adds to the existing rows, so the table is cleared before reloading the saved
         // state.
         ds.Tables["Agenda"].Clear();
         Preenche();
 
-        // Reached only when no step above threw. A failed note insert has already shown its own
-        // message by this point.
+        // Reached only when no step above threw and every note was inserted.
         System.Windows.Forms.MessageBox.Show("Cadastro salvo com sucesso");
 
     }
