@@ -372,7 +372,7 @@ namespace Belvebex
 			adapter.Fill(ds, "Financeiro");
 			dt = ds.Tables["Financeiro"];
 			
-			dt.DefaultView.Sort = "data";
+			dt.DefaultView.Sort = "";
 			
 			
 			Grafico.DataSource = dt;

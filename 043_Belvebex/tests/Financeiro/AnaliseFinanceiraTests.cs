@@ -59,8 +59,8 @@ namespace Belvebex.Financeiro.Tests
             Assert.Equal(new[] { 500m, 200m, 300m }, meses.Single(m => m.Key.StartsWith("2020/Mar")).Value);
             Assert.Equal(new[] { 50m, 0m, 50m }, meses.Single(m => m.Key.StartsWith("2020/Apr")).Value);
             var grafico = Tela.Campo<Charting.Chart>(form, "Grafico");
-            Assert.Equal(new[] { 0.0, 200.0 }, grafico.Series[0].Points.Select(p => p.YValue));
-            Assert.Equal(new[] { 50.0, 300.0 }, grafico.Series[2].Points.Select(p => p.YValue));
+            Assert.Equal(new[] { 200.0, 0.0 }, grafico.Series[0].Points.Select(p => p.YValue));
+            Assert.Equal(new[] { 300.0, 50.0 }, grafico.Series[2].Points.Select(p => p.YValue));
 
             // Each of the three series is drawn in a colour of its own, its columns and its mark in the legend.
             using (var imagem = new Bitmap(grafico.Width, grafico.Height))
