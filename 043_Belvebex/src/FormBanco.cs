@@ -467,7 +467,14 @@ namespace Belvebex
         {
             if (e.LastRow != c1TDBGridContBanco.Row)
             {
+                // The save prompt works on the bank that was left, so the grid is put back on that
+                // row while it runs and then moved to the new row again.
+                int vLinhaNova = c1TDBGridContBanco.Row;
+                c1TDBGridContBanco.RowColChange -= c1TDBGridContBanco_RowColChange;
+                c1TDBGridContBanco.Row = e.LastRow;
                 VerificaGravacao();
+                c1TDBGridContBanco.Row = vLinhaNova;
+                c1TDBGridContBanco.RowColChange += c1TDBGridContBanco_RowColChange;
                 TrocaContaContrato();
             }
         }
@@ -560,10 +567,15 @@ namespace Belvebex
             {
             }
 
-            // Rebuilds the occurrence drop-down for the new bank. It is assigned only to the
-            // field, not to the grid column set up at load.
-            int vBanco = Convert.ToInt32(c1TDBGridContBanco[c1TDBGridContBanco.Row, 0]);
-            ComboCrecMotivoRejeicao = ComboBelvebex.DropDownCrecTipoMovtoRetorno(Sessao, BelvebexConecta.Default.MeuEstilo, vBanco, this);
+            // Rebuilds the occurrence drop-down for the new bank and assigns it to the field and
+            // to the grid column set up at load.
+            object vCodigoBanco = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
+            if (vCodigoBanco != null && vCodigoBanco != DBNull.Value && vCodigoBanco.ToString().Length > 0)
+            {
+                int vBanco = Convert.ToInt32(vCodigoBanco);
+                ComboCrecMotivoRejeicao = ComboBelvebex.DropDownCrecTipoMovtoRetorno(Sessao, BelvebexConecta.Default.MeuEstilo, vBanco, this);
+                c1TDBGridCrecMotivoRejeicao.Columns["ocorrencia"].DropDown = ComboCrecMotivoRejeicao;
+            }
         }
 
         /// <summary>

@@ -109,6 +109,37 @@ namespace Belvebex.Caixa.Tests
             Tela.Executa("delete from cont_banco where descricao like 'Banco seguinte %'");
         }
 
+        /// <summary>A shipment movement typed under the first bank, then a click on the next bank and
+        /// Yes to the save question: the movement is saved for the bank it was typed under.</summary>
+        [Fact]
+        public void RowsSavedOnLeavingABankGoToTheBankLeft()
+        {
+            Tela.Executa("delete from cont_movto_remessa where descricao = 'Remessa do banco deixado'");
+            var tela = Tela.Abre<FormBanco>("4602");
+            var bancos = Tela.Campo<C1.Win.C1TrueDBGrid.C1TrueDBGrid>(tela, "c1TDBGridContBanco");
+            var remessas = Tela.Campo<C1.Win.C1TrueDBGrid.C1TrueDBGrid>(tela, "c1TDBGridContMovtoRemessa");
+            string deixado = System.Convert.ToString(bancos[0, 0]);
+            Tela.Campo<TabControl>(tela, "TabGeral").SelectedTab = Tela.Campo<TabPage>(tela, "GuiaMovtoRemessas");
+            Application.DoEvents();
+            Tela.Responde(() => Tela.CliqueDoMouse(remessas, remessas.Rows.Count - 1, "descricao"));
+            Tela.Responde(() => Tela.Digita(remessas, remessas.CurrentCell.RowIndex, "descricao", "Remessa do banco deixado"));
+
+            Tela.Sim = true;
+            try
+            {
+                Tela.Responde(() => Tela.CliqueDoMouse(bancos, 1, "descricao"));
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Contains("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.Equal(1, bancos.Row);
+            Assert.Equal(deixado, PracaCobrancaTests.Valor("select banco || '' from cont_movto_remessa where descricao = 'Remessa do banco deixado'"));
+            tela.Close();
+            Tela.Executa("delete from cont_movto_remessa where descricao = 'Remessa do banco deixado'");
+        }
+
         [Fact]
         public void PrintsAGridToItsPreview()
         {
