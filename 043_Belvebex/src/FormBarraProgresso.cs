@@ -12,7 +12,10 @@ namespace Belvebex
             InitializeComponent();
 
             if (defaultInstance == null)
+            {
                 defaultInstance = this;
+                FormClosed += defaultInstance_FormClosed;
+            }
         }
 
         /// <summary>
