@@ -27,7 +27,10 @@ namespace Belvebex
 
             // Adicione qualquer inicialização após a chamada de InitializeComponent().
             if (defaultInstance == null)
+            {
                 defaultInstance = this;
+                FormClosed += defaultInstance_FormClosed;
+            }
 
             // Runs after InitializeComponent because it adds fg to painelEstoque, which must
             // already exist.
