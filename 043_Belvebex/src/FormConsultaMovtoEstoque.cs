@@ -503,7 +503,7 @@ namespace Belvebex
             // ----- Monta SQL -----
             Params = "select b.desc_produto, a.produto, b.unidade_uso, " +
                      " a.filial, trunc(a.data) data, a.desc_operacao||' - Estoque '||a.desc_nome_estoque historico, a.documento, a.pilha, a.qtde qtde_movto, " +
-                     " a.tipo_movto, decode(a.tipo_movto, 'S', a.valor_entrada, a.valor_saida) valor, " +
+                     " a.tipo_movto, decode(a.tipo_movto, 'S', a.valor_saida, a.valor_entrada) valor, " +
                      " f_esto_qtde(a.empresa, a.filial, :p_qtde_estoque, a.produto) qtde_atual, " +
                      " a.saldo_anterior, a.qtde_entrada, a.valor_entrada, a.qtde_saida, a.valor_saida, a.qtde_saldo, a.valor_saldo, " +
                      " a.valor_do_icms, a.valor_ipi, a.estoque, f_sist_retorna_nome_usuario(a.login) login, a.ip, a.pedido, a.perc_icms, a.obs, d.titulo||' ('||a.conta_custo||')' desc_conta_custo, " +

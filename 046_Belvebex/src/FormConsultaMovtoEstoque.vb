@@ -431,7 +431,7 @@ Public Class FormConsultaMovtoEstoque
         ' the footer DataBindings.
         selectEstoque = "select b.desc_produto, a.produto, b.unidade_uso, " & _
             " a.filial, a.data, a.desc_operacao||' - Estoque '||a.desc_nome_estoque historico, a.documento, a.pilha, a.qtde qtde_movto, " & _
-            " a.tipo_movto, decode(a.tipo_movto, 'S', a.valor_entrada, a.valor_saida) valor, " & _
+            " a.tipo_movto, decode(a.tipo_movto, 'S', a.valor_saida, a.valor_entrada) valor, " & _
             " f_esto_qtde(a.empresa, a.filial, :p_codigo_estoque, a.produto) qtde_atual, " & _
             " a.saldo_anterior, a.qtde_entrada, a.valor_entrada, a.qtde_saida, a.valor_saida, a.qtde_saldo, a.valor_saldo, " & _
             " a.valor_do_icms, a.valor_ipi, a.estoque, f_sist_retorna_nome_usuario(a.login) login, a.ip, a.pedido, a.perc_icms, a.obs, d.titulo||' ('||a.conta_custo||')' desc_conta_custo, " & _

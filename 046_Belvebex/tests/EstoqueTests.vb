@@ -77,6 +77,8 @@ Public Class EstoqueTests
                    Dim tela As Form = MovimentosDoEsmalteAzul()
                    Assert.Equal({"E|40|40|NF4601|Entrada por ajuste - Estoque Almoxarifado|30", "S|10|30|REQ46|Saída por ajuste - Estoque Almoxarifado|30"},
                                 Linhas(Tabela(tela, "produtos_estoque"), "tipo_movto", "qtde_movto", "qtde_saldo", "documento", "historico", "qtde_atual"))
+                   ' Valor is the entry's value on the entry and the exit's value on the exit.
+                   Assert.Equal({"400", "100"}, Linhas(Tabela(tela, "produtos_estoque"), "valor"))
                    ' A document narrows it to its movement; the period leaves out what came before.
                    Campo(Of C1.Win.C1Input.C1TextBox)(tela, "TxtDocumento").Text = "req46"
                    Assert.Empty(Chama(tela, "BtConsultar_Click", argumentos:={tela, EventArgs.Empty}))

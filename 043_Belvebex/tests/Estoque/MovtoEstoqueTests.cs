@@ -23,6 +23,8 @@ namespace Belvebex.Estoque.Tests
             Tela.Clica(tela, "BtConsultar_Click");
             var linhas = Linhas(tela).Rows.Cast<DataRow>().ToList();
             Assert.Equal(new[] { "E", "S" }, linhas.Select(r => (string)r["tipo_movto"]));
+            // Valor is the entry's value on the entry and the exit's value on the exit.
+            Assert.Equal(new[] { 1000m, 300m }, linhas.Select(r => Convert.ToDecimal(r["valor"])));
             Assert.Equal("Entrada por ajuste - Estoque Almoxarifado", linhas[0]["historico"]);
             Assert.Equal(70m, Convert.ToDecimal(linhas[1]["qtde_saldo"]));
             Assert.Equal(70m, Convert.ToDecimal(linhas[1]["qtde_atual"]));
