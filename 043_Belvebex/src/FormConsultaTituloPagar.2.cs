@@ -85,7 +85,7 @@ namespace Belvebex
             cbFilial.SelectedValue = "000000";
 
             // preenche a combo tipos de titulos
-            comando = "select codigo, nome||' - '||codigo from cpag_titulo_tipo ";
+            comando = "select codigo, nome||' - '||codigo nome from cpag_titulo_tipo ";
             comando = comando + " union all select -1 codigo, 'Todos' nome from dual ";
             comando = comando + " order by 2 ";
             Belvebex.Default.PreencherC1Combo(cbTipoTitulo, "codigo", "nome", comando);
