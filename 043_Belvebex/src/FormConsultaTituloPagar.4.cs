@@ -393,7 +393,7 @@ namespace Belvebex
 
         /// <summary>
         /// An empty split, where valorCusto is 0 or less, always passes. Otherwise the cost total
-        /// must equal valorTitulo exactly as a double, and only then is the percentage checked
+        /// must equal valorTitulo when both are rounded to cents, and only then is the percentage checked
         /// against 100.
         /// </summary>
         private bool VerificaValores()
@@ -401,7 +401,7 @@ namespace Belvebex
             bool retorno = true;
             if (valorCusto > 0)
             {
-                if (valorCusto != valorTitulo)
+                if (Math.Round(valorCusto, 2) != Math.Round(valorTitulo, 2))
                 {
                     MessageBox.Show("O valor do título está diferente do valor total de custos. Título: " + valorTitulo.ToString("c") + " Custos: " + valorCusto.ToString("c"));
                     retorno = false;
@@ -463,8 +463,6 @@ namespace Belvebex
                 MessageBox.Show("Favor selecionar a conta de rateio");
                 return;
             }
-            // Existing cost rows are cleared first, so the template is not added on top of them.
-            this.ds.Tables["cpag_titulo_conta_custo"].Clear();
 
             
             OracleConnection conn = Classe.ConexaoBanco();
@@ -480,6 +478,8 @@ namespace Belvebex
                 myDataAdapter.SelectCommand.Parameters.Add(new OracleParameter(":rateio", cbRateioCusto.SelectedValue));
                 myDataAdapter.Fill(ds, "RateioContas");
                 conn.Close();
+                // Existing cost rows are cleared first, so the template is not added on top of them.
+                this.ds.Tables["cpag_titulo_conta_custo"].Clear();
                 for (int i = 0; i <= ds.Tables["RateioContas"].Rows.Count - 1; i++)
                 {
                     // Moving one row past the last one makes the grid start a new row for each
@@ -497,7 +497,10 @@ namespace Belvebex
                     c1TDBGridTitulosCusto.Columns["valor"].Text = (valorTitulo * (Convert.ToDouble(c1TDBGridTitulosCusto.Columns["percentual"].Text) / 100)).ToString();
                 }
             }
-            catch (Exception){ }
+            catch (Exception ex)
+            {
+                MessageBox.Show("Erro: " + ex);
+            }
         }
 
         /// <summary>

@@ -328,9 +328,9 @@ Partial Public Class FormConsultaTituloPagar
         Dim ok As Boolean = True
         'Verifica o valor dos 
         If valorCusto > 0 Then
-            ' valorCusto is the unrounded sum of the row amounts. It must equal valorTitulo
-            ' exactly for the save to go ahead.
-            If valorCusto <> valorTitulo Then
+            ' valorCusto is the unrounded sum of the row amounts. Rounded to cents, it must equal
+            ' valorTitulo for the save to go ahead.
+            If Math.Round(valorCusto, 2) <> Math.Round(valorTitulo, 2) Then
                 MessageBox.Show("O valor do título está diferente do valor total de custos. Título: " & valorTitulo.ToString("c") & " Custos: " & valorCusto.ToString("c"))
                 ok = False
 
@@ -379,8 +379,6 @@ Partial Public Class FormConsultaTituloPagar
             Exit Sub
 
         End If
-        ' Any cost rows already shown for the bill are replaced by the chosen split.
-        ds.Tables("cpag_titulo_conta_custo").Clear()
         Dim conn As OracleConnection = Classe.ConexaoBanco()
         Dim sql As String
         sql = "select conta, percentual " & _
@@ -389,7 +387,7 @@ Partial Public Class FormConsultaTituloPagar
               " and rateio = :rateio" & _
               " order by conta "
 
-        ' Any failure stops the loop silently. Rows added before the failure remain in the grid.
+        ' Any failure stops the loop with a message. Rows added before the failure remain in the grid.
         Try
             conn.Open()
             Dim da As New OracleDataAdapter(sql, conn)
@@ -397,6 +395,8 @@ Partial Public Class FormConsultaTituloPagar
             da.SelectCommand.Parameters.AddWithValue(":rateio", cbRateioCusto.SelectedValue.ToString)
             da.Fill(dsRateio, "RateioContas")
             conn.Close()
+            ' Any cost rows already shown for the bill are replaced by the chosen split.
+            ds.Tables("cpag_titulo_conta_custo").Clear()
 
             For i As Integer = 0 To dsRateio.Tables("RateioContas").Rows.Count - 1
 
@@ -418,6 +418,7 @@ Partial Public Class FormConsultaTituloPagar
 
 
         Catch ex As Exception
+            MessageBox.Show("Erro: " & ex.ToString)
         End Try
 
     End Sub
