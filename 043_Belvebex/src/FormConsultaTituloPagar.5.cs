@@ -231,7 +231,7 @@ namespace Belvebex
 
         private void cbContaCusto_Close(object sender, EventArgs e)
         {
-            txtContaCusto.Text = cbContaCusto.SelectedValue.ToString();
+            txtContaCusto.Text = Convert.ToString(cbContaCusto.SelectedValue);
         }
 
         private void btImprimirFP_Click(object sender, EventArgs e)
