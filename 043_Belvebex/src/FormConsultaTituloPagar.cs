@@ -201,10 +201,12 @@ namespace Belvebex {
         public FormConsultaTituloPagar() {
             this.InitializeComponent();
             // The first form built becomes the shared default, whether it comes from Default or a
-            // direct new. Later forms never replace it. A form built directly does not hook
-            // FormClosed, so it stays as the default after it is closed.
-            if (defaultInstance == null)
+            // direct new. Later forms never replace it. The default hooks FormClosed here, so it
+            // is cleared once it is closed.
+            if (defaultInstance == null) {
                 defaultInstance = this;
+                this.FormClosed += defaultInstance_FormClosed;
+            }
         }
 
         /// <summary>
@@ -215,7 +217,7 @@ namespace Belvebex {
             get {
                 if (defaultInstance == null) {
                     defaultInstance = new FormConsultaTituloPagar();
-                    // Only forms created here hook FormClosed. Without it, Default would keep
+                    // The default form hooks FormClosed. Without it, Default would keep
                     // handing out a closed, disposed form.
                     defaultInstance.FormClosed += defaultInstance_FormClosed;
                 }
