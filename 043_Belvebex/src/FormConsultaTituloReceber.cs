@@ -258,13 +258,14 @@ namespace Belvebex
             if (defaultInstance == null)
             {
                 defaultInstance = this;
+                FormClosed += defaultInstance_FormClosed;
             }
         }
 
         /// <summary>
-        /// Lazily creates the shared form when none exists. The FormClosed handler is attached only
-        /// here, so an instance that registered itself in the constructor stays as Default even
-        /// after it is closed.
+        /// Lazily creates the shared form when none exists. The FormClosed handler is also attached
+        /// in the constructor, so an instance that registered itself there is cleared from Default
+        /// once it is closed.
         /// </summary>
         public static FormConsultaTituloReceber Default
         {
