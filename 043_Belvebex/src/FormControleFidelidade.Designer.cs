@@ -415,6 +415,10 @@ namespace Belvebex
 		{
 			string sDataIni = "";
 			string sDataFim = "";
+			if (cbCliente.SelectedValue == null) {
+				System.Windows.Forms.MessageBox.Show("Selecione um cliente.");
+				return;
+			}
 			this.Cursor = System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.AppStarting;
 
 			System.Data.OracleClient.OracleConnection ConexaoDB = Classe.ConexaoBanco();

@@ -213,6 +213,10 @@ Partial Public Class FormControleFidelidade
     Private Sub ExtratoPontos()
         Dim datainicial As String = ""
         Dim datafinal As String = ""
+        If cbCliente.SelectedValue Is Nothing Then
+            MessageBox.Show("Selecione um cliente.")
+            Exit Sub
+        End If
         Cursor.Current = Cursors.AppStarting
         Me.Cursor = Cursors.AppStarting
         Dim conn As OracleConnection = Classe.ConexaoBanco
