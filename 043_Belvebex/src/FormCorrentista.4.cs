@@ -214,8 +214,11 @@ namespace Belvebex
             if (this.TxtPesquisa.Text.Length < 1)
             {
                 this.ds.Tables["consulta_correntista"].DefaultView.RowFilter = null;
-                this.codigoSelecionado = this.ds.Tables["consulta_correntista"].Rows[this.BindingContext[this.ds, "consulta_correntista"].Position]["codigo"].ToString();
-                this.ConsultaCorrentista();
+                if (this.BindingContext[this.ds, "consulta_correntista"].Position >= 0)
+                {
+                    this.codigoSelecionado = this.ds.Tables["consulta_correntista"].Rows[this.BindingContext[this.ds, "consulta_correntista"].Position]["codigo"].ToString();
+                    this.ConsultaCorrentista();
+                }
                 return;
             }
             text = "nome like '%";
