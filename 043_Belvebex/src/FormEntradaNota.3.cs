@@ -612,7 +612,7 @@ namespace Belvebex
             this.pdChaveNfe.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle;
             this.pdChaveNfe.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper;
             this.pdChaveNfe.Location = new System.Drawing.Point(389, 28);
-            this.pdChaveNfe.MaxLength = 14;
+            this.pdChaveNfe.MaxLength = 44;
             this.pdChaveNfe.Name = "pdChaveNfe";
             this.pdChaveNfe.Size = new System.Drawing.Size(182, 18);
             this.pdChaveNfe.TabIndex = 280;
