@@ -499,6 +499,7 @@ namespace Belvebex
         {
             saldoInicial = 0;
             saldoAtual = 0;
+            Array.Clear(situacaolinha, 0, situacaolinha.Length);
             marcou = false;
 
             seqLinha = 1;
@@ -850,6 +851,7 @@ namespace Belvebex
                 {
                     MessageBox.Show("Erro: Linha/coluna:" + seqLinha + "/" + j + ex);
                 }
+                situacaolinha[j] = 0;
             }
             // Notes start at column 2 so the opening-balance note can attach to the "Saldo
             // anterior" cell. Entries never assigned are null, so Length throws and the empty

@@ -357,6 +357,7 @@ Public Class FormFluxoCaixa
     Private Sub BTFluxo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTFluxo.Click
         saldoInicial = 0
         saldoAtual = 0
+        Array.Clear(situacaolinha, 0, situacaolinha.Length)
         marcou = False
         seqLinha = 1
         linha = ""
@@ -535,7 +536,7 @@ Public Class FormFluxoCaixa
                         ' balance.
                         Nota(2) = comentarioSaldo
                         If saldo < 0 Then
-                            ' When saldo is exactly zero, the slot keeps whatever it held before.
+                            ' When saldo is exactly zero, the slot stays 0, the default style.
                             situacaolinha(2) = 2
                         ElseIf saldo > 0 Then
                             situacaolinha(2) = 1
@@ -670,7 +671,7 @@ Public Class FormFluxoCaixa
         Next
         linha = linha & vbTab & saldo.ToString("###,###,##0.00")
         If saldo < 0 Then
-            ' A zero balance keeps the previous value of the slot.
+            ' A zero balance leaves the slot at 0, the default style.
             situacaolinha(maxCelulas + 3) = 2
         ElseIf saldo > 0 Then
             situacaolinha(maxCelulas + 3) = 1
@@ -694,6 +695,7 @@ Public Class FormFluxoCaixa
             Catch errExcept As Exception
                 MessageBox.Show("Erro: Linha/coluna:" & seqLinha.ToString & "/" & Coluna.ToString & errExcept.ToString)
             End Try
+            situacaolinha(Coluna) = 0
         Next
 
         Dim i As Integer
