@@ -68,7 +68,7 @@ namespace Belvebex
             dtGrafico.DefaultView.Sort = "nome_repres";
 
             var p = new FormGrafico();
-            p.MdiParent = this;
+            p.MdiParent = this.MdiParent;
             p.dt = new DataTable();
             p.dt = dtGrafico;
             p.CampoX = "nome_repres";
@@ -202,6 +202,9 @@ namespace Belvebex
             // Receber.
             var sqlGrafico =
                 "select 'Receber' nome, sum(valor) valor\r\n                      from crec_TITULO\r\n                      where emissao between '01/01/2016' and '31/03/2016'\r\n                      union all\r\n                      select 'Pagar' nome, sum(valor) valor\r\n                      from cpag_titulo\r\n                      where emissao between '01/01/2016' and '31/03/2016'";
+
+            if (ds.Tables.Contains("Grafico"))
+                ds.Tables.Remove("Grafico");
 
             con.Open();
 

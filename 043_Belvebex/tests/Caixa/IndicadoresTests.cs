@@ -30,6 +30,18 @@ namespace Belvebex.Caixa.Tests
             Assert.Equal("nome", grafico.CampoX);
             Assert.Equal(1500m, grafico.dt.Rows.Cast<DataRow>().Single(r => Convert.ToDateTime(r["nome"]) == new DateTime(2016, 1, 5))["valor"]);
             grafico.Close();
+
+            // The receivables against the payables, charted after the payables per day.
+            Tela.Clica(tela, "tbPagarReceberDiario_Click");
+            grafico = Application.OpenForms.OfType<FormGrafico>().Last();
+            Assert.Equal(new[] { "Receber", "Pagar" }, grafico.dt.Rows.Cast<DataRow>().Select(r => Convert.ToString(r["nome"])));
+            grafico.Close();
+
+            // The sales per representative open their chart beside the form.
+            Tela.Clica(tela, "button1_Click");
+            grafico = Application.OpenForms.OfType<FormGrafico>().Last();
+            Assert.Equal("nome_repres", grafico.CampoX);
+            grafico.Close();
             tela.Close();
         }
     }
