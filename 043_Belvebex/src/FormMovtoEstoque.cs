@@ -47,8 +47,8 @@ namespace Belvebex
         int _ultimoOperacaoEstoque = -1;
         int _ultimolocalEstoque = -1;
         /// <summary>
-        /// Branch returned by the last stock lookup; -1 until one succeeds. The lot check and the
-        /// posting use it instead of _filial.
+        /// Branch returned by the last stock lookup; -1 until one succeeds. The lot check uses it
+        /// instead of _filial.
         /// </summary>
         int filialRetorno = -1;
         /// <summary>
@@ -390,7 +390,7 @@ namespace Belvebex
 
             // Picking an operation looks up whether it is an entry or an exit. The entry-only rule
             // for column 7 depends on that value.
-            if (e.ColIndex == 3)
+            if (e.ColIndex == 3 && c1TDBGridMovtoEstoque[linha, 3].ToString().Length > 0)
             {
                 ControleMovto(Convert.ToInt32(c1TDBGridMovtoEstoque[linha, 3].ToString()));
             }
@@ -811,8 +811,7 @@ namespace Belvebex
 
                     erro = command.Parameters["p_mensagem_erro"].Value.ToString();
                     sOK = command.Parameters["p_erro"].Value.ToString();
-                    // The returned branch is kept form-wide. The lot balance check and the posting
-                    // both use it.
+                    // The returned branch is kept form-wide. The lot balance check uses it.
                     filialRetorno = Convert.ToInt32(command.Parameters["p_filial_retorno"].Value.ToString());
 
                     
@@ -1023,10 +1022,8 @@ namespace Belvebex
                     #region "Parâmetros da Procedure"
 
                     command.Parameters.Add("p_empresa", OracleType.Number, 5).Value = _empresa;
-                    // The branch sent is filialRetorno, the branch returned by the last
-                    // EstoqueDoProduto call, not _filial. It stays -1 if no stock lookup has
-                    // completed since the form opened.
-                    command.Parameters.Add("p_filial", OracleType.Number, 5).Value = filialRetorno;
+                    // The branch sent is _filial, the current branch of the session.
+                    command.Parameters.Add("p_filial", OracleType.Number, 5).Value = _filial;
                     command.Parameters.Add("p_estoque", OracleType.Number, 10).Value = estoque;
                     command.Parameters.Add("p_local_estoque", OracleType.Number, 20).Value = local_estoque;
                     command.Parameters.Add("p_local_consumo", OracleType.VarChar, 20).Value = local_consumo;

@@ -244,7 +244,7 @@ Public Class FormMovtoEstoque
         End If
         ' Changing the operation refreshes tipoMovtoAtual, which the entry rule above and the lot
         ' check rely on.
-        If e.ColIndex = 3 Then
+        If e.ColIndex = 3 AndAlso c1TDBGridMovtoEstoque(linha, 3).ToString.Length > 0 Then
             ControleMovto(Convert.ToInt32(c1TDBGridMovtoEstoque(linha, 3).ToString))
         End If
 
@@ -437,7 +437,7 @@ Public Class FormMovtoEstoque
 
     ''' <summary>
     ''' Calls pkgEstoque.EstoqueDoProduto for the current row and writes total and local stock into
-    ''' columns 4 and 5. It also records filialRetorno, which the lot check and posting depend on.
+    ''' columns 4 and 5. It also records filialRetorno, which the lot check depends on.
     ''' Returns False when the product, stock type or location is missing; -1 stands for a missing
     ''' or non-numeric value.
     ''' </summary>
@@ -624,9 +624,8 @@ Public Class FormMovtoEstoque
                     End Try
 
                     OracleComm.Parameters.Add("p_empresa", OracleType.Number, 5).Value = _empresa
-                    ' The branch sent here is filialRetorno, as last returned by EstoqueDoProduto,
-                    ' not _filial. It stays -1 until VerificaQtdeEstoque has run at least once.
-                    OracleComm.Parameters.Add("p_filial", OracleType.Number, 5).Value = filialRetorno
+                    ' The branch sent here is _filial, the current branch of the session.
+                    OracleComm.Parameters.Add("p_filial", OracleType.Number, 5).Value = _filial
                     OracleComm.Parameters.Add("p_estoque", OracleType.Number, 10).Value = tipo_estoque
                     OracleComm.Parameters.Add("p_local_estoque", OracleType.Number, 20).Value = local_estoque
                     OracleComm.Parameters.Add("p_local_consumo", OracleType.VarChar, 20).Value = local_consumo
