@@ -405,17 +405,17 @@ namespace Belvebex
                             #region Totaliza
                             // This subtotal covers the representative whose rows were just listed
                             // (repres_ant), so it must run before the new representative's heading
-                            // is added. It applies only the month and repres_ant, not the titulo
-                            // or pedido filters, and joins coml_pedido on a.filial instead of
-                            // a.filial_pedido, so the figure can differ from the sum of the rows
-                            // shown above it.
+                            // is added. It applies the month, repres_ant and the same filters as
+                            // the listing, and joins coml_pedido on a.filial_pedido as the listing
+                            // does.
                             sSelect = "SELECT nvl(sum(A.VALOR_BASE),0) VALOR_BASE, nvl(sum(a.valor_comissao),0) valor_comissao FROM COML_MULTI_PLANO_COMISSAO A, SIST_CORRENTISTA B, COML_MULTI_PLANO C, coml_pedido D " +
                               "WHERE A.EMPRESA = " + _empresa + " AND A.FILIAL = " + _filial + " AND A.REPRES = B.CODIGO  AND C.CODIGO = A.PLANO  and A.competencia = '01/" + pdRelComissao.Value.ToString("MM/yyyy") + "' and d.pedido = a.pedido " +
-                              " and d.empresa = a.empresa  and d.filial = a.filial  and a.repres = " + repres_ant;
+                              " and d.empresa = a.empresa  and d.filial = a.filial_pedido  and a.repres = " + repres_ant + where;
                             conexaoTotal = Classe.ConexaoBanco();
                             cmdTotal = Classe.ConexaoComando(sSelect);
                             cmdTotal.Connection = conexaoTotal;
                             cmdTotal.CommandType = CommandType.Text;
+                            AdicionaParametrosFiltro(cmdTotal, false);
 
                             try
                             {
@@ -523,11 +523,12 @@ namespace Belvebex
                 #region Totaliza
                 sSelect = "SELECT nvl(sum(A.VALOR_BASE),0) VALOR_BASE, nvl(sum(a.valor_comissao),0) valor_comissao FROM COML_MULTI_PLANO_COMISSAO A, SIST_CORRENTISTA B, COML_MULTI_PLANO C, coml_pedido D " +
                               "WHERE A.EMPRESA = " + _empresa + " AND A.FILIAL = " + _filial + " AND A.REPRES = B.CODIGO  AND C.CODIGO = A.PLANO  and A.competencia = '01/" + pdRelComissao.Value.ToString("MM/yyyy") + "' and d.pedido = a.pedido " +
-                              " and d.empresa = a.empresa  and d.filial = a.filial  and a.repres = " + repres_ant;
+                              " and d.empresa = a.empresa  and d.filial = a.filial_pedido  and a.repres = " + repres_ant + where;
                 conexao = Classe.ConexaoBanco();
                 cmd = Classe.ConexaoComando(sSelect);
                 cmd.Connection = conexao;
                 cmd.CommandType = CommandType.Text;
+                AdicionaParametrosFiltro(cmd, false);
 
                 try
                 {
