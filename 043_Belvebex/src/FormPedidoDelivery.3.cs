@@ -258,7 +258,7 @@ namespace Belvebex
 
                     if (!_qtdeExc)
                     {
-                        double perc_desc = 0;
+                        double perc_desc = 1;
                         if (fg[e.Row, 7].ToString().Length != 0)
                         {
                             perc_desc = Convert.ToDouble(fg[e.Row, 7].ToString());
@@ -283,9 +283,9 @@ namespace Belvebex
                         // 37.50 × 0.9 = 33.75.
                         subtotal = qtde * valor;
 
-                        // A multiplier of 0, which comes from a 100% discount, leaves the subtotal
-                        // undiscounted.
-                        if (perc_desc > 0)
+                        // A multiplier of 0, which comes from a 100% discount, makes the subtotal
+                        // zero.
+                        if (perc_desc >= 0)
                         {
                             subtotal = (subtotal * perc_desc);
                         }
@@ -293,11 +293,11 @@ namespace Belvebex
 
                         // The discount is formatted with four decimal places. Additional cost,
                         // expense and price use two.
-                        dr = Convert.ToDouble(fg[e.Row, 7].ToString());
+                        dr = fg[e.Row, 7].ToString().Length != 0 ? Convert.ToDouble(fg[e.Row, 7].ToString()) : 0;
                         fg[e.Row, 7] = dr.ToString("###,###,##0.0000");
-                        dr = Convert.ToDouble(fg[e.Row, 8].ToString());
+                        dr = fg[e.Row, 8].ToString().Length != 0 ? Convert.ToDouble(fg[e.Row, 8].ToString()) : 0;
                         fg[e.Row, 8] = dr.ToString("###,###,##0.00");
-                        dr = Convert.ToDouble(fg[e.Row, 9].ToString());
+                        dr = fg[e.Row, 9].ToString().Length != 0 ? Convert.ToDouble(fg[e.Row, 9].ToString()) : 0;
                         fg[e.Row, 9] = dr.ToString("###,###,##0.00");
                         dr = Convert.ToDouble(fg[e.Row, 5].ToString());
                         fg[e.Row, 5] = dr.ToString("###,###,##0.00");
