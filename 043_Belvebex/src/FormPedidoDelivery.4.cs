@@ -617,7 +617,7 @@ namespace Belvebex
             {
                 descontoItem = Convert.ToDouble(pdDescontoItem.Text);
                 // The percentage becomes a multiplier, for example 10% gives 0.9.
-                descontoItem = (100 - descontoItem) / 100;
+                descontoItem = Math.Max(0, (100 - descontoItem) / 100);
             }
             if (pdPrecoUnitario.Text.Length > 0)
             {
@@ -631,7 +631,7 @@ namespace Belvebex
                 }
             }
             valordaoperacao = aux * unitario;
-            if (descontoItem > 0)
+            if (pdDescontoItem.Text.Length > 0)
             {
                 // In mode "C" the discounted unit price is rounded up to cents before it is
                 // multiplied by the quantity. Example: price 2.345, 10%, qty 10 gives 2.1105,
@@ -659,7 +659,7 @@ namespace Belvebex
         {
             double retorno = valor;
 
-            retorno = retorno * Math.Pow(10, casas);
+            retorno = (double)((decimal)retorno * (decimal)Math.Pow(10, casas));
 
             if (ceilOrFloor == 0)
             {
@@ -749,7 +749,12 @@ namespace Belvebex
             }
             if (pdDescontoItem.Text.Length > 0)
             {
-                descontoItem = Convert.ToDouble(pdDescontoItem.Text);
+                if (!double.TryParse(pdDescontoItem.Text, out descontoItem))
+                {
+                    MessageBox.Show("Favor digitar o desconto para o produto");
+                    pdDescontoItem.Focus();
+                    return;
+                }
                 descontoItem = (100 - descontoItem) / 100;
 
                 if (cbFaturar.SelectedValue.ToString() == "C")
