@@ -121,6 +121,10 @@ namespace Belvebex
                             PegarLoteAutomatico(codigoProduto, qtdeOrig);
                             _GridItem = _GridItem + "\t" + _loteProduto + "\t" + _loteValidade + "\t" + _loteFabricacao;
                         }
+                        else
+                        {
+                            _GridItem = _GridItem + "\t\t\t";
+                        }
                     }
                 }
 
@@ -218,8 +222,8 @@ namespace Belvebex
                     if (_qtdeLote >= _qtdePedido)
                     {
                         _loteQtde = _qtdePedido - _qtdeLoteUsado;
-                        _qtdeLoteUsado = _qtdeLoteUsado + _qtdePedido;
-                        dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["qtde"] = _qtdeLote - _qtdeLoteUsado;
+                        _qtdeLoteUsado = _qtdeLoteUsado + _loteQtde;
+                        dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["qtde"] = _qtdeLote - _loteQtde;
                         _loteProduto = dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["lote"].ToString();
                         _loteValidade = dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["validade"].ToString();
                         _loteFabricacao = dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["fabricacao"].ToString();
@@ -231,8 +235,8 @@ namespace Belvebex
                     {
                         if (_qtdeLote >= _qtdePedido - _qtdeLoteUsado)
                         {
-                            _qtdeLote = _qtdePedido - _qtdeLoteUsado;
                             dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["qtde"] = _qtdeLote - (_qtdePedido - _qtdeLoteUsado);
+                            _qtdeLote = _qtdePedido - _qtdeLoteUsado;
                         }
                         else
                         {
@@ -282,8 +286,8 @@ namespace Belvebex
                     icmsItem = icmsItem * ValorItem;
                     ipiItem = ipiItem * ValorItem;
 
-                    pontos_item = Convert.ToInt32(fg[i, 24]);
-                    pontos_item_kit = Convert.ToInt32(fg[i, 25]);
+                    pontos_item = Convert.ToInt32(Convert.ToDouble(fg[i, 24]));
+                    pontos_item_kit = Convert.ToInt32(Convert.ToDouble(fg[i, 25]));
                     valorIcms = valorIcms + icmsItem;
                     valorIpi = valorIpi + ipiItem;
                     pontos_item_usado = pontos_item_usado + pontos_item;
@@ -428,6 +432,7 @@ namespace Belvebex
                             {
                                 MessageBox.Show("O desconto não pode ser maior que 100%");
                                 pdPercDesconto.Focus();
+                                return;
                             }
                             else
                             {
@@ -499,7 +504,11 @@ namespace Belvebex
                 pdDescontoItem.Text.Length > 0)
             {
 
-                percDescontoItem = Convert.ToDouble(pdDescontoItem.Text);
+                if (!double.TryParse(pdDescontoItem.Text, out percDescontoItem))
+                {
+                    pdDescontoItem.Focus();
+                    return;
+                }
 
                 if (percDescontoItem >= 100)
                 {
@@ -529,8 +538,11 @@ namespace Belvebex
             }
         }
 
+        private bool _cabecalhoGravado;
+
         private void GravarCabecalhoPedido()
         {
+            _cabecalhoGravado = false;
 
             int _tipoPedido = 0;
             int _parcelas = 0;
@@ -686,6 +698,7 @@ namespace Belvebex
                 TxtPedidoGravar.Text = pdNumero.Text;
                 _filialPedido = Convert.ToDecimal(orclComm.Parameters["p_filial_retorno"].Value.ToString());
                 pdCodigoCliente.Text = orclComm.Parameters["p_cliente_retorno"].Value.ToString();
+                _cabecalhoGravado = true;
             }
             catch (Exception erro)
             {

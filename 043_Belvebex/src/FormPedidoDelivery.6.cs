@@ -506,6 +506,10 @@ namespace Belvebex
                 if (Resposta == DialogResult.Yes)
                 {
                     GravarCabecalhoPedido();
+                    if (!_cabecalhoGravado)
+                    {
+                        return;
+                    }
                     GravarPedidoItens();
                     if (erro_gravar_itens == "N")
                     {
@@ -562,7 +566,7 @@ namespace Belvebex
                 MessageBox.Show("Favor informar o bairro do cliente");
                 errosCampos = true;
             }
-            else if (CbCidade.SelectedValue.ToString().Length == 0)
+            else if (Convert.ToString(CbCidade.SelectedValue).Length == 0)
             {
                 MessageBox.Show("Favor informar a cidade do cliente");
                 errosCampos = true;
@@ -576,17 +580,17 @@ namespace Belvebex
             {
                 pdInscEstadual.Text = "ISENTO";
             }
-            else if (pdFone.Text.Length == 0)
+            if (!errosCampos && pdFone.Text.Length == 0)
             {
                 MessageBox.Show("Favor informar o telefone do cliente");
                 errosCampos = true;
             }
-            else if (pdDDDFone.Text.Length == 0)
+            else if (!errosCampos && pdDDDFone.Text.Length == 0)
             {
                 MessageBox.Show("Favor informar o DDD do cliente");
                 errosCampos = true;
             }
-            else if (cbRepres.SelectedValue.ToString().Length == 0)
+            else if (!errosCampos && Convert.ToString(cbRepres.SelectedValue).Length == 0)
             {
                 MessageBox.Show("Favor informar o vendedor/representante do pedido");
                 errosCampos = true;
