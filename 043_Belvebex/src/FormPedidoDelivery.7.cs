@@ -334,9 +334,16 @@ namespace Belvebex
                         {
                             // The customer code is reparsed as an integer and rewritten in
                             // invariant culture before being put into the SQL text, so only digits
-                            // reach the query; a non-numeric code throws here and is not caught
-                            // inside this method.
-                            var codigoCliente = decimal.Parse(pdCodigoCliente.Text.Trim(), NumberStyles.Integer, CultureInfo.InvariantCulture).ToString(CultureInfo.InvariantCulture);
+                            // reach the query; a non-numeric code shows a message and stops the
+                            // finalization.
+                            decimal codigoClienteNum;
+                            if (!decimal.TryParse(pdCodigoCliente.Text.Trim(), NumberStyles.Integer, CultureInfo.InvariantCulture, out codigoClienteNum))
+                            {
+                                MessageBox.Show("Código do cliente inválido");
+                                finalizar = "N";
+                                return;
+                            }
+                            var codigoCliente = codigoClienteNum.ToString(CultureInfo.InvariantCulture);
                             // The leading digit of the operation code is '5' when the customer
                             // city and the company city are in the same state and '6' otherwise;
                             // the count decides between a direct pick, an error, or a selection
@@ -374,8 +381,7 @@ namespace Belvebex
                             else if (_qtd == 0)
                             {
                                 MessageBox.Show("Nenhuma CFOP vinculada para este tipo de pedido. Favor vincular CFOP ao tipo de pedido no cadastro de CFOP");
-                                // ok is set to false, but FinalizaPedido below still runs, with
-                                // codigoCFOP and codigoCFOPSeq left at 0.
+                                // ok is set to false, so FinalizaPedido below is not called.
                                 ok = false;
                             }
                             else
@@ -392,13 +398,17 @@ namespace Belvebex
                                       " and filial = c.filial) order by a.codigo ";
                                 // With several candidates the grid is only shown; the choice is
                                 // applied when the user double-clicks a row, which calls
-                                // FinalizaPedido itself. FinalizaPedido is still called below with
-                                // codigoCFOP and codigoCFOPSeq still 0.
+                                // FinalizaPedido itself. ok is set to false so FinalizaPedido is
+                                // not called below.
                                 MostraGradeCFOP(sql);
+                                ok = false;
                             }
                         }
                     }
-                    FinalizaPedido();
+                    if (ok)
+                    {
+                        FinalizaPedido();
+                    }
                     finalizar = "N";
                     btNovoPedido.Focus();
                 }

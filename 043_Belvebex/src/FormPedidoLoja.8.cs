@@ -86,7 +86,7 @@ namespace Belvebex
                 MessageBox.Show("Favor informar o bairro do cliente");
                 retorno = true;
             }
-            else if (CbCidade.SelectedValue.ToString().Length == 0)
+            else if (Convert.ToString(CbCidade.SelectedValue).Length == 0)
             {
                 MessageBox.Show("Favor informar a cidade do cliente");
                 retorno = true;
@@ -100,17 +100,17 @@ namespace Belvebex
             {
                 pdInscEstadual.Text = "ISENTO";
             }
-            else if (pdFone.Text.Length == 0)
+            if (!retorno && pdFone.Text.Length == 0)
             {
                 MessageBox.Show("Favor informar o telefone do cliente");
                 retorno = true;
             }
-            else if (pdDDDFone.Text.Length == 0)
+            else if (!retorno && pdDDDFone.Text.Length == 0)
             {
                 MessageBox.Show("Favor informar o DDD do cliente");
                 retorno = true;
             }
-            else if (cbRepres.SelectedValue.ToString().Length == 0)
+            else if (!retorno && Convert.ToString(cbRepres.SelectedValue).Length == 0)
             {
                 MessageBox.Show("Favor informar o vendedor/representante do pedido");
                 retorno = true;
@@ -809,7 +809,7 @@ namespace Belvebex
                     // fails, the method stops with the order still marked as not finalizing.
                     GravarCabecalhoPedido();
                     GravarPedidoItens();
-                    if (erro_gravar_itens == "S") { return; }
+                    if (erro_gravar_itens == "S") { finalizar = "N"; return; }
                     inserirClicado = false;
                     //Foi acrecentado o parametro F (_filial < 500)
                     if (_filialPedido < 500 && parametroFatura == "S")
@@ -914,11 +914,15 @@ namespace Belvebex
                                         " and filial = c.filial)" +
                                         " order by a.codigo ";
                                 MostraGradeCFOP(sql);
+                                bExec = false;
                             }
                         }
                     }
 
-                    FinalizaPedido();
+                    if (bExec)
+                    {
+                        FinalizaPedido();
+                    }
 
                     // Reset so that later saves are not treated as part of a finalization.
                     finalizar = "N";

@@ -63,7 +63,7 @@ namespace Belvebex.Delivery.Tests
                 FormPedidoDelivery tela = Abre(9881102, "CIF", "1");
                 Finaliza(tela);
                 Assert.Contains("Nenhuma CFOP vinculada para este tipo de pedido. Favor vincular CFOP ao tipo de pedido no cadastro de CFOP", Tela.Mensagens);
-                Assert.Contains("3-CFOP não informada no pedido.", Tela.Mensagens);
+                Assert.DoesNotContain("3-CFOP não informada no pedido.", Tela.Mensagens);
                 Assert.Equal("0", Valor("select to_char(situacao) from coml_pedido where empresa = 1 and filial = 1 and pedido = 9881102"));
                 // Billed without an invoice ("Não"), the order takes CFOP 5101/1 and is finished.
                 Tela.Campo<C1.Win.C1List.C1Combo>(tela, "cbFaturar").SelectedValue = "3";
