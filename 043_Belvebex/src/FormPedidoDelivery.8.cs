@@ -454,7 +454,14 @@ namespace Belvebex
 
                 // The file is opened in append mode, so anything left over from an earlier run is
                 // sent along with this label. It is deleted after being copied to the printer.
+                if (CbCidade.SelectedValue == null)
+                {
+                    MessageBox.Show("Favor selecionar a cidade");
+                    return;
+                }
                 StreamWriter sw = new StreamWriter(@"c:\belvebex\etiqueta_correio.txt", true);
+                try
+                {
                 sw.WriteLine(a.ToString() + "L");
                 sw.WriteLine(a.ToString() + "m");
                 sw.WriteLine(a.ToString() + "e");
@@ -489,6 +496,13 @@ namespace Belvebex
                 sw.WriteLine("131100001900070CEP:" + Classe.RetornoSelect("select f_sist_translate(substr('" + EscapaTexto(pdCEP.Text) + "',1,48)) from dual"));
                 sw.WriteLine(a.ToString() + "Q0001");
                 sw.WriteLine("E");
+                }
+                catch
+                {
+                    sw.Close();
+                    System.IO.File.Delete(@"c:\belvebex\etiqueta_correio.txt");
+                    throw;
+                }
                 sw.Close();
                 // The label file is copied onto the device path read from the company and branch
                 // parameters. The final true lets the copy overwrite the target, and the temporary
