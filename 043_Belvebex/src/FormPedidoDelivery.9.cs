@@ -16,11 +16,11 @@ namespace Belvebex
         {
             try
             {
-                // A failure while saving the header is ignored when an order number is present, so
-                // printing still goes ahead. With no number the method stops here.
+                // A failure while saving the header is shown and stops the method, so nothing is
+                // printed. With no number the method stops here.
                 GravarCabecalhoPedido();
             }
-            catch
+            catch (Exception erroCabecalho)
             {
                 if (pdNumero.Text.Length == 0)
                 {
@@ -28,6 +28,9 @@ namespace Belvebex
                         MessageBoxButtons.OK, MessageBoxIcon.Error);
                     return;
                 }
+                MessageBox.Show(erroCabecalho.Message, "ERRO: ",
+                    MessageBoxButtons.OK, MessageBoxIcon.Error);
+                return;
             }
 
             // Items are saved before they are read back below, so the receipt lists what was just
