@@ -426,7 +426,7 @@ namespace Belvebex
 			{
 				try
 				{
-					if (Conversions.ToString(fg[e.Row, 17]).Length > 0)
+					if (Convert.ToString(fg[e.Row, 17]).Length > 0)
 					{
 						// With a batch typed in column 17, only that batch's stock is summed;
 						// otherwise the sum covers every batch of the product.

@@ -365,7 +365,7 @@ Partial Public Class FormPedidoLoja
             ' With a lot on the row, only that lot is summed. Without one, all lots of the product
             ' in the stock branch count. Quotes are doubled so product and lot codes can hold
             ' apostrophes.
-            If fg(e.Row, 17).ToString.Length > 0 Then
+            If Convert.ToString(fg(e.Row, 17)).Length > 0 Then
                 consulta = " select to_char(nvl(sum(qtde),0)) from esto_lote  where empresa = " & _
                                 _empresa & " and filial = " & _filialEstoque & " and produto = '" & Convert.ToString(fg(e.Row, 1)).Replace("'", "''") & _
                                 "' and lote = '" & Convert.ToString(fg(e.Row, 17)).Replace("'", "''") & "'"
@@ -478,9 +478,9 @@ Partial Public Class FormPedidoLoja
                     Dim _valor As Double
 
                     ' These cells are parsed back from their formatted text in the current
-                    ' culture. An empty or non-numeric cell throws here. Discount is kept with
-                    ' four decimals, the others with two.
-                    _valor = Convert.ToDouble(fg(e.Row, 7).ToString)
+                    ' culture. An empty discount counts as 0; any other empty or non-numeric cell
+                    ' throws here. Discount is kept with four decimals, the others with two.
+                    _valor = If(fg(e.Row, 7).ToString.Length <> 0, Convert.ToDouble(fg(e.Row, 7).ToString), 0)
                     fg(e.Row, 7) = _valor.ToString("###,###,##0.0000")
 
                     _valor = Convert.ToDouble(fg(e.Row, 8).ToString)
