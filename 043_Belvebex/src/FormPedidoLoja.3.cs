@@ -146,7 +146,7 @@ namespace Belvebex
                     double _quantMaterial = 0;
                     double _vlUnit = 0;
                     double _desconto = 0;
-                    double _tDesc = 0;
+                    double _tDesc = 1;
 
                     double _eMaterial = 0;
 
@@ -243,9 +243,9 @@ namespace Belvebex
                         // 10.00 × 0.85 = 25.50 goes into column 6.
                         _eMaterial = _quantMaterial * _desconto;
 
-                        // A multiplier of 0 means no discount is applied. A 100% entry leaves the
-                        // full total, and an empty column 7 does the same.
-                        if (_tDesc > 0)
+                        // An empty column 7 leaves the multiplier at 1, so the full total is kept.
+                        // A 100% entry gives a total of zero.
+                        if (_tDesc >= 0)
                         {
                             _eMaterial = _eMaterial * _tDesc;
                         }
@@ -255,7 +255,7 @@ namespace Belvebex
                         fg[e.Row, 6] = _eMaterial.ToString();
 
                         //Padroniza valores
-                        _vlUnit = Convert.ToDouble(fg[e.Row, 7].ToString());
+                        _vlUnit = fg[e.Row, 7].ToString().Length != 0 ? Convert.ToDouble(fg[e.Row, 7].ToString()) : 0;
                         // Column 7 keeps four decimals, while columns 8, 9 and 5 keep two.
                         fg[e.Row, 7] = _vlUnit.ToString("###,###,##0.0000");
 
