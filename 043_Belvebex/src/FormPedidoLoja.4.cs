@@ -149,7 +149,7 @@ namespace Belvebex
                     // neither "S" nor "N", the minimum-order box keeps the empty text set above.
                     try
                     {
-                        string sql = "select F_MULTI_PONTO_ATIVADO(" + _empresa + ", " + _filial + ", " + Convert.ToInt64(cliente) + ") from dual";
+                        string sql = "select F_MULTI_PONTO_ATIVADO(" + _empresa + ", " + _filial + ", " + Convert.ToInt64(pdCodigoCliente.Text) + ") from dual";
                         retorno = Classe.DBRetornaValor(sql);
                     }
                     catch
@@ -674,7 +674,7 @@ namespace Belvebex
         private double arredondar(double valor, int casas, int ceilOrFloor)
         {
             double segur = valor;
-            segur = segur * Math.Pow(10, casas);
+            segur = (double)((decimal)segur * (decimal)Math.Pow(10, casas));
             if (ceilOrFloor == 0)
             {
                 segur = Math.Ceiling(segur);
