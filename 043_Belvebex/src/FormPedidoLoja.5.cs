@@ -122,6 +122,8 @@ namespace Belvebex
                     } else if (GravarItem != "N" & _qtdeLoteUsado < subtotal) {
                         PegarLoteAutomatico(codigoProduto, subtotal);
                         itemadd = itemadd + "\t" + _loteProduto + "\t" + _loteValidade + "\t" + _loteFabricacao;
+                    } else {
+                        itemadd = itemadd + "\t\t\t";
                     }
                 }
 
@@ -197,8 +199,8 @@ namespace Belvebex
                     if (qtdeTabelaLote >= _qtdePedido)
                     {
                         _loteQtde = _qtdePedido - _qtdeLoteUsado;
-                        _qtdeLoteUsado = _qtdeLoteUsado + _qtdePedido;
-                        dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["qtde"] = qtdeTabelaLote - _qtdeLoteUsado;
+                        _qtdeLoteUsado = _qtdeLoteUsado + _loteQtde;
+                        dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["qtde"] = qtdeTabelaLote - _loteQtde;
                         _loteProduto = dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["lote"].ToString();
                         _loteValidade = dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["validade"].ToString();
                         _loteFabricacao = dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["fabricacao"].ToString();
@@ -206,8 +208,8 @@ namespace Belvebex
                     }
                     else if (qtdeTabelaLote >= (_qtdePedido - _qtdeLoteUsado))
                     {
-                        qtdeTabelaLote = _qtdePedido - _qtdeLoteUsado;
                         dsLote.Tables["LOTE_PRODUTOS"].Rows[i]["qtde"] = qtdeTabelaLote - (_qtdePedido - _qtdeLoteUsado);
+                        qtdeTabelaLote = _qtdePedido - _qtdeLoteUsado;
                     }
                     else
                     {
@@ -261,8 +263,8 @@ namespace Belvebex
                     vtp = vtp * qtdeitens;
                     vti = vti * qtdeitens;
 
-                    xpesquisapontos = Convert.ToInt32(fg[x, 24]);
-                    xpesquisapontoskit = Convert.ToInt32(fg[x, 25]);
+                    xpesquisapontos = Convert.ToInt32(Convert.ToDouble(fg[x, 24]));
+                    xpesquisapontoskit = Convert.ToInt32(Convert.ToDouble(fg[x, 25]));
 
                     valortotalicms = valortotalicms + vtp;
 					valortotalipi = valortotalipi + vti;
@@ -512,7 +514,11 @@ namespace Belvebex
             double porcentagemdesconto = 0;
             if (pdQtde.Text.Length > 0 & pdProduto.Text.Length > 0 & pdPrecoUnitario.Text.Length > 0 & pdDescontoItem.Text.Length > 0)
             {
-                porcentagemdesconto = Convert.ToDouble(pdDescontoItem.Text);
+                if (!double.TryParse(pdDescontoItem.Text, out porcentagemdesconto))
+                {
+                    pdDescontoItem.Focus();
+                    return;
+                }
                 if (porcentagemdesconto >= 100)
                 {
                     MessageBox.Show("O desconto não pode ser maior que 100%");

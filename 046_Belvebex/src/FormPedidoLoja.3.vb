@@ -31,8 +31,8 @@ Partial Public Class FormPedidoLoja
                 ' 4, used 4, and the row is left with 6.
                 If _qtdeLote >= _qtdePedido Then
                     _loteQtde = _qtdePedido - _qtdeLoteUsado
-                    _qtdeLoteUsado += _qtdePedido
-                    dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("qtde") = _qtdeLote - _qtdeLoteUsado
+                    _qtdeLoteUsado += _loteQtde
+                    dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("qtde") = _qtdeLote - _loteQtde
                     _loteProduto = dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("lote").ToString
                     _loteValidade = dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("validade").ToString
                     _loteFabricacao = dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("fabricacao").ToString
@@ -263,7 +263,10 @@ Partial Public Class FormPedidoLoja
             If pdProduto.Text.Length > 0 Then
                 If pdPrecoUnitario.Text.Length > 0 Then
                     If pdDescontoItem.Text.Length > 0 Then
-                        _desconto = Convert.ToDouble(pdDescontoItem.Text)
+                        If Not Double.TryParse(pdDescontoItem.Text, _desconto) Then
+                            pdDescontoItem.Focus()
+                            Exit Sub
+                        End If
                         If _desconto >= 100 Then
                             MessageBox.Show("O desconto não pode ser maior que 100%")
                             pdDescontoItem.Focus()
@@ -290,7 +293,10 @@ Partial Public Class FormPedidoLoja
         End If
     End Sub
 
+    Private _cabecalhoGravado As Boolean
+
     Private Sub GravarCabecalhoPedido()
+        _cabecalhoGravado = False
         Dim _tipoPedido As Integer = 0
         Dim _parcelas As Integer = 0
         Dim _desconto As Double = 0
@@ -401,6 +407,7 @@ Partial Public Class FormPedidoLoja
             TxtPedidoGravar.Text = pdNumero.Text
             _filialPedido = Convert.ToDecimal(comando.Parameters("p_filial_retorno").Value.ToString)
             pdCodigoCliente.Text = comando.Parameters("p_cliente_retorno").Value.ToString
+            _cabecalhoGravado = True
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show("Erro: " & ex.ToString)
             comando.Dispose()
@@ -566,6 +573,7 @@ Partial Public Class FormPedidoLoja
             ' The header must be saved before the items, because the items use the order number
             ' and branch it returns.
             GravarCabecalhoPedido()
+            If Not _cabecalhoGravado Then Exit Sub
             GravarPedidoItens()
             inserirClicado = False
             AtualizaConsultaPedido()
@@ -586,8 +594,8 @@ Partial Public Class FormPedidoLoja
     Private Function VerificaCamposObrigatorios() As Boolean
         Dim erros As Boolean = False
         ' The ElseIf chain reports only the first missing field. An empty state registration is
-        ' filled with "ISENTO" and is not an error, but then the phone, area code and
-        ' representative checks are skipped on that pass.
+        ' filled with "ISENTO" and is not an error; the phone, area code and representative
+        ' checks still follow when no earlier field failed.
         If pdCPFCNPJ.Text.Length = 0 Then
             MessageBox.Show("Favor informar o CPF/CNPJ")
             erros = True
@@ -603,7 +611,7 @@ Partial Public Class FormPedidoLoja
         ElseIf pdBairro.Text.Length = 0 Then
             MessageBox.Show("Favor informar o bairro do cliente")
             erros = True
-        ElseIf CbCidade.SelectedValue.ToString.Length = 0 Then
+        ElseIf Convert.ToString(CbCidade.SelectedValue).Length = 0 Then
             MessageBox.Show("Favor informar a cidade do cliente")
             erros = True
         ElseIf pdCEP.Text.Length = 0 Then
@@ -611,13 +619,15 @@ Partial Public Class FormPedidoLoja
             erros = True
         ElseIf pdInscEstadual.Text.Length = 0 Then
             pdInscEstadual.Text = "ISENTO"
+        End If
+        If erros Then
         ElseIf pdFone.Text.Length = 0 Then
             MessageBox.Show("Favor informar o telefone do cliente")
             erros = True
         ElseIf pdDDDFone.Text.Length = 0 Then
             MessageBox.Show("Favor informar o DDD do cliente")
             erros = True
-        ElseIf cbRepres.SelectedValue.ToString.Length = 0 Then
+        ElseIf Convert.ToString(cbRepres.SelectedValue).Length = 0 Then
             MessageBox.Show("Favor informar o vendedor/representante do pedido")
             erros = True
         End If
