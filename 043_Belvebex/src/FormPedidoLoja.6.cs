@@ -16,8 +16,11 @@ namespace Belvebex
 {
     public partial class FormPedidoLoja : Form
     {
+        private bool _cabecalhoGravado;
+
         private void GravarCabecalhoPedido()
         {
+            _cabecalhoGravado = false;
             // The header is written only after the item-entry fields are cleared, so any text left
             // over from an item being typed is not carried into the next item.
             try { pdPercDesconto.Text = pdPercDesconto.Text; }
@@ -199,7 +202,7 @@ namespace Belvebex
             var representante = 0;
             try
             {
-                representante = Convert.ToInt32(cbRepres.SelectedValue);
+                representante = Convert.ToInt32(cbRepres.SelectedValue.ToString());
             }
             catch
             {
@@ -315,6 +318,7 @@ namespace Belvebex
                 TxtPedidoGravar.Text = pdNumero.Text; //Pego o pedido gerado na tela, pois ao mudar a condição, muda o pedido e ai o pedido nao esta na tabela
                 _filialPedido = Convert.ToDecimal(comm.Parameters["p_filial_retorno"].Value.ToString());
                 pdCodigoCliente.Text = comm.Parameters["p_cliente_retorno"].Value.ToString();
+                _cabecalhoGravado = true;
             }
             catch (Exception e)
             {
@@ -621,6 +625,10 @@ namespace Belvebex
                 // number and branch that the header save writes back into TxtPedidoGravar and
                 // _filialPedido.
                 GravarCabecalhoPedido();
+                if (!_cabecalhoGravado)
+                {
+                    return;
+                }
                 GravarPedidoItens();
                 if (erro_gravar_itens == "N")
                 {

@@ -80,8 +80,8 @@ namespace Belvebex.Pedidos.Tests
             return tela;
         }
 
-        [Fact]
-        public void NovoPedidoGravadoComCabecalhoEItens()
+        /// <summary>A new order for customer 2334100 with four of product 1001, saved by Gravar (Yes).</summary>
+        private static FormPedidoLoja NovoPedidoGravado(string numeroEndereco = null)
         {
             FormPedidoLoja tela = Tela.Abre<FormPedidoLoja>("4615");
             Tela.Clica(tela, "btNovoPedido_Click");
@@ -91,6 +91,8 @@ namespace Belvebex.Pedidos.Tests
             Tela.Campo<Control>(tela, "pdQtde").Text = "4";
             Tela.Responde(() => Tela.Chama(tela, "pdQtde_Validating", tela, new System.ComponentModel.CancelEventArgs()));
             Tela.Clica(tela, "btAddProduto_Click");
+            if (numeroEndereco != null)
+                Tela.Campo<Control>(tela, "pdNumeroEndereco").Text = numeroEndereco;
             Tela.Sim = true;
             try
             {
@@ -100,10 +102,28 @@ namespace Belvebex.Pedidos.Tests
             {
                 Tela.Sim = false;
             }
+            return tela;
+        }
+
+        [Fact]
+        public void NovoPedidoGravadoComCabecalhoEItens()
+        {
+            FormPedidoLoja tela = NovoPedidoGravado();
             Assert.Equal(new[] { "Confirma a gravação do pedido? " }, Tela.Mensagens);
             string pedido = Tela.Campo<Control>(tela, "pdNumero").Text;
             Assert.Equal("2334100", Valor("select to_char(cliente) from coml_pedido where empresa = 1 and filial = 1 and pedido = '" + pedido + "'"));
             Assert.Equal("1001 4 200", Valor("select concat(produto, ' ', to_char(round(qtde)), ' ', to_char(round(valor_item))) from coml_pedido_itens where empresa = 1 and filial = 1 and pedido = '" + pedido + "'"));
+            Tela.Responde(tela.Close);
+        }
+
+        [Fact]
+        public void CabecalhoRecusadoNaoGravaOsItens()
+        {
+            // A number pasted into the box is not filtered by its key handler.
+            FormPedidoLoja tela = NovoPedidoGravado("S/N");
+            // The header refuses the address number, so no item is written for an order that was not saved.
+            Assert.Equal(new[] { "Confirma a gravação do pedido? ", "Informe um número de endereço válido, somente números." }, Tela.Mensagens);
+            Assert.Equal("", Tela.Campo<Control>(tela, "pdNumero").Text);
             Tela.Responde(tela.Close);
         }
 
