@@ -165,7 +165,7 @@ namespace Belvebex
 					}
 					var _qtde = 0.0;
 					var _valor = 0.0;
-					var _perc = 0.0;
+					var _perc = 1.0;
 					var _total = 0.0;
 					var _qtdEstoque = 0.0;
 					var _flagSaiValidacao = false;
@@ -236,8 +236,7 @@ namespace Belvebex
 						if (fg[e.Row, 7].ToString().Length != 0)
 						{
 							_perc = Convert.ToDouble(fg[e.Row, 7].ToString());
-							// A discount of exactly 100 also yields 0 here, so the line keeps its
-							// full price instead of dropping to zero.
+							// A discount of exactly 100 yields 0 here, so the line drops to zero.
 							_perc = (100 - _perc) / 100;
 						}
 
@@ -259,9 +258,8 @@ namespace Belvebex
 
 						// _perc holds the remaining fraction, not the percent: a 10% discount
 						// gives (100 - 10) / 100 = 0.9, so 3 × 20.00 × 0.9 = 54.00. A blank
-						// discount cell leaves _perc at 0, which skips the multiply and keeps the
-						// full total.
-						if(_perc > 0)
+						// discount cell leaves _perc at 1, which keeps the full total.
+						if(_perc >= 0)
 						{
 							_total = _total * _perc;
 						}
@@ -269,8 +267,12 @@ namespace Belvebex
 						fg[e.Row, 6] = _total.ToString();
 
 						// Formara os campos
-						var _retVal = Convert.ToDouble(fg[e.Row, 7].ToString());
-						fg[e.Row, 7] = _retVal.ToString("###,###,##0.0000");
+						var _retVal = 0.0;
+						if (fg[e.Row, 7].ToString().Length != 0)
+						{
+							_retVal = Convert.ToDouble(fg[e.Row, 7].ToString());
+							fg[e.Row, 7] = _retVal.ToString("###,###,##0.0000");
+						}
 
 						_retVal = Convert.ToDouble(fg[e.Row, 8].ToString());
 						fg[e.Row, 8] = _retVal.ToString("###,###,##0.00");
