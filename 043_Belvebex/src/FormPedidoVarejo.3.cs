@@ -479,7 +479,7 @@ namespace Belvebex
 
                                 obs = RetornaValorConsulta(sqlObs,
                                     new System.Data.OracleClient.OracleParameter("p_empresa", _empresa),
-                                    new System.Data.OracleClient.OracleParameter("p_produto", pdProduto.Text));
+                                    new System.Data.OracleClient.OracleParameter("p_produto", p_produto));
                             }
 
                             catch
@@ -695,7 +695,7 @@ namespace Belvebex
         private double arredondar(double valor, int casas, int ceilOrFloor)
         {
             double b = valor;
-            b = b * Math.Pow(10, casas);
+            b = (double)((decimal)b * (decimal)Math.Pow(10, casas));
 
             if (ceilOrFloor == 0)
                 b = Math.Ceiling(b);
