@@ -104,6 +104,7 @@ namespace Belvebex
                         PegarLoteAutomatico(codigoProduto, quantidade);
                         rowData = string.Concat(rowData, "\t", _loteProduto, "\t", _loteValidade, "\t", _loteFabricacao);
                     }
+                    else rowData = rowData + "\t\t\t";
                 }
 
                 if (_mostraLote == "N") rowData = rowData + "\t\t\t";
@@ -197,8 +198,8 @@ namespace Belvebex
                         if (qtdeLote >= _qtdePedido)
                         {
                             _loteQtde = _qtdePedido - _qtdeLoteUsado;
-                            _qtdeLoteUsado = _qtdeLoteUsado + _qtdePedido;
-                            dsLote.Tables["LOTE_PRODUTOS"].Rows[indice]["qtde"] = qtdeLote - _qtdeLoteUsado;
+                            _qtdeLoteUsado = _qtdeLoteUsado + _loteQtde;
+                            dsLote.Tables["LOTE_PRODUTOS"].Rows[indice]["qtde"] = qtdeLote - _loteQtde;
                             _loteProduto = dsLote.Tables["LOTE_PRODUTOS"].Rows[indice]["lote"].ToString();
                             _loteValidade = dsLote.Tables["LOTE_PRODUTOS"].Rows[indice]["validade"].ToString();
                             _loteFabricacao = dsLote.Tables["LOTE_PRODUTOS"].Rows[indice]["fabricacao"].ToString();
@@ -207,8 +208,8 @@ namespace Belvebex
 
                         if (qtdeLote >= _qtdePedido - _qtdeLoteUsado)
                         {
-                            qtdeLote = _qtdePedido - _qtdeLoteUsado;
                             dsLote.Tables["LOTE_PRODUTOS"].Rows[indice]["qtde"] = qtdeLote - (_qtdePedido - _qtdeLoteUsado);
+                            qtdeLote = _qtdePedido - _qtdeLoteUsado;
                         }
                         else
                         {
@@ -261,8 +262,8 @@ namespace Belvebex
                         pesoLiquidoItem = Convert.ToDouble(fg[linha, 23]);
                         pesoBrutoItem = pesoBrutoItem * qtdeItem;
                         pesoLiquidoItem = pesoLiquidoItem * qtdeItem;
-                        pontosItem = Convert.ToInt32(fg[linha, 24]);
-                        pontosKitItem = Convert.ToInt32(fg[linha, 25]);
+                        pontosItem = Convert.ToInt32(Convert.ToDouble(fg[linha, 24]));
+                        pontosKitItem = Convert.ToInt32(Convert.ToDouble(fg[linha, 25]));
                         pesoBrutoTotal = pesoBrutoTotal + pesoBrutoItem;
                         pesoLiquidoTotal = pesoLiquidoTotal + pesoLiquidoItem;
                         pontosTotal = pontosTotal + pontosItem;
@@ -466,7 +467,11 @@ namespace Belvebex
             double percentual = 0.0;
             if (pdQtde.Text.Length <= 0 || pdProduto.Text.Length <= 0 || pdPrecoUnitario.Text.Length <= 0 ||
                 pdDescontoItem.Text.Length <= 0) return;
-            percentual = Convert.ToDouble(pdDescontoItem.Text);
+            if (!double.TryParse(pdDescontoItem.Text, out percentual))
+            {
+                pdDescontoItem.Focus();
+                return;
+            }
             if (percentual >= 100.0)
             {
                 MessageBox.Show("O desconto não pode ser maior que 100%");
