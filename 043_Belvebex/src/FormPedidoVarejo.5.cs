@@ -209,6 +209,7 @@ namespace Belvebex
             catch (Exception ex)
             {
                 MessageBox.Show("Erro: " + ex);
+                erro_gravar_itens = "S";
                 cmm.Dispose();
                 conn.Dispose();
                 conn.Close();
@@ -520,8 +521,8 @@ namespace Belvebex
 	            // erro_gravar_itens is set to "N" only here, after the commit.
 	            if( situacao == "N" )// caso nao ocorrer erro atualiza a carteira
 	            {
-					erro_gravar_itens = "N";
 					transaction.Commit();
+					erro_gravar_itens = "N";
 	                cmm.Dispose();
 	            }
 	            else
@@ -530,8 +531,10 @@ namespace Belvebex
 	                cmm.Dispose();
 	            }
             }
-            catch
+            catch (Exception ex)
             {
+                erro_gravar_itens = "S";
+                MessageBox.Show("Erro: " + ex);
             }
             conn.Dispose();
             conn.Close();
@@ -574,7 +577,7 @@ namespace Belvebex
                 MessageBox.Show("Favor informar o bairro do cliente");
                 retorno = true;
             }
-            else if (CbCidade.SelectedValue.ToString().Length == 0)
+            else if (Convert.ToString(CbCidade.SelectedValue).Length == 0)
             {
                 MessageBox.Show("Favor informar a cidade do cliente");
                 retorno = true;
@@ -588,17 +591,17 @@ namespace Belvebex
             {
                 pdInscEstadual.Text = "ISENTO";
             }
-            else if (pdFone.Text.Length == 0)
+            if (!retorno && pdFone.Text.Length == 0)
             {
                 MessageBox.Show("Favor informar o telefone do cliente");
                 retorno = true;
             }
-            else if (pdDDDFone.Text.Length == 0)
+            else if (!retorno && pdDDDFone.Text.Length == 0)
             {
                 MessageBox.Show("Favor informar o DDD do cliente");
                 retorno = true;
             }
-            else if (cbRepres.SelectedValue.ToString().Length == 0)
+            else if (!retorno && Convert.ToString(cbRepres.SelectedValue).Length == 0)
             {
                 MessageBox.Show("Favor informar o vendedor/representante do pedido");
                 retorno = true;
@@ -735,8 +738,13 @@ namespace Belvebex
             if (dialogResult == System.Windows.Forms.DialogResult.Yes)
             {
                 // The header is saved first so the items get the returned order number. A header
-                // failure does not stop the item save.
+                // failure skips the item save.
+                erro_gravar_itens = "N";
                 GravarCabecalhoPedido();
+                if (erro_gravar_itens == "S")
+                {
+                    return;
+                }
                 GravarPedidoItens();
 
                 // caso nao houve erro no item limpa os campos e grid
