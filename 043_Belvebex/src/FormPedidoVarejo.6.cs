@@ -253,6 +253,8 @@ namespace Belvebex
                     // adds them.
                     GravarItem = "N";
                     sequenciaItem = Convert.ToInt32(dr["sequencia"].ToString());
+                    OrdemCompra = "";
+                    ItemOrdemCompra = 0;
                     if (dr["ordem_compra"].ToString().Length > 0)
                     {
                         OrdemCompra = dr["ordem_compra"].ToString();
@@ -642,7 +644,7 @@ namespace Belvebex
                     // fails, the method stops with the order still marked as not finalizing.
                     GravarCabecalhoPedido();
                     GravarPedidoItens();
-                    if (erro_gravar_itens == "S") { return; }
+                    if (erro_gravar_itens == "S") { finalizar = "N"; return; }
                     inserirClicado = false;
                     //Foi acrecentado o parametro F (_filial < 500)
                     if (_filialPedido < 500 && parametroFatura == "S")
@@ -747,11 +749,15 @@ namespace Belvebex
                                         " and filial = c.filial)" +
                                         " order by a.codigo ";
                                 MostraGradeCFOP(sql);
+                                bExec = false;
                             }
                         }
                     }
 
-                    FinalizaPedido();
+                    if (bExec)
+                    {
+                        FinalizaPedido();
+                    }
 
                     // Reset so that later saves are not treated as part of a finalization.
                     finalizar = "N";
