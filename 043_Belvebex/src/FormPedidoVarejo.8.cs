@@ -31,6 +31,8 @@ namespace Belvebex
 
                 System.IO.StreamWriter ProdutosArquivo;
                 ProdutosArquivo = new System.IO.StreamWriter(@"c:\belvebex\etiqueta_correio.txt", true);
+                try
+                {
 
                 ProdutosArquivo.WriteLine(myCharacter.ToString() + "L"); //Inicio do Formulario
                 ProdutosArquivo.WriteLine(myCharacter.ToString() + "m"); // Intensidade 0 (-30) 5 maximo
@@ -67,7 +69,12 @@ namespace Belvebex
                 ProdutosArquivo.Close();
 
                 System.IO.File.Copy(@"c:\\belvebex\\etiqueta_correio.txt", Convert.ToString(Classe.RetornoSelect("Select f_sist_valor_parametrodef(" + _empresa + "," + _filial + ", 559, 'LPT1') from dual")),true);
-                System.IO.File.Delete(@"c:\belvebex\etiqueta_correio.txt");
+                }
+                finally
+                {
+                    ProdutosArquivo.Close();
+                    System.IO.File.Delete(@"c:\belvebex\etiqueta_correio.txt");
+                }
             }
 
             if (pdSituacao == 2)
@@ -156,13 +163,15 @@ namespace Belvebex
             {
                 GravarCabecalhoPedido();
             }
-            catch
+            catch (Exception ERRO)
             {
                 if (pdNumero.Text.Length == 0)
                 {
                     MessageBox.Show("Selecione um pedido para impressão.", "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error);
                     return;
                 }
+                MessageBox.Show(ERRO.Message, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                return;
             }
 
             GravarPedidoItens();
