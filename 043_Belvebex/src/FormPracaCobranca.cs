@@ -167,6 +167,7 @@ namespace Belvebex
             try
             {
                 adapterCONT_BANCO_PRACA_COBRANCA.Fill(ds, "CONT_BANCO_PRACA_COBRANCA");
+                sair = false;
             }
             catch (System.Exception ex)
             {
@@ -188,7 +189,14 @@ namespace Belvebex
         // Grava no banco de dados as alterações da tabela de memória.
         private void BtGravarPracaCobranca_Click(object sender, EventArgs e)
         {
-            Gravar();
+            try
+            {
+                Gravar();
+            }
+            catch (Exception ex)
+            {
+                MessageBox.Show(ex.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error);
+            }
         }
 
         // Atualiza a tela e traz tudo que há de ultimo no banco de dados. Cuidado com alterações não gravadas no banco.

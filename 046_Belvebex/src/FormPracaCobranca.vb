@@ -87,6 +87,7 @@ Public Class FormPracaCobranca
     Private Sub Preenche()
         Try
             adapterCONT_BANCO_PRACA_COBRANCA.Fill(ds, "CONT_BANCO_PRACA_COBRANCA")
+            sair = False
         Catch ex As Exception
             MessageBox.Show("Problemas com a tabela CONT_BANCO_PRACA_COBRANCA. Por favor contacte o suporte. Erro retornado: " & ex.ToString)
             sair = True
@@ -103,7 +104,11 @@ Public Class FormPracaCobranca
     End Sub
 
     Private Sub BtGravarPracaCobranca_Click(sender As System.Object, e As System.EventArgs)
-        Gravar()
+        Try
+            Gravar()
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
     Private Sub BtRefreshPracaCobranca_Click(sender As Object, e As System.EventArgs)

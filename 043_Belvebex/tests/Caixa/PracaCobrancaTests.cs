@@ -67,6 +67,27 @@ namespace Belvebex.Caixa.Tests
             tela.Close();
         }
 
+        /// <summary>A place typed again with its bank and postcode is refused by the database: the
+        /// save shows the error and the screen stays open with the row to mend.</summary>
+        [Fact]
+        public void ASaveTheDatabaseRefusesShowsItsError()
+        {
+            Tela.Executa("delete from cont_banco_praca_cobranca where cep = 89030000");
+            Tela.Executa("insert into cont_banco_praca_cobranca (banco, cep) values (341, 89030000)");
+            var tela = Tela.Abre<FormPracaCobranca>("4616");
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridPracaCobranca");
+            Tela.CliqueDoMouse(grade, grade.Rows.Count - 1, "banco");
+            Tela.Digita(grade, grade.CurrentCell.RowIndex, "banco", "341");
+            Tela.Digita(grade, grade.CurrentCell.RowIndex, "cep", "89030000");
+            Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
+            gravar.Focus();
+            Tela.Responde(gravar.PerformClick);
+            Assert.Contains(Tela.Mensagens, m => m.Contains("Exception"));
+            Assert.DoesNotContain("Cadastro salvo com sucesso", Tela.Mensagens);
+            Assert.False(tela.IsDisposed);
+            Tela.Responde(tela.Close);
+        }
+
         /// <summary>After the save's message, one click into the new row's bank cell gives the grid
         /// the focus: the second place typed there is saved as the first was.</summary>
         [Fact]
