@@ -385,6 +385,8 @@ namespace Belvebex
 
             string strSQL = "";
             string linha = "";
+            valorReceita = 0;
+            valorDespesa = 0;
 
             strSQL = "select a.empresa, a.filial, 'Despesa' tipo, a.codigo_conta, a.descricao_conta, " +
                      " a.conta conta_banco, b.nome nome_banco, " +
@@ -425,8 +427,8 @@ namespace Belvebex
                     linha = "\t" + reader["empresa"] + "\t" + reader["filial"] + "\t" + reader["tipo"] + "\t" + reader["codigo_conta"] + "\t" + reader["descricao_conta"] + "\t" + reader["conta_banco"] + "\t" + reader["nome_banco"] + "\t" + valor;
                     fgFinanceiro.AddItem(linha);
 
-                    // valorDespesa is not reset at the start of this method. It keeps whatever it
-                    // held before and then adds each settled expense to that.
+                    // valorDespesa is reset before the queries run, so it starts from zero and
+                    // adds each settled expense to that.
                     valorDespesa = valorDespesa + valorR;
                 }
             }
