@@ -86,7 +86,7 @@ namespace Belvebex
                     {
                         // Only the first row with an account code other than "0" sets this
                         // boundary, because the -1 check stops later rows from moving it.
-                        vlReceita = _flex.Rows.Count + 2;                        
+                        vlReceita = fgAgrupador.Rows.Count + 2;
                     }
 
                     nivel = Convert.ToInt32(dt["nivel"].ToString());

@@ -504,7 +504,7 @@ Public Class FormReceitaDespesa
                 ' se é o primeiro valor não totalizado
                 If oraReader("codigo_conta").ToString <> "0" Then
                     If linha = -1 Then
-                        linha = _flex.Rows.Count + 2
+                        linha = fgAgrupador.Rows.Count + 2
                     End If
                 End If
 
