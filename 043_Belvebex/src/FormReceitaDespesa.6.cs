@@ -305,10 +305,10 @@ namespace Belvebex
 			int Con_Linhas = Convert . ToInt32 ( fg . Rows . Count ) ;
 			double res = 0 ;
 			int colunaUsada = 0 ;
-			// Percent columns are the odd columns 7 to 27, each holding the share of the value
+			// Percent columns are the odd columns 7 to 29, each holding the share of the value
 			// column to its left. colunaUsada picks that month's total. For example, 250 out of
 			// 1000 is 0.25, shown as 25.00%.
-			for ( var tableIndex = 7 ; tableIndex <= 27 ; tableIndex += 2 ) {
+			for ( var tableIndex = 7 ; tableIndex <= 29 ; tableIndex += 2 ) {
 				colunaUsada = colunaUsada + 1 ;
 				for ( int lineFG = 1 ; lineFG < Con_Linhas ; lineFG ++ ) {
 
