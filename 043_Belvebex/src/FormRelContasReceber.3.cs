@@ -886,23 +886,23 @@ namespace Belvebex
                 if (Convert.ToString(cbMoeda.SelectedValue) != "-1")
                 {
                     // A title split across several accounts in crec_titulo_conta_custo appears
-                    // once per account. Only valor_aberto is scaled by w.percentual;
-                    // valor_corrigido and valor_juros use the full balance on every row. Example:
-                    // a balance of 1000 split 60/40 shows 600 and 400 as open, but 1000 as the
-                    // basis for interest on both rows. Titles with no split get the "no cost
+                    // once per account. valor_aberto, valor_corrigido and valor_juros are scaled by
+                    // w.percentual. Example:
+                    // a balance of 1000 split 60/40 shows 600 and 400 as open, and 600 and 400 as
+                    // the basis for interest. Titles with no split get the "no cost
                     // account" label and their full balance.
                     strSql = "select '' vazio, decode(Z.titulo,null,'Sem conta de custo',z.titulo) ||' ('||W.conta_custo||')' desc_conta_custo, " +
                         " a.titulo, trunc(a.vencto) vencto, trunc(a.emissao) emissao, decode(" + nomecliente + ", 1, b.nome, b.nome_fantasia) nome_cliente, " +
                         "         f_sist_mascara_cpf_cnpj(b.cpf_cnpj) cpf_cnpj, " +
                         "        d.sigla moeda, decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) valor_aberto, " +
-                        " case when trunc(sysdate) > trunc(vencto) then trunc(a.saldo + (a.saldo * (" + Ajustes + ") * (trunc(sysdate) - trunc(a.vencto))),2) else a.saldo  end as valor_corrigido, " +
+                        " case when trunc(sysdate) > trunc(vencto) then trunc(decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) + (decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) * (" + Ajustes + ") * (trunc(sysdate) - trunc(a.vencto))),2) else decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100))  end as valor_corrigido, " +
                         " decode(a.conta_banco, null, null, f.nome||' ('||a.conta_banco||')') conta_banco, a.nosso_numero, " +
                         " a.nota_fiscal, a.serie, a.pedido, e.nome||' ('||a.cobranca||')' desc_cobranca, a.filial, " +
                         "  case" +
                         "    when trunc(sysdate) > trunc(a.vencto) then 'V'" +
                         "    else 'N'" +
                         "  end as vencido, a.saldo valor_aberto_moeda, " +
-                        " case when trunc(sysdate) > trunc(vencto) then trunc((a.saldo * (" + Ajustes + ") * (trunc(sysdate) - trunc(a.vencto))),2) else 0 end as valor_juros,  " +
+                        " case when trunc(sysdate) > trunc(vencto) then trunc((decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) * (" + Ajustes + ") * (trunc(sysdate) - trunc(a.vencto))),2) else 0 end as valor_juros,  " +
                         " case when a.saldo > 0 then (trunc(sysdate) - trunc(a.vencto)) else 0 end as atraso " +
                         " from crec_titulo a, v_coml_cliente b, v_coml_repres c, sist_moeda d, crec_cobranca e, cont_conta_banco f, sist_cidade g, crec_titulo_conta_custo w, " +
                         " cust_plano_contas z " +
@@ -923,10 +923,10 @@ namespace Belvebex
                         " and w.conta_custo = z.codigo(+) " +
                         Filtro +
                         " order by 2, a.vencto ";
-                    // The chart sums the full balance per account row, not the percentage share,
-                    // so a split title adds its whole balance to every account it is in.
+                    // The chart sums the percentage share per account row, as the grid does,
+                    // so a split title adds only its share to each account it is in.
                     strSql1 = "select decode(Z.titulo,null,'Sem conta de custo',z.titulo) ||' ('||W.conta_custo||')' desc_conta_custo, " +
-                        " sum(a.saldo) valor_aberto " +
+                        " sum(decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100))) valor_aberto " +
                         " from crec_titulo a, v_coml_cliente b, v_coml_repres c, sist_moeda d, crec_cobranca e, cont_conta_banco f, sist_cidade g, crec_titulo_conta_custo w, " +
                         " cust_plano_contas z " +
                         " where a.empresa = " + _empresa + " and a.situacao in (0,1,2,3,4,5,6,7,8,9,11,22) " +
@@ -950,21 +950,21 @@ namespace Belvebex
                 }
                 else
                 {
-                    // Here the percentage share is converted as well, but corrected value and
-                    // interest stay based on the full balance.
+                    // Here the percentage share is converted as well, and corrected value and
+                    // interest are based on the same share.
                     strSql = "select '' vazio, decode(Z.titulo,null,'Sem conta de custo',z.titulo) ||' ('||W.conta_custo||')' desc_conta_custo, " +
                         " a.titulo, trunc(a.vencto) vencto, trunc(a.emissao) emissao, decode(" + nomecliente + ", 1, b.nome, b.nome_fantasia) nome_cliente, " +
                         "         f_sist_mascara_cpf_cnpj(b.cpf_cnpj) cpf_cnpj, " +
                         "        d.sigla||'->R$' moeda, decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) * F_SIST_MOEDA_VALOR( a.moeda, sysdate) valor_aberto, " +
-                        " case when trunc(sysdate) > trunc(vencto) then trunc((a.saldo + (a.saldo * (" + Ajustes + ") * (trunc(sysdate) - trunc(a.vencto))))* F_SIST_MOEDA_VALOR( a.moeda, sysdate),2) else " +
-                        " a.saldo * F_SIST_MOEDA_VALOR( a.moeda, sysdate)  end as valor_corrigido, " +
+                        " case when trunc(sysdate) > trunc(vencto) then trunc((decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) + (decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) * (" + Ajustes + ") * (trunc(sysdate) - trunc(a.vencto))))* F_SIST_MOEDA_VALOR( a.moeda, sysdate),2) else " +
+                        " decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) * F_SIST_MOEDA_VALOR( a.moeda, sysdate)  end as valor_corrigido, " +
                         " decode(a.conta_banco, null, null, f.nome||' ('||a.conta_banco||')') conta_banco, a.nosso_numero, " +
                         " a.nota_fiscal, a.serie, a.pedido, e.nome||' ('||a.cobranca||')' desc_cobranca, a.filial, " +
                         "  case" +
                         "    when trunc(sysdate) > trunc(a.vencto) then 'V'" +
                         "    else 'N'" +
                         "  end as vencido, a.saldo valor_aberto_moeda, " +
-                        " case when trunc(sysdate) > trunc(vencto) then trunc(((a.saldo * (" + Ajustes + ") * (trunc(sysdate) - trunc(a.vencto))))* F_SIST_MOEDA_VALOR( a.moeda, sysdate),2) else 0 end as valor_juros,  " +
+                        " case when trunc(sysdate) > trunc(vencto) then trunc(((decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) * (" + Ajustes + ") * (trunc(sysdate) - trunc(a.vencto))))* F_SIST_MOEDA_VALOR( a.moeda, sysdate),2) else 0 end as valor_juros,  " +
                         " case when a.saldo > 0 then (trunc(sysdate) - trunc(a.vencto)) else 0 end as atraso " +
                         " from crec_titulo a, v_coml_cliente b, v_coml_repres c, sist_moeda d, crec_cobranca e, cont_conta_banco f, sist_cidade g, crec_titulo_conta_custo w, " +
                         " cust_plano_contas z " +
@@ -985,9 +985,9 @@ namespace Belvebex
                         " and w.conta_custo = z.codigo(+) " +
                         Filtro +
                         " order by 2, a.vencto ";
-                    // Converted chart totals, again using the full balance per account row.
+                    // Converted chart totals, again using the percentage share per account row.
                     strSql1 = "select decode(Z.titulo,null,'Sem conta de custo',z.titulo) ||' ('||W.conta_custo||')' desc_conta_custo, " +
-                        " sum(a.saldo * F_SIST_MOEDA_VALOR( a.moeda, sysdate)) valor_aberto " +
+                        " sum(decode(w.percentual,null, a.saldo, a.saldo * (w.percentual / 100)) * F_SIST_MOEDA_VALOR( a.moeda, sysdate)) valor_aberto " +
                         " from crec_titulo a, v_coml_cliente b, v_coml_repres c, sist_moeda d, crec_cobranca e, cont_conta_banco f, sist_cidade g, crec_titulo_conta_custo w, " +
                         " cust_plano_contas z " +
                         " where a.empresa = " + _empresa + " and a.situacao in (0,1,2,3,4,5,6,7,8,9,11,22) " +

@@ -402,10 +402,11 @@ Partial Public Class FormRelContasReceber
             ordem = "e.nome, a.vencto" : ds = dsCobranca : ordemVista = "desc_cobranca, vencto"
         Else
             ' A title split over several revenue accounts stands once per account, with its share
-            ' of the balance; one without accounts stands under "Sem conta de custo".
+            ' of the balance (open, corrected and in the chart); one without accounts stands under
+            ' "Sem conta de custo".
             grupoGrafico = "decode(z.titulo, null, 'Sem conta de custo', z.titulo)||' ('||w.conta_custo||')'" : rotulo = "desc_conta_custo"
             grupo = grupoGrafico & " desc_conta_custo"
-            colunas = (titulo & cliente & cpfCnpj & valores & contaBanco & documento & cobranca & fim).Replace("a.saldo valor_aberto", "decode(w.percentual, null, a.saldo, a.saldo * (w.percentual / 100)) valor_aberto")
+            colunas = (titulo & cliente & cpfCnpj & valores & contaBanco & documento & cobranca & fim).Replace("a.saldo", "decode(w.percentual, null, a.saldo, a.saldo * (w.percentual / 100))")
             origem &= ", crec_titulo_conta_custo w, cust_plano_contas z"
             condicoes &= " and a.empresa = w.empresa(+) and a.filial = w.filial(+) and a.titulo = w.titulo(+) and w.empresa = z.empresa(+) and w.conta_custo = z.codigo(+)"
             ordem = "2, a.vencto" : ds = dsContaCusto : ordemVista = "desc_conta_custo, vencto"
@@ -413,7 +414,7 @@ Partial Public Class FormRelContasReceber
 
         Dim conexao As System.Data.OracleClient.OracleConnection = Classe.ConexaoBanco()
         Dim comando As New System.Data.OracleClient.OracleCommand("select '' vazio, " & grupo & colunas & origem & condicoes & Filtro & " order by " & ordem, conexao)
-        Dim comandoGrafico As New System.Data.OracleClient.OracleCommand("select " & grupoGrafico & " " & rotulo & ", sum(a.saldo) valor_aberto" & origem & condicoes & Filtro &
+        Dim comandoGrafico As New System.Data.OracleClient.OracleCommand("select " & grupoGrafico & " " & rotulo & ", sum(" & If(rotulo = "desc_conta_custo", "decode(w.percentual, null, a.saldo, a.saldo * (w.percentual / 100))", "a.saldo") & ") valor_aberto" & origem & condicoes & Filtro &
                                                                          " group by " & grupoGrafico & " order by 1", conexao)
         For Each parametro As System.Data.OracleClient.OracleParameter In parametros
             comando.Parameters.Add(New System.Data.OracleClient.OracleParameter(parametro.ParameterName, parametro.Value))
