@@ -249,7 +249,7 @@ namespace Belvebex
                      "                     and x.codigo(+) = c.tipo_cliente" +
                      "                     and y.regiao(+) = c.regiao_cliente and trunc(a.emissao) between '" + data_inicial.Text.Replace("'", "''") + "' and '" + data_final.Text.Replace("'", "''") + "' " +
                      " and a.empresa    =  " + _empresa + query);
-            r = r.Replace(",", ".");
+            r = String.IsNullOrEmpty(r) || r == "0" ? "null" : r.Replace(",", ".");
             String sql = "select a.empresa, a.filial,  d.nome||' - '||d.codigo nome_repres,  a.emissao, " +
                      "c.nome||' - '||c.codigo nome_cliente,                      " +
                      "a.nota_fiscal||'/'||a.serie nota_fiscal, z.nome tipo_nota, nvl(b.pedido, a.pedido) pedido, decode(a.situacao,0,'NORMAL',1,'CANCELADA','SITUAÇÃO '||a.situacao) situacao, " +
