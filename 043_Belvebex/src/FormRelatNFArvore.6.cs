@@ -48,10 +48,11 @@ namespace Belvebex
             }
             else
             {
-                // With no single branch chosen, only the main queries are restricted to the
-                // branches linked to the current user for this company. Filtro2 and Filtro3 get no
-                // branch condition in this case.
+                // With no single branch chosen, every query is restricted to the branches linked
+                // to the current user for this company.
                 Filtro = Filtro + " and a.filial in (select b.filial from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " + BelvebexConecta.Default.CodigoUsuario + " and b.empresa = " + _empresa + ")";
+                Filtro2 = Filtro2 + " and a.filial in (select b.filial from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " + BelvebexConecta.Default.CodigoUsuario + " and b.empresa = " + _empresa + ")";
+                Filtro3 = Filtro3 + " and a.filial in (select b.filial from sist_empresa_usuario a, sist_empresa b where(a.empresa = b.empresa) and a.filial = b.filial and a.usuario = " + BelvebexConecta.Default.CodigoUsuario + " and b.empresa = " + _empresa + ")";
             }
 
             //Representantes Parametro
@@ -888,7 +889,7 @@ namespace Belvebex
                         " b.valor_item valor_venda, b.valor_item + nvl(b.valor_ipi,0) - nvl(b.valor_desconto,0) - nvl(b.valor_suframa,0) + nvl(b.valor_acrescimo,0) + nvl(b.valor_icms_sub,0) valor_nota, " + 
                         " b.valor_item percent, " +
                         " a.emissao data_emissao, b.valor_icms, b.valor_ipi, b.valor_icms_sub, F_ENGE_carimbo_ficha_horas( b.empresa, b.produto, decode(sign(a.filial-500),-1, b.qtde, decode(a.pre_nota, null, " +
-                        " decode(nvl(a.tipo_sos,1),2,0,b.qtde), b.qtde))) horas_pcp " +
+                        " decode(nvl(a.tipo_sos,1),2,0,1,0,b.qtde), b.qtde))) horas_pcp " +
                         " from coml_nota a, " +
                         " coml_nota_itens b, v_coml_cliente c, v_coml_repres d, v_enge_produto_cadastro e, sist_cidade g, sist_estado h, fisc_nota_tipo z, v_enge_produto_cadastro m " +
                         " where a.empresa = " + _empresa +
