@@ -360,7 +360,7 @@ namespace Belvebex
                     this.fgEstado.Cols[7].Visible = true;
                 }
             }
-            else
+            if (GuiaProdutos.IsSelected)
             {
                 // The products grid is bounded by maxNiveis, which the Notas tab also uses, rather
                 // than by a maximum of its own.

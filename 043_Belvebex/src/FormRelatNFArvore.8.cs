@@ -292,7 +292,7 @@ namespace Belvebex
                 }
 
             }
-            else
+            if (this.GuiaProdutos.IsSelected)
             {
                 if (this.nivelContraidoProduto > 0)
                 {
