@@ -64,11 +64,14 @@ namespace Belvebex
         {
             InitializeComponent();
             if (defaultInstance == null)
+            {
                 defaultInstance = this;
+                FormClosed += defaultInstance_FormClosed;
+            }
         }
 
         /// <summary>
-        /// Lazily creates a shared instance. Only an instance made here gets the FormClosed handler
+        /// Lazily creates a shared instance. The shared instance gets the FormClosed handler
         /// that resets the reference.
         /// </summary>
         public static FormRelatNFfiscal Default
