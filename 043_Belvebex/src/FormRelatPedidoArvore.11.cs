@@ -561,9 +561,9 @@ namespace Belvebex
             this.BtGrafico.Anchor = ((System.Windows.Forms.AnchorStyles)((System.Windows.Forms.AnchorStyles.Top | System.Windows.Forms.AnchorStyles.Right)));
             this.BtGrafico.Font = new System.Drawing.Font("Microsoft Sans Serif", 8.25F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
             this.BtGrafico.Image = global::My.Resources.Resources.Grafico32x32;
-            this.BtGrafico.Location = new System.Drawing.Point(1253, 120);
+            this.BtGrafico.Location = new System.Drawing.Point(1070, 120);
             this.BtGrafico.Name = "BtGrafico";
-            this.BtGrafico.Size = new System.Drawing.Size(44, 29);
+            this.BtGrafico.Size = new System.Drawing.Size(30, 29);
             this.BtGrafico.TabIndex = 64;
             this.BtGrafico.UseVisualStyleBackColor = true;
             this.BtGrafico.Click += new System.EventHandler(this.BtGrafico_Click);
