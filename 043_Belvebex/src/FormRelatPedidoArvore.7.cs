@@ -207,9 +207,9 @@ namespace Belvebex
                          "                          and k.pedido = f.pedido\r\n" +
                          "                          and f.cliente = a.codigo \r\n" +
                          "                          and A.TIPO_CLIENTE = g.codigo(+)\r\n" +
-                         "                          and (a.tabela_preco = h.tabela \r\n" +
-                         "                          and f.empresa = h.empresa\r\n" +
-                         "                          and h.filial = f_sist_valor_parametrodef(d.empresa, f.filial, 322, 0) or a.tabela_preco is null)\r\n" +
+                         "                          and a.tabela_preco = h.tabela(+) \r\n" +
+                         "                          and h.empresa(+) = f.empresa\r\n" +
+                         "                          and h.filial(+) = f_sist_valor_parametrodef(d.empresa, f.filial, 322, 0)\r\n" +
                          "                          and a.cidade = i.codigo\r\n" +
                          "                          and i.estado = j.codigo and trunc(f.emissao) between :data_inicial and :data_final  and d.empresa    =  " + _empresa + " and f.filial     =  " + _filial + sql_condicao +
                          " group by a.nome, a.cpf_cnpj, a.insc_estadual, a.codigo, g.descricao , i.descricao,j.descricao,a.limite_credito, decode(a.credito_lib,'S','SIM','N','NÃO') , \r\n" +
@@ -261,9 +261,9 @@ namespace Belvebex
                          "                          and k.pedido = f.pedido\r\n" +
                          "                          and f.cliente = a.codigo \r\n" +
                          "                          and A.TIPO_CLIENTE = g.codigo(+)                          \r\n" +
-                         "                          and (a.tabela_preco = h.tabela\r\n" +
-                         "                          and f.empresa = h.empresa\r\n" +
-                         "                          and h.filial = f_sist_valor_parametrodef(d.empresa, f.filial, 322, 0) or a.tabela_preco is null)\r\n" +
+                         "                          and a.tabela_preco = h.tabela(+)\r\n" +
+                         "                          and h.empresa(+) = f.empresa\r\n" +
+                         "                          and h.filial(+) = f_sist_valor_parametrodef(d.empresa, f.filial, 322, 0)\r\n" +
                          "                          and a.cidade = i.codigo\r\n" +
                          "                          and i.estado = j.codigo and trunc(f.emissao) between :data_inicial and :data_final  and d.empresa    =  " + _empresa + " and f.filial     =  " + _filial + sql_condicao +
                          " group by a.nome, a.cpf_cnpj, a.insc_estadual, a.codigo, g.descricao , i.descricao,j.descricao,a.limite_credito, decode(a.credito_lib,'S','SIM','N','NÃO') , \r\n" +
