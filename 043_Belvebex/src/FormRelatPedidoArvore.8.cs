@@ -348,7 +348,7 @@ namespace Belvebex
           this.fgRepresentante.Cols[7].Visible = true;
         }
       }
-      else
+      if (this.GuiaProdutos.IsSelected)
       {
         if (this.nivelContraidoProduto < this.maxNiveis + 1)
         {
