@@ -275,7 +275,7 @@ namespace Belvebex
                 }
             }
 
-            else
+            else if (GuiaProdutos.IsSelected)
             {
                 if (nivelContraidoProduto > 0)
                 {
