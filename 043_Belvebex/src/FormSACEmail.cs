@@ -426,7 +426,7 @@ namespace Belvebex
                                 attachment.Save(fi);
                             }
                             catch (Exception)
-                            { }
+                            { throw; }
                         #endregion download dos anexos
                         }
                         successCount++;
