@@ -154,12 +154,13 @@ namespace Belvebex
                 }
                 catch (Exception ex)
                 {
-                    // A failed insert only shows the error. The coml_cliente insert below still
-                    // runs with the same code.
+                    // A failed insert shows the error and skips the coml_cliente insert for this
+                    // result.
                     MessageBox.Show("Erro: 1" + ex);
                     scomando.Dispose();
                     connection.Dispose();
                     connection.Close();
+                    continue;
                 }
                 scomando.Dispose();
                 connection.Dispose();
