@@ -170,8 +170,7 @@ namespace Belvebex
                             "AND   (a.SITUACAO in(0,2) or a.ID_SALES is not null)\r\n" +
                             "and   a.cliente = b.codigo    \r\n" +
                             "and   nvl(a.integrado_sales, 'N') = 'N' \r\n" +
-                            "and   a.valor > 0                                          \r\n" +
-                            "order by a.cliente";
+                            "and   a.valor > 0                                          \r\n";
             OracleConnection conexao = Classe.ConexaoBanco();
             OracleCommand comando = Classe.ConexaoComando(query);
             comando.Connection = conexao;
@@ -557,7 +556,7 @@ namespace Belvebex
                     // The percentage is computed with integer arithmetic before it becomes a
                     // double. For example, cont 3 of titulos 8 gives 300 / 8 = 37, so the rounding
                     // below receives a whole number.
-                    double result = ((cont * 100) / titulos);
+                    double result = titulos > 0 ? ((cont * 100) / titulos) : 0;
                     int final = Convert.ToInt16(Math.Round(result,0, MidpointRounding.ToEven));
 
                     
