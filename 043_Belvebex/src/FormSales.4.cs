@@ -75,6 +75,11 @@ namespace Belvebex
 
                 client1.DefaultRequestHeaders.Authorization = new AuthenticationHeaderValue("Bearer", token);
                 var response1 = client1.GetAsync(where2);
+                if (!response1.Result.IsSuccessStatusCode)
+                {
+                    MessageBox.Show("bccm 0 Erro - " + response1.Result.StatusCode);
+                    return;
+                }
 
                 // .Result blocks the UI thread until the reply arrives. A failed request surfaces
                 // as an AggregateException from this line, not as a status check.
@@ -368,11 +373,13 @@ namespace Belvebex
                     {
                         idCidade_retorno = le_cidades["idcidade"].ToString();
                         IBGE_Cidade_retorno = le_cidades["ibge_cidade"].ToString();
+                        idEstado_retorno = le_cidades["idestado"].ToString();
+                        idPais_retorno = le_cidades["idpais"].ToString();
                     }
                     catch
                     {
                     }
-                    // A city that already has id_sales needs no remote call. Its stored id and
+                    // A city that already has id_sales needs no remote call. Its stored ids and
                     // IBGE code are the result.
                     if (idCidade_retorno.Length == 0)
                     {
