@@ -270,7 +270,7 @@ namespace Belvebex
                          "coml_chamada_situacao h " +
                          "where a.empresa = :empresa and  a.filial = :filial and   a.cliente = b.codigo " +
                          "and   a.tecnico = d.codigo(+)                         " +
-                         "and   c.codigo  = d.repres                                  " +
+                         "and   c.codigo(+) = d.repres                                " +
                          "and   e.codigo(+)  = a.local                          " +
                          "and   f.codigo = b.cidade " +
                          "and   g.codigo(+) = a.tipo_equipamento " +
@@ -768,6 +768,7 @@ namespace Belvebex
 
                         // encodedBytes is computed here and not used afterwards.
                         byte[] encodedBytes = Encoding.ASCII.GetBytes(token);
+                        bool patch_ok = false;
 
                         var light_json_altera = JsonConvert.SerializeObject(pedido_sales_json);
 
@@ -786,11 +787,12 @@ namespace Belvebex
                             patchRequest.Content = content_altera;
                             var task = client_altera.SendAsync(patchRequest);
 
-                            // The PATCH response body is read and discarded in both outcomes, and
-                            // a rejected PATCH is not logged. The local row below is marked
-                            // integrated regardless of the response.
+                            // The PATCH response body is read in both outcomes. A rejected PATCH
+                            // is logged, and the local row below is marked integrated only when
+                            // the PATCH succeeded.
                             if (task.Result.IsSuccessStatusCode)
                             {
+                                patch_ok = true;
 
                                 try
                                 {
@@ -805,10 +807,11 @@ namespace Belvebex
                             }
                             else
                             {
+                                string output_patch = "";
 
                                 try
                                 {
-                                    _ = task.Result.Content.ReadAsStringAsync().Result;
+                                    output_patch = task.Result.Content.ReadAsStringAsync().Result;
 
 
                                 }
@@ -816,6 +819,10 @@ namespace Belvebex
                                 {
 
                                 }
+
+                                StreamWriter escreverArquivo = new StreamWriter("C:\\Belvebex\\Sales.log");
+                                escreverArquivo.WriteLine("envia_ordens_servicos Erro: " + output_patch);
+                                escreverArquivo.Close();
 
                             }
                         }
@@ -826,8 +833,8 @@ namespace Belvebex
 
                         myConn_altera = Classe.ConexaoBanco();
                         // This update is keyed by id_sales, not codigo, and clears the pending
-                        // flag even when the PATCH was rejected. Such an order is not resent until
-                        // it is flagged 'N' again.
+                        // flag only when the PATCH was accepted. A rejected order stays flagged
+                        // 'N' and is resent on the next run.
                         oraCmd_altera = Classe.ConexaoComando(" update coml_chamada " +
                                                                 " set integrado_sales = 'S' , data_sales = to_date('01/01/2000') " +
                                                                 " where id_sales = :id_sales" +
@@ -840,8 +847,11 @@ namespace Belvebex
                         {
                             oraCmd_altera.Connection = myConn_altera;
                             oraCmd_altera.CommandType = CommandType.Text;
-                            myConn_altera.Open();
-                            oraCmd_altera.ExecuteNonQuery();
+                            if (patch_ok)
+                            {
+                                myConn_altera.Open();
+                                oraCmd_altera.ExecuteNonQuery();
+                            }
 
                             myConn_altera.Close();
 
