@@ -219,6 +219,7 @@ namespace Belvebex
                  _cmd1.Dispose();
                  _cn1.Dispose();
                  _cn1.Close();
+                 bool v_cabecalho_ok = v_erro_proc == 0;
                  // inserindo itens
                  _key = "pedido";
                  _constraint_type = "equals";
@@ -243,6 +244,7 @@ namespace Belvebex
 
                  foreach (belvebex.pedido_itens_sales.Result itemIten in ItensIten)
                  {
+                    if (v_erro_proc != 0) break;
                     var v_peso_bruto_i = "0";
                     try
                     {
@@ -307,6 +309,32 @@ namespace Belvebex
                     _cmd2.Dispose();
                     _cn2.Dispose();
                     _cn2.Close();
+                 }
+                 if (v_erro_proc != 0 && v_cabecalho_ok)
+                 {
+                    var _cn3 = this.Classe.ConexaoBanco(); // conexao com o banco 
+                    var _cmd3 = this.Classe.ConexaoComando("delete from COML_PEDIDO_ONLINE_ITENS where empresa = :empresa and pedido = :pedido");
+                    _cmd3.Parameters.AddWithValue("empresa", _empresa);
+                    _cmd3.Parameters.AddWithValue("pedido", v_nr_lote_btn);
+                    try
+                    {
+                       _cmd3.Connection = _cn3;
+                       _cmd3.CommandType = System.Data.CommandType.Text;
+                       _cn3.Open();
+                       _cmd3.ExecuteNonQuery();
+                       _cmd3.CommandText = "delete from COML_PEDIDO_ONLINE where empresa = :empresa and pedido = :pedido and pedido_cliente = :pedido_cliente";
+                       _cmd3.Parameters.AddWithValue("pedido_cliente", id_integracao_api);
+                       _cmd3.ExecuteNonQuery();
+                    }
+                    catch (Exception ex)
+                    {
+                       MessageBox.Show("Erro: 3" + ex);
+                    }
+                    finally
+                    {
+                       _cmd3.Dispose();
+                       _cn3.Dispose();
+                    }
                  }
               }
               
