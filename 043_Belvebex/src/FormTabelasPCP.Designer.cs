@@ -64,6 +64,8 @@ namespace Belvebex
 
 		private bool sair;
 
+		private bool falhaGravacao;
+
 		private global::C1.Win.C1TrueDBGrid.C1DisplayColumnCollection Cols;
 
 		private global::C1.Win.C1FlexGrid.C1FlexGrid fg;
@@ -346,6 +348,7 @@ namespace Belvebex
 				}
 				catch (global::System.Exception ex)
 				{
+					this.falhaGravacao = true;
 					global::System.Windows.Forms.MessageBox.Show(ex.ToString(), "ERRO: ", global::System.Windows.Forms.MessageBoxButtons.OK, global::System.Windows.Forms.MessageBoxIcon.Hand);
 				}
 			}
@@ -396,8 +399,7 @@ namespace Belvebex
 			if (this.sair)
 			{
 				this.Hide();
-				base.Dispose();
-				base.Close();
+				this.BeginInvoke(new global::System.Windows.Forms.MethodInvoker(this.Close));
 			}
 			else
 			{
@@ -1111,7 +1113,13 @@ namespace Belvebex
 
 		private void FormTabelasPCP_FormClosing(object sender, global::System.Windows.Forms.FormClosingEventArgs e)
 		{
+			this.falhaGravacao = false;
 			this.VerificaGravacao();
+			if (this.falhaGravacao)
+			{
+				e.Cancel = true;
+				return;
+			}
 			this.ds.Dispose();
 		}
 
