@@ -183,11 +183,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
@@ -269,11 +271,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
@@ -347,11 +351,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
@@ -425,11 +431,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
@@ -502,11 +510,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
@@ -579,11 +589,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
@@ -655,11 +667,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
@@ -732,11 +746,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
@@ -808,11 +824,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
@@ -877,11 +895,13 @@ namespace Belvebex.View
                     }
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
                 cmd.Dispose();
                 mycon.Dispose();
                 mycon.Close();
+                MessageBox.Show(ex.Message);
+                return;
             }
             cmd.Dispose();
             mycon.Dispose();
