@@ -256,8 +256,9 @@ namespace Belvebex.View
 
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
+                MessageBox.Show(ex.Message);
                 cmd.Dispose();
                 Conn.Dispose();
                 Conn.Close();
