@@ -423,7 +423,7 @@ namespace Belvebex.View
             Double total_12 = 0;
             Double total_anual = 0;
 
-            string filialBuscar = this._filial.ToString();
+            string filialBuscar = "-1";
             if (cbFilial.SelectedValue.ToString() != "-1")
             {
                 filialBuscar = cbFilial.SelectedValue.ToString();
@@ -846,7 +846,7 @@ namespace Belvebex.View
             int tem = 0;
             Double total_1 = 0;
            
-            // Unlike the annual report, -1 for all branches is passed as is to
+            // As in the annual report, -1 for all branches is passed as is to
             // f_cust_fluxo_realizado.
             string filial = "-1";
             if (cbFilial.SelectedValue.ToString() != "-1")
