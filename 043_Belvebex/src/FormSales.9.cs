@@ -362,21 +362,22 @@ namespace Belvebex
             imprime_comanda(1128, "Balcao", "");
         }
 
-        /// <summary>Prints the kitchen's items (family 2) not yet printed on the port of parameter 1129, then marks them printed.</summary>
+        /// <summary>Prints the kitchen's items (family 2) not yet printed on the port of parameter 1129, then marks those printed.</summary>
         private void imprimecozinha()
         {
-            imprime_comanda(1129, "COZINHA", " and c.familia_produto = 2 and nvl(a.impresso, 'N') = 'N'");
-            Executa("update coml_pedido_itens a set impresso = 'S' where empresa = :empresa and filial = :filial and pedido = :pedido " +
-                    "and exists (select 1 from v_enge_produto_cadastro c where c.empresa = a.empresa and c.produto = a.produto and c.familia_produto = 2)",
-                    "empresa", _empresa, "filial", _filial, "pedido", pedido_comanda);
+            foreach (DataRow item in imprime_comanda(1129, "COZINHA", " and c.familia_produto = 2 and nvl(a.impresso, 'N') = 'N'").Rows)
+            {
+                Executa("update coml_pedido_itens set impresso = 'S' where empresa = :empresa and filial = :filial and pedido = :pedido and sequencia = :sequencia",
+                        "empresa", _empresa, "filial", _filial, "pedido", pedido_comanda, "sequencia", item["sequencia"]);
+            }
         }
 
-        private void imprime_comanda(int parametro, string setor, string filtro)
+        private DataTable imprime_comanda(int parametro, string setor, string filtro)
         {
             string porta = Classe.DBRetornaValor("select to_char(F_SIST_VALOR_PARAMETRODEF(" + _empresa + ", " + _filial + ", " + parametro + ",'LPT3')) from dual ");
             var itens = new DataTable();
             using (OracleConnection conexao = Classe.ConexaoBanco())
-            using (OracleCommand comando = Classe.ConexaoComando("select a.produto, a.descricao, to_char(a.qtde, '990d00') qtde, a.obs from coml_pedido_itens a, v_enge_produto_cadastro c " +
+            using (OracleCommand comando = Classe.ConexaoComando("select a.produto, a.descricao, to_char(a.qtde, '990d00') qtde, a.obs, a.sequencia from coml_pedido_itens a, v_enge_produto_cadastro c " +
                                                                "where a.empresa = :empresa and a.filial = :filial and a.pedido = :pedido and c.empresa = a.empresa and c.produto = a.produto" + filtro + " order by a.sequencia"))
             {
                 comando.Connection = conexao;
@@ -387,7 +388,7 @@ namespace Belvebex
             }
             if (itens.Rows.Count == 0)
             {
-                return;
+                return itens;
             }
             ImprimeTexto impressao = new ImprimeTexto();
             impressao.Inicio(porta);
@@ -407,6 +408,7 @@ namespace Belvebex
             impressao.Pula(3);
             impressao.Corta();
             impressao.Fim();
+            return itens;
         }
     }
 }

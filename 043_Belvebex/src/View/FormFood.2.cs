@@ -542,13 +542,14 @@ namespace Belvebex.View
             string fantasia = "";
             string cabecalho = "N";
             string obs = "";
+            string sequenciasImpressas = ",";
 
             string sqlLocal = "select to_char(mesa_local) from coml_pedido  where empresa = " + _empresa + " and filial = " + _filial + " and pedido = '" + pedido + "'";
             string local = Classe.DBRetornaValor(sqlLocal);
 
             // nvl(impresso,'N') = 'N' selects items whose flag is null or N. Items already flagged
             // S are never printed again.
-            string sql = "select cast(substr(a.produto,0,6) as char(6)), a.descricao, \r\n                              to_char(a.qtde, '990d00'), \r\n                              to_char(a.preco_unitario, '999G999G990d00'),\r\n                              to_char(a.valor_item, '999G990d00'), b.fantasia,\r\n                              a.valor_item, c.familia_produto, a.obs   from  coml_pedido_itens a, sist_empresa b, v_enge_produto_cadastro c where a.empresa = " +
+            string sql = "select cast(substr(a.produto,0,6) as char(6)), a.descricao, \r\n                              to_char(a.qtde, '990d00'), \r\n                              to_char(a.preco_unitario, '999G999G990d00'),\r\n                              to_char(a.valor_item, '999G990d00'), b.fantasia,\r\n                              a.valor_item, c.familia_produto, a.obs, to_char(a.sequencia)   from  coml_pedido_itens a, sist_empresa b, v_enge_produto_cadastro c where a.empresa = " +
                 _empresa + " and a.filial = " + _filial + " and a.pedido = :pedido" +
                 " and a.empresa = b.empresa  and a.filial  = b.filial and c.empresa = a.empresa  and c.produto = a.produto  and c.familia_produto = 2  and nvl(a.impresso, 'N') = 'N'  order by a.sequencia";
             OracleConnection conOracle = Classe.ConexaoBanco();
@@ -567,6 +568,7 @@ namespace Belvebex.View
                     descricao = DataReader.GetString(1);
                     qtde = DataReader.GetString(2);
                     fantasia = DataReader.GetString(5);
+                    sequenciasImpressas += DataReader.GetString(9) + ",";
                     obs = "";
                     try
                     {
@@ -629,8 +631,8 @@ namespace Belvebex.View
                 impressao.Fim();
             }
 
-            // Repeats the filter of the print query and adds sequencia, so the same set of items
-            // is marked as printed.
+            // Repeats the filter of the print query and adds sequencia; only the items printed
+            // above are marked as printed.
             sql = "select cast(substr(a.produto,0,6) as char(6)), cast(substr(a.descricao,0,21)as char(21)), \r\n                              to_char(a.qtde, '990d00'), \r\n                              to_char(a.preco_unitario, '999G999G990d00'),\r\n                              to_char(a.valor_item, '999G990d00'), b.fantasia,\r\n                              a.valor_item, c.familia_produto, to_char(a.sequencia)   from  coml_pedido_itens a, sist_empresa b, v_enge_produto_cadastro c where a.empresa = " +
                 _empresa + " and a.filial = " + _filial + " and a.pedido = :pedido" +
                 " and a.empresa = b.empresa  and a.filial  = b.filial and c.empresa = a.empresa  and c.produto = a.produto  and c.familia_produto = 2  and nvl(a.impresso, 'N') = 'N'  order by a.sequencia";
@@ -649,6 +651,10 @@ namespace Belvebex.View
                     // Each item is updated on its own connection while the reader on the outer
                     // connection stays open.
                     string sequencia = DataReader.GetString(8);
+                    if (!sequenciasImpressas.Contains("," + sequencia + ","))
+                    {
+                        continue;
+                    }
                     OracleConnection conUpdate = Classe.ConexaoBanco();
                     OracleCommand ComandoUpdate = Classe.ConexaoComando(" update coml_pedido_itens  set impresso = 'S'  where empresa = " + _empresa + " and filial = " + _filial + " and sequencia = :sequencia and pedido = :pedido");
                     try
