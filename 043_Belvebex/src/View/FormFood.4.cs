@@ -65,7 +65,7 @@ namespace Belvebex.View
 
             double soma_recebimento = recebido_atu + recebido_atu2;
 
-            if ((valor_recebido - troco) != soma_recebimento)
+            if (Math.Round(valor_recebido - troco, 2) != Math.Round(soma_recebimento, 2))
             {
                 MessageBox.Show("3 Informe um valor válido para recebimento.");
                 return;

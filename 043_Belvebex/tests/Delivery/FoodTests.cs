@@ -138,6 +138,24 @@ namespace Belvebex.Delivery.Tests
             Tela.Responde(tela.Close);
         }
 
+        /// <summary>A bill of 61,00 less 0,70 of discount paid as 20,10 and 40,20 in two forms settles
+        /// the order, though 20,1 + 40,2 is not exactly 60,3 in floating point.</summary>
+        [Fact]
+        public void PaymentSplitInTwoFormsWithCentsSettlesTheOrder()
+        {
+            string pedido = PedidoDaMesa(24, true);
+            FormFood tela = Tela.Abre<FormFood>("9882");
+            Mesa(tela, "24").PerformItemClick();
+            Tela.Responde(Tela.Campo<Button>(tela, "btReceber").PerformClick);
+            Tela.Campo<TextBox>(tela, "pdDesconto").Text = 0.70.ToString("0.00");
+            Tela.Campo<TextBox>(tela, "pdFormaPagto1").Text = 20.10.ToString("0.00");
+            Tela.Campo<TextBox>(tela, "pdFormaPagto2").Text = 40.20.ToString("0.00");
+            Tela.Clica(tela, "btEfetivar_Click");
+            Assert.True(Tela.Mensagens.Contains("Recebimento concluido com sucesso"), string.Join("\n", Tela.Mensagens));
+            Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_itens where pedido = " + pedido + " and saldo <> 0"));
+            Tela.Responde(tela.Close);
+        }
+
         [Fact]
         public void PartialCashPrintShowsTheLastTillMovementAndTheTotalsByPaymentType()
         {
