@@ -78,6 +78,7 @@ namespace Belvebex.View
                   " from crec_credito a, v_enge_produto_cadastro b " +
                   " where a.empresa = " + _empresa +
                   " and a.cliente   = :cliente" +
+                  " and a.filial = :filial" +
                   " and b.empresa = a.empresa " +
                   " and a.produto = b.produto " +
                   " and a.produto is not null " +
@@ -89,9 +90,10 @@ namespace Belvebex.View
             OracleCommand cmdDatabase = Classe.ConexaoComando(sql);
             cmdDatabase.Connection = conDatabase;
             cmdDatabase.CommandType = CommandType.Text;
-            // The customer goes in as a bound parameter, while the company id is written into the
-            // SQL text.
+            // The customer and the branch go in as bound parameters, while the company id is
+            // written into the SQL text.
             cmdDatabase.Parameters.AddWithValue("cliente", cbCliente.SelectedValue);
+            cmdDatabase.Parameters.AddWithValue("filial", _filial);
 
             try
             {
@@ -205,6 +207,11 @@ namespace Belvebex.View
                             itemfg = 0;
                         }
                         qtdetotal = qtdetotal + itemfg;
+                        if (itemfg > Convert.ToInt32(fg[s, 6].ToString()))
+                        {
+                            MessageBox.Show("Informe um valor de plano igual ou menor ao saldo a pagar.", "Erro Pagamento com Plano");
+                            return;
+                        }
                     }
                     // The quantity taken from the order grid's column 9 must add up to exactly the
                     // quantity typed on the selected credit. Example: credit quantity 3 with order
@@ -231,8 +238,8 @@ namespace Belvebex.View
                         {
                             itemfg = 0;
                         }
-                        // Stops when a line asks for more than it still owes. Lines checked
-                        // earlier may already have been written by then.
+                        // Stops when a line asks for more than it still owes. The same check
+                        // already ran before any line was written.
                         if (itemfg > qtdebaixa)
                         {
                             MessageBox.Show("Informe um valor de plano igual ou menor ao saldo a pagar.", "Erro Pagamento com Plano");
