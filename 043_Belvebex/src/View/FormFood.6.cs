@@ -153,6 +153,12 @@ namespace Belvebex.View
 
             cmd.Dispose(); conn.Close(); conn.Dispose();
 
+            if (cab == "N")
+            {
+                MessageBox.Show("Comanda / Mesa não possui itens com saldo para impressão!");
+                return;
+            }
+
             impressao.ImpLF(impressao.Normal);
             impressao.ImpLF("----------------------------------------------");
             
