@@ -126,7 +126,11 @@ namespace Belvebex.View
                 dtrLeitura.Dispose();
                 dtrLeitura.Close();
             }
-            catch {}
+            catch (Exception ex)
+            {
+                MessageBox.Show("Não foi possível carregar o relatório completo: " + ex.Message);
+                dtrLeitura.Dispose();
+            }
         }
 
         private void BtConsultar_Click(object sender, EventArgs e)
