@@ -18,7 +18,7 @@ namespace Belvebex.View
     public partial class FormRelatPedidoOP : Form
     {
         /// <summary>
-        /// Instances created only through Default hook FormClosed to reset this field, so the next
+        /// The default instance hooks FormClosed to reset this field, so the next
         /// Default call builds a fresh form.
         /// </summary>
         private static FormRelatPedidoOP defaultInstance;
@@ -30,7 +30,10 @@ namespace Belvebex.View
             this.InitializeComponent();
             // The first form constructed directly also becomes the default instance.
             if (defaultInstance == null)
+            {
                 defaultInstance = this;
+                this.FormClosed += defaultInstance_FormClosed;
+            }
         }
 
         public static FormRelatPedidoOP Default
@@ -230,7 +233,10 @@ namespace Belvebex.View
                 }
                 dr.Dispose(); dr.Close();
             }
-            catch { }
+            catch (Exception ex)
+            {
+                MessageBox.Show("Não foi possível carregar os pedidos: " + ex.Message);
+            }
 
 
         }
