@@ -30,6 +30,8 @@ namespace Belvebex
 
         private bool isUpdate;
 
+        private bool blobSalvo;
+
         /// <summary>
         /// With _update true, _code must be the SIST_GED sequence to overwrite, because it goes
         /// straight into the WHERE clause.
@@ -149,7 +151,9 @@ namespace Belvebex
             // and the image by matching its sequence.
             if (_db.ExecuteNonQuerry(sql))
             {
+                blobSalvo = false;
                 saveBlob(archive, _sequence.ToString());
+                if (!blobSalvo) return;
 
                 //ATUALIZAR O TITULO
 
@@ -241,6 +245,7 @@ namespace Belvebex
                 // The commit happens only after the UPDATE succeeds. On an OracleException nothing
                 // is committed.
                 txPlayer.Commit();
+                blobSalvo = true;
 
                 MessageBox.Show("A imagem foi atualizada com sucesso!", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Information);
                 this.Close();
