@@ -270,10 +270,16 @@ namespace QuavoVex
             string ide_mod = string.Empty;
             string notaInicial = tbInativaIni.Text;
             string notaFinal = string.Empty;
-            // The start box must hold an integer, because this conversion runs before any try
+            // The start box must hold an integer, or the method stops here before any try
             // block. The query reads data for the invoice just before the range, so a start of 101
             // reads invoice 100.
-            int notaAnterior = Convert.ToInt32(notaInicial) - 1;
+            int notaAnterior;
+            if (!int.TryParse(notaInicial, out notaAnterior))
+            {
+                MessageBox.Show("Informe um numero inicial para inutilização!", "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                return;
+            }
+            notaAnterior = notaAnterior - 1;
             string vers_lote = string.Empty;
             // A version of exactly "2.00" is passed through unchanged; any other value sends
             // "1.07".
@@ -342,7 +348,8 @@ namespace QuavoVex
             }
             // A range such as 105 to 100 is rejected, while 100 to 100 voids a single number. The
             // end box must also hold an integer.
-            if (Convert.ToInt32(notaInicial) > Convert.ToInt32(notaFinal))
+            int numeroFinal;
+            if (!int.TryParse(notaFinal, out numeroFinal) || Convert.ToInt32(notaInicial) > numeroFinal)
             {
                 MessageBox.Show("Informe um numero final para inutilização!", "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                 return;
