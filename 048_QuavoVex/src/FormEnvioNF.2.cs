@@ -133,9 +133,9 @@ namespace QuavoVex
                 oracleConn.Dispose();
             }
 
-            // This connection stays open until the final titles query. The finally blocks of the
-            // header, items and titles queries dispose only the command, because the key, DI, item
-            // and titles calls below reuse oracleConn.
+            // This connection stays open until the final titles query, whose finally block closes
+            // it. The finally blocks of the header and items queries dispose only the command,
+            // because the key, DI, item and titles calls below reuse oracleConn.
             oracleConn = Classe.ConexaoBanco();
             oracleComm = Classe.ConexaoComando("pkgNFE.NFE");
             oracleComm.Connection = oracleConn;
@@ -696,6 +696,7 @@ namespace QuavoVex
                     string produtoNome = oracleDReader3["descricao"].ToString().Replace("&", "&amp;");
                     string produtoClassFisc = oracleDReader3["classif_fiscal"].ToString();
                     pOper = Convert.ToDouble((oracleDReader3["PERC_ICMS_SN"].ToString()));
+                    extipi = "";
                     if ((oracleDReader3["extipi"].ToString().Length) >= 1)
                     {
                         extipi = oracleDReader3["extipi"].ToString();
@@ -803,9 +804,13 @@ namespace QuavoVex
                             // addition block.
                             addDI += util2G.adi(strNuAdicao, strSqAdicao, strCodigoFabricante, strValorDesconto);
                         }
+                        orclReader2.Close();
+                        orclCommand2.Dispose();
 
                         DI += util2G.DI(strnuDI, dtRegistro, strLocalDesembaraco, strUFDesembaraco, dtDesembaraco, strCodExportador, addDI);
                     }
+                    orclReader.Close();
+                    orclCommand.Dispose();
 
                     string codBarrasTrib = "";
                     string unidadeTrib = oracleDReader3["unidade"].ToString();
@@ -1062,12 +1067,16 @@ namespace QuavoVex
                         {
                             _flagErroNota = true;
                             _formErroNF.dadosGradeResumo(pNotaFiscal, this._numeroSerie, "Favor informar o código de serviço do iss na Nota Fiscal", "", string.Empty);
+                            oracleConn.Close();
+                            oracleConn.Dispose();
                             return "";
                         }
                         if (codServ == "0")
                         {
                             _flagErroNota = true;
                             _formErroNF.dadosGradeResumo(pNotaFiscal, this._numeroSerie, "Favor informar o código do município do serviço do iss na Nota Fiscal", "", string.Empty);
+                            oracleConn.Close();
+                            oracleConn.Dispose();
                             return "";
                         }
 
@@ -1270,6 +1279,8 @@ namespace QuavoVex
             finally
             {
                 oracleComm.Dispose();
+                oracleConn.Close();
+                oracleConn.Dispose();
             }
 
             // The invoice number doubles as the bill number of the charge block.
