@@ -88,7 +88,7 @@ namespace QuavoVex
                 oracleCommand1.Parameters.Add("p_filial", OracleType.Number, 3).Value = (object)this._filial;
                 oracleCommand1.Parameters.Add("p_manifesto_inicial", OracleType.Number, 8).Value = (object)Convert.ToInt32(this.txtNFinicial.Text);
                 oracleCommand1.Parameters.Add("p_manifesto_final", OracleType.Number, 8).Value = (object)Convert.ToInt32(this.txtNFfinal.Text);
-                oracleCommand1.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = (object)this._numeroSerie;
+                oracleCommand1.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = (object)this._numeroSerie;
                 // Lote is sent as 0. The procedure selects by the manifest range and series only.
                 oracleCommand1.Parameters.Add("p_lote", OracleType.Number, 10).Value = (object)0;
                 oracleCommand1.Parameters.Add("cur_mdfe_intervalo", OracleType.Cursor).Direction = ParameterDirection.Output;

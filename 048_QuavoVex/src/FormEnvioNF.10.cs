@@ -51,9 +51,7 @@ namespace QuavoVex
             oracleCommand.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
             oracleCommand.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
             oracleCommand.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = nota_fiscal;
-            // p_serie is declared VarChar of size 2, so a series longer than two characters does
-            // not fit this parameter.
-            oracleCommand.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = serie;
+            oracleCommand.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = serie;
             oracleCommand.Parameters.Add("cur_nfe_cce", OracleType.Cursor).Direction = ParameterDirection.Output;
             try
             {
@@ -170,7 +168,7 @@ namespace QuavoVex
             oracleCommand.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
             oracleCommand.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
             oracleCommand.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = nota_fiscal;
-            oracleCommand.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = serie;
+            oracleCommand.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = serie;
             oracleCommand.Parameters.Add("cur_nfe_cce", OracleType.Cursor).Direction = ParameterDirection.Output;
             try
             {
@@ -299,7 +297,7 @@ namespace QuavoVex
             oracleCommand.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
             oracleCommand.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
             oracleCommand.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = notaAnterior;
-            oracleCommand.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = serie;
+            oracleCommand.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = serie;
             oracleCommand.Parameters.Add("cur_nfe_cancto", OracleType.Cursor).Direction = ParameterDirection.Output;
             try
             {

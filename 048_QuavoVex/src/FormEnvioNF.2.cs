@@ -97,7 +97,7 @@ namespace QuavoVex
             oracleComm.Parameters.Add("p_empresa", OracleType.Number, 10).Value = _empresa;
             oracleComm.Parameters.Add("p_filial", OracleType.Number, 2).Value = _filial;
             oracleComm.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = pNotaFiscal;
-            oracleComm.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = _numeroSerie;
+            oracleComm.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = _numeroSerie;
             oracleComm.Parameters.Add("cur_nfe_valida_nota", OracleType.Cursor).Direction = ParameterDirection.Output;
 
             try
@@ -468,7 +468,7 @@ namespace QuavoVex
                     pCmd3.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
                     pCmd3.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
                     pCmd3.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = pNotaFiscal;
-                    pCmd3.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = _numeroSerie;
+                    pCmd3.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = _numeroSerie;
                     pCmd3.Parameters.Add("p_chave_nfe", OracleType.VarChar, 44).Value = _chaveNFE;
                     pCmd3.Parameters.Add("cur_nfe_grava_chave", OracleType.Cursor).Direction = ParameterDirection.Output;
 
@@ -756,7 +756,7 @@ namespace QuavoVex
                     orclCommand.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
                     orclCommand.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
                     orclCommand.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = pNotaFiscal;
-                    orclCommand.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = _numeroSerie;
+                    orclCommand.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = _numeroSerie;
                     orclCommand.Parameters.Add("p_produto", OracleType.VarChar, 20).Value = produtoCod;
                     orclCommand.Parameters.Add("cur_nfe_DI", OracleType.Cursor).Direction = ParameterDirection.Output;
 
@@ -786,7 +786,7 @@ namespace QuavoVex
                         orclCommand2.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
                         orclCommand2.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
                         orclCommand2.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = pNotaFiscal;
-                        orclCommand2.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = _numeroSerie;
+                        orclCommand2.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = _numeroSerie;
                         orclCommand2.Parameters.Add("p_produto", OracleType.VarChar, 20).Value = produtoCod;
                         orclCommand2.Parameters.Add("p_numero_di", OracleType.VarChar, 10).Value = strnuDI;
                         orclCommand2.Parameters.Add("cur_nfe_di_adicao", OracleType.Cursor).Direction = ParameterDirection.Output;

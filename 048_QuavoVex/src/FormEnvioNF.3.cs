@@ -76,7 +76,7 @@ namespace QuavoVex
 
             comando.Parameters.Add ("p_empresa", OracleType.Number, 3).Value = _empresa;
             comando.Parameters.Add ("p_filial", OracleType.Number, 3).Value = _filial;
-            comando.Parameters.Add ("p_serie", OracleType.VarChar, 2).Value = _numeroSerie;
+            comando.Parameters.Add ("p_serie", OracleType.VarChar, 3).Value = _numeroSerie;
             comando.Parameters.Add ("cur_nfe_intervalo", OracleType.Cursor).Direction = ParameterDirection.Output;
 
             try

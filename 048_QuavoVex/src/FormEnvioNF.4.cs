@@ -29,7 +29,7 @@ namespace QuavoVex
       oraCommandBuscaNF.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
       oraCommandBuscaNF.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
       oraCommandBuscaNF.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = pNF;
-      oraCommandBuscaNF.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = pSerie;
+      oraCommandBuscaNF.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = pSerie;
       oraCommandBuscaNF.Parameters.Add("cur_nfe_notas_lote", OracleType.Cursor).Direction = ParameterDirection.Output;
 
       try
@@ -715,7 +715,7 @@ namespace QuavoVex
 
         oraDataAdapter.SelectCommand.Parameters.Add(":p_empresa", OracleType.Number, 3).Value = _empresa;
         oraDataAdapter.SelectCommand.Parameters.Add(":p_filial", OracleType.Number, 3).Value = _filial;
-        oraDataAdapter.SelectCommand.Parameters.Add(":p_serie", OracleType.VarChar, 2).Value = _numeroSerie;
+        oraDataAdapter.SelectCommand.Parameters.Add(":p_serie", OracleType.VarChar, 3).Value = _numeroSerie;
         if (notaInicial != "")
         {
           // Non-numeric text throws here, and the catch shows it as a lookup failure.

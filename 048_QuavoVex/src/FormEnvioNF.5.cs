@@ -434,7 +434,7 @@ namespace QuavoVex
 			{
 				// A non-numeric nota throws here and is reported through resumoEmail.
 				selectDestinatario.SelectCommand.Parameters.Add(":p_nota", OracleType.Number, 10).Value = Convert.ToInt32(nota);
-				selectDestinatario.SelectCommand.Parameters.Add(":p_serie", OracleType.VarChar, 2).Value = serie;
+				selectDestinatario.SelectCommand.Parameters.Add(":p_serie", OracleType.VarChar, 3).Value = serie;
 				selectDestinatario.SelectCommand.Parameters.Add(":p_empresa", OracleType.Number, 3).Value = _empresa;
 				selectDestinatario.SelectCommand.Parameters.Add(":p_filial", OracleType.Number, 3).Value = _filial;
 				

@@ -72,7 +72,7 @@ namespace QuavoVex
                 da.SelectCommand.Parameters.Add(":p_empresa", OracleType.Number, 3).Value = _empresa;
                 da.SelectCommand.Parameters.Add(":p_filial",  OracleType.Number, 3).Value = _filial;
                 da.SelectCommand.Parameters.Add(":p_nota",    OracleType.Number, 10).Value = txtNFassinatura.Text;
-                da.SelectCommand.Parameters.Add(":p_serie",   OracleType.VarChar, 2).Value = txtSerieAssinatura.Text;
+                da.SelectCommand.Parameters.Add(":p_serie",   OracleType.VarChar, 3).Value = txtSerieAssinatura.Text;
 
                 ds.Tables.Add("tabela1");
                 ds.Tables.Clear();
@@ -316,7 +316,7 @@ namespace QuavoVex
                 da.SelectCommand.Parameters.Add(":p_empresa", OracleType.Number, 3).Value = _empresa;
                 da.SelectCommand.Parameters.Add(":p_filial",  OracleType.Number, 3).Value = _filial;
                 da.SelectCommand.Parameters.Add(":p_nota",    OracleType.Number, 10).Value = txtNFassinatura.Text;
-                da.SelectCommand.Parameters.Add(":p_serie",   OracleType.VarChar, 2).Value = txtSerieAssinatura.Text;
+                da.SelectCommand.Parameters.Add(":p_serie",   OracleType.VarChar, 3).Value = txtSerieAssinatura.Text;
 
                 da_uf.SelectCommand.Parameters.Add(":p_empresa", OracleType.Number, 3).Value = _empresa;
                 da_uf.SelectCommand.Parameters.Add(":p_filial",  OracleType.Number, 3).Value = _filial;

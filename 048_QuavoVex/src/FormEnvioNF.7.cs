@@ -73,7 +73,7 @@ namespace QuavoVex
             _cmdConsultaCancelamento.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
             _cmdConsultaCancelamento.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
             _cmdConsultaCancelamento.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = _notaFiscal;
-            _cmdConsultaCancelamento.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = _serie;
+            _cmdConsultaCancelamento.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = _serie;
             _cmdConsultaCancelamento.Parameters.Add("cur_nfe_cancto", OracleType.Cursor).Direction = ParameterDirection.Output;
 
             try
@@ -332,7 +332,7 @@ namespace QuavoVex
             _cmdBuscaNFAutorizada.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
             _cmdBuscaNFAutorizada.Parameters.Add("p_nota_inicial", OracleType.Number, 10).Value = _nota_inicial;
             _cmdBuscaNFAutorizada.Parameters.Add("p_nota_final", OracleType.Number, 10).Value = _nota_final;
-            _cmdBuscaNFAutorizada.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = txtSerieLote.Text;
+            _cmdBuscaNFAutorizada.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = txtSerieLote.Text;
 
             try
             {

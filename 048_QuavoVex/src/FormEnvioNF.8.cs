@@ -184,7 +184,7 @@ namespace QuavoVex
                                     = _filial;
                                 oracleDataAdapter.SelectCommand.Parameters.Add(":p_nota", OracleType.Number, 10).Value
                                     = str3;
-                                oracleDataAdapter.SelectCommand.Parameters.Add(":p_serie", OracleType.VarChar, 2)
+                                oracleDataAdapter.SelectCommand.Parameters.Add(":p_serie", OracleType.VarChar, 3)
                                     .Value = _numeroSerie;
                                 // Adding a table and then clearing leaves the DataSet empty. Fill
                                 // then creates the "coml_nota" table.
@@ -323,7 +323,7 @@ namespace QuavoVex
                     Convert.ToInt32(txtNFinicial.Text);
                 oracleCommand.Parameters.Add("p_nota_final", OracleType.Number, 8).Value =
                     Convert.ToInt32(txtNFfinal.Text);
-                oracleCommand.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = _numeroSerie;
+                oracleCommand.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = _numeroSerie;
                 oracleCommand.Parameters.Add("p_lote", OracleType.Number, 10).Value = 0;
                 oracleCommand.Parameters.Add("cur_nfe_notas_intervalo", OracleType.Cursor).Direction =
                     ParameterDirection.Output;

@@ -56,7 +56,7 @@ namespace QuavoVex
             // choose the notes.
             Comm.Parameters.Add("p_nota_inicial", OracleType.Number, 8).Value = _notaInicial;
             Comm.Parameters.Add("p_nota_final", OracleType.Number, 8).Value = _notaFinal;
-            Comm.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = _numeroSerie;
+            Comm.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = _numeroSerie;
             Comm.Parameters.Add("p_lote", OracleType.Number, 10).Value = _numeroLote;
             Comm.Parameters.Add("cur_nfe_notas_intervalo", OracleType.Cursor).Direction = ParameterDirection.Output;
 

@@ -61,7 +61,7 @@ namespace QuavoVex
             cmd.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
             cmd.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
             cmd.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = notaFiscal;
-            cmd.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = serie;
+            cmd.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = serie;
             cmd.Parameters.Add("cur_nfe_cce", OracleType.Cursor).Direction = ParameterDirection.Output;
             try
             {
@@ -490,7 +490,7 @@ namespace QuavoVex
                 cmd.Parameters.Add("p_empresa", OracleType.Number, 3).Value = _empresa;
                 cmd.Parameters.Add("p_filial", OracleType.Number, 3).Value = _filial;
                 cmd.Parameters.Add("p_nota_fiscal", OracleType.Number, 8).Value = notaFiscal;
-                cmd.Parameters.Add("p_serie", OracleType.VarChar, 2).Value = serie;
+                cmd.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = serie;
                 cmd.Parameters.Add("cur_nfe_cce", OracleType.Cursor).Direction = ParameterDirection.Output;
                 try
                 {
