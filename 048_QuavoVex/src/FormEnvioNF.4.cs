@@ -191,6 +191,7 @@ namespace QuavoVex
                       atualizaNota(objConnection, pSQL, pNF, pSerie, protocolo);
                       _formErroNF.dadosGradeResumo(pNF, pSerie, " Consultando NFe: Falha ao Consulta NFe.", "Nota fiscal Denegada", "");
                       pNfeAutorizada = false;
+                      return "";
                     }
                     else
                     {
@@ -559,7 +560,7 @@ namespace QuavoVex
       int protLastNumero = xmlResposta.IndexOf("</nProt>", protStartNumero);
       string protocoloNFeNumero = xmlResposta.Substring(protStartNumero, protLastNumero - protStartNumero);
 
-      protStartNumero = xmlResposta.IndexOf("<verAplic>", 1) + 9;
+      protStartNumero = xmlResposta.IndexOf("<verAplic>", 1) + 10;
       protLastNumero = xmlResposta.IndexOf("</verAplic>", protStartNumero);
       string verapp = xmlResposta.Substring(protStartNumero, protLastNumero - protStartNumero);
 
