@@ -359,7 +359,7 @@ namespace QuavoVex
 			}
 			// The protocol block embeds the signature's DigestValue, so the invoice must be signed
 			// first.
-			if (xml.IndexOf("<Signature", 1) < 0) 
+			if (xml.IndexOf("<Signature", 0) < 0) 
 			{
 				System.Windows.Forms.MessageBox.Show("Para a criação do protNFe, a Nota Fiscal precisa estar assinada.\n" + "Utilize o botão 'Assinar XML' para realizar a assinatura.", "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
                 System.Windows.Forms.Cursor.Current = Cursors.Default;
