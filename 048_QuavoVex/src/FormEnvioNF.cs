@@ -335,6 +335,7 @@ namespace QuavoVex
                                     MessageBoxIcon.Error);
                     Dispose();
                     Application.Exit();
+                    return;
                 }
 
                 // A non-numeric company or branch throws here and is reported by the outer catch,
@@ -492,6 +493,7 @@ namespace QuavoVex
                     conexao.Dispose();
                     conexao.Close();
                     Application.Exit();
+                    return;
                 }
 
                 cmdPesquisa.Dispose();
@@ -550,6 +552,7 @@ namespace QuavoVex
                 Process.Start("http://www.fornecedor.example/download/");
                 Dispose();
                 Application.Exit();
+                return;
             }
 
             // The query above replaced the already normalised folder with the raw stored value, so
