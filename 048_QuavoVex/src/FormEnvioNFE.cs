@@ -436,10 +436,12 @@ namespace QuavoVex
                  
                 MessageBox.Show("Montado email");
                 smtp.Send(email);
+                email.Attachments.Dispose();
                 return true;
             }
             catch (Exception ex)
             {
+                email.Attachments.Dispose();
                 // resumoEmail keeps the failure text for the caller. Only false is returned here.
                 resumoEmail = ex.Message;
                 MessageBox.Show(ex.Message);
@@ -517,11 +519,10 @@ namespace QuavoVex
 
                     string exe = "rwrun60.exe";
                     // The runner gets the connection string as USERID and the correction number as
-                    // P_carta_correcao. p_serie is taken from _numeroSerie, not from the dialog's
-                    // serie.
+                    // P_carta_correcao. p_serie is taken from the dialog's serie.
                     string teste = " module='" + Classe.PathBelvebex() + reportFolder + "' USERID='" + _StringConexao +
                                    "'  p_empresa=" + _empresa + " p_filial=" + _filial + " p_login=" + _usuarioAmbiente +
-                                   " p_nota_fiscal='" + nomeNotaFiscal + "' P_carta_correcao='" + qtdDias + "' p_serie='" + _numeroSerie + "'";
+                                   " p_nota_fiscal='" + nomeNotaFiscal + "' P_carta_correcao='" + qtdDias + "' p_serie='" + serie + "'";
 
                     // PARAMFORM='NO' makes the runner use these arguments without showing its own
                     // parameter form.
