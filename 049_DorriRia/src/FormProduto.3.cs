@@ -990,6 +990,7 @@ namespace DorriRia
                 MessageBox.Show("A tabela enge_produto_certificado não existe. Consulte o suporte.");
                 this.Dispose();
                 this.Close();
+                return;
             }
 
             c1TDBGridEngeProdutoCertificado.AllowFilter = false;
@@ -1057,6 +1058,7 @@ namespace DorriRia
                 MessageBox.Show("A tabela enge_produto_similar não existe. Consulte o suporte.");
                 this.Dispose();
                 this.Close();
+                return;
             }
 
             c1TDBGridEngeProdutoSimilar.AllowFilter = false;
@@ -1116,6 +1118,7 @@ namespace DorriRia
                 MessageBox.Show("A tabela enge_produto_agregado não existe. Consulte o suporte.");
                 this.Dispose();
                 this.Close();
+                return;
             }
 
             c1TDBGridEngeProdutoAgregado.AllowFilter = false;
@@ -1160,6 +1163,7 @@ namespace DorriRia
                 MessageBox.Show("A tabela enge_produto_Servicos não existe. Consulte o suporte.");
                 this.Dispose();
                 this.Close();
+                return;
             }
 
             c1TDBGridEngeProdutoServicos.AllowFilter = false;
@@ -1217,6 +1221,7 @@ namespace DorriRia
                 MessageBox.Show("A tabela enge_produto_Usinagem não existe. Consulte o suporte.");
                 this.Dispose();
                 this.Close();
+                return;
             }
 
             c1TDBGridEngeProdutoUsinagem.AllowFilter = false;
@@ -1275,6 +1280,7 @@ namespace DorriRia
                 MessageBox.Show("A tabela enge_produto_kit não existe. Consulte o suporte.");
                 this.Dispose();
                 this.Close();
+                return;
             }
 
             c1TDBGridEngeProdutoKit.AllowFilter = false;
