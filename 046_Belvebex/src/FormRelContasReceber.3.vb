@@ -365,6 +365,8 @@ Partial Public Class FormRelContasReceber
         Dim grupo, colunas, ordem, grupoGrafico, rotulo As String
         Dim ds As DataSet
         Dim ordemVista As String
+        ' The balance a row stands for: the whole title's, or on the revenue-account tab its share.
+        Dim saldo As String = "a.saldo"
         If GuiaVencto.IsSelected Then
             grupo = "to_char(a.vencto, 'YYYY/month') quebra_vencto"
             colunas = titulo & cliente & cpfCnpj & repres & valores & contaBanco & documento & cobranca & fim
@@ -406,7 +408,8 @@ Partial Public Class FormRelContasReceber
             ' "Sem conta de custo".
             grupoGrafico = "decode(z.titulo, null, 'Sem conta de custo', z.titulo)||' ('||w.conta_custo||')'" : rotulo = "desc_conta_custo"
             grupo = grupoGrafico & " desc_conta_custo"
-            colunas = (titulo & cliente & cpfCnpj & valores & contaBanco & documento & cobranca & fim).Replace("a.saldo", "decode(w.percentual, null, a.saldo, a.saldo * (w.percentual / 100))")
+            saldo = "decode(w.percentual, null, a.saldo, a.saldo * (w.percentual / 100))"
+            colunas = (titulo & cliente & cpfCnpj & valores & contaBanco & documento & cobranca & fim).Replace("a.saldo", saldo)
             origem &= ", crec_titulo_conta_custo w, cust_plano_contas z"
             condicoes &= " and a.empresa = w.empresa(+) and a.filial = w.filial(+) and a.titulo = w.titulo(+) and w.empresa = z.empresa(+) and w.conta_custo = z.codigo(+)"
             ordem = "2, a.vencto" : ds = dsContaCusto : ordemVista = "desc_conta_custo, vencto"
@@ -414,7 +417,7 @@ Partial Public Class FormRelContasReceber
 
         Dim conexao As System.Data.OracleClient.OracleConnection = Classe.ConexaoBanco()
         Dim comando As New System.Data.OracleClient.OracleCommand("select '' vazio, " & grupo & colunas & origem & condicoes & Filtro & " order by " & ordem, conexao)
-        Dim comandoGrafico As New System.Data.OracleClient.OracleCommand("select " & grupoGrafico & " " & rotulo & ", sum(" & If(rotulo = "desc_conta_custo", "decode(w.percentual, null, a.saldo, a.saldo * (w.percentual / 100))", "a.saldo") & ") valor_aberto" & origem & condicoes & Filtro &
+        Dim comandoGrafico As New System.Data.OracleClient.OracleCommand("select " & grupoGrafico & " " & rotulo & ", sum(" & saldo & ") valor_aberto" & origem & condicoes & Filtro &
                                                                          " group by " & grupoGrafico & " order by 1", conexao)
         For Each parametro As System.Data.OracleClient.OracleParameter In parametros
             comando.Parameters.Add(New System.Data.OracleClient.OracleParameter(parametro.ParameterName, parametro.Value))
