@@ -12,12 +12,18 @@ namespace Belvebex.Caixa.Tests
     {
         internal static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
 
-        /// <summary>The user clicks Gravar: the focus leaves the grid for the button; the save's message shows.</summary>
-        private static void Grava(Form tela)
+        /// <summary>The user clicks Gravar: the focus leaves the grid for the button.</summary>
+        private static void ClicaGravar(Form tela)
         {
             Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
             gravar.Focus();
             Tela.Responde(gravar.PerformClick);
+        }
+
+        /// <summary>Gravar clicked: the save's message shows.</summary>
+        private static void Grava(Form tela)
+        {
+            ClicaGravar(tela);
             Assert.Equal(new[] { "Cadastro salvo com sucesso" }, Tela.Mensagens);
         }
 
@@ -79,9 +85,7 @@ namespace Belvebex.Caixa.Tests
             Tela.CliqueDoMouse(grade, grade.Rows.Count - 1, "banco");
             Tela.Digita(grade, grade.CurrentCell.RowIndex, "banco", "341");
             Tela.Digita(grade, grade.CurrentCell.RowIndex, "cep", "89030000");
-            Button gravar = Tela.Campo<Control>(tela, "c1PainelPracaCobranca").Controls.OfType<Button>().Single(b => b.Text == "Gravar");
-            gravar.Focus();
-            Tela.Responde(gravar.PerformClick);
+            ClicaGravar(tela);
             Assert.Contains(Tela.Mensagens, m => m.Contains("Exception"));
             Assert.DoesNotContain("Cadastro salvo com sucesso", Tela.Mensagens);
             Assert.False(tela.IsDisposed);
