@@ -707,7 +707,7 @@ namespace DorriRia
             {
                 prodTipoEmbalagem.Text = "5";
             }
-            else
+            else if (RBEmbSolto.Checked == false && RBEmbPallet.Checked == false && RBEmbCaixaAberta.Checked == false && RBEmbCaixaFechada.Checked == false && RBEmbEspecial.Checked == false)
             {
                 prodTipoEmbalagem.Text = "";
             }
@@ -878,8 +878,7 @@ namespace DorriRia
                         cm.EndCurrentEdit();
                         adapterProduto.Update(ds.Tables["enge_produto_mestre"]);
                         ds.Tables["enge_produto_mestre"].AcceptChanges();
-                        bm.Dispose();
-                        ms.Dispose();
+                        newImg.Dispose();
                         MessageBox.Show("Imagem convertida e gravada com sucesso.");
                     }
                 }

@@ -311,6 +311,8 @@ namespace DorriRia.Tests
             Cena.Campo<RadioButton>(form, "RBEmbPallet").Checked = true;
             Cena.Campo<CheckBox>(form, "rbCertAQ").Checked = true;
             Cena.Clicar(form, "BtGravar");
+            // Saved again unchanged, the packaging keeps its code.
+            Cena.Clicar(form, "BtGravar");
         }
 
         [Fact]
