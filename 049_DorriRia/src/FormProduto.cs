@@ -536,14 +536,17 @@ namespace DorriRia
 
         /// <summary>
         /// The first form ever constructed becomes defaultInstance, even when it is created with
-        /// new rather than through Default. In that case the FormClosed handler that clears the
-        /// field is not attached, so Default keeps returning that form after it has closed.
+        /// new rather than through Default. The FormClosed handler that clears the field is
+        /// attached here too, so Default does not return that form after it has closed.
         /// </summary>
         public FormProduto()
         {
             InitializeComponent();
             if (defaultInstance == null)
+            {
                 defaultInstance = this;
+                FormClosed += new FormClosedEventHandler(defaultInstance_FormClosed);
+            }
         }
 
         /// <summary>
