@@ -36,12 +36,11 @@ namespace connect_db_bubble
             public string produto { get; set; }
             public int quantidade { get; set; }
             /// <summary>
-            /// Money fields are int, so a reply carrying a fractional amount cannot be held here
-            /// without change.
+            /// Money fields are double, so a reply carrying a fractional amount is held as sent.
             /// </summary>
-            public int valor_total { get; set; }
+            public double valor_total { get; set; }
             public int sequencia { get; set; }
-            public int valor_unitario { get; set; }
+            public double valor_unitario { get; set; }
             public string CreatedBy { get; set; }
             public DateTime CreatedDate { get; set; }
             public DateTime ModifiedDate { get; set; }

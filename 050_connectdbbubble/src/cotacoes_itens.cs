@@ -37,8 +37,8 @@ namespace connect_db_bubble
             public string empresa { get; set; }
             public string especificacoes { get; set; }
             /// <summary>
-            /// Read as float here, but InsereCotacoes_itens.espessura is int, so a fractional value
-            /// read back and resent loses its decimals.
+            /// Read as float here, matching InsereCotacoes_itens.espessura, so a fractional value
+            /// read back and resent keeps its decimals.
             /// </summary>
             public float espessura { get; set; }
             public string imagem { get; set; }
@@ -49,11 +49,11 @@ namespace connect_db_bubble
             public int sequencia { get; set; }
             public string unidade { get; set; }
             /// <summary>
-            /// Money is int when read but double when inserted; a value like 12.5 sent on insert
-            /// has no exact int form to come back into.
+            /// Money is double both when read and when inserted, so a value like 12.5 sent on
+            /// insert comes back as it was sent.
             /// </summary>
-            public int valor_total { get; set; }
-            public int valor_unitario { get; set; }
+            public double valor_total { get; set; }
+            public double valor_unitario { get; set; }
             public string CreatedBy { get; set; }
             public DateTime CreatedDate { get; set; }
             public DateTime ModifiedDate { get; set; }
@@ -79,7 +79,7 @@ namespace connect_db_bubble
             public string descricao { get; set; }
             public string empresa { get; set; }
             public string especificacoes { get; set; }
-            public int espessura { get; set; }
+            public float espessura { get; set; }
             public string imagem { get; set; }
             public int largura { get; set; }
             public int peso_bruto { get; set; }
