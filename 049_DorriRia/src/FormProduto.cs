@@ -560,7 +560,6 @@ namespace DorriRia
                 if (defaultInstance == null)
                 {
                     defaultInstance = new FormProduto();
-                    defaultInstance.FormClosed += new FormClosedEventHandler(defaultInstance_FormClosed);
                 }
 
                 return defaultInstance;
