@@ -28,10 +28,10 @@ namespace Belvebex
 
         public class Rootobject
         {
-            public Class1[] Property1 { get; set; }
+            public NfeRecebida[] Property1 { get; set; }
         }
 
-        public class Class1
+        public class NfeRecebida
         {
             public string nome_emitente { get; set; }
             public string documento_emitente { get; set; }
@@ -53,10 +53,10 @@ namespace Belvebex
 
         public class Rootobject2
         {
-            public Class2[] Property1 { get; set; }
+            public CteRecebido[] Property1 { get; set; }
         }
 
-        public class Class2
+        public class CteRecebido
         {
             public string nome_emitente { get; set; }
             public string documento_emitente { get; set; }
@@ -80,7 +80,7 @@ namespace Belvebex
             public string justificativa { get; set; }
         }
 
-        public class Nfe2
+        public class Manifesto
         {
             public string tipo { get; set; }
         }
@@ -336,7 +336,7 @@ namespace Belvebex
                 var response = client.GetAsync(url_envio);
 
                 string conteudo = response.Result.Content.ReadAsStringAsync().Result;
-                var info = JsonConvert.DeserializeObject<List<Class1>>(conteudo);
+                var info = JsonConvert.DeserializeObject<List<NfeRecebida>>(conteudo);
 
 
                 var listPedidos = info;
@@ -349,7 +349,7 @@ namespace Belvebex
 
                     url_envio = url_focus + "nfes_recebidas/" + chave + "/manifesto";
 
-                    var nfe = new Nfe2();
+                    var nfe = new Manifesto();
                     nfe.tipo = "ciencia";
 
                     var json2 = JsonConvert.SerializeObject(nfe);
@@ -497,7 +497,7 @@ namespace Belvebex
 
                             url_envio = url_focus + "nfes_recebidas/" + chave + "/manifesto";
 
-                            var nfe = new Nfe2();
+                            var nfe = new Manifesto();
                             nfe.tipo = "ciencia";
 
                             var json2 = JsonConvert.SerializeObject(nfe);
@@ -910,7 +910,7 @@ namespace Belvebex
                         var response = client.GetAsync(url_envio);
 
                         string conteudo = response.Result.Content.ReadAsStringAsync().Result;
-                        var info = JsonConvert.DeserializeObject<List<Class1>>(conteudo);
+                        var info = JsonConvert.DeserializeObject<List<NfeRecebida>>(conteudo);
 
 
                         var listPedidos = info;
@@ -923,7 +923,7 @@ namespace Belvebex
 
                                 url_envio = url_focus + "nfes_recebidas/" + chave + "/manifesto";
 
-                                var nfe = new Nfe2();
+                                var nfe = new Manifesto();
                                 nfe.tipo = "ciencia";
 
                                 var json2 = JsonConvert.SerializeObject(nfe);
@@ -960,7 +960,7 @@ namespace Belvebex
                     client.DefaultRequestHeaders.Authorization = new AuthenticationHeaderValue("Basic", Convert.ToBase64String(webRequest2));
                     var response = client.GetAsync(url_envio);
                     string conteudo = response.Result.Content.ReadAsStringAsync().Result;
-                    var info = JsonConvert.DeserializeObject<List<Class1>>(conteudo);
+                    var info = JsonConvert.DeserializeObject<List<NfeRecebida>>(conteudo);
 
                 
 
@@ -1095,7 +1095,7 @@ namespace Belvebex
                     client.DefaultRequestHeaders.Authorization = new AuthenticationHeaderValue("Basic", Convert.ToBase64String(webRequest2));
                     var response = client.GetAsync(url_envio);
                     string conteudo = response.Result.Content.ReadAsStringAsync().Result;
-                    var info = JsonConvert.DeserializeObject<List<Class1>>(conteudo);
+                    var info = JsonConvert.DeserializeObject<List<NfeRecebida>>(conteudo);
 
                 
 
@@ -1356,7 +1356,7 @@ namespace Belvebex
                         var response = client.GetAsync(url_envio);
 
                         string conteudo = response.Result.Content.ReadAsStringAsync().Result;
-                        var info = JsonConvert.DeserializeObject<List<Class2>>(conteudo);
+                        var info = JsonConvert.DeserializeObject<List<CteRecebido>>(conteudo);
 
 
                         var listPedidos = info;
@@ -1631,7 +1631,7 @@ namespace Belvebex
                 if (!"nao_realizada".Equals(cbTipoManifesta.SelectedValue))
                 {
 
-                    var nfe = new Nfe2();
+                    var nfe = new Manifesto();
                     nfe.tipo = cbTipoManifesta.SelectedValue.ToString();
 
                     var json = JsonConvert.SerializeObject(nfe);
