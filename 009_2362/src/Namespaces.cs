@@ -1,4 +1,4 @@
-// The namespaces Fm2362.Componentes.cs imports (the project's data, domain and report folders) hold no type
+// The namespaces Fm2362.Designer.cs imports (the project's data, domain and report folders) hold no type
 // that this program uses; each has one internal marker, so that the imports compile.
 namespace Dados { internal static class Imported { } }
 namespace Dominio { internal static class Imported { } }
