@@ -150,8 +150,7 @@ namespace ClasseBelvebex
 			DataGridView result = null;
 			this.MontaLista();
 			this.TestaTabelaColuna();
-			bool flag = this.NumeroColunas == 0;
-			if (flag)
+			if (this.NumeroColunas == 0)
 			{
 				MessageBox.Show("Tabela e campos informados não existem para compor a grade", null, MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
 			}
@@ -169,12 +168,10 @@ namespace ClasseBelvebex
 			string text = "";
 			foreach (string text2 in this.ColunasTabelas)
 			{
-				bool flag = text2 != "";
-				if (flag)
+				if (text2 != "")
 				{
 					string literal = (text2 ?? string.Empty).Replace("'", "''");
-					bool flag2 = text == "";
-					if (flag2)
+					if (text == "")
 					{
 						text = "'" + literal + "'";
 					}
@@ -195,8 +192,7 @@ namespace ClasseBelvebex
 				IPHostEntry hostEntry = Dns.GetHostEntry(Dns.GetHostName());
 				foreach (IPAddress iPAddress in hostEntry.AddressList)
 				{
-					bool flag = iPAddress.ToString().Length >= 16;
-					if (!flag)
+					if (iPAddress.ToString().Length < 16)
 					{
 						result = iPAddress.ToString();
 						return result;
@@ -206,8 +202,7 @@ namespace ClasseBelvebex
 			}
 			catch
 			{
-				string text = "127.0.0.1";
-				result = text;
+				result = "127.0.0.1";
 			}
 			return result;
 		}
@@ -281,8 +276,7 @@ namespace ClasseBelvebex
 			};
 			dataTable.PrimaryKey = primaryKey;
 			dataRow = dataSet.Tables[0].Rows.Find(this.Sessao);
-			bool flag = dataRow != null;
-			if (flag)
+			if (dataRow != null)
 			{
 				this.PastaObjetos = dataRow["PASTA_OBJETOS"].ToString();
 				text = this.PastaObjetos.Trim() + "\\";
@@ -304,8 +298,7 @@ namespace ClasseBelvebex
 			};
 			dataTable.PrimaryKey = primaryKey;
 			dataRow = dataSet.Tables[0].Rows.Find(this.Sessao);
-			bool flag = dataRow != null;
-			if (flag)
+			if (dataRow != null)
 			{
 				this.DBUsuario = dataRow["USUARIO_BANCO"].ToString();
 			}
@@ -336,8 +329,7 @@ namespace ClasseBelvebex
 
 		public OracleConnection ConexaoBanco()
 		{
-			bool flag = this.jaLeuStringConexao.Length == 0;
-			if (flag)
+			if (this.jaLeuStringConexao.Length == 0)
 			{
 				this.jaLeuStringConexao = this.ConexaoString();
 			}
@@ -436,8 +428,7 @@ namespace ClasseBelvebex
 		public string DBRetornaValor(string Strsql)
 		{
 			string result = "";
-			string connectionString = this.ConexaoString();
-			OracleConnection oracleConnection = new OracleConnection(connectionString);
+			OracleConnection oracleConnection = new OracleConnection(this.ConexaoString());
 			OracleCommand oracleCommand = this.ConexaoComando(Strsql);
 			oracleCommand.Connection = oracleConnection;
 			oracleCommand.CommandType = CommandType.Text;
@@ -470,8 +461,7 @@ namespace ClasseBelvebex
 		{
 			string text = "select count(*) from dba_tab_columns where table_name = UPPER(:tabela) and owner = UPPER(:dono)";
 			string dono = this.UsuarioBanco();
-			bool flag = this.ListaColunas.Length != 0;
-			if (flag)
+			if (this.ListaColunas.Length != 0)
 			{
 				text = text + " and upper(column_name) in (" + this.ListaColunas + ")";
 			}
@@ -510,8 +500,7 @@ namespace ClasseBelvebex
 		{
 			this.strsql = "select initcap(column_name) coluna, data_length, data_type from dba_tab_columns where table_name = UPPER(:tabela) and owner = UPPER(:dono) and data_type in ('NUMBER', 'VARCHAR2', 'DATE')";
 			string dono = this.UsuarioBanco();
-			bool flag = this.ListaColunas.Length != 0;
-			if (flag)
+			if (this.ListaColunas.Length != 0)
 			{
 				this.strsql = this.strsql + " and upper(column_name) in (" + this.ListaColunas + ")";
 			}
@@ -546,8 +535,7 @@ namespace ClasseBelvebex
 				{
 					this.meuDataGridView.Columns[num].Name = oracleDataReader.GetString(0).ToString();
 					this.meuDataGridView.Columns[num].HeaderText = this.TituloColuna(oracleDataReader.GetString(0).ToString());
-					bool flag2 = num > 0;
-					if (flag2)
+					if (num > 0)
 					{
 						this.Colunas = this.Colunas + ", " + oracleDataReader.GetString(0).ToString();
 					}
@@ -555,8 +543,7 @@ namespace ClasseBelvebex
 					{
 						this.Colunas = oracleDataReader.GetString(0).ToString();
 					}
-					bool flag3 = oracleDataReader.GetString(2).ToString() == "NUMBER";
-					if (flag3)
+					if (oracleDataReader.GetString(2).ToString() == "NUMBER")
 					{
 						this.meuDataGridView.Columns[num].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight;
 					}
@@ -587,13 +574,11 @@ namespace ClasseBelvebex
 		public void preencheDataGridView()
 		{
 			this.strsql = "select " + this.Colunas + " from " + this.NomeTabela;
-			bool flag = this.FiltrarRegistro.Length != 0;
-			if (flag)
+			if (this.FiltrarRegistro.Length != 0)
 			{
 				this.strsql = this.strsql + " " + this.FiltrarRegistro;
 			}
-			bool flag2 = this.OrdenarRegistro.Length != 0;
-			if (flag2)
+			if (this.OrdenarRegistro.Length != 0)
 			{
 				this.strsql = this.strsql + " " + this.OrdenarRegistro;
 			}
@@ -613,8 +598,7 @@ namespace ClasseBelvebex
 					{
 						for (int i = 0; i <= oracleDataReader.FieldCount - 1; i++)
 						{
-							bool flag3 = oracleDataReader.GetDataTypeName(i).ToString().ToUpper() == "NUMBER";
-							if (flag3)
+							if (oracleDataReader.GetDataTypeName(i).ToString().ToUpper() == "NUMBER")
 							{
 								try
 								{
@@ -626,8 +610,7 @@ namespace ClasseBelvebex
 							}
 							else
 							{
-								bool flag4 = oracleDataReader.GetDataTypeName(i).ToString() == "Int32";
-								if (flag4)
+								if (oracleDataReader.GetDataTypeName(i).ToString() == "Int32")
 								{
 									try
 									{
@@ -639,8 +622,7 @@ namespace ClasseBelvebex
 								}
 								else
 								{
-									bool flag5 = oracleDataReader.GetDataTypeName(i).ToString().ToUpper() == "DATE";
-									if (flag5)
+									if (oracleDataReader.GetDataTypeName(i).ToString().ToUpper() == "DATE")
 									{
 										try
 										{
@@ -652,8 +634,7 @@ namespace ClasseBelvebex
 									}
 									else
 									{
-										bool flag6 = oracleDataReader.GetDataTypeName(i).ToString() == "Double";
-										if (flag6)
+										if (oracleDataReader.GetDataTypeName(i).ToString() == "Double")
 										{
 											try
 											{
@@ -665,8 +646,7 @@ namespace ClasseBelvebex
 										}
 										else
 										{
-											bool flag7 = oracleDataReader.GetDataTypeName(i).ToString().ToUpper() == "VARCHAR2";
-											if (flag7)
+											if (oracleDataReader.GetDataTypeName(i).ToString().ToUpper() == "VARCHAR2")
 											{
 												try
 												{
@@ -678,8 +658,7 @@ namespace ClasseBelvebex
 											}
 											else
 											{
-												bool flag8 = oracleDataReader.GetDataTypeName(i).ToString() == "Int64";
-												if (flag8)
+												if (oracleDataReader.GetDataTypeName(i).ToString() == "Int64")
 												{
 													try
 													{
@@ -879,8 +858,7 @@ namespace ClasseBelvebex
 
 		public void ExcluirCadastro(string ProcedimentoBanco, decimal CodigoExcluir)
 		{
-			bool flag = MessageBox.Show("Confirma a exclusão deste cadastro", "Excluir Cadastro", MessageBoxButtons.YesNo) == DialogResult.Yes;
-			if (flag)
+			if (MessageBox.Show("Confirma a exclusão deste cadastro", "Excluir Cadastro", MessageBoxButtons.YesNo) == DialogResult.Yes)
 			{
 				OracleConnection oracleConnection = this.ConexaoBanco();
 				OracleCommand oracleCommand = this.ConexaoComando(ProcedimentoBanco);
@@ -932,9 +910,8 @@ namespace ClasseBelvebex
 			oracleCommand.Dispose();
 			oracleConnection.Close();
 			oracleConnection.Dispose();
-			bool flag = text2.Length == 0;
 			string result;
-			if (flag)
+			if (text2.Length == 0)
 			{
 				result = Campo;
 			}
@@ -987,15 +964,13 @@ namespace ClasseBelvebex
 		public string VerificaArquivoDBA()
 		{
 			string result = "";
-			bool flag = File.Exists(this.LocalXML01 + this.NomeXml);
-			if (flag)
+			if (File.Exists(this.LocalXML01 + this.NomeXml))
 			{
 				result = this.LocalXML01 + this.NomeXml;
 			}
 			else
 			{
-				bool flag2 = File.Exists(this.LocalXML02 + this.NomeXml);
-				if (flag2)
+				if (File.Exists(this.LocalXML02 + this.NomeXml))
 				{
 					result = this.LocalXML02 + this.NomeXml;
 				}
@@ -1070,8 +1045,7 @@ namespace ClasseBelvebex
 			this.CbProcura.Anchor = AnchorStyles.Left;
 			this.CbProcura.TabIndex = 0;
 			this.CbProcura.DropDownStyle = ComboBoxStyle.DropDownList;
-			bool flag = MostraPeriodo;
-			if (flag)
+			if (MostraPeriodo)
 			{
 				this.LblDataInicial = new Label();
 				this.LblDataFinal = new Label();
@@ -1163,16 +1137,14 @@ namespace ClasseBelvebex
 		public string PrimeiroDiadoMes()
 		{
 			DateTime now = DateTime.Now;
-			string result = string.Format("{0:dd/MM/yyyy}", new DateTime(now.Year, now.Month, 1));
-			return result;
+			return string.Format("{0:dd/MM/yyyy}", new DateTime(now.Year, now.Month, 1));
 		}
 
 		public string UltimoDiadoMes()
 		{
 			DateTime now = DateTime.Now;
-			bool flag = now.Month == 12;
 			string result;
-			if (flag)
+			if (now.Month == 12)
 			{
 				now = DateTime.Now;
 				result = string.Format("{0:dd/MM/yyyy}", new DateTime(now.Year + 1, 1, 1).AddDays(-1.0));
@@ -1307,32 +1279,27 @@ namespace ClasseBelvebex
 			DataTable dataTable = null;
 			DialogResult dialogResult = DialogResult.No;
 			string text = "";
-			bool flag = da != null;
-			if (flag)
+			if (da != null)
 			{
 				dataTable = da.GetChanges();
-				bool flag2 = dataTable != null;
-				if (flag2)
+				if (dataTable != null)
 				{
 					dialogResult = MessageBox.Show("Deseja gravar " + dataTable.Rows.Count + " linha(s)? ", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2);
 				}
 			}
 			else
 			{
-				bool flag3 = dsOrigem != null;
-				if (!flag3)
+				if (dsOrigem == null)
 				{
 					return;
 				}
 				dataSet = dsOrigem.GetChanges();
-				bool flag4 = dataSet != null;
-				if (flag4)
+				if (dataSet != null)
 				{
 					dialogResult = MessageBox.Show("Deseja gravar " + dataSet.Tables[0].Rows.Count + " linha(s)? ", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2);
 				}
 			}
-			bool flag5 = dialogResult == DialogResult.Yes;
-			if (flag5)
+			if (dialogResult == DialogResult.Yes)
 			{
 				try
 				{
@@ -1356,7 +1323,6 @@ namespace ClasseBelvebex
 			OracleTransaction oracleTransaction = null;
 			this.Sessao = Sessao;
 			OracleConnection oracleConnection = this.ConexaoBanco();
-			string result;
 			try
 			{
 				oracleConnection.Open();
@@ -1388,8 +1354,7 @@ namespace ClasseBelvebex
 				oracleConnection.Close();
 				oracleConnection = null;
 			}
-			result = text;
-			return result;
+			return text;
 		}
 
 		public string DBNomeUsuario(decimal CodigoUsuario)
@@ -1615,16 +1580,14 @@ namespace ClasseBelvebex
 
 		public C1.Win.C1Input.VisualStyle EstiloLabel(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			C1.Win.C1Input.VisualStyle result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = C1.Win.C1Input.VisualStyle.Office2007Blue;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = C1.Win.C1Input.VisualStyle.Office2007Black;
 				}
@@ -1638,16 +1601,14 @@ namespace ClasseBelvebex
 
 		public C1.Win.C1Schedule.UI.VisualStyle EstiloCalendario(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			C1.Win.C1Schedule.UI.VisualStyle result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = C1.Win.C1Schedule.UI.VisualStyle.Office2007Blue;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = C1.Win.C1Schedule.UI.VisualStyle.Office2007Black;
 				}
@@ -1661,16 +1622,14 @@ namespace ClasseBelvebex
 
 		public C1.Win.C1InputPanel.VisualStyle EstiloPainel(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			C1.Win.C1InputPanel.VisualStyle result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = C1.Win.C1InputPanel.VisualStyle.Office2007Blue;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = C1.Win.C1InputPanel.VisualStyle.Office2007Black;
 				}
@@ -1684,16 +1643,14 @@ namespace ClasseBelvebex
 
 		public C1.Win.C1TrueDBGrid.VisualStyle EstiloGrade(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			C1.Win.C1TrueDBGrid.VisualStyle result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = C1.Win.C1TrueDBGrid.VisualStyle.Office2007Blue;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = C1.Win.C1TrueDBGrid.VisualStyle.Office2007Black;
 				}
@@ -1707,16 +1664,14 @@ namespace ClasseBelvebex
 
 		public C1.Win.C1Command.VisualStyle EstiloGuia(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			C1.Win.C1Command.VisualStyle result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = C1.Win.C1Command.VisualStyle.Office2007Blue;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = C1.Win.C1Command.VisualStyle.Office2007Black;
 				}
@@ -1730,16 +1685,14 @@ namespace ClasseBelvebex
 
 		public Color EstiloDestaqueFundo(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			Color result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = Color.RoyalBlue;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = Color.BurlyWood;
 				}
@@ -1753,16 +1706,14 @@ namespace ClasseBelvebex
 
 		public Color EstiloDestaqueLetra(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			Color result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = Color.White;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = Color.Black;
 				}
@@ -1776,16 +1727,14 @@ namespace ClasseBelvebex
 
 		public Color EstiloLinhaImparFundo(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			Color result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = Color.LightSteelBlue;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = Color.DarkGray;
 				}
@@ -1799,16 +1748,14 @@ namespace ClasseBelvebex
 
 		public Color EstiloLinhaImparLetra(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			Color result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = Color.Black;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = Color.Black;
 				}
@@ -1822,16 +1769,14 @@ namespace ClasseBelvebex
 
 		public Color EstiloLinhaParFundo(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			Color result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = Color.White;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = Color.White;
 				}
@@ -1845,16 +1790,14 @@ namespace ClasseBelvebex
 
 		public Color EstiloLinhaParLetra(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			Color result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = Color.Black;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = Color.Black;
 				}
@@ -1868,16 +1811,14 @@ namespace ClasseBelvebex
 
 		public Color EstiloDivisaoLinha(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			Color result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = Color.LightSteelBlue;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = Color.DarkGray;
 				}
@@ -1891,16 +1832,14 @@ namespace ClasseBelvebex
 
 		public Color EstiloCorFundo(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			Color result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = Color.FromArgb(234, 241, 250);
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = Color.Gainsboro;
 				}
@@ -1914,16 +1853,14 @@ namespace ClasseBelvebex
 
 		public Color EstiloCorLetra(decimal MeuEstilo)
 		{
-			bool flag = MeuEstilo == 1m;
 			Color result;
-			if (flag)
+			if (MeuEstilo == 1m)
 			{
 				result = Color.SteelBlue;
 			}
 			else
 			{
-				bool flag2 = MeuEstilo == 2m;
-				if (flag2)
+				if (MeuEstilo == 2m)
 				{
 					result = Color.Black;
 				}
@@ -1950,8 +1887,7 @@ namespace ClasseBelvebex
 				oracleDataReader = oracleCommand.ExecuteReader();
 				while (oracleDataReader.Read())
 				{
-					bool flag = oracleDataReader["mostrar"].ToString() == "N";
-					if (flag)
+					if (oracleDataReader["mostrar"].ToString() == "N")
 					{
 						this.FindControl(oracleDataReader["campo"].ToString(), Formulario);
 						this.FindControl(oracleDataReader["campo_label"].ToString(), Formulario);
@@ -1978,11 +1914,9 @@ namespace ClasseBelvebex
 			Control control = new Control();
 			foreach (Control control2 in Parent.Controls)
 			{
-				bool flag = control2.Name.ToUpper() == Target.ToUpper();
-				if (flag)
+				if (control2.Name.ToUpper() == Target.ToUpper())
 				{
-					bool flag2 = control2.GetType() == typeof(C1DockingTabPage);
-					if (flag2)
+					if (control2.GetType() == typeof(C1DockingTabPage))
 					{
 						C1DockingTabPage c1DockingTabPage = new C1DockingTabPage();
 						c1DockingTabPage = (C1DockingTabPage)control2;
@@ -1995,8 +1929,7 @@ namespace ClasseBelvebex
 					control = control2;
 					break;
 				}
-				bool flag3 = control2.Controls.Count > 0;
-				if (flag3)
+				if (control2.Controls.Count > 0)
 				{
 					control = this.FindControl(Target, control2);
 				}
@@ -2057,10 +1990,8 @@ namespace ClasseBelvebex
 
 		public void ImprimeGrade(C1TrueDBGrid Grade, int Empresa, int Filial, string DescPrograma, bool Paisagem)
 		{
-			Font pageHeaderStyle_Font = new Font(Grade.PrintInfo.PageHeaderStyle.Font.Name, Grade.PrintInfo.PageHeaderStyle.Font.Size, FontStyle.Italic);
-			Grade.PrintInfo.PageHeaderStyle.Font = pageHeaderStyle_Font;
-			string text = "";
-			text = this.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " + Empresa + " and filial = " + Filial);
+			Grade.PrintInfo.PageHeaderStyle.Font = new Font(Grade.PrintInfo.PageHeaderStyle.Font.Name, Grade.PrintInfo.PageHeaderStyle.Font.Size, FontStyle.Italic);
+			string text = this.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " + Empresa + " and filial = " + Filial);
 			Grade.PrintInfo.ProgressCaption = "Aguarde, montando relatório";
 			Grade.PrintInfo.PageFooterHeight = 30;
 			Grade.PrintInfo.PageSettings.Landscape = Paisagem;
