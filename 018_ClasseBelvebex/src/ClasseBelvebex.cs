@@ -165,23 +165,23 @@ namespace ClasseBelvebex
 
 		public void MontaLista()
 		{
-			string text = "";
-			foreach (string text2 in this.ColunasTabelas)
+			string listaColunas = "";
+			foreach (string coluna in this.ColunasTabelas)
 			{
-				if (text2 != "")
+				if (coluna != "")
 				{
-					string literal = (text2 ?? string.Empty).Replace("'", "''");
-					if (text == "")
+					string literal = (coluna ?? string.Empty).Replace("'", "''");
+					if (listaColunas == "")
 					{
-						text = "'" + literal + "'";
+						listaColunas = "'" + literal + "'";
 					}
 					else
 					{
-						text = text + ", '" + literal + "'";
+						listaColunas = listaColunas + ", '" + literal + "'";
 					}
 				}
 			}
-			this.ListaColunas = text.ToUpper();
+			this.ListaColunas = listaColunas.ToUpper();
 		}
 
 		public string EnderecoIP()
@@ -190,11 +190,11 @@ namespace ClasseBelvebex
 			try
 			{
 				IPHostEntry hostEntry = Dns.GetHostEntry(Dns.GetHostName());
-				foreach (IPAddress iPAddress in hostEntry.AddressList)
+				foreach (IPAddress endereco in hostEntry.AddressList)
 				{
-					if (iPAddress.ToString().Length < 16)
+					if (endereco.ToString().Length < 16)
 					{
-						result = iPAddress.ToString();
+						result = endereco.ToString();
 						return result;
 					}
 				}
@@ -264,7 +264,7 @@ namespace ClasseBelvebex
 
 		public string PathBelvebex()
 		{
-			string text = "";
+			string caminho = "";
 			DataSet dataSet = new DataSet();
 			DataRow dataRow = null;
 			string fileName = this.VerificaArquivoDBA();
@@ -279,9 +279,9 @@ namespace ClasseBelvebex
 			if (dataRow != null)
 			{
 				this.PastaObjetos = dataRow["PASTA_OBJETOS"].ToString();
-				text = this.PastaObjetos.Trim() + "\\";
+				caminho = this.PastaObjetos.Trim() + "\\";
 			}
-			return text;
+			return caminho;
 		}
 
 		public string UsuarioBanco()
@@ -372,13 +372,13 @@ namespace ClasseBelvebex
 				oracleTransaction.Dispose();
 				result = true;
 			}
-			catch (Exception value)
+			catch (Exception ex)
 			{
 				oracleTransaction.Rollback();
 				oracleConnection.Close();
 				oracleConnection.Dispose();
 				oracleTransaction.Dispose();
-				this.DBErro = Convert.ToString(value);
+				this.DBErro = Convert.ToString(ex);
 				result = false;
 			}
 			finally
@@ -406,13 +406,13 @@ namespace ClasseBelvebex
 				oracleTransaction.Dispose();
 				result = true;
 			}
-			catch (Exception value)
+			catch (Exception ex)
 			{
 				oracleTransaction.Rollback();
 				conn.Close();
 				conn.Dispose();
 				oracleTransaction.Dispose();
-				this.DBErro = Convert.ToString(value);
+				this.DBErro = Convert.ToString(ex);
 				result = false;
 			}
 			finally
@@ -459,14 +459,14 @@ namespace ClasseBelvebex
 
 		public void TestaTabelaColuna()
 		{
-			string text = "select count(*) from dba_tab_columns where table_name = UPPER(:tabela) and owner = UPPER(:dono)";
+			string consulta = "select count(*) from dba_tab_columns where table_name = UPPER(:tabela) and owner = UPPER(:dono)";
 			string dono = this.UsuarioBanco();
 			if (this.ListaColunas.Length != 0)
 			{
-				text = text + " and upper(column_name) in (" + this.ListaColunas + ")";
+				consulta = consulta + " and upper(column_name) in (" + this.ListaColunas + ")";
 			}
 			OracleConnection oracleConnection = this.ConexaoBanco();
-			OracleCommand oracleCommand = this.ConexaoComando(text);
+			OracleCommand oracleCommand = this.ConexaoComando(consulta);
 			oracleCommand.Connection = oracleConnection;
 			oracleCommand.CommandType = CommandType.Text;
 			oracleCommand.Parameters.AddWithValue("tabela", this.NomeTabela ?? string.Empty);
@@ -481,12 +481,12 @@ namespace ClasseBelvebex
 					this.NumeroColunas = (int)oracleDataReader.GetDecimal(0);
 				}
 			}
-			catch (Exception value)
+			catch (Exception ex)
 			{
 				oracleCommand.Dispose();
 				oracleConnection.Close();
 				oracleConnection.Dispose();
-				MessageBox.Show(Convert.ToString(value), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+				MessageBox.Show(Convert.ToString(ex), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
 			}
 			finally
 			{
@@ -530,12 +530,12 @@ namespace ClasseBelvebex
 				oracleConnection.Open();
 				OracleDataReader oracleDataReader = this.DBReader();
 				oracleDataReader = oracleCommand.ExecuteReader();
-				int num = 0;
+				int indiceColuna = 0;
 				while (oracleDataReader.Read())
 				{
-					this.meuDataGridView.Columns[num].Name = oracleDataReader.GetString(0).ToString();
-					this.meuDataGridView.Columns[num].HeaderText = this.TituloColuna(oracleDataReader.GetString(0).ToString());
-					if (num > 0)
+					this.meuDataGridView.Columns[indiceColuna].Name = oracleDataReader.GetString(0).ToString();
+					this.meuDataGridView.Columns[indiceColuna].HeaderText = this.TituloColuna(oracleDataReader.GetString(0).ToString());
+					if (indiceColuna > 0)
 					{
 						this.Colunas = this.Colunas + ", " + oracleDataReader.GetString(0).ToString();
 					}
@@ -545,17 +545,17 @@ namespace ClasseBelvebex
 					}
 					if (oracleDataReader.GetString(2).ToString() == "NUMBER")
 					{
-						this.meuDataGridView.Columns[num].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight;
+						this.meuDataGridView.Columns[indiceColuna].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight;
 					}
-					num++;
+					indiceColuna++;
 				}
 			}
-			catch (Exception value)
+			catch (Exception ex)
 			{
 				oracleCommand.Dispose();
 				oracleConnection.Close();
 				oracleConnection.Dispose();
-				MessageBox.Show(Convert.ToString(value), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+				MessageBox.Show(Convert.ToString(ex), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
 				return;
 			}
 			finally
@@ -593,7 +593,7 @@ namespace ClasseBelvebex
 				oracleDataReader = oracleCommand.ExecuteReader();
 				while (oracleDataReader.Read())
 				{
-					string[] array = new string[this.NumeroColunas];
+					string[] valores = new string[this.NumeroColunas];
 					try
 					{
 						for (int i = 0; i <= oracleDataReader.FieldCount - 1; i++)
@@ -602,7 +602,7 @@ namespace ClasseBelvebex
 							{
 								try
 								{
-									array[i] = oracleDataReader.GetDecimal(i).ToString();
+									valores[i] = oracleDataReader.GetDecimal(i).ToString();
 								}
 								catch (Exception)
 								{
@@ -614,7 +614,7 @@ namespace ClasseBelvebex
 								{
 									try
 									{
-										array[i] = oracleDataReader.GetDecimal(i).ToString();
+										valores[i] = oracleDataReader.GetDecimal(i).ToString();
 									}
 									catch (Exception)
 									{
@@ -626,7 +626,7 @@ namespace ClasseBelvebex
 									{
 										try
 										{
-											array[i] = oracleDataReader.GetDateTime(i).ToString();
+											valores[i] = oracleDataReader.GetDateTime(i).ToString();
 										}
 										catch (Exception)
 										{
@@ -638,7 +638,7 @@ namespace ClasseBelvebex
 										{
 											try
 											{
-												array[i] = oracleDataReader.GetDecimal(i).ToString();
+												valores[i] = oracleDataReader.GetDecimal(i).ToString();
 											}
 											catch (Exception)
 											{
@@ -650,7 +650,7 @@ namespace ClasseBelvebex
 											{
 												try
 												{
-													array[i] = oracleDataReader.GetString(i);
+													valores[i] = oracleDataReader.GetString(i);
 												}
 												catch (Exception)
 												{
@@ -662,7 +662,7 @@ namespace ClasseBelvebex
 												{
 													try
 													{
-														array[i] = oracleDataReader.GetDecimal(i).ToString();
+														valores[i] = oracleDataReader.GetDecimal(i).ToString();
 													}
 													catch (Exception)
 													{
@@ -678,15 +678,15 @@ namespace ClasseBelvebex
 					catch (Exception)
 					{
 					}
-					this.meuDataGridView.Rows.Add(array);
+					this.meuDataGridView.Rows.Add(valores);
 				}
 			}
-			catch (Exception value)
+			catch (Exception ex)
 			{
 				oracleCommand.Dispose();
 				oracleConnection.Close();
 				oracleConnection.Dispose();
-				MessageBox.Show(Convert.ToString(value), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+				MessageBox.Show(Convert.ToString(ex), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
 			}
 			finally
 			{
@@ -881,10 +881,10 @@ namespace ClasseBelvebex
 
 		public string TituloColuna(string Campo)
 		{
-			string text = "select titulo  from sist_colunas  where upper(campo) = :campo";
-			string text2 = "";
+			string consulta = "select titulo  from sist_colunas  where upper(campo) = :campo";
+			string titulo = "";
 			OracleConnection oracleConnection = this.ConexaoBanco();
-			OracleCommand oracleCommand = this.ConexaoComando(text);
+			OracleCommand oracleCommand = this.ConexaoComando(consulta);
 			oracleCommand.Connection = oracleConnection;
 			oracleCommand.CommandType = CommandType.Text;
 			oracleCommand.Parameters.AddWithValue("campo", Campo.ToUpper());
@@ -895,7 +895,7 @@ namespace ClasseBelvebex
 				oracleDataReader = oracleCommand.ExecuteReader();
 				while (oracleDataReader.Read())
 				{
-					text2 = oracleDataReader.GetString(0);
+					titulo = oracleDataReader.GetString(0);
 				}
 			}
 			catch (Exception)
@@ -911,13 +911,13 @@ namespace ClasseBelvebex
 			oracleConnection.Close();
 			oracleConnection.Dispose();
 			string result;
-			if (text2.Length == 0)
+			if (titulo.Length == 0)
 			{
 				result = Campo;
 			}
 			else
 			{
-				result = text2;
+				result = titulo;
 			}
 			return result;
 		}
@@ -1107,9 +1107,9 @@ namespace ClasseBelvebex
 		public DateTime DataHoraServidor()
 		{
 			DateTime result = DateTime.Now;
-			string text = "select sysdate from dual";
+			string consulta = "select sysdate from dual";
 			OracleConnection oracleConnection = this.ConexaoBanco();
-			OracleCommand oracleCommand = this.ConexaoComando(text);
+			OracleCommand oracleCommand = this.ConexaoComando(consulta);
 			oracleCommand.Connection = oracleConnection;
 			oracleCommand.CommandType = CommandType.Text;
 			try
@@ -1255,22 +1255,22 @@ namespace ClasseBelvebex
 
 		public void VariaveisAmbiente()
 		{
-			CultureInfo provider = new CultureInfo("pt-BR");
-			Thread.CurrentThread.CurrentCulture = provider;
+			CultureInfo cultura = new CultureInfo("pt-BR");
+			Thread.CurrentThread.CurrentCulture = cultura;
 			Thread.CurrentThread.CurrentCulture.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy";
 			Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyDecimalSeparator = ",";
 			Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyGroupSeparator = ".";
-			string variable = "";
-			string text = "";
-			variable = "CLASSPATH";
-			text = this.PathBelvebex() + "java;c:\\belvebex\\Oracle\\tools\\common60\\java\\importer.jar";
-			Environment.SetEnvironmentVariable(variable, text);
-			variable = "ORACLE_PATH";
-			text = "C:\\belvebex\\oracle\\bin;" + this.PathBelvebex() + ";c:\\belvebex\\erp";
-			Environment.SetEnvironmentVariable(variable, text);
-			variable = "PATH";
-			text = "C:\\belvebex\\oracle\\bin;c:\\belvebex\\java\\bin\\client;c:\\belvebex\\java\\bin;C:\\WINDOWS;C:\\WINDOWS\\system32";
-			Environment.SetEnvironmentVariable(variable, text);
+			string variavel = "";
+			string valor = "";
+			variavel = "CLASSPATH";
+			valor = this.PathBelvebex() + "java;c:\\belvebex\\Oracle\\tools\\common60\\java\\importer.jar";
+			Environment.SetEnvironmentVariable(variavel, valor);
+			variavel = "ORACLE_PATH";
+			valor = "C:\\belvebex\\oracle\\bin;" + this.PathBelvebex() + ";c:\\belvebex\\erp";
+			Environment.SetEnvironmentVariable(variavel, valor);
+			variavel = "PATH";
+			valor = "C:\\belvebex\\oracle\\bin;c:\\belvebex\\java\\bin\\client;c:\\belvebex\\java\\bin;C:\\WINDOWS;C:\\WINDOWS\\system32";
+			Environment.SetEnvironmentVariable(variavel, valor);
 		}
 
 		public void Salva(string Sessao, OracleDataAdapter adapter, DataSet dsOrigem, DataTable da)
@@ -1278,7 +1278,7 @@ namespace ClasseBelvebex
 			DataSet dataSet = null;
 			DataTable dataTable = null;
 			DialogResult dialogResult = DialogResult.No;
-			string text = "";
+			string mensagem = "";
 			if (da != null)
 			{
 				dataTable = da.GetChanges();
@@ -1303,15 +1303,15 @@ namespace ClasseBelvebex
 			{
 				try
 				{
-					text = this.SaveData(Sessao, adapter, dsOrigem, da);
+					mensagem = this.SaveData(Sessao, adapter, dsOrigem, da);
 				}
 				catch (Exception ex)
 				{
-					text = "Erro ao salvar dados.\r\n\r\n" + ex.Message.ToString();
+					mensagem = "Erro ao salvar dados.\r\n\r\n" + ex.Message.ToString();
 				}
 				finally
 				{
-					MessageBox.Show(text, "Salva Dados", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+					MessageBox.Show(mensagem, "Salva Dados", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
 				}
 			}
 			dataSet = null;
@@ -1319,7 +1319,7 @@ namespace ClasseBelvebex
 
 		public string SaveData(string Sessao, OracleDataAdapter adapter, DataSet oDS, DataTable da)
 		{
-			string text = "";
+			string mensagem = "";
 			OracleTransaction oracleTransaction = null;
 			this.Sessao = Sessao;
 			OracleConnection oracleConnection = this.ConexaoBanco();
@@ -1327,26 +1327,26 @@ namespace ClasseBelvebex
 			{
 				oracleConnection.Open();
 				oracleTransaction = oracleConnection.BeginTransaction();
-				long num;
+				long registrosAtualizados;
 				if (da == null)
 				{
-					num = adapter.Update(oDS.Tables[0]);
+					registrosAtualizados = adapter.Update(oDS.Tables[0]);
 				}
 				else
 				{
-					num = adapter.Update(da);
+					registrosAtualizados = adapter.Update(da);
 				}
 				oracleTransaction.Commit();
-				text = string.Concat(new object[]
+				mensagem = string.Concat(new object[]
 				{
-					num,
+					registrosAtualizados,
 					" registros foram atualizados"
 				});
 			}
 			catch (Exception ex)
 			{
 				oracleTransaction.Rollback();
-				text = "Os registros não foram atualizados.\r\n" + ex.Message.ToString();
+				mensagem = "Os registros não foram atualizados.\r\n" + ex.Message.ToString();
 			}
 			finally
 			{
@@ -1354,15 +1354,15 @@ namespace ClasseBelvebex
 				oracleConnection.Close();
 				oracleConnection = null;
 			}
-			return text;
+			return mensagem;
 		}
 
 		public string DBNomeUsuario(decimal CodigoUsuario)
 		{
-			string text = "";
-			string text2 = "select decode(nome_usuario, null, login, nome_usuario) desc_usuario  from sist_usuario  where codigo = " + CodigoUsuario;
+			string nomeUsuario = "";
+			string consulta = "select decode(nome_usuario, null, login, nome_usuario) desc_usuario  from sist_usuario  where codigo = " + CodigoUsuario;
 			OracleConnection oracleConnection = this.ConexaoBanco();
-			OracleCommand oracleCommand = this.ConexaoComando(text2);
+			OracleCommand oracleCommand = this.ConexaoComando(consulta);
 			oracleCommand.Connection = oracleConnection;
 			oracleCommand.CommandType = CommandType.Text;
 			try
@@ -1372,7 +1372,7 @@ namespace ClasseBelvebex
 				oracleDataReader = oracleCommand.ExecuteReader();
 				while (oracleDataReader.Read())
 				{
-					text = oracleDataReader.GetString(0);
+					nomeUsuario = oracleDataReader.GetString(0);
 				}
 			}
 			catch (Exception ex)
@@ -1385,15 +1385,15 @@ namespace ClasseBelvebex
 				oracleConnection.Close();
 				oracleConnection.Dispose();
 			}
-			return text;
+			return nomeUsuario;
 		}
 
 		public string DBNomeLogin(decimal CodigoUsuario)
 		{
-			string text = "";
-			string text2 = "select login  from sist_usuario  where codigo = " + CodigoUsuario;
+			string login = "";
+			string consulta = "select login  from sist_usuario  where codigo = " + CodigoUsuario;
 			OracleConnection oracleConnection = this.ConexaoBanco();
-			OracleCommand oracleCommand = this.ConexaoComando(text2);
+			OracleCommand oracleCommand = this.ConexaoComando(consulta);
 			oracleCommand.Connection = oracleConnection;
 			oracleCommand.CommandType = CommandType.Text;
 			try
@@ -1403,7 +1403,7 @@ namespace ClasseBelvebex
 				oracleDataReader = oracleCommand.ExecuteReader();
 				while (oracleDataReader.Read())
 				{
-					text = oracleDataReader.GetString(0);
+					login = oracleDataReader.GetString(0);
 				}
 			}
 			catch (Exception ex)
@@ -1416,7 +1416,7 @@ namespace ClasseBelvebex
 				oracleConnection.Close();
 				oracleConnection.Dispose();
 			}
-			return text;
+			return login;
 		}
 
 		public object RetornoSelect(string SQL)
@@ -1912,26 +1912,26 @@ namespace ClasseBelvebex
 		private Control FindControl(string Target, Control Parent)
 		{
 			Control control = new Control();
-			foreach (Control control2 in Parent.Controls)
+			foreach (Control controleFilho in Parent.Controls)
 			{
-				if (control2.Name.ToUpper() == Target.ToUpper())
+				if (controleFilho.Name.ToUpper() == Target.ToUpper())
 				{
-					if (control2.GetType() == typeof(C1DockingTabPage))
+					if (controleFilho.GetType() == typeof(C1DockingTabPage))
 					{
 						C1DockingTabPage c1DockingTabPage = new C1DockingTabPage();
-						c1DockingTabPage = (C1DockingTabPage)control2;
+						c1DockingTabPage = (C1DockingTabPage)controleFilho;
 						c1DockingTabPage.TabVisible = false;
 					}
 					else
 					{
-						control2.Visible = false;
+						controleFilho.Visible = false;
 					}
-					control = control2;
+					control = controleFilho;
 					break;
 				}
-				if (control2.Controls.Count > 0)
+				if (controleFilho.Controls.Count > 0)
 				{
-					control = this.FindControl(Target, control2);
+					control = this.FindControl(Target, controleFilho);
 				}
 			}
 			return control;
@@ -1953,9 +1953,9 @@ namespace ClasseBelvebex
 				pCombo.DisplayMember = pDescricao;
 				pCombo.DataSource = dataTable;
 			}
-			catch (Exception value)
+			catch (Exception ex)
 			{
-				MessageBox.Show(Convert.ToString(value), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+				MessageBox.Show(Convert.ToString(ex), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
 			}
 			finally
 			{
@@ -1982,23 +1982,23 @@ namespace ClasseBelvebex
 			{
 				Process.Start(fileName, ProgramaParametros);
 			}
-			catch (Exception value)
+			catch (Exception ex)
 			{
-				MessageBox.Show(Convert.ToString(value), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+				MessageBox.Show(Convert.ToString(ex), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
 			}
 		}
 
 		public void ImprimeGrade(C1TrueDBGrid Grade, int Empresa, int Filial, string DescPrograma, bool Paisagem)
 		{
 			Grade.PrintInfo.PageHeaderStyle.Font = new Font(Grade.PrintInfo.PageHeaderStyle.Font.Name, Grade.PrintInfo.PageHeaderStyle.Font.Size, FontStyle.Italic);
-			string text = this.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " + Empresa + " and filial = " + Filial);
+			string nomeEmpresa = this.DBRetornaValor("Select fantasia||'('||empresa||'/'||filial||')' from sist_empresa where empresa = " + Empresa + " and filial = " + Filial);
 			Grade.PrintInfo.ProgressCaption = "Aguarde, montando relatório";
 			Grade.PrintInfo.PageFooterHeight = 30;
 			Grade.PrintInfo.PageSettings.Landscape = Paisagem;
 			Grade.PrintInfo.PageSettings.Margins.Bottom = 10;
 			Grade.PrintInfo.PageSettings.Margins.Top = 20;
 			Grade.PrintInfo.ShowProgressForm = true;
-			Grade.PrintInfo.PageHeader = text + " \r" + DescPrograma;
+			Grade.PrintInfo.PageHeader = nomeEmpresa + " \r" + DescPrograma;
 			Grade.PrintInfo.RepeatColumnHeaders = true;
 			Grade.PrintInfo.PageFooter = "\t\tPágina: \\p de \\P       Belvebex Tecnologia";
 			Grade.PrintInfo.UseGridColors = false;
