@@ -38,7 +38,7 @@ namespace Belvebex
 				base.Hide();
 				return;
 			}
-			bool flag = false;
+			bool possuiAcesso = false;
 			if (ProgramaExecutar.Length > 0)
 			{
 				// ModuloClicado is set by the module buttons' MouseDown handlers. It replays that
@@ -93,7 +93,7 @@ namespace Belvebex
 						// The code is padded to four digits for display only, e.g. 42 gives "Title
 						// [0042]". Codes longer than four digits are shown unchanged.
 						this.DescricaoPrograma = this.DescricaoPrograma + " [" + ProgramaExecutar.PadLeft(4, '0') + "]";
-						flag = true;
+						possuiAcesso = true;
 					}
 				}
 				catch (Exception error)
@@ -113,30 +113,23 @@ namespace Belvebex
 				// CodigoPrograma is set here and cleared only at the end, so every early return
 				// below leaves it holding this code.
 				this.CodigoPrograma = ProgramaExecutar;
-				if (!flag)
+				if (!possuiAcesso)
 				{
 					MessageBox.Show("Você não possui acesso a este programa");
 					return;
 				}
-				BelvebexConecta belvebex = BelvebexConecta.Default;
 				// Every launch is logged before anything starts. If logging fails, the program is
 				// not opened.
-				belvebex.strSQL = "insert into sist_log_acesso (login, data, ip, programa, browser, empresa, filial) values ('" + Strings.Replace(BelvebexConecta.Default.LoginUsuario, "'", "''") + "', sysdate, '" + this.Classe.EnderecoIP() + "'," + ProgramaExecutar + ",'.NET', " + BelvebexConecta.Default.CodigoEmpresa + ", " + BelvebexConecta.Default.CodigoFilial + ")";
+				BelvebexConecta.Default.strSQL = "insert into sist_log_acesso (login, data, ip, programa, browser, empresa, filial) values ('" + Strings.Replace(BelvebexConecta.Default.LoginUsuario, "'", "''") + "', sysdate, '" + this.Classe.EnderecoIP() + "'," + ProgramaExecutar + ",'.NET', " + BelvebexConecta.Default.CodigoEmpresa + ", " + BelvebexConecta.Default.CodigoFilial + ")";
 				if (!this.Classe.DBdml(BelvebexConecta.Default.strSQL))
 				{
 					MessageBox.Show(this.Classe.DBErro, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
 					return;
 				}
-				bool flag3 = false;
-				belvebex = BelvebexConecta.Default;
 				// Any failure of this insert, typically because the row already exists, falls back
 				// to updating that row's access date. Only a failed update aborts.
-				belvebex.strSQL = "insert into sist_ultimos_acessos(programa, usuario, data_acesso)  values (" + ProgramaExecutar + ", " + BelvebexConecta.Default.CodigoUsuario + ", sysdate)";
+				BelvebexConecta.Default.strSQL = "insert into sist_ultimos_acessos(programa, usuario, data_acesso)  values (" + ProgramaExecutar + ", " + BelvebexConecta.Default.CodigoUsuario + ", sysdate)";
 				if (!this.Classe.DBdml(BelvebexConecta.Default.strSQL))
-				{
-					flag3 = true;
-				}
-				if (flag3)
 				{
 					BelvebexConecta.Default.strSQL = " Update sist_ultimos_acessos  set data_acesso = sysdate where programa = " + ProgramaExecutar + " and usuario  = " + BelvebexConecta.Default.CodigoUsuario;
 					if (!this.Classe.DBdml(BelvebexConecta.Default.strSQL))
@@ -146,51 +139,50 @@ namespace Belvebex
 					}
 				}
 				// These codes pick a correspondent type and request type for the transition form.
-				// For any other code str2 stays null and is passed as the empty text '', and num4
-				// stays 0.
-				string str2 = null;
-				int num4 = 0;
+				// For any other code tipoCorrentista stays null and is passed as the empty text '',
+				// and tipoRequisicao stays 0.
+				string tipoCorrentista = null;
+				int tipoRequisicao = 0;
 				if (double.Parse(ProgramaExecutar) == 4.0)
 				{
-					str2 = "CON";
+					tipoCorrentista = "CON";
 				}
 				else if (double.Parse(ProgramaExecutar) == 233.0)
 				{
-					str2 = "REP";
+					tipoCorrentista = "REP";
 				}
 				else if (double.Parse(ProgramaExecutar) == 203.0)
 				{
-					str2 = "CLI";
+					tipoCorrentista = "CLI";
 				}
 				else if (double.Parse(ProgramaExecutar) == 55.0)
 				{
-					str2 = "FUN";
+					tipoCorrentista = "FUN";
 				}
 				else if (double.Parse(ProgramaExecutar) == 473.0)
 				{
-					str2 = "SOC";
+					tipoCorrentista = "SOC";
 				}
 				else if (double.Parse(ProgramaExecutar) == 247.0)
 				{
-					str2 = "FOR";
+					tipoCorrentista = "FOR";
 				}
 				else if (double.Parse(ProgramaExecutar) == 32.0)
 				{
-					str2 = "COR";
+					tipoCorrentista = "COR";
 				}
 				else if (double.Parse(ProgramaExecutar) == 131.0)
 				{
-					num4 = 0;
+					tipoRequisicao = 0;
 				}
 				else if (double.Parse(ProgramaExecutar) == 132.0)
 				{
-					num4 = 1;
+					tipoRequisicao = 1;
 				}
-				BelvebexConecta conecta2 = BelvebexConecta.Default;
 				// Earlier transaction rows for this machine name and IP are removed before
 				// launching, so the started program does not pick up leftovers from a previous
 				// run.
-				conecta2.strSQL = " delete from sist_transacao  where terminal = '" + Environment.MachineName + "' and ip  = '" + this.Classe.EnderecoIP() + "'";
+				BelvebexConecta.Default.strSQL = " delete from sist_transacao  where terminal = '" + Environment.MachineName + "' and ip  = '" + this.Classe.EnderecoIP() + "'";
 				if (!this.Classe.DBdml(BelvebexConecta.Default.strSQL))
 				{
 					MessageBox.Show(this.Classe.DBErro, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
@@ -205,7 +197,7 @@ namespace Belvebex
 					{
 						fileName = "ifrun60.exe";
 						this.PathPrograma = "form_transicao.fmx";
-						string str4 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34));
+						string linhaComando = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(tipoRequisicao) + " p_tipo_correntista='" + tipoCorrentista + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34));
 						// Programs 713 and 723 take a title handed over through Default. That
 						// value is used once and cleared whether or not it was set, so a second
 						// launch gets the plain command line. 713 also overrides p_filial with
@@ -214,7 +206,7 @@ namespace Belvebex
 						{
 							if (Default.titulo_713.Length > 0)
 							{
-								str4 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + Conversions.ToString(Default.filial_713) + " p_filial_titulo=" + Conversions.ToString(Default.filial_713) + " p_titulo=" + Conversions.ToString(Strings.Chr(34)) + Default.titulo_713 + Conversions.ToString(Strings.Chr(34)) + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34));
+								linhaComando = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + Conversions.ToString(Default.filial_713) + " p_filial_titulo=" + Conversions.ToString(Default.filial_713) + " p_titulo=" + Conversions.ToString(Strings.Chr(34)) + Default.titulo_713 + Conversions.ToString(Strings.Chr(34)) + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(tipoRequisicao) + " p_tipo_correntista='" + tipoCorrentista + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34));
 							}
 							Default.titulo_713 = string.Empty;
 						}
@@ -222,30 +214,30 @@ namespace Belvebex
 						{
 							if (Default.titulo_723.Length > 0)
 							{
-								str4 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_filial_titulo=" + Conversions.ToString(Default.filial_723) + " p_titulo=" + Conversions.ToString(Strings.Chr(34)) + Default.titulo_723 + Conversions.ToString(Strings.Chr(34)) + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34));
+								linhaComando = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_filial_titulo=" + Conversions.ToString(Default.filial_723) + " p_titulo=" + Conversions.ToString(Strings.Chr(34)) + Default.titulo_723 + Conversions.ToString(Strings.Chr(34)) + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(tipoRequisicao) + " p_tipo_correntista='" + tipoCorrentista + "' p_cliente=" + Conversions.ToString(this.CodigoCliente) + " p_sessao=" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34));
 							}
 							Default.titulo_723 = string.Empty;
 						}
-						Process.Start(fileName, str4);
+						Process.Start(fileName, linhaComando);
 					}
-					catch (Exception exception5)
+					catch (Exception exception)
 					{
-						MessageBox.Show(exception5.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+						MessageBox.Show(exception.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
 					}
 				}
 				else if (tipoPrograma == "2")
 				{
 					try
 					{
-						string str5 = "rwrun60.exe";
+						string fileName = "rwrun60.exe";
 						// Reports are run with the stored path as module and the padded title as
 						// p_titulo_programa.
-						string str6 = " module='" + this.Classe.PathBelvebex() + this.PathPrograma + "' USERID='" + this.StringConexao + "' p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + "  p_filial=" + BelvebexConecta.Default.CodigoFilial + "  p_login=" + BelvebexConecta.Default.CodigoUsuario + "  p_titulo_programa='" + this.DescricaoPrograma + "'";
-						Process.Start(str5, str6);
+						string linhaComando = " module='" + this.Classe.PathBelvebex() + this.PathPrograma + "' USERID='" + this.StringConexao + "' p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + "  p_filial=" + BelvebexConecta.Default.CodigoFilial + "  p_login=" + BelvebexConecta.Default.CodigoUsuario + "  p_titulo_programa='" + this.DescricaoPrograma + "'";
+						Process.Start(fileName, linhaComando);
 					}
-					catch (Exception exception6)
+					catch (Exception exception)
 					{
-						MessageBox.Show(exception6.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+						MessageBox.Show(exception.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
 					}
 				}
 				else if (this.PathPrograma.Substring(this.PathPrograma.Length - 3, 3).ToUpper() == "OGR")
@@ -255,12 +247,12 @@ namespace Belvebex
 						string file_name = "ifrun60.exe";
 						this.PathPrograma = "form_transicao.fmx";
 						// Unlike type 1, this command line carries no p_sessao.
-						string str9 = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(num4) + " p_tipo_correntista='" + str2 + "' p_cliente=" + Conversions.ToString(this.CodigoCliente);
-						Process.Start(file_name, str9);
+						string linhaComando = this.Classe.PathBelvebex() + this.PathPrograma + " " + this.StringConexao + " p_ip='" + this.Classe.EnderecoIP() + "' p_terminal='" + Environment.MachineName + "' P_PROGRAMA=" + ProgramaExecutar + " p_empresa=" + BelvebexConecta.Default.CodigoEmpresa + " p_filial=" + BelvebexConecta.Default.CodigoFilial + " p_login=" + BelvebexConecta.Default.CodigoUsuario + " p_tipo_requisicao=" + Conversions.ToString(tipoRequisicao) + " p_tipo_correntista='" + tipoCorrentista + "' p_cliente=" + Conversions.ToString(this.CodigoCliente);
+						Process.Start(file_name, linhaComando);
 					}
-					catch (Exception exception7)
+					catch (Exception exception)
 					{
-						MessageBox.Show(exception7.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+						MessageBox.Show(exception.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
 					}
 				}
 				else if (tipoPrograma == "4")
@@ -268,29 +260,29 @@ namespace Belvebex
 					// An empty separator array splits on whitespace. The first token is an
 					// executable relative to the application folder and the second is its
 					// argument. Further tokens are dropped, and a path without a second token
-					// leaves str12 empty through the ignored exception.
-					string[] strArray = this.PathPrograma.Split(new char[0]);
-					string str11 = "";
-					string str12 = "";
+					// leaves argumento empty through the ignored exception.
+					string[] partes = this.PathPrograma.Split(new char[0]);
+					string executavel = "";
+					string argumento = "";
 					try
 					{
-						str11 = strArray[0];
-						str12 = strArray[1];
+						executavel = partes[0];
+						argumento = partes[1];
 					}
 					catch (Exception)
 					{
 					}
 					// Session, program, company, branch and user are always appended after the
 					// stored argument.
-					string str13 = "-s" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34)) + " -p" + ProgramaExecutar + " -e" + BelvebexConecta.Default.CodigoEmpresa + " -f" + BelvebexConecta.Default.CodigoFilial + " -u" + BelvebexConecta.Default.CodigoUsuario;
+					string parametrosSessao = "-s" + Conversions.ToString(Strings.Chr(34)) + BelvebexConecta.Default.Sessao + Conversions.ToString(Strings.Chr(34)) + " -p" + ProgramaExecutar + " -e" + BelvebexConecta.Default.CodigoEmpresa + " -f" + BelvebexConecta.Default.CodigoFilial + " -u" + BelvebexConecta.Default.CodigoUsuario;
 					try
 					{
-						string str14 = Application.StartupPath + Path.DirectorySeparatorChar;
-						Process.Start(str14 + str11, str12 + " " + str13);
+						string pastaAplicacao = Application.StartupPath + Path.DirectorySeparatorChar;
+						Process.Start(pastaAplicacao + executavel, argumento + " " + parametrosSessao);
 					}
 					catch (Exception)
 					{
-						MessageBox.Show("O programa " + ProgramaExecutar + " " + str11 + " não foi encontrado no sistema operacional");
+						MessageBox.Show("O programa " + ProgramaExecutar + " " + executavel + " não foi encontrado no sistema operacional");
 					}
 				}
 				else if (tipoPrograma == "3")
@@ -328,8 +320,8 @@ namespace Belvebex
 					Console.WriteLine(types[index].Name.ToString() + " ---- " + types[index].FullName.ToString());
 					if (types[index].Name.Equals(Path))
 					{
-						Form form2 = (Form)Activator.CreateInstance(types[index]);
-						form2.Show();
+						Form form = (Form)Activator.CreateInstance(types[index]);
+						form.Show();
 					}
 				}
 				index++;
@@ -349,7 +341,7 @@ namespace Belvebex
 			this.AjustaAlturaModulo();
 			if (e.KeyCode == Keys.Return)
 			{
-				string programaExecutar = Conversions.ToString(this.TxtPrograma.Text);
+				string programaExecutar = this.TxtPrograma.Text;
 				this.ExecutaPrograma(programaExecutar);
 			}
 		}
@@ -426,8 +418,7 @@ namespace Belvebex
 			{
 				return;
 			}
-			BelvebexConecta conecta = BelvebexConecta.Default;
-			conecta.strSQL = "insert into sist_favoritos (programa, usuario) values(" + programa.ToString() + ", " + BelvebexConecta.Default.CodigoUsuario + ")";
+			BelvebexConecta.Default.strSQL = "insert into sist_favoritos (programa, usuario) values(" + programa.ToString() + ", " + BelvebexConecta.Default.CodigoUsuario + ")";
 			if (!this.Classe.DBdml(BelvebexConecta.Default.strSQL))
 			{
 				MessageBox.Show(this.Classe.DBErro, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
@@ -468,7 +459,7 @@ namespace Belvebex
 
 		private void MnuProgramaExecutar_Click(object sender, EventArgs e)
 		{
-			string programaExecutar = Conversions.ToString(this.TxtPrograma.Text);
+			string programaExecutar = this.TxtPrograma.Text;
 			this.ExecutaPrograma(programaExecutar);
 		}
 
@@ -500,14 +491,14 @@ namespace Belvebex
 		/// </summary>
 		public static bool GetResolvedConnecionIPAddress(string serverNameOrURL, out System.Net.IPAddress resolvedIPAddress)
 		{
-			bool flag2 = false;
+			bool resolved = false;
 			System.Net.IPHostEntry hostEntry = null;
 			System.Net.IPAddress address = null;
 			try
 			{
 				if (System.Net.IPAddress.TryParse(serverNameOrURL, out address))
 				{
-					flag2 = true;
+					resolved = true;
 				}
 				else
 				{
@@ -517,16 +508,16 @@ namespace Belvebex
 						if (hostEntry.AddressList.Length == 1)
 						{
 							address = hostEntry.AddressList[0];
-							flag2 = true;
+							resolved = true;
 						}
 						else
 						{
-							foreach (System.Net.IPAddress address2 in hostEntry.AddressList)
+							foreach (System.Net.IPAddress candidate in hostEntry.AddressList)
 							{
-								if (address2.AddressFamily == System.Net.Sockets.AddressFamily.InterNetwork)
+								if (candidate.AddressFamily == System.Net.Sockets.AddressFamily.InterNetwork)
 								{
-									address = address2;
-									flag2 = true;
+									address = candidate;
+									resolved = true;
 									break;
 								}
 							}
@@ -536,7 +527,7 @@ namespace Belvebex
 			}
 			catch (Exception)
 			{
-				flag2 = false;
+				resolved = false;
 				address = null;
 			}
 			finally
@@ -544,7 +535,7 @@ namespace Belvebex
 				// Assigning in finally guarantees the out parameter is set on every path.
 				resolvedIPAddress = address;
 			}
-			return flag2;
+			return resolved;
 		}
 
 		/// <summary>
@@ -555,16 +546,16 @@ namespace Belvebex
 		{
 			// Room for 31 annual holidays, but only slots 0 to 29 are turned into dates below.
 			// Slots that are never filled keep 1 January 2008, which is itself bolded every year.
-			decimal[] numArray = new decimal[0x1f];
-			decimal[] numArray2 = new decimal[0x1f];
-			decimal[] numArray3 = new decimal[0x1f];
+			decimal[] anos = new decimal[0x1f];
+			decimal[] meses = new decimal[0x1f];
+			decimal[] dias = new decimal[0x1f];
 			int index = 0;
-			int num2 = 0x1d;
-			for (int i = 0; i <= num2; i++)
+			int ultimaPosicao = 0x1d;
+			for (int i = 0; i <= ultimaPosicao; i++)
 			{
-				numArray[i] = 2008M;
-				numArray2[i] = 1M;
-				numArray3[i] = 1M;
+				anos[i] = 2008M;
+				meses[i] = 1M;
+				dias[i] = 1M;
 			}
 			DateTime today = DateAndTime.Today;
 			this.BoldWeekendDays(today.Year);
@@ -581,37 +572,37 @@ namespace Belvebex
 				reader = command.ExecuteReader();
 				while (reader.Read())
 				{
-					decimal num4 = 0M;
+					decimal cidade = 0M;
 					try
 					{
 						// A null city reads as 0. Such rows apply to every city, while rows with a
 						// city code apply only to the session's city.
-						num4 = reader.GetDecimal(5);
+						cidade = reader.GetDecimal(5);
 					}
 					catch (Exception)
 					{
-						num4 = 0M;
+						cidade = 0M;
 					}
-					if ((num4 == BelvebexConecta.Default.CodigoCidade) || (num4 == 0M))
+					if ((cidade == BelvebexConecta.Default.CodigoCidade) || (cidade == 0M))
 					{
 						if (reader.GetString(4) == "U")
 						{
-							string str2 = reader.GetString(2);
-							string str3 = reader.GetString(1);
-							string str4 = reader.GetString(0);
+							string ano = reader.GetString(2);
+							string mes = reader.GetString(1);
+							string dia = reader.GetString(0);
 							// Year, month and day come back as text from to_char and are converted
 							// back to numbers, e.g. "2024","03","29" gives 29 March 2024.
-							this.CalendarioAgenda.AddBoldedDate(new DateTime(Conversions.ToInteger(Conversions.ToDecimal(str2)), Conversions.ToInteger(Conversions.ToDecimal(str3)), Conversions.ToInteger(Conversions.ToDecimal(str4))));
+							this.CalendarioAgenda.AddBoldedDate(new DateTime(Conversions.ToInteger(Conversions.ToDecimal(ano)), Conversions.ToInteger(Conversions.ToDecimal(mes)), Conversions.ToInteger(Conversions.ToDecimal(dia))));
 							this.CalendarioAgenda.UpdateBoldedDates();
 						}
 						else
 						{
-							string str5 = reader.GetString(2);
-							string str6 = reader.GetString(1);
-							string str7 = reader.GetString(0);
-							numArray[index] = Conversions.ToDecimal(str5);
-							numArray2[index] = Conversions.ToDecimal(str6);
-							numArray3[index] = Conversions.ToDecimal(str7);
+							string ano = reader.GetString(2);
+							string mes = reader.GetString(1);
+							string dia = reader.GetString(0);
+							anos[index] = Conversions.ToDecimal(ano);
+							meses[index] = Conversions.ToDecimal(mes);
+							dias[index] = Conversions.ToDecimal(dia);
 							// A row beyond the 31st raises an index error. It is caught below, the
 							// message is shown, and no annual dates are set at all.
 							index++;
@@ -636,7 +627,7 @@ namespace Belvebex
 			command.Dispose();
 			connection.Close();
 			connection.Dispose();
-			DateTime[] dates = new DateTime[] { new DateTime((int)numArray[0], (int)numArray2[0], (int)numArray3[0]), new DateTime((int)numArray[1], (int)numArray2[1], (int)numArray3[1]), new DateTime((int)numArray[2], (int)numArray2[2], (int)numArray3[2]), new DateTime((int)numArray[3], (int)numArray2[3], (int)numArray3[3]), new DateTime((int)numArray[4], (int)numArray2[4], (int)numArray3[4]), new DateTime((int)numArray[5], (int)numArray2[5], (int)numArray3[5]), new DateTime((int)numArray[6], (int)numArray2[6], (int)numArray3[6]), new DateTime((int)numArray[7], (int)numArray2[7], (int)numArray3[7]), new DateTime((int)numArray[8], (int)numArray2[8], (int)numArray3[8]), new DateTime((int)numArray[9], (int)numArray2[9], (int)numArray3[9]), new DateTime((int)numArray[10], (int)numArray2[10], (int)numArray3[10]), new DateTime((int)numArray[11], (int)numArray2[11], (int)numArray3[11]), new DateTime((int)numArray[12], (int)numArray2[12], (int)numArray3[12]), new DateTime((int)numArray[13], (int)numArray2[13], (int)numArray3[13]), new DateTime((int)numArray[14], (int)numArray2[14], (int)numArray3[14]), new DateTime((int)numArray[15], (int)numArray2[15], (int)numArray3[15]), new DateTime((int)numArray[0x10], (int)numArray2[0x10], (int)numArray3[0x10]), new DateTime((int)numArray[0x11], (int)numArray2[0x11], (int)numArray3[0x11]), new DateTime((int)numArray[0x12], (int)numArray2[0x12], (int)numArray3[0x12]), new DateTime((int)numArray[0x13], (int)numArray2[0x13], (int)numArray3[0x13]), new DateTime((int)numArray[20], (int)numArray2[20], (int)numArray3[20]), new DateTime((int)numArray[0x15], (int)numArray2[0x15], (int)numArray3[0x15]), new DateTime((int)numArray[0x16], (int)numArray2[0x16], (int)numArray3[0x16]), new DateTime((int)numArray[0x17], (int)numArray2[0x17], (int)numArray3[0x17]), new DateTime((int)numArray[0x18], (int)numArray2[0x18], (int)numArray3[0x18]), new DateTime((int)numArray[0x19], (int)numArray2[0x19], (int)numArray3[0x19]), new DateTime((int)numArray[0x1a], (int)numArray2[0x1a], (int)numArray3[0x1a]), new DateTime((int)numArray[0x1b], (int)numArray2[0x1b], (int)numArray3[0x1b]), new DateTime((int)numArray[0x1c], (int)numArray2[0x1c], (int)numArray3[0x1c]), new DateTime((int)numArray[0x1d], (int)numArray2[0x1d], (int)numArray3[0x1d]) };
+			DateTime[] dates = new DateTime[] { new DateTime((int)anos[0], (int)meses[0], (int)dias[0]), new DateTime((int)anos[1], (int)meses[1], (int)dias[1]), new DateTime((int)anos[2], (int)meses[2], (int)dias[2]), new DateTime((int)anos[3], (int)meses[3], (int)dias[3]), new DateTime((int)anos[4], (int)meses[4], (int)dias[4]), new DateTime((int)anos[5], (int)meses[5], (int)dias[5]), new DateTime((int)anos[6], (int)meses[6], (int)dias[6]), new DateTime((int)anos[7], (int)meses[7], (int)dias[7]), new DateTime((int)anos[8], (int)meses[8], (int)dias[8]), new DateTime((int)anos[9], (int)meses[9], (int)dias[9]), new DateTime((int)anos[10], (int)meses[10], (int)dias[10]), new DateTime((int)anos[11], (int)meses[11], (int)dias[11]), new DateTime((int)anos[12], (int)meses[12], (int)dias[12]), new DateTime((int)anos[13], (int)meses[13], (int)dias[13]), new DateTime((int)anos[14], (int)meses[14], (int)dias[14]), new DateTime((int)anos[15], (int)meses[15], (int)dias[15]), new DateTime((int)anos[0x10], (int)meses[0x10], (int)dias[0x10]), new DateTime((int)anos[0x11], (int)meses[0x11], (int)dias[0x11]), new DateTime((int)anos[0x12], (int)meses[0x12], (int)dias[0x12]), new DateTime((int)anos[0x13], (int)meses[0x13], (int)dias[0x13]), new DateTime((int)anos[20], (int)meses[20], (int)dias[20]), new DateTime((int)anos[0x15], (int)meses[0x15], (int)dias[0x15]), new DateTime((int)anos[0x16], (int)meses[0x16], (int)dias[0x16]), new DateTime((int)anos[0x17], (int)meses[0x17], (int)dias[0x17]), new DateTime((int)anos[0x18], (int)meses[0x18], (int)dias[0x18]), new DateTime((int)anos[0x19], (int)meses[0x19], (int)dias[0x19]), new DateTime((int)anos[0x1a], (int)meses[0x1a], (int)dias[0x1a]), new DateTime((int)anos[0x1b], (int)meses[0x1b], (int)dias[0x1b]), new DateTime((int)anos[0x1c], (int)meses[0x1c], (int)dias[0x1c]), new DateTime((int)anos[0x1d], (int)meses[0x1d], (int)dias[0x1d]) };
 			// Assigning the whole array replaces any annual dates set earlier.
 			this.CalendarioAgenda.AnnuallyBoldedDates = dates;
 		}
