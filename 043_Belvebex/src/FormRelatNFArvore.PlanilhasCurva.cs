@@ -201,41 +201,41 @@ namespace Belvebex
         private void TotalizaLinhasCurvaProduto()
         {
             int count = this.fgCurvaProduto.Rows.Count;
-            int num = 1;
-            // i runs from 2 to count, so num takes the values 1 to count - 1, covering every row
+            int linha = 1;
+            // i runs from 2 to count, so linha takes the values 1 to count - 1, covering every row
             // except header row 0.
             for (int i = 2; i < count + 1; i++)
             {
-                this.fgCurvaProduto[num, 0] = num.ToString();
-                double num2 = 0.0;
+                this.fgCurvaProduto[linha, 0] = linha.ToString();
+                double valor = 0.0;
                 // The total comes from the dataset table, not from the grid, so it is the full
                 // sales sum whatever the grid's subtotal rows hold.
-                object value2 = this.dsCurvaProduto.Tables["CURVA_PRODUTOS"].Compute("Sum(valor_venda)", "");
-                if (value2 != DBNull.Value)
+                object somaVendas = this.dsCurvaProduto.Tables["CURVA_PRODUTOS"].Compute("Sum(valor_venda)", "");
+                if (somaVendas != DBNull.Value)
                 {
-                    num2 = Convert.ToDouble(value2);
+                    valor = Convert.ToDouble(somaVendas);
                 }
                 // Share of total as a percentage: a row selling 250 against a total of 1000 gets
                 // 25.
-                num2 = Convert.ToDouble(this.fgCurvaProduto[num, 5]) / num2 * 100.0;
-                this.fgCurvaProduto[num, 7] = num2.ToString();
+                valor = Convert.ToDouble(this.fgCurvaProduto[linha, 5]) / valor * 100.0;
+                this.fgCurvaProduto[linha, 7] = valor.ToString();
 
                 try
                 {
                     // Value per unit weight, sale value in column 5 over weight in column 8: 500
                     // over 20 gives 25.
-                    num2 = Convert.ToDouble(this.fgCurvaProduto[num, 5]) / Convert.ToDouble(this.fgCurvaProduto[num, 8]);
-                    this.fgCurvaProduto[num, 9] = num2.ToString();
+                    valor = Convert.ToDouble(this.fgCurvaProduto[linha, 5]) / Convert.ToDouble(this.fgCurvaProduto[linha, 8]);
+                    this.fgCurvaProduto[linha, 9] = valor.ToString();
                 }
                 catch
                 {
                     // Any failure in the conversion or division is recorded as 0 instead of
                     // stopping the loop.
-                    num2 = 0;
-                    this.fgCurvaProduto[num, 9] = num2.ToString();
+                    valor = 0;
+                    this.fgCurvaProduto[linha, 9] = valor.ToString();
                 }
                 
-                num++;
+                linha++;
             }
             this.UpdateTotals();
             this.fgCurvaProduto.AutoSizeCols();
@@ -248,20 +248,20 @@ namespace Belvebex
         private void TotalizaLinhasCurvaCliente()
         {
             int count = this.fgCurvaClientes.Rows.Count;
-            int num = 1;
+            int linha = 1;
             for (int i = 2; i < count + 1; i++)
             {
-                this.fgCurvaClientes[num, 0] = num.ToString();
-                double num2 = 0.0;
+                this.fgCurvaClientes[linha, 0] = linha.ToString();
+                double valor = 0.0;
                 // When the table has no rows, Compute returns DBNull and the divisor stays 0.
-                object value2 = this.dsCurvaClientes.Tables["CURVA_CLIENTES"].Compute("Sum(valor_venda)", "");
-                if (value2 != DBNull.Value)
+                object somaVendas = this.dsCurvaClientes.Tables["CURVA_CLIENTES"].Compute("Sum(valor_venda)", "");
+                if (somaVendas != DBNull.Value)
                 {
-                    num2 = Convert.ToDouble(value2);
+                    valor = Convert.ToDouble(somaVendas);
                 }
-                num2 = Convert.ToDouble(this.fgCurvaClientes[num, 6]) / num2 * 100.0;
-                this.fgCurvaClientes[num, 8] = num2.ToString();
-                num++;
+                valor = Convert.ToDouble(this.fgCurvaClientes[linha, 6]) / valor * 100.0;
+                this.fgCurvaClientes[linha, 8] = valor.ToString();
+                linha++;
             }
             this.UpdateTotals();
             this.fgCurvaClientes.AutoSizeCols();
@@ -273,19 +273,19 @@ namespace Belvebex
         private void TotalizaLinhasCurvaSegmento()
         {
             int count = this.fgCurvaSegmento.Rows.Count;
-            int num = 1;
+            int linha = 1;
             for (int i = 2; i < count + 1; i++)
             {
-                this.fgCurvaSegmento[num, 0] = num.ToString();
-                double num2 = 0;
-                object value2 = this.dsCurvaSegmento.Tables["CURVA_SEGMENTO"].Compute("Sum(valor_venda)", "");
-                if (value2 != DBNull.Value)
+                this.fgCurvaSegmento[linha, 0] = linha.ToString();
+                double valor = 0;
+                object somaVendas = this.dsCurvaSegmento.Tables["CURVA_SEGMENTO"].Compute("Sum(valor_venda)", "");
+                if (somaVendas != DBNull.Value)
                 {
-                    num2 = Convert.ToDouble(value2);
+                    valor = Convert.ToDouble(somaVendas);
                 }
-                num2 = Convert.ToDouble(this.fgCurvaSegmento[num, 6]) / num2 * 100.0;
-                this.fgCurvaSegmento[num, 8] = num2.ToString();
-                num++;
+                valor = Convert.ToDouble(this.fgCurvaSegmento[linha, 6]) / valor * 100.0;
+                this.fgCurvaSegmento[linha, 8] = valor.ToString();
+                linha++;
             }
             this.UpdateTotals();
             this.fgCurvaSegmento.AutoSizeCols();
@@ -298,19 +298,19 @@ namespace Belvebex
         private void TotalizaLinhasCurvaGrupoEconomico()
         {
             int count = this.fgCurvaGrupoEconomico.Rows.Count;
-            int num = 1;
+            int linha = 1;
             for (int i = 2; i < count + 1; i++)
             {
-                this.fgCurvaGrupoEconomico[num, 0] = num.ToString();
-                double num2 = 0;
-                object value2 =  this.dsCurvaGrupoEconomico.Tables["CURVA_GrupoEconomico"].Compute("Sum(valor_venda)", "");
-                if (value2 != DBNull.Value)
+                this.fgCurvaGrupoEconomico[linha, 0] = linha.ToString();
+                double valor = 0;
+                object somaVendas =  this.dsCurvaGrupoEconomico.Tables["CURVA_GrupoEconomico"].Compute("Sum(valor_venda)", "");
+                if (somaVendas != DBNull.Value)
                 {
-                    num2 = Convert.ToDouble(value2);
+                    valor = Convert.ToDouble(somaVendas);
                 }
-                num2 = Convert.ToDouble(this.fgCurvaGrupoEconomico[num, 6]) / num2 * 100.0;
-                this.fgCurvaGrupoEconomico[num, 8] = num2.ToString();
-                num++;
+                valor = Convert.ToDouble(this.fgCurvaGrupoEconomico[linha, 6]) / valor * 100.0;
+                this.fgCurvaGrupoEconomico[linha, 8] = valor.ToString();
+                linha++;
             }
             this.UpdateTotals();
             this.fgCurvaGrupoEconomico.AutoSizeCols();
@@ -322,19 +322,19 @@ namespace Belvebex
         private void TotalizaLinhasCurvaRepres()
         {
             int count = this.fgCurvaRepresentante.Rows.Count;
-            int num = 1;
+            int linha = 1;
             for (int i = 2; i < count + 1; i++)
             {
-                this.fgCurvaRepresentante[num, 0] = num.ToString();
-                double num2 = 0;
-                object value2 = this.dsCurvaRepres.Tables["CURVA_REPRESENTANTE"].Compute("Sum(valor_venda)", "");
-                if (value2 != DBNull.Value)
+                this.fgCurvaRepresentante[linha, 0] = linha.ToString();
+                double valor = 0;
+                object somaVendas = this.dsCurvaRepres.Tables["CURVA_REPRESENTANTE"].Compute("Sum(valor_venda)", "");
+                if (somaVendas != DBNull.Value)
                 {
-                    num2 = Convert.ToDouble(value2);
+                    valor = Convert.ToDouble(somaVendas);
                 }
-                num2 = Convert.ToDouble(this.fgCurvaRepresentante[num, 5]) / num2 * 100.0;
-                this.fgCurvaRepresentante[num, 9] = num2.ToString();
-                num++;
+                valor = Convert.ToDouble(this.fgCurvaRepresentante[linha, 5]) / valor * 100.0;
+                this.fgCurvaRepresentante[linha, 9] = valor.ToString();
+                linha++;
             }
             this.UpdateTotals();
             this.fgCurvaRepresentante.AutoSizeCols();
@@ -347,11 +347,11 @@ namespace Belvebex
         private void TotalizaLinhasCurvaFamilia()
         {
             int count = this.fgCurvaFamiliaProduto.Rows.Count;
-            int num = 1;
+            int linha = 1;
             for (int i = 2; i < count + 1; i++)
             {
-                this.fgCurvaFamiliaProduto[num, 0] = num.ToString();
-                num++;
+                this.fgCurvaFamiliaProduto[linha, 0] = linha.ToString();
+                linha++;
             }
             this.UpdateTotals();
             this.fgCurvaFamiliaProduto.AutoSizeCols();
