@@ -25,20 +25,20 @@ namespace Belvebex
             string result;
             Classe.Sessao = BelvebexConecta.Default.Sessao;
             OracleConnection oracleConnection = Classe.ConexaoBanco();
-            string text = "";
-            string text2 = "";
+            string contaGerada = "";
+            string siglaEstado = "";
             // The city is required because its state abbreviation is passed to the function.
             // Without a city, no account can be generated.
             if (CbCidade.SelectedValue.ToString().Length == 0)
             {
                 MessageBox.Show("Favor informar a cidade do correntista");
                 CbCidade.Focus();
-                result = text;
+                result = contaGerada;
             }
             else
             {
                 string sqlText = "select upper(b.sigla) from sist_cidade a, sist_estado b  where a.codigo = " + CbCidade.SelectedValue.ToString() + " and a.estado = b.codigo";
-                text2 = Classe.DBRetornaValor(sqlText);
+                siglaEstado = Classe.DBRetornaValor(sqlText);
                 OracleCommand oracleCommand = Classe.ConexaoComando("f_cont_sequencia_contabil");
                 oracleCommand.Connection = oracleConnection;
                 oracleCommand.CommandType = CommandType.StoredProcedure;
@@ -46,7 +46,7 @@ namespace Belvebex
                 oracleCommand.Parameters.Add("p_filial", OracleType.Number, 20).Value = BelvebexConecta.Default.CodigoFilial;
                 oracleCommand.Parameters.Add("p_parametro_contabil", OracleType.VarChar, 20).Value = p_parametro;
                 oracleCommand.Parameters.Add("p_nome_correntista", OracleType.VarChar, 100).Value = CorrNome.Text;
-                oracleCommand.Parameters.Add("p_estado", OracleType.VarChar, 2).Value = text2;
+                oracleCommand.Parameters.Add("p_estado", OracleType.VarChar, 2).Value = siglaEstado;
                 oracleCommand.Parameters.Add("p_tipo_correntista", OracleType.VarChar, 1).Value = this._tipoCorrentista;
                 // The account code comes back as the function's return value, not as a result set,
                 // which is why the command runs with ExecuteNonQuery.
@@ -61,7 +61,7 @@ namespace Belvebex
                         // The return value is read after the connection is closed. The value stays
                         // on the parameter object, so it does not depend on the connection still
                         // being open.
-                        text = oracleCommand.Parameters["p_conta_contabil"].Value.ToString();
+                        contaGerada = oracleCommand.Parameters["p_conta_contabil"].Value.ToString();
                     }
                     catch (Exception ex)
                     {
@@ -79,7 +79,7 @@ namespace Belvebex
                 // among its items. The caller then assigns it as SelectedValue, which only works
                 // if the code is in the list.
                 ComboBelvebex.ComboContaContabil(this.Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, CbFornContaContabil);
-                result = text;
+                result = contaGerada;
             }
             return result;
         }
@@ -91,7 +91,7 @@ namespace Belvebex
         /// </summary>
         private void ExcluiContaContabilNaoUsada(string p_conta_contabil, int p_parametro)
         {
-            string text = "";
+            string valorParametro = "";
             Classe.Sessao = this.Sessao;
             if (p_conta_contabil.Length >= 1)
             {
@@ -104,10 +104,10 @@ namespace Belvebex
                     " and campo = ",
                     p_parametro
                 });
-                text = Classe.DBRetornaValor(sqlText);
+                valorParametro = Classe.DBRetornaValor(sqlText);
                 // Only a code that differs from the parameter's stored value is removed. The
                 // account that value points to is always kept.
-                if (text != p_conta_contabil)
+                if (valorParametro != p_conta_contabil)
                 {
                     sqlText = string.Concat(new object[]
                     {
@@ -188,9 +188,7 @@ namespace Belvebex
             // overwritten.
             if (this.CbFornContaContabil.SelectedValue == null || this.CbFornContaContabil.Text.Length == 0)
             {
-                DialogResult dialogResult = DialogResult.No;
-                dialogResult = MessageBox.Show("Deseja usar sequencia padrão parâmetro 279? ", "Conta contábil", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1);
-                if (dialogResult == DialogResult.Yes)
+                if (MessageBox.Show("Deseja usar sequencia padrão parâmetro 279? ", "Conta contábil", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) == DialogResult.Yes)
                 {
                     this.CbFornContaContabil.SelectedValue = this.ContaContabil(279);
                 }
@@ -209,8 +207,8 @@ namespace Belvebex
 
         private void FiltraGrade()
         {
-            string text = "";
-            string text2 = "";
+            string inicioFiltro = "";
+            string fimFiltro = "";
             if (this.TxtPesquisa.Text.Length < 1)
             {
                 this.ds.Tables["consulta_correntista"].DefaultView.RowFilter = null;
@@ -221,14 +219,14 @@ namespace Belvebex
                 }
                 return;
             }
-            text = "nome like '%";
-            text2 = "%";
+            inicioFiltro = "nome like '%";
+            fimFiltro = "%";
             try
             {
                 // The filter matches the name anywhere in the text and upper-cases the search.
                 // Quotes are doubled so a name containing an apostrophe does not break the filter
                 // expression.
-                this.ds.Tables["consulta_correntista"].DefaultView.RowFilter = text.ToUpper() + this.TxtPesquisa.Text.ToUpper().Replace("'", "''") + text2 + "'";
+                this.ds.Tables["consulta_correntista"].DefaultView.RowFilter = inicioFiltro.ToUpper() + this.TxtPesquisa.Text.ToUpper().Replace("'", "''") + fimFiltro + "'";
                 if (this.ds.Tables["consulta_correntista"].DefaultView.Count > 0)
                 {
                     // ToTable copies the filtered rows in view order, so row 0 is the first match
@@ -391,8 +389,7 @@ namespace Belvebex
                     // The PIS number is checked by the database function f_rhum_valida_pis. Only
                     // an exact, case-sensitive "FALSE" is treated as invalid; any other result
                     // clears the error.
-                    string text = this.Classe.DBRetornaValor("select f_rhum_valida_pis('" + this.FornNITINSSPIS.Text.Replace("'", "''") + "') from dual");
-                    if (Operators.CompareString(text, "FALSE", false) == 0)
+                    if (Operators.CompareString(this.Classe.DBRetornaValor("select f_rhum_valida_pis('" + this.FornNITINSSPIS.Text.Replace("'", "''") + "') from dual"), "FALSE", false) == 0)
                     {
                         this.ErrorProviderPIS.SetError(this.FornNITINSSPIS, "Número do PIS inválido");
                         MessageBox.Show("Número do PIS inválido");
@@ -447,22 +444,22 @@ namespace Belvebex
             // Parameter 292 defaults to 'N'. When it is "S", the list is limited to partners
             // linked to the current company through SIST_CORRENTISTA_EMPRESA.
             parametro292 = Classe.DBRetornaValor("select f_sist_valor_parametrodef(" + BelvebexConecta.Default.CodigoEmpresa + ", " + BelvebexConecta.Default.CodigoFilial + ", 292, 'N') from dual");
-            string text = "";
+            string filtroEmpresa = "";
             if (this.parametro292 == "S")
             {
-                text = "AND a.CODIGO IN (SELECT CORRENTISTA FROM SIST_CORRENTISTA_EMPRESA WHERE EMPRESA = " + BelvebexConecta.Default.CodigoEmpresa + ")";
+                filtroEmpresa = "AND a.CODIGO IN (SELECT CORRENTISTA FROM SIST_CORRENTISTA_EMPRESA WHERE EMPRESA = " + BelvebexConecta.Default.CodigoEmpresa + ")";
             }
-            string text2 = "";
-            string text3 = "";
+            string filtroNome = "";
+            string filtroCodigo = "";
             if (TxtPesquisa.Text.Length > 0)
             {
                 // The name search is case-insensitive and quotes are doubled before they are
                 // embedded in the SQL.
-                text2 = " and upper(a.nome) like upper('%" + TxtPesquisa.Text.Replace("'", "''") + "%')";
+                filtroNome = " and upper(a.nome) like upper('%" + TxtPesquisa.Text.Replace("'", "''") + "%')";
             }
             if (codigoConsultar.Length > 0)
             {
-                text3 = " and a.codigo = '" + codigoConsultar.Replace("'", "''") + "'";
+                filtroCodigo = " and a.codigo = '" + codigoConsultar.Replace("'", "''") + "'";
             }
             // The outer joins (+) keep partners that have no row in a role table; such roles show
             // "Não". A role row with baixa set also shows "Não", so "Sim" means present and not
@@ -486,7 +483,7 @@ namespace Belvebex
                 " and a.codigo = c.codigo(+) ",
                 " and a.codigo = d.codigo(+) ",
                 " and a.codigo = f.codigo(+) ",
-                text, text2, text3,
+                filtroEmpresa, filtroNome, filtroCodigo,
                 " order by a.nome "
             });
             adapterConsultaCorrentista = SControle.SQL_CONSULTA(Sessao, sqlText);
@@ -551,77 +548,77 @@ namespace Belvebex
         /// </summary>
         private void button1_Click(object sender, EventArgs e)
         {
-            int num = 1;
-            string text2 = "";
-            string text3 = "";
-            string text4 = "";
+            int numeroLinha = 1;
+            string nomeCidade = "";
+            string siglaEstado = "";
+            string codigoCidade = "";
             try
             {
                 StreamReader streamReader = new StreamReader("c:\\Belvebex\\Erp\\Dotnet\\cnpj.txt");
-                string text;
-                string a;
+                string linhaLida;
+                string valorLinha;
 
-                // num is the 1-based line number. Lines 1 and 8 and any line after 10 are ignored.
-                // Lines 9 and 10 hold the city name and the state abbreviation.
+                // numeroLinha is the 1-based line number. Lines 1 and 8 and any line after 10 are
+                // ignored. Lines 9 and 10 hold the city name and the state abbreviation.
                 while (true)
                 {
-                    text = streamReader.ReadLine();
-                    a = text;
-                    if (text == null)
+                    linhaLida = streamReader.ReadLine();
+                    valorLinha = linhaLida;
+                    if (linhaLida == null)
                     {
                         break;
                     }
-                    if (num == 2)
+                    if (numeroLinha == 2)
                     {
-                        CorrNome.Text = a.Trim();
+                        CorrNome.Text = valorLinha.Trim();
                     }
-                    if (num == 3)
+                    if (numeroLinha == 3)
                     {
-                        CorrNomeFantasia.Text = a.Trim();
+                        CorrNomeFantasia.Text = valorLinha.Trim();
                     }
-                    if (num == 4)
+                    if (numeroLinha == 4)
                     {
-                        CorrEndereco.Text = a.Trim();
+                        CorrEndereco.Text = valorLinha.Trim();
                     }
-                    if (num == 5)
+                    if (numeroLinha == 5)
                     {
-                        CorrNumero.Text = a.Trim();
+                        CorrNumero.Text = valorLinha.Trim();
                     }
-                    if (num == 6)
+                    if (numeroLinha == 6)
                     {
-                        CorrBairro.Text = a.Trim();
+                        CorrBairro.Text = valorLinha.Trim();
                     }
-                    if (num == 7)
+                    if (numeroLinha == 7)
                     {
                         // Dots are removed from the CEP.
-                        CorrCep.Text = a.Trim().Replace(".", "");
+                        CorrCep.Text = valorLinha.Trim().Replace(".", "");
                     }
-                    if (num == 9)
+                    if (numeroLinha == 9)
                     {
-                        text2 = a.Trim();
+                        nomeCidade = valorLinha.Trim();
                     }
-                    if (num == 10)
+                    if (numeroLinha == 10)
                     {
-                        text3 = a.Trim();
+                        siglaEstado = valorLinha.Trim();
                     }
-                    a = string.Empty;
-                    num++;
+                    valorLinha = string.Empty;
+                    numeroLinha++;
                 }
                 // The city name is compared through f_sist_translate and upper on both sides, so
                 // case and whatever that function normalizes do not prevent a match. The state
                 // abbreviation must match exactly.
-                string sqlText = "select to_char(a.codigo) from sist_cidade a, sist_estado b, sist_pais c  where a.estado = b.codigo  and b.pais = c.codigo  and upper(f_sist_translate(a.descricao)) = upper(f_sist_translate('" + text2.Replace("'", "''") + "'))  and b.sigla = '" + text3.Replace("'", "''") + "'";
-                text4 = Classe.DBRetornaValor(sqlText);
-                if (text4 != string.Empty)
+                string sqlText = "select to_char(a.codigo) from sist_cidade a, sist_estado b, sist_pais c  where a.estado = b.codigo  and b.pais = c.codigo  and upper(f_sist_translate(a.descricao)) = upper(f_sist_translate('" + nomeCidade.Replace("'", "''") + "'))  and b.sigla = '" + siglaEstado.Replace("'", "''") + "'";
+                codigoCidade = Classe.DBRetornaValor(sqlText);
+                if (codigoCidade != string.Empty)
                 {
                     // When a city is found, it is selected by its numeric code.
-                    CbCidade.SelectedValue = Convert.ToInt32(text4);
+                    CbCidade.SelectedValue = Convert.ToInt32(codigoCidade);
                 }
                 else
                 {
                     // When no city matches, "city/UF" is shown as text so the user can see which
                     // value was not found.
-                    CbCidade.Text = text2 + "/" + text3;
+                    CbCidade.Text = nomeCidade + "/" + siglaEstado;
                 }
                 streamReader.Close();
                 // The file is deleted only after a complete read. Any exception before this point
