@@ -421,8 +421,7 @@ namespace Belvebex
                     + "' and trunc(data_baixa) = trunc(to_date('" + Convert.ToDateTime(c1TDBGridTitulosPagto[c1TDBGridTitulosPagto.Row, 1].ToString()).ToString("dd/MM/yyyy")
                     + "'))  and round(valor_pago,2) = round(" + Convert.ToDouble(c1TDBGridTitulosPagto[c1TDBGridTitulosPagto.Row, 3].ToString()).ToString().Replace(",", ".") + ",2)  and lote_controle is null";
 
-                bool flag = Classe.DBdml(sqlupdate);
-                if (flag) {
+                if (Classe.DBdml(sqlupdate)) {
                     MessageBox.Show("Inserido lote controle no titulo");
                 }
                 else {
