@@ -191,14 +191,14 @@ namespace _2362
             // to day 30. DaysInMonth handles February in leap years.
             DateTime today = DateTime.Today;
             int days = DateTime.DaysInMonth(today.Year, today.Month);
-            DateTime time2 = new DateTime(today.Year, today.Month, 1);
-            DateTime time3 = new DateTime(today.Year, today.Month, days);
-            this.EdDataIni.DateTime = time2;
-            this.EdDataFim.DateTime = time3;
+            DateTime inicioMes = new DateTime(today.Year, today.Month, 1);
+            DateTime fimMes = new DateTime(today.Year, today.Month, days);
+            this.EdDataIni.DateTime = inicioMes;
+            this.EdDataFim.DateTime = fimMes;
             // The second date range starts the same as the first. Its end is copied from EdDataFim
             // after that editor has been set, so this line must stay below the assignment to
             // EdDataFim.
-            this.EdDataEncIni.DateTime = time2;
+            this.EdDataEncIni.DateTime = inicioMes;
             this.EdDataEncFim.DateTime = this.EdDataFim.DateTime;
         }
 
@@ -265,19 +265,17 @@ namespace _2362
             // The three codes are numbers joined straight into the SQL text. The query gives back
             // a single string built with Oracle's || operator, and that string is appended to the
             // form caption.
-            string str = "select '     Empresa: '||E.FANTASIA||'     Usuário: '||U.LOGIN " + "  from sist_empresa e, sist_usuario u " + " where e.empresa = " + this._empresa + "   and e.filial = " + this._filial + "   and u.CODIGO = " + this._usuario;
-            string str2 = this.Classe.DBRetornaValor(str);
-            this.Text += str2;
-            string str3 = this.Classe.ConexaoString();
+            string strSQL = "select '     Empresa: '||E.FANTASIA||'     Usuário: '||U.LOGIN " + "  from sist_empresa e, sist_usuario u " + " where e.empresa = " + this._empresa + "   and e.filial = " + this._filial + "   and u.CODIGO = " + this._usuario;
+            this.Text += this.Classe.DBRetornaValor(strSQL);
             // Both data sources share one parameters object. The "XpoProvider=Oracle;" prefix
             // tells DevExpress DataAccess which provider to use with the connection string
             // returned by Classe.
-            CustomStringConnectionParameters target = new CustomStringConnectionParameters
+            CustomStringConnectionParameters parametrosConexao = new CustomStringConnectionParameters
             {
-                ConnectionString = $"XpoProvider=Oracle;{str3}"
+                ConnectionString = $"XpoProvider=Oracle;{this.Classe.ConexaoString()}"
             };
-            this.DsFiltro.ConnectionParameters = target;
-            this.DsGrid.ConnectionParameters = target;
+            this.DsFiltro.ConnectionParameters = parametrosConexao;
+            this.DsGrid.ConnectionParameters = parametrosConexao;
             // Only the filter source is filled on load, after its connection has been assigned.
             // DsGrid gets its connection here but is not filled in this method.
             this.DsFiltro.Fill();
