@@ -396,7 +396,7 @@ namespace QuavoVex
         {
             String _valor = string.Empty;
             String _valorBoleto = string.Empty;
-            bool flag = false;
+            bool _notaSelecionada = false;
             string _caminho = _pastaNFE.TrimEnd('\\');
             int _contador = 0;
             if (!criaPastaArquivosZip())
@@ -431,7 +431,7 @@ namespace QuavoVex
                     }
                     if (_valor == "Checked")
                     {
-                        flag = true;
+                        _notaSelecionada = true;
                         String _nota = _gridResumo.GetData(_i, 0).ToString();
                         String _serie = _gridResumo.GetData(_i, 1).ToString();
                         // _contador tracks the row in gridEmail (header at 0), which differs from
@@ -510,7 +510,7 @@ namespace QuavoVex
 
                 // When nothing was selected the e-mail grid built by montaGradeEmail is disposed
                 // instead of being shown.
-                if (flag == false)
+                if (_notaSelecionada == false)
                 {
                     gridEmail.Dispose();
                     MessageBox.Show("Selecione as Notas que deseja enviar por E-mail.", "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Information);
@@ -543,7 +543,7 @@ namespace QuavoVex
             string _nome = "";
             string nomeExe = "rwrun60.exe";
             string argumento;
-            bool flag = false;
+            bool _notaSelecionada = false;
             char _aspas = Convert.ToChar(34);
 
             if (_gridResumo.Rows.Count == 0)
@@ -588,7 +588,7 @@ namespace QuavoVex
 
                     if (_valor == "Checked")
                     {
-                        flag = true;
+                        _notaSelecionada = true;
                         // Each selected note starts its own report runner process. The PDF is
                         // written as <_pastaNFE><nota>_<_numeroSerie>.pdf, using the form-level
                         // series rather than the grid's series column, so the e-mail step only
@@ -603,13 +603,13 @@ namespace QuavoVex
                     }
                     if (_valorBoleto == "Checked")
                     {
-                        flag = true;
+                        _notaSelecionada = true;
                         string _numeroNota = _gridResumo.GetData(_i, 8).ToString();
                         GerarPDF = true;
                         ImprimirBoleto(_numeroNota, valorNroNota, _numeroSerie);
                     }
                 }
-                if (flag)
+                if (_notaSelecionada)
                 {
                     MessageBox.Show("Os Arquivos PDF estão sendo gerados na pasta " + _pastaNFE + ".\nAguarde a finalização do processo.", "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Information);
                 }
