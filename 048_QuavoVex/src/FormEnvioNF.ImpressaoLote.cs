@@ -12,17 +12,16 @@ namespace QuavoVex
     {
         private void btXMLDanfe_Click(object sender, EventArgs e)
         {
-            var str1 = _pastaNFE + "\\";
-            var str4 = string.Empty;
-            var flag1 = false;
-            var flag2 = false;
-            var str5 = string.Empty;
+            var caminhoPasta = _pastaNFE + "\\";
+            var notasComErro = string.Empty;
+            var xmlGerado = false;
+            var notaSelecionada = false;
             try
             {
                 // A folder that cannot be created stops the whole export before any file is
                 // generated.
-                if (!Directory.Exists(str1))
-                    Directory.CreateDirectory(str1);
+                if (!Directory.Exists(caminhoPasta))
+                    Directory.CreateDirectory(caminhoPasta);
             }
             catch
             {
@@ -37,34 +36,33 @@ namespace QuavoVex
                 {
                     // Column 6 holds the selection check. Only rows whose check state prints as
                     // "Checked" are processed.
-                    str5 = _gridResumo.GetCellCheck(index, 6).ToString();
-                    if (str5 == "Checked")
+                    if (_gridResumo.GetCellCheck(index, 6).ToString() == "Checked")
                     {
-                        flag2 = true;
-                        var str2 = _gridResumo.GetData(index, 0).ToString();
-                        var str3 = _gridResumo.GetData(index, 1).ToString();
+                        notaSelecionada = true;
+                        var numeroNota = _gridResumo.GetData(index, 0).ToString();
+                        var serie = _gridResumo.GetData(index, 1).ToString();
                         // The failing note numbers are joined with ", ". The message later drops
                         // the last two characters, so "12, 15, " becomes "12, 15".
-                        if (!geraXml(str2, str3, str1))
-                            str4 = str4 + str2 + ", ";
+                        if (!geraXml(numeroNota, serie, caminhoPasta))
+                            notasComErro = notasComErro + numeroNota + ", ";
                         else
-                            flag1 = true;
+                            xmlGerado = true;
                     }
                 }
-                // flag2 means at least one row was selected, and flag1 means at least one file was
-                // written.
-                if (!flag2)
+                // notaSelecionada means at least one row was selected, and xmlGerado means at least
+                // one file was written.
+                if (!notaSelecionada)
                     MessageBox.Show("Selecione pelo menos uma nota para a criação do Arquivo XML.", "NFe Belvebex",
                         MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
-                else if (flag1)
+                else if (xmlGerado)
                 {
                     // Some files were written and others failed, so the message names both the
                     // folder and the failed notes.
-                    if (str4.Length >= 1)
+                    if (notasComErro.Length >= 1)
                         MessageBox.Show(
                             "Os Arquivos XML estão sendo gerados na pasta " + _pastaNFE +
                             ".\n\nPorém não foi possível gerar o Arquivo XML da(s) nota(s) " +
-                            str4.Substring(0, str4.Length - 2) + ".", "NFe Belvebex", MessageBoxButtons.OK,
+                            notasComErro.Substring(0, notasComErro.Length - 2) + ".", "NFe Belvebex", MessageBoxButtons.OK,
                             MessageBoxIcon.Exclamation);
                     else
                         MessageBox.Show("Arquivo XML gerado na pasta " + _pastaNFE + ".", "NFe Belvebex",
@@ -86,12 +84,12 @@ namespace QuavoVex
 
         private void btImprimir_Click(object sender, EventArgs e)
         {
-            var str1 = "";
+            var nomeRelatorio = "";
             // Only layouts 1 and 2 map to a report file. Any other value stops printing.
             if (_tipoLayout == 1)
-                str1 = "rel_danfe_lote.rep";
+                nomeRelatorio = "rel_danfe_lote.rep";
             else if (_tipoLayout == 2)
-                str1 = "rel_danfe_2.rep";
+                nomeRelatorio = "rel_danfe_2.rep";
             else
             {
                 MessageBox.Show(
@@ -102,57 +100,57 @@ namespace QuavoVex
             try
             {
                 Cursor.Current = Cursors.WaitCursor;
-                var str2 = string.Empty;
-                var str3 = string.Empty;
-                var str4 = string.Empty;
-                var str8 = string.Empty;
+                var valorCheck = string.Empty;
+                var notas = string.Empty;
+                var notasNaoImpressas = string.Empty;
+                var impressa = string.Empty;
                 for (var index = 1; index < _gridResumo.Rows.Count; ++index)
                 {
-                    str2 = _gridResumo.GetCellCheck(index, 6).ToString();
-                    str8 = _gridResumo.GetData(index, 7).ToString();
-                    if (str2 == "Checked")
+                    valorCheck = _gridResumo.GetCellCheck(index, 6).ToString();
+                    impressa = _gridResumo.GetData(index, 7).ToString();
+                    if (valorCheck == "Checked")
                     {
                         // The selected note numbers are joined with commas, for example "101,102",
                         // and passed as p_nota_fiscal.
-                        if (str3 != string.Empty)
-                            str3 += ",";
-                        str3 += _gridResumo.GetData(index, 0).ToString();
+                        if (notas != string.Empty)
+                            notas += ",";
+                        notas += _gridResumo.GetData(index, 0).ToString();
                         // An "N" in column 7 marks a note not yet printed. The grid cell is set to
                         // 'S' at once, before the database update, so that note is not added to
                         // the update list again.
-                        if (str8 == "N")
+                        if (impressa == "N")
                         {
-                            if (str4 != string.Empty)
-                                str4 += ",";
-                            str4 += _gridResumo.GetData(index, 0).ToString();
+                            if (notasNaoImpressas != string.Empty)
+                                notasNaoImpressas += ",";
+                            notasNaoImpressas += _gridResumo.GetData(index, 0).ToString();
                             _gridResumo.SetData(index, 7, 'S');
                         }
                     }
                 }
-                if (str3 == "")
+                if (notas == "")
                 {
                     MessageBox.Show("Selecione pelo menos uma nota para a Impressão.", "NFe Belvebex",
                         MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                 }
                 else
                 {
-                    var str9 = " module='" + Classe.PathBelvebex() + str1 + "' " + "USERID='" + _StringConexao + "'" +
-                               "  p_empresa=" + _empresa + " p_filial=" + _filial + " p_login=" + _usuarioAmbiente +
-                               " p_nota_fiscal='" + str3 + "' P_ORIGEM=3000 p_serie='" + _numeroSerie + "'";
-                    var str10 = str9 + " PARAMFORM='NO' ";
-                    if (str4 != "")
+                    var argumento = " module='" + Classe.PathBelvebex() + nomeRelatorio + "' " + "USERID='" + _StringConexao + "'" +
+                                    "  p_empresa=" + _empresa + " p_filial=" + _filial + " p_login=" + _usuarioAmbiente +
+                                    " p_nota_fiscal='" + notas + "' P_ORIGEM=3000 p_serie='" + _numeroSerie + "'";
+                    var argumentoCompleto = argumento + " PARAMFORM='NO' ";
+                    if (notasNaoImpressas != "")
                     {
                         Classe.Sessao = _sessaoAmbiente;
                         var connection = Classe.ConexaoBanco();
                         // Only notes not printed before are marked as printed, and the model is
                         // recorded with them.
-                        var str11 = "update coml_nota  set impressa = 'S',  modelo = " + _modeloNFE +
-                                    " where empresa = " + _empresa + " and filial = " + _filial +
-                                    " and nota_fiscal in( " +
-                                    str4 + ")  and serie = '" + textoSql(_numeroSerie) + "'";
-                        if (!Classe.ExecutaDML(connection, str11))
+                        var comandoSql = "update coml_nota  set impressa = 'S',  modelo = " + _modeloNFE +
+                                         " where empresa = " + _empresa + " and filial = " + _filial +
+                                         " and nota_fiscal in( " +
+                                         notasNaoImpressas + ")  and serie = '" + textoSql(_numeroSerie) + "'";
+                        if (!Classe.ExecutaDML(connection, comandoSql))
                             MessageBox.Show(
-                                "Erro na atualização da nota como impressa = sim.\n\n" + str11, "NFe Belvebex",
+                                "Erro na atualização da nota como impressa = sim.\n\n" + comandoSql, "NFe Belvebex",
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
                         // The batch id is taken from the database clock, with the date and time
                         // packed into one string.
@@ -163,11 +161,11 @@ namespace QuavoVex
                     Cursor.Current = Cursors.WaitCursor;
                     for (var index = 1; index < _gridResumo.Rows.Count; ++index)
                     {
-                        str2 = _gridResumo.GetCellCheck(index, 6).ToString();
-                        str8 = _gridResumo.GetData(index, 7).ToString();
-                        if (str2 == "Checked")
+                        valorCheck = _gridResumo.GetCellCheck(index, 6).ToString();
+                        impressa = _gridResumo.GetData(index, 7).ToString();
+                        if (valorCheck == "Checked")
                         {
-                            str3 = _gridResumo.GetData(index, 0).ToString();
+                            notas = _gridResumo.GetData(index, 0).ToString();
                             var connection = Classe.ConexaoBanco();
                             var oracleDataAdapter = new OracleDataAdapter();
                             var dataSet = new DataSet();
@@ -183,7 +181,7 @@ namespace QuavoVex
                                 oracleDataAdapter.SelectCommand.Parameters.Add(":p_filial", OracleType.Number, 3).Value
                                     = _filial;
                                 oracleDataAdapter.SelectCommand.Parameters.Add(":p_nota", OracleType.Number, 10).Value
-                                    = str3;
+                                    = notas;
                                 oracleDataAdapter.SelectCommand.Parameters.Add(":p_serie", OracleType.VarChar, 3)
                                     .Value = _numeroSerie;
                                 // Adding a table and then clearing leaves the DataSet empty. Fill
@@ -288,7 +286,7 @@ namespace QuavoVex
                 // The summary grid is rebuilt before reading, so it holds only the rows of this
                 // batch.
                 montaGradeResumo();
-                var str1 = string.Empty;
+                var xmlNota = string.Empty;
                 // The batch wrapper is opened here and closed only after the reader loop. Every
                 // accepted note is appended in between, so the closing tag must come after the
                 // loop.
@@ -296,13 +294,13 @@ namespace QuavoVex
                           "<enviNFe xmlns=\"http://www.portalfiscal.inf.br/nfe\" versao=\"" + ide_verProc + "\">" +
                           "<idLote>" + _idLote + "</idLote>";
                 var pCaminhoRetorno = "";
-                var str3 = "";
-                var str4 = string.Empty;
+                var mensagem = "";
+                var arquivoXml = string.Empty;
                 var serie = string.Empty;
-                var flag1 = false;
-                var flag2 = false;
+                var notaComErro = false;
+                var notaIncluida = false;
                 var pCodigoRetorno = 0;
-                var num1 = 0;
+                var numeroNota = 0;
                 string pRetornoDpec = null;
                 string xmlAssinado = null;
                 string pProtocoloRetorno = null;
@@ -335,87 +333,87 @@ namespace QuavoVex
                     oracleDataReader = oracleCommand.ExecuteReader();
                     while (oracleDataReader.Read())
                     {
-                        num1 = Convert.ToInt32(oracleDataReader["nota_fiscal"].ToString());
+                        numeroNota = Convert.ToInt32(oracleDataReader["nota_fiscal"].ToString());
                         serie = oracleDataReader["serie"].ToString();
-                        str1 = enviaLote(num1);
+                        xmlNota = enviaLote(numeroNota);
                         // enviaLote reports a per-note failure through _flagErroNota. The flag is
-                        // reset here so the next note starts clean, and flag1 records that at
+                        // reset here so the next note starts clean, and notaComErro records that at
                         // least one note was left out of the batch.
                         if (_flagErroNota)
                         {
                             _flagErroNota = false;
-                            flag1 = true;
+                            notaComErro = true;
                             continue;
                         }
-                        flag2 = true;
+                        notaIncluida = true;
                         // The XML declaration is stripped from each note's XML so the note can be
                         // nested inside enviNFe. A second declaration inside the body would make
                         // the batch document invalid.
-                        str1 = str1.Replace("<?xml version=\"1.0\" encoding=\"UTF-8\"?>", "");
-                        xml = xml + str1;
+                        xmlNota = xmlNota.Replace("<?xml version=\"1.0\" encoding=\"UTF-8\"?>", "");
+                        xml = xml + xmlNota;
                         // Columns are number, series, client, issue date and key, followed by
                         // empty cells. Column 6 holds the selection check, and column 7 starts as
                         // "N", the printed flag that btImprimir_Click reads.
-                        _gridResumo.AddItem(num1 + "\t" + serie + "\t" + oracleDataReader["cliente"] + "\t" + oracleDataReader["emissao"] +
+                        _gridResumo.AddItem(numeroNota + "\t" + serie + "\t" + oracleDataReader["cliente"] + "\t" + oracleDataReader["emissao"] +
                                             "\t" + _chaveNFE + "\t\t\tN\t\t\t\t");
                         _gridResumo.SetCellCheck(_gridResumo.Rows.Count - 1, 6, CheckEnum.Unchecked);
-                        str1 = string.Empty;
+                        xmlNota = string.Empty;
                     }
                     xml += "</enviNFe>";
                     var empty1 = string.Empty;
-                    if (flag2)
+                    if (notaIncluida)
                     {
                         MessageBox.Show("xml gerado");
                         // The certificate is looked up by the issuer CNPJ. An empty name stops the
                         // send before the declaration is created.
                         _nomeCertificadoEmpresa = nomeCertificado(_nomeCertificadoEmpresa, emi_CNPJ);
-                        flag2 = false;
+                        notaIncluida = false;
                         if (_nomeCertificadoEmpresa == string.Empty)
                         {
                             MessageBox.Show("Não foi possível realizar o envio do Lote por falta de um Certificado válido!",
                                 "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                             return;
                         }
-                        var xmlDPEC1 = util2G.criaDPEC(xml, ref pCodigoRetorno, ref str3, ref pRetornoDpec);
+                        var xmlDpec = util2G.criaDPEC(xml, ref pCodigoRetorno, ref mensagem, ref pRetornoDpec);
                         // Only code 5901 from criaDPEC lets the send go ahead. Any other value
                         // ends the whole batch before anything is written to the database.
                         if (pCodigoRetorno != 5901)
                         {
-                            MessageBox.Show("Erro ao criar Dpec" + str3);
-                            // num1 and serie still hold the last note read from the cursor, so
+                            MessageBox.Show("Erro ao criar Dpec" + mensagem);
+                            // numeroNota and serie still hold the last note read from the cursor, so
                             // this error row names that note rather than the batch.
-                            _formErroNF.dadosGradeResumo(num1, serie, "Não foi possível criar o Dpec. " + empty1, str3, str4);
-                            flag1 = true;
+                            _formErroNF.dadosGradeResumo(numeroNota, serie, "Não foi possível criar o Dpec. " + empty1, mensagem, arquivoXml);
+                            notaComErro = true;
                             return;
                         }
-                        pCodigoRetorno = util2G.EnviaDPEC(ref xmlDPEC1, _nomeCertificadoEmpresa, ref xmlAssinado, ref pCaminhoRetorno, ref str3, ref pProtocoloRetorno, ref idRetorno, _proxy, _usuario, _senha, _licenca_biblioteca);
+                        pCodigoRetorno = util2G.EnviaDPEC(ref xmlDpec, _nomeCertificadoEmpresa, ref xmlAssinado, ref pCaminhoRetorno, ref mensagem, ref pProtocoloRetorno, ref idRetorno, _proxy, _usuario, _senha, _licenca_biblioteca);
                         // Only return code 124 leads to the database updates. Any other value
                         // reports the batch as not sent and shows the error form.
                         if (pCodigoRetorno == 124)
                         {
-                            flag2 = false;
-                            var num2 = _gridResumo.Rows.Count - 1;
+                            notaIncluida = false;
+                            var ultimaLinha = _gridResumo.Rows.Count - 1;
                             // Row 0 is the grid header, so data rows run from 1 to Rows.Count - 1.
                             // Every row gets the same receipt id, receipt data and batch number.
-                            for (var index = 1; index <= num2; ++index)
+                            for (var index = 1; index <= ultimaLinha; ++index)
                             {
-                                num1 = Convert.ToInt32(_gridResumo.GetData(index, 0).ToString());
+                                numeroNota = Convert.ToInt32(_gridResumo.GetData(index, 0).ToString());
                                 serie = _gridResumo.GetData(index, 1).ToString();
                                 var connection1 = Classe.ConexaoBanco();
-                                var pComando1 =
+                                var comandoSql =
                                     "UPDATE coml_nota  SET nome_certificado_nfe = '" + textoSql(_nomeCertificadoEmpresa) +
                                     "',  lote_recibo_id_dpec = '" + textoSql(idRetorno) +
                                     "',  lote_recibo_data_dpec = '" + textoSql(pProtocoloRetorno) +
                                     "', nfe_autorizada = 'N', LOTE_NUMERO_dpec = " + _idLote + " WHERE empresa = " +
-                                    _empresa + " AND filial = " + _filial + " AND nota_fiscal = " + num1 +
+                                    _empresa + " AND filial = " + _filial + " AND nota_fiscal = " + numeroNota +
                                     " AND serie = '" + textoSql(serie) + "'";
                                 // A failed update returns at once. Earlier rows stay updated, and
                                 // later rows get no receipt data.
-                                if (!Classe.ExecutaDML(connection1, pComando1))
+                                if (!Classe.ExecutaDML(connection1, comandoSql))
                                 {
                                     MessageBox.Show(
                                         "Não foi possível realizar a gravação do Lote Nº " + _idLote +
-                                        " para a Nota Fiscal " + _gridResumo.GetData(index, 0) + ": " + pComando1,
+                                        " para a Nota Fiscal " + _gridResumo.GetData(index, 0) + ": " + comandoSql,
                                         "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Hand);
                                     return;
                                 }
@@ -456,7 +454,7 @@ namespace QuavoVex
                                         // change under one commit.
                                         oracleCommand1.CommandText =
                                             "UPDATE coml_nota  SET xml_dpec_assinado = :clb,  xml_dpec = xml_protocolo_nfe WHERE empresa = " +
-                                            _empresa + " AND filial =  " + _filial + " AND nota_fiscal = " + num1 +
+                                            _empresa + " AND filial =  " + _filial + " AND nota_fiscal = " + numeroNota +
                                             " And serie = :serie";
                                         oracleCommand1.Parameters.Add(new OracleParameter("clb", OracleType.Clob)).Value =
                                             oracleLob;
@@ -487,7 +485,7 @@ namespace QuavoVex
                                         MessageBox.Show(ex2.Message +
                                                         "Não foi possível efetuar a atualização da nota fiscal na base de dados.",
                                             "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
-                                        _formErroNF.dadosGradeResumo(num1, serie, str3, pCaminhoRetorno, string.Empty);
+                                        _formErroNF.dadosGradeResumo(numeroNota, serie, mensagem, pCaminhoRetorno, string.Empty);
                                         _formErroNF.ShowDialog();
                                     }
                                 }
@@ -496,7 +494,7 @@ namespace QuavoVex
                                     MessageBox.Show(ex3.Message +
                                                     "Não foi possível efetuar a atualização da nota fiscal na base de dados.",
                                         "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
-                                    _formErroNF.dadosGradeResumo(num1, serie, "Carta Correção NFe: Não foi possível efetuar a atualização da nota fiscal na base de dados.", ex3.Message, string.Empty);
+                                    _formErroNF.dadosGradeResumo(numeroNota, serie, "Carta Correção NFe: Não foi possível efetuar a atualização da nota fiscal na base de dados.", ex3.Message, string.Empty);
                                     _formErroNF.ShowDialog();
                                 }
                             }
@@ -506,11 +504,11 @@ namespace QuavoVex
                             MessageBox.Show(
                                 "Não foi possível enviar o Lote de Notas Fiscais." + "\nVerifique as observações listadas e tente novamente.",
                                 "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
-                            _formErroNF.dadosGradeResumo(num1, serie, str3, pCaminhoRetorno, string.Empty);
+                            _formErroNF.dadosGradeResumo(numeroNota, serie, mensagem, pCaminhoRetorno, string.Empty);
                             _formErroNF.ShowDialog();
                             return;
                         }
-                        if (!flag1)
+                        if (!notaComErro)
                             MessageBox.Show("Lote Validado com Sucesso.", "NFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                         else
                         {
