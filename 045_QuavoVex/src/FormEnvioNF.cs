@@ -39,17 +39,17 @@ namespace QuavoVex
             // so it must already hold digits.
             if (this.txtNFfinal.Text == "")
             {
-                int manifesto_final = (int)MessageBox.Show("Informe o número do Manifesto Final.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                MessageBox.Show("Informe o número do Manifesto Final.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                 this.txtNFfinal.Focus();
             }
             else if (Convert.ToInt32(this.txtNFfinal.Text) < Convert.ToInt32(this.txtNFinicial.Text))
             {
-                int manifesto_final = (int)MessageBox.Show("O número do Manifesto Final não pode ser menor que o número do Manifesto Inicial.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                MessageBox.Show("O número do Manifesto Final não pode ser menor que o número do Manifesto Inicial.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                 this.txtNFfinal.Focus();
             }
             else if (Convert.ToInt32(this.txtNFfinal.Text) > this._notaFinal)
             {
-                int manifesto_final = (int)MessageBox.Show("O intervalo informado excede o número de Manifestos permitidos por Lote.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                MessageBox.Show("O intervalo informado excede o número de Manifestos permitidos por Lote.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                 this.txtNFfinal.Focus();
             }
             else
@@ -74,7 +74,7 @@ namespace QuavoVex
                 string serie = string.Empty;
                 bool pb_autorizou = false;
                 int num_status = 0;
-                int i = 0;
+                int codigo_retorno = 0;
                 int manifesto = 0;
                 this._formErroNF = new FormErroNF(this);
                 this._formErroNF.paramentros(this._empresa, this._filial, Convert.ToInt32(this._usuarioAmbiente), this._sessaoAmbiente);
@@ -84,29 +84,29 @@ namespace QuavoVex
                 OracleCommand oracleCommand1 = this.Classe.ConexaoComando("pkgnfe.nfe_notas_intervalo_mdfe");
                 oracleCommand1.Connection = oracleConnection;
                 oracleCommand1.CommandType = CommandType.StoredProcedure;
-                oracleCommand1.Parameters.Add("p_empresa", OracleType.Number, 3).Value = (object)this._empresa;
-                oracleCommand1.Parameters.Add("p_filial", OracleType.Number, 3).Value = (object)this._filial;
-                oracleCommand1.Parameters.Add("p_manifesto_inicial", OracleType.Number, 8).Value = (object)Convert.ToInt32(this.txtNFinicial.Text);
-                oracleCommand1.Parameters.Add("p_manifesto_final", OracleType.Number, 8).Value = (object)Convert.ToInt32(this.txtNFfinal.Text);
-                oracleCommand1.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = (object)this._numeroSerie;
+                oracleCommand1.Parameters.Add("p_empresa", OracleType.Number, 3).Value = this._empresa;
+                oracleCommand1.Parameters.Add("p_filial", OracleType.Number, 3).Value = this._filial;
+                oracleCommand1.Parameters.Add("p_manifesto_inicial", OracleType.Number, 8).Value = Convert.ToInt32(this.txtNFinicial.Text);
+                oracleCommand1.Parameters.Add("p_manifesto_final", OracleType.Number, 8).Value = Convert.ToInt32(this.txtNFfinal.Text);
+                oracleCommand1.Parameters.Add("p_serie", OracleType.VarChar, 3).Value = this._numeroSerie;
                 // Lote is sent as 0. The procedure selects by the manifest range and series only.
-                oracleCommand1.Parameters.Add("p_lote", OracleType.Number, 10).Value = (object)0;
+                oracleCommand1.Parameters.Add("p_lote", OracleType.Number, 10).Value = 0;
                 oracleCommand1.Parameters.Add("cur_mdfe_intervalo", OracleType.Cursor).Direction = ParameterDirection.Output;
                 try
                 {
                     Cursor.Current = Cursors.WaitCursor;
                     oracleConnection.Open();
-                    OracleDataReader oracleDataReader = this.Classe.DBReader();
+                    this.Classe.DBReader();
                     OracleDataReader reader = oracleCommand1.ExecuteReader();
                     while (reader.Read())
                     {
                         // The number and series are read twice, as int for the grid and as string
-                        // (Str1/Str2) for the update parameters. Both forms must come from the
-                        // same row.
+                        // (numero_manifesto/serie_manifesto) for the update parameters. Both forms
+                        // must come from the same row.
                         manifesto = Convert.ToInt32(Convert.ToString(reader["manifesto"]));
                         serie = Convert.ToString(reader["serie"]);
-                        string Str1 = Convert.ToString(reader["manifesto"]);
-                        string Str2 = Convert.ToString(reader["serie"]);
+                        string numero_manifesto = Convert.ToString(reader["manifesto"]);
+                        string serie_manifesto = Convert.ToString(reader["serie"]);
                         nome_arquivo_xml = string.Empty;
                         // enviaLote returns the name of the XML file for this manifest. That name
                         // is later passed to EnviaMDFeSincrono through cstat.
@@ -121,12 +121,12 @@ namespace QuavoVex
                         {
                             pb_autorizou = true;
                             // cstat carries the file name into the send call, not a status code.
-                            // The real status comes back in i.
+                            // The real status comes back in codigo_retorno.
                             cstat = nome_arquivo_xml;
                             // The grid row is tab separated: manifest, series, issue date, access
                             // key, an empty check column and "N". Column 4 then gets an unchecked
                             // box.
-                            this._gridResumo.AddItem(Convert.ToString(manifesto) + "\t" + serie + "\t" + Convert.ToString((object)reader["emissao"]) + "\t" + this._chaveNFE + "\t\tN");
+                            this._gridResumo.AddItem(Convert.ToString(manifesto) + "\t" + serie + "\t" + Convert.ToString(reader["emissao"]) + "\t" + this._chaveNFE + "\t\tN");
                             this._gridResumo.SetCellCheck(this._gridResumo.Rows.Count - 1, 4, CheckEnum.Unchecked);
                             if (pb_autorizou)
                             {
@@ -138,18 +138,18 @@ namespace QuavoVex
                                 pb_autorizou = false;
                                 if (this._nomeCertificadoEmpresa == string.Empty)
                                 {
-                                    int num1 = (int)MessageBox.Show("Não foi possível realizar o envio do Lote por falta de um Certificado válido!", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                                    MessageBox.Show("Não foi possível realizar o envio do Lote por falta de um Certificado válido!", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                                     return;
                                 }
                                 // num_status marks how far the save has gone. It is placed in
                                 // front of the error text, so a message like "7____..." shows the
                                 // step that failed.
                                 num_status = 1;
-                                retorno_mdfe = this.mUtil.EnviaMDFeSincrono(this._siglaWS, cstat, this._nomeCertificadoEmpresa, "3.00", out string _, out xmotivo, out i, out mensagem, out protocolo, out numero_protocolo, out data_protocolo, out string _, this._proxy, this._usuario, this._senha, this._licenca_bibl_mdfe);
+                                retorno_mdfe = this.mUtil.EnviaMDFeSincrono(this._siglaWS, cstat, this._nomeCertificadoEmpresa, "3.00", out string _, out xmotivo, out codigo_retorno, out mensagem, out protocolo, out numero_protocolo, out data_protocolo, out string _, this._proxy, this._usuario, this._senha, this._licenca_bibl_mdfe);
                                 // Only status 100 leads to the protocol, XML and barcode being
                                 // stored. Every other value goes to the error form with mensagem
                                 // and xmotivo.
-                                if (i == 100)
+                                if (codigo_retorno == 100)
                                 {
                                     // The protocol update uses its own connection, because the
                                     // outer connection still has the open batch reader.
@@ -163,20 +163,20 @@ namespace QuavoVex
                                         // Protocol data, manifest and series are bound, so the row
                                         // is chosen by the company, branch, manifest and series
                                         // keys.
-                                        oracleCommand1.CommandText = "UPDATE coml_mdfe " + " SET protocolo = :p_protocolo," + " numero_protocolo = :p_numero_protocolo," + " data_protocolo = :p_data_protocolo," + " mdfe_autorizada = 'S' " + " WHERE empresa = " + (object)this._empresa + " AND filial =  " + (object)this._filial + " and manifesto = :p_manifesto" + " and serie = :p_serie";
+                                        oracleCommand1.CommandText = "UPDATE coml_mdfe " + " SET protocolo = :p_protocolo," + " numero_protocolo = :p_numero_protocolo," + " data_protocolo = :p_data_protocolo," + " mdfe_autorizada = 'S' " + " WHERE empresa = " + this._empresa + " AND filial =  " + this._filial + " and manifesto = :p_manifesto" + " and serie = :p_serie";
                                         // A null protocol field is bound as DBNull. This clears
                                         // the column instead of failing the bind.
                                         oracleCommand1.Parameters.AddWithValue(":p_protocolo", (object)protocolo ?? DBNull.Value);
                                         oracleCommand1.Parameters.AddWithValue(":p_numero_protocolo", (object)numero_protocolo ?? DBNull.Value);
                                         oracleCommand1.Parameters.AddWithValue(":p_data_protocolo", (object)data_protocolo ?? DBNull.Value);
-                                        oracleCommand1.Parameters.AddWithValue(":p_manifesto", (object)Str1);
-                                        oracleCommand1.Parameters.AddWithValue(":p_serie", (object)Str2);
+                                        oracleCommand1.Parameters.AddWithValue(":p_manifesto", numero_manifesto);
+                                        oracleCommand1.Parameters.AddWithValue(":p_serie", serie_manifesto);
                                         oracleCommand1.ExecuteNonQuery();
                                         oracleCommand1.Parameters.Clear();
                                     }
                                     catch (Exception ex)
                                     {
-                                        int num1 = (int)MessageBox.Show("Erro ao gravar retorno Manifesto!");
+                                        MessageBox.Show("Erro ao gravar retorno Manifesto!");
                                     }
                                     finally
                                     {
@@ -208,7 +208,7 @@ namespace QuavoVex
                                             // client then writes into it.
                                             oracleCommand2.CommandText = "declare xx clob; begin dbms_lob.createtemporary(xx, false, 0); :tempclob := xx;   end;";
                                             oracleCommand2.Parameters.Add(new OracleParameter("tempclob", OracleType.Clob)).Direction = ParameterDirection.Output;
-                                            int num1 = (int)oracleCommand2.ExecuteNonQuery();
+                                            oracleCommand2.ExecuteNonQuery();
                                             // OracleLob writes to a CLOB as UTF-16 bytes, so the
                                             // text is encoded as Unicode and the byte count is
                                             // always even. For example, "<a/>" is 4 characters and
@@ -226,17 +226,17 @@ namespace QuavoVex
                                             num_status = 7;
                                             oracleCommand2.Parameters.Clear();
                                             oracleCommand2.CommandType = CommandType.Text;
-                                            oracleCommand2.CommandText = "UPDATE coml_mdfe " + " SET xml_procmdfe = :clb " + " WHERE empresa = " + (object)this._empresa + " AND filial =  " + (object)this._filial + " AND manifesto = :p_manifesto" + " And serie = :p_serie";
+                                            oracleCommand2.CommandText = "UPDATE coml_mdfe " + " SET xml_procmdfe = :clb " + " WHERE empresa = " + this._empresa + " AND filial =  " + this._filial + " AND manifesto = :p_manifesto" + " And serie = :p_serie";
                                             num_status = 8;
                                             // The filled CLOB is bound as the new value of
                                             // xml_procmdfe. The commit after the update makes it
                                             // permanent.
-                                            oracleCommand2.Parameters.Add(new OracleParameter("clb", OracleType.Clob)).Value = (object)oracleLob2;
-                                            oracleCommand2.Parameters.AddWithValue(":p_manifesto", (object)Str1);
-                                            oracleCommand2.Parameters.AddWithValue(":p_serie", (object)Str2);
+                                            oracleCommand2.Parameters.Add(new OracleParameter("clb", OracleType.Clob)).Value = oracleLob2;
+                                            oracleCommand2.Parameters.AddWithValue(":p_manifesto", numero_manifesto);
+                                            oracleCommand2.Parameters.AddWithValue(":p_serie", serie_manifesto);
                                             try
                                             {
-                                                int num2 = (int)oracleCommand2.ExecuteNonQuery();
+                                                oracleCommand2.ExecuteNonQuery();
                                                 oracleTransaction.Commit();
                                             }
                                             catch (OracleException ex)
@@ -245,7 +245,7 @@ namespace QuavoVex
                                                 // The outer catch (Exception), not the
                                                 // OracleException handler, reports it with the
                                                 // current num_status.
-                                                throw new Exception("Erro na atualização do procxml no Mdfe ", (Exception)ex);
+                                                throw new Exception("Erro na atualização do procxml no Mdfe ", ex);
                                             }
                                             finally
                                             {
@@ -258,7 +258,7 @@ namespace QuavoVex
                                             num_status = 9;
                                             // The access key is read from the current batch row.
                                             // The reader is still on that row.
-                                            string str3 = Convert.ToString(reader["chave_mdfe"]);
+                                            string chave_mdfe = Convert.ToString(reader["chave_mdfe"]);
                                             try
                                             {
                                                 oracleConnection1.Open();
@@ -273,24 +273,24 @@ namespace QuavoVex
                                                 // writing.
                                                 oracleCommand2.CommandText = "declare xx clob; yy blob; begin   dbms_lob.createtemporary(yy, false, 0); :tempblob := yy; end;";
                                                 oracleCommand2.Parameters.Add(new OracleParameter("tempblob", OracleType.Blob)).Direction = ParameterDirection.Output;
-                                                int num3 = (int)oracleCommand2.ExecuteNonQuery();
+                                                oracleCommand2.ExecuteNonQuery();
                                             }
                                             catch (OracleException ex)
                                             {
-                                                throw new Exception("Erro na atualização da chave no Mdfe ", (Exception)ex);
+                                                throw new Exception("Erro na atualização da chave no Mdfe ", ex);
                                             }
                                             num_status = 10;
                                             try
                                             {
-                                                OracleLob oracleLob1 = (OracleLob)null;
+                                                OracleLob oracleLob1 = null;
                                                 MemoryStream memoryStream = new MemoryStream();
                                                 // The barcode control encodes the access key. Its
                                                 // JPEG is also shown in ImgBarra, and the bytes
                                                 // saved from that image are what go into
                                                 // codigo_barras_mdfe.
-                                                this.codBarraLote.Text = str3;
+                                                this.codBarraLote.Text = chave_mdfe;
                                                 this.ImgBarra.Image = this.codBarraLote.GetImage(ImageFormat.Jpeg);
-                                                this.ImgBarra.Image.Save((Stream)memoryStream, ImageFormat.Jpeg);
+                                                this.ImgBarra.Image.Save(memoryStream, ImageFormat.Jpeg);
                                                 byte[] buffer = memoryStream.ToArray();
                                                 // The BLOB is taken from parameter 0 before the
                                                 // parameters are cleared for the UPDATE.
@@ -301,18 +301,18 @@ namespace QuavoVex
                                                 num_status = 11;
                                                 oracleCommand2.Parameters.Clear();
                                                 oracleCommand2.CommandType = CommandType.Text;
-                                                oracleCommand2.CommandText = "UPDATE coml_mdfe " + " SET codigo_barras_mdfe = :blb " + " WHERE empresa = " + (object)this._empresa + " AND filial =  " + (object)this._filial + " AND manifesto = :p_manifesto" + " And serie = :p_serie";
-                                                oracleCommand2.Parameters.Add(new OracleParameter("blb", OracleType.Blob)).Value = (object)oracleLob1;
-                                                oracleCommand2.Parameters.AddWithValue(":p_manifesto", (object)Str1);
-                                                oracleCommand2.Parameters.AddWithValue(":p_serie", (object)Str2);
+                                                oracleCommand2.CommandText = "UPDATE coml_mdfe " + " SET codigo_barras_mdfe = :blb " + " WHERE empresa = " + this._empresa + " AND filial =  " + this._filial + " AND manifesto = :p_manifesto" + " And serie = :p_serie";
+                                                oracleCommand2.Parameters.Add(new OracleParameter("blb", OracleType.Blob)).Value = oracleLob1;
+                                                oracleCommand2.Parameters.AddWithValue(":p_manifesto", numero_manifesto);
+                                                oracleCommand2.Parameters.AddWithValue(":p_serie", serie_manifesto);
                                                 try
                                                 {
-                                                    int num2 = (int)oracleCommand2.ExecuteNonQuery();
+                                                    oracleCommand2.ExecuteNonQuery();
                                                     oracleTransaction.Commit();
                                                 }
                                                 catch (OracleException ex)
                                                 {
-                                                    throw new Exception("Erro na atualização da chave Mdfe ", (Exception)ex);
+                                                    throw new Exception("Erro na atualização da chave Mdfe ", ex);
                                                 }
                                                 finally
                                                 {
@@ -331,28 +331,28 @@ namespace QuavoVex
                                             // Shows the step number and the Oracle message, then
                                             // lists the manifest with the send messages in the
                                             // error form.
-                                            int num1 = (int)MessageBox.Show(num_status.ToString() + "____" + ex.Message + "Não foi possível efetuar a atualização do manifesto na base de dados.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
-                                            this._formErroNF.dadosGradeResumo(Convert.ToInt32(Str1), Str2, mensagem, xmotivo, string.Empty);
-                                            int num2 = (int)this._formErroNF.ShowDialog();
+                                            MessageBox.Show(num_status.ToString() + "____" + ex.Message + "Não foi possível efetuar a atualização do manifesto na base de dados.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                                            this._formErroNF.dadosGradeResumo(Convert.ToInt32(numero_manifesto), serie_manifesto, mensagem, xmotivo, string.Empty);
+                                            this._formErroNF.ShowDialog();
                                         }
                                     }
                                     catch (Exception ex)
                                     {
                                         // Catches the wrapped exceptions from the LOB steps. The
                                         // step number goes into the error grid text.
-                                        int num1 = (int)MessageBox.Show(num_status.ToString() + "____" + ex.Message + "Não foi possível efetuar a atualização do manifesto na base de dados.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
-                                        this._formErroNF.dadosGradeResumo(Convert.ToInt32(Str1), Str2, num_status.ToString() + "____Não foi possível efetuar a atualização do manifesto na base de dados.", ex.Message, string.Empty);
-                                        int num2 = (int)this._formErroNF.ShowDialog();
+                                        MessageBox.Show(num_status.ToString() + "____" + ex.Message + "Não foi possível efetuar a atualização do manifesto na base de dados.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                                        this._formErroNF.dadosGradeResumo(Convert.ToInt32(numero_manifesto), serie_manifesto, num_status.ToString() + "____Não foi possível efetuar a atualização do manifesto na base de dados.", ex.Message, string.Empty);
+                                        this._formErroNF.ShowDialog();
                                     }
                                     // This message is shown after the save attempts, whatever
                                     // their outcome.
-                                    int num = (int)MessageBox.Show("MDFE: " + Str1 + " validado com sucesso!", "Consulta lotes MDFe", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                                    MessageBox.Show("MDFE: " + numero_manifesto + " validado com sucesso!", "Consulta lotes MDFe", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                                 }
                                 else
                                 {
-                                    int num1 = (int)MessageBox.Show("Erro ao validar manifesto.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
-                                    this._formErroNF.dadosGradeResumo(Convert.ToInt32(Str1), Str2, mensagem, xmotivo, string.Empty);
-                                    int num2 = (int)this._formErroNF.ShowDialog();
+                                    MessageBox.Show("Erro ao validar manifesto.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                                    this._formErroNF.dadosGradeResumo(Convert.ToInt32(numero_manifesto), serie_manifesto, mensagem, xmotivo, string.Empty);
+                                    this._formErroNF.ShowDialog();
                                 }
                             }
                         }
@@ -366,7 +366,7 @@ namespace QuavoVex
                     oracleCommand1.Dispose();
                     oracleConnection.Close();
                     oracleConnection.Dispose();
-                    int num1 = (int)MessageBox.Show(ex.Message + "\nNão foi possível buscar Lote de Manifestos.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                    MessageBox.Show(ex.Message + "\nNão foi possível buscar Lote de Manifestos.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Hand);
                     return;
                 }
                 finally
@@ -392,22 +392,22 @@ namespace QuavoVex
             this._formErroNF = new FormErroNF(this);
             this._formErroNF.paramentros(this._empresa, this._filial, Convert.ToInt32(this._usuarioAmbiente), this._sessaoAmbiente);
             this._formErroNF.montaGradeResumo();
-            int num1 = 0;
-            string str1 = "";
+            int codigo_retorno = 0;
+            string recibo = "";
             string retorno_mdfe = "";
-            string str2 = "";
+            string chave_mdfe = "";
             string mensagem = "";
             string cstat;
             string xmotivo;
             string protocolo;
             string numero_protocolo;
             string data_protocolo;
-            string str3 = "";
+            string xml_assinado = "";
             string manifesto;
             string serie;
             // Authorization 'N' and null are both treated as pending. A row with no receipt is
             // never queried here.
-            string cmdText = " select recibo, manifesto, xml_assinado, serie, chave_mdfe" + "  from coml_mdfe " + " WHERE empresa = " + (object)this._empresa + " AND filial =  " + (object)this._filial + " AND (mdfe_autorizada = 'N' or mdfe_autorizada is null) " + " and situacao = 0 " + " and recibo is not null";
+            string cmdText = " select recibo, manifesto, xml_assinado, serie, chave_mdfe" + "  from coml_mdfe " + " WHERE empresa = " + this._empresa + " AND filial =  " + this._filial + " AND (mdfe_autorizada = 'N' or mdfe_autorizada is null) " + " and situacao = 0 " + " and recibo is not null";
             OracleConnection oracleConnection = this.Classe.ConexaoBanco();
             OracleCommand oracleCommand1 = this.Classe.ConexaoComando(cmdText);
             oracleCommand1.Connection = oracleConnection;
@@ -415,20 +415,20 @@ namespace QuavoVex
             try
             {
                 oracleConnection.Open();
-                OracleDataReader oracleDataReader = this.Classe.DBReader();
+                this.Classe.DBReader();
                 OracleDataReader reader = oracleCommand1.ExecuteReader();
                 while (reader.Read())
                 {
-                    str1 = Convert.ToString(reader["recibo"]);
-                    str3 = Convert.ToString(reader["xml_assinado"]);
+                    recibo = Convert.ToString(reader["recibo"]);
+                    xml_assinado = Convert.ToString(reader["xml_assinado"]);
                     manifesto = Convert.ToString(reader["manifesto"]);
                     serie = Convert.ToString(reader["serie"]);
                     // Uses the certificate name already held in _nomeCertificadoEmpresa. This
                     // method does not resolve it.
-                    retorno_mdfe = this.mUtil.BuscaMDFe(this._siglaWS, this._tipoAmbiente, this._nomeCertificadoEmpresa, "3.00", str1, str3, out mensagem, out cstat, out num1, out xmotivo, out protocolo, out numero_protocolo, out data_protocolo, this._proxy, this._usuario, this._senha);
+                    retorno_mdfe = this.mUtil.BuscaMDFe(this._siglaWS, this._tipoAmbiente, this._nomeCertificadoEmpresa, "3.00", recibo, xml_assinado, out mensagem, out cstat, out codigo_retorno, out xmotivo, out protocolo, out numero_protocolo, out data_protocolo, this._proxy, this._usuario, this._senha);
                     // Only status 100 stores the protocol. Any other status lists xmotivo and
                     // cstat in the error form.
-                    if (num1 == 100)
+                    if (codigo_retorno == 100)
                     {
                         // A separate connection is used because the outer reader is still open on
                         // oracleConnection.
@@ -439,19 +439,19 @@ namespace QuavoVex
                         {
                             // The recibo is part of the key as well. A row whose receipt changed
                             // after it was read is not updated.
-                            oracleCommand1.CommandText = "UPDATE coml_mdfe " + " SET protocolo = :p_protocolo," + " numero_protocolo = :p_numero_protocolo," + " data_protocolo = :p_data_protocolo," + " mdfe_autorizada = 'S' " + " WHERE empresa = " + (object)this._empresa + " AND filial =  " + (object)this._filial + " AND recibo = :p_recibo" + "  and manifesto = :p_manifesto" + " and serie = :p_serie";
+                            oracleCommand1.CommandText = "UPDATE coml_mdfe " + " SET protocolo = :p_protocolo," + " numero_protocolo = :p_numero_protocolo," + " data_protocolo = :p_data_protocolo," + " mdfe_autorizada = 'S' " + " WHERE empresa = " + this._empresa + " AND filial =  " + this._filial + " AND recibo = :p_recibo" + "  and manifesto = :p_manifesto" + " and serie = :p_serie";
                             oracleCommand1.Parameters.AddWithValue(":p_protocolo", (object)protocolo ?? DBNull.Value);
                             oracleCommand1.Parameters.AddWithValue(":p_numero_protocolo", (object)numero_protocolo ?? DBNull.Value);
                             oracleCommand1.Parameters.AddWithValue(":p_data_protocolo", (object)data_protocolo ?? DBNull.Value);
-                            oracleCommand1.Parameters.AddWithValue(":p_recibo", (object)str1);
-                            oracleCommand1.Parameters.AddWithValue(":p_manifesto", (object)manifesto);
-                            oracleCommand1.Parameters.AddWithValue(":p_serie", (object)serie);
+                            oracleCommand1.Parameters.AddWithValue(":p_recibo", recibo);
+                            oracleCommand1.Parameters.AddWithValue(":p_manifesto", manifesto);
+                            oracleCommand1.Parameters.AddWithValue(":p_serie", serie);
                             oracleCommand1.ExecuteNonQuery();
                             oracleCommand1.Parameters.Clear();
                         }
                         catch (Exception ex)
                         {
-                            int num2 = (int)MessageBox.Show("Erro ao gravar retorno Manifesto!");
+                            MessageBox.Show("Erro ao gravar retorno Manifesto!");
                         }
                         finally
                         {
@@ -464,7 +464,7 @@ namespace QuavoVex
                             this.Classe.Sessao = this._sessaoAmbiente;
                             OracleConnection oracleConnection2 = this.Classe.ConexaoBanco();
                             OracleCommand oracleCommand2 = new OracleCommand();
-                            OracleLob oracleLob1 = (OracleLob)null;
+                            OracleLob oracleLob1 = null;
                             try
                             {
                                 oracleConnection2.Open();
@@ -475,7 +475,7 @@ namespace QuavoVex
                                 oracleCommand2.Transaction = oracleTransaction;
                                 oracleCommand2.CommandText = "declare xx clob; begin dbms_lob.createtemporary(xx, false, 0); :tempclob := xx;   end;";
                                 oracleCommand2.Parameters.Add(new OracleParameter("tempclob", OracleType.Clob)).Direction = ParameterDirection.Output;
-                                int num2 = (int)oracleCommand2.ExecuteNonQuery();
+                                oracleCommand2.ExecuteNonQuery();
                                 // This is UTF-16 for the same reason as in the batch send: the
                                 // CLOB write takes Unicode bytes.
                                 byte[] bytes = Encoding.Unicode.GetBytes(retorno_mdfe);
@@ -485,18 +485,18 @@ namespace QuavoVex
                                 oracleLob1.EndBatch();
                                 oracleCommand2.Parameters.Clear();
                                 oracleCommand2.CommandType = CommandType.Text;
-                                oracleCommand2.CommandText = "UPDATE coml_mdfe " + " SET xml_procmdfe = :clb " + " WHERE empresa = " + (object)this._empresa + " AND filial =  " + (object)this._filial + " AND manifesto = :p_manifesto" + " And serie = :p_serie";
-                                oracleCommand2.Parameters.Add(new OracleParameter("clb", OracleType.Clob)).Value = (object)oracleLob1;
-                                oracleCommand2.Parameters.AddWithValue(":p_manifesto", (object)manifesto);
-                                oracleCommand2.Parameters.AddWithValue(":p_serie", (object)serie);
+                                oracleCommand2.CommandText = "UPDATE coml_mdfe " + " SET xml_procmdfe = :clb " + " WHERE empresa = " + this._empresa + " AND filial =  " + this._filial + " AND manifesto = :p_manifesto" + " And serie = :p_serie";
+                                oracleCommand2.Parameters.Add(new OracleParameter("clb", OracleType.Clob)).Value = oracleLob1;
+                                oracleCommand2.Parameters.AddWithValue(":p_manifesto", manifesto);
+                                oracleCommand2.Parameters.AddWithValue(":p_serie", serie);
                                 try
                                 {
-                                    int num3 = (int)oracleCommand2.ExecuteNonQuery();
+                                    oracleCommand2.ExecuteNonQuery();
                                     oracleTransaction.Commit();
                                 }
                                 catch (OracleException ex)
                                 {
-                                    throw new Exception("Erro na atualização do procxml no Mdfe ", (Exception)ex);
+                                    throw new Exception("Erro na atualização do procxml no Mdfe ", ex);
                                 }
                                 finally
                                 {
@@ -506,7 +506,7 @@ namespace QuavoVex
                                 }
                                 // The key is read before the reader moves on, while the row is
                                 // still current.
-                                str2 = Convert.ToString(reader["chave_mdfe"]);
+                                chave_mdfe = Convert.ToString(reader["chave_mdfe"]);
                                 try
                                 {
                                     oracleConnection2.Open();
@@ -515,21 +515,21 @@ namespace QuavoVex
                                     oracleCommand2.Transaction = oracleTransaction;
                                     oracleCommand2.CommandText = "declare xx clob; yy blob; begin   dbms_lob.createtemporary(yy, false, 0); :tempblob := yy; end;";
                                     oracleCommand2.Parameters.Add(new OracleParameter("tempblob", OracleType.Blob)).Direction = ParameterDirection.Output;
-                                    int num3 = (int)oracleCommand2.ExecuteNonQuery();
+                                    oracleCommand2.ExecuteNonQuery();
                                 }
                                 catch (OracleException ex)
                                 {
-                                    throw new Exception("Erro na atualização da chave no Mdfe ", (Exception)ex);
+                                    throw new Exception("Erro na atualização da chave no Mdfe ", ex);
                                 }
-                                OracleLob oracleLob2 = (OracleLob)null;
+                                OracleLob oracleLob2 = null;
                                 try
                                 {
                                     // The barcode image of the access key is rendered as JPEG, and
                                     // those bytes fill the temporary BLOB.
                                     MemoryStream memoryStream = new MemoryStream();
-                                    this.codBarraLote.Text = str2;
+                                    this.codBarraLote.Text = chave_mdfe;
                                     this.ImgBarra.Image = this.codBarraLote.GetImage(ImageFormat.Jpeg);
-                                    this.ImgBarra.Image.Save((Stream)memoryStream, ImageFormat.Jpeg);
+                                    this.ImgBarra.Image.Save(memoryStream, ImageFormat.Jpeg);
                                     byte[] buffer = memoryStream.ToArray();
                                     oracleLob2 = (OracleLob)oracleCommand2.Parameters[0].Value;
                                     oracleLob2.BeginBatch(OracleLobOpenMode.ReadWrite);
@@ -538,22 +538,22 @@ namespace QuavoVex
                                 }
                                 catch (OracleException ex)
                                 {
-                                    throw new Exception("Erro na atualização da chave no Mdfe ", (Exception)ex);
+                                    throw new Exception("Erro na atualização da chave no Mdfe ", ex);
                                 }
                                 oracleCommand2.Parameters.Clear();
                                 oracleCommand2.CommandType = CommandType.Text;
-                                oracleCommand2.CommandText = "UPDATE coml_mdfe " + " SET codigo_barras_mdfe = :blb " + " WHERE empresa = " + (object)this._empresa + " AND filial =  " + (object)this._filial + " AND manifesto = :p_manifesto" + " And serie = :p_serie";
-                                oracleCommand2.Parameters.Add(new OracleParameter("blb", OracleType.Blob)).Value = (object)oracleLob2;
-                                oracleCommand2.Parameters.AddWithValue(":p_manifesto", (object)manifesto);
-                                oracleCommand2.Parameters.AddWithValue(":p_serie", (object)serie);
+                                oracleCommand2.CommandText = "UPDATE coml_mdfe " + " SET codigo_barras_mdfe = :blb " + " WHERE empresa = " + this._empresa + " AND filial =  " + this._filial + " AND manifesto = :p_manifesto" + " And serie = :p_serie";
+                                oracleCommand2.Parameters.Add(new OracleParameter("blb", OracleType.Blob)).Value = oracleLob2;
+                                oracleCommand2.Parameters.AddWithValue(":p_manifesto", manifesto);
+                                oracleCommand2.Parameters.AddWithValue(":p_serie", serie);
                                 try
                                 {
-                                    int num3 = (int)oracleCommand2.ExecuteNonQuery();
+                                    oracleCommand2.ExecuteNonQuery();
                                     oracleTransaction.Commit();
                                 }
                                 catch (OracleException ex)
                                 {
-                                    throw new Exception("Erro na atualização da chave Mdfe ", (Exception)ex);
+                                    throw new Exception("Erro na atualização da chave Mdfe ", ex);
                                 }
                                 finally
                                 {
@@ -564,35 +564,35 @@ namespace QuavoVex
                             }
                             catch (OracleException ex)
                             {
-                                int num2 = (int)MessageBox.Show(ex.Message + "Não foi possível efetuar a atualização do manifesto na base de dados.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                                MessageBox.Show(ex.Message + "Não foi possível efetuar a atualização do manifesto na base de dados.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
 
                                 this._formErroNF.dadosGradeResumo(Convert.ToInt32(manifesto), serie, xmotivo, cstat, string.Empty);
-                                int num3 = (int)this._formErroNF.ShowDialog();
+                                this._formErroNF.ShowDialog();
 
                             }
                         }
                         catch (Exception ex)
                         {
-                            int num2 = (int)MessageBox.Show(ex.Message + "Não foi possível efetuar a atualização do manifesto na base de dados.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                            MessageBox.Show(ex.Message + "Não foi possível efetuar a atualização do manifesto na base de dados.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                             // The error grid text here says "Carta Correção NFe", though this path
                             // stores a manifest.
                             this._formErroNF.dadosGradeResumo(Convert.ToInt32(manifesto), serie, "Carta Correção NFe: Não foi possível efetuar a atualização do manifesto na base de dados.", ex.Message, string.Empty);
-                            int num3 = (int)this._formErroNF.ShowDialog();
+                            this._formErroNF.ShowDialog();
 
                         }
-                        int num = (int)MessageBox.Show("MDFE: " + manifesto + " validado com sucesso!", "Consulta lotes MDFe", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                        MessageBox.Show("MDFE: " + manifesto + " validado com sucesso!", "Consulta lotes MDFe", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                     }
                     else
                     {
-                        int num2 = (int)MessageBox.Show("Erro ao validar manifesto.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                        MessageBox.Show("Erro ao validar manifesto.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                         this._formErroNF.dadosGradeResumo(Convert.ToInt32(manifesto), serie, xmotivo, cstat, string.Empty);
-                        int num3 = (int)this._formErroNF.ShowDialog();
+                        this._formErroNF.ShowDialog();
                     }
                 }
             }
             catch (Exception ex)
             {
-                int num2 = (int)MessageBox.Show("Erro: " + (object)ex);
+                MessageBox.Show("Erro: " + ex);
                 oracleCommand1.Dispose();
                 oracleConnection.Dispose();
                 oracleConnection.Close();
@@ -624,7 +624,7 @@ namespace QuavoVex
         private void btGerarXMLCancelamento_Click(object sender, EventArgs e)
         {
             FormGerarXMLcancelamento gerarXmLcancelamento = new FormGerarXMLcancelamento(this);
-            int num = (int)gerarXmLcancelamento.ShowDialog();
+            gerarXmLcancelamento.ShowDialog();
             int numero_nota = 0;
             string serie = string.Empty;
             try
@@ -638,7 +638,7 @@ namespace QuavoVex
             }
             catch (Exception ex)
             {
-                int num1 = (int)MessageBox.Show("Não foi possível Gerar o Arquivo XML de Cancelamento.\n\n" + ex.Message, "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                MessageBox.Show("Não foi possível Gerar o Arquivo XML de Cancelamento.\n\n" + ex.Message, "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Hand);
             }
             finally
             {
@@ -654,10 +654,10 @@ namespace QuavoVex
                 // A row is found only for an authorized invoice with situacao 1. Any other invoice
                 // gets the "not cancelled" message.
                 oracleCommand.CommandText = "SELECT xml_cancelamento " + "FROM coml_nota " + "WHERE empresa = :p_empresa " + "AND filial = :p_filial " + "AND nfe_autorizada = 'S' " + "AND situacao = 1 " + "AND nota_fiscal = :p_nota_fiscal " + "AND serie = :p_serie";
-                oracleCommand.Parameters.AddWithValue(":p_empresa", (object)this._empresa);
-                oracleCommand.Parameters.AddWithValue(":p_filial", (object)this._filial);
-                oracleCommand.Parameters.AddWithValue(":p_nota_fiscal", (object)numero_nota);
-                oracleCommand.Parameters.AddWithValue(":p_serie", (object)serie);
+                oracleCommand.Parameters.AddWithValue(":p_empresa", this._empresa);
+                oracleCommand.Parameters.AddWithValue(":p_filial", this._filial);
+                oracleCommand.Parameters.AddWithValue(":p_nota_fiscal", numero_nota);
+                oracleCommand.Parameters.AddWithValue(":p_serie", serie);
                 oracleConnection.Open();
                 OracleDataReader oracleDataReader = oracleCommand.ExecuteReader();
                 if (oracleDataReader.Read())
@@ -667,26 +667,26 @@ namespace QuavoVex
                     if (!Directory.Exists(this._pastaNFE + "XML de Cancelamento"))
                         Directory.CreateDirectory(this._pastaNFE + "XML de Cancelamento");
                     // For example, invoice 123 with series "1" gives Canc_123_1.xml.
-                    string path = this._pastaNFE + "XML de Cancelamento" + "\\Canc_" + (object)numero_nota + "_" + serie + ".xml";
+                    string path = this._pastaNFE + "XML de Cancelamento" + "\\Canc_" + numero_nota + "_" + serie + ".xml";
                     // FileMode.Create replaces a file that already exists for the same invoice and
                     // series.
                     FileStream fileStream = new FileStream(path, FileMode.Create);
                     // The text is written as UTF-8, whatever encoding the stored XML declares.
-                    StreamWriter streamWriter = new StreamWriter((Stream)fileStream, Encoding.UTF8);
+                    StreamWriter streamWriter = new StreamWriter(fileStream, Encoding.UTF8);
                     streamWriter.Write(oracleDataReader[0].ToString());
                     streamWriter.Flush();
                     streamWriter.Close();
                     fileStream.Close();
-                    int num1 = (int)MessageBox.Show("Arquivo XML de Cancelamento gerado com Sucesso em:\n\n" + this._pastaNFE + "XML de Cancelamento" + ".", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                    MessageBox.Show("Arquivo XML de Cancelamento gerado com Sucesso em:\n\n" + this._pastaNFE + "XML de Cancelamento" + ".", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                 }
                 else
                 {
-                    int num1 = (int)MessageBox.Show("A Nota Fiscal informada não se encontra na relação de Notas Fiscais Canceladas.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+                    MessageBox.Show("A Nota Fiscal informada não se encontra na relação de Notas Fiscais Canceladas.", "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
                 }
             }
             catch (Exception ex)
             {
-                int num1 = (int)MessageBox.Show("Não foi possível Gerar o Arquivo XML de Cancelamento.\n\n" + ex.Message, "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                MessageBox.Show("Não foi possível Gerar o Arquivo XML de Cancelamento.\n\n" + ex.Message, "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Hand);
             }
             finally
             {
@@ -708,7 +708,7 @@ namespace QuavoVex
             }
             catch (Exception ex)
             {
-                int num = (int)MessageBox.Show("Não foi possível fechar a Grade de Resumo de E-mails.\n\n" + ex.Message, "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                MessageBox.Show("Não foi possível fechar a Grade de Resumo de E-mails.\n\n" + ex.Message, "MDFe Belvebex", MessageBoxButtons.OK, MessageBoxIcon.Hand);
             }
         }
     }
