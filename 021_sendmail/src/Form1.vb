@@ -115,9 +115,9 @@ Erro:
 
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
-        ' Holds six arguments, indices 0 to 5; a seventh argument raises an index error. Missing
+        ' Holds at least six arguments, indices 0 to 5, and grows to fit any extra ones. Missing
         ' arguments stay Nothing and leave their box empty.
-        Dim str(5) As String
+        Dim str(Math.Max(5, My.Application.CommandLineArgs.Count - 1)) As String
         Dim index = 0
 
         For Each i As String In My.Application.CommandLineArgs
