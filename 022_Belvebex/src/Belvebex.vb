@@ -765,13 +765,13 @@ Public Class Belvebex
 
     Sub DeletaMsgChat(ByVal UsuarioEnvio As String, ByVal UsuarioReceb As String, ByVal DataHora As DateTime)
 
-        ' Rows are matched to the second. The date text comes from DateTime.ToString under the
-        ' machine culture and is parsed as DD/MM/YYYY HH24:MI:SS, so the two must agree. The
+        ' Rows are matched to the second. The date text is written as dd/MM/yyyy HH:mm:ss in the
+        ' invariant culture to agree with the DD/MM/YYYY HH24:MI:SS pattern. The
         ' result of DBdml is not checked here.
         BelvebexConecta.Default.strSQL = "delete from sist_chat " & _
                                 " where  usuario_envio = '" & Replace(UsuarioEnvio, "'", "''") & "'" & _
                                 " and usuario_receb = '" & Replace(UsuarioReceb, "'", "''") & "'" & _
-                                " and data_hora_envio = to_date('" & DataHora.ToString & "', 'DD/MM/YYYY HH24:MI:SS')"
+                                " and data_hora_envio = to_date('" & DataHora.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', 'DD/MM/YYYY HH24:MI:SS')"
 
         Classe.DBdml(BelvebexConecta.Default.strSQL)
 
