@@ -176,7 +176,7 @@ Public Class FormPedidoLote
                 Bloqueio1 = TituloDr("pendente_liberacao").ToString
                 LibCredito = TituloDr("liberado").ToString
 
-                ' Every item row carries the same order header, so the first row decides. Exit Sub
+                ' Every item row carries the same order header, so the first row decides. Exit While
                 ' leaves any rows already added in the grid.
                 If CodigoSituacao = "1" Or CodigoSituacao = "3" Or CodigoSituacao = "7" Then
                     Dim SituacaoDt As String = ""
@@ -192,7 +192,7 @@ Public Class FormPedidoLote
                     Audio.Play()
                     tbCB.Text = String.Empty
                     MessageBox.Show("Situação do pedido: " & SituacaoDt & Chr(10) & "Não permite separar lotes!", "Pedido", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    Exit Sub
+                    Exit While
                 End If
 
                 ' All credit checks run again for each item row. Any single check that finds a
@@ -378,7 +378,7 @@ Public Class FormPedidoLote
                     Audio.Play()
                     tbCB.Text = String.Empty
                     MessageBox.Show("Precisa ser liberado o crédito para o pedido!", "Pedido", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    Exit Sub
+                    Exit While
                 End If
 
                 ' The leading tab leaves column 0 empty for the delete image. Columns 1 to 5 get
@@ -589,10 +589,10 @@ Public Class FormPedidoLote
                                 cmdCliente2.Parameters.AddWithValue("empresa", My.Settings.CodigoEmpresa.ToString)
                                 cmdCliente2.Parameters.AddWithValue("filial", _filial)
                                 cmdCliente2.Parameters.AddWithValue("produto", Produto)
-                                ' The insert uses tbPedido.Text, while the grid was loaded with
-                                ' pedido. The two match only when tbPedido is not empty.
+                                ' The insert uses pedido, the same order number the grid was
+                                ' loaded with.
                                 cmdCliente2.Parameters.AddWithValue("lote", CB.Substring(18, 5))
-                                cmdCliente2.Parameters.AddWithValue("pedido", tbPedido.Text)
+                                cmdCliente2.Parameters.AddWithValue("pedido", pedido)
                                 ' to_date without a format mask parses with the session's
                                 ' NLS_DATE_FORMAT (DD/MM/RRRR), so the text is "dd/mm/yy".
                                 cmdCliente2.Parameters.AddWithValue("data_fabricacao", dtDia & "/" & dtMes & "/" & dtAno)
@@ -657,6 +657,7 @@ Public Class FormPedidoLote
     Private Sub button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim achou As String = "N"
+        Dim apagou As Boolean = False
         For cont = 1 To Me.fg.Rows.Count - 1
             Try
                 If (Me.fg.Item(cont, 6)).ToString = "X" Then
@@ -675,7 +676,7 @@ Public Class FormPedidoLote
                             cmdCliente2.CommandType = CommandType.Text
                             cmdCliente2.Parameters.AddWithValue("empresa", My.Settings.CodigoEmpresa.ToString)
                             cmdCliente2.Parameters.AddWithValue("filial", _filial)
-                            cmdCliente2.Parameters.AddWithValue("pedido", tbPedido.Text)
+                            cmdCliente2.Parameters.AddWithValue("pedido", pedido)
                             cmdCliente2.Parameters.AddWithValue("produto", Produto)
 
                             ConCliente2.Open()
@@ -695,13 +696,7 @@ Public Class FormPedidoLote
                         ConCliente2.Dispose()
                         ConCliente2.Close()
 
-                        Dim i As Integer
-                        i = Me.fg.Rows.Count - 1
-                        For cont1 = i To 1 Step -1
-                            Me.fg.RemoveItem(cont1)
-                        Next
-                        AlimentaComboConsultaPedido()
-                        tbCB.Focus()
+                        apagou = True
 
                     End If
 
@@ -709,6 +704,15 @@ Public Class FormPedidoLote
             Catch
             End Try
         Next
+        If apagou Then
+            Dim i As Integer
+            i = Me.fg.Rows.Count - 1
+            For cont1 = i To 1 Step -1
+                Me.fg.RemoveItem(cont1)
+            Next
+            AlimentaComboConsultaPedido()
+            tbCB.Focus()
+        End If
         If achou = "N" Then
             ' The whole-order delete needs the order number typed or scanned into tbPedido.
             If tbPedido.Text.Length > 0 Then
@@ -793,7 +797,13 @@ Public Class FormPedidoLote
                     Else
                         Me.fg.Item(Me.fg.Row, 6) = "O"
 
-                        Me.fg.Rows(Me.fg.Row).Style = Me.fg.Styles("EstiloNormal")
+                        If Convert.ToDouble((Me.fg.Item(Me.fg.Row, 1)).ToString) = 0 Then
+                            Me.fg.Rows(Me.fg.Row).Style = Me.fg.Styles("EstiloVermelho")
+                        ElseIf Convert.ToDouble((Me.fg.Item(Me.fg.Row, 1)).ToString) = Convert.ToDouble((Me.fg.Item(Me.fg.Row, 2)).ToString) Then
+                            Me.fg.Rows(Me.fg.Row).Style = Me.fg.Styles("EstiloVerde")
+                        Else
+                            Me.fg.Rows(Me.fg.Row).Style = Me.fg.Styles("EstiloAmarelo")
+                        End If
                     End If
 
 
