@@ -15,7 +15,7 @@ Module retorno
             pedido = r.Item("idpedido").ToString
             empresa = r.Item("idempresa").ToString
 
-            Dim rep As String
+            Dim rep As String = Nothing
             Dim r_verificacao As Boolean
             sql_oracle = "Select * from coml_pedido_online where pedido = " & pedido & " and empresa = " & empresa
             r_verificacao = ora_getDataReader(sql_oracle).HasRows
@@ -189,6 +189,7 @@ Module retorno
             pedido = r1.Item("idpedido").ToString
             empresa = r1.Item("idempresa").ToString
             produto = r1.Item("idproduto").ToString
+            descricao = ""
 
             sql_mysql = "Select ifnull(nm_produto,'vazio') nm_produto from produtos where idproduto = '" & MySqlHelper.EscapeString(produto) & "'"
             Dim reader_produto As MySqlDataReader = mysql_getDataReader(sql_mysql)
