@@ -117,7 +117,7 @@ Partial Public Class Belvebex
 
     Private Sub BotaoComercial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         AjustaAlturaModulo()
-        BotaoComercial.Location = New Point(BotaoComercial.Location.X, BotaoComercial.Location.Y - 37)
+        BotaoComercial.Location = New Point(BotaoComercial.Location.X, 8)
         SombraIconeComercial.Image = Global.Belvebex.My.Resources.Resources.sombra_icone_menor
         MenuComercialCS.Show(Me.Location.X + PainelPrincipal.Location.X + SombraIconeComercial.Location.X, Me.Location.Y + PainelPrincipal.Location.Y + SombraIconeComercial.Location.Y + 45)
     End Sub
@@ -158,7 +158,11 @@ Partial Public Class Belvebex
         Conexao.Dispose()
 
         Try
-            FiguraLogoCliente.Image = Image.FromFile(Classe.PathBelvebex & "\logomarcas\" & LogoMarca)
+            Dim LogoAnterior As Image = FiguraLogoCliente.Image
+            Using LogoArquivo As Image = Image.FromFile(Classe.PathBelvebex & "\logomarcas\" & LogoMarca)
+                FiguraLogoCliente.Image = New Bitmap(LogoArquivo)
+            End Using
+            If LogoAnterior IsNot Nothing Then LogoAnterior.Dispose()
         Catch
         End Try
     End Sub
@@ -467,13 +471,25 @@ Partial Public Class Belvebex
     Sub AdicionarFavoritos(CodigoPrograma As String)
         With BelvebexConecta.Default
             .strSQL = "insert into sist_favoritos (programa, usuario)" & _
-                " values(" & CodigoPrograma & ", " & BelvebexConecta.Default.CodigoUsuario & ")"
+                " values(:p_programa, " & BelvebexConecta.Default.CodigoUsuario & ")"
         End With
 
-        If Classe.DBdml(BelvebexConecta.Default.strSQL) = False Then
-            MessageBox.Show(Classe.DBErro, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Dim Conexao As OracleConnection = Classe.ConexaoBanco
+        Dim DBCommand As OracleCommand = Classe.ConexaoComando(BelvebexConecta.Default.strSQL)
+        DBCommand.Connection = Conexao
+        DBCommand.CommandType = CommandType.Text
+        DBCommand.Parameters.Add("p_programa", OracleType.VarChar).Value = If(CodigoPrograma, "")
+        Try
+            Conexao.Open()
+            DBCommand.ExecuteNonQuery()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
-        End If
+        Finally
+            DBCommand.Dispose()
+            Conexao.Close()
+            Conexao.Dispose()
+        End Try
     End Sub
 
     Private Sub MnuProgramaFavoritos_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -547,10 +563,12 @@ Partial Public Class Belvebex
                         AnoFeriadoChar = DBReader.GetString(2)
                         MesFeriadoChar = DBReader.GetString(1)
                         DiaFeriadoChar = DBReader.GetString(0)
-                        AnoFeriado(QtdeFeriadosNacionais) = Convert.ToDecimal(AnoFeriadoChar)
-                        MesFeriado(QtdeFeriadosNacionais) = Convert.ToDecimal(MesFeriadoChar)
-                        DiaFeriado(QtdeFeriadosNacionais) = Convert.ToDecimal(DiaFeriadoChar)
-                        QtdeFeriadosNacionais = QtdeFeriadosNacionais + 1
+                        If QtdeFeriadosNacionais < AnoFeriado.Length Then
+                            AnoFeriado(QtdeFeriadosNacionais) = Convert.ToDecimal(AnoFeriadoChar)
+                            MesFeriado(QtdeFeriadosNacionais) = Convert.ToDecimal(MesFeriadoChar)
+                            DiaFeriado(QtdeFeriadosNacionais) = Convert.ToDecimal(DiaFeriadoChar)
+                            QtdeFeriadosNacionais = QtdeFeriadosNacionais + 1
+                        End If
                     End If
                 End If
             End While
@@ -806,11 +824,12 @@ Partial Public Class Belvebex
         DBCommand.CommandType = CommandType.Text
         DBCommand.Parameters.Add("p_usuario_envio", OracleType.VarChar).Value = If(UsuarioEnvio, "")
         DBCommand.Parameters.Add("p_usuario_receb", OracleType.VarChar).Value = If(UsuarioReceb, "")
-        DBCommand.Parameters.Add("p_data_hora", OracleType.VarChar).Value = DataHora.ToString
+        DBCommand.Parameters.Add("p_data_hora", OracleType.VarChar).Value = DataHora.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
         Try
             Conexao.Open()
             DBCommand.ExecuteNonQuery()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             DBCommand.Dispose()
             Conexao.Close()
