@@ -379,12 +379,15 @@ Public Class BelvebexConecta
                     ' The join on sist_consulti_modulos matches the one in AlimentaModulos, so
                     ' every modulo_05 returned here already has its three submenus created.
                     msBelvebexCadastro(Decimal.ToInt32(oraReader.GetDecimal(2))).DropDownItems.Add(oraReader.GetString(0))
+                    RemoveHandler msBelvebexCadastro(Decimal.ToInt32(oraReader.GetDecimal(2))).DropDownItemClicked, AddressOf Belvebex.Default.toolStripDropDownItem_DropDownItemClicked
                     AddHandler msBelvebexCadastro(Decimal.ToInt32(oraReader.GetDecimal(2))).DropDownItemClicked, AddressOf Belvebex.Default.toolStripDropDownItem_DropDownItemClicked
                 ElseIf (oraReader.GetString(1) = "C") Then
                     msBelvebexConsulta(Decimal.ToInt32(oraReader.GetDecimal(2))).DropDownItems.Add(oraReader.GetString(0))
+                    RemoveHandler msBelvebexConsulta(Decimal.ToInt32(oraReader.GetDecimal(2))).DropDownItemClicked, AddressOf Belvebex.Default.toolStripDropDownItem_DropDownItemClicked
                     AddHandler msBelvebexConsulta(Decimal.ToInt32(oraReader.GetDecimal(2))).DropDownItemClicked, AddressOf Belvebex.Default.toolStripDropDownItem_DropDownItemClicked
                 Else
                     msBelvebexRelatorio(Decimal.ToInt32(oraReader.GetDecimal(2))).DropDownItems.Add(oraReader.GetString(0))
+                    RemoveHandler msBelvebexRelatorio(Decimal.ToInt32(oraReader.GetDecimal(2))).DropDownItemClicked, AddressOf Belvebex.Default.toolStripDropDownItem_DropDownItemClicked
                     AddHandler msBelvebexRelatorio(Decimal.ToInt32(oraReader.GetDecimal(2))).DropDownItemClicked, AddressOf Belvebex.Default.toolStripDropDownItem_DropDownItemClicked
                 End If
 
