@@ -680,7 +680,7 @@ Public Class Form0001
 
         c1TDBGridUsuario.Columns("perfil_acesso").DropDown = c1TDBComboPerfilUsuario
         c1TDBComboPerfilUsuario.ValueMember = "codigo"
-        c1TDBComboPerfilUsuario.DisplayMember = "Descrição"
+        c1TDBComboPerfilUsuario.DisplayMember = "descricao"
         c1TDBGridUsuario.Columns("perfil_acesso").ValueItems.Translate = True
         c1TDBComboPerfilUsuario.ValueTranslate = True
         c1TDBComboPerfilUsuario.ExtendRightColumn = True
@@ -697,7 +697,7 @@ Public Class Form0001
 
         c1TDBGridUsuario.Columns("setor").DropDown = c1TDBComboSetorUsuario
         c1TDBComboSetorUsuario.ValueMember = "codigo"
-        c1TDBComboSetorUsuario.DisplayMember = "Descrição"
+        c1TDBComboSetorUsuario.DisplayMember = "descricao"
         c1TDBGridUsuario.Columns("setor").ValueItems.Translate = True
         c1TDBComboSetorUsuario.ValueTranslate = True
         c1TDBComboSetorUsuario.ExtendRightColumn = True
@@ -878,7 +878,7 @@ Public Class Form0001
             If Not checado Then
                 ' Errors while removing are swallowed, and the row then stays in the table.
                 Try
-                    ds.Tables("sist_perfil_programas").Rows.Remove(myRow)
+                    myRow.Delete()
 
                 Catch
                 End Try
