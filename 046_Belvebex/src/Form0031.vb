@@ -456,6 +456,7 @@ Public Class Form0031
     Private Sub BtRefreshRegiao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtRefreshRegiao.Click
 
         ds.Tables("coml_regiao").Clear()
+        ds.Tables("CONSULTAREGIAO").Clear()
         PreencheRegiao()
 
     End Sub
@@ -474,6 +475,7 @@ Public Class Form0031
     Private Sub BtRefreshPais_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtRefreshPais.Click
 
         ds.Tables("sist_pais").Clear()
+        ds.Tables("CONSULTAPAIS").Clear()
         PreenchePais()
 
     End Sub
@@ -501,6 +503,7 @@ Public Class Form0031
         ' SIST_ESTADO while CFOP rows still exist throws.
         ds.Tables("SIST_ESTADO_cfop").Clear()
         ds.Tables("SIST_ESTADO").Clear()
+        ds.Tables("CONSULTAESTADO").Clear()
 
         PreencheEstado()
 
@@ -807,8 +810,8 @@ Public Class Form0031
         Classe.ImprimeGrade(c1TDBGridCidade, _empresa, _filial, tituloPrograma, True)
 
         Cols("ddd").Visible = True
-        ' The description width is set to 200 here, not back to the 300 set in Load.
-        Cols("descricao").Width = 200
+        ' The description width goes back to the 300 set in Load.
+        Cols("descricao").Width = 300
         Cols("pib").Visible = True
         Cols("pop_urbana").Visible = True
         Cols("pop_rural").Visible = True
@@ -819,6 +822,7 @@ Public Class Form0031
         Cols("longitude").Visible = True
 
         c1TDBGridCidade.Font = Fonte
+        NovaFonte.Dispose()
 
     End Sub
 
