@@ -203,8 +203,17 @@ Public Class Form0139
         ' show as empty text.
         adapterProdutoMP = Me.SControle.SQL_CONSULTA(Classe.Sessao, _sql)
         adapterProdutoMP.Fill(Me.ds, "produto_mp")
-        ' The text boxes end up with the last row's values. When no row is found, they keep
-        ' whatever the previous query put there.
+        ' The text boxes end up with the last row's values. When no row is found, they are left
+        ' empty.
+        TxtUnidadeCompra.Text = ""
+        TxtUnidadeUso.Text = ""
+        TxtCustoMedio.Text = ""
+        TxtDataUltimaCompra.Text = ""
+        TxtFornecedor.Text = ""
+        TxtValorUltimaCompra.Text = ""
+        TxtEstoqueMinimo.Text = ""
+        TxtEstoqueMaximo.Text = ""
+        TxtEstoqueAtual.Text = ""
         For countLinha = 0 To ds.Tables("produto_mp").Rows.Count - 1
             TxtUnidadeCompra.Text = ds.Tables("produto_mp").Rows(countLinha).Item("unidade_compra").ToString
             TxtUnidadeUso.Text = ds.Tables("produto_mp").Rows(countLinha).Item("unidade_uso").ToString
