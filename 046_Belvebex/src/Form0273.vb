@@ -33,6 +33,7 @@ Public Class Form0273
     Dim _filial As Integer
     Dim tituloPrograma As String = ""
     Dim MeuEstilo As Decimal = 1D
+    Dim falhaPreenche As Boolean = False
 
     Private Sub Form0273_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
         sessao = BelvebexConecta.Default.Sessao
@@ -63,6 +64,11 @@ Public Class Form0273
         ' This must run before the grids are bound. Captions, widths, value items and DefaultValue
         ' all look up columns that exist only after Fill has created each table.
         Preenche()
+        If falhaPreenche Then
+            ' Closed once Load has returned: a form disposed inside Load cannot finish showing.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            Return
+        End If
 
         c1TDBGridCobranca = Classe.CriaGrade(MeuEstilo)
         painelTipoCobranca.Controls.Add(c1TDBGridCobranca)
@@ -217,6 +223,7 @@ Public Class Form0273
     ''' fails is never created, and the Load code that follows reads every table by name.
     ''' </summary>
     Private Sub Preenche()
+        falhaPreenche = False
 
         Try
             ' The name differs in case from the crec_cobranca used elsewhere. DataSet lookups
@@ -224,30 +231,35 @@ Public Class Form0273
             adapterCrecCobranca.Fill(ds, "CREC_COBRANCA")
         Catch ex As Exception
             MessageBox.Show("Houve erro na alimentação da tabela crec_cobranca. " & ex.ToString)
+            falhaPreenche = True
         End Try
 
         Try
             adapterCrecTituloSituacao.Fill(ds, "crec_titulo_situacao")
         Catch ex As Exception
             MessageBox.Show("Houve erro na alimentação da crec_titulo_situacao. " & ex.ToString)
+            falhaPreenche = True
         End Try
 
         Try
             adapterCrecAlinea.Fill(ds, "crec_alinea")
         Catch ex As Exception
             MessageBox.Show("Houve erro na alimentação da crec_alinea. " & ex.ToString)
+            falhaPreenche = True
         End Try
 
         Try
             adapterCpagTituloTipo.Fill(ds, "cpag_titulo_tipo")
         Catch ex As Exception
             MessageBox.Show("Houve erro na alimentação da cpag_titulo_tipo. " & ex.ToString)
+            falhaPreenche = True
         End Try
 
         Try
             adapterCpagBorderoFormaLancto.Fill(ds, "cpag_bordero_forma_lancto")
         Catch ex As Exception
             MessageBox.Show("Houve erro na alimentação da cpag_bordero_forma_lancto. " & ex.ToString)
+            falhaPreenche = True
         End Try
 
     End Sub
@@ -288,7 +300,9 @@ Public Class Form0273
                 ' the success message is not shown and the grids are not reloaded.
                 Gravar()
                 AtualizaTabelas()
-                MessageBox.Show("Gravado com sucesso")
+                If Not falhaPreenche Then
+                    MessageBox.Show("Gravado com sucesso")
+                End If
             End If
 
         Catch ex As Exception
