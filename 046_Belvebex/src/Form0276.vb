@@ -661,7 +661,9 @@ Public Class Form0276
         ' Pushes text still in the bound controls into the current protocol row so the adapter
         ' update sees it.
         cm.EndCurrentEdit()
-        c1TDBGridVendas.Columns("protocolo").Text = cbProdutoLote.SelectedValue.ToString
+        If TxtProtocolo.Text.Length > 0 Then
+            c1TDBGridVendas.Columns("protocolo").Text = TxtProtocolo.Text
+        End If
         c1TDBGridVendas.UpdateData()
 
         'Grava o cabeçalho
@@ -675,6 +677,11 @@ Public Class Form0276
             Try
                 Dim x As Integer
                 For x = 0 To ds.Tables("produtos_vendidos").Rows.Count - 1
+
+                    ' An invoice with nothing recalled yet is not sent to the procedure.
+                    If ds.Tables("produtos_vendidos").Rows(x).Item("qtde_recolhida").ToString() = "" Then
+                        Continue For
+                    End If
 
                     ' A recalled quantity above the sold quantity stops the loop with result 9
                     ' before this row reaches the procedure. Earlier rows are already committed,
@@ -733,12 +740,16 @@ Public Class Form0276
                         If result <> 0 Then
                             _transaction.Rollback()
                             MessageBox.Show("Erro: " & _comand.Parameters("p_mensagem").Value.ToString())
+                            _comand.Dispose()
+                            _conexao.Close()
                             Exit For
                         End If
 
                     Catch ex As Exception
                         _transaction.Rollback()
                         MessageBox.Show("Erro: " & ex.ToString())
+                        _comand.Dispose()
+                        _conexao.Close()
                         Exit For
                     End Try
 
@@ -751,8 +762,9 @@ Public Class Form0276
                 Next x
 
 
-            Catch
-
+            Catch ex As Exception
+                result = -1
+                MessageBox.Show("Erro: " & ex.ToString())
             End Try
 
             ' Changes are accepted only when every row went through, so a refused save leaves the
