@@ -39,6 +39,7 @@ Public Class Form0555
 
 
         Preenche()
+        If Not ds.Tables.Contains("v_mark_empresas") Then Exit Sub
 
         NavV_MARK_EMPRESAS.SetDataBinding(ds, "v_mark_empresas")
         c1TDBGridAgenda.SetDataBinding(ds, "v_mark_empresas")
@@ -200,15 +201,19 @@ Public Class Form0555
         Result = MessageBox.Show("Deseja gravar?", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
 
         If Result = DialogResult.Yes Then
-            ' Companies are saved before their notes. There is no Try here, so an error in the
-            ' first Update propagates and the notes are not saved.
-            adapter.Update(ds.Tables("v_mark_empresas"))
-            adapterMark_empresas_atendimento.Update(ds.Tables("mark_empresas_atendimento"))
-            ' Update normally accepts the rows it saved already, so this mainly clears whatever
-            ' state remains.
-            ds.Tables("v_mark_empresas").AcceptChanges()
-            ds.Tables("mark_empresas_atendimento").AcceptChanges()
-            MessageBox.Show("Cadastro salvo com sucesso")
+            ' Companies are saved before their notes. An error in the first Update stops the
+            ' save, so the notes are not saved.
+            Try
+                adapter.Update(ds.Tables("v_mark_empresas"))
+                adapterMark_empresas_atendimento.Update(ds.Tables("mark_empresas_atendimento"))
+                ' Update normally accepts the rows it saved already, so this mainly clears whatever
+                ' state remains.
+                ds.Tables("v_mark_empresas").AcceptChanges()
+                ds.Tables("mark_empresas_atendimento").AcceptChanges()
+                MessageBox.Show("Cadastro salvo com sucesso")
+            Catch ex As Exception
+                MessageBox.Show("Não foi possível gravar o cadastro. Contacte o suporte com esta informação. " & ex.ToString)
+            End Try
         End If
     End Sub
 
@@ -228,20 +233,25 @@ Public Class Form0555
             ' Only a failure here closes the form. If a lookup table fails below, only a warning
             ' is shown and its dropdown has no rows.
             MessageBox.Show("A view v_mark_empresas não existe ou está com problemas. Contacte o suporte com esta informação. " & ex.ToString)
-            Me.Close()
-            Me.Dispose()
+            ' Closed once the caller has returned: a form disposed inside Load cannot finish
+            ' showing.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            Exit Sub
         End Try
         Try
+            If ds.Tables.Contains("coml_tipo_cliente") Then ds.Tables("coml_tipo_cliente").Clear()
             adapterComl_tipo_cliente.Fill(ds, "coml_tipo_cliente")
         Catch ex As Exception
             MessageBox.Show("A tabela coml_tipo_cliente não existe ou está com problemas. Contacte o suporte com esta informação. " & ex.ToString)
         End Try
         Try
+            If ds.Tables.Contains("v_coml_repres_nome") Then ds.Tables("v_coml_repres_nome").Clear()
             adapterV_coml_repres_nome.Fill(ds, "v_coml_repres_nome")
         Catch ex As Exception
             MessageBox.Show("A view v_coml_repres_nome não existe ou está com problemas. Contacte o suporte com esta informação. " & ex.ToString)
         End Try
         Try
+            If ds.Tables.Contains("mark_situacao_concluido") Then ds.Tables("mark_situacao_concluido").Clear()
             adapterMark_situacao_concluido.Fill(ds, "mark_situacao_concluido")
         Catch ex As Exception
             MessageBox.Show("A tabela mark_situacao_concluido não existe ou está com problemas. Contacte o suporte com esta informação. " & ex.ToString)
