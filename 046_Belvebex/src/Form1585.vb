@@ -21,9 +21,11 @@ Partial Public Class Form1585
 
     Sub New()
         InitializeComponent()
-        ' The first instance constructed becomes the shared default. Only an instance created
-        ' through Default clears it again on close.
-        If defaultInstance Is Nothing Then defaultInstance = Me
+        ' The first instance constructed becomes the shared default and clears it again on close.
+        If defaultInstance Is Nothing Then
+            defaultInstance = Me
+            AddHandler Me.FormClosed, AddressOf defaultInstance_FormClosed
+        End If
     End Sub
 
     Public Shared ReadOnly Property [Default]() As Form1585
@@ -149,6 +151,7 @@ Partial Public Class Form1585
             MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             If Resposta = DialogResult.Yes Then
                 SalvarCadastro()
+                If ControleRegistro <> CDec(0) Then Exit Sub
             End If
         End If
         ' The panel is locked and the state reset even when the user answers No, so unsaved edits
@@ -244,6 +247,7 @@ Partial Public Class Form1585
         ' A pending edit is offered for saving before the fields are cleared and the newly
         ' selected row is loaded.
         __TestaEdicao()
+        If ControleRegistro <> CDec(0) Then Exit Sub
         LimpaCampos()
         Try
             ' An entry is identified by user code, date and time slot. With an empty grid
