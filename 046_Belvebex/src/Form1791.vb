@@ -287,7 +287,7 @@ Public Class Form1791
             ' Int16 parameters limit the code and city values to 32767. For a new record TxtCodigo
             ' is blank after LimpaCampos.
             Comando.Parameters.Add("p_controle", OracleType.Int16).Value = ControleRegistro
-            Comando.Parameters.Add("p_codigo_in", OracleType.Int16).Value = TxtCodigo.Text
+            Comando.Parameters.Add("p_codigo_in", OracleType.Int16).Value = IIf(TxtCodigo.Text.Trim = "", DBNull.Value, TxtCodigo.Text)
             Comando.Parameters.Add("p_descricao", OracleType.VarChar).Value = TxtTitulo.Text
             ' The date is sent as the masked text ("00/00/0000"), so the procedure parses it.
             Comando.Parameters.Add("p_data", OracleType.VarChar).Value = TxtData.Text
@@ -312,6 +312,7 @@ Public Class Form1791
     Public Sub ExcluirCadastro()
 
         ' This needs a loaded record, because Decimal.Parse throws on an empty code.
+        If TxtCodigo.Text.Trim = "" Then Exit Sub
         Classe.ExcluirCadastro("P_EXCLUI_SIST_FERIADO_CALEND", _
                                Decimal.Parse(TxtCodigo.Text))
 
