@@ -42,6 +42,7 @@ Public Class FormAgendaEvvanor
     ''' Zero means the full representative list has not been loaded into the combo yet.
     ''' </summary>
     Dim totalRepresentantes As Decimal
+    Dim fonteNegrito As Font
 
 #Region "Métodos Formulário"
     Private Shared defaultInstance As FormAgendaEvvanor
@@ -396,7 +397,15 @@ Public Class FormAgendaEvvanor
 
             End While
 
+            dr.Close()
+
         Catch
+
+        Finally
+
+            comm.Dispose()
+            conn.Close()
+            conn.Dispose()
 
         End Try
 
@@ -529,11 +538,13 @@ Public Class FormAgendaEvvanor
                 If ret = False Then
 
                     MessageBox.Show("Não inseriu")
+                    conString.Dispose()
+                    Exit Sub
                 End If
 
                 ' Clearing the note keeps it from being inserted again. It also marks the row as
-                ' modified, so the update below runs for it. The note is cleared whether or not
-                ' the insert succeeded.
+                ' modified, so the update below runs for it. A failed insert stops the save before
+                ' the note is cleared.
                 ds.Tables("Agenda").Rows(cont).Item("adicionar_informacao") = DBNull.Value
 
             End If
@@ -573,12 +584,15 @@ Public Class FormAgendaEvvanor
 
 
     Private Sub c1TDBGridAgenda_FetchCellStyle(sender As Object, e As FetchCellStyleEventArgs)
-        Dim st As New Style
-        Dim f As New Font(st.Font, FontStyle.Bold)
+        If fonteNegrito Is Nothing Then
+            Dim st As New Style
+            fonteNegrito = New Font(st.Font, FontStyle.Bold)
+        End If
+        Dim f As Font = fonteNegrito
 
         ' Columns are referenced by position: 22 is mes_ano_1_valor and 20 is potencial. A first
         ' month below the target is shown in bold red.
-        If Convert.ToDouble(c1TDBGridAgenda.Item(e.Row, 22).ToString) < Convert.ToDouble(c1TDBGridAgenda.Item(e.Row, 20).ToString) Then
+        If c1TDBGridAgenda.Item(e.Row, 22).ToString <> "" AndAlso c1TDBGridAgenda.Item(e.Row, 20).ToString <> "" AndAlso Convert.ToDouble(c1TDBGridAgenda.Item(e.Row, 22).ToString) < Convert.ToDouble(c1TDBGridAgenda.Item(e.Row, 20).ToString) Then
 
             e.CellStyle.ForeColor = Color.Red
             e.CellStyle.Font = f
