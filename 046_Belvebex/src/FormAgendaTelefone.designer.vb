@@ -7,6 +7,7 @@ Partial Class FormAgendaTelefone
         InitializeComponent()
         If defaultInstance Is Nothing Then
             defaultInstance = Me
+            AddHandler Me.FormClosed, AddressOf defaultInstance_FormClosed
         End If
     End Sub
 
