@@ -282,7 +282,7 @@ Public Class FormAnaliseFinanceira
 
         If Convert.ToString(cbGrupoEmpresas.SelectedValue) <> "-1" Then
             filtros = filtros & " and a.empresa in ( select x.empresa  from sist_grupo_empresa_item x " & _
-                            " where x.grupo_empresa = :grupo_empresa_x and x.empresa1 = " & _empresa & " and x.filial1 = " & _filial & ")"
+                            " where x.grupo_empresa = :grupo_empresa_x and x.empresa1 = " & _empresa & " and x.filial1 = " & _filial & " and x.filial = a.filial)"
 
             filtros = filtros & " and a.filial in ( select y.filial  from sist_grupo_empresa_item y " & _
                             " where y.grupo_empresa = :grupo_empresa_y and y.empresa1 = " & _empresa & " and y.filial1 = " & _filial & ")"
@@ -334,7 +334,7 @@ Public Class FormAnaliseFinanceira
         ' After the first Fill, dt points to the dataset's table, so the chart binds to the same
         ' table each time.
         dt = ds.Tables("Financeiro")
-        dt.DefaultView.Sort = "data"
+        dt.DefaultView.Sort = ""
 
         'Monta o gráfico
         Grafico.DataSource = dt
@@ -389,7 +389,7 @@ Public Class FormAnaliseFinanceira
 
         If Convert.ToString(cbGrupoEmpresas.SelectedValue) <> "-1" Then
             filtros = filtros & " and a.empresa in ( select x.empresa  from sist_grupo_empresa_item x " & _
-                            " where x.grupo_empresa = :grupo_empresa_x and x.empresa1 = " & _empresa & " and x.filial1 = " & _filial & ")"
+                            " where x.grupo_empresa = :grupo_empresa_x and x.empresa1 = " & _empresa & " and x.filial1 = " & _filial & " and x.filial = a.filial)"
 
             filtros = filtros & " and a.filial in ( select y.filial  from sist_grupo_empresa_item y " & _
                             " where y.grupo_empresa = :grupo_empresa_y and y.empresa1 = " & _empresa & " and y.filial1 = " & _filial & ")"
