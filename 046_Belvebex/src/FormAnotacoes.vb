@@ -24,6 +24,7 @@ Partial Public Class FormAnotacoes
         InitializeComponent()
         If defaultInstance Is Nothing Then
             defaultInstance = Me
+            AddHandler FormClosed, AddressOf defaultInstance_FormClosed
         End If
     End Sub
 
@@ -279,6 +280,7 @@ Partial Public Class FormAnotacoes
     ''' to the new instance.
     ''' </summary>
     Private Sub MontaGrade()
+        RemoveHandler meuDataGridView.SelectionChanged, AddressOf meudataGridView_SelectionChanged
         meuDataGridView.Columns.Clear()
         Classe.MinhaGrade()
         meuDataGridView = Classe.meuDataGridView
@@ -380,23 +382,26 @@ Partial Public Class FormAnotacoes
         oraComando.Connection = oraConexao
         oraComando.CommandType = CommandType.StoredProcedure
 
-        ' A new note has no code yet; "0" is sent because Convert.ToInt16 of an empty string
+        ' A new note has no code yet; "0" is sent because Convert.ToDecimal of an empty string
         ' throws.
         If TxtCodigo.Text = "" Then TxtCodigo.Text = "0"
-        Dim varcodigo As Int16 = Convert.ToInt16(TxtCodigo.Text)
+        Dim varcodigo As Decimal = Convert.ToDecimal(TxtCodigo.Text)
 
         Try
             oraComando.Parameters.Add("p_controle", OracleClient.OracleType.Int16).Value = ControleRegistro
-            oraComando.Parameters.Add("p_codigo_in", OracleClient.OracleType.Int16).Value = varcodigo
+            oraComando.Parameters.Add("p_codigo_in", OracleClient.OracleType.Number).Value = varcodigo
             oraComando.Parameters.Add("p_titulo", OracleClient.OracleType.VarChar).Value = TxtTitulo.Text
             ' The date goes as text in the mask format 00/00/0000 00:00:00.
             oraComando.Parameters.Add("p_data_cadastro", OracleClient.OracleType.VarChar).Value = txtDataCadastro.Text
             oraComando.Parameters.Add("p_Bloco_notas", OracleClient.OracleType.Clob).Value = TxtBlocoNotas.Text
             oraComando.Parameters.Add("p_usuario", OracleClient.OracleType.Int16).Value = BelvebexConecta.Default.CodigoUsuario
-            oraComando.Parameters.Add("p_codigo_out", OracleClient.OracleType.Int16, 7).Direction = Data.ParameterDirection.Output
+            oraComando.Parameters.Add("p_codigo_out", OracleClient.OracleType.Number, 7).Direction = Data.ParameterDirection.Output
 
             oraConexao.Open()
             oraComando.ExecuteNonQuery()
+            If Not IsDBNull(oraComando.Parameters("p_codigo_out").Value) Then
+                TxtCodigo.Text = oraComando.Parameters("p_codigo_out").Value.ToString
+            End If
             oraConexao.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
@@ -410,6 +415,7 @@ Partial Public Class FormAnotacoes
         ControleRegistro = 0
         PainelCadastro.Enabled = False
         MessageBox.Show("Cadastro salvo com sucesso")
+        MontaGrade()
 
     End Sub
 
