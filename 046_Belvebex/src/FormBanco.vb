@@ -47,6 +47,9 @@ Public Class FormBanco
 
     Dim tituloPrograma As String = ""
     Dim MeuEstilo As Decimal = 1
+    Dim gravacaoOk As Boolean = False
+    ' Set by VerificaGravacao when saving on close fails, so FormClosing keeps the form open.
+    Dim cancelaFechamento As Boolean
 
     Public Sub New()
         InitializeComponent()
@@ -88,9 +91,11 @@ Public Class FormBanco
                 resultado = MessageBox.Show("Deseja gravar antes de sair? ", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 If resultado = DialogResult.Yes Then
                     Gravar()
+                    cancelaFechamento = Not gravacaoOk
                 End If
             End If
         Catch ex As Exception
+            cancelaFechamento = True
             MessageBox.Show(ex.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -432,69 +437,72 @@ Public Class FormBanco
             ' ===================================================================================================
             adapterContBancoLayoutPadrao.SelectCommand.Parameters(":banco").Value = c1TDBGridContBanco(c1TDBGridContBanco.Row, 0)
             adapterContBancoLayoutPadrao.Fill(ds, "cont_banco_layout_padrao")
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela cont_banco_layout_padrao. " & ex.ToString())
         End Try
 
         ds.Tables("cont_especie_titulo").Clear()
         Try
             adapterContEspecieTitulo.SelectCommand.Parameters(":banco").Value = c1TDBGridContBanco(c1TDBGridContBanco.Row, 0)
             adapterContEspecieTitulo.Fill(ds, "cont_especie_titulo")
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela cont_especie_titulo. " & ex.ToString())
         End Try
 
         ds.Tables("cont_movto_remessa").Clear()
         Try
             adapterContMovtoRemessa.SelectCommand.Parameters(":banco").Value = c1TDBGridContBanco(c1TDBGridContBanco.Row, 0)
             adapterContMovtoRemessa.Fill(ds, "cont_movto_remessa")
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela cont_movto_remessa. " & ex.ToString())
         End Try
 
         ds.Tables("crec_tipo_movto_retorno").Clear()
         Try
             adapterCrecTipoMovtoRetorno.SelectCommand.Parameters(":cnb").Value = c1TDBGridContBanco(c1TDBGridContBanco.Row, 0)
             adapterCrecTipoMovtoRetorno.Fill(ds, "crec_tipo_movto_retorno")
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela crec_tipo_movto_retorno. " & ex.ToString())
         End Try
 
         ds.Tables("crec_tipo_ocorrencia_retorno").Clear()
         Try
             adapterCrecTipoOcorrenciaRetorno.SelectCommand.Parameters(":cnb").Value = c1TDBGridContBanco(c1TDBGridContBanco.Row, 0)
             adapterCrecTipoOcorrenciaRetorno.Fill(ds, "crec_tipo_ocorrencia_retorno")
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela crec_tipo_ocorrencia_retorno. " & ex.ToString())
         End Try
 
         ds.Tables("cpag_bordero_tipo_movto").Clear()
         Try
             adapterCpagBorderoTipoMovto.SelectCommand.Parameters(":banco").Value = c1TDBGridContBanco(c1TDBGridContBanco.Row, 0)
             adapterCpagBorderoTipoMovto.Fill(ds, "cpag_bordero_tipo_movto")
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela cpag_bordero_tipo_movto. " & ex.ToString())
         End Try
 
         ds.Tables("cpag_tipo_ocorrencia_retorno").Clear()
         Try
             adapterCpagTipoOcorrenciaRetorno.SelectCommand.Parameters(":cnb").Value = c1TDBGridContBanco(c1TDBGridContBanco.Row, 0)
             adapterCpagTipoOcorrenciaRetorno.Fill(ds, "cpag_tipo_ocorrencia_retorno")
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela cpag_tipo_ocorrencia_retorno. " & ex.ToString())
         End Try
 
         ds.Tables("crec_motivo_rejeicao").Clear()
         Try
             adapterCrecMotivoRejeicao.SelectCommand.Parameters(":cnb").Value = c1TDBGridContBanco(c1TDBGridContBanco.Row, 0)
             adapterCrecMotivoRejeicao.Fill(ds, "crec_motivo_rejeicao")
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela crec_motivo_rejeicao. " & ex.ToString())
         End Try
 
         ' The occurrence dropdown is rebuilt for the bank code now selected.
-        Dim cnb As Integer = Convert.ToInt32(c1TDBGridContBanco(c1TDBGridContBanco.Row, 0))
-        ComboCrecMotivoRejeicao = ComboBelvebex.DropDownCrecTipoMovtoRetorno(Sessao, BelvebexConecta.Default.MeuEstilo, cnb, Me)
+        If c1TDBGridContBanco(c1TDBGridContBanco.Row, 0).ToString.Length > 0 Then
+            Dim cnb As Integer = Convert.ToInt32(c1TDBGridContBanco(c1TDBGridContBanco.Row, 0))
+            ComboCrecMotivoRejeicao = ComboBelvebex.DropDownCrecTipoMovtoRetorno(Sessao, BelvebexConecta.Default.MeuEstilo, cnb, Me)
+            c1TDBGridCrecMotivoRejeicao.Columns("ocorrencia").DropDown = ComboCrecMotivoRejeicao
+        End If
 
 
     End Sub
@@ -554,8 +562,10 @@ Public Class FormBanco
         resultado = MessageBox.Show("Deseja gravar?", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If resultado = DialogResult.Yes Then
             Gravar()
-            ' Reloads everything after saving so that the generated codes appear in the grids.
-            BtAtualiza_Click(Nothing, Nothing)
+            ' Reloads everything after a successful save so that the generated codes appear in the grids.
+            If gravacaoOk Then
+                BtAtualiza_Click(Nothing, Nothing)
+            End If
         End If
 
     End Sub
@@ -593,6 +603,7 @@ Public Class FormBanco
 
 
     Private Sub Gravar()
+        gravacaoOk = False
         ' Grid edits and the pending bank-row edit are pushed into the DataSet first. Otherwise
         ' the last typed cell would not be saved.
         AtualizarGrade()
@@ -737,6 +748,7 @@ Public Class FormBanco
             ds.Tables("cpag_bordero_tipo_movto").AcceptChanges()
             ds.Tables("cpag_tipo_ocorrencia_retorno").AcceptChanges()
             ds.Tables("crec_motivo_rejeicao").AcceptChanges()
+            gravacaoOk = True
             MessageBox.Show("Cadastro salvo com sucesso")
         Catch ex As Exception
             MessageBox.Show("Houve erro: " & ex.ToString)
@@ -763,7 +775,9 @@ Public Class FormBanco
         DialogoBox.Filter = "Arquivos de Imagem |*.png;*.bmp;*.gif;*.jpg;*.jpeg;|Arquivos .png|*.png|Arquivos .bmp|*.bmp|Arquivos .gif|*.gif|Arquivos jpg|*.jpg"
         DialogoBox.ShowDialog()
         If DialogoBox.FileName.ToString.Length > 0 Then
-            ImgLogomarca.Image = Image.FromFile(DialogoBox.FileName.ToString)
+            Dim imagemAnterior As Image = ImgLogomarca.Image
+            ImgLogomarca.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(DialogoBox.FileName.ToString)))
+            If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
         End If
     End Sub
 
@@ -779,17 +793,22 @@ Public Class FormBanco
 
         If e.Button = C1.Win.C1InputPanel.InputNavigatorButton.AddNew Then
             ' Same pre-fill as OnAddNew, for rows added through the navigator.
-            c1TDBGridContBancoLayoutPadrao.Row = c1TDBGridContBancoLayoutPadrao.RowCount + 1
+            c1TDBGridContBancoLayoutPadrao.Row = c1TDBGridContBancoLayoutPadrao.RowCount - 1
             c1TDBGridContBancoLayoutPadrao(c1TDBGridContBancoLayoutPadrao.Row, 0) = c1TDBGridContBanco(c1TDBGridContBanco.Row, 0)
             c1TDBGridContBancoLayoutPadrao(c1TDBGridContBancoLayoutPadrao.Row, 1) = 240
         End If
     End Sub
 
     ''' <summary>
-    ''' Asks to save, then disposes the DataSet. Closing is not cancelled, whatever the answer.
+    ''' Asks to save, then disposes the DataSet. Closing is cancelled only when the save fails.
     ''' </summary>
     Private Sub FormBanco_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        cancelaFechamento = False
         VerificaGravacao()
+        If cancelaFechamento Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ds.Dispose()
     End Sub
 
