@@ -17,6 +17,7 @@ Public Class FormBarraProgresso
         ' instances do not replace it.
         If (defaultInstance Is Nothing) Then
             defaultInstance = Me
+            AddHandler Me.FormClosed, AddressOf defaultInstance_FormClosed
         End If
   
     End Sub
