@@ -238,7 +238,6 @@ Public Class FormBoleto
             Finally
                 cn.Close()
                 cn.Dispose()
-                controle = True
             End Try
 
             Try
@@ -376,7 +375,7 @@ Public Class FormBoleto
             Cols("marcado").Width = 60
             Cols("marcado").Style.HorizontalAlignment = C1.Win.C1TrueDBGrid.AlignHorzEnum.Center
             Cols("marcado").HeadingStyle.HorizontalAlignment = C1.Win.C1TrueDBGrid.AlignHorzEnum.Center
-            c1TDBGridTitulo.Columns("valor").NumberFormat = "###,###,##0.00"
+            c1TDBGridTitulo.Columns("saldo").NumberFormat = "###,###,##0.00"
             Dim items As C1.Win.C1TrueDBGrid.ValueItems = c1TDBGridTitulo.Columns("marcado").ValueItems
             items.Presentation = C1.Win.C1TrueDBGrid.PresentationEnum.CheckBox
             items.Values.Clear()
@@ -384,6 +383,7 @@ Public Class FormBoleto
             ' the mark and unmark buttons.
             items.Values.Add(New C1.Win.C1TrueDBGrid.ValueItem("0", False))
             items.Values.Add(New C1.Win.C1TrueDBGrid.ValueItem("1", True))
+            controle = True
         Catch ex As Exception
             cn.Close()
             cn.Dispose()
@@ -392,7 +392,6 @@ Public Class FormBoleto
         Finally
             cn.Close()
             cn.Dispose()
-            controle = True
         End Try
 
         Return controle
@@ -570,6 +569,7 @@ Public Class FormBoleto
                 ' codBarraLote and ImgBarra are hidden controls used only to render the barcode to
                 ' JPEG bytes.
                 codBarraLote.Text = _codigoBarras
+                If ImgBarra.Image IsNot Nothing Then ImgBarra.Image.Dispose()
                 ImgBarra.Image = codBarraLote.GetImage(ImageFormat.Jpeg)
                 ImgBarra.Image.Save(fs, ImageFormat.Jpeg)
                 Dim arrImage() As Byte = fs.ToArray()
@@ -630,6 +630,7 @@ Public Class FormBoleto
             TipoCobranca = 1
         End If
 
+        temTitulosAImprimir = False
         Try
             dsCopia.Tables("titulos").Clear()
         Catch
@@ -753,12 +754,13 @@ Public Class FormBoleto
                             Catch ex As Exception
                                 MessageBox.Show("Erro: " & ex.ToString)
                                 Exit For
-                            End Try
-                            comm.Parameters.Clear()
-                            comm.Dispose()
-                            conn.Dispose()
+                            Finally
+                                comm.Parameters.Clear()
+                                comm.Dispose()
+                                conn.Dispose()
 
-                            conn.Close()
+                                conn.Close()
+                            End Try
                         End If
                     Else
                         ' A title that fails the account check sets controle to 1, which skips
@@ -780,10 +782,10 @@ Public Class FormBoleto
                 Else
                     MessageBox.Show("Você não selecionou nenhum título para impressão")
                 End If
-                ' controle2 is cleared before the recursive ImprimeBoleto call, so the second pass
-                ' over the same marks does not ask again. gerarPDF makes that pass write the
+                ' controle2 is cleared before the report is generated again, so that pass does
+                ' not ask again. gerarPDF makes that pass write the
                 ' report to localPDF instead of the printer.
-                If controle2 Then
+                If controle2 AndAlso temTitulosAImprimir Then
                     Dim pergunta As System.Windows.Forms.DialogResult = System.Windows.Forms.DialogResult.No
                     pergunta = System.Windows.Forms.MessageBox.Show("Deseja enviar e-mail do boleto gerado?", "E-mail do boleto", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question, System.Windows.Forms.MessageBoxDefaultButton.Button1)
                     If pergunta = System.Windows.Forms.DialogResult.Yes Then
@@ -794,7 +796,9 @@ Public Class FormBoleto
                         ' sendmail. _loteBoleto is 17 characters: DDMMYYHH24MISS is 12, plus SSSSS
                         ' is 5.
                         localPDF = Convert.ToChar(34) & "C:\Belvebex\" & _loteBoleto & ".pdf" & Convert.ToChar(34)
-                        ImprimeBoleto()
+                        If LblCodigoBanco.Text <> "41" Then
+                            ChamarImpressao()
+                        End If
                         ' Only the first row of the lot is used, so the e-mail goes to the
                         ' customer of one title in the lot.
                         Dim s1 As String = "select a.e_mail from v_coml_cliente a, crec_titulo b where b.lote_boleto = '" & _loteBoleto & "' and b.empresa = " & _empresa & " and b.filial = " & _filial & " and a.codigo = b.cliente and rownum = 1"
@@ -813,7 +817,9 @@ Public Class FormBoleto
                 End If
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End Try
 
 
