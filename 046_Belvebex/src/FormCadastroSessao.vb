@@ -301,7 +301,9 @@ Public Class FormCadastroSessao
 
     Public Sub ExcluirCadastro()
         ' The row is removed only from DS. The file changes only on the next save.
-        cm.RemoveAt(cm.Position)
+        If cm.Position >= 0 Then
+            cm.RemoveAt(cm.Position)
+        End If
         CalcularPosicao()
 
         Desabilita()
@@ -398,10 +400,12 @@ Public Class FormCadastroSessao
 
         If txtSenhaGravar.TextLength > 0 Then
             ' The decrypted password is copied into both boxes so the match check in
-            ' SalvarCadastro passes. When the hidden field is empty, the boxes keep whatever they
-            ' held before.
+            ' SalvarCadastro passes. When the hidden field is empty, both boxes are cleared.
             TxtSenhaBanco.Text = Classe.CriptaSenha(txtSenhaGravar.Text, "D")
             TxtRepetirSenha.Text = TxtSenhaBanco.Text
+        Else
+            TxtSenhaBanco.Text = ""
+            TxtRepetirSenha.Text = ""
         End If
     End Sub
 
