@@ -73,12 +73,15 @@ Partial Public Class FormChat
 
     Private Sub RTBMensagem_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RTBMensagem.KeyUp
         If e.KeyCode = Keys.Enter Then
-            DataHoraChat = DateTime.Now.ToString
-            ' Stored first, then shown in this window as a sent message, then the input box is
-            ' cleared.
-            EnviaChat(BelvebexConecta.Default.EmailContato, Me.PessoaContato, RTBMensagem.Text.ToString)
-            MostraMsgChat(BelvebexConecta.Default.ApelidoContatoChat, _
-                  Me.PessoaNome, RTBMensagem.Text, "E")
+            Dim TextoMensagem As String = RTBMensagem.Text.TrimEnd(ControlChars.Cr, ControlChars.Lf)
+            If TextoMensagem.Length > 0 Then
+                DataHoraChat = DateTime.Now.ToString
+                ' Stored first, then shown in this window as a sent message, then the input box is
+                ' cleared.
+                EnviaChat(BelvebexConecta.Default.EmailContato, Me.PessoaContato, TextoMensagem)
+                MostraMsgChat(BelvebexConecta.Default.ApelidoContatoChat, _
+                      Me.PessoaNome, TextoMensagem, "E")
+            End If
             RTBMensagem.Clear()
         End If
     End Sub
