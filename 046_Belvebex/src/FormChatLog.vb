@@ -75,7 +75,7 @@ Public Class FormChatLog
         ' final day is included. The masked dates are passed as text literals, so Oracle converts
         ' them with the session's date format.
         BelvebexConecta.Default.strSQL = "select a.usuario_envio, a.usuario_receb, a.mensagem, " & _
-            " a.data_hora_envio, b.apelido apelido_envio, c.apelido apelido_receb " & _
+            " a.data_hora_envio, nvl(b.apelido, b.contato) apelido_envio, nvl(c.apelido, c.contato) apelido_receb " & _
             " from sist_chat_log a, sist_chat_contatos b, sist_chat_contatos c " & _
             " where a.usuario_envio = b.contato " & _
             " and a.usuario_receb = c.contato " & _
