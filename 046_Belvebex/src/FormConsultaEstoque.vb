@@ -30,6 +30,7 @@ Partial Public Class FormConsultaEstoque
     Private Sessao As String = ""
 
     Public Cols As C1.Win.C1TrueDBGrid.C1DisplayColumnCollection
+    Private fonteNegrito As Font
 
     Public tituloConsultar As String = ""
     Private sqlTitulo As String
@@ -51,6 +52,7 @@ Partial Public Class FormConsultaEstoque
         ' The first form built with New also becomes the instance returned by Default.
         If defaultInstance Is Nothing Then
             defaultInstance = Me
+            AddHandler Me.FormClosed, AddressOf defaultInstance_FormClosed
         End If
     End Sub
 
@@ -234,12 +236,15 @@ Partial Public Class FormConsultaEstoque
 
     Private Sub c1TDBGridEstoque_FetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs)
 
-        Dim vTemp As New C1.Win.C1TrueDBGrid.Style
-        Dim vFont As New Font(vTemp.Font, FontStyle.Bold)
+        If fonteNegrito Is Nothing Then
+            Dim vTemp As New C1.Win.C1TrueDBGrid.Style
+            fonteNegrito = New Font(vTemp.Font, FontStyle.Bold)
+        End If
+        Dim vFont As Font = fonteNegrito
 
         Dim estoqueQtde As Double = 0
         Dim estoqueMinimo As Double = 0
-        Dim estoqueMaximo As Double = 0
+        Dim estoqueMaximo As Double = Double.MaxValue
 
         Try
             ' The indices follow the select list in Preenche: 7 is total_em_estoque, 8
@@ -259,7 +264,8 @@ Partial Public Class FormConsultaEstoque
         Catch
         End Try
 
-        ' A value that is empty or fails to convert stays 0. With no minimum set, a row is never
+        ' A quantity or minimum that is empty or fails to convert stays 0, and such a maximum
+        ' stays Double.MaxValue. With no minimum set, a row is never
         ' red unless its total is negative.
         If estoqueQtde < estoqueMinimo Then
             e.CellStyle.ForeColor = Color.Red
@@ -267,7 +273,7 @@ Partial Public Class FormConsultaEstoque
         End If
 
         ' This test runs after the red one, so blue wins when a minimum above the maximum makes
-        ' both true. With no maximum set, any positive total turns blue.
+        ' both true. With no maximum set, the row never turns blue.
         If estoqueQtde > estoqueMaximo Then
             e.CellStyle.ForeColor = Color.Blue
             e.CellStyle.Font = vFont
