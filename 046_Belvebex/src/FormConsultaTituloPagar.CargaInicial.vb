@@ -14,11 +14,9 @@ Partial Public Class FormConsultaTituloPagar
         Me.Sessao = BelvebexConecta.Default.Sessao
         Classe.Sessao = BelvebexConecta.Default.Sessao
 
-        Dim BeginDate As String = "01/"
-        ' The string is parsed with the current culture, so "01/" is read as the day only where
-        ' the culture puts the day first. On a month-first culture it would be read as January of
-        ' the month-number day.
-        Dim moIni As Date = Convert.ToDateTime(BeginDate + DateTime.Now.Month.ToString + "/" + DateTime.Now.Year.ToString)
+        ' The start date is built from its year, month and day parts, so it is the first day of
+        ' the current month whatever order the current culture uses for day and month.
+        Dim moIni As Date = New Date(DateTime.Now.Year, DateTime.Now.Month, 1)
         ' Despite its name, this holds the first day of the following month. Stepping back one day
         ' from it gives the real last day. For example, 01/04 plus one month is 01/05, and minus
         ' one day is 30/04. February gets 28 or 29 with no special case.
