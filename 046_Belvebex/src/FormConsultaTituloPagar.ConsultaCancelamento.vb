@@ -10,11 +10,11 @@ Partial Public Class FormConsultaTituloPagar
         ' A bill number, whether passed in or typed, or an invoice number switches off the status,
         ' condition, supplier and date filters below. Branch and series still apply.
         If filtroInicial.Length > 0 Then
-            strWhere = " and upper(a.titulo) =  '" & filtroInicial.Replace("'", "''") & "'"
+            strWhere = " and upper(a.titulo) =  '" & filtroInicial.ToUpper().Replace("'", "''") & "'"
             FiltradoTitulo = True
         Else
             If TxtFiltroTitulo.Text.Length > 0 Then
-                strWhere = " and upper(a.titulo) =  '" & TxtFiltroTitulo.Text.Replace("'", "''") & "'"
+                strWhere = " and upper(a.titulo) =  '" & TxtFiltroTitulo.Text.ToUpper().Replace("'", "''") & "'"
                 FiltradoTitulo = True
             End If
         End If
