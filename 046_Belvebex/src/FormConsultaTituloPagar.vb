@@ -11,9 +11,11 @@ Partial Public Class FormConsultaTituloPagar
 
         InitializeComponent()
         ' The first form built by any means becomes the default instance, even one created with
-        ' New. Only an instance made by Default gets the FormClosed handler below, so a directly
-        ' created one stays in defaultInstance after it closes.
-        If defaultInstance Is Nothing Then defaultInstance = Me
+        ' New. It gets the FormClosed handler here, so the field is cleared when it closes.
+        If defaultInstance Is Nothing Then
+            defaultInstance = Me
+            AddHandler Me.FormClosed, AddressOf defaultinstance_FormClosed
+        End If
     End Sub
 
     ''' <summary>
@@ -24,9 +26,6 @@ Partial Public Class FormConsultaTituloPagar
         Get
             If defaultInstance Is Nothing Then
                 defaultInstance = New FormConsultaTituloPagar
-                ' Clearing the field on close makes the next Default access build a fresh form
-                ' instead of returning a closed one.
-                AddHandler defaultInstance.FormClosed, AddressOf defaultinstance_FormClosed
             End If
             Return defaultInstance
         End Get
@@ -216,6 +215,12 @@ Partial Public Class FormConsultaTituloPagar
     ''' </summary>
     Public dataEstornar As Date = Date.Now
 
+    ''' <summary>
+    ''' Set by VerificaGravacao when saving on close is refused or fails, so FormClosing keeps the
+    ''' form open.
+    ''' </summary>
+    Dim cancelaFechamento As Boolean
+
     Private Sub VerificaGravacao()
         Dim dr As System.Windows.Forms.DialogResult = Windows.Forms.DialogResult.No
         Dim tabela As DataSet = Nothing
@@ -233,12 +238,13 @@ Partial Public Class FormConsultaTituloPagar
                 ' Yes is the default button, so pressing Enter saves.
                 dr = MessageBox.Show("Deseja gravar antes de sair? ", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 If dr = Windows.Forms.DialogResult.Yes Then
-                    Me.Gravar()
+                    cancelaFechamento = Not Me.Gravar()
                 End If
             End If
         Catch ex As Exception
-            ' Errors from GetChanges or Gravar are only shown, not rethrown. The caller carries on
-            ' as if the check had finished.
+            ' Errors from GetChanges or Gravar are only shown, not rethrown. On closing, the form
+            ' stays open so the edits are not lost.
+            cancelaFechamento = True
             MessageBox.Show(ex.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
