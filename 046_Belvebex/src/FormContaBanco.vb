@@ -33,6 +33,8 @@ Public Class FormContaBanco
     Dim ds As New DataSet
     Dim tituloPrograma As String = ""
     Dim MeuEstilo As Decimal = 1
+    Dim linhaGravacao As Integer = -1
+    Dim erroGravacao As Boolean = False
 
     ''' <summary>
     ''' Returns one shared form, created on first use. The FormClosed handler drops it, so the next
@@ -56,8 +58,8 @@ Public Class FormContaBanco
 #Region "---------------------------------------------------Rotinas da base-------------------------------------------------"
     ''' <summary>
     ''' Asks whether to save when the DataSet holds unsaved changes. It runs on closing and on every
-    ''' row change of the main grid and cannot cancel either. Answering No leaves the changes
-    ''' unsaved; on closing they are then discarded with the DataSet.
+    ''' row change of the main grid; only a failed save on closing keeps the form open. Answering No
+    ''' leaves the changes unsaved; on closing they are then discarded with the DataSet.
     ''' </summary>
     Private Sub VerificaGravacao()
 
@@ -438,8 +440,8 @@ Public Class FormContaBanco
         c1TDBGridContabilidade.Columns("conta_contabil").DropDown = ComboContaContabil
         c1TDBGridContabilidade.Columns("conta_contabil").ValueItems.Translate = True
         c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contabil").ButtonAlways = True
-        c1TDBGridContContaBanco.Splits(0).DisplayColumns("conta_contabil").AutoComplete = True
-        c1TDBGridContContaBanco.Splits(0).DisplayColumns("conta_contabil").AutoDropDown = True
+        c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contabil").AutoComplete = True
+        c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contabil").AutoDropDown = True
 
         'HISTORICO Conta Contábil
         ComboHistoricoContabil = ComboBelvebex.DropDownHistoricoContabil(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, Me)
@@ -452,8 +454,8 @@ Public Class FormContaBanco
         c1TDBGridContabilidade.Columns("conta_contabil_desconto").DropDown = ComboContaContabilDesconto
         c1TDBGridContabilidade.Columns("conta_contabil_desconto").ValueItems.Translate = True
         c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contabil_desconto").ButtonAlways = True
-        c1TDBGridContContaBanco.Splits(0).DisplayColumns("conta_contabil_desconto").AutoComplete = True
-        c1TDBGridContContaBanco.Splits(0).DisplayColumns("conta_contabil_desconto").AutoDropDown = True
+        c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contabil_desconto").AutoComplete = True
+        c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contabil_desconto").AutoDropDown = True
 
         'HISTORICO DESCONTO
         ComboHistoricoDesconto = ComboBelvebex.DropDownHistoricoContabil(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, Me)
@@ -465,8 +467,8 @@ Public Class FormContaBanco
         c1TDBGridContabilidade.Columns("conta_contab_desconto_pagto").DropDown = ComboContaContabilDescontoPagto
         c1TDBGridContabilidade.Columns("conta_contab_desconto_pagto").ValueItems.Translate = True
         c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contab_desconto_pagto").ButtonAlways = True
-        c1TDBGridContContaBanco.Splits(0).DisplayColumns("conta_contab_desconto_pagto").AutoComplete = True
-        c1TDBGridContContaBanco.Splits(0).DisplayColumns("conta_contab_desconto_pagto").AutoDropDown = True
+        c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contab_desconto_pagto").AutoComplete = True
+        c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contab_desconto_pagto").AutoDropDown = True
 
         ComboHistoricoDescontoPagto = ComboBelvebex.DropDownHistoricoContabil(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, Me)
         c1TDBGridContabilidade.Columns("hist_contabil_desconto_pagto").DropDown = ComboHistoricoDescontoPagto
@@ -477,8 +479,8 @@ Public Class FormContaBanco
         c1TDBGridContabilidade.Columns("conta_contabil_abat_dp_desc").DropDown = ComboContaContabilAbatDesconto
         c1TDBGridContabilidade.Columns("conta_contabil_abat_dp_desc").ValueItems.Translate = True
         c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contabil_abat_dp_desc").ButtonAlways = True
-        c1TDBGridContContaBanco.Splits(0).DisplayColumns("conta_contabil_abat_dp_desc").AutoComplete = True
-        c1TDBGridContContaBanco.Splits(0).DisplayColumns("conta_contabil_abat_dp_desc").AutoDropDown = True
+        c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contabil_abat_dp_desc").AutoComplete = True
+        c1TDBGridContabilidade.Splits(0).DisplayColumns("conta_contabil_abat_dp_desc").AutoDropDown = True
 
         'HISTORICO abatimento
         ComboHistoricoAbatDesconto = ComboBelvebex.DropDownHistoricoContabil(Sessao, BelvebexConecta.Default.MeuEstilo, BelvebexConecta.Default.CodigoEmpresa, Me)
@@ -777,12 +779,12 @@ Public Class FormContaBanco
     End Sub
     Private Sub BtGravar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtGravar.Click
         Dim fResp As DialogResult = Windows.Forms.DialogResult.No
-        ' Button2 makes No the default answer. After saving, everything is reloaded from the
+        ' Button2 makes No the default answer. After a successful save, everything is reloaded from the
         ' database so the grids show the stored codes.
         fResp = MessageBox.Show("Deseja gravar?", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If fResp = DialogResult.Yes Then
             Call Gravar()
-            Call BtAtualiza_Click(Nothing, Nothing) 'ATUALIZA OS DADOS E RETORNA À CARGA ORIGINAL
+            If Not erroGravacao Then Call BtAtualiza_Click(Nothing, Nothing) 'ATUALIZA OS DADOS E RETORNA À CARGA ORIGINAL
         End If
     End Sub
     ''' <summary>
@@ -798,7 +800,7 @@ Public Class FormContaBanco
         TrocaContaContrato()
     End Sub
     ''' <summary>
-    ''' Saves all three tables in this order: give the current row a code if it has none, stamp that
+    ''' Saves all three tables in this order: give the account row being saved a code if it has none, stamp that
     ''' code on contract and layout rows that lack one, send every layout row to the stored
     ''' procedure, then update accounts and contracts through their adapters and accept all changes.
     ''' Any exception outside the per-row procedure call stops everything after it and shows the
@@ -809,23 +811,26 @@ Public Class FormContaBanco
         Dim codigoCampo As Decimal = 0
         Dim nNada As Integer
         Dim flagErro As Boolean = False
+        Dim linhaConta As Integer = c1TDBGridContContaBanco.Row
+        If linhaGravacao >= 0 Then linhaConta = linhaGravacao
+        erroGravacao = False
 
         Try
-            ' Column 0 is codigo, and only the current row is checked. The next code is the
+            ' Column 0 is codigo, and only the row being saved is checked. The next code is the
             ' highest for this company and branch plus one. With codes 1 to 7 the new row gets 8;
             ' with no rows, nvl turns the empty max into 0, so the first account gets 1.
-            If c1TDBGridContContaBanco(c1TDBGridContContaBanco.Row, 0).ToString.Length < 1 Then
+            If c1TDBGridContContaBanco(linhaConta, 0).ToString.Length < 1 Then
                 Classe.Sessao = Sessao
                 codigoCampo = Classe.RetornaNumero("Select nvl(max(codigo),0)+ 1 from cont_conta_banco " & _
                                                    " where empresa = " & BelvebexConecta.Default.CodigoEmpresa & _
                                                    " and filial = " & BelvebexConecta.Default.CodigoFilial)
-                c1TDBGridContContaBanco(c1TDBGridContContaBanco.Row, 0) = codigoCampo
+                c1TDBGridContContaBanco(linhaConta, 0) = codigoCampo
             End If
 
             'GARANTIR QUE O CÓDIGO DA CONTA DO BANCO ESTÁ NO PRÓPRIO CONTRATO
             For nNada = 0 To (ds.Tables("cont_conta_banco_contrato").Rows.Count - 1)
                 If ds.Tables("cont_conta_banco_contrato").Rows(nNada).Item("conta").ToString.Length < 1 Then
-                    ds.Tables("cont_conta_banco_contrato").Rows(nNada).Item("conta") = c1TDBGridContContaBanco(c1TDBGridContContaBanco.Row, 0)
+                    ds.Tables("cont_conta_banco_contrato").Rows(nNada).Item("conta") = c1TDBGridContContaBanco(linhaConta, 0)
                 End If
             Next
 
@@ -834,7 +839,7 @@ Public Class FormContaBanco
             ' path to the database.
             For nNada = 0 To (ds.Tables("cont_banco_layout").Rows.Count - 1)
                 If ds.Tables("cont_banco_layout").Rows(nNada).Item("conta").ToString.Length < 1 Then
-                    ds.Tables("cont_banco_layout").Rows(nNada).Item("conta") = c1TDBGridContContaBanco(c1TDBGridContContaBanco.Row, 0)
+                    ds.Tables("cont_banco_layout").Rows(nNada).Item("conta") = c1TDBGridContContaBanco(linhaConta, 0)
                 End If
                 ' =====FAÇO A CHAMADA PRO BANCO NA PROCEDURE ====== '
                 Dim oConexao As OracleConnection
@@ -907,6 +912,7 @@ Public Class FormContaBanco
 
         Catch ex As Exception
             MessageBox.Show("Houve erro: " & ex.ToString)
+            erroGravacao = True
         End Try
 
     End Sub
@@ -957,11 +963,16 @@ Public Class FormContaBanco
         End If
     End Sub
     ''' <summary>
-    ''' Closing cannot be cancelled from here. After the prompt the DataSet is disposed, FormClosed
+    ''' A failed save on the prompt cancels closing. Otherwise the DataSet is disposed, FormClosed
     ''' then disposes the form, and the shared-instance handler clears Default.
     ''' </summary>
     Private Sub FormContaBanco_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        erroGravacao = False
         VerificaGravacao()
+        If erroGravacao Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ds.Dispose()
     End Sub
     Private Sub FormContaBanco_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -987,9 +998,7 @@ Public Class FormContaBanco
                 FolderDialogo.SelectedPath = e.Column.DataColumn.Value.ToString
             End If
 
-            FolderDialogo.ShowDialog()
-
-            If FolderDialogo.SelectedPath.ToString.Length > 0 Then
+            If FolderDialogo.ShowDialog() = DialogResult.OK AndAlso FolderDialogo.SelectedPath.ToString.Length > 0 Then
                 ' Stored paths always end in a backslash.
                 e.Column.DataColumn.Value = FolderDialogo.SelectedPath.ToString.Trim & "\"
             End If
@@ -1036,14 +1045,16 @@ Public Class FormContaBanco
     ''' </summary>
     Private Sub c1TDBGridContContaBanco_RowColChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.RowColChangeEventArgs)
         If e.LastRow <> c1TDBGridContContaBanco.Row Then
+            linhaGravacao = e.LastRow
             VerificaGravacao()
+            linhaGravacao = -1
             TrocaContaContrato()
         End If
     End Sub
     ''' <summary>
     ''' Reloads the contract and layout tables for the current account row. A row without a code
     ''' yet, such as a new unsaved account, uses "-1" as the account value. Both tables are cleared
-    ''' first, so unsaved contract or layout edits are dropped. A failed fill is swallowed and
+    ''' first, so unsaved contract or layout edits are dropped. A failed fill is shown and
     ''' leaves that table empty.
     ''' </summary>
     Private Sub TrocaContaContrato()
@@ -1060,7 +1071,8 @@ Public Class FormContaBanco
             ' sConta is passed as text; it is "-1" for an account without a code.
             adapterContContaBancoContratos.SelectCommand.Parameters(":conta").Value = sConta
             adapterContContaBancoContratos.Fill(ds, "cont_conta_banco_contrato")
-        Catch
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela cont_conta_banco_contrato. " & ex.ToString)
         End Try
         '-------------------------carrega o grid de contratos da conta do banco--------------------------
 
@@ -1082,7 +1094,8 @@ Public Class FormContaBanco
             adapterContBancoLayout = SControle.SQL_CONSULTA(Sessao, sSql)
             adapterContBancoLayout.SelectCommand.Parameters.AddWithValue(":conta", sConta)
             adapterContBancoLayout.Fill(ds, "cont_banco_layout")
-        Catch
+        Catch ex As Exception
+            MessageBox.Show("Houve erro no preenchimento da tabela cont_banco_layout. " & ex.ToString)
         End Try
         '-------------------------carrega o grid de layout da conta do banco--------------------------
     End Sub
