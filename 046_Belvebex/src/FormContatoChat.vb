@@ -40,6 +40,7 @@ Public Class FormContatoChat
         'Add any initialization after the InitializeComponent() call.
         If defaultInstance Is Nothing Then
             defaultInstance = Me
+            AddHandler Me.FormClosed, AddressOf defaultInstance_FormClosed
         End If
 
     End Sub
@@ -70,8 +71,8 @@ Public Class FormContatoChat
 
         If BelvebexConecta.Default.EmailContato.Length = 0 Then
             MessageBox.Show("Para ter acesso as funcionalidades do chat você precisa ter o seu e-mail informado no cadastro de usuários")
-            Me.Dispose()
-            Me.Close()
+            ' Closed once Load has returned: a form closed inside Load cannot finish showing.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
