@@ -56,6 +56,12 @@ Public Class FormControleCartao
         c1TDBGridCadastro = Classe.CriaGrade(MeuEstilo)
         painelCadastro.Controls.Add(c1TDBGridCadastro)
         Preenche()
+        If ds.Tables("cartao") Is Nothing Then
+            Me.Cursor = Cursors.Default
+            ' Closed once Load has returned: a form disposed inside Load cannot finish showing.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            Exit Sub
+        End If
         ' Rows come only from the query, and Gravar sets only an update command, so adding or
         ' deleting rows in the grid is turned off.
         c1TDBGridCadastro.AllowAddNew = False
@@ -237,10 +243,13 @@ Public Class FormControleCartao
             cmd_update.Parameters.Add(New OracleClient.OracleParameter(":conta", OracleClient.OracleType.Number, 10, "conta"))
             cmd_update.Parameters.Add(New OracleClient.OracleParameter(":filial_conta", OracleClient.OracleType.Number, 10, "filial_conta"))
             cmd_update.Parameters.Add(New OracleClient.OracleParameter(":tipo", OracleClient.OracleType.VarChar, 1, "tipo"))
-            adapterCadastro.UpdateCommand = cmd_update
-            adapterCadastro.Update(ds.Tables("cartao"))
-            ds.Tables("cartao").AcceptChanges()
-            conn.Dispose()
+            Try
+                adapterCadastro.UpdateCommand = cmd_update
+                adapterCadastro.Update(ds.Tables("cartao"))
+                ds.Tables("cartao").AcceptChanges()
+            Finally
+                conn.Dispose()
+            End Try
             ' Reloading drops the rows that were just credited, because of the query's
             ' data_credito filter.
             ds.Tables("cartao").Clear()
@@ -304,6 +313,10 @@ Public Class FormControleCartao
     Private Sub FormControleCartao_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
         ' Must run before ds is disposed, because it reads and may save the pending changes.
         VerificaGravacao()
-        ds.Dispose()
+        If ds.HasChanges() Then
+            e.Cancel = True
+        Else
+            ds.Dispose()
+        End If
     End Sub
 End Class
