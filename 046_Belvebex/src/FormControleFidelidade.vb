@@ -112,9 +112,9 @@ Partial Public Class FormControleFidelidade
 
         Dim datainicial, datafinal As DateTime
 
-        ' The string is parsed with the current culture, so this relies on a day-first date format
-        ' to give the first day of the current month.
-        datainicial = Convert.ToDateTime("01/" & DateTime.Now.Month.ToString & "/" & DateTime.Now.Year.ToString)
+        ' Built from its year, month and day parts, so it is the first day of the current month
+        ' whatever order the current culture uses for day and month.
+        datainicial = New DateTime(DateTime.Now.Year, DateTime.Now.Month, 1)
         ' For example, from day 1 of a 30-day month, adding a month and then subtracting one day
         ' gives day 30, the last day of that month.
         datafinal = datainicial.AddMonths(1).AddDays(-1)
@@ -244,7 +244,6 @@ Partial Public Class FormControleFidelidade
         _flex.AddItem(linha)
         _flex.AddItem("")
 
-        conn.Open()
         Dim cmd As OracleCommand = Classe.ConexaoComando("pkgBelvebex.ExtratoPontosFidelidade")
         cmd.Connection = conn
         cmd.CommandType = CommandType.StoredProcedure
@@ -263,6 +262,7 @@ Partial Public Class FormControleFidelidade
         Dim saldo, adquiridos, resgatados As Double
         Dim comando As String
 
+        conn.Open()
         Try
             reader = Classe.DBReader()
             reader = cmd.ExecuteReader
