@@ -148,7 +148,7 @@ Partial Public Class FormCorrentista
         Me.FornNITINSSPIS.AcceptsEscape = False
         Me.FornNITINSSPIS.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.FornNITINSSPIS.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.FornNITINSSPIS.DataType = GetType(Integer)
+        Me.FornNITINSSPIS.DataType = GetType(Long)
         Me.FornNITINSSPIS.DateTimeInput = False
         Me.FornNITINSSPIS.EmptyAsNull = True
         Me.FornNITINSSPIS.Location = New System.Drawing.Point(126, 157)
