@@ -419,14 +419,15 @@ Partial Public Class FormCorrentista
         c1TDBGridRegioesRepresentante.Splits(0).DisplayColumns("regiao").ButtonAlways = True
 
         ' The selected code is read from the query grid's current row and that correspondent is
-        ' then loaded. When the query returned no rows, Rows(...) throws and the empty Catch lets
-        ' the form open with no record loaded. Any error raised inside ConsultaCorrentista is
-        ' swallowed in the same way.
+        ' then loaded. When the query returned no rows, the form opens with no record loaded. Any
+        ' error raised while loading is shown to the user.
         Try
-            codigoSelecionado = ds.Tables("consulta_correntista").Rows(Me.BindingContext(ds, "consulta_correntista").Position).Item("codigo").ToString
-            ConsultaCorrentista()
-        Catch
-
+            If ds.Tables("consulta_correntista").Rows.Count > 0 Then
+                codigoSelecionado = ds.Tables("consulta_correntista").Rows(Me.BindingContext(ds, "consulta_correntista").Position).Item("codigo").ToString
+                ConsultaCorrentista()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         ' The tabs are shown only after all tables, bindings and grids are in place, and Update
