@@ -272,8 +272,8 @@ Partial Public Class FormCorrentista
                         Me.adapterRegiaoRepresentante.SelectCommand.Parameters(":repres").Value = codigoSelecionado
                         Me.adapterRegiaoRepresentante.Fill(Me.ds, "coml_repres_regiao")
                     End If
-                Catch
-
+                Catch v_exception As Exception
+                    MessageBox.Show(v_exception.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
                 ' This resets codigoSelecionado after a load, so the next call takes its code from
                 ' the grid's current row.
@@ -290,11 +290,20 @@ Partial Public Class FormCorrentista
 #End Region
 
 #Region "Eventos"
+    ' Set by VerificaGravacao when saving on close is refused or fails, so FormClosing keeps the form open.
+    Private cancelaFechamento As Boolean
+
     ''' <summary>
-    ''' Pending changes are checked before the DataSet is disposed.
+    ''' Pending changes are checked before the DataSet is disposed. The designer attaches this
+    ''' handler, so it runs once per close.
     ''' </summary>
-    Private Sub FormCorrentista_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FormCorrentista_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        cancelaFechamento = False
         VerificaGravacao()
+        If cancelaFechamento Then
+            e.Cancel = True
+            Exit Sub
+        End If
         Me.ds.Dispose()
     End Sub
 
@@ -636,7 +645,7 @@ Partial Public Class FormCorrentista
         Dim p_conta_contabil As String = ""
         Dim p_estado As String = ""
         Dim p_sql As String
-        If Me.CbCidade.SelectedValue.ToString.Length = 0 Then
+        If Me.CbCidade.SelectedValue Is Nothing OrElse Me.CbCidade.SelectedValue.ToString.Length = 0 Then
             MessageBox.Show("Favor informar a cidade do correntista")
             Me.CbCidade.Focus()
             Return p_conta_contabil
