@@ -8,14 +8,18 @@ Partial Public Class FormCorrentista
     ''' back to "S".
     ''' </summary>
     Private Sub CbContAtivo_Close(ByVal sender As Object, ByVal e As System.EventArgs)
-        If CbContAtivo.SelectedValue.ToString = "N" Then
-            ContInativadoEm.Text = Date.Now.ToString()
-            CbContAtivo.SelectedValue = "N"
-        Else
-            ContInativadoEm.Text = ""
-            ds.Tables("cont_contabilista").Rows(BindingContext(ds, "cont_contabilista").Position)("baixa") = DBNull.Value
+        Try
+            If CbContAtivo.SelectedValue.ToString = "N" Then
+                ContInativadoEm.Text = Date.Now.ToString()
+                CbContAtivo.SelectedValue = "N"
+            Else
+                ContInativadoEm.Text = ""
+                ds.Tables("cont_contabilista").Rows(BindingContext(ds, "cont_contabilista").Position)("baixa") = DBNull.Value
+                CbContAtivo.SelectedValue = "S"
+            End If
+        Catch
             CbContAtivo.SelectedValue = "S"
-        End If
+        End Try
     End Sub
 
     ''' <summary>
@@ -99,7 +103,7 @@ Partial Public Class FormCorrentista
         Try
             ' Example: search text "silva" gives the filter nome like '%SILVA%'.
             ds.Tables("consulta_correntista").DefaultView.RowFilter = _
-                            filtroParte1.ToUpper + TxtPesquisa.Text.ToUpper + filtroParte2 + "'"
+                            filtroParte1.ToUpper + TxtPesquisa.Text.ToUpper.Replace("'", "''") + filtroParte2 + "'"
             If ds.Tables("consulta_correntista").DefaultView.Count > 0 Then
                 Dim DataRow1 As DataRow
                 ' ToTable copies the filtered view, so row 0 is the first match in view order.
