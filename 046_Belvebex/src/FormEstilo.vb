@@ -81,11 +81,14 @@ Public Class FormEstilo
     End Sub
 
     ''' <summary>
-    ''' Saves MeuEstilo, not the combo's current value. A choice made without opening the list never
-    ''' reaches MeuEstilo, so it is neither previewed nor saved.
+    ''' Takes the combo's current value into MeuEstilo, when one is selected, and saves MeuEstilo.
     ''' </summary>
     Private Sub BtGravar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim InstrucaoSql As String
+        If Me.comboBox1.SelectedValue IsNot Nothing Then
+            BelvebexConecta.Default.MeuEstilo = Convert.ToDecimal(Me.comboBox1.SelectedValue)
+            Me.AplicaEstilo()
+        End If
         InstrucaoSql = "update sist_usuario set meuestilo = " & BelvebexConecta.Default.MeuEstilo & _
                        " where codigo = " & BelvebexConecta.Default.CodigoUsuario
 
