@@ -181,6 +181,7 @@ Partial Public Class FormEstoque
                 Command.Dispose()
                 Connection.Dispose()
                 Connection.Close()
+                Exit Sub
             End Try
             Command.Dispose()
             Connection.Dispose()
