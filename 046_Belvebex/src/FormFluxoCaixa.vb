@@ -434,6 +434,8 @@ Public Class FormFluxoCaixa
             End Try
             ' _flex was already emptied above, so an empty period leaves a blank grid.
             If maxCelulas = 0 Then
+                Conexao.Close()
+                Conexao.Dispose()
                 MessageBox.Show("Não existem lançamentos para o período")
                 Exit Sub
             End If
@@ -748,6 +750,8 @@ Public Class FormFluxoCaixa
             MessageBox.Show(errExcept.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             v_consulta.Dispose()
+            Conexao.Close()
+            Conexao.Dispose()
         End Try
         Return p_Obs
     End Function
@@ -795,6 +799,8 @@ Public Class FormFluxoCaixa
             MessageBox.Show(errExcept.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             v_consulta.Dispose()
+            Conexao.Close()
+            Conexao.Dispose()
         End Try
         Return p_Obs
     End Function
@@ -837,6 +843,8 @@ Public Class FormFluxoCaixa
             MessageBox.Show(errExcept.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             v_consulta.Dispose()
+            Conexao.Close()
+            Conexao.Dispose()
         End Try
         Return p_Obs
     End Function
