@@ -21,6 +21,7 @@ Public Class FormGrade
     Public _filialSelecionada As Int32
     Dim Cols As C1.Win.C1TrueDBGrid.C1DisplayColumnCollection
     Public Erros As Boolean
+    Private _confirmado As Boolean = False
 
     Private Sub FormGrade_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Classe.Sessao = Sessao
@@ -142,6 +143,7 @@ Public Class FormGrade
     ''' Confirm sets no DialogResult, so callers tell confirm from cancel by _codigoSelecionado.
     ''' </summary>
     Private Sub BtConfirmar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        _confirmado = True
         Me.Close()
     End Sub
 
@@ -149,6 +151,14 @@ Public Class FormGrade
         ' The cancel path clears the code. Esc reaches this through CancelButton.
         _codigoSelecionado = ""
         Me.Close()
+    End Sub
+
+    Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        If Not _confirmado Then
+            _codigoSelecionado = ""
+        End If
+        _confirmado = False
+        MyBase.OnFormClosing(e)
     End Sub
 
 End Class
