@@ -3,6 +3,8 @@ Imports SControle
 Imports System.Data.OracleClient
 Public Class FormParametrosIso
     Dim sair As Boolean
+    ' Set by VerificaGravacao when saving on close fails, so FormClosing keeps the form open.
+    Dim cancelaFechamento As Boolean
 
     Dim adapterAdmmQualidadeIso As OracleDataAdapter
 
@@ -48,6 +50,7 @@ Public Class FormParametrosIso
                     End If
                 End If
             Catch ex As Exception
+                cancelaFechamento = True
                 MessageBox.Show(ex.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -82,9 +85,8 @@ Public Class FormParametrosIso
         Preenche()
 
         If sair Then
-            Me.Hide()
-            Me.Dispose()
-            Me.Close()
+            ' Closed once Load has returned: a form disposed inside Load cannot finish showing.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -137,6 +139,7 @@ Public Class FormParametrosIso
         ' Fill adds to the rows already in the table, so it is cleared first to avoid stale or
         ' doubled rows. Any unsaved edits are lost here.
         ds.Tables("admm_qualidade_iso").Clear()
+        sair = False
         Preenche()
     End Sub
 
@@ -163,6 +166,12 @@ Public Class FormParametrosIso
     End Sub
 
     Private Sub FormParametrosIso_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        cancelaFechamento = False
+        VerificaGravacao()
+        If cancelaFechamento Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ds.Dispose()
     End Sub
     Private Sub FormParametrosIso_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
