@@ -461,6 +461,7 @@ Partial Public Class FormPedidoLoja
                         ' Turns the percentage into a multiplier: 10 gives 0.9.
                         desconto = (100 - desconto) / 100
                     Catch
+                        desconto = 1
                     End Try
                     If Not fg(e.Row, 5).ToString.Length = 0 Then
                         Try
@@ -469,9 +470,9 @@ Partial Public Class FormPedidoLoja
                             precoVenda = 0
                         End Try
                     End If
-                    ' For example, 3 × 12.50 gives 37.50. It is written with plain ToString, and
-                    ' the column format handles display.
-                    total = qtde * precoVenda
+                    ' For example, with no discount, 3 × 12.50 gives 37.50. It is written with
+                    ' plain ToString, and the column format handles display.
+                    total = qtde * precoVenda * desconto
 
                     fg(e.Row, 6) = total.ToString
 
