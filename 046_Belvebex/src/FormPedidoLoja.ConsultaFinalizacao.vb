@@ -365,7 +365,7 @@ Partial Public Class FormPedidoLoja
     ''' doubled to keep the number inside the SQL literal.
     ''' </summary>
     Private Sub ControleBotaoBoleto()
-        _tituloPadrao = Classe.DBRetornaValor("Select to_char(titulo_padrao) from crec_titulo where empresa = " & _empresa & " and filial = " & _filial & " and pedido = '" & pdNumero.Text.Replace("'", "''") & "'")
+        _tituloPadrao = Classe.DBRetornaValor("Select to_char(titulo_padrao) from crec_titulo where empresa = " & _empresa & " and filial = " & _filialPedido & " and pedido = '" & pdNumero.Text.Replace("'", "''") & "'")
         If _tituloPadrao.Length > 0 Then
             btBoleto.Enabled = True
         Else
@@ -462,8 +462,8 @@ Partial Public Class FormPedidoLoja
             varContinua = False
         Else
 
-            varSQL = "select to_char(f_cont_tipo_baixa(" & _empresa & ", " & cbFormaPagto.SelectedValue.ToString & ")) from dual"
             Try
+                varSQL = "select to_char(f_cont_tipo_baixa(" & _empresa & ", " & cbFormaPagto.SelectedValue.ToString & ")) from dual"
                 Dim varTipoBaixaGravado As String = ""
                 varTipoBaixaGravado = Classe.DBRetornaValor(varSQL)
                 varTipoBaixa = Convert.ToDecimal(varTipoBaixaGravado)
