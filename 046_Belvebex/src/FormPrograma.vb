@@ -35,6 +35,8 @@ Public Class FormPrograma
     Private c1TDBDropDownAlimentarTabela As C1TrueDBDropdown
 
     Dim ds As New DataSet()
+    ' Set by VerificaGravacao when saving on close fails, so FormClosing keeps the form open.
+    Dim cancelaFechamento As Boolean
 
     Private Sub VerificaGravacao()
         Dim Resposta As DialogResult = Windows.Forms.DialogResult.No
@@ -56,8 +58,8 @@ Public Class FormPrograma
                 End If
             End If
         Catch erro As Exception
-            ' A failed save only shows the error. Closing is not cancelled, so the unsaved edits
-            ' are lost.
+            ' A failed save shows the error and keeps the form open, so the edits are not lost.
+            cancelaFechamento = True
             Windows.Forms.MessageBox.Show(erro.ToString, "ERRO: ", _
                     MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -166,6 +168,7 @@ Public Class FormPrograma
             MessageBox.Show("Não foi possível vincular parâmetros de relatórios a programas, encaminhe este erro a Belvebex. " + erro.ToString)
             Me.Dispose()
             Me.Close()
+            Exit Sub
         End Try
         ds.Relations.Add("ProgramaCampos", ds.Tables("sist_programas").Columns("codigo"), ds.Tables("sist_programas_campos").Columns("programa"))
 
@@ -397,7 +400,12 @@ Public Class FormPrograma
 
     Private Sub FormPrograma_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
 
+        cancelaFechamento = False
         VerificaGravacao()
+        If cancelaFechamento Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ' This must come after VerificaGravacao, which still reads and may save the DataSet.
         ds.Dispose()
 
@@ -416,6 +424,7 @@ Public Class FormPrograma
     ''' </summary>
     Private Sub c1TDBGridParametrosRelatorio_BeforeUpdate(sender As System.Object, e As System.ComponentModel.CancelEventArgs)
         'Verifica se o tamanho do campo está dento dos padrões
+        Dim tamanho As Decimal
 
         If Not c1TDBGridParametrosRelatorio.Columns("tamanho_campo").Text.ToString().Length > 0 Then
             MessageBox.Show("Favor informar o tamanho do campo")
@@ -423,7 +432,7 @@ Public Class FormPrograma
             ' column order changes.
             c1TDBGridParametrosRelatorio.SetActiveCell(c1TDBGridParametrosRelatorio.Row, 6)
             e.Cancel = True
-        ElseIf Convert.ToDecimal(c1TDBGridParametrosRelatorio.Columns("tamanho_campo").Text) < 50 OrElse Convert.ToDecimal(c1TDBGridParametrosRelatorio.Columns("tamanho_campo").Text) > 315 Then
+        ElseIf Not Decimal.TryParse(c1TDBGridParametrosRelatorio.Columns("tamanho_campo").Text, tamanho) OrElse tamanho < 50 OrElse tamanho > 315 Then
             MessageBox.Show("O tamanho do campo deverá estar entre 50 e 315")
             c1TDBGridParametrosRelatorio.SetActiveCell(c1TDBGridParametrosRelatorio.Row, 6)
             e.Cancel = True
