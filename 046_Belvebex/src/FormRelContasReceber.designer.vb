@@ -13,7 +13,7 @@ Partial Class FormRelContasReceber
 
     Dim adapter As System.Data.OracleClient.OracleDataAdapter
     Dim adapterGrafico As System.Data.OracleClient.OracleDataAdapter
-    Private Shared defaultInstance As FormRelatNFArvore
+    Private Shared defaultInstance As FormRelContasReceber
     Private mostraCoresEmissao, mostraCoresVencto, mostraCoresContaBanco, mostraCoresCliente, mostraCoresRepresentante, mostraCoresCidade, mostraCoresCobranca, mostraCoresContaCusto As Boolean
     Private _empresa As Int32
     Private _filial As Int32
@@ -220,10 +220,10 @@ Partial Class FormRelContasReceber
     ''' <summary>
     ''' Default instance for the Form.
     ''' </summary>
-    Public Shared ReadOnly Property [Default]() As FormRelatNFArvore
+    Public Shared ReadOnly Property [Default]() As FormRelContasReceber
         Get
             If (defaultInstance Is Nothing) Then
-                defaultInstance = New FormRelatNFArvore
+                defaultInstance = New FormRelContasReceber
                 AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
             Return defaultInstance
