@@ -166,7 +166,7 @@ Partial Public Class FormRelatNFArvore
                 fgEstado.Cols(6).Visible = True
                 fgEstado.Cols(7).Visible = True
             End If
-        Else
+        ElseIf GuiaProdutos.IsSelected Then
             If nivelContraidoProduto > 0 Then nivelContraidoProduto -= 1
             fgProduto.Tree.Show(nivelContraidoProduto)
         End If
