@@ -1,6 +1,8 @@
 Partial Public Class FormRelatNFArvore
     Inherits System.Windows.Forms.Form
 
+    Private _ultimaGrade As Object
+
     Private Sub BtImprimir_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         ' ActualSize prints at screen scale, and ShowPageSetupDialog lets the user choose page
@@ -173,10 +175,9 @@ Partial Public Class FormRelatNFArvore
     ''' </summary>
     Private Sub fgCurvaProduto_AfterSort(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.SortColEventArgs)
 
-        ' The column and direction are kept in form fields shared by all three curve grids, so
-        ' clicking the same column index on another curve grid toggles the direction instead of
-        ' starting over at descending.
-        If e.Col = _ultimaColuna Then
+        ' The column and direction are kept in form fields shared by all three curve grids, along
+        ' with the last sorted grid, so another curve grid starts over at descending.
+        If e.Col = _ultimaColuna AndAlso _ultimaGrade Is fgCurvaProduto Then
             If order = C1.Win.C1FlexGrid.SortFlags.Descending Then
                 order = C1.Win.C1FlexGrid.SortFlags.Ascending
             Else
@@ -186,6 +187,7 @@ Partial Public Class FormRelatNFArvore
             order = C1.Win.C1FlexGrid.SortFlags.Descending
         End If
         _ultimaColuna = e.Col
+        _ultimaGrade = fgCurvaProduto
         ' Sorting again inside AfterSort overrides whatever direction the grid chose for the
         ' click.
         fgCurvaProduto.Sort(order, e.Col)
@@ -198,7 +200,7 @@ Partial Public Class FormRelatNFArvore
     ''' </summary>
     Private Sub fgCurvaClientes_AfterSort(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.SortColEventArgs)
 
-        If e.Col = _ultimaColuna Then
+        If e.Col = _ultimaColuna AndAlso _ultimaGrade Is fgCurvaClientes Then
             If order = C1.Win.C1FlexGrid.SortFlags.Descending Then
                 order = C1.Win.C1FlexGrid.SortFlags.Ascending
             Else
@@ -208,6 +210,7 @@ Partial Public Class FormRelatNFArvore
             order = C1.Win.C1FlexGrid.SortFlags.Descending
         End If
         _ultimaColuna = e.Col
+        _ultimaGrade = fgCurvaClientes
         fgCurvaClientes.Sort(order, e.Col)
         TotalizaLinhasCurvaCliente()
 
@@ -218,7 +221,7 @@ Partial Public Class FormRelatNFArvore
     ''' </summary>
     Private Sub fgCurvaRepresentante_AfterSort(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.SortColEventArgs)
 
-        If e.Col = _ultimaColuna Then
+        If e.Col = _ultimaColuna AndAlso _ultimaGrade Is fgCurvaRepresentante Then
             If order = C1.Win.C1FlexGrid.SortFlags.Descending Then
                 order = C1.Win.C1FlexGrid.SortFlags.Ascending
             Else
@@ -228,6 +231,7 @@ Partial Public Class FormRelatNFArvore
             order = C1.Win.C1FlexGrid.SortFlags.Descending
         End If
         _ultimaColuna = e.Col
+        _ultimaGrade = fgCurvaRepresentante
         fgCurvaRepresentante.Sort(order, e.Col)
         TotalizaLinhasCurvaRepres()
 
