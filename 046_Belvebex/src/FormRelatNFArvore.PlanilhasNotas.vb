@@ -386,6 +386,7 @@ Partial Public Class FormRelatNFArvore
 
         fgEmissao.Cols(1).Width = 160
 
+        RemoveHandler fgEmissao.SetupColumns, AddressOf _flex_SetupColumns
         AddHandler fgEmissao.SetupColumns, AddressOf _flex_SetupColumns
 
     End Sub
