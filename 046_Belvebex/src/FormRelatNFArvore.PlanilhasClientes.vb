@@ -339,7 +339,7 @@ Partial Public Class FormRelatNFArvore
 
         fgEstado.SelectionMode = SelectionModeEnum.Cell
 
-        fgEstado.Cols(0).Width = fgSituacao.Cols.DefaultSize \ 4
+        fgEstado.Cols(0).Width = fgEstado.Cols.DefaultSize \ 4
         fgEstado.Tree.Style = TreeStyleFlags.Simple
         fgEstado.Tree.Column = 1
         fgEstado.Styles.Normal.Border.Style = C1.Win.C1FlexGrid.BorderStyleEnum.None

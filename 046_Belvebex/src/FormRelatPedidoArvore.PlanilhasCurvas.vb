@@ -14,8 +14,8 @@ Partial Public Class FormRelatPedidoArvore
         Me.fgCidade.AllowMerging = C1.Win.C1FlexGrid.AllowMergingEnum.Nodes
         Me.fgCidade.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Cell
 
-        ' Uses integer division on fgSituacao's default column size, e.g. 100 gives 25 pixels.
-        Me.fgCidade.Cols(0).Width = Me.fgSituacao.Cols.DefaultSize \ 4
+        ' Uses integer division on the grid's default column size, e.g. 100 gives 25 pixels.
+        Me.fgCidade.Cols(0).Width = Me.fgCidade.Cols.DefaultSize \ 4
 
         Me.fgCidade.Tree.Style = C1.Win.C1FlexGrid.TreeStyleFlags.Complete
         Me.fgCidade.Tree.Column = 1
@@ -77,7 +77,7 @@ Partial Public Class FormRelatPedidoArvore
         Me.fgEstado.AllowMerging = C1.Win.C1FlexGrid.AllowMergingEnum.Nodes
         Me.fgEstado.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Cell
 
-        Me.fgEstado.Cols(0).Width = Me.fgSituacao.Cols.DefaultSize \ 4
+        Me.fgEstado.Cols(0).Width = Me.fgEstado.Cols.DefaultSize \ 4
 
         Me.fgEstado.Tree.Style = C1.Win.C1FlexGrid.TreeStyleFlags.Complete
         Me.fgEstado.Tree.Column = 1
