@@ -10,6 +10,10 @@ Imports SControle
 
 Partial Public Class FormRelatNFArvore
     Inherits System.Windows.Forms.Form
+
+    ' State of the coloured look on grid fgProduto, kept apart from mostraCores.
+    Private mostraCoresProdutos As Boolean
+
 #Region " Methods "
 
     ''' <summary>
@@ -20,8 +24,7 @@ Partial Public Class FormRelatNFArvore
     ''' look it started with.
     ''' </summary>
     Private Sub MostrarCores()
-        ' Invoice grid fg. It shares the field mostraCores with the GuiaProdutos branch below and
-        ' has no flag of its own.
+        ' Invoice grid fg, with its own field mostraCores.
         If (GuiaNotas.IsSelected) Then
             ' True means the coloured look is showing now. This half sets every level back to
             ' white and clears the flag; the Else half applies the palette and sets it.
@@ -61,8 +64,6 @@ Partial Public Class FormRelatNFArvore
                     .ForeColor = Color.Black                    'Cor da Fonte
                     .Font = New System.Drawing.Font(fg.Font, FontStyle.Bold)    'Fonte
                 End With
-                ' Flipping mostraCores also changes which half the GuiaProdutos branch runs the
-                ' next time that tab is toggled.
                 mostraCores = False
             Else
                 ' Palette by level, outermost first: DarkSeaGreen, Tan, Wheat, AntiqueWhite,
@@ -98,7 +99,7 @@ Partial Public Class FormRelatNFArvore
                     .ForeColor = Color.Black                    'Cor da Fonte
                     .Font = New System.Drawing.Font(fg.Font, FontStyle.Bold)    'Fonte
                 End With
-                ' From here on, the next call on this tab or on GuiaProdutos runs the white half.
+                ' From here on, the next call on this tab runs the white half.
                 mostraCores = True
             End If
         ElseIf (GuiaNFProdutosSTIPI.IsSelected) Then
@@ -247,11 +248,9 @@ Partial Public Class FormRelatNFArvore
                 mostraCoresCFOP = True
             End If
         ElseIf (GuiaProdutos.IsSelected) Then
-            ' Grid fgProduto uses the same field mostraCores as the GuiaNotas branch. Whichever
-            ' half runs here depends on the last toggle on either tab, not on the look fgProduto
-            ' shows right now. For example, after the colours are turned on for fg, the first
-            ' toggle on this tab runs the white half.
-            If (mostraCores) Then
+            ' Grid fgProduto, with its own field mostraCoresProdutos, so toggling GuiaNotas
+            ' does not change which half runs here.
+            If (mostraCoresProdutos) Then
                 ' Six subtotal levels, Subtotal0 to Subtotal5. GrandTotal is left as it is, as on
                 ' the invoice grid.
                 With Me.fgProduto.Styles(CellStyleEnum.Subtotal0)
@@ -285,9 +284,7 @@ Partial Public Class FormRelatNFArvore
                     .ForeColor = Color.Black                    'Cor da Fonte
                     .Font = New System.Drawing.Font(Me.fgProduto.Font, FontStyle.Bold)    'Fonte
                 End With
-                ' Clearing mostraCores here also means the next toggle on GuiaNotas runs the
-                ' coloured half.
-                mostraCores = False
+                mostraCoresProdutos = False
             Else
                 ' Same palette and level mapping as the invoice grid.
                 With Me.fgProduto.Styles(CellStyleEnum.Subtotal0)
@@ -320,9 +317,7 @@ Partial Public Class FormRelatNFArvore
                     .ForeColor = Color.Black                    'Cor da Fonte
                     .Font = New System.Drawing.Font(Me.fgProduto.Font, FontStyle.Bold)    'Fonte
                 End With
-                ' Setting mostraCores here also means the next toggle on GuiaNotas runs the white
-                ' half.
-                mostraCores = True
+                mostraCoresProdutos = True
             End If
         ElseIf (GuiaAnaliseFamilia.IsSelected) Then
             ' From this tab on, each grid styles GrandTotal plus Subtotal0 to Subtotal4, and

@@ -99,7 +99,7 @@ Partial Public Class FormRelatNFArvore
 
         ' Cleared before MostrarCores runs, since the call takes no arguments and reads this
         ' field.
-        mostraCores = False
+        mostraCoresProdutos = False
         MostrarCores()
 
         'Esconde coluna configurada e permite nova posicao

@@ -9,6 +9,9 @@ Imports C1.Win.C1SuperTooltip
 Partial Public Class FormRelatPedidoArvore
     Inherits Form
 
+    ' State of the coloured look on grid fgProduto, kept apart from mostraCores.
+    Private mostraCoresProdutos As Boolean
+
     ''' <summary>
     ''' Toggles the group-level highlighting on the selected tab's grid only, between a six-colour
     ''' palette and plain white. Grids on other tabs keep whatever look they had.
@@ -60,8 +63,6 @@ Partial Public Class FormRelatPedidoArvore
                 CorEstilo.ForeColor = Color.Black
                 CorEstilo.Font = New Font(fg.Font, FontStyle.Bold)
 
-                ' This sets the flag shared with the products tab, so the next toggle there takes
-                ' the opposite branch from this one.
                 mostraCores = False
             Else
                 ' The palette runs from the outermost level inward: Subtotal0 DarkSeaGreen,
@@ -102,10 +103,9 @@ Partial Public Class FormRelatPedidoArvore
                 mostraCores = True
             End If
         ElseIf GuiaProdutos.IsSelected Then
-            ' This tab reads and writes mostraCores, the same flag as the orders tab. A toggle on
-            ' either tab decides which branch the other tab runs next, whatever that grid
-            ' currently shows.
-            If mostraCores Then
+            ' This tab has its own flag, mostraCoresProdutos, so a toggle on the orders tab does not
+            ' change which branch runs here.
+            If mostraCoresProdutos Then
                 CorEstilo = fgProduto.Styles(CellStyleEnum.Subtotal0)
                 CorEstilo.BackColor = Color.White
                 CorEstilo.ForeColor = Color.Black
@@ -136,7 +136,7 @@ Partial Public Class FormRelatPedidoArvore
                 CorEstilo.ForeColor = Color.Black
                 CorEstilo.Font = New Font(fgProduto.Font, FontStyle.Bold)
 
-                mostraCores = False
+                mostraCoresProdutos = False
             Else
                 ' This uses the same six colours on the same six levels as the orders tab, so
                 ' those two grids match level for level.
@@ -169,9 +169,7 @@ Partial Public Class FormRelatPedidoArvore
                 CorEstilo.BackColor = Color.LemonChiffon
                 CorEstilo.ForeColor = Color.Black
                 CorEstilo.Font = New Font(fgProduto.Font, FontStyle.Bold)
-                ' This shared flag is set True here, so a following toggle on the orders tab goes
-                ' to its white branch.
-                mostraCores = True
+                mostraCoresProdutos = True
             End If
         ElseIf GuiaAnaliseFamilia.IsSelected Then
             ' From here each tab has its own flag, so toggling one of these grids never affects

@@ -180,7 +180,7 @@ Partial Public Class FormRelatPedidoArvore
         Me.UpdateTotals()
 
 
-        Me.mostraCores = False
+        Me.mostraCoresProdutos = False
         MostrarCores()
 
         Me.fgProduto.Cols(2).Visible = False
