@@ -67,15 +67,16 @@ Partial Public Class FormRelatNFArvore
 
         ' Only strWhere gets the company-group filter, so neither the receivables query nor the
         ' third-party half of the CFOP query is narrowed by it. Each subquery reads only the group
-        ' rows tied to the current _Empresa and _Filial. Company and branch are tested by two
-        ' separate IN lists, so a row passes when its company appears in the group and its branch
-        ' appears in the group, even if they come from different group rows.
+        ' rows tied to the current _Empresa and _Filial. Company and branch are tested against the
+        ' same group row, so a row passes only when one group row holds both its company and its
+        ' branch.
         If Convert.ToString(cbGrupoEmpresas.SelectedValue) <> "-1" Then
             strWhere = strWhere & " and a.empresa in ( select x.empresa " & _
                 " from sist_grupo_empresa_item x " & _
                 " where x.grupo_empresa = " & cbGrupoEmpresas.SelectedValue.ToString & _
                 " and x.empresa1 = " & _Empresa & _
-                " and x.filial1 = " & _Filial & ")"
+                " and x.filial1 = " & _Filial & _
+                " and x.filial = a.filial)"
 
             strWhere = strWhere & " and a.filial in ( select y.filial " & _
                 " from sist_grupo_empresa_item y " & _
@@ -208,17 +209,17 @@ Partial Public Class FormRelatNFArvore
             dsNFProdutosSTIPI.Clear()
             dtNFProdutosSTIPI.Clear()
             ' f_coml_retorna_pedido_nf is called twice so that the ' Pedidos: ' label is added
-            ' only when it returns something. It receives the current _Empresa and _Filial rather
-            ' than the invoice's a.filial. valor_produto treats a null IPI or ICMS ST as 0. For
+            ' only when it returns something. It receives the current _Empresa and the invoice's
+            ' a.filial. valor_produto treats a null IPI or ICMS ST as 0. For
             ' example, item 100, IPI null and ST 18 give 118. The separate valor_icms, valor_ipi
             ' and valor_icms_sub columns are returned without nvl.
             strSql = "select '' vazio, " & _
                      " 'Emissão: '||trunc(a.emissao) emissao, " & _
                      " 'NF: '||a.nota_fiscal||'-'||a.serie||' Cliente: '||decode(c.nome_fantasia, null, c.nome, c.nome_fantasia)" & _
                      "||decode(f_coml_retorna_pedido_nf(" & _Empresa & _
-                     ", " & _Filial & _
+                     ", a.filial" & _
                      ", a.nota_fiscal),null,'',' Pedidos: '||f_coml_retorna_pedido_nf(" & _Empresa & _
-                     ", " & _Filial & _
+                     ", a.filial" & _
                      ", a.nota_fiscal))||' Situação NF: '||decode(a.situacao,0,'NORMAL',1,'CANCELADA','SITUAÇÃO '||a.situacao) nota_fiscal, " & _
                      " b.produto, " & _
                      " b.descricao, decode(a.tipo_sos,2,(b.qtde * (nvl(a.sos,50) / 100)),b.qtde) qtde, b.preco_unitario, " & _
@@ -295,20 +296,23 @@ Partial Public Class FormRelatNFArvore
             ' Lists the receivables for the same invoices, keyed by the same chave expression as
             ' the main query. Only receivable situations below 20 are listed. ultimo_pagto is the
             ' latest payment date. valor_pago adds, for each payment, paid amount + interest +
-            ' fine + expenses - discounts; for example, 100 + 2 + 1 + 0 - 5 = 98. A payment row
-            ' with any of these five values null yields null and adds nothing to the sum. A null
+            ' fine + expenses - discounts; for example, 100 + 2 + 1 + 0 - 5 = 98. A null interest,
+            ' fine, expense or discount counts as 0. A null
             ' nosso_numero shows as 'Em carteira', and any other value as 'Emitido boleto'.
             strSqlTitulos = "select lpad(x.empresa,4,'0')||lpad(x.filial,4,'0')||lpad(x.titulo_padrao,10,'0')||lpad(x.nota_fiscal,10,'0')||lpad(x.serie,2,'0') chave, " & _
              " x.titulo, x.vencto, x.valor, x.saldo, s.nome situacao_titulo, " & _
              " decode(x.nosso_numero,null,'Em carteira','Emitido boleto') carteira_banco, x.banco, " & _
-             " max(y.data_baixa) ultimo_pagto, sum(y.valor_pago + y.juros + y.multa + y.despesas - y.descontos) valor_pago, w.nome conta_banco " & _
-             " from coml_nota a, crec_titulo x, crec_titulo_pagto y, fisc_nota_tipo z, cont_conta_banco w, crec_titulo_situacao s " & _
+             " max(y.data_baixa) ultimo_pagto, sum(y.valor_pago + nvl(y.juros,0) + nvl(y.multa,0) + nvl(y.despesas,0) - nvl(y.descontos,0)) valor_pago, w.nome conta_banco " & _
+             " from coml_nota a, crec_titulo x, crec_titulo_pagto y, fisc_nota_tipo z, cont_conta_banco w, crec_titulo_situacao s, v_coml_cliente c, sist_cidade g " & _
              " where a.empresa = " & _Empresa & _
              " and a.empresa = x.empresa(+) " & _
              " and a.filial = x.filial(+) " & _
              " and a.tipo_nota = z.codigo " & _
              " and a.titulo_padrao = x.titulo_padrao(+) " & _
              " and a.nota_fiscal = x.nota_fiscal(+) " & _
+             " and a.serie = x.serie(+) " & _
+             " and a.cliente = c.codigo " & _
+             " and c.cidade = g.codigo " & _
              " and x.empresa = y.empresa(+) " & _
              " and x.filial = y.filial(+) " & _
              " and x.titulo = y.titulo(+) " & _
@@ -748,10 +752,11 @@ Partial Public Class FormRelatNFArvore
 
             ' The receivables table TITULOS is filled into dsEmissao next to PEDIDOSEMISSAO, not
             ' into dsTitulos. dsEmissao.Clear at the top of this tab therefore empties both
-            ' tables. chave is the column that relates the two.
+            ' tables. chave is the column that relates the two. The label and a.emissao are both
+            ' aliased data_emissao, and the adapter renames the later one to data_emissao1.
             adapter.Fill(dsEmissao, "PEDIDOSEMISSAO")
             dtEmissao = dsEmissao.Tables("PEDIDOSEMISSAO")
-            dtEmissao.DefaultView.Sort = "data_emissao, nome_cliente"
+            dtEmissao.DefaultView.Sort = "data_emissao1, nome_cliente"
 
             cmd = Nothing
             ' A new command and adapter are needed because the receivables query has its own SQL.
