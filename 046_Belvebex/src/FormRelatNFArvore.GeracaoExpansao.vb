@@ -309,7 +309,7 @@ Partial Public Class FormRelatNFArvore
                 fgEstado.Cols(6).Visible = True
                 fgEstado.Cols(7).Visible = True
             End If
-        Else
+        ElseIf GuiaProdutos.IsSelected = True Then
             If nivelContraidoProduto < (maxNiveis + 1) Then
                 nivelContraidoProduto = nivelContraidoProduto + 1
             End If
