@@ -112,22 +112,25 @@ Partial Public Class FormRelatPedidoArvore
         TotalizaLinhasCurvaProduto()
     End Sub
 
+    Private _ultimaColunaCurvaClientes As Integer = -1
+    Private _ordemCurvaClientes As SortFlags = SortFlags.Descending
+
     Private Sub fgCurvaClientes_AfterSort(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.SortColEventArgs)
         ' se for a mesma coluna muda a ordem
-        If e.Col = _ultimaColuna Then
-            If order = SortFlags.Descending Then
-                order = SortFlags.Ascending
+        If e.Col = _ultimaColunaCurvaClientes Then
+            If _ordemCurvaClientes = SortFlags.Descending Then
+                _ordemCurvaClientes = SortFlags.Ascending
             Else
-                order = SortFlags.Descending
+                _ordemCurvaClientes = SortFlags.Descending
             End If
         Else ' se não, apenas re-ordena
-            order = SortFlags.Descending
+            _ordemCurvaClientes = SortFlags.Descending
         End If
         'guarda a ultima coluna
-        _ultimaColuna = e.Col
+        _ultimaColunaCurvaClientes = e.Col
 
         'classifica
-        fgCurvaClientes.Sort(order, e.Col)
+        fgCurvaClientes.Sort(_ordemCurvaClientes, e.Col)
         ' As in the product ranking, the totals follow the re-sort.
         TotalizaLinhasCurvaClientes()
     End Sub
