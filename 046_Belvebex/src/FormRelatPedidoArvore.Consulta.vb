@@ -63,13 +63,14 @@ Partial Public Class FormRelatPedidoArvore
 
         If Convert.ToString(cbGrupoEmpresas.SelectedValue) <> "-1" Then
             ' Both subqueries take the group members listed for the current _empresa and _filial.
-            ' The company and the branch are checked in separate lists, and each placeholder gets
-            ' its own parameter with the same value.
+            ' The company and the branch are checked against the same group row, and each
+            ' placeholder gets its own parameter with the same value.
             filtro &= " and a.empresa in ( select x.empresa " & _
                         " from sist_grupo_empresa_item x " & _
                         " where x.grupo_empresa = :grupo_empresa1" & _
                         " and x.empresa1 = " & _empresa & _
-                        " and x.filial1 = " & _filial & ")"
+                        " and x.filial1 = " & _filial & _
+                        " and x.filial = a.filial)"
             filtro &= " and a.filial in ( select y.filial " & _
                         " from sist_grupo_empresa_item y " & _
                         " where y.grupo_empresa = :grupo_empresa2" & _
@@ -121,8 +122,8 @@ Partial Public Class FormRelatPedidoArvore
             dsEmissao.Clear()
             dtEmissao.Clear()
             ' Both the label and a.emissao are aliased data_emissao. When the adapter fills the
-            ' table it keeps data_emissao for the label and renames the later column, so the view
-            ' sort on data_emissao at the end of this method orders by the label text.
+            ' table it keeps data_emissao for the label and renames the later column to
+            ' data_emissao1, so the view sort at the end of this method uses data_emissao1.
             sql = "select '' vazio, 'Emissão: '||trunc(a.emissao) data_emissao, a.pedido, a.pedido_cliente, " & _
                         " decode(c.nome_fantasia, null, c.nome, c.nome_fantasia)||' ('||a.cliente||')' nome_cliente, " & _
                         " d.nome||' ('||a.repres||')' nome_repres, " & _
@@ -398,7 +399,7 @@ Partial Public Class FormRelatPedidoArvore
         ElseIf Me.GuiaPedidosEmissao.IsSelected = True Then
             adapter.Fill(dsEmissao, "PEDIDOSEMISSAO")
             dtEmissao = dsEmissao.Tables("PEDIDOSEMISSAO")
-            dtEmissao.DefaultView.Sort = "data_emissao, nome_cliente"
+            dtEmissao.DefaultView.Sort = "data_emissao1, nome_cliente"
         ElseIf Me.GuiaPedidosCliente.IsSelected = True Then
             adapter.Fill(dsPedidoCliente, "PEDIDOSCLIENTE")
             dtPedidoCliente = dsPedidoCliente.Tables("PEDIDOSCLIENTE")
