@@ -129,8 +129,8 @@ Partial Public Class FormRelatPedidoArvore
 
         End If
 
-        ' This If has an Else that drives fgProduto. The Else runs every time the state tab is not
-        ' selected, even if another tab's block above has already run on this click.
+        ' This If has an ElseIf that drives fgProduto. The ElseIf runs only while the products tab
+        ' is the selected one.
         If Me.GuiaPedidosEstado.IsSelected Then
 
             If Me.nivelContraidoEstado < maxNiveisEstado + 1 Then
@@ -152,11 +152,11 @@ Partial Public Class FormRelatPedidoArvore
             End If
 
 
-        Else
+        ElseIf Me.GuiaProdutos.IsSelected Then
 
-            ' This branch runs whenever the state tab is not selected, so the product grid's level
-            ' moves on most clicks. It is capped by maxNiveis, which the orders grid also uses,
-            ' not by a limit of its own.
+            ' This branch runs only while the products tab is selected, so other tabs leave the
+            ' product grid's level alone. It is capped by maxNiveis, which the orders grid also
+            ' uses, not by a limit of its own.
             If Me.nivelContraidoProduto < maxNiveis + 1 Then
                 Me.nivelContraidoProduto = Me.nivelContraidoProduto + 1
             End If
@@ -168,7 +168,7 @@ Partial Public Class FormRelatPedidoArvore
 
     ''' <summary>
     ''' Lowers the grouping level by one on the selected tab only. It mirrors bt_expandir_Click
-    ''' branch for branch, including the column hiding at level 0 and the fgProduto Else on the
+    ''' branch for branch, including the column hiding at level 0 and the fgProduto ElseIf on the
     ''' state tab.
     ''' </summary>
     Private Sub bt_contrair_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -288,7 +288,7 @@ Partial Public Class FormRelatPedidoArvore
 
         End If
 
-        ' Like the expand handler, this block's Else, not a separate tab test, is what updates
+        ' Like the expand handler, this block's ElseIf on the products tab is what updates
         ' fgProduto.
         If Me.GuiaPedidosEstado.IsSelected Then
             If Me.nivelContraidoEstado > 0 Then
@@ -309,11 +309,11 @@ Partial Public Class FormRelatPedidoArvore
                 Me.fgEstado.Cols(7).visible = True
             End If
 
-        Else
+        ElseIf Me.GuiaProdutos.IsSelected Then
 
 
-            ' The same floor of 0 applies here. The branch runs on every click made while the
-            ' state tab is not selected.
+            ' The same floor of 0 applies here. The branch runs only on clicks made while the
+            ' products tab is selected.
             If Me.nivelContraidoProduto > 0 Then
                 Me.nivelContraidoProduto = Me.nivelContraidoProduto - 1
             End If
