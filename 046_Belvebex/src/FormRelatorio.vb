@@ -1022,9 +1022,10 @@ Public Class FormRelatorio
                                 " order by 2 "
 
         adapter = SControle.SQL_CONSULTA(Classe.Sessao, SQL)
-        adapter.Fill(ds, "cpag_tipo_fornecedor")
+        Dim tabela As New DataTable("cpag_tipo_fornecedor")
+        adapter.Fill(tabela)
 
-        Multiplo.DataSource = ds.Tables("cpag_tipo_fornecedor")
+        Multiplo.DataSource = tabela
         Multiplo.ValueMember = "codigo"
         Multiplo.DisplayMember = "descricao"
 
@@ -1037,9 +1038,10 @@ Public Class FormRelatorio
     Private Sub AlimentaMultiploAvulso(ByVal sql As String, ByVal Multiplo As C1.Win.C1List.C1List)
 
         adapter = SControle.SQL_CONSULTA(Classe.Sessao, sql)
-        adapter.Fill(ds, "tabela_multiplo")
+        Dim tabela As New DataTable("tabela_multiplo")
+        adapter.Fill(tabela)
 
-        Multiplo.DataSource = ds.Tables("tabela_multiplo")
+        Multiplo.DataSource = tabela
         Multiplo.ValueMember = "codigo"
         Multiplo.DisplayMember = "descricao"
 
