@@ -116,15 +116,14 @@ Public Class FormRelatorioGerencial_1
     End Sub
     ''' <summary>
     ''' The default period is the current month. The first day plus one month minus one day gives
-    ''' the last day, for example the 30th in a 30-day month. The "01/" string relies on the current
-    ''' culture reading the day first.
+    ''' the last day, for example the 30th in a 30-day month.
     ''' </summary>
     Private Sub FormRelatorioGerencial_1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Classe.Sessao = BelvebexConecta.Default.Sessao
         Dim InicioMes As Date
         Dim FinalMes As Date
-        InicioMes = Convert.ToDateTime("01/" & Date.Now.Month.ToString & "/" & Date.Now.Year.ToString)
+        InicioMes = New Date(Date.Now.Year, Date.Now.Month, 1)
         FinalMes = InicioMes.AddMonths(+1).AddDays(-1)
         data_inicial.Value = InicioMes
         data_final.Value = FinalMes
@@ -379,7 +378,7 @@ Public Class FormRelatorioGerencial_1
 
         ' These layout settings run after the query even when it failed.
         _flex.AllowDragging = 0
-        _flex.Cols(0).WidthDisplay = _flex.Cols(0).WidthDisplay \ 3
+        _flex.Cols(0).WidthDisplay = _flex.Cols.DefaultSize \ 3
         _flex.Tree.Column = 1
 
         _flex.Cols(1).Width = 110
@@ -610,20 +609,23 @@ Public Class FormRelatorioGerencial_1
         conexao.Open()
 
         Dim comando As OracleCommand = Nothing
-        comando = New OracleCommand(Script, conexao)
-        comando.CommandType = CommandType.Text
+        Try
+            comando = New OracleCommand(Script, conexao)
+            comando.CommandType = CommandType.Text
 
-        adapter = New OracleDataAdapter
-        adapter.SelectCommand = comando
-        adapter.Fill(ds, "ESTOQUE")
+            adapter = New OracleDataAdapter
+            adapter.SelectCommand = comando
+            adapter.Fill(ds, "ESTOQUE")
 
-        dt = ds.Tables("ESTOQUE")
-        ' Sorts the same way as the SQL order by, keeping family rows adjacent for the grouping in
-        ' UpdateTotals.
-        dt.DefaultView.Sort = "familia, desc_produto"
+            dt = ds.Tables("ESTOQUE")
+            ' Sorts the same way as the SQL order by, keeping family rows adjacent for the grouping in
+            ' UpdateTotals.
+            dt.DefaultView.Sort = "familia, desc_produto"
 
-
-        conexao.Close()
+        Finally
+            If comando IsNot Nothing Then comando.Dispose()
+            conexao.Close()
+        End Try
 
         Return dt
 
