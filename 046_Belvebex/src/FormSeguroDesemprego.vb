@@ -122,10 +122,10 @@ Public Class FormSeguroDesemprego
         " to_char(sysdate,'MM') mes_ultimo, " & _
         " replace(to_char(nvl(F_RHUM_SALARIO_BASE_NA_DATA(a.empresa, a.filial, a.matricula, trunc(sysdate, 'month') -1),0), '9999999d00'),',','') penultimo_salario, " & _
         " to_char(trunc(sysdate, 'month') -1,'MM') mes_penultimo, " & _
-        " replace(to_char(nvl(F_RHUM_SALARIO_BASE_NA_DATA(a.empresa, a.filial, a.matricula, trunc(sysdate, 'MONTH') -2),0), '9999999d00'),',','') antepenultimo_salario, " & _
+        " replace(to_char(nvl(F_RHUM_SALARIO_BASE_NA_DATA(a.empresa, a.filial, a.matricula, trunc(trunc(sysdate, 'month') -1,'month') -1),0), '9999999d00'),',','') antepenultimo_salario, " & _
         " replace(to_char(nvl(a.salario_base,0) + " & _
         " nvl(F_RHUM_SALARIO_BASE_NA_DATA(a.empresa, a.filial, a.matricula, trunc(sysdate, 'month') -1),0) + " & _
-        " nvl(F_RHUM_SALARIO_BASE_NA_DATA(a.empresa, a.filial, a.matricula, trunc(sysdate, 'MONTH') -2),0), '9999999d00'),',','') soma_ultimos_salarios, " & _
+        " nvl(F_RHUM_SALARIO_BASE_NA_DATA(a.empresa, a.filial, a.matricula, trunc(trunc(sysdate, 'month') -1,'month') -1),0), '9999999d00'),',','') soma_ultimos_salarios, " & _
         " to_char(trunc(trunc(sysdate, 'month') -1,'month') -1,'MM') mes_antepenultimo, " & _
         " lpad(a.banco,3,'0')||lpad(a.agencia,4,'0') banco_agencia, a.digito_agencia " & _
         " from rhum_funcionario a, sist_cidade b, sist_estado c, sist_empresa d, rhum_Cargo e, rhum_rescisao f " & _
