@@ -73,6 +73,10 @@ Public Class FormTabelasPCP
     ''' VerificaGravacao skips the save prompt.
     ''' </summary>
     Dim sair As Boolean
+    ''' <summary>
+    ''' Set by VerificaGravacao when saving on close fails, so FormClosing keeps the form open.
+    ''' </summary>
+    Dim cancelaFechamento As Boolean
 
     ''' <summary>
     ''' Lazily creates the shared form. The FormClosed handler resets it, because a closed form is
@@ -118,8 +122,9 @@ Public Class FormTabelasPCP
                     End If
                 End If
             Catch err As Exception
-                ' A failure while saving is only shown; closing still goes ahead and unsaved rows
-                ' are lost.
+                ' A failure while saving is shown and the form stays open, so unsaved rows are
+                ' kept.
+                cancelaFechamento = True
                 MessageBox.Show(err.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -197,11 +202,10 @@ Public Class FormTabelasPCP
         Preenche()
 
         ' Leaves before the grids are built. Exit Sub keeps the grid setup below from running on a
-        ' disposed form.
+        ' closing form.
         If sair = True Then
-            Me.Hide()
-            Me.Dispose()
-            Me.Close()
+            ' Closed once Load has returned: a form disposed inside Load cannot finish showing.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -612,6 +616,7 @@ Public Class FormTabelasPCP
         ds.Tables("coml_ambientes").Clear()
         ' A fill failure here also sets sair. The form stays open, but closing it afterwards skips
         ' the save prompt.
+        sair = False
         Preenche()
     End Sub
 
@@ -828,7 +833,12 @@ Public Class FormTabelasPCP
     ''' The save prompt needs ds, so ds is disposed only after VerificaGravacao has run.
     ''' </summary>
     Private Sub FormTabelasPCP_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        cancelaFechamento = False
         VerificaGravacao()
+        If cancelaFechamento Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ds.Dispose()
     End Sub
 
