@@ -23,6 +23,8 @@ Public Class FormTabelasProduto
     Dim SEngenharia As New SEngenharia.SEngenharia
     Dim SControle As New SControle.SControle
     Dim ComboBelvebex As New ComboBelvebex.ComboBelvebex
+    ' Set by VerificaGravacao when saving on close fails, so FormClosing keeps the form open.
+    Dim cancelaFechamento As Boolean
 
 
     Dim adapterEngeProdutoTipo As OracleDataAdapter
@@ -102,14 +104,14 @@ Public Class FormTabelasProduto
         Try
             dsChanges = ds.GetChanges
             If Not dsChanges Is Nothing Then
-                ' The close goes ahead whatever the answer is and whether or not the save
-                ' succeeds, because FormClosing never sets Cancel.
+                ' The close goes ahead whatever the answer is, unless the save fails.
                 result = MessageBox.Show("Deseja gravar antes de sair? ", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 If result = DialogResult.Yes Then
                     Gravar()
                 End If
             End If
         Catch ex As Exception
+            cancelaFechamento = True
             MessageBox.Show(ex.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -641,7 +643,7 @@ Public Class FormTabelasProduto
             For I As Integer = 0 To ds.Tables("enge_colecao").Rows.Count - 1
                 ' Loaded codes are 1 or more and temporary codes are -1 or less, so this test
                 ' picks out exactly the rows added on this screen.
-                If Convert.ToDecimal(ds.Tables("enge_colecao").Rows(I).Item("codigo").ToString) < 1 Then
+                If ds.Tables("enge_colecao").Rows(I).RowState <> DataRowState.Deleted AndAlso Convert.ToDecimal(ds.Tables("enge_colecao").Rows(I).Item("codigo").ToString) < 1 Then
                     If coleCod = 0 Then
                         coleCod = Classe.RetornaNumero("select nvl(max(codigo),0) +1 from enge_colecao")
                     Else
@@ -743,7 +745,12 @@ Public Class FormTabelasProduto
     ''' changes.
     ''' </summary>
     Private Sub FormTabelasProduto_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        cancelaFechamento = False
         VerificaGravacao()
+        If cancelaFechamento Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ds.Dispose()
     End Sub
 
@@ -859,6 +866,9 @@ Public Class FormTabelasProduto
 
             Catch ex As Exception
                 MessageBox.Show("Erro: " & ex.ToString)
+            Finally
+                cnnSql.Close()
+                cmdSql.Dispose()
             End Try
 
         End If
