@@ -107,6 +107,7 @@ ByVal e As System.EventArgs)
         SombraIconeComercial.Image = My.Resources.sombra_icone
         SombraIconeAdm.Image = My.Resources.sombra_icone
         SombraIconeControladoria.Image = My.Resources.sombra_icone
+        SombraIconeFinanceiro.Image = My.Resources.sombra_icone
 
     End Sub
 
@@ -131,6 +132,7 @@ ByVal e As System.EventArgs)
         NovoForm = New FormCancelaPedido
         NovoForm.StartPosition = FormStartPosition.CenterScreen
         NovoForm.ShowDialog()
+        NovoForm.Dispose()
 
     End Sub
 
@@ -143,6 +145,7 @@ ByVal e As System.EventArgs)
         NovoForm = New FormExtrato
         NovoForm.StartPosition = FormStartPosition.CenterScreen
         NovoForm.ShowDialog()
+        NovoForm.Dispose()
 
     End Sub
 
@@ -158,6 +161,7 @@ ByVal e As System.EventArgs)
         NovoForm = New FormVendas
         NovoForm.StartPosition = FormStartPosition.CenterScreen
         NovoForm.ShowDialog()
+        NovoForm.Dispose()
     End Sub
 
     ''' <summary>
@@ -878,14 +882,14 @@ BelvebexConecta.Default.CodigoEmpresa & ", " & BelvebexConecta.Default.CodigoFil
     End Sub
 
     ''' <summary>
-    ''' The message is found by sender, receiver and send time to the second. DataHora.ToString
-    ''' must produce the DD/MM/YYYY HH24:MI:SS layout of the mask. The delete's result is
-    ''' ignored, so if it fails the message is shown again on the next tick.
+    ''' The message is found by sender, receiver and send time to the second. The time is
+    ''' written as dd/MM/yyyy HH:mm:ss in the invariant culture to agree with the
+    ''' DD/MM/YYYY HH24:MI:SS mask. The delete's result is ignored.
     ''' </summary>
     Public Sub DeletaMsgChat(ByVal UsuarioEnvio As String, ByVal UsuarioReceb As String, ByVal DataHora As Date)
         With BelvebexConecta.Default
             .strSQL = "delete from sist_chat " & _
-" where  usuario_envio = '" & Replace(UsuarioEnvio, "'", "''") & "' and usuario_receb = '" & Replace(UsuarioReceb, "'", "''") & "' and data_hora_envio = to_date('" & DataHora.ToString & "', 'DD/MM/YYYY HH24:MI:SS')"
+" where  usuario_envio = '" & Replace(UsuarioEnvio, "'", "''") & "' and usuario_receb = '" & Replace(UsuarioReceb, "'", "''") & "' and data_hora_envio = to_date('" & DataHora.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', 'DD/MM/YYYY HH24:MI:SS')"
         End With
         Classe.DBdml(BelvebexConecta.Default.strSQL)
 
@@ -1351,6 +1355,7 @@ ByVal DataHoraChat As String, ByVal ChatContatoRemetente As String, ByVal ChatMe
         NovoForm = New FormImpPedido
         NovoForm.StartPosition = FormStartPosition.CenterScreen
         NovoForm.ShowDialog()
+        NovoForm.Dispose()
 
     End Sub
     Private Sub BotaoFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
