@@ -22,6 +22,7 @@ Public Class FormGrade
 
     Public _filialSelecionada As Integer
     Public _codigoSelecionado As String = ""
+    Private _confirmado As Boolean = False
 
     Public Erros As Boolean
 
@@ -125,7 +126,9 @@ Public Class FormGrade
         Try
 
             _codigoSelecionado = c1TDBGridGrade(c1TDBGridGrade.Row, 0).ToString
-            _filialSelecionada = Convert.ToInt32(c1TDBGridGrade(c1TDBGridGrade.Row, 2))
+            If c1TDBGridGrade.Columns.Count > 2 Then
+                _filialSelecionada = Convert.ToInt32(c1TDBGridGrade(c1TDBGridGrade.Row, 2))
+            End If
 
             LblSelecao.Text = c1TDBGridGrade(c1TDBGridGrade.Row, 0).ToString & " - " & c1TDBGridGrade(c1TDBGridGrade.Row, 1).ToString
             LblSelecao.Visible = True
@@ -146,7 +149,15 @@ Public Class FormGrade
 
     End Sub
 
+    Private Sub FormGrade_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If Not _confirmado Then
+            _codigoSelecionado = ""
+        End If
+        _confirmado = False
+    End Sub
+
     Private Sub BtConfirmar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtConfirmar.Click
+        _confirmado = True
         Me.Close()
         Exit Sub
     End Sub
