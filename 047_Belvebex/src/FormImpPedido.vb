@@ -199,6 +199,7 @@ Public Class FormImpPedido
             cmd.Dispose()
             cnConsulta.Dispose()
             cnConsulta.Close()
+            Exit Sub
 
         End Try
 
