@@ -360,6 +360,7 @@ Public Class FormVendas
             End While
         Catch ex As Exception
             MessageBox.Show("Erro: " & ex.ToString())
+            Me.tbNome.Text = ""
             comand.Dispose()
             con.Dispose()
             con.Close()
@@ -473,6 +474,7 @@ Public Class FormVendas
             comand.Dispose()
             con.Dispose()
             con.Close()
+            Exit Sub
         End Try
         comand.Dispose()
         con.Dispose()
@@ -509,6 +511,7 @@ Public Class FormVendas
             comand.Dispose()
             con.Dispose()
             con.Close()
+            Exit Sub
         End Try
         comand.Dispose()
         con.Dispose()
@@ -633,6 +636,7 @@ Public Class FormVendas
             comand.Dispose()
             con.Dispose()
             con.Close()
+            Exit Sub
         End Try
         comand.Dispose()
         con.Dispose()
@@ -728,6 +732,7 @@ Public Class FormVendas
             comand.Dispose()
             con.Dispose()
             con.Close()
+            Exit Sub
         End Try
         comand.Dispose()
         con.Dispose()
@@ -944,7 +949,9 @@ Public Class FormVendas
         End If
     End Sub
     Private Sub btGravar_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        Me.btGravar_Click(Nothing, Nothing)
+        If (e.KeyChar = Chr(13)) Then
+            Me.btGravar_Click(Nothing, Nothing)
+        End If
     End Sub
 
 End Class
