@@ -61,6 +61,17 @@ Public Class PedidoLoteTests
     End Sub
 
     <Fact>
+    Public Sub LeituraComACaixaDoPedidoVaziaGravaOLoteNoPedidoDaGrade()
+        Grava("delete from coml_pedido_lote where pedido = 2387001")
+        Dim vistas As List(Of String) = Nothing
+        Dim tela As Form = AbrePedido(vistas)
+        Executa(Sub() tela.Controls.Find("tbPedido", True)(0).Text = "")
+        Assert.Empty(Le(tela, CodigoAzul))
+        Assert.Equal("L0001", Valor("select lote from coml_pedido_lote where pedido = 2387001 and produto = '2387A'"))
+        Executa(Sub() tela.Close())
+    End Sub
+
+    <Fact>
     Public Sub PedidoSemCreditoLiberadoOuCanceladoNaoSeparaLotes()
         Dim vistas As List(Of String) = Nothing
         Grava("update coml_pedido set pendente_liberacao = 'S' where pedido = 2387001")
