@@ -72,6 +72,25 @@ Public Class PedidoLoteTests
     End Sub
 
     <Fact>
+    Public Sub LimparApagaOsLotesDeCadaProdutoMarcado()
+        Grava("delete from coml_pedido_lote where pedido = 2387001")
+        Dim vistas As List(Of String) = Nothing
+        Dim tela As Form = AbrePedido(vistas)
+        Assert.Empty(Le(tela, CodigoAzul))
+        Assert.Empty(Le(tela, CodigoBranco))
+        Executa(Sub()
+                    Dim grade As DataGridView = CType(Membro(tela, "fg"), DataGridView)
+                    For Each linha As DataGridViewRow In grade.Rows
+                        grade.CurrentCell = linha.Cells(1)
+                        Dispara(tela, "fg_Click")
+                    Next
+                    Assert.Equal(2, Responde(Sub() Dispara(tela, "button2_Click")).FindAll(Function(t) t = "Dados apagados!").Count)
+                    tela.Close()
+                End Sub)
+        Assert.Equal("0", Valor("select to_char(count(*)) from coml_pedido_lote where pedido = 2387001"))
+    End Sub
+
+    <Fact>
     Public Sub PedidoSemCreditoLiberadoOuCanceladoNaoSeparaLotes()
         Dim vistas As List(Of String) = Nothing
         Grava("update coml_pedido set pendente_liberacao = 'S' where pedido = 2387001")
