@@ -204,6 +204,21 @@ Public Class SincronizacaoTests
     End Sub
 
     <Fact>
+    Public Sub PedidosItens_ProdutoQueAWebNaoTemEntraComoProdutoWeb()
+        Using v As New Bases()
+            PedidoWeb(9115, 4)
+            Bases.Web("insert into pedidos_itens (idempresa, idpedido, idproduto, un, qt, vlr_unit, vl_total, dt_inclusao, per_desc) " &
+                      "values (1, 9115, 'SEM9115', 'UN', 1, 2, 2, current_date, 0)")
+            Try
+                pedidos_itens()
+            Finally
+                Bases.Web("delete from pedidos_itens where idproduto = 'SEM9115'")
+            End Try
+        End Using
+        Assert.Equal("Produto Web", Bases.ErpValor("select descricao_produto from coml_pedido_online_itens where pedido = 9115 and produto = 'SEM9115'"))
+    End Sub
+
+    <Fact>
     Public Sub Main_TrazOPedidoComItensEDevolveASituacaoDoErp()
         Using v As New Bases()
             PedidoWeb(9114, 4)
