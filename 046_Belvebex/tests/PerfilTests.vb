@@ -128,6 +128,24 @@ Public Class PerfilTests
     End Sub
 
     <Fact>
+    Public Sub ProgramaDesmarcadoNaArvoreDeixaDeSerLiberadoAoPerfil()
+        NovoPerfil(4614)
+        Grava("insert into sist_perfil_programas (perfil, programa, data_permissao) values (4614, 555, sysdate)")
+        NaTela("1", "Form0001", Sub(tela)
+                                    Dim pagina As TabPage = Grade(tela, "c1TDBProgramas").Parent.Parent
+                                    DirectCast(pagina.Parent, TabControl).SelectedTab = pagina
+                                    Application.DoEvents()
+                                    Perfil(tela, 4614)
+                                    Dim arvore As TreeView = DirectCast(tela.GetType().GetProperty("ArvoreProgramas", Membros).GetValue(tela), TreeView)
+                                    Dim no As TreeNode = arvore.Nodes.Cast(Of TreeNode)().SelectMany(Function(m) m.Nodes.Cast(Of TreeNode)()).SelectMany(Function(t) t.Nodes.Cast(Of TreeNode)()).First(Function(n) CStr(n.Tag) = "PRG555")
+                                    Assert.True(no.Checked)
+                                    Assert.Empty(Mensagens(Sub() no.Checked = False))
+                                    Assert.Contains("Cadastro salvo com sucesso", Clica(tela, "BtGravar_Click", DialogResult.Yes))
+                                End Sub)
+        Assert.Equal("0", Valor("select to_char(count(*)) from sist_perfil_programas where perfil = 4614"))
+    End Sub
+
+    <Fact>
     Public Sub EmpresaEscolhidaParaOPerfilEntraNasSuasEmpresas()
         NovoPerfil(4612)
         Grava("update sist_perfil set empresa = null, filial = null where codigo = 4612")
