@@ -29,6 +29,21 @@ Public Class BelvebexTests
     End Sub
 
     <Fact>
+    Public Sub LoginComMaisDe31FeriadosNacionaisMarcaOsAnuaisSemErro()
+        Grava("delete from sist_feriado_calendario where codigo between 4660 and 4689")
+        For codigo As Integer = 4660 To 4689
+            Grava("insert into sist_feriado_calendario (codigo, descricao, data, tipo_feriado) values (" & codigo & ", 'Feriado " & codigo & "', date '2040-01-01' + " & (codigo - 4660) & ", 'N')")
+        Next
+        Try
+            Sai()
+            Assert.Empty(Entra("admin", "admin"))
+            Executa(Sub() Assert.Contains(Global.Belvebex.Belvebex.Default.CalendarioAgenda.AnnuallyBoldedDates, Function(d) d.Month = 4 AndAlso d.Day = 21))
+        Finally
+            Grava("delete from sist_feriado_calendario where codigo between 4660 and 4689")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SenhaErradaMostraAMensagemDoBancoELimpaASenha()
         Sai()
         Dim vistas As List(Of String) = Entra("admin", "errada")
