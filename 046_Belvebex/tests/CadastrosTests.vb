@@ -157,6 +157,28 @@ Public Class CadastrosTests
         Assert.Equal("5 Cliente devolveu 1", Valor("select to_char(floor(qtde_recolhida)) || ' ' || obs || ' ' || to_char(count(*)) from enge_reclamacao_recolhimento where protocolo = 2000046277 and nf = 46277 and serie_nf = '46' and data_recolhimento = trunc(sysdate)"))
     End Sub
 
+    <Fact>
+    Public Sub RecolhimentoDeLoteGravaANotaRecolhidaDepoisDeUmaSemRecolhimento()
+        Dim limpa As Action = Sub()
+                                  Grava("delete from enge_reclamacao_recolhimento where empresa = 1 and filial = 1 and nf = 46278")
+                                  Grava("delete from coml_nota_itens where empresa = 1 and filial = 1 and nota_fiscal = 46278")
+                                  Grava("delete from coml_nota where empresa = 1 and filial = 1 and nota_fiscal = 46278")
+                              End Sub
+        limpa()
+        Grava("insert into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, situacao, valor_nota) values (1, 1, 46278, '46', sysdate - 1, 2334100, 0, 30)")
+        Grava("insert into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, qtde, valor_item, lote_estoque) values (1, 1, 46278, '46', '1001', 3, 30, '46277')")
+        Dim tela As Form0276 = Lote46277("2000046277", 0, "Protocolo em aberto")
+        Executa(Sub()
+                    ' The older invoice 46277 comes first and nothing was recalled from it.
+                    Campo(Of DataSet)(tela, "ds").Tables("produtos_vendidos").Select("nota_fiscal = 46278").Single()("qtde_recolhida") = 3
+                    Assert.Contains("Protocolo gravado com sucesso", Mensagens(Sub() tela.BtGravar.PerformClick()))
+                End Sub)
+        Fecha(tela)
+        Dim gravadas As String = Valor("select to_char(nf) || ' ' || to_char(floor(qtde_recolhida)) from enge_reclamacao_recolhimento where protocolo = 2000046277")
+        limpa()
+        Assert.Equal("46278 3", gravadas)
+    End Sub
+
     ''' <summary>Starts a new correntista on the register (4608) with the given CPF/CNPJ and the fields the save
     ''' requires, typed as the user types them and leaves each box.</summary>
     Private Function NovoCorrentista(ByVal cpfCnpj As String) As Form
