@@ -23,6 +23,20 @@ Public Class FormulariosTests
     End Sub
 
     <Fact>
+    Public Sub AgendaCorporativaAbrePeloBotaoDepoisDeFechadaPeloNumero()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Abre("1585", "Form1585").Close()
+                    Dim botao As Control = Global.Belvebex.Belvebex.Default.BotaoAgendaCorporativa
+                    Assert.Empty(Mensagens(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(botao, {EventArgs.Empty})))
+                    Dim agenda As Form = Aberto("Form1585")
+                    Assert.NotNull(agenda)
+                    agenda.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ControleDeAtualizacoesMostraALicencaDoClienteComContratoAberto()
         Sai()
         Assert.Empty(Entra("admin", "admin"))
