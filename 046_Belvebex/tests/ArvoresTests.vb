@@ -164,6 +164,20 @@ Public Class ArvoresTests
                     tela.Close()
                 End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnaliseFinanceiraMostraOsMesesDoGraficoEmOrdemCronologica()
+        Pagamentos()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("294", "FormAnaliseFinanceira")
+                    Gera(tela, "GuiaGrafico")
+                    Dim grafico As System.Windows.Forms.DataVisualization.Charting.Chart = Campo(Of System.Windows.Forms.DataVisualization.Charting.Chart)(tela, "Grafico")
+                    Assert.Equal({"2021/MARCH", "2021/APRIL"}, grafico.Series(0).Points.Select(Function(p) p.XValue.Trim().ToUpper()))
+                    tela.Close()
+                End Sub)
+    End Sub
     <Fact>
     Public Sub ContasAReceberAgrupaOsTitulosAbertosPorMesDeVencimentoEMostraOGrafico()
         Sai()
