@@ -330,6 +330,19 @@ Public Class FinancasTests
     End Sub
 
     <Fact>
+    Public Sub BoletoAvisaQueNenhumTituloFoiMarcadoDepoisDeUmaImpressao()
+        Dim tela As Form = Boleto46()
+        Executa(Sub()
+                    Campo(Of C1.Win.C1List.C1Combo)(tela, "cbContaCorrente").SelectedValue = 3D
+                    Campo(Of Button)(tela, "BtMarcarTodos").PerformClick()
+                    Mensagens(Sub() Campo(Of Button)(tela, "btImprimir").PerformClick(), DialogResult.No)
+                    Campo(Of Button)(tela, "BtDesmarcarTodos").PerformClick()
+                    Assert.Equal({"Você não selecionou nenhum título para impressão"}, Mensagens(Sub() Campo(Of Button)(tela, "btImprimir").PerformClick(), DialogResult.No))
+                    Fecha(tela)
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FluxoDeCaixaGravaANovaPrevisaoComOProximoCodigo()
         Grava("delete from finc_fluxo_caixa_previsao where descricao = 'Previsão 046'")
         Entrada()
