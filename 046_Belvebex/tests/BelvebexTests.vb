@@ -221,4 +221,40 @@ Public Class BelvebexTests
             File.WriteAllText(arquivo, original)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CadastroDeSessoesRecusaASessaoNovaSemSenha()
+        Dim arquivo As String = Classe.VerificaArquivoDBA
+        Dim original As String = File.ReadAllText(arquivo)
+        Sai()
+        Dim vistas As List(Of String) = Nothing
+        Try
+            Executa(Sub()
+                        Dim conecta As BelvebexConecta = BelvebexConecta.Default
+                        If Not conecta.Visible Then conecta.Show()
+                        Dim cadastro As New Windows.Forms.Timer With {.Interval = 100}
+                        AddHandler cadastro.Tick, Sub()
+                                                      Dim tela As Form = Aberto("FormCadastroSessao")
+                                                      If tela Is Nothing OrElse Not tela.Visible Then Exit Sub
+                                                      cadastro.Stop()
+                                                      Campo(Of ToolStripMenuItem)(tela, "MenuNovoRegistro").PerformClick()
+                                                      For Each caixa As String() In {({"TxtNome", "FILIAL2"}), ({"TxtEnderecoIP", "127.0.0.1"}), ({"TxtSID", "filial2"}), ({"TxtTnsnames", "filial2"})}
+                                                          Campo(Of Control)(tela, caixa(0)).Focus()
+                                                          Campo(Of Control)(tela, caixa(0)).Text = caixa(1)
+                                                      Next
+                                                      Campo(Of ToolStripMenuItem)(tela, "MenuSalvar").PerformClick()
+                                                      Campo(Of ToolStripMenuItem)(tela, "MenuSair").PerformClick()
+                                                  End Sub
+                        cadastro.Start()
+                        vistas = Mensagens(Sub() conecta.GetType().GetMethod("TxtUsuario_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(conecta, {conecta.TxtUsuario, New KeyEventArgs(Keys.Right)}))
+                        cadastro.Dispose()
+                    End Sub)
+            Assert.Contains("Senhas informadas não conferem, verifique", vistas)
+            Dim sessoes As New DataSet
+            sessoes.ReadXml(arquivo)
+            Assert.Equal({"BELVEBEX"}, sessoes.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r("NOME").ToString))
+        Finally
+            File.WriteAllText(arquivo, original)
+        End Try
+    End Sub
 End Class
