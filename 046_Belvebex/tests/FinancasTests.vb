@@ -343,6 +343,24 @@ Public Class FinancasTests
     End Sub
 
     <Fact>
+    Public Sub BancosMantemNaTelaOQueNaoFoiGravado()
+        Banco946()
+        Entrada()
+        Executa(Sub()
+                    Dim tela As Form = Abre("4602", "FormBanco")
+                    Dim ds As DataSet = Campo(Of DataSet)(tela, "ds")
+                    Mensagens(Sub() VaiPara(Campo(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(tela, "c1TDBGridContBanco"), "codigo", "946"))
+                    Dim especie As DataRow = ds.Tables("cont_especie_titulo").NewRow()
+                    especie("descricao") = "Cheque"
+                    ds.Tables("cont_especie_titulo").Rows.Add(especie)
+                    ds.Tables("crec_motivo_rejeicao").Rows.Add(ds.Tables("crec_motivo_rejeicao").NewRow())
+                    Mensagens(Sub() Campo(Of C1.Win.C1InputPanel.InputButton)(tela, "BtGravar").PerformClick(), DialogResult.Yes)
+                    Assert.Contains("Cheque", ds.Tables("cont_especie_titulo").Rows.Cast(Of DataRow).Select(Function(r) r("descricao").ToString()))
+                    Fecha(tela)
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FluxoDeCaixaGravaANovaPrevisaoComOProximoCodigo()
         Grava("delete from finc_fluxo_caixa_previsao where descricao = 'Previsão 046'")
         Entrada()
