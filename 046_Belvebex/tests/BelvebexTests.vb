@@ -257,4 +257,23 @@ Public Class BelvebexTests
             File.WriteAllText(arquivo, original)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ChatGravaAMensagemSemALinhaDoEnter()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Grava("delete from sist_chat")
+        Executa(Sub()
+                    Global.Belvebex.Belvebex.Default.ChamaFormChat("admin@localhost", "Admin", "Admin", "", "admin@localhost", "", "N")
+                    Dim conversa As FormChat = DirectCast(Aberto("FormChat"), FormChat)
+                    For Each digitado As String In {vbLf, "Bom dia" & vbLf}
+                        conversa.RTBMensagem.Text = digitado
+                        GetType(FormChat).GetMethod("RTBMensagem_KeyUp", BindingFlags.NonPublic Or BindingFlags.Instance) _
+                            .Invoke(conversa, New Object() {conversa.RTBMensagem, New KeyEventArgs(Keys.Enter)})
+                    Next
+                    Assert.Equal("Bom dia", Valor("select group_concat(mensagem) from sist_chat"))
+                    conversa.Close()
+                End Sub)
+        Grava("delete from sist_chat")
+    End Sub
 End Class
