@@ -149,6 +149,26 @@ Public Class FinancasTests
         Assert.Equal("0", Valor("select to_char(count(*)) from cont_banco_layout where empresa = 1 and filial = 1 and conta = 946"))
     End Sub
 
+    ''' <summary>A new account added with the navigator and saved on leaving its row gets the next code
+    ''' (947 after account 946), not the row moved to.</summary>
+    <Fact>
+    Public Sub ContasBancariasNumeramANovaContaGravadaAoMudarDeLinha()
+        Banco946()
+        Grava("delete from cont_conta_banco where empresa = 1 and filial = 1 and codigo in (946, 947)")
+        Grava("insert into cont_conta_banco (empresa, filial, codigo, nome, cnb, ativo) values (1, 1, 946, 'Conta 046', 946, 'S')")
+        Entrada()
+        Executa(Sub()
+                    Dim tela As Form = Abre("4605", "FormContaBanco")
+                    Dim grade As C1.Win.C1TrueDBGrid.C1TrueDBGrid = Campo(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(tela, "c1TDBGridContContaBanco")
+                    Dim navegador As ToolStrip = Campo(Of ToolStrip)(Campo(Of Object)(tela, "NavContContaBanco"), "Control")
+                    Mensagens(Sub() navegador.Items.Cast(Of ToolStripItem).First(Function(b) b.Text = "+").PerformClick(), DialogResult.No)
+                    grade(grade.Row, "nome") = "Conta 046 nova"
+                    Assert.Contains("Cadastro salvo com sucesso", Mensagens(Sub() VaiPara(grade, "codigo", "946"), DialogResult.Yes))
+                    Fecha(tela)
+                End Sub)
+        Assert.Equal("Conta 046 nova", Valor("select nome from cont_conta_banco where empresa = 1 and filial = 1 and codigo = 947"))
+    End Sub
+
     ''' <summary>Day 21 of this month: a forecast of 460, a receivable of 410 and a payable of 260.</summary>
     Private Function Fluxo946() As String
         Dim dia As String = New Date(Date.Today.Year, Date.Today.Month, 21).ToString("dd/MM/yyyy")
