@@ -88,6 +88,25 @@ Public Class FormulariosTests
         Grava("delete from crec_cartao")
     End Sub
 
+    ''' <summary>A credit date given without its account is refused on closing, and the screen stays open with the edit.</summary>
+    <Fact>
+    Public Sub ControleCartaoNaoFechaQuandoRecusaGravarOCreditoSemConta()
+        Grava("delete from crec_cartao")
+        Grava("insert into crec_cartao (empresa, filial, codigo, data, tipo, cliente, valor_pagto, valor_taxa) values (1, 1, 1, sysdate, 'C', 10, 100, 3)")
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("232", "FormControleCartao")
+                    Dim grade As C1.Win.C1TrueDBGrid.C1TrueDBGrid = Campo(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(tela, "c1TDBGridCadastro")
+                    grade(0, "data_credito") = Date.Today
+                    Assert.Contains("Favor corrigir os erros para então efetuar a gravação", Mensagens(Sub() tela.Close(), DialogResult.Yes))
+                    Assert.False(tela.IsDisposed)
+                    Mensagens(Sub() tela.Close(), DialogResult.No)
+                End Sub)
+        Assert.Equal("1", Valor("select to_char(count(*)) from crec_cartao where data_credito is null"))
+        Grava("delete from crec_cartao")
+    End Sub
+
     <Fact>
     Public Sub TabelasDoEstoqueMostramAsPilhasDaFilial()
         Grava("delete from esto_pilha where empresa = 1 and filial = 1 and pilha = 46")
