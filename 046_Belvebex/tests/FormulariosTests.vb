@@ -205,6 +205,29 @@ Public Class FormulariosTests
     End Sub
 
     <Fact>
+    Public Sub SeguroDesempregoTomaOAntepenultimoSalarioDoMesAnteriorAoPenultimo()
+        ' Admitted on the first day of last month: no salary two months back, so only two count.
+        Grava("delete from rhum_rescisao where empresa = 1 and filial = 1 and funcionario = 4618")
+        Grava("delete from rhum_funcionario where empresa = 1 and filial = 1 and matricula = 4618")
+        Grava("delete from rhum_cargo where codigo = 4618")
+        Grava("insert into rhum_cargo (codigo, descricao, cbo) values (4618, 'Vendedor', '5211-10')")
+        Grava("insert into rhum_funcionario (empresa, filial, matricula, nome, mae, endereco, numero, cep, cargo, cidade, data_admissao, data_demissao, sexo, salario_base) values (1, 1, 4618, 'Ana Lima', 'Rosa Lima', 'Rua A', '7', '80000123', 4618, 4106902, trunc(sysdate, 'month') - interval 1 month, sysdate, 'F', 1500)")
+        Grava("insert into rhum_rescisao (empresa, filial, funcionario, data_afastamento) values (1, 1, 4618, sysdate)")
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("4618", "FormSeguroDesemprego")
+                    Campo(Of C1.Win.C1List.C1Combo)(tela, "cbMatricula").SelectedValue = 4618D
+                    Assert.Empty(Mensagens(Sub() Campo(Of C1.Win.C1Input.C1Button)(tela, "BtGerar").PerformClick()))
+                    Dim texto As String = Campo(Of RichTextBox)(tela, "TextoImpressao").Text
+                    ' Two months back, a salary of 0, and the sum of the two salaries.
+                    Assert.Contains(Date.Today.AddMonths(-2).ToString("MM").Aggregate("", Function(s, c) If(s = "", c.ToString(), s & " " & c)) & "   0 0 0 ", texto)
+                    Assert.Contains("3 0 0 0 0 0", texto)
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CadastroDeCorrentistasConsultaPeloCodigoECarregaOCadastro()
         Sai()
         Assert.Empty(Entra("admin", "admin"))
