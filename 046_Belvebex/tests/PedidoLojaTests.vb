@@ -116,6 +116,23 @@ Public Class PedidoLojaTests
     End Sub
 
     <Fact>
+    Public Sub DescontoDigitadoNoItemDaGradeEntraNoValorDoItemENoTotal()
+        Dim tela As Form = Abre()
+        Executa(Sub()
+                    Chama(tela, "btNovoPedido_Click", DialogResult.Cancel, tela, EventArgs.Empty)
+                    Assert.Empty(AdicionaProduto(tela, "1001", "3"))
+                    ' 10 typed in the item's discount cell: 3 x 50.00 less 10% is 135.00.
+                    Dim fg As C1.Win.C1FlexGrid.C1FlexGrid = Campo(Of C1.Win.C1FlexGrid.C1FlexGrid)(tela, "fg")
+                    fg.Select(1, 7)
+                    fg(1, 7) = "10"
+                    Assert.Empty(Chama(tela, "fg_AfterEdit", DialogResult.Cancel, fg, New C1.Win.C1FlexGrid.RowColEventArgs(1, 7)))
+                    Assert.Equal(135.0, Convert.ToDouble(fg(1, 6)))
+                    Assert.Equal(135.0, Convert.ToDouble(Texto(tela, "pdTotal")))
+                End Sub)
+        Fecha(tela)
+    End Sub
+
+    <Fact>
     Public Sub NovoPedidoGravadoComCabecalhoEItens()
         Dim tela As Form = Abre()
         Dim pedido As String = ""
