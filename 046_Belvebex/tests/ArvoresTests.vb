@@ -50,6 +50,33 @@ Public Class ArvoresTests
     End Sub
 
     <Fact>
+    Public Sub FaturamentoDoGrupoDeixaForaAFilialDeOutraEmpresaDoGrupo()
+        ' Group 46 of company 1 branch 1 holds company 1 branch 1 and company 2 branch 2; a sale of
+        ' company 1 branch 2 in June 2032 is outside it.
+        Grava("delete from coml_nota_itens where empresa = 1 and filial = 2 and nota_fiscal = 46003")
+        Grava("delete from coml_nota where empresa = 1 and filial = 2 and nota_fiscal = 46003")
+        Grava("delete from sist_grupo_empresa_item where grupo_empresa = 46")
+        Grava("delete from sist_grupo_empresa where codigo = 46")
+        Grava("insert into sist_grupo_empresa (empresa, filial, codigo, descricao) values (1, 1, 46, 'Grupo 046')")
+        Grava("insert into sist_grupo_empresa_item (grupo_empresa, empresa1, filial1, empresa, filial) values (46, 1, 1, 1, 1)")
+        Grava("insert into sist_grupo_empresa_item (grupo_empresa, empresa1, filial1, empresa, filial) values (46, 1, 1, 2, 2)")
+        Grava("insert into coml_nota (empresa, filial, nota_fiscal, serie, emissao, cliente, repres, nat_operacao, entrada_saida, situacao, tipo_nota, valor_nota, valor_item_produto) " &
+              "values (1, 2, 46003, '46', date '2032-06-15', 2334100, 40, '5102', 'S', 0, 46, 50, 50)")
+        Grava("insert into coml_nota_itens (empresa, filial, nota_fiscal, serie, produto, descricao, qtde, preco_unitario, valor_item) values (1, 2, 46003, '46', '1001', 'Piso 60x60', 1, 50, 50)")
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("217", "FormRelatNFArvore")
+                    Campo(Of DateTimePicker)(tela, "data_inicial").Value = New DateTime(2032, 5, 1)
+                    Campo(Of DateTimePicker)(tela, "data_final").Value = New DateTime(2032, 6, 30)
+                    Campo(Of ComboBox)(tela, "cbGrupoEmpresas").SelectedValue = 46D
+                    Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
+                    Assert.Equal("Total Geral|3|300|310", Linhas(Campo(Of C1FlexGrid)(tela, "fg"), 1, 9, 10, 11)(0))
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PedidosAgrupaPorRepresentanteMesClienteEPedidoComMargem()
         Sai()
         Assert.Empty(Entra("admin", "admin"))
