@@ -77,6 +77,31 @@ Public Class ArvoresTests
     End Sub
 
     <Fact>
+    Public Sub FaturamentoExpandeSoAGradeDaGuiaSelecionada()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("217", "FormRelatNFArvore")
+                    Campo(Of DateTimePicker)(tela, "data_inicial").Value = New DateTime(2032, 5, 1)
+                    Campo(Of DateTimePicker)(tela, "data_final").Value = New DateTime(2032, 5, 31)
+                    Dim produtos As C1.Win.C1Command.C1DockingTabPage = Campo(Of C1.Win.C1Command.C1DockingTabPage)(tela, "GuiaProdutos")
+                    Dim guias As TabControl = DirectCast(produtos.Parent, TabControl)
+                    guias.SelectedTab = produtos
+                    Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
+                    Dim grade As C1FlexGrid = Campo(Of C1FlexGrid)(tela, "fgProduto")
+                    Dim antes As String() = Linhas(grade, 1)
+                    ' One click on the notes tab and one on the product curve leave the product tree as it was.
+                    guias.SelectedTab = Campo(Of C1.Win.C1Command.C1DockingTabPage)(tela, "GuiaNotas")
+                    Clica(tela, "bt_expandir_Click")
+                    guias.SelectedTab = Campo(Of C1.Win.C1Command.C1DockingTabPage)(tela, "GuiaCurvaProdutos")
+                    Clica(tela, "bt_expandir_Click")
+                    guias.SelectedTab = produtos
+                    Assert.Equal(antes, Linhas(grade, 1))
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PedidosAgrupaPorRepresentanteMesClienteEPedidoComMargem()
         Sai()
         Assert.Empty(Entra("admin", "admin"))
