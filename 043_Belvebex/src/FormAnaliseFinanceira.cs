@@ -321,13 +321,14 @@ namespace Belvebex
 
 			if (Convert.ToString(cbGrupoEmpresas.SelectedValue) != "-1")
 			{
-				// Keeps only companies and branches that appear in the chosen group, among the
+				// Keeps only company and branch pairs that appear in the chosen group, among the
 				// group items of the logged-in company and branch.
 				filtro = filtro + " and a.empresa in ( select x.empresa "+
 					" from sist_grupo_empresa_item x "+
 					" where x.grupo_empresa = :grupo_empresa"+
 					" and x.empresa1 = " + _empresa+
-					" and x.filial1 = " + _filial + ")";
+					" and x.filial1 = " + _filial +
+					" and x.filial = a.filial)";
 				
 				filtro = filtro + " and a.filial in ( select y.filial " +
 					" from sist_grupo_empresa_item y"+
@@ -418,7 +419,8 @@ namespace Belvebex
 					" from sist_grupo_empresa_item x "+
 					" where x.grupo_empresa = :grupo_empresa"+
 					" and x.empresa1 = " + _empresa+
-					" and x.filial1 = " + _filial + ")";
+					" and x.filial1 = " + _filial +
+					" and x.filial = a.filial)";
 				
 				filtro = filtro + " and a.filial in ( select y.filial " +
 					" from sist_grupo_empresa_item y"+
