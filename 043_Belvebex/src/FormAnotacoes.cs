@@ -129,6 +129,7 @@ namespace Belvebex
         private void MontaGrade()
         {
             PainelGrade.Controls.Clear();
+            meuDataGridView.SelectionChanged -= meudataGridView_SelectionChanged;
             meuDataGridView = new DataGridView { Dock = DockStyle.Fill, ReadOnly = true, AllowUserToAddRows = false, SelectionMode = DataGridViewSelectionMode.FullRowSelect };
             OracleConnection conexao = Classe.ConexaoBanco();
             OracleCommand comando = Classe.ConexaoComando("select codigo, titulo from sist_bloco_notas where usuario = :usuario and upper(titulo) like :titulo order by titulo");
@@ -212,16 +213,16 @@ namespace Belvebex
             oraComando.Connection = oraConexao;
             oraComando.CommandType = CommandType.StoredProcedure;
             if (TxtCodigo.Text == "") TxtCodigo.Text = "0";
-            short varcodigo = Convert.ToInt16(TxtCodigo.Text);
+            decimal varcodigo = Convert.ToDecimal(TxtCodigo.Text);
             try
             {
                 oraComando.Parameters.Add("p_controle", OracleType.Int16).Value = ControleRegistro;
-                oraComando.Parameters.Add("p_codigo_in", OracleType.Int16).Value = varcodigo;
+                oraComando.Parameters.Add("p_codigo_in", OracleType.Number).Value = varcodigo;
                 oraComando.Parameters.Add("p_titulo", OracleType.VarChar).Value = TxtTitulo.Text;
                 oraComando.Parameters.Add("p_data_cadastro", OracleType.VarChar).Value = txtDataCadastro.Text;
                 oraComando.Parameters.Add("p_Bloco_notas", OracleType.Clob).Value = TxtBlocoNotas.Text;
                 oraComando.Parameters.Add("p_usuario", OracleType.Int16).Value = BelvebexConecta.Default.CodigoUsuario;
-                oraComando.Parameters.Add("p_codigo_out", OracleType.Int16, 7).Direction = ParameterDirection.Output;
+                oraComando.Parameters.Add("p_codigo_out", OracleType.Number, 7).Direction = ParameterDirection.Output;
                 oraConexao.Open();
                 oraComando.ExecuteNonQuery();
                 oraConexao.Close();
@@ -250,7 +251,7 @@ namespace Belvebex
                 oraComando.CommandType = CommandType.StoredProcedure;
                 try
                 {
-                    oraComando.Parameters.Add("p_codigo_in", OracleType.Int16).Value = decimal.Parse(TxtCodigo.Text);
+                    oraComando.Parameters.Add("p_codigo_in", OracleType.Number).Value = decimal.Parse(TxtCodigo.Text);
                     oraComando.Parameters.Add("p_usuario", OracleType.Int16).Value = BelvebexConecta.Default.CodigoUsuario;
                     oraConexao.Open();
                     oraComando.ExecuteNonQuery();
