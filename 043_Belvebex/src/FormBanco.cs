@@ -30,6 +30,7 @@ namespace Belvebex
         readonly DataSet ds = new DataSet();
         private decimal MeuEstilo = 1;
         private string tituloPrograma = "";
+        private bool gravacaoOk = false;
         
         public FormBanco()
         {
@@ -482,8 +483,8 @@ namespace Belvebex
         /// <summary>
         /// Reloads every child table for the bank in the current row. Each table is cleared first
         /// because Fill adds the rows it reads to what is already there. Any pending edits in these
-        /// tables are lost, which is why callers run VerificaGravacao before this. A failed fill is
-        /// ignored and leaves that table empty.
+        /// tables are lost, which is why callers run VerificaGravacao before this. A failed fill
+        /// shows its error and leaves that table empty.
         /// </summary>
         private void TrocaContaContrato()
         {
@@ -493,8 +494,9 @@ namespace Belvebex
                 adapterContBancoLayoutPadrao.SelectCommand.Parameters[":banco"].Value = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
                 adapterContBancoLayoutPadrao.Fill(ds, "cont_banco_layout_padrao");
             }
-            catch
+            catch (Exception Erro)
             {
+                MessageBox.Show("Houve erro no preenchimento da tabela cont_banco_layout_padrao. " + Erro);
             }
 
             ds.Tables["cont_especie_titulo"].Clear();
@@ -503,8 +505,9 @@ namespace Belvebex
                 adapterContEspecieTitulo.SelectCommand.Parameters[":banco"].Value = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
                 adapterContEspecieTitulo.Fill(ds, "cont_especie_titulo");
             }
-            catch
+            catch (Exception Erro)
             {
+                MessageBox.Show("Houve erro no preenchimento da tabela cont_especie_titulo. " + Erro);
             }
 
             ds.Tables["cont_movto_remessa"].Clear();
@@ -513,8 +516,9 @@ namespace Belvebex
                 adapterContMovtoRemessa.SelectCommand.Parameters[":banco"].Value = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
                 adapterContMovtoRemessa.Fill(ds, "cont_movto_remessa");
             }
-            catch
+            catch (Exception Erro)
             {
+                MessageBox.Show("Houve erro no preenchimento da tabela cont_movto_remessa. " + Erro);
             }
 
             ds.Tables["crec_tipo_movto_retorno"].Clear();
@@ -523,8 +527,9 @@ namespace Belvebex
                 adapterCrecTipoMovtoRetorno.SelectCommand.Parameters[":cnb"].Value = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
                 adapterCrecTipoMovtoRetorno.Fill(ds, "crec_tipo_movto_retorno");
             }
-            catch
+            catch (Exception Erro)
             {
+                MessageBox.Show("Houve erro no preenchimento da tabela crec_tipo_movto_retorno. " + Erro);
             }
 
             ds.Tables["crec_tipo_ocorrencia_retorno"].Clear();
@@ -533,8 +538,9 @@ namespace Belvebex
                 adapterCrecTipoOcorrenciaRetorno.SelectCommand.Parameters[":cnb"].Value = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
                 adapterCrecTipoOcorrenciaRetorno.Fill(ds, "crec_tipo_ocorrencia_retorno");
             }
-            catch
+            catch (Exception Erro)
             {
+                MessageBox.Show("Houve erro no preenchimento da tabela crec_tipo_ocorrencia_retorno. " + Erro);
             }
 
             ds.Tables["cpag_bordero_tipo_movto"].Clear();
@@ -543,8 +549,9 @@ namespace Belvebex
                 adapterCpagBorderoTipoMovto.SelectCommand.Parameters[":banco"].Value = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
                 adapterCpagBorderoTipoMovto.Fill(ds, "cpag_bordero_tipo_movto");
             }
-            catch
+            catch (Exception Erro)
             {
+                MessageBox.Show("Houve erro no preenchimento da tabela cpag_bordero_tipo_movto. " + Erro);
             }
 
             ds.Tables["cpag_tipo_ocorrencia_retorno"].Clear();
@@ -553,8 +560,9 @@ namespace Belvebex
                 adapterCpagTipoOcorrenciaRetorno.SelectCommand.Parameters[":cnb"].Value = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
                 adapterCpagTipoOcorrenciaRetorno.Fill(ds, "cpag_tipo_ocorrencia_retorno");
             }
-            catch
+            catch (Exception Erro)
             {
+                MessageBox.Show("Houve erro no preenchimento da tabela cpag_tipo_ocorrencia_retorno. " + Erro);
             }
 
             ds.Tables["crec_motivo_rejeicao"].Clear();
@@ -563,8 +571,9 @@ namespace Belvebex
                 adapterCrecMotivoRejeicao.SelectCommand.Parameters[":cnb"].Value = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
                 adapterCrecMotivoRejeicao.Fill(ds, "crec_motivo_rejeicao");
             }
-            catch
+            catch (Exception Erro)
             {
+                MessageBox.Show("Houve erro no preenchimento da tabela crec_motivo_rejeicao. " + Erro);
             }
 
             // Rebuilds the occurrence drop-down for the new bank and assigns it to the field and
@@ -667,7 +676,7 @@ namespace Belvebex
         }
 
         /// <summary>
-        /// After a successful or failed save, the screen is reloaded from the database so that
+        /// After a successful save, the screen is reloaded from the database so that
         /// generated codes and stored values are shown as saved.
         /// </summary>
         private void BtGravar_Click(object sender, EventArgs e)
@@ -677,7 +686,10 @@ namespace Belvebex
             if (resultado == DialogResult.Yes)
             {
                 Gravar();
-                BtAtualiza_Click(null, null);
+                if (gravacaoOk)
+                {
+                    BtAtualiza_Click(null, null);
+                }
             }
         }
 
@@ -710,6 +722,7 @@ namespace Belvebex
         void Gravar()
         {
             decimal vcontaux = 0;
+            gravacaoOk = false;
 
             // Pushes the cell being edited in every grid into its DataTable and ends the bank row
             // edit. Without this the last typed value would not be saved.
@@ -941,6 +954,7 @@ namespace Belvebex
                 ds.Tables["cpag_tipo_ocorrencia_retorno"].AcceptChanges();
                 ds.Tables["crec_motivo_rejeicao"].AcceptChanges();
 
+                gravacaoOk = true;
                 MessageBox.Show("Cadastro salvo com sucesso");
             }
             catch (Exception Erro)
@@ -996,7 +1010,9 @@ namespace Belvebex
 
             if (DialogoBox.FileName.Length > 0)
             {
-                ImgLogomarca.Image = (Image)Image.FromFile(DialogoBox.FileName);
+                Image imagemAnterior = ImgLogomarca.Image;
+                ImgLogomarca.Image = Image.FromStream(new System.IO.MemoryStream(System.IO.File.ReadAllBytes(DialogoBox.FileName)));
+                if (imagemAnterior != null) imagemAnterior.Dispose();
             }
         }
 
@@ -1012,14 +1028,14 @@ namespace Belvebex
         }
 
         /// <summary>
-        /// The navigator's Add moves the grid past its last row to start a new row and sets the
-        /// same two defaults as OnAddNew.
+        /// The navigator's Add moves the grid to the new row it added last and sets the same two
+        /// defaults as OnAddNew.
         /// </summary>
         private void NavContBancoLayoutPadrao_ButtonClick(object sender, C1.Win.C1InputPanel.InputNavigatorClickEventArgs e)
         {
             if (e.Button == C1.Win.C1InputPanel.InputNavigatorButton.AddNew)
             {
-                c1TDBGridContBancoLayoutPadrao.Row = c1TDBGridContBancoLayoutPadrao.RowCount + 1;
+                c1TDBGridContBancoLayoutPadrao.Row = c1TDBGridContBancoLayoutPadrao.RowCount - 1;
                 c1TDBGridContBancoLayoutPadrao[c1TDBGridContBancoLayoutPadrao.Row, 0] = c1TDBGridContBanco[c1TDBGridContBanco.Row, 0];
                 c1TDBGridContBancoLayoutPadrao[c1TDBGridContBancoLayoutPadrao.Row, 1] = 240;
             }
