@@ -274,7 +274,6 @@ namespace Belvebex
                 {
                     cn.Close();
                     cn.Dispose();
-                    controle = true;
                 }
 
                 try
@@ -420,7 +419,7 @@ namespace Belvebex
                 Cols["marcado"].Width = 60;
                 Cols["marcado"].Style.HorizontalAlignment = C1.Win.C1TrueDBGrid.AlignHorzEnum.Center;
                 Cols["marcado"].HeadingStyle.HorizontalAlignment = C1.Win.C1TrueDBGrid.AlignHorzEnum.Center;
-                c1TDBGridTitulo.Columns["valor"].NumberFormat = "###,###,##0.00";
+                c1TDBGridTitulo.Columns["saldo"].NumberFormat = "###,###,##0.00";
                 C1.Win.C1TrueDBGrid.ValueItems items = c1TDBGridTitulo.Columns["marcado"].ValueItems;
                 items.Presentation = C1.Win.C1TrueDBGrid.PresentationEnum.CheckBox;
                 items.Values.Clear();
@@ -428,6 +427,7 @@ namespace Belvebex
                 // the mark and unmark buttons.
                 items.Values.Add(new C1.Win.C1TrueDBGrid.ValueItem("0", false));
                 items.Values.Add(new C1.Win.C1TrueDBGrid.ValueItem("1", true));
+                controle = true;
             }
             catch (Exception ex)
             {
@@ -440,7 +440,6 @@ namespace Belvebex
             {
                 cn.Close();
                 cn.Dispose();
-                controle = true;
             }
 
             return controle;
@@ -658,6 +657,7 @@ namespace Belvebex
                     // codBarraLote and ImgBarra are hidden controls used only to render the barcode to
                     // JPEG bytes.
                     codBarraLote.Text = _codigoBarras;
+                    if (ImgBarra.Image != null) ImgBarra.Image.Dispose();
                     ImgBarra.Image = codBarraLote.GetImage(ImageFormat.Jpeg);
                     ImgBarra.Image.Save(fs, ImageFormat.Jpeg);
                     byte[] arrImage = fs.ToArray();
@@ -725,6 +725,7 @@ namespace Belvebex
                 TipoCobranca = 1;
             }
 
+            temTitulosAImprimir = false;
             try
             {
                 dsCopia.Tables["titulos"].Clear();
@@ -866,11 +867,14 @@ namespace Belvebex
                                     MessageBox.Show("Erro: " + ex.ToString());
                                     break;
                                 }
-                                comm.Parameters.Clear();
-                                comm.Dispose();
-                                conn.Dispose();
+                                finally
+                                {
+                                    comm.Parameters.Clear();
+                                    comm.Dispose();
+                                    conn.Dispose();
 
-                                conn.Close();
+                                    conn.Close();
+                                }
                             }
                         }
                         else
@@ -898,10 +902,10 @@ namespace Belvebex
                     {
                         MessageBox.Show("Você não selecionou nenhum título para impressão");
                     }
-                    // controle2 is cleared before the recursive ImprimeBoleto call, so the second pass
-                    // over the same marks does not ask again. gerarPDF makes that pass write the
-                    // report to localPDF instead of the printer.
-                    if (controle2)
+                    // controle2 is cleared before the report is generated again, so that pass does
+                    // not ask again. gerarPDF makes that pass write the report to localPDF instead
+                    // of the printer.
+                    if (controle2 && temTitulosAImprimir)
                     {
                         DialogResult pergunta = DialogResult.No;
                         pergunta = MessageBox.Show("Deseja enviar e-mail do boleto gerado?", "E-mail do boleto", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1);
@@ -914,7 +918,10 @@ namespace Belvebex
                             // sendmail. _loteBoleto is 17 characters: DDMMYYHH24MISS is 12, plus SSSSS
                             // is 5.
                             localPDF = Convert.ToChar(34) + "C:\\Belvebex\\" + _loteBoleto + ".pdf" + Convert.ToChar(34);
-                            ImprimeBoleto();
+                            if (LblCodigoBanco.Text != "41")
+                            {
+                                ChamarImpressao();
+                            }
                             // Only the first row of the lot is used, so the e-mail goes to the
                             // customer of one title in the lot.
                             string s1 = "select a.e_mail from v_coml_cliente a, crec_titulo b where b.lote_boleto = '" + _loteBoleto + "' and b.empresa = " + _empresa + " and b.filial = " + _filial + " and a.codigo = b.cliente and rownum = 1";
@@ -933,8 +940,10 @@ namespace Belvebex
                     }
                 }
             }
-            catch
+            catch (Exception ex)
             {
+                MessageBox.Show(ex.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                return false;
             }
 
             return true;
