@@ -236,7 +236,10 @@ namespace Belvebex
         public void ExcluirCadastro()
         {
             // The row is removed only from DS. The file changes only on the next save.
-            cm.RemoveAt(cm.Position);
+            if (cm.Position >= 0)
+            {
+                cm.RemoveAt(cm.Position);
+            }
             CalcularPosicao();
             Desabilita();
         }
@@ -322,6 +325,11 @@ namespace Belvebex
             {
                 TxtSenhaBanco.Text = Classe.CriptaSenha(txtSenhaGravar.Text, "D");
                 TxtRepetirSenha.Text = TxtSenhaBanco.Text;
+            }
+            else
+            {
+                TxtSenhaBanco.Text = "";
+                TxtRepetirSenha.Text = "";
             }
         }
 
