@@ -85,9 +85,13 @@ namespace Belvebex
         {
             if (e.KeyCode == Keys.Enter)
             {
-                DataHoraChat = DateTime.Now.ToString();
-                EnviaChat(BelvebexConecta.Default.EmailContato, this.PessoaContato, RTBMensagem.Text);
-                MostraMsgChat(BelvebexConecta.Default.ApelidoContatoChat, this.PessoaNome, RTBMensagem.Text, "E");
+                string TextoMensagem = RTBMensagem.Text.TrimEnd('\r', '\n');
+                if (TextoMensagem.Length > 0)
+                {
+                    DataHoraChat = DateTime.Now.ToString();
+                    EnviaChat(BelvebexConecta.Default.EmailContato, this.PessoaContato, TextoMensagem);
+                    MostraMsgChat(BelvebexConecta.Default.ApelidoContatoChat, this.PessoaNome, TextoMensagem, "E");
+                }
                 RTBMensagem.Clear();
             }
         }
