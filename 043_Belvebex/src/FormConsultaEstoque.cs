@@ -89,7 +89,10 @@ namespace Belvebex
 		{
 			InitializeComponent();
 			if (defaultInstance == null)
+			{
 				defaultInstance = this;
+				FormClosed += defaultInstance_FormClosed;
+			}
 			InicializaFlex();
 		}
 
