@@ -140,6 +140,38 @@ namespace Belvebex.Caixa.Tests
             Tela.Executa("delete from cont_movto_remessa where descricao = 'Remessa do banco deixado'");
         }
 
+        /// <summary>A shipment movement and a rejection reason without its code typed under the first
+        /// bank, then the save: it stops at the missing code and what was typed stays on screen.</summary>
+        [Fact]
+        public void ASaveStoppedByAMissingRejectionCodeKeepsWhatWasTyped()
+        {
+            var tela = Tela.Abre<FormBanco>("4602");
+            var guias = Tela.Campo<TabControl>(tela, "TabGeral");
+            var remessas = Tela.Campo<C1.Win.C1TrueDBGrid.C1TrueDBGrid>(tela, "c1TDBGridContMovtoRemessa");
+            var rejeicoes = Tela.Campo<C1.Win.C1TrueDBGrid.C1TrueDBGrid>(tela, "c1TDBGridCrecMotivoRejeicao");
+            guias.SelectedTab = Tela.Campo<TabPage>(tela, "GuiaMovtoRemessas");
+            Application.DoEvents();
+            Tela.Responde(() => Tela.CliqueDoMouse(remessas, remessas.Rows.Count - 1, "descricao"));
+            Tela.Responde(() => Tela.Digita(remessas, remessas.CurrentCell.RowIndex, "descricao", "Remessa não gravada"));
+            guias.SelectedTab = Tela.Campo<TabPage>(tela, "GuiaMotivoRejeicoes");
+            Application.DoEvents();
+            Tela.Responde(() => Tela.CliqueDoMouse(rejeicoes, rejeicoes.Rows.Count - 1, "descricao"));
+            Tela.Responde(() => Tela.Digita(rejeicoes, rejeicoes.CurrentCell.RowIndex, "descricao", "Rejeição sem código"));
+
+            Tela.Sim = true;
+            try
+            {
+                Tela.Clica(tela, "BtGravar_Click");
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Contains("Você precisa informar o código da rejeição. O cadastro não foi salvo.", Tela.Mensagens);
+            Assert.Contains(Tela.Campo<DataSet>(tela, "ds").Tables["cont_movto_remessa"].Rows.Cast<DataRow>(), r => System.Convert.ToString(r["descricao"]) == "Remessa não gravada");
+            Tela.Responde(tela.Close);
+        }
+
         [Fact]
         public void PrintsAGridToItsPreview()
         {
