@@ -90,6 +90,11 @@ dsTitulos = new DataSet();
         private int _ultimaColuna = -1;
 
         /// <summary>
+        /// The curve grid that recorded _ultimaColuna.
+        /// </summary>
+        private object _ultimaGrade;
+
+        /// <summary>
         /// Starts as Descending; this field holds the current sort direction for the grids.
         /// </summary>
         private C1.Win.C1FlexGrid.SortFlags order = C1.Win.C1FlexGrid.SortFlags.Descending;
@@ -140,6 +145,7 @@ dsTitulos = new DataSet();
         /// Colour flags for each grid all start off.
         /// </summary>
         bool mostraCores = false;
+        bool mostraCoresProdutos = false;
         bool mostraCoresCFOP = false;
         bool mostraCoresCidade = false;
         bool mostraCoresCidadeProduto = false;
