@@ -398,7 +398,7 @@ namespace Belvebex
             {
                 // Last grid that uses the Subtotal0 to Subtotal5 layout. The branches after this
                 // one style GrandTotal instead of Subtotal5.
-                if (mostraCores)
+                if (mostraCoresProdutos)
                 {
                     oCell = fgProduto.Styles[CellStyleEnum.Subtotal0];
 
@@ -436,7 +436,7 @@ namespace Belvebex
                     oCell.ForeColor = Color.Black;
                     oCell.Font = new Font(fgProduto.Font, FontStyle.Bold);
 
-                    mostraCores = false;
+                    mostraCoresProdutos = false;
                 }
                 else
                 {
@@ -477,7 +477,7 @@ namespace Belvebex
                     oCell.ForeColor = Color.Black;
                     oCell.Font = new Font(fgProduto.Font, FontStyle.Bold);
 
-                    mostraCores = true;
+                    mostraCoresProdutos = true;
                 }
             }
             else if (GuiaAnaliseFamilia.IsSelected)
