@@ -161,8 +161,7 @@ namespace Belvebex
             this.fgEstado.AllowMerging = AllowMergingEnum.Nodes;
             this.fgEstado.SelectionMode = SelectionModeEnum.Cell;
 
-            // The width is taken from fgSituacao's default column size, not from this grid's.
-            this.fgEstado.Cols[0].Width = this.fgSituacao.Cols.DefaultSize / 4;
+            this.fgEstado.Cols[0].Width = this.fgEstado.Cols.DefaultSize / 4;
 
             this.fgEstado.Tree.Style = TreeStyleFlags.Symbols | TreeStyleFlags.Lines;
             this.fgEstado.Tree.Column = 1;
@@ -277,7 +276,7 @@ namespace Belvebex
 
             UpdateTotals();
 
-            mostraCores = false;
+            mostraCoresProdutos = false;
             MostrarCores();
 
             this.fgProduto.Cols[2].Visible = false;
