@@ -301,7 +301,8 @@ namespace Belvebex
                            " from sist_grupo_empresa_item x " +
                            " where x.grupo_empresa = " + cbGrupoEmpresas.SelectedValue +
                            " and x.empresa1 = " + _empresa +
-                           " and x.filial1 = " + _filial + ")";
+                           " and x.filial1 = " + _filial +
+                           " and x.filial = a.filial)";
 
                 Filtro = Filtro + " and a.filial in ( select y.filial " +
                                   " from sist_grupo_empresa_item y " +
@@ -520,12 +521,12 @@ namespace Belvebex
                  dsNFProdutosSTIPI.Clear();
                  dtNFProdutosSTIPI.Clear();
 
-                 // Company and current branch from the form, not a.filial, are passed to the order
-                 // lookup. The lookup is called twice: once to test for null and once to print the
-                 // order list.
+                 // Company from the form and the note's a.filial are passed to the order lookup.
+                 // The lookup is called twice: once to test for null and once to print the order
+                 // list.
                  sql = "select '' vazio, " +
                        " 'Emissão: '||trunc(a.emissao) emissao, " +
-                       " 'NF: '||a.nota_fiscal||'-'||a.serie||' Cliente: '||decode(c.nome_fantasia, null, c.nome, c.nome_fantasia)||decode(f_coml_retorna_pedido_nf(" + _empresa + ", " + _filial + ", a.nota_fiscal, a.serie),null,'',' Pedidos: '||f_coml_retorna_pedido_nf(" + _empresa + ", " + _filial + ", a.nota_fiscal, a.serie))||' Situação NF: '||decode(a.situacao,0,'NORMAL',1,'CANCELADA','SITUAÇÃO '||a.situacao) nota_fiscal, " +
+                       " 'NF: '||a.nota_fiscal||'-'||a.serie||' Cliente: '||decode(c.nome_fantasia, null, c.nome, c.nome_fantasia)||decode(f_coml_retorna_pedido_nf(" + _empresa + ", a.filial, a.nota_fiscal, a.serie),null,'',' Pedidos: '||f_coml_retorna_pedido_nf(" + _empresa + ", a.filial, a.nota_fiscal, a.serie))||' Situação NF: '||decode(a.situacao,0,'NORMAL',1,'CANCELADA','SITUAÇÃO '||a.situacao) nota_fiscal, " +
                        " b.produto, " +
                        " b.descricao, " +
                        " decode(sign(a.filial-500),-1, b.qtde, decode(a.pre_nota, null, " +
@@ -617,7 +618,7 @@ namespace Belvebex
                  sql2 = "select lpad(x.empresa,4,'0')||lpad(x.filial,4,'0')||lpad(x.titulo_padrao,10,'0')||lpad(x.nota_fiscal,10,'0')||lpad(x.serie,2,'0') chave, " +
                         " x.titulo, x.vencto, x.valor, x.saldo, s.nome situacao_titulo, " +
                         " decode(x.nosso_numero,null,'Em carteira','Emitido boleto') carteira_banco, x.banco, " +
-                        " max(y.data_baixa) ultimo_pagto, sum(y.valor_pago + y.juros + y.multa + y.despesas - y.descontos) valor_pago, w.nome conta_banco " +
+                        " max(y.data_baixa) ultimo_pagto, sum(y.valor_pago + nvl(y.juros,0) + nvl(y.multa,0) + nvl(y.despesas,0) - nvl(y.descontos,0)) valor_pago, w.nome conta_banco " +
                         " from coml_nota a, crec_titulo x, crec_titulo_pagto y, fisc_nota_tipo z, cont_conta_banco w, crec_titulo_situacao s, v_coml_cliente c " +
                         " where a.empresa = " + _empresa +
                         " and a.cliente = c.codigo " +
@@ -626,6 +627,7 @@ namespace Belvebex
                         " and a.tipo_nota = z.codigo " +
                         " and a.titulo_padrao = x.titulo_padrao(+) " +
                         " and a.nota_fiscal = x.nota_fiscal(+) " +
+                        " and a.serie = x.serie(+) " +
                         " and x.empresa = y.empresa(+) " +
                         " and x.filial = y.filial(+) " +
                         " and x.titulo = y.titulo(+) " +
@@ -1309,7 +1311,7 @@ namespace Belvebex
 
                 adapter.Fill(dsEmissao, "PEDIDOSEMISSAO");
                 dtEmissao = dsEmissao.Tables["PEDIDOSEMISSAO"];
-                dtEmissao.DefaultView.Sort = "data_emissao, nome_cliente";
+                dtEmissao.DefaultView.Sort = "data_emissao1, nome_cliente";
 
                 // Receivables use the same closed connection; Fill opens and closes it. The
                 // adapter field now holds the title query, not the note query.
