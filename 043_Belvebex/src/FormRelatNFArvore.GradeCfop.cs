@@ -198,7 +198,7 @@ namespace Belvebex
                 query = query + " and a.empresa in ( select x.empresa "
                 + " from sist_grupo_empresa_item x "
                 + " where x.grupo_empresa = " + cbGrupoEmpresas.SelectedValue + " and x.empresa1 = " + _empresa
-                + " and x.filial1 = " + _filial + ")";
+                + " and x.filial1 = " + _filial + " and x.filial = a.filial)";
                 query = query + " and a.filial in ( select y.filial "
                 + " from sist_grupo_empresa_item y "
                 + " where y.grupo_empresa = " + cbGrupoEmpresas.SelectedValue + " and y.empresa1 = " + _empresa
