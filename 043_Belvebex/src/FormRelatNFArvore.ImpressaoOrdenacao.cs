@@ -144,15 +144,14 @@ namespace Belvebex
 		#endregion
         #region Totalizadores
         /// <summary>
-        /// The order and _ultimaColuna fields are shared by all five curve grids, so a click on a
-        /// column with the same index in another curve grid also toggles the order rather than
-        /// starting at Descending.
+        /// The order, _ultimaColuna and _ultimaGrade fields are shared by all five curve grids;
+        /// a click on another curve grid starts at Descending.
         /// </summary>
         private void fgCurvaProduto_AfterSort(object sender, C1.Win.C1FlexGrid.SortColEventArgs e)
 		{
 			// A click on the same column as last time flips the order; a click on a different
 			// column always starts at Descending.
-			if (e.Col == this._ultimaColuna){
+			if (e.Col == this._ultimaColuna && this._ultimaGrade == fgCurvaProduto){
 				if (order == SortFlags.Descending){
 					order = SortFlags.Ascending;
 				}else{
@@ -162,6 +161,7 @@ namespace Belvebex
 				order = SortFlags.Descending;
 			}
 			this._ultimaColuna = e.Col;
+			this._ultimaGrade = fgCurvaProduto;
 			// Sorting again here replaces whatever order the grid picked with the one worked out
 			// above, so this handler decides the direction.
 			fgCurvaProduto.Sort(order, e.Col);
@@ -176,7 +176,7 @@ namespace Belvebex
 		/// </summary>
 		private void fgCurvaClientes_AfterSort(object sender, C1.Win.C1FlexGrid.SortColEventArgs e)
 		{
-			if (e.Col == this._ultimaColuna){
+			if (e.Col == this._ultimaColuna && this._ultimaGrade == fgCurvaClientes){
 				if (order == SortFlags.Descending){
 					order = SortFlags.Ascending;
 				}else{
@@ -186,6 +186,7 @@ namespace Belvebex
 				order = SortFlags.Descending;
 			}
 			this._ultimaColuna = e.Col;
+			this._ultimaGrade = fgCurvaClientes;
 			fgCurvaClientes.Sort(order, e.Col);
 			TotalizaLinhasCurvaCliente();
 		}
@@ -196,7 +197,7 @@ namespace Belvebex
 		/// </summary>
 		private void fgCurvaSegmento_AfterSort(object sender, C1.Win.C1FlexGrid.SortColEventArgs e)
 		{
-			if (e.Col == this._ultimaColuna){
+			if (e.Col == this._ultimaColuna && this._ultimaGrade == fgCurvaSegmento){
 				if (order == SortFlags.Descending){
 					order = SortFlags.Ascending;
 				}else{
@@ -206,6 +207,7 @@ namespace Belvebex
 				order = SortFlags.Descending;
 			}
 			this._ultimaColuna = e.Col;
+			this._ultimaGrade = fgCurvaSegmento;
 			fgCurvaSegmento.Sort(order, e.Col);
 			TotalizaLinhasCurvaSegmento();
 		}
@@ -216,7 +218,7 @@ namespace Belvebex
 		/// </summary>
 		private void fgCurvaGrupoEconomico_AfterSort(object sender, C1.Win.C1FlexGrid.SortColEventArgs e)
 		{
-			if (e.Col == this._ultimaColuna){
+			if (e.Col == this._ultimaColuna && this._ultimaGrade == fgCurvaGrupoEconomico){
 				if (order == SortFlags.Descending){
 					order = SortFlags.Ascending;
 				}else{
@@ -226,6 +228,7 @@ namespace Belvebex
 				order = SortFlags.Descending;
 			}
 			this._ultimaColuna = e.Col;
+			this._ultimaGrade = fgCurvaGrupoEconomico;
 			fgCurvaGrupoEconomico.Sort(order, e.Col);
 			TotalizaLinhasCurvaGrupoEconomico();
 		}
@@ -236,7 +239,7 @@ namespace Belvebex
 		/// </summary>
 		private void fgCurvaRepresentante_AfterSort(object sender, C1.Win.C1FlexGrid.SortColEventArgs e)
 		{
-			if (e.Col == this._ultimaColuna){
+			if (e.Col == this._ultimaColuna && this._ultimaGrade == fgCurvaRepresentante){
 				if (order == SortFlags.Descending){
 					order = SortFlags.Ascending;
 				}else{
@@ -246,6 +249,7 @@ namespace Belvebex
 				order = SortFlags.Descending;
 			}
 			this._ultimaColuna = e.Col;
+			this._ultimaGrade = fgCurvaRepresentante;
 			fgCurvaRepresentante.Sort(order, e.Col);
 			TotalizaLinhasCurvaRepres();
 		}
