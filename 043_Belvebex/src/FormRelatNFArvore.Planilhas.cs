@@ -146,9 +146,9 @@ namespace Belvebex
             // Ajusta a coluna do nível
             fgEmissao.Cols[1].Width = 160;
 
-            // This subscribes again on every rebuild, so after n rebuilds the handler runs n times
-            // per SetupColumns event. The handler sets the same state each time, so repeated runs
-            // give the same result.
+            // Unsubscribes first, so the handler runs once per SetupColumns event after any
+            // number of rebuilds.
+            fgEmissao.SetupColumns -= _flex_SetupColumns;
             fgEmissao.SetupColumns += _flex_SetupColumns;
         }
 
