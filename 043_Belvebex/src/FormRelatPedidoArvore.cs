@@ -122,6 +122,7 @@ namespace Belvebex {
         /// All color flags start false, so the grids open without coloring until it is switched on.
         /// </summary>
         private bool mostraCores;
+        private bool mostraCoresProdutos;
         private bool mostraCoresCidade;
         private bool mostraCoresCliente;
         private bool mostraCoresEmissao;
