@@ -21,9 +21,8 @@ namespace Belvebex {
         /// IsSelected is handled. If none does, nothing changes and no flag flips.
         /// </summary>
         private void MostrarCores() {
-            // The fg and fgProduto tabs share one flag, mostraCores. Every other tab has its own
-            // flag. A toggle on either of these two tabs therefore flips the state the other one
-            // reads on its next call.
+            // Every tab has its own flag, so a toggle on one tab never changes what another tab
+            // does on its next call.
             if (GuiaPedidos.IsSelected) {
                 // Each flag is true while the tint is on: the tinted branch sets it to true and
                 // the plain branch sets it to false. Its starting value decides whether the first
@@ -108,10 +107,9 @@ namespace Belvebex {
                 }
             }
             else if (GuiaProdutos.IsSelected) {
-                // Same styles and palette as the fg branch, applied to fgProduto and driven by the
-                // shared mostraCores flag. If the tint was turned on from the fg tab, the first
-                // press here takes the plain branch and sets fgProduto to white.
-                if (mostraCores == true) {
+                // Same styles and palette as the fg branch, applied to fgProduto and driven by its
+                // own flag, mostraCoresProdutos.
+                if (mostraCoresProdutos == true) {
                     CellStyle CS = fgProduto.Styles[(CellStyleEnum)CellStyleEnum.Subtotal0];
                     CS.BackColor = Color.White;
                     CS.ForeColor = Color.Black;
@@ -136,9 +134,7 @@ namespace Belvebex {
                     CS.BackColor = Color.White;
                     CS.ForeColor = Color.Black;
                     CS.Font = new System.Drawing.Font(fgProduto.Font, FontStyle.Bold);
-                    // This also changes what the next press on the fg tab does, since fg reads the
-                    // same flag.
-                    mostraCores = false;
+                    mostraCoresProdutos = false;
                 }
                 else {
                     // Same six-level palette as fg, so the orders and products grids look the same
@@ -167,9 +163,7 @@ namespace Belvebex {
                     CS.BackColor = Color.LemonChiffon;
                     CS.ForeColor = Color.Black;
                     CS.Font = new System.Drawing.Font(fgProduto.Font, FontStyle.Bold);
-                    // Sets the flag shared with fg to true; a press on the fg tab after this
-                    // clears the fg grid.
-                    mostraCores = true;
+                    mostraCoresProdutos = true;
                 }
             }
             else if (GuiaAnaliseFamilia.IsSelected) {
