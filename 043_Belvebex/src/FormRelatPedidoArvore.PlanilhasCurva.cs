@@ -70,7 +70,7 @@ namespace Belvebex
             UpdateTotals();
             // The flag is set to false before MostrarCores runs, so that call sees the reset
             // value.
-            mostraCores = false;
+            mostraCoresProdutos = false;
             MostrarCores();
             // Columns 2 to 5 are hidden after binding, because binding recreates the columns.
             fgProduto.Cols[2].Visible = false;
