@@ -291,8 +291,7 @@ namespace Belvebex
      
         /// <summary>
         /// Clicking the same column again flips the direction, and a new column always starts
-        /// descending. _ultimaColuna and order are shared with fgCurvaClientes, so switching
-        /// between the two grids counts as a column change whenever the column index differs.
+        /// descending. fgCurvaClientes keeps its own column and direction.
         /// </summary>
         private void fgCurvaProduto_AfterSort(object sender, SortColEventArgs e)
         {
@@ -318,28 +317,31 @@ namespace Belvebex
             TotalizaLinhasCurvaProduto();
         }
 
+        private int _ultimaColunaCurvaClientes = -1;
+        private SortFlags _ordemCurvaClientes = SortFlags.Descending;
+
         /// <summary>
-        /// Same toggle rule as fgCurvaProduto, using the same shared fields.
+        /// Same toggle rule as fgCurvaProduto, with this grid's own column and direction.
         /// </summary>
         private void fgCurvaClientes_AfterSort(object sender, SortColEventArgs e)
         {
-            if (e.Col == _ultimaColuna)
+            if (e.Col == _ultimaColunaCurvaClientes)
             {
-                if (order == SortFlags.Descending)
+                if (_ordemCurvaClientes == SortFlags.Descending)
                 {
-                    order = SortFlags.Ascending;
+                    _ordemCurvaClientes = SortFlags.Ascending;
                 }
                 else
                 {
-                    order = SortFlags.Descending;
+                    _ordemCurvaClientes = SortFlags.Descending;
                 }
             }
             else
             {
-                order = SortFlags.Descending;
+                _ordemCurvaClientes = SortFlags.Descending;
             }
-            _ultimaColuna = e.Col;
-            fgCurvaClientes.Sort(order, e.Col);
+            _ultimaColunaCurvaClientes = e.Col;
+            fgCurvaClientes.Sort(_ordemCurvaClientes, e.Col);
             TotalizaLinhasCurvaClientes();
         }
 
