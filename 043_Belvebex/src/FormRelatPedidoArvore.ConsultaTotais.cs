@@ -107,7 +107,8 @@ namespace Belvebex
                             " from sist_grupo_empresa_item x " +
                             " where x.grupo_empresa = :grupo_empresa1" +
                             " and x.empresa1 = " + _empresa +
-                            " and x.filial1 = " + _filial + ")";
+                            " and x.filial1 = " + _filial +
+                            " and x.filial = a.filial)";
                 filtro += " and a.filial in ( select y.filial " +
                             " from sist_grupo_empresa_item y " +
                             " where y.grupo_empresa = :grupo_empresa2" +
@@ -187,7 +188,7 @@ namespace Belvebex
                 dsEmissao.Clear();
                 dtEmissao.Clear();
                 // Both the label and a.emissao are aliased data_emissao: the table names the
-                // second one data_emissao1, so the view's sort orders by the label.
+                // second one data_emissao1, and the view's sort orders by that date.
                 sql = "select '' vazio, 'Emissão: '||trunc(a.emissao) data_emissao, a.pedido, a.pedido_cliente, " +
                         cliente + " nome_cliente, " +
                         " d.nome||' ('||a.repres||')' nome_repres, " +
@@ -435,7 +436,7 @@ namespace Belvebex
             if (GuiaPedidos.IsSelected)
                 return dt = Preenche(ds, "PEDIDOS", "nome_repres, mes_ano, nome_cliente, data_emissao, pedido, descricao");
             if (GuiaPedidosEmissao.IsSelected)
-                return dtEmissao = Preenche(dsEmissao, "PEDIDOSEMISSAO", "data_emissao, nome_cliente");
+                return dtEmissao = Preenche(dsEmissao, "PEDIDOSEMISSAO", "data_emissao1, nome_cliente");
             if (GuiaPedidosCliente.IsSelected)
                 return dtPedidoCliente = Preenche(dsPedidoCliente, "PEDIDOSCLIENTE", "nome_cliente, data_emissao ");
             if (GuiaPedidosSituacao.IsSelected)
