@@ -172,14 +172,14 @@ namespace Belvebex
 
             if (Convert.ToString(cbGrupoEmpresas.SelectedValue) != "-1")
             {
-                // The company group filter limits company and branch separately to members of the
-                // group tied to the current company and branch. A company from one pair with a
-                // branch from another can still match.
+                // The company group filter limits company and branch to members of the group tied
+                // to the current company and branch, both from the same group row.
                 sql_condicao += " and f.empresa in ( select x.empresa " + 
                                      " from sist_grupo_empresa_item x " + 
                                      " where x.grupo_empresa = " + cbGrupoEmpresas.SelectedValue +
                                      " and x.empresa1 = " + _empresa +
-                                     " and x.filial1 = " + _filial + ")";
+                                     " and x.filial1 = " + _filial +
+                                     " and x.filial = f.filial)";
 
                 sql_condicao += " and f.filial in ( select y.filial " +
                                      " from sist_grupo_empresa_item y " +
@@ -558,7 +558,8 @@ namespace Belvebex
                                      " from sist_grupo_empresa_item x " +
                                      " where x.grupo_empresa = " + cbGrupoEmpresas.SelectedValue +
                                      " and x.empresa1 = " + _empresa +
-                                     " and x.filial1 = " + _filial + ")";
+                                     " and x.filial1 = " + _filial +
+                                     " and x.filial = a.filial)";
 
                 sql_condicao += " and a.filial in ( select y.filial " +
                                      " from sist_grupo_empresa_item y " +
