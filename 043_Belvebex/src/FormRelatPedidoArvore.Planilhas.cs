@@ -156,7 +156,7 @@ namespace Belvebex
             fgMoeda.AllowMerging = C1.Win.C1FlexGrid.AllowMergingEnum.All;
             fgMoeda.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.CellRange;
             // Change Column Widths to display names
-            fgMoeda.Cols[0].Width = fgSituacao.Cols.DefaultSize / 4;
+            fgMoeda.Cols[0].Width = fgMoeda.Cols.DefaultSize / 4;
             // Set Tree Properties
             fgMoeda.Tree.Style = TreeStyleFlags.SimpleLeaf;
             fgMoeda.Tree.Column = 1;
@@ -210,7 +210,7 @@ namespace Belvebex
             fgCidade.AllowMerging = C1.Win.C1FlexGrid.AllowMergingEnum.All;
             fgCidade.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.CellRange;
             // Change Column Widths to display names
-            fgCidade.Cols[0].Width = fgSituacao.Cols.DefaultSize / 4;
+            fgCidade.Cols[0].Width = fgCidade.Cols.DefaultSize / 4;
             // Set Tree Properties
             fgCidade.Tree.Style = TreeStyleFlags.SimpleLeaf;
             fgCidade.Tree.Column = 1;
@@ -264,7 +264,7 @@ namespace Belvebex
             fgEstado.AllowMerging = C1.Win.C1FlexGrid.AllowMergingEnum.All;
             fgEstado.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.CellRange;
             // Change Column Widths to display names
-            fgEstado.Cols[0].Width = fgSituacao.Cols.DefaultSize / 4;
+            fgEstado.Cols[0].Width = fgEstado.Cols.DefaultSize / 4;
             // Set Tree Properties
             fgEstado.Tree.Style = TreeStyleFlags.SimpleLeaf;
             fgEstado.Tree.Column = 1;
@@ -316,7 +316,7 @@ namespace Belvebex
             fgRepresentante.AllowMerging = C1.Win.C1FlexGrid.AllowMergingEnum.All;
             fgRepresentante.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.CellRange;
             // Change Column Widths to display names
-            fgRepresentante.Cols[0].Width = fgSituacao.Cols.DefaultSize / 4;
+            fgRepresentante.Cols[0].Width = fgRepresentante.Cols.DefaultSize / 4;
             // Set Tree Properties
             fgRepresentante.Tree.Style = TreeStyleFlags.SimpleLeaf;
             fgRepresentante.Tree.Column = 1;
