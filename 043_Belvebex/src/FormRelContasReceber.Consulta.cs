@@ -60,16 +60,16 @@ namespace Belvebex
                 Filtro += " and a.cobranca = " + cbCobranca.SelectedValue;
             if (Convert.ToString(cbCidade.SelectedValue) != "-1")
                 Filtro += " and b.cidade = " + cbCidade.SelectedValue;
-            // A company group restricts empresa and filial separately, through two independent IN
-            // lists taken from the same group rows. A title passes if its empresa is in the first
-            // list and its filial is in the second, even when they come from different group rows.
+            // A company group restricts empresa and filial to the group rows taken for the current
+            // company and branch; a title passes only when one group row holds both.
             if (Convert.ToString(cbGrupoEmpresas.SelectedValue) != "-1")
             {
                 Filtro += " and a.empresa in ( select x.empresa " +
                         " from sist_grupo_empresa_item x " +
                         " where x.grupo_empresa = " + cbGrupoEmpresas.SelectedValue +
                         " and x.empresa1 = " + _empresa +
-                        " and x.filial1 = " + _filial + ")";
+                        " and x.filial1 = " + _filial +
+                        " and x.filial = a.filial)";
                 Filtro += " and a.filial in ( select y.filial " +
                         " from sist_grupo_empresa_item y " +
                         " where y.grupo_empresa = " + cbGrupoEmpresas.SelectedValue +
