@@ -43,7 +43,7 @@ namespace Belvebex
             {
                 parametros["grupo_empresa"] = cbGrupoEmpresas.SelectedValue;
                 parametros["filial1"] = _filial;
-                Filtro += " and a.empresa in (select x.empresa from sist_grupo_empresa_item x where x.grupo_empresa = :grupo_empresa and x.empresa1 = :empresa and x.filial1 = :filial1)" +
+                Filtro += " and a.empresa in (select x.empresa from sist_grupo_empresa_item x where x.grupo_empresa = :grupo_empresa and x.empresa1 = :empresa and x.filial1 = :filial1 and x.filial = a.filial)" +
                           " and a.filial in (select y.filial from sist_grupo_empresa_item y where y.grupo_empresa = :grupo_empresa and y.empresa1 = :empresa and y.filial1 = :filial1)";
             }
             // The alias w stands only in the cost account tab's queries.
