@@ -323,9 +323,9 @@ Partial Public Class FormRelContasReceber
                 parametros.Add(New System.Data.OracleClient.OracleParameter(coluna, campo.Value.SelectedValue))
             End If
         Next
-        ' A group of companies admits the companies and, apart, the branches of its rows.
+        ' A group of companies admits a title when one of its rows holds both its company and branch.
         If Convert.ToString(cbGrupoEmpresas.SelectedValue) <> "-1" Then
-            Filtro &= " and a.empresa in (select x.empresa from sist_grupo_empresa_item x where x.grupo_empresa = :grupo_empresa and x.empresa1 = :empresa and x.filial1 = :filial_grupo)" &
+            Filtro &= " and a.empresa in (select x.empresa from sist_grupo_empresa_item x where x.grupo_empresa = :grupo_empresa and x.empresa1 = :empresa and x.filial1 = :filial_grupo and x.filial = a.filial)" &
                       " and a.filial in (select y.filial from sist_grupo_empresa_item y where y.grupo_empresa = :grupo_empresa and y.empresa1 = :empresa and y.filial1 = :filial_grupo)"
             parametros.Add(New System.Data.OracleClient.OracleParameter("grupo_empresa", cbGrupoEmpresas.SelectedValue))
             parametros.Add(New System.Data.OracleClient.OracleParameter("filial_grupo", _filial))
