@@ -52,6 +52,33 @@ namespace Belvebex.Relatorios.Tests
         }
 
         [Fact]
+        public void CompanyGroupLeavesOutABranchThatOnlyAnotherCompanyOfTheGroupHolds()
+        {
+            // Group 952 of company 1 branch 1 holds company 1 branch 1 and company 2 branch 2; an open
+            // title of company 1 branch 2 due in April 2031 is outside it.
+            Tela.Executa("insert into sist_grupo_empresa (empresa, filial, codigo, descricao) values (1, 1, 952, 'Grupo 952')");
+            Tela.Executa("insert into sist_grupo_empresa_item (grupo_empresa, empresa1, filial1, empresa, filial) values (952, 1, 1, 1, 1)");
+            Tela.Executa("insert into sist_grupo_empresa_item (grupo_empresa, empresa1, filial1, empresa, filial) values (952, 1, 1, 2, 2)");
+            Tela.Executa("insert into crec_titulo (empresa, filial, titulo, emissao, vencto, valor, saldo, cliente, repres, moeda, cobranca, situacao) " +
+                "values (1, 2, 'R952-G', date '2031-03-05', date '2031-04-20', 50, 50, 10, 40, 1, 1, 0)");
+            try
+            {
+                FormRelContasReceber tela = Abre<FormRelContasReceber>("952", "GuiaVencto");
+                Tela.Campo<ComboBox>(tela, "cbGrupoEmpresas").SelectedValue = 952m;
+                Tela.Clica(tela, "BtGerarConsulta_1_Click");
+                Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+                Assert.Equal("Total Geral|||700|700", Linhas(Tela.Campo<C1FlexDataTree>(tela, "fgVencto"), 1, 2, 3, 10, 11)[0]);
+                tela.Close();
+            }
+            finally
+            {
+                Tela.Executa("delete from crec_titulo where empresa = 1 and filial = 2 and titulo = 'R952-G'");
+                Tela.Executa("delete from sist_grupo_empresa_item where grupo_empresa = 952");
+                Tela.Executa("delete from sist_grupo_empresa where codigo = 952");
+            }
+        }
+
+        [Fact]
         public void TitlesOfAnOrderFinishedInTheStoreOrderScreenAreListed()
         {
             // A new order of two instalments from 10/02/2036, saved and finished in 4615.
