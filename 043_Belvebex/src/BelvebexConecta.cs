@@ -609,18 +609,19 @@ namespace Belvebex
                         // must already have created that slot.
                         var _with40 = msBelvebexCadastro[ (int) reader.GetDecimal(2)].DropDownItems;
                         _with40.Add(reader.GetString(0));
-                        // The click handler is added once per program row, so a module with
-                        // several programs has the handler subscribed several times.
+                        msBelvebexCadastro[(int) reader.GetDecimal(2)].DropDownItemClicked -= new ToolStripItemClickedEventHandler(_with36.toolStripDropDownItem_DropDownItemClicked);
                         msBelvebexCadastro[(int) reader.GetDecimal(2)].DropDownItemClicked += new ToolStripItemClickedEventHandler(_with36.toolStripDropDownItem_DropDownItemClicked);
                     }
                     else if (reader.GetString(1) == "C") {
                         var _with41 = msBelvebexConsulta[ (int) reader.GetDecimal(2)].DropDownItems;
                         _with41.Add(reader.GetString(0));
+                        msBelvebexConsulta[(int) reader.GetDecimal(2)].DropDownItemClicked -= new ToolStripItemClickedEventHandler(_with36.toolStripDropDownItem_DropDownItemClicked);
                         msBelvebexConsulta[(int) reader.GetDecimal(2)].DropDownItemClicked += new ToolStripItemClickedEventHandler(_with36.toolStripDropDownItem_DropDownItemClicked);
                     }
                     else {
                         var _with42 = msBelvebexRelatorio[ (int) reader.GetDecimal(2)].DropDownItems;
                         _with42.Add(reader.GetString(0));
+                        msBelvebexRelatorio[(int) reader.GetDecimal(2)].DropDownItemClicked -= new ToolStripItemClickedEventHandler(_with36.toolStripDropDownItem_DropDownItemClicked);
                         msBelvebexRelatorio[(int) reader.GetDecimal(2)].DropDownItemClicked += new ToolStripItemClickedEventHandler(_with36.toolStripDropDownItem_DropDownItemClicked);
                     }
                     FormBarraProgresso.Default.AvancaBarraProgresso(1);
