@@ -524,9 +524,13 @@ namespace Belvebex
             try
             {
                 // With a null NomeArquivo the path ends in the folder itself and loading fails
-                // silently. Bitmap.FromFile keeps the file open while the image is in use.
-                FiguraLogoCliente.Image =
-                    Bitmap.FromFile(Classe.PathBelvebex() + "\\logomarcas\\" + NomeArquivo);
+                // silently. The file is copied and closed, and the previous logo released.
+                Image LogoAnterior = FiguraLogoCliente.Image;
+                using (Image LogoArquivo = Bitmap.FromFile(Classe.PathBelvebex() + "\\logomarcas\\" + NomeArquivo))
+                {
+                    FiguraLogoCliente.Image = new Bitmap(LogoArquivo);
+                }
+                if (LogoAnterior != null) LogoAnterior.Dispose();
             }
             catch (Exception ex)
             {
