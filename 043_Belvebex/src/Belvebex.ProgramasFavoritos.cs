@@ -600,12 +600,13 @@ namespace Belvebex
 							string ano = reader.GetString(2);
 							string mes = reader.GetString(1);
 							string dia = reader.GetString(0);
-							anos[index] = Conversions.ToDecimal(ano);
-							meses[index] = Conversions.ToDecimal(mes);
-							dias[index] = Conversions.ToDecimal(dia);
-							// A row beyond the 31st raises an index error. It is caught below, the
-							// message is shown, and no annual dates are set at all.
-							index++;
+							if (index < anos.Length)
+							{
+								anos[index] = Conversions.ToDecimal(ano);
+								meses[index] = Conversions.ToDecimal(mes);
+								dias[index] = Conversions.ToDecimal(dia);
+								index++;
+							}
 						}
 					}
 				}
