@@ -294,6 +294,8 @@ namespace Belvebex
             // This runs before the fields are cleared and reloaded, so a pending new record or
             // edit can be saved before another row's data overwrites the panel.
             __TestaEdicao();
+            if (ControleRegistro != 0)
+                return;
             LimpaCampos();
             try
             {
@@ -460,7 +462,10 @@ namespace Belvebex
 
             // Add any initialization after the InitializeComponent() call
             if (defaultInstance == null)
+            {
                 defaultInstance = this;
+                this.FormClosed += new System.Windows.Forms.FormClosedEventHandler(defaultInstance_FormClosed);
+            }
         }
 
         #region Default Instance
@@ -567,7 +572,7 @@ namespace Belvebex
 
         private void __TestaEdicao()
         {
-            // The dialog defaults to No. Whatever the answer, the panel is locked and the state
+            // The dialog defaults to No. Unless a save fails, the panel is locked and the state
             // reset afterwards.
             if (ControleRegistro != 0)
             {
@@ -575,6 +580,8 @@ namespace Belvebex
                 if (mensagem == DialogResult.Yes)
                 {
                     SalvarCadastro();
+                    if (ControleRegistro != 0)
+                        return;
                 }
             }
             PainelCadastro.Enabled = false;
