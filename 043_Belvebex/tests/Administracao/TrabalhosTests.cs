@@ -129,6 +129,19 @@ namespace Belvebex.Administracao.Tests
             Assert.Equal("1 05/03/2030 09:30 1", Tela.Valor("select to_char(usuario) || ' ' || to_char(data, 'DD/MM/YYYY') || ' ' || hora_compromisso || ' ' || to_char(agendado_por) from sist_agenda_fone where compromisso = 'Reunião de teste'"));
         }
 
+        /// <summary>The main form's Agenda Corporativa tile opens the agenda after it was opened by
+        /// number and closed.</summary>
+        [Fact]
+        public void AgendaTileOpensTheCorporateAgendaAfterItWasOpenedByNumberAndClosed()
+        {
+            Tela.Abre<Form1585>("1585").Close();
+            Button tile = Tela.Campo<Control>(Belvebex.Default, "tileBarAtalhos").Controls.OfType<Button>().Single(b => b.Text == "Agenda Corporativa");
+            Tela.Responde(tile.PerformClick);
+            Form1585 agenda = Application.OpenForms.OfType<Form1585>().Single();
+            Assert.True(agenda.Visible);
+            agenda.Close();
+        }
+
         /// <summary>Generating the month's agenda lists each customer and product group bought in the
         /// six months before it, with the last order, the monthly quantities, their average and the
         /// largest as potential; a note typed for a row is kept with the agenda on save.</summary>
