@@ -43,7 +43,7 @@ namespace Belvebex {
             adapterMark_situacao_concluido.SelectCommand.Parameters[":codigo"].Value = DBNull.Value;
            
             Preenche();
-            if (IsDisposed) {
+            if (!ds.Tables.Contains("v_mark_empresas")) {
                 return;
             }
             NavV_MARK_EMPRESAS.SetDataBinding(ds, "v_mark_empresas");
@@ -198,12 +198,18 @@ namespace Belvebex {
             DialogResult dialogResult = DialogResult.No;
             dialogResult = MessageBox.Show("Deseja gravar?", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2);
             if (dialogResult == DialogResult.Yes) {
-                // Companies are written before their contact-log rows.
-                adapter.Update(ds.Tables["v_mark_empresas"]);
-                adapterMark_empresas_atendimento.Update(ds.Tables["mark_empresas_atendimento"]);
-                ds.Tables["v_mark_empresas"].AcceptChanges();
-                ds.Tables["mark_empresas_atendimento"].AcceptChanges();
-                MessageBox.Show("Cadastro salvo com sucesso");
+                // Companies are written before their contact-log rows. An error in the first
+                // Update stops the save, so the contact-log rows are not saved.
+                try {
+                    adapter.Update(ds.Tables["v_mark_empresas"]);
+                    adapterMark_empresas_atendimento.Update(ds.Tables["mark_empresas_atendimento"]);
+                    ds.Tables["v_mark_empresas"].AcceptChanges();
+                    ds.Tables["mark_empresas_atendimento"].AcceptChanges();
+                    MessageBox.Show("Cadastro salvo com sucesso");
+                }
+                catch (Exception E) {
+                    MessageBox.Show("Não foi possível gravar o cadastro. Contacte o suporte com esta informação. " + E);
+                }
             }
         }
 
@@ -227,22 +233,27 @@ namespace Belvebex {
             }
             catch (Exception E) {
                 MessageBox.Show("A view v_mark_empresas não existe ou está com problemas. Contacte o suporte com esta informação. " + E);
-                Close();
-                Dispose();
+                // Closed once the caller has returned: a form disposed inside Load cannot finish
+                // showing.
+                BeginInvoke(new MethodInvoker(Close));
+                return;
             }
             try {
+                if (ds.Tables.Contains("coml_tipo_cliente")) ds.Tables["coml_tipo_cliente"].Clear();
                 adapterComl_tipo_cliente.Fill(ds, "coml_tipo_cliente");
             }
             catch (Exception E) {
                 MessageBox.Show("A tabela coml_tipo_cliente não existe ou está com problemas. Contacte o suporte com esta informação. " + E);
             }
             try {
+                if (ds.Tables.Contains("v_coml_repres_nome")) ds.Tables["v_coml_repres_nome"].Clear();
                 adapterV_coml_repres_nome.Fill(ds, "v_coml_repres_nome");
             }
             catch (Exception E) {
                 MessageBox.Show("A view v_coml_repres_nome não existe ou está com problemas. Contacte o suporte com esta informação. " + E);
             }
             try {
+                if (ds.Tables.Contains("mark_situacao_concluido")) ds.Tables["mark_situacao_concluido"].Clear();
                 adapterMark_situacao_concluido.Fill(ds, "mark_situacao_concluido");
             }
             catch (Exception E) {
