@@ -27,6 +27,7 @@ public class FormAgendaEvvanor : System.Windows.Forms.Form
 	CurrencyManager cm;
 	private DateTime dataBase;
 	private decimal totalRepresentantes = 0;
+	private System.Drawing.Font fonteNegrito;
 	public FormAgendaEvvanor()
 	{
 
@@ -571,15 +572,19 @@ public class FormAgendaEvvanor : System.Windows.Forms.Form
 
 	private void c1TDBGridAgenda_FetchCellStyle(object sender, C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs e)
 	{
-        var _style = new C1.Win.C1TrueDBGrid.Style();
-        System.Drawing.Font newFont = new System.Drawing.Font(_style.Font, System.Drawing.FontStyle.Bold);
+        if (fonteNegrito == null)
+        {
+            var _style = new C1.Win.C1TrueDBGrid.Style();
+            fonteNegrito = new System.Drawing.Font(_style.Font, System.Drawing.FontStyle.Bold);
+        }
+        System.Drawing.Font newFont = fonteNegrito;
 
         // Grid column 22 is mes_ano_1_valor and column 20 is potencial, counting from codigo as 0
         // in the select in Preenche. Adding, removing or reordering selected columns shifts both
         // indices and the FetchStyle indices in the Load handler. A row whose first month sold
         // less than its target is drawn red and bold. Both cells are read as text and parsed with
-        // the current culture.
-        if (Convert.ToDouble(c1TDBGridAgenda[e.Row, 22].ToString()) < Convert.ToDouble(c1TDBGridAgenda[e.Row, 20].ToString()))
+        // the current culture; an empty cell is not compared.
+        if (c1TDBGridAgenda[e.Row, 22].ToString() != "" && c1TDBGridAgenda[e.Row, 20].ToString() != "" && Convert.ToDouble(c1TDBGridAgenda[e.Row, 22].ToString()) < Convert.ToDouble(c1TDBGridAgenda[e.Row, 20].ToString()))
         {
             e.CellStyle.ForeColor = System.Drawing.Color.Red;
             e.CellStyle.Font = newFont;
