@@ -51,7 +51,11 @@ namespace Belvebex
             DGFinanceiro.CellParsing += DGFinanceiro_CellParsing;
             DGFinanceiro.DataError += (s, e) => { if (e.ColumnIndex == 1) MessageBox.Show("Você precisa informar a data no formato DD/MM/YYYY ou DDMMYYYY"); };
 
-            if (defaultInstance == null) defaultInstance = this;
+            if (defaultInstance == null)
+            {
+                defaultInstance = this;
+                FormClosed += (s, e) => defaultInstance = null;
+            }
         }
 
         public static FormControleFinanceiro Default
