@@ -12,7 +12,10 @@ Public Class FormControleFinanceiro
         InitializeComponent()
 
         ' Adicione qualquer inicialização depois da chamada a InitializeComponent().
-        If defaultInstance Is Nothing Then defaultInstance = Me
+        If defaultInstance Is Nothing Then
+            defaultInstance = Me
+            AddHandler Me.FormClosed, AddressOf defaultInstance_FormClosed
+        End If
     End Sub
     Private Shared defaultInstance As FormControleFinanceiro
 
