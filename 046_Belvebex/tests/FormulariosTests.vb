@@ -72,6 +72,19 @@ Public Class FormulariosTests
     End Sub
 
     <Fact>
+    Public Sub ControleFinanceiroAbrePeloMenuDepoisDeFechadoPeloNumero()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Abre("4607", "FormControleFinanceiro").Close()
+                    Assert.Empty(Mensagens(Sub() Global.Belvebex.Belvebex.Default.FinanceiroPessoalToolStripMenuItem.PerformClick()))
+                    Dim tela As Form = Aberto("FormControleFinanceiro")
+                    Assert.NotNull(tela)
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ControleCartaoListaOsRecebimentosAindaNaoCreditadosComTotais()
         Grava("delete from crec_cartao")
         Grava("insert into crec_cartao (empresa, filial, codigo, data, tipo, cliente, valor_pagto, valor_taxa) values (1, 1, 1, sysdate, 'C', 10, 100, 3)")
