@@ -349,8 +349,13 @@ Partial Public Class FormConsultaTituloPagar
     Private Sub FormConsultaTituloPagar_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
 
         ' Pending changes are checked before the dataset is disposed, while the data can still be
-        ' saved.
+        ' saved. A refused or failed save keeps the form open.
+        cancelaFechamento = False
         VerificaGravacao()
+        If cancelaFechamento Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ds.Dispose()
         MyBase.Dispose()
 
