@@ -499,10 +499,13 @@ Partial Public Class FormCorrentista
                     If ValidaErros() = True Then
                         MessageBox.Show("Não é possível gravar, favor corrigir o(s) erro(s) no cadastro")
                         ' Leaves without saving or accepting anything, so the edited rows keep
-                        ' their changed state.
+                        ' their changed state; on closing, the form stays open.
+                        cancelaFechamento = True
                         Exit Sub
                     Else
                         Gravar()
+                        ' Gravar validates again and leaves the error marks set when it refuses.
+                        cancelaFechamento = ValidaErros()
                     End If
                 Else
                     ' Error marks are cleared only on the discard path. On the save path they are
@@ -549,6 +552,7 @@ Partial Public Class FormCorrentista
         Catch ex As Exception
             ' Shows the full exception text, including the stack trace, instead of only the
             ' message.
+            cancelaFechamento = True
             MessageBox.Show(ex.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
