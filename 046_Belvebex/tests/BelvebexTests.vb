@@ -276,4 +276,23 @@ Public Class BelvebexTests
                 End Sub)
         Grava("delete from sist_chat")
     End Sub
+
+    <Fact>
+    Public Sub CadastroParaChatSemEmailAvisaENaoAbre()
+        Grava("update sist_usuario set email = null where codigo = 1")
+        Sai()
+        Try
+            Assert.Empty(Entra("admin", "admin"))
+            Dim vistas As List(Of String) = Nothing
+            Executa(Sub()
+                        vistas = Mensagens(Sub() Global.Belvebex.Belvebex.Default.VerificarMeuCadastroParaChatToolStripMenuItem.PerformClick())
+                        Assert.Null(Aberto("FormContatoChat"))
+                        Assert.True(Global.Belvebex.Belvebex.Default.Visible)
+                    End Sub)
+            Assert.Equal({"Para ter acesso as funcionalidades do chat você precisa ter o seu e-mail informado no cadastro de usuários"}, vistas)
+        Finally
+            Grava("update sist_usuario set email = 'admin@localhost' where codigo = 1")
+            Sai()
+        End Try
+    End Sub
 End Class
