@@ -34,10 +34,9 @@ namespace Belvebex
 
             DateTime data_inicial;
             DateTime data_final;
-            // First day of the current month. The string is parsed with the current culture, so it
-            // only reads as day/month/year when the culture's short date order is day first. For
-            // example, in March 2024 it becomes 01/3/2024, 1 March.
-            data_inicial = Convert.ToDateTime("01/" + DateTime.Now.Month + "/" + DateTime.Now.Year);
+            // First day of the current month, built from its year, month and day parts, so it is
+            // the same whatever order the current culture uses for day and month.
+            data_inicial = new DateTime(DateTime.Now.Year, DateTime.Now.Month, 1);
 
             // Last day of the same month: one month on, minus one day. For example, 1 Feb 2024
             // gives 1 Mar 2024 and then 29 Feb 2024, so month length and leap years come out
