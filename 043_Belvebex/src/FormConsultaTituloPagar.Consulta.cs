@@ -61,11 +61,11 @@ namespace Belvebex
 
             if (filtroInicial.Length > 0)
             {
-                sqlFiltro = " and upper(a.titulo) =  '" + SqlTexto(filtroInicial) + "'";
+                sqlFiltro = " and upper(a.titulo) =  '" + SqlTexto(filtroInicial.ToUpper()) + "'";
             }
             else if (TxtFiltroTitulo.Text.Length > 0)
             {
-                sqlFiltro = " and upper(a.titulo) =  '" + SqlTexto(TxtFiltroTitulo.Text) + "'";
+                sqlFiltro = " and upper(a.titulo) =  '" + SqlTexto(TxtFiltroTitulo.Text.ToUpper()) + "'";
                 consultaPadrao = true;
             }
 
