@@ -198,6 +198,11 @@ namespace Belvebex {
         private string tituloConsultado = "";
         public string tituloConsultar = "";
         public string StringConexao = "";
+        /// <summary>
+        /// Set by VerificaGravacao when the save asked for on closing is refused or fails, so
+        /// FormClosing keeps the form open.
+        /// </summary>
+        private bool cancelaFechamento;
         public FormConsultaTituloPagar() {
             this.InitializeComponent();
             // The first form built becomes the shared default, whether it comes from Default or a
@@ -256,13 +261,13 @@ namespace Belvebex {
                     retorno = MessageBox.Show("Deseja gravar antes de sair? ", "Salvar Cadastro", MessageBoxButtons.YesNo, MessageBoxIcon.Question,
                                               MessageBoxDefaultButton.Button1);
                     if (retorno == DialogResult.Yes) {
-                        this.Gravar();
+                        cancelaFechamento = !this.Gravar();
                     }
                 }
             } catch (Exception ex) {
-                // Errors from GetChanges or from Gravar are shown in a message and then swallowed.
-                // The caller goes on as if the check had finished, so a failed save does not stop
-                // the form from closing.
+                // Errors from GetChanges or from Gravar are shown in a message, and the form is
+                // kept open so the unsaved changes are not lost.
+                cancelaFechamento = true;
                 MessageBox.Show(ex.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error);
             }
 
