@@ -14,8 +14,7 @@ namespace Belvebex
     {
         /// <summary>
         /// Validation runs first and nothing reaches the database unless the cost split agrees with
-        /// the bill value. The return value reflects only this validation, not whether the updates
-        /// below succeed.
+        /// the bill value. The return value is false when this validation or an update below fails.
         /// </summary>
         private bool Gravar()
         {
@@ -205,6 +204,7 @@ namespace Belvebex
             }
             catch (Exception e)
             {
+                retorno = false;
                 MessageBox.Show("Erro: " + seq + " - " + e);
             }
 
@@ -217,6 +217,7 @@ namespace Belvebex
             }
             catch (Exception e)
             {
+                retorno = false;
                 MessageBox.Show("Erro: " + seq + " - " + e);
             }
            
@@ -423,9 +424,14 @@ namespace Belvebex
         {
             // The save check runs before the DataSet is disposed, because it may still need the
             // data.
+            cancelaFechamento = false;
             VerificaGravacao();
-
-            
+            // A refused or failed save keeps the form open, so the edits are not lost.
+            if (cancelaFechamento)
+            {
+                e.Cancel = true;
+                return;
+            }
 
             this.ds.Dispose();
             this.Dispose();
