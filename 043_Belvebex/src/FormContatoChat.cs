@@ -59,6 +59,7 @@ namespace Belvebex
             if (defaultInstance == null)
             {
                 defaultInstance = this;
+                FormClosed += (s, e) => defaultInstance = null;
             }
         }
 
@@ -80,8 +81,8 @@ namespace Belvebex
             if (string.IsNullOrEmpty(BelvebexConecta.Default.EmailContato))
             {
                 MessageBox.Show("Para ter acesso as funcionalidades do chat você precisa ter o seu e-mail informado no cadastro de usuários");
-                this.Dispose();
-                this.Close();
+                // Closed once Load has returned: a form closed inside Load cannot finish showing.
+                this.BeginInvoke(new MethodInvoker(this.Close));
                 return;
             }
 
