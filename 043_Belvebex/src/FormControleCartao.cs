@@ -75,6 +75,13 @@ namespace Belvebex
             c1TDBGridCadastro = Classe.CriaGrade(MeuEstilo);
             painelCadastro.Controls.Add(c1TDBGridCadastro);
             Preenche();
+            if (ds.Tables["cartao"] == null)
+            {
+                this.Cursor = Cursors.Default;
+                // Closed once Load has returned: a form closed inside Load cannot finish showing.
+                this.BeginInvoke(new MethodInvoker(this.Close));
+                return;
+            }
             // Rows come only from the query, and Gravar sets only an update command, so adding or
             // deleting rows in the grid is turned off.
             c1TDBGridCadastro.AllowAddNew = false;
@@ -260,10 +267,16 @@ namespace Belvebex
                 cmd_update.Parameters.Add(new OracleParameter(":conta", OracleType.Number, 10, "conta"));
                 cmd_update.Parameters.Add(new OracleParameter(":filial_conta", OracleType.Number, 10, "filial_conta"));
                 cmd_update.Parameters.Add(new OracleParameter(":tipo", OracleType.VarChar, 1, "tipo"));
-                adapterCadastro.UpdateCommand = cmd_update;
-                adapterCadastro.Update(ds.Tables["cartao"]);
-                ds.Tables["cartao"].AcceptChanges();
-                conn.Dispose();
+                try
+                {
+                    adapterCadastro.UpdateCommand = cmd_update;
+                    adapterCadastro.Update(ds.Tables["cartao"]);
+                    ds.Tables["cartao"].AcceptChanges();
+                }
+                finally
+                {
+                    conn.Dispose();
+                }
                 // Reloading drops the rows that were just credited, because of the query's
                 // data_credito filter.
                 ds.Tables["cartao"].Clear();
@@ -336,7 +349,10 @@ namespace Belvebex
         {
             // Must run before ds is disposed, because it reads and may save the pending changes.
             VerificaGravacao();
-            ds.Dispose();
+            if (ds.HasChanges())
+                e.Cancel = true;
+            else
+                ds.Dispose();
         }
     }
 }
