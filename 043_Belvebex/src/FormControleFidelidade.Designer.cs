@@ -319,7 +319,7 @@ namespace Belvebex
 			Classe.Sessao = BelvebexConecta.Default.Sessao;
 
 			DateTime TmpData = DateTime.Now;
-			TmpData = Convert.ToDateTime("01/" + DateTime.Now.Month + "/" + DateTime.Now.Year);
+			TmpData = new DateTime(DateTime.Now.Year, DateTime.Now.Month, 1);
 			DateTime TmpData2 = TmpData.AddMonths(1).AddDays(-1);
 
 			data_inicial.Value = TmpData;
