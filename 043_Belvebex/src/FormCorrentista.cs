@@ -133,6 +133,9 @@ public partial class FormCorrentista : Form
     /// <summary> outrosErros: Marca se existe algum erro que não pode ser anulado.</summary>
     private bool outrosErros;
 
+    /// <summary> Set by VerificaGravacao when the save asked for is refused or fails, so FormClosing keeps the form open.</summary>
+    private bool cancelaFechamento;
+
     /// <summary> Variável que armazena o parametro 292 - Permite inserir NIT, Pis, Pasep no cadastro de Fornecedor</summary>
     private string parametro292;
 
@@ -983,9 +986,12 @@ public partial class FormCorrentista : Form
                     // without saving, and the changes stay pending in ds.
                     if (ValidaErros()) {
                         MessageBox.Show("Não é possível gravar, favor corrigir o(s) erro(s) no cadastro");
+                        cancelaFechamento = true;
                         return;
                     } else {
                         Gravar();
+                        // Gravar runs the validators again and refuses the save when they find an error.
+                        cancelaFechamento = ValidaErros();
                     }
                 } else {
                     // Choosing No discards the pending work. The error marks are cleared first, so
@@ -1033,6 +1039,8 @@ public partial class FormCorrentista : Form
                 }
             }
         } catch (Exception ex) {
+            // A failed save keeps the form open; a failure while discarding does not.
+            cancelaFechamento = RetornoS == DialogResult.Yes;
             MessageBox.Show(ex.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
         }
     }
