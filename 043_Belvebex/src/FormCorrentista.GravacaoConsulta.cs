@@ -373,9 +373,9 @@ namespace Belvebex
                     }
 
                 }
-                catch
+                catch (Exception v_exception)
                 {
-
+                    MessageBox.Show(v_exception.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 }
 
                 // The code is reset, so the next call reads it from the search grid again.
@@ -402,7 +402,14 @@ namespace Belvebex
         /// </summary>
         private void FormCorrentista_FormClosing(object sender, FormClosingEventArgs e)
         {
+            cancelaFechamento = false;
             VerificaGravacao();
+            // A refused or failed save keeps the form open, so the edits are not lost.
+            if (cancelaFechamento)
+            {
+                e.Cancel = true;
+                return;
+            }
             ds.Dispose();
         }
 
