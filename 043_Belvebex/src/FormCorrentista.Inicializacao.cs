@@ -661,14 +661,20 @@ namespace Belvebex
             try
             {
                 // This reads the code from the row the search grid currently points at and loads
-                // that partner. If consulta_correntista has no rows, Rows[0] throws and the empty
-                // catch absorbs it, so the form opens with no partner loaded. The lowercase name
+                // that partner. If consulta_correntista has no rows, the form opens with no
+                // partner loaded. Any error while loading is shown to the user. The lowercase name
                 // resolves to the table bound at 135 because DataSet table lookup ignores case
                 // when only one table matches.
-                codigoSelecionado = ds.Tables["consulta_correntista"].Rows[this.BindingContext[ds, "consulta_correntista"].Position]["codigo"].ToString();
-                ConsultaCorrentista();
+                if (ds.Tables["consulta_correntista"].Rows.Count > 0)
+                {
+                    codigoSelecionado = ds.Tables["consulta_correntista"].Rows[this.BindingContext[ds, "consulta_correntista"].Position]["codigo"].ToString();
+                    ConsultaCorrentista();
+                }
             }
-            catch { }
+            catch (Exception ex)
+            {
+                MessageBox.Show(ex.Message, this.Text, MessageBoxButtons.OK, MessageBoxIcon.Error);
+            }
 
             // Both the tabs and their panel are shown only now, after every binding, default value
             // and initial lookup is done.
