@@ -29,7 +29,7 @@ namespace Belvebex
             string siglaEstado = "";
             // The city is required because its state abbreviation is passed to the function.
             // Without a city, no account can be generated.
-            if (CbCidade.SelectedValue.ToString().Length == 0)
+            if (CbCidade.SelectedValue == null || CbCidade.SelectedValue.ToString().Length == 0)
             {
                 MessageBox.Show("Favor informar a cidade do correntista");
                 CbCidade.Focus();
@@ -126,18 +126,27 @@ namespace Belvebex
 
         private void CbContAtivo_Close(object sender, EventArgs e)
         {
-            if (Operators.CompareString(CbContAtivo.SelectedValue.ToString(), "N", false) == 0)
+            try
             {
-                this.ContInativadoEm.Text = DateTime.Now.ToString();
-                CbContAtivo.SelectedValue = "N";
-                return;
+                if (Operators.CompareString(CbContAtivo.SelectedValue.ToString(), "N", false) == 0)
+                {
+                    this.ContInativadoEm.Text = DateTime.Now.ToString();
+                    CbContAtivo.SelectedValue = "N";
+                    return;
+                }
+                ContInativadoEm.Text = "";
+                // Reactivating writes DBNull into the bound row's baixa column, so the saved row
+                // carries no inactivation date. Clearing the text box alone would not reach the row
+                // as null.
+                ds.Tables["cont_contabilista"].Rows[this.BindingContext[ds, "cont_contabilista"].Position]["baixa"] = DBNull.Value;
+                CbContAtivo.SelectedValue = "S";
             }
-            ContInativadoEm.Text = "";
-            // Reactivating writes DBNull into the bound row's baixa column, so the saved row
-            // carries no inactivation date. Clearing the text box alone would not reach the row as
-            // null.
-            ds.Tables["cont_contabilista"].Rows[this.BindingContext[ds, "cont_contabilista"].Position]["baixa"] = DBNull.Value;
-            CbContAtivo.SelectedValue = "S";
+            catch (Exception)
+            {
+                // As for the representative, a null SelectedValue or no current row sets the
+                // accountant back to active "S".
+                CbContAtivo.SelectedValue = "S";
+            }
         }
 
         private void CbReprAtivo_Close(object sender, EventArgs e)
@@ -289,7 +298,7 @@ namespace Belvebex
                 this.outrosErros = true;
                 return;
             }
-            if (this.CbCidade.SelectedValue.ToString().Length == 0)
+            if (this.CbCidade.SelectedValue == null || this.CbCidade.SelectedValue.ToString().Length == 0)
             {
                 MessageBox.Show("Favor informar a cidade do correntista");
                 this.outrosErros = true;
