@@ -111,8 +111,8 @@ namespace Belvebex
             if (sair == true)
             {
                 this.Hide();
-                this.Dispose();
-                this.Close();
+                // Closed once Load has returned: a form closed inside Load cannot finish showing.
+                this.BeginInvoke(new MethodInvoker(this.Close));
                 return;
             }
 
