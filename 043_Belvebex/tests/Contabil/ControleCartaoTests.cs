@@ -101,5 +101,34 @@ namespace Belvebex.Contabil.Tests
             Assert.Equal("1 2", Valor("select group_concat(to_char(valor_taxa) order by codigo separator ' ') from crec_cartao where empresa = 1 and codigo in (9001, 9002)"));
             tela.Close();
         }
+
+        /// <summary>Closing with a credit date but no account: the save asked for is refused, so the
+        /// screen stays open with what was typed; answering No then closes it.</summary>
+        [Fact]
+        public void ClosingWithARefusedSaveKeepsTheScreenAndItsEdits()
+        {
+            Tela.Executa("delete from crec_cartao where empresa = 1 and codigo in (9001, 9002)");
+            Tela.Executa("insert into crec_cartao (empresa, filial, codigo, data, data_prevista, tipo, cliente, titulo, nota_fiscal, valor_pagto) values (1, 1, 9001, to_date('05/03/2019','dd/mm/yyyy'), to_date('05/04/2019','dd/mm/yyyy'), 'C', 10, 'CT-9001', 9001, 100)");
+            FormControleCartao tela = Tela.Abre<FormControleCartao>("232");
+            DataTable cartao = Tela.Campo<DataSet>(tela, "ds").Tables["cartao"];
+            var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridCadastro");
+            int linha = cartao.Rows.IndexOf(cartao.Select("codigo = 9001").Single());
+            Digita(grade, linha, "valor_taxa", "3");
+            Digita(grade, linha, "data_credito", "05/04/2019");
+            Tela.Sim = true;
+            try
+            {
+                Tela.Responde(tela.Close);
+            }
+            finally
+            {
+                Tela.Sim = false;
+            }
+            Assert.Contains("Favor corrigir os erros para então efetuar a gravação", Tela.Mensagens);
+            Assert.False(tela.IsDisposed);
+            Assert.Equal(3d, Convert.ToDouble(cartao.Rows[linha]["valor_taxa"]));
+            Tela.Responde(tela.Close);
+            Assert.True(tela.IsDisposed);
+        }
     }
 }
