@@ -171,8 +171,13 @@ namespace Belvebex
 			private void BtGravar_Click(System.Object sender, System.EventArgs e)
 			{
 				string sql;
-				// The theme is taken from the shared value that the drop-downs update, and the
+				// The theme is taken from comboBox1's current value, when one is selected, and the
 				// background from cbWall.
+				if (comboBox1.SelectedValue != null)
+				{
+					BelvebexConecta.Default.MeuEstilo = Convert.ToDecimal(comboBox1.SelectedValue);
+					this.AplicaEstilo();
+				}
 				sql = "update sist_usuario set meuestilo = " + BelvebexConecta.Default.MeuEstilo + ", meuwallpaper = " + cbWall.SelectedValue.ToString() + " where codigo = " + BelvebexConecta.Default.CodigoUsuario;
 				// The session is read again before the update runs.
 				this.Classe.Sessao = BelvebexConecta.Default.Sessao;
