@@ -25,6 +25,7 @@ namespace Belvebex
         public int _filialSelecionada;
         private C1.Win.C1TrueDBGrid.C1DisplayColumnCollection Cols;
         public bool Erros;
+        private bool _confirmado = false;
 
         public FormGrade()
         {
@@ -165,6 +166,7 @@ namespace Belvebex
         /// </summary>
         private void BtConfirmar_Click(object sender, EventArgs e)
         {
+            _confirmado = true;
             this.Close();
         }
 
@@ -173,6 +175,16 @@ namespace Belvebex
             // The cancel path clears the code. Esc reaches this through CancelButton.
             _codigoSelecionado = "";
             this.Close();
+        }
+
+        protected override void OnFormClosing(FormClosingEventArgs e)
+        {
+            if (!_confirmado)
+            {
+                _codigoSelecionado = "";
+            }
+            _confirmado = false;
+            base.OnFormClosing(e);
         }
     }
 }
