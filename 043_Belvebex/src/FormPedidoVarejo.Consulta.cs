@@ -421,7 +421,7 @@ namespace Belvebex
         private void ControleBotaoBoleto()
         {
             // Single quotes in the order number are doubled so the literal stays well formed.
-            _tituloPadrao = Classe.DBRetornaValor("Select to_char(titulo_padrao) from crec_titulo where empresa = " + _empresa + " and filial = " + _filial + " and pedido = '" + pdNumero.Text.Replace("'", "''") + "'");
+            _tituloPadrao = Classe.DBRetornaValor("Select to_char(titulo_padrao) from crec_titulo where empresa = " + _empresa + " and filial = " + _filialPedido + " and pedido = '" + pdNumero.Text.Replace("'", "''") + "'");
             // The boleto button is enabled only when a title exists for this order.
             if (_tituloPadrao.Length > 0)
             {
