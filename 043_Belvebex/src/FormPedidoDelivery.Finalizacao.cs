@@ -117,9 +117,9 @@ namespace Belvebex
 
         private void ControleBotaoBoleto()
         {
-            // The button is enabled only when a slip row exists for this order; the query filters
-            // on _filial, while other calls here use _filialPedido.
-            _tituloPadrao = Classe.DBRetornaValor("Select to_char(titulo_padrao) from crec_titulo where empresa = " + _empresa + " and filial = " + _filial + " and pedido = '" + pdNumero.Text.Replace("'", "''") + "'");
+            // The button is enabled only when a slip row exists for this order, under the order's
+            // branch.
+            _tituloPadrao = Classe.DBRetornaValor("Select to_char(titulo_padrao) from crec_titulo where empresa = " + _empresa + " and filial = " + _filialPedido + " and pedido = '" + pdNumero.Text.Replace("'", "''") + "'");
 
             if (_tituloPadrao.Length > 0)
             {
