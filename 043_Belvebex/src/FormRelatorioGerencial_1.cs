@@ -158,7 +158,7 @@ namespace Belvebex
             string strSQL;
 
             // Pega a data do primeiro dia do mês
-            data_de = Convert.ToDateTime("01/" + DateTime.Now.Month + "/" + DateTime.Now.Year);
+            data_de = new DateTime(DateTime.Now.Year, DateTime.Now.Month, 1);
 
             // Pega a data do último dia do mês
             data_ate = data_de.AddMonths(1).AddDays(-1);
@@ -373,8 +373,8 @@ namespace Belvebex
             // Mude as configurações da planilha
 
             _flex.AllowDragging = C1.Win.C1FlexGrid.AllowDraggingEnum.None;
-            // Narrows the row-header column to a third of its width.
-            _flex.Cols[0].WidthDisplay = _flex.Cols[0].WidthDisplay / 3;
+            // Narrows the row-header column to a third of the default width.
+            _flex.Cols[0].WidthDisplay = _flex.Cols.DefaultSize / 3;
             // Quando estiver usando agrupadores, então use a propriedade Tree do FlexGrid. O Tree traz automaticamente os sinais de + e - que quando desative a expansão de linhas se oculta os
             // dados da linha correspondente
             _flex.Tree.Column = 1;
@@ -588,17 +588,23 @@ namespace Belvebex
             conn.Open();
 
             OracleCommand oracleCommand = null;
-            oracleCommand = new OracleCommand(strSQL, conn);
-            oracleCommand.CommandType = System.Data.CommandType.Text;
-            adapter = new OracleDataAdapter();
-            adapter.SelectCommand = oracleCommand;
-            adapter.Fill(ds, "ESTOQUE");
-            dt = ds.Tables["ESTOQUE"];
+            try
+            {
+                oracleCommand = new OracleCommand(strSQL, conn);
+                oracleCommand.CommandType = System.Data.CommandType.Text;
+                adapter = new OracleDataAdapter();
+                adapter.SelectCommand = oracleCommand;
+                adapter.Fill(ds, "ESTOQUE");
+                dt = ds.Tables["ESTOQUE"];
 
-            // Ordena o dataview
-            dt.DefaultView.Sort = "familia, desc_produto";
-
-            conn.Close();
+                // Ordena o dataview
+                dt.DefaultView.Sort = "familia, desc_produto";
+            }
+            finally
+            {
+                if (oracleCommand != null) oracleCommand.Dispose();
+                conn.Close();
+            }
             return dt;
         }
 
