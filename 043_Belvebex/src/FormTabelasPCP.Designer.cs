@@ -893,6 +893,7 @@ namespace Belvebex
 			this.ds.Tables["enge_material_tipo"].Clear();
 			this.ds.Tables["enge_grau_dificuldade"].Clear();
 			this.ds.Tables["coml_ambientes"].Clear();
+			this.sair = false;
 			this.Preenche();
 		}
 
