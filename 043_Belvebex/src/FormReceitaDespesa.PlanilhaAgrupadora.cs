@@ -180,7 +180,7 @@ namespace Belvebex
             }
             fgAgrupador.AllowDragging = AllowDraggingEnum.None;
             C1.Win.C1FlexGrid.Column colu = fgAgrupador.Cols[0];
-            colu.WidthDisplay = colu.WidthDisplay / 3;
+            colu.WidthDisplay = fgAgrupador.Cols.DefaultSize / 3;
             // The tree is drawn on column 1, so subtotal rows for every level outline under it
             // while columns 2 to 5 are hidden.
             fgAgrupador.Tree.Column = 1;
