@@ -225,7 +225,7 @@ namespace Belvebex
 			
 			_flex.AllowDragging = AllowDraggingEnum.None;
 			
-			_flex.Cols[0].WidthDisplay = _flex.Cols[0].WidthDisplay / 3;
+			_flex.Cols[0].WidthDisplay = _flex.Cols.DefaultSize / 3;
 				
 			_flex.Tree.Column = 1;
 			
