@@ -198,7 +198,7 @@ namespace Belvebex
                 conexao.Dispose();
             }
             _flex.AllowDragging = AllowDraggingEnum.None;
-            _flex.Cols[0].WidthDisplay = _flex.Cols[0].WidthDisplay / 3;
+            _flex.Cols[0].WidthDisplay = _flex.Cols.DefaultSize / 3;
             _flex.Tree.Column = 1;
             UpdateTotals();
             // Columns 2 to 6 hold the per-level labels. They stay in the grid for the tree and
