@@ -127,19 +127,24 @@ namespace Belvebex
 			" order by a.tipo, a.codigo_conta";
 			conn . Open () ;
 			OracleCommand vendorSelCommand = null;
-			vendorSelCommand = new OracleCommand ( mysqlselect , conn ) ;
-			vendorSelCommand . CommandType = CommandType . Text ;
-			adapter = new OracleDataAdapter ();
-			// the variable name may appear confusing, but this is the one that retrieve data from table
-			// to sum up
-			adapter.SelectCommand = vendorSelCommand ;
-			adapter.Fill ( ds , "EMP" ) ;
-			dt = ds.Tables [ "EMP" ] ;
-			// Orders rows by type and account so that rows sharing level values sit next to each
-			// other, which the grid's group subtotals rely on.
-			string sortstring = "tipo, codigo_conta" ;
-			dt.DefaultView.Sort = sortstring ;
-			conn.Close ();
+			try {
+				vendorSelCommand = new OracleCommand ( mysqlselect , conn ) ;
+				vendorSelCommand . CommandType = CommandType . Text ;
+				adapter = new OracleDataAdapter ();
+				// the variable name may appear confusing, but this is the one that retrieve data from table
+				// to sum up
+				adapter.SelectCommand = vendorSelCommand ;
+				adapter.Fill ( ds , "EMP" ) ;
+				dt = ds.Tables [ "EMP" ] ;
+				// Orders rows by type and account so that rows sharing level values sit next to each
+				// other, which the grid's group subtotals rely on.
+				string sortstring = "tipo, codigo_conta" ;
+				dt.DefaultView.Sort = sortstring ;
+				}
+			finally {
+				if ( vendorSelCommand != null ) vendorSelCommand . Dispose () ;
+				conn.Close ();
+				}
 			return dt ;
 			}
 
