@@ -375,7 +375,7 @@ Public Class FormReceitaDespesa
         ' coloca no formato de árvore a primeira coluna
         _flex.AllowDragging = 0
         ' Integer division, e.g. a width of 60 becomes 20.
-        _flex.Cols(0).WidthDisplay = _flex.Cols(0).WidthDisplay \ 3
+        _flex.Cols(0).WidthDisplay = _flex.Cols.DefaultSize \ 3
         ' The tree must sit on column 1 before UpdateTotals, since the subtotal nodes are drawn
         ' there.
         _flex.Tree.Column = 1
@@ -577,7 +577,7 @@ Public Class FormReceitaDespesa
         ' coloca no formato de árvore a primeira coluna
         fgAgrupador.AllowDragging = 0
 
-        fgAgrupador.Cols(0).WidthDisplay = fgAgrupador.Cols(0).WidthDisplay \ 3
+        fgAgrupador.Cols(0).WidthDisplay = fgAgrupador.Cols.DefaultSize \ 3
         fgAgrupador.Tree.Column = 1
 
         ' UpdateTotals, Totais and MostrarCores pick their grid by the selected tab. This method
@@ -751,7 +751,7 @@ Public Class FormReceitaDespesa
 
         ' coloca no formato de árvore a primeira coluna
         _flex.AllowDragging = 0
-        _flex.Cols(0).WidthDisplay = _flex.Cols(0).WidthDisplay \ 3
+        _flex.Cols(0).WidthDisplay = _flex.Cols.DefaultSize \ 3
         _flex.Tree.Column = 1
 
 
@@ -1222,17 +1222,21 @@ Public Class FormReceitaDespesa
 
         conexao.Open()
         Dim cmd As System.Data.OracleClient.OracleCommand = Nothing
-        cmd = New System.Data.OracleClient.OracleCommand(sqlSessions, conexao)
-        cmd.CommandType = System.Data.CommandType.Text
-        adapter = New System.Data.OracleClient.OracleDataAdapter()
-        adapter.SelectCommand = cmd
+        Try
+            cmd = New System.Data.OracleClient.OracleCommand(sqlSessions, conexao)
+            cmd.CommandType = System.Data.CommandType.Text
+            adapter = New System.Data.OracleClient.OracleDataAdapter()
+            adapter.SelectCommand = cmd
 
-        adapter.Fill(ds, "EMP")
-        dt = ds.Tables("EMP")
-        ' Subtotal groups consecutive rows with equal values, so the row order set here decides
-        ' how the groups form.
-        dt.DefaultView.Sort = "tipo, codigo_conta"
-        conexao.Close()
+            adapter.Fill(ds, "EMP")
+            dt = ds.Tables("EMP")
+            ' Subtotal groups consecutive rows with equal values, so the row order set here decides
+            ' how the groups form.
+            dt.DefaultView.Sort = "tipo, codigo_conta"
+        Finally
+            If cmd IsNot Nothing Then cmd.Dispose()
+            conexao.Close()
+        End Try
 
         Return dt
     End Function
