@@ -121,6 +121,7 @@ Public Class FormCancelaPedido
             cmd.Dispose()
             con.Dispose()
             con.Close()
+            Exit Sub
         End Try
         cmd.Dispose()
         con.Dispose()
@@ -156,6 +157,7 @@ Public Class FormCancelaPedido
                 cmd.Dispose()
                 con.Dispose()
                 con.Close()
+                Exit Sub
             End Try
             cmd.Dispose()
             con.Dispose()
@@ -184,6 +186,7 @@ Public Class FormCancelaPedido
                 cmd.Dispose()
                 con.Dispose()
                 con.Close()
+                Exit Sub
             End Try
             cmd.Dispose()
             con.Dispose()
@@ -245,6 +248,7 @@ Public Class FormCancelaPedido
             cmd.Dispose()
             con.Dispose()
             con.Close()
+            Exit Sub
         End Try
         cmd.Dispose()
         con.Dispose()
