@@ -54,9 +54,8 @@ Public Class FormPracaCobranca
         ' Preenche sets sair when Fill fails. The form closes before any grid setup that depends
         ' on the filled table.
         If sair = True Then
-            Me.Hide()
-            MyBase.Dispose()
-            Me.Close()
+            ' Closed once Load has returned: a form disposed inside Load cannot finish showing.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
