@@ -704,15 +704,6 @@ Public Class FormPedidoLote
             Catch
             End Try
         Next
-        If apagou Then
-            Dim i As Integer
-            i = Me.fg.Rows.Count - 1
-            For cont1 = i To 1 Step -1
-                Me.fg.RemoveItem(cont1)
-            Next
-            AlimentaComboConsultaPedido()
-            tbCB.Focus()
-        End If
         If achou = "N" Then
             ' The whole-order delete needs the order number typed or scanned into tbPedido.
             If tbPedido.Text.Length > 0 Then
@@ -748,18 +739,21 @@ Public Class FormPedidoLote
                     ConCliente2.Dispose()
                     ConCliente2.Close()
 
-                    Dim i As Integer
-                    i = Me.fg.Rows.Count - 1
-                    For cont1 = i To 1 Step -1
-                        Me.fg.RemoveItem(cont1)
-                    Next
-                    AlimentaComboConsultaPedido()
-                    tbCB.Focus()
+                    apagou = True
 
                 End If
 
             End If
 
+        End If
+        If apagou Then
+            Dim i As Integer
+            i = Me.fg.Rows.Count - 1
+            For cont1 = i To 1 Step -1
+                Me.fg.RemoveItem(cont1)
+            Next
+            AlimentaComboConsultaPedido()
+            tbCB.Focus()
         End If
 
     End Sub
