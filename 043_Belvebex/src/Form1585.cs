@@ -478,12 +478,9 @@ namespace Belvebex
         {
             get
             {
-                // The handler is attached only to instances created here. It clears the field when
-                // that form closes, so the next access builds a new form.
                 if (defaultInstance == null)
                 {
                     defaultInstance = new Form1585();
-                    defaultInstance.FormClosed += new System.Windows.Forms.FormClosedEventHandler(defaultInstance_FormClosed);
                 }
 
                 return defaultInstance;

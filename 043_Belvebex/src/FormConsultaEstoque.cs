@@ -105,7 +105,6 @@ namespace Belvebex
 				if (defaultInstance == null)
 				{
 					defaultInstance = new FormConsultaEstoque();
-					defaultInstance.FormClosed += defaultInstance_FormClosed;
 				}
 
 				return defaultInstance;

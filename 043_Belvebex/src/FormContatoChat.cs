@@ -70,7 +70,6 @@ namespace Belvebex
                 if (defaultInstance == null)
                 {
                     defaultInstance = new FormContatoChat();
-                    defaultInstance.FormClosed += (s, e) => defaultInstance = null;
                 }
                 return defaultInstance;
             }

@@ -65,7 +65,6 @@ namespace Belvebex
                 if (defaultInstance == null)
                 {
                     defaultInstance = new FormControleFinanceiro();
-                    defaultInstance.FormClosed += (s, e) => defaultInstance = null;
                 }
                 return defaultInstance;
             }

@@ -32,7 +32,6 @@ Partial Public Class Form1585
         Get
             If defaultInstance Is Nothing Then
                 defaultInstance = New Form1585
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
             Return defaultInstance
         End Get

@@ -15,7 +15,6 @@ Partial Class FormAgendaTelefone
         Get
             If defaultInstance Is Nothing Then
                 defaultInstance = New FormAgendaTelefone()
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
 
             Return defaultInstance

@@ -36,7 +36,6 @@ Partial Public Class FormAnotacoes
         Get
             If defaultInstance Is Nothing Then
                 defaultInstance = New FormAnotacoes()
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
             Return defaultInstance
         End Get

@@ -32,7 +32,6 @@ Public Class FormBarraProgresso
         Get
             If (defaultInstance Is Nothing) Then
                 defaultInstance = New FormBarraProgresso
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
           
             Return defaultInstance

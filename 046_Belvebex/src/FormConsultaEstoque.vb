@@ -7,9 +7,6 @@ Partial Public Class FormConsultaEstoque
         Get
             If defaultInstance Is Nothing Then
                 defaultInstance = New FormConsultaEstoque
-                ' Closing clears the cached instance, so the next Default call builds a new form
-                ' instead of returning a closed one.
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
             Return defaultInstance
         End Get

@@ -49,7 +49,6 @@ Public Class FormContatoChat
         Get
             If defaultInstance Is Nothing Then
                 defaultInstance = New FormContatoChat()
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
 
             Return defaultInstance

@@ -27,7 +27,6 @@ Public Class FormControleFinanceiro
         Get
             If defaultInstance Is Nothing Then
                 defaultInstance = New FormControleFinanceiro()
-                AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
             Return defaultInstance
         End Get
