@@ -44,6 +44,30 @@ namespace _02263.Tests
             Assert.Equal(500m, Classe.RetornaNumero("select sum(valor) from cpag_movto_conta where conta = 3 and docto = '" + viagem + "'"));
         }
 
+        // The saved trip is cancelled with 123,45 returned (the advance added by code is not in the
+        // totals), a balance of 123,45 that the save posts as -123,45.
+        public static void CancelaViagem()
+        {
+            SalvaViagem();
+            Form1 form = (Form1)Application.OpenForms["Form1"];
+            Cena.Campo<TextBox>(form, "txtValueDevolvido").Text = "123,45";
+            Cena.Campo<ComboBox>(form, "cbxSituation").SelectedIndex = 2;
+            Console.WriteLine("SALDO " + Cena.Campo<RadLabel>(form, "lblTotalValeMotorista").Text);
+            Cena.Clicar(form, "cmdSaveTrip_Click");
+        }
+
+        [Fact]
+        public void CancellingATripPostsItsBalanceOnTheParameter55AndDriverAccounts()
+        {
+            // The advance's two legs and their two reversals come before the balance's.
+            decimal codigo = Classe.RetornaNumero("select max(codigo) from cpag_movto_conta where empresa = 1 and filial = 1") + 4;
+            string saida = Cena.Rodar("ViagemTests.CancelaViagem", "-sBELVEBEX", "-u1", "-e1", "-f1", "-p2263");
+            Assert.Contains("MSG Registro cancelado com sucesso!", saida);
+            string movimento = " from cpag_movto_conta where empresa = 1 and filial = 1 and codigo = ";
+            Assert.Equal(-123.45m, Classe.RetornaNumero("select valor" + movimento + (codigo + 1) + " and conta = 62 and historico = 'Vale para o motorista'"));
+            Assert.Equal(123.45m, Classe.RetornaNumero("select valor" + movimento + (codigo + 2) + " and conta = 3 and historico = 'Vale para o motorista'"));
+        }
+
         // A trip leaving tomorrow, printed (under Mono the written PDF is not opened: see the README).
         public static void ImprimeViagem()
         {

@@ -2685,10 +2685,17 @@ namespace _02263.Controller
                                                                  + " and conta = " + SQLConta);
                                 var nCodMovtoNovo = NewMovtoConta(oCmd);
 
+                                var sHistNovo = _valorDevolvido > 0 ? "Devolução de adiantamento de frete" : "Vale para o motorista";
                                 oCmd.CommandText = "INSERT INTO CPAG_MOVTO_CONTA (EMPRESA, FILIAL, CODIGO, CONTA, SALDO_ANTERIOR, VALOR, EMISSAO, HISTORICO, TIPO_MOVTO, REALIZADO_BANCO, DOCTO) values ("
-                                                + _empresa + "," + _filial + "," + nCodMovtoNovo + _nmViagem
-                                                + "2263," + SQLConta + ",'" + nSaldo + "','" + _valorDevolvido + "',sysdate,'" + _valorDevolvido + "',1,'N',0)";
+                                                + ":EMPRESA, :FILIAL, :CODIGO, :CONTA, :SALDO_ANTERIOR, :VALOR, sysdate, :HISTORICO, 1, 'N', 0)";
                                 oCmd.Parameters.Clear();
+                                oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                                oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                                oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoNovo);
+                                oCmd.Parameters.AddWithValue(":CONTA", SQLConta);
+                                oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", nSaldo);
+                                oCmd.Parameters.AddWithValue(":VALOR", _valorDevolvido);
+                                oCmd.Parameters.AddWithValue(":HISTORICO", sHistNovo);
                                 oCmd.ExecuteNonQuery();
 
                                 if (_valorDevolvido < 0)
@@ -2703,9 +2710,15 @@ namespace _02263.Controller
                                     oCmd.CommandText = " INSERT INTO CPAG_MOVTO_CONTA ( EMPRESA,FILIAL,CODIGO,CONTA,"
                                                      + "SALDO_ANTERIOR,VALOR,EMISSAO,HISTORICO,TIPO_MOVTO,REALIZADO_BANCO,DOCTO)"
                                                      + "values("
-                                                     + _empresa + "," + _filial + "," + nCodMovtoNovo + "2" + _nmViagem + "2263,,"
-                                                     + contaMotorista + ",'" + nSaldo + "','-" + _valorDevolvido + "',sysdate,','-" + _valorDevolvido + ",1,'N',0)";
+                                                     + ":EMPRESA,:FILIAL,:CODIGO,:CONTA,:SALDO_ANTERIOR,:VALOR,sysdate,:HISTORICO,1,'N',0)";
                                     oCmd.Parameters.Clear();
+                                    oCmd.Parameters.AddWithValue(":EMPRESA", _empresa);
+                                    oCmd.Parameters.AddWithValue(":FILIAL", _filial);
+                                    oCmd.Parameters.AddWithValue(":CODIGO", nCodMovtoNovo);
+                                    oCmd.Parameters.AddWithValue(":CONTA", contaMotorista);
+                                    oCmd.Parameters.AddWithValue(":SALDO_ANTERIOR", nSaldo);
+                                    oCmd.Parameters.AddWithValue(":VALOR", -_valorDevolvido);
+                                    oCmd.Parameters.AddWithValue(":HISTORICO", sHistNovo);
                                     oCmd.ExecuteNonQuery();
                                 }
 
