@@ -913,9 +913,7 @@ namespace SFinanceiro
             adapter = new OracleDataAdapter();
 
             adapter.SelectCommand = oSelCmd;
-            // The UpdateCommand is set to the insert command, not to the update command built
-            // above, so modified rows are sent as inserts.
-            adapter.UpdateCommand = oInsCmd;
+            adapter.UpdateCommand = oUpdCmd;
             adapter.DeleteCommand = oDelCmd;
             adapter.InsertCommand = oInsCmd;
 

@@ -92,6 +92,13 @@ namespace SFinanceiro.Tests
             Assert.Equal(2, tabela.Rows.Count);
             Assert.Equal(DBNull.Value, tabela.Rows[0]["valor"]);
             Assert.Equal("12345", tabela.Rows[1]["valor"]);
+
+            // A configured value edited in the grid is saved over the stored one.
+            tabela.Rows[1]["valor"] = "54321";
+            adapter.Update(tabela);
+            tabela = Fill(adapter, "empresa", 1, "filial", 1, "conta", 99);
+            Assert.Equal(2, tabela.Rows.Count);
+            Assert.Equal("54321", tabela.Rows[1]["valor"]);
             Classe.DBdml("delete from cont_banco_layout where empresa = 1 and conta = 99");
             Classe.DBdml("delete from cont_banco_layout_padrao where banco = 999");
             Classe.DBdml("delete from cont_conta_banco where empresa = 1 and codigo = 99");
