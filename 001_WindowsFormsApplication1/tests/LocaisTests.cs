@@ -90,9 +90,26 @@ namespace WindowsFormsApplication1.Tests
             Cena.Linha(form, "gridViewStreet", 901);
         }
 
+        // New pressed on the street tab 100 ms after the screen opens, while its grids still fill.
+        public static void NovaRuaNaCarga()
+        {
+            var form = new LocationsForm();
+            form.Show();
+            new System.Threading.Thread(() =>
+            {
+                System.Threading.Thread.Sleep(100);
+                form.BeginInvoke((MethodInvoker)(() => Cena.Clicar(form, "cmdBtnNewStreet")));
+            }).Start();
+            Cena.Esperar(form);
+            System.Threading.Thread.Sleep(200);
+            Application.DoEvents();
+            Console.WriteLine("CODIGO " + Cena.Campo<TextBox>(form, "txtCodeStreet").Enabled);
+        }
+
         [Fact]
         public void AStreetIsInsertedRenamedAndDeleted()
         {
+            Assert.Contains("CODIGO True", Cena.Rodar("LocaisTests.NovaRuaNaCarga", Sessao));
             Classe.DBdml("delete from sist_ruas where codigo = 901");
             Assert.Equal(new[]
             {

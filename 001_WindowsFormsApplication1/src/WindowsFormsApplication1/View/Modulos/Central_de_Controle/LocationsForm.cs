@@ -256,9 +256,9 @@ namespace WindowsFormsApplication1.View.Modulos.Central_de_Controle
 
             //Atualização do Grid
             t = new Thread(AtualizaGrid);
-            // The six grids fill on a worker thread, and LoadCombos runs at its end. The combos,
-            // the disabled Edit buttons and the disabled code boxes are therefore set only after
-            // every grid is filled.
+            // A worker thread hands the six grids' fill to the form's thread, and LoadCombos runs at
+            // its end. The combos, the disabled Edit buttons and the disabled code boxes are
+            // therefore set only after every grid is filled.
             t.Start();
 
             // Every tab starts read-only until its New or Edit button is pressed.
@@ -931,29 +931,35 @@ namespace WindowsFormsApplication1.View.Modulos.Central_de_Controle
 
         private void AtualizaGrid()
         {
+            // The grids and combos are filled on the form's own thread, handed over before
+            // anything else, so that a button the user presses meanwhile waits for them instead of
+            // being undone by LoadCombos.
+            BeginInvoke((MethodInvoker)delegate
+            {
+                // BeginUpdate and EndUpdate wrap each fill so that each grid redraws once, after its
+                // rows are loaded.
+                gridViewStreet.BeginUpdate();
+                ctrlCentral.FillGridStreet(this.gridViewStreet);
+                gridViewStreet.EndUpdate();
+                gridViewCity.BeginUpdate();
+                ctrlCentral.FillGridCity(this.gridViewCity);
+                gridViewCity.EndUpdate();
+                gridViewZone.BeginUpdate();
+                ctrlCentral.FillGridZone(this.gridViewZone);
+                gridViewZone.EndUpdate();
+                gridViewRegion.BeginUpdate();
+                ctrlCentral.FillGridRegion(this.gridViewRegion);
+                gridViewRegion.EndUpdate();
+                gridViewDistrict.BeginUpdate();
+                ctrlCentral.FillGridDistrict(this.gridViewDistrict);
+                gridViewDistrict.EndUpdate();
+                gridViewCountry.BeginUpdate();
+                ctrlCentral.FillGridCountry(this.gridViewCountry);
+                gridViewCountry.EndUpdate(); 
+                // Runs last so that the combos and button states are set after all grids are loaded.
+                LoadCombos(); 
+            });
             Application.DoEvents();
-            // BeginUpdate and EndUpdate wrap each fill so that each grid redraws once, after its
-            // rows are loaded.
-            gridViewStreet.BeginUpdate();
-            ctrlCentral.FillGridStreet(this.gridViewStreet);
-            gridViewStreet.EndUpdate();
-            gridViewCity.BeginUpdate();
-            ctrlCentral.FillGridCity(this.gridViewCity);
-            gridViewCity.EndUpdate();
-            gridViewZone.BeginUpdate();
-            ctrlCentral.FillGridZone(this.gridViewZone);
-            gridViewZone.EndUpdate();
-            gridViewRegion.BeginUpdate();
-            ctrlCentral.FillGridRegion(this.gridViewRegion);
-            gridViewRegion.EndUpdate();
-            gridViewDistrict.BeginUpdate();
-            ctrlCentral.FillGridDistrict(this.gridViewDistrict);
-            gridViewDistrict.EndUpdate();
-            gridViewCountry.BeginUpdate();
-            ctrlCentral.FillGridCountry(this.gridViewCountry);
-            gridViewCountry.EndUpdate(); 
-            // Runs last so that the combos and button states are set after all grids are loaded.
-            LoadCombos(); 
             t.Abort();  
         }
 
