@@ -407,7 +407,7 @@ namespace _02263
             txtDateExit.Text = frm.dtSaida;
             txtDateCadastre.Text = frm.dtCadastro;
             txtDateReturn.Text = frm.dtRetorno;
-            txtDateFinish.Text = frm.dtSaida;
+            txtDateFinish.Text = frm.dtFinalização;
 
             // Per-grid totals must be recomputed before TotalizaAbaAtualizacao and
             // TotalizaDespesas, because those read the labels rather than the grids.

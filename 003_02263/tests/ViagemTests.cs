@@ -94,6 +94,37 @@ namespace _02263.Tests
             Assert.Contains("(Data Saida: " + DateTime.Today.AddDays(1).ToString("dd/MM/yyyy") + ")", pagina);
         }
 
+        // Trip 93 is found by its number and picked in the search dialog.
+        public static void PesquisaViagem()
+        {
+            Form1 form = Abrir();
+            var timer = new Timer { Interval = 200 };
+            timer.Tick += (s, e) =>
+            {
+                foreach (Form busca in Application.OpenForms)
+                    if (busca is frmSearch && busca.Visible)
+                    {
+                        timer.Stop();
+                        Cena.Campo<TextBox>(busca, "EdCodigo").Text = "93";
+                        Cena.Clicar(busca, "btnSearch_Click");
+                        Cena.Campo<ListView>(busca, "lvlSearch").Items[0].Selected = true;
+                        return;
+                    }
+            };
+            timer.Start();
+            Cena.Clicar(form, "cmdSearchTrip_Click");
+            Console.WriteLine("SAIDA " + Cena.Campo<MaskedTextBox>(form, "txtDateExit").Text + " FIM " + Cena.Campo<MaskedTextBox>(form, "txtDateFinish").Text);
+        }
+
+        [Fact]
+        public void AFoundTripShowsItsDepartureAndFinishDates()
+        {
+            Classe.DBdml("delete from fro_viagem where codigo = 93");
+            Classe.DBdml("insert into fro_viagem (empresa, filial, codigo, situacao, motorista, data_cadastro, data_saida, data_finalizada) "
+                + "values (1, 1, 93, 1, 700, sysdate, to_date('01/12/2026', 'DD/MM/YYYY'), to_date('05/12/2026', 'DD/MM/YYYY'))");
+            Assert.Contains("SAIDA 01/12/2026 FIM 05/12/2026", Cena.Rodar("ViagemTests.PesquisaViagem", "-sBELVEBEX", "-u1", "-e1", "-f1"));
+        }
+
         // Without -s, -u, -e and -f the screen says so and closes.
         public static void SemArgumentos()
         {
