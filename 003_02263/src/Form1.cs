@@ -460,7 +460,7 @@ namespace _02263
             frm.ShowDialog();
             foreach (RomaneioModel item in frm._model)
             {
-                gridRomaneio.Rows.Add(item.filial, item.empresa, item.romaneio, item.descricao, item.peso, item.volume);
+                gridRomaneio.Rows.Add(item.empresa, item.filial, item.romaneio, item.descricao, item.peso, item.volume);
             }
             TotalizaRomaneio();
         }

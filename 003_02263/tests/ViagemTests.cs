@@ -125,6 +125,39 @@ namespace _02263.Tests
             Assert.Contains("SAIDA 01/12/2026 FIM 05/12/2026", Cena.Rodar("ViagemTests.PesquisaViagem", "-sBELVEBEX", "-u1", "-e1", "-f1"));
         }
 
+        // Manifest 9901 of branch 2 of company 1 is picked in the manifest search.
+        public static void IncluiRomaneio()
+        {
+            Form1 form = Abrir();
+            var timer = new Timer { Interval = 200 };
+            timer.Tick += (s, e) =>
+            {
+                foreach (Form busca in Application.OpenForms)
+                    if (busca is View.frmSearchRomaneios && busca.Visible)
+                    {
+                        timer.Stop();
+                        Cena.Clicar(busca, "btnSearch_Click");
+                        foreach (ListViewItem item in Cena.Campo<ListView>(busca, "lvlSearch").Items)
+                            item.Selected = item.SubItems[2].Text == "9901";
+                        Cena.Clicar(busca, "btnOk_Click");
+                        return;
+                    }
+            };
+            timer.Start();
+            Cena.Clicar(form, "btnSearchRomaneio_Click");
+            GridViewRowInfo row = Cena.Campo<RadGridView>(form, "gridRomaneio").Rows[0];
+            Console.WriteLine("ROMANEIO " + row.Cells[0].Value + "|" + row.Cells[1].Value + "|" + row.Cells[2].Value);
+        }
+
+        [Fact]
+        public void APickedManifestKeepsItsCompanyAndBranch()
+        {
+            Classe.DBdml("delete from coml_romaneio where romaneio = 9901");
+            Classe.DBdml("insert into coml_romaneio (empresa, filial, romaneio, emissao, situacao) values (1, 2, 9901, sysdate, 1)");
+            Assert.Contains("ROMANEIO 1|2|9901", Cena.Rodar("ViagemTests.IncluiRomaneio", "-sBELVEBEX", "-u1", "-e1", "-f1"));
+            Classe.DBdml("delete from coml_romaneio where romaneio = 9901");
+        }
+
         // Without -s, -u, -e and -f the screen says so and closes.
         public static void SemArgumentos()
         {
