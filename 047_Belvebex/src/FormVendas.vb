@@ -566,19 +566,25 @@ Public Class FormVendas
             Exit Sub
         End If
 
-        Dim senhacartao As String = ""
+        Dim senhadigitada As String = ""
+        If (Me.tipoconveniada <> "C") Then
+            senhadigitada = SenhaVenda("Valor da Venda: R$ " & valor.ToString("N2") & vbLf & vbLf & " Digite a senha do Cartão:", "Autorização da Venda", "*")
+        End If
+
+        Dim senhaconfere As String = ""
         Try
             parcela = ""
-            parcela = "select senha from coml_card_cartao where codigo = :cartao"
+            parcela = "select 'S' from coml_card_cartao where codigo = :cartao and senha = :senha"
             con = Classe.ConexaoBanco
             comand = Classe.ConexaoComando(parcela)
             comand.Connection = con
             comand.CommandType = CommandType.Text
             comand.Parameters.AddWithValue("cartao", tbCartao.Text)
+            comand.Parameters.AddWithValue("senha", senhadigitada)
             con.Open()
             Dim retornosenha As Object = comand.ExecuteScalar()
             If (retornosenha IsNot Nothing AndAlso Not IsDBNull(retornosenha)) Then
-                senhacartao = retornosenha.ToString()
+                senhaconfere = retornosenha.ToString()
             End If
         Catch ex As Exception
             MessageBox.Show("Senha não definida para o cartão!" & ex.ToString())
@@ -589,10 +595,8 @@ Public Class FormVendas
             con.Close()
         End Try
 
-        Dim senhadigitada As String = ""
         If (Me.tipoconveniada <> "C") Then
-            senhadigitada = SenhaVenda("Valor da Venda: R$ " & valor.ToString("N2") & vbLf & vbLf & " Digite a senha do Cartão:", "Autorização da Venda", "*")
-            If (senhacartao <> senhadigitada) Then
+            If (senhaconfere <> "S") Then
                 MessageBox.Show("Senha Incorreta.", "Senha", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
