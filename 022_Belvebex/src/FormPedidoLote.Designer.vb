@@ -48,7 +48,7 @@ Partial Class FormPedidoLote
         Me.tbPedido.Name = "tbPedido"
         Me.tbPedido.Size = New System.Drawing.Size(96, 20)
         Me.tbPedido.TabIndex = 3
-        AddHandler Me.tbPedido.Enter, AddressOf Me.btnPesquisa_Click
+        AddHandler Me.tbPedido.Leave, AddressOf Me.btnPesquisa_Click
         '
         'label1
         '

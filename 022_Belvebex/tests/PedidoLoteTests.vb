@@ -61,6 +61,22 @@ Public Class PedidoLoteTests
     End Sub
 
     <Fact>
+    Public Sub PedidoDigitadoNaCaixaCarregaAoSairDelaENaoAoEntrar()
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dispara(Global.Belvebex.Belvebex.Default, "BotaoComercial_Click")
+                    Dim tela As Form = Aberto("FormPedidoLote")
+                    Dim caixa As Control = tela.Controls.Find("tbPedido", True)(0)
+                    Assert.Empty(Responde(Sub() caixa.Focus()))
+                    caixa.Text = "2387001"
+                    Assert.Empty(Responde(Sub() tela.Controls.Find("btOk", True)(0).Focus()))
+                    Assert.Equal(2, Linhas(tela).Count)
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LeituraComACaixaDoPedidoVaziaGravaOLoteNoPedidoDaGrade()
         Grava("delete from coml_pedido_lote where pedido = 2387001")
         Dim vistas As List(Of String) = Nothing
