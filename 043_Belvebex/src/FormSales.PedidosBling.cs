@@ -357,14 +357,15 @@ namespace Belvebex
                                                 string x_produto_kit = dry.GetString(0);
                                                 string x_qtd_produto_kit = dry.GetString(1);
                                                 // A kit item becomes one local item per component.
-                                                // Each component's unit price is the kit's unit
-                                                // price split evenly by the number of components,
-                                                // rounded to 2 places. For example, 100.00 over 3
-                                                // components gives 33.33 each. Component quantity is
-                                                // the ordered quantity times the component's
-                                                // quantity in the kit, so 2 kits of a component with
-                                                // qtde 3 gives 6.
-                                                double x_valor_produto_kit = Math.Round(Convert.ToDouble(itemx.item.valorunidade) / x_qtde_produtos_kit, 2);
+                                                // The kit's unit price is split evenly by the number
+                                                // of components, and each share by the component's
+                                                // quantity in the kit, rounded to 2 places. For
+                                                // example, 100.00 over 2 components, one with qtde 1
+                                                // and one with qtde 4, gives 50.00 and 12.50.
+                                                // Component quantity is the ordered quantity times
+                                                // the component's quantity in the kit, so 2 kits of
+                                                // a component with qtde 3 gives 6.
+                                                double x_valor_produto_kit = Math.Round(Convert.ToDouble(itemx.item.valorunidade) / x_qtde_produtos_kit / Convert.ToDouble(x_qtd_produto_kit), 2);
                                                 double x_qtd_kit = Math.Round(Convert.ToDouble(itemx.item.quantidade) * Convert.ToDouble(x_qtd_produto_kit),2);
 
                                                 p_qtde = x_qtd_kit;
@@ -769,8 +770,8 @@ namespace Belvebex
                                             string x_qtd_produto_kit = dry.GetString(1);
                                             // The component price and quantity are derived exactly
                                             // as in the first phase. For example, 90.00 over 2
-                                            // components gives 45.00 each.
-                                            double x_valor_produto_kit = Math.Round(Convert.ToDouble(itemx.item.valorunidade) / x_qtde_produtos_kit, 2);
+                                            // components of qtde 1 gives 45.00 each.
+                                            double x_valor_produto_kit = Math.Round(Convert.ToDouble(itemx.item.valorunidade) / x_qtde_produtos_kit / Convert.ToDouble(x_qtd_produto_kit), 2);
                                             double x_qtd_kit = Math.Round(Convert.ToDouble(itemx.item.quantidade) * Convert.ToDouble(x_qtd_produto_kit), 2);
 
                                             p_qtde = x_qtd_kit;

@@ -139,6 +139,35 @@ namespace Belvebex.Vendas.Tests
         }
 
         [Fact]
+        public void KitDoBlingVaiPorComponenteESeusItensSomamOPrecoDoKit()
+        {
+            classe.DBdml("delete from enge_produto_kit where codigo_kit = 'KIT1'");
+            Assert.True(classe.DBdml("insert into enge_produto_kit (empresa, filial, codigo_kit, produto, qtde) values (1, 1, 'KIT1', '4901', 1)"), classe.DBErro);
+            Assert.True(classe.DBdml("insert into enge_produto_kit (empresa, filial, codigo_kit, produto, qtde) values (1, 1, 'KIT1', 'E4301', 4)"), classe.DBErro);
+            servidor.Colecao("bling/pedido").Add(JObject.FromObject(new
+            {
+                numero = "502", numeroPedidoLoja = "9002", data = DateTime.Today, situacao = "Em Aberto", desconto = "0",
+                observacoes = "", valorfrete = "0", totalprodutos = "20000", totalvenda = "20000",
+                cliente = new { nome = "Maria Bling", cnpj = "390.533.447-05", endereco = "Rua A", numero = "10", bairro = "Centro", cep = "80000000", cidade = "Curitiba", uf = "PR", email = "m@x", celular = "4199" },
+                transporte = new { cnpj = "", tipo_frete = "R" },
+                itens = new[] { new { item = new { codigo = "KIT1", descricao = "Kit", descricaoDetalhada = "", quantidade = "2", valorunidade = "100" } } }
+            }));
+            ((TextBox)typeof(FormSales).GetField("tbDiasBling", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(sales)).Text = "0";
+
+            try
+            {
+                sales.buscar_pedidos_bling();
+            }
+            finally
+            {
+                classe.DBdml("delete from enge_produto_kit where codigo_kit = 'KIT1'");
+            }
+
+            Assert.Equal("2|50|100", classe.DBRetornaValor("select to_char(qtde) || '|' || to_char(preco_unitario) || '|' || to_char(valor_item) from coml_pedido_itens where pedido = 502 and produto = '4901'"));
+            Assert.Equal("8|12.5|100", classe.DBRetornaValor("select to_char(qtde) || '|' || to_char(preco_unitario) || '|' || to_char(valor_item) from coml_pedido_itens where pedido = 502 and produto = 'E4301'"));
+        }
+
+        [Fact]
         public void VendaDaMonetizzeEImportadaUmaVezECanceladaNao()
         {
             Func<string, string, object> venda = (codigo, status) => new
