@@ -34,9 +34,8 @@ namespace Belvebex
             // Grid column 1 holds the title number and column 0 holds its branch. Every branch
             // below reads the cell at the current row.
             string titulo = c1TDBGridTitulos[c1TDBGridTitulos.Row, 1].ToString();
-            // This value is taken before the column 18 branch can overwrite _filial, so
-            // p_filial_titulo always carries the branch as it was when the click started.
-            string filial = _filial.ToString();
+            // p_filial_titulo carries the clicked title's own branch.
+            string filial = c1TDBGridTitulos[c1TDBGridTitulos.Row, 0].ToString();
 
             DialogResult dlgResult = DialogResult.No;
  
