@@ -648,8 +648,8 @@ Public Class FormMovtoEstoque
                         OracleComm.ExecuteNonQuery()
                         msg = OracleComm.Parameters("p_mensagem_erro").Value.ToString
                         erro = OracleComm.Parameters("p_erro").Value.ToString
-                        ' A p_erro of "S" from the procedure stops the loop at that row. The erro
-                        ' value then leads to the rollback below.
+                        ' A p_erro of "S" from the procedure, or a call that fails, stops the loop
+                        ' at that row. The erro value then leads to the rollback below.
                         If erro = "S" Then
                             MessageBox.Show("Erro: " & msg)
                             Exit For
@@ -657,6 +657,7 @@ Public Class FormMovtoEstoque
                     Catch Excp As Exception
                         erro = "S"
                         MessageBox.Show("Erro: " & Excp.ToString)
+                        Exit For
                     End Try
                     ' The same command is reused for every row, so its parameters are cleared
                     ' after each call. Otherwise the next row would add a second set with the same
