@@ -27,9 +27,9 @@ Partial Public Class FormPedidoLoja
                 _qtdeLote = 0
             End Try
             If _qtdeLote > 0 Then
-                ' The lot covers the order. Example: lot qtde 10, order 4, used 0 gives _loteQtde
-                ' 4, used 4, and the row is left with 6.
-                If _qtdeLote >= _qtdePedido Then
+                ' The lot covers what is left of the order. Example: lot qtde 10, order 4, used 0
+                ' gives _loteQtde 4, used 4, and the row is left with 6.
+                If _qtdeLote >= _qtdePedido - _qtdeLoteUsado Then
                     _loteQtde = _qtdePedido - _qtdeLoteUsado
                     _qtdeLoteUsado += _loteQtde
                     dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("qtde") = _qtdeLote - _loteQtde
@@ -38,9 +38,10 @@ Partial Public Class FormPedidoLoja
                     _loteFabricacao = dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("fabricacao").ToString
                     Exit For
                 Else
+                    ' Otherwise the whole lot is taken and the row is left with 0.
                     _qtdeLoteUsado += _qtdeLote
-                    dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("qtde") = _qtdeLote - _qtdeLoteUsado
-                    _loteQtde = _qtdeLoteUsado
+                    dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("qtde") = 0
+                    _loteQtde = _qtdeLote
                     _loteProduto = dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("lote").ToString
                     _loteValidade = dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("validade").ToString
                     _loteFabricacao = dsLote.Tables("LOTE_PRODUTOS").Rows(_zz).Item("fabricacao").ToString

@@ -132,6 +132,39 @@ Public Class PedidoLojaTests
         Fecha(tela)
     End Sub
 
+    ''' <summary>Branch 1 shows the items' lots (parameter 920) and product 1001 has the lots given as
+    ''' "lot quantity expiry"; 5 of it typed: each row's lot and quantity.</summary>
+    Private Function ItensPorLote(ParamArray lotes() As String) As List(Of String)
+        Grava("delete from esto_lote where empresa = 1 and filial = 1 and produto = '1001'")
+        For Each lote As String In lotes
+            Dim campos() As String = lote.Split(" "c)
+            Grava("insert into esto_lote (empresa, filial, produto, lote, qtde, validade) values (1, 1, '1001', '" & campos(0) & "', " & campos(1) & ", date '" & campos(2) & "')")
+        Next
+        Grava("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 920, 'S')")
+        Dim itens As New List(Of String)
+        Try
+            Dim tela As Form = Abre()
+            Executa(Sub()
+                        Chama(tela, "btNovoPedido_Click", DialogResult.Cancel, tela, EventArgs.Empty)
+                        Assert.Empty(AdicionaProduto(tela, "1001", "5"))
+                        Dim fg As C1.Win.C1FlexGrid.C1FlexGrid = Campo(Of C1.Win.C1FlexGrid.C1FlexGrid)(tela, "fg")
+                        For linha As Integer = 1 To fg.Rows.Count - 1
+                            itens.Add(fg(linha, 17).ToString & " " & Convert.ToDouble(fg(linha, 4)).ToString())
+                        Next
+                    End Sub)
+            Fecha(tela)
+        Finally
+            Grava("delete from sist_parametro_item where empresa = 1 and filial = 1 and campo = 920")
+            Grava("delete from esto_lote where empresa = 1 and filial = 1 and produto = '1001'")
+        End Try
+        Return itens
+    End Function
+
+    <Fact>
+    Public Sub ItemTiraDeCadaLoteSoOQueEleTem()
+        Assert.Equal({"L46A 3", "L46B 1", "L46C 1"}, ItensPorLote("L46A 3 2031-03-01", "L46B 1 2031-06-20", "L46C 10 2031-09-10"))
+    End Sub
+
     <Fact>
     Public Sub NovoPedidoGravadoComCabecalhoEItens()
         Dim tela As Form = Abre()
