@@ -167,7 +167,7 @@ namespace Belvebex
                         + " from esto_lote "
                         + " where empresa = " + _empresa
                         + " and filial = " + _filialEstoque
-                        + " and produto = '" + EscapaTexto(produtoLote) + "'";
+                        + " and produto = '" + EscapaTexto(produtoLote) + "' order by esto_lote.validade";
             conn.Open();
             OracleCommand dCommand = null;
             dCommand = new OracleCommand(sqlComando, conn);
@@ -177,7 +177,8 @@ namespace Belvebex
             adapter.Fill(dsLote, "LOTE_PRODUTOS");
             dtLote = dsLote.Tables["LOTE_PRODUTOS"];
             // The DefaultView sorts on the validade text column in dd/MM/yyyy format. That is a
-            // string sort, so it orders by day first, not by real date.
+            // string sort, so it orders by day first, not by real date. The rows themselves, which
+            // PegarLoteAutomatico takes in turn, come from the query by expiry date.
             dtLote.DefaultView.Sort = "validade asc";
             conn.Close();
             // The stock quantity is only computed when lots are shown. When a lot is selected

@@ -443,7 +443,7 @@ namespace Belvebex
             strSQLLote = "select empresa, filial, produto, lote, qtde, to_char(fabricacao, 'DD/MM/YYYY') fabricacao"
                 + ", to_char(validade, 'DD/MM/YYYY') validade, fornecedor  from esto_lote where empresa = " + this._empresa
                 + " and filial = " + this._filialEstoque
-                + " and produto = :produto";
+                + " and produto = :produto order by esto_lote.validade";
             objConnection.Open();
             OracleCommand comm = null;
             comm = new OracleCommand(strSQLLote, objConnection);
@@ -455,7 +455,8 @@ namespace Belvebex
             this.adapter.Fill(this.dsLote, "LOTE_PRODUTOS");
             this.dtLote = this.dsLote.Tables["LOTE_PRODUTOS"];
             // validade is a DD/MM/YYYY string after to_char, so this sort is textual and orders by
-            // day first, not by date.
+            // day first, not by date. The rows themselves, which PegarLoteAutomatico takes in turn,
+            // come from the query by expiry date.
             this.dtLote.DefaultView.Sort = "validade asc";
             objConnection.Close();
             // Lot quantity is computed only when lot display is enabled. It is filtered to the

@@ -281,7 +281,9 @@ Partial Public Class FormPedidoLoja
         Catch
         End Try
         _comando = "select empresa, filial, produto, lote, qtde, to_char(fabricacao, 'DD/MM/YYYY') fabricacao, to_char(validade, 'DD/MM/YYYY') validade, fornecedor "
-        _comando = _comando & " from esto_lote where empresa = " & _empresa & " and filial = " & _filialEstoque & " and produto = :p_produto"
+        ' The lots come by expiry date, the order PegarLoteAutomatico takes them in. The view's
+        ' sort below goes by the text of validade, day first, not by date.
+        _comando = _comando & " from esto_lote where empresa = " & _empresa & " and filial = " & _filialEstoque & " and produto = :p_produto order by esto_lote.validade"
         _Conn.Open()
         Dim _comm As OracleClient.OracleCommand = Nothing
         _comm = New OracleClient.OracleCommand(_comando, _Conn)

@@ -161,8 +161,11 @@ Public Class PedidoLojaTests
     End Function
 
     <Fact>
-    Public Sub ItemTiraDeCadaLoteSoOQueEleTem()
+    Public Sub ItemTiraDosLotesPelaValidadeSoOQueCadaUmTem()
         Assert.Equal({"L46A 3", "L46B 1", "L46C 1"}, ItensPorLote("L46A 3 2031-03-01", "L46B 1 2031-06-20", "L46C 10 2031-09-10"))
+        ' The lot that expires first goes first, though another comes first by its code and by the
+        ' text of its date.
+        Assert.Equal({"L46B 3", "L46C 1", "L46A 1"}, ItensPorLote("L46A 10 2032-01-05", "L46B 3 2031-06-20", "L46C 1 2031-09-10"))
     End Sub
 
     <Fact>

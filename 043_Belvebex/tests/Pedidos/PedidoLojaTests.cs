@@ -69,6 +69,37 @@ namespace Belvebex.Pedidos.Tests
             Tela.Responde(tela.Close);
         }
 
+        /// <summary>Branch 1 shows the items' lots (parameter 920): an item of product 1001 is taken
+        /// from the lot that expires first, though the other comes first by its code and by the text
+        /// of its date.</summary>
+        [Fact]
+        public void ItemSaiDoLoteQueVenceAntes()
+        {
+            Tela.Executa("delete from esto_lote where empresa = 1 and filial = 1 and produto = '1001'");
+            Tela.Executa("insert into esto_lote (empresa, filial, produto, lote, qtde, validade) values (1, 1, '1001', 'L43A', 10, date '2032-01-05')");
+            Tela.Executa("insert into esto_lote (empresa, filial, produto, lote, qtde, validade) values (1, 1, '1001', 'L43B', 10, date '2031-06-20')");
+            Tela.Executa("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 920, 'S')");
+            try
+            {
+                FormPedidoLoja tela = Tela.Abre<FormPedidoLoja>("4615");
+                Tela.Clica(tela, "btNovoPedido_Click");
+                Tela.Campo<Control>(tela, "pdProduto").Text = "1001";
+                Tela.Responde(() => Tela.Chama(tela, "ChecarProduto"));
+                Tela.Campo<Control>(tela, "pdQtde").Text = "2";
+                Tela.Responde(() => Tela.Chama(tela, "pdQtde_Validating", tela, new System.ComponentModel.CancelEventArgs()));
+                Tela.Clica(tela, "btAddProduto_Click");
+                var grade = Tela.Campo<C1.Win.C1FlexGrid.C1FlexGrid>(tela, "fg");
+                Assert.Equal(2, grade.Rows.Count);
+                Assert.Equal("L43B", Convert.ToString(grade[1, 17]));
+                Tela.Responde(tela.Close);
+            }
+            finally
+            {
+                Tela.Executa("delete from sist_parametro_item where empresa = 1 and filial = 1 and campo = 920");
+                Tela.Executa("delete from esto_lote where empresa = 1 and filial = 1 and produto = '1001'");
+            }
+        }
+
         private static string Valor(string sql) => new ClasseBelvebex.ClasseBelvebex { Sessao = "BELVEBEX" }.DBRetornaValor(sql);
 
         private static FormPedidoLoja AbrePedido(string numero)
