@@ -191,6 +191,8 @@ namespace Belvebex
         {
             try
             {
+                // The cell still being edited goes into ds first, so that it is saved too.
+                AtualizarGrade();
                 Gravar();
             }
             catch (Exception ex)

@@ -104,6 +104,8 @@ Public Class FormPracaCobranca
 
     Private Sub BtGravarPracaCobranca_Click(sender As System.Object, e As System.EventArgs)
         Try
+            ' The cell still being edited goes into ds first, so that it is saved too.
+            AtualizarGrade()
             Gravar()
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error)

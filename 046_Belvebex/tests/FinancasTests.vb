@@ -15,7 +15,7 @@ Public Class FinancasTests
                                    "delete from cont_conta_banco where empresa = 1 and filial = 1 and codigo in (946, 947)",
                                    "delete from cont_especie_titulo where banco = 946", "delete from cont_movto_remessa where banco = 946",
                                    "delete from cont_banco_layout_padrao where banco = 946", "delete from crec_motivo_rejeicao where cnb = 946",
-                                   "delete from cont_banco where codigo = 946", "delete from cont_banco_praca_cobranca where banco in (946, 947)",
+                                   "delete from cont_banco where codigo = 946", "delete from cont_banco_praca_cobranca where banco in (946, 947, 948)",
                                    "delete from finc_fluxo_caixa_previsao where codigo = 9746 or descricao = 'Previsão 046'",
                                    "delete from crec_titulo where titulo in ('FX46-R', 'BL46/1', 'BL46/2')", "delete from cpag_titulo where titulo = 'FX46-P'",
                                    "delete from cpag_titulo_conta_custo where titulo like 'RD46-%'", "delete from cpag_titulo where titulo like 'RD46-%'"}
@@ -97,8 +97,9 @@ Public Class FinancasTests
 
     <Fact>
     Public Sub PracasDeCobrancaGravamANovaEAAlterada()
-        Grava("delete from cont_banco_praca_cobranca where banco in (946, 947)")
+        Grava("delete from cont_banco_praca_cobranca where banco in (946, 947, 948)")
         Grava("insert into cont_banco_praca_cobranca (banco, cep) values (946, 89000046)")
+        Grava("insert into cont_banco_praca_cobranca (banco, cep) values (948, 89000048)")
         Entrada()
         Executa(Sub()
                     Dim tela As Form = Abre("4616", "FormPracaCobranca")
@@ -109,10 +110,18 @@ Public Class FinancasTests
                     nova("cep") = 1310046
                     pracas.Rows.Add(nova)
                     Assert.Equal({"Cadastro salvo com sucesso"}, Mensagens(Sub() Campo(Of C1.Win.C1InputPanel.InputButton)(tela, "BtGravarPracaCobranca").PerformClick()))
+                    ' A postcode still being typed in the grid when Gravar is pressed is saved too.
+                    Dim grade As DataGridView = Campo(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(tela, "c1TDBGridPracaCobranca")
+                    grade.CurrentCell = grade(grade.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.DataPropertyName.ToLower() = "cep").Index,
+                                              grade.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value?.ToString() = "948").Index)
+                    grade.BeginEdit(True)
+                    grade.EditingControl.Text = "89010048"
+                    Assert.Equal({"Cadastro salvo com sucesso"}, Mensagens(Sub() Campo(Of C1.Win.C1InputPanel.InputButton)(tela, "BtGravarPracaCobranca").PerformClick()))
                     Fecha(tela)
                 End Sub)
         Assert.Equal("89010046", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 946"))
         Assert.Equal("1310046", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 947"))
+        Assert.Equal("89010048", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 948"))
     End Sub
 
     ''' <summary>Account 946 of bank 946; opens the screen on it and sets its branch layout field.</summary>

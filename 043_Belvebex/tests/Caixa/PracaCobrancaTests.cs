@@ -30,8 +30,9 @@ namespace Belvebex.Caixa.Tests
         [Fact]
         public void SavesThePlacesTypedInTheGrid()
         {
-            Tela.Executa("delete from cont_banco_praca_cobranca where banco = 901 or (banco = 756 and cep = 1310100)");
+            Tela.Executa("delete from cont_banco_praca_cobranca where banco in (901, 902) or (banco = 756 and cep = 1310100)");
             Tela.Executa("insert into cont_banco_praca_cobranca (banco, cep) values (901, 89000000)");
+            Tela.Executa("insert into cont_banco_praca_cobranca (banco, cep) values (902, 89000200)");
             var tela = Tela.Abre<FormPracaCobranca>("4616");
             var grade = Tela.Campo<C1TrueDBGrid>(tela, "c1TDBGridPracaCobranca");
             int existente = grade.Rows.Cast<DataGridViewRow>().Single(r => r.Cells[0].Value?.ToString() == "901").Index;
@@ -48,6 +49,12 @@ namespace Belvebex.Caixa.Tests
             Grava(tela);
             Assert.Equal("89010000", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 901"));
             Assert.Equal("1310100", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 756 and cep = 1310100"));
+
+            // A postcode still being typed when Gravar is pressed is saved too.
+            Tela.Digita(grade, grade.Rows.Cast<DataGridViewRow>().Single(r => r.Cells[0].Value?.ToString() == "902").Index, "cep", "89010200");
+            Tela.Clica(tela, "BtGravarPracaCobranca_Click");
+            Assert.Equal(new[] { "Cadastro salvo com sucesso" }, Tela.Mensagens);
+            Assert.Equal("89010200", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 902"));
             tela.Close();
         }
 
