@@ -1405,7 +1405,7 @@ Public Class FormReceitaDespesa
         ' counts months in step with it. Column 7 uses totalMes(1) and column 9 uses totalMes(2).
         ' This runs after Subtotal(Clear) and before any subtotal is added, so only data rows get
         ' a computed share.
-        For coluna As Integer = 7 To 27 Step 2
+        For coluna As Integer = 7 To 29 Step 2
             mes += 1
             For linha As Integer = 1 To totalLinhas - 1
                 Try

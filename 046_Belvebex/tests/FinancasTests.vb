@@ -251,11 +251,11 @@ Public Class FinancasTests
                 End Sub)
     End Sub
 
-    ''' <summary>Two payables of 2016 on cost account 11 (Energia): 200 in March, 300 in April.</summary>
+    ''' <summary>Three payables of 2016 on cost account 11 (Energia): 200 in March, 300 in April, 100 in December.</summary>
     Private Function Custos2016(ByVal guia As String) As Form
         Grava("delete from cpag_titulo_conta_custo where titulo like 'RD46-%'")
         Grava("delete from cpag_titulo where titulo like 'RD46-%'")
-        For Each t As String() In {New String() {"RD46-P1", "10/03/2016", "200"}, New String() {"RD46-P2", "15/04/2016", "300"}}
+        For Each t As String() In {New String() {"RD46-P1", "10/03/2016", "200"}, New String() {"RD46-P2", "15/04/2016", "300"}, New String() {"RD46-P3", "20/12/2016", "100"}}
             Grava("insert into cpag_titulo (empresa, filial, titulo, titulo_padrao, fornecedor, emissao, vencto, situacao, valor, saldo, moeda, total_nota) values (1, 1, '" & t(0) & "', '" & t(0) & "', 20, to_date('" & t(1) & "','dd/mm/yyyy'), to_date('" & t(1) & "','dd/mm/yyyy'), 0, " & t(2) & ", " & t(2) & ", 1, " & t(2) & ")")
             Grava("insert into cpag_titulo_conta_custo (empresa, filial, titulo, conta_custo, percentual) values (1, 1, '" & t(0) & "', 11, 100)")
         Next
@@ -281,6 +281,8 @@ Public Class FinancasTests
                     Dim energia As Integer = Enumerable.Range(1, fg.Rows.Count - 1).Single(Function(i) Convert.ToString(fg(i, 5)) = "11 - Energia")
                     ' Month m of the period is in column 4 + 2m.
                     Assert.Equal({0D, 200D, 300D}, {8, 10, 12}.Select(Function(c) Convert.ToDecimal(fg(energia, c))))
+                    ' December, the twelfth month, has its value in column 28 and its share of the month in 29.
+                    Assert.Equal({100D, 1D}, {28, 29}.Select(Function(c) Convert.ToDecimal(fg(energia, c))))
                     Fecha(tela)
                 End Sub)
     End Sub
@@ -290,7 +292,7 @@ Public Class FinancasTests
         Dim tela As Form = Custos2016("GuiaAgrupador")
         Executa(Sub()
                     Dim grade As C1FlexGrid = Campo(Of C1FlexGrid)(tela, "fgAgrupador")
-                    Assert.Contains("11 - Energia|" & Dinheiro(500), Enumerable.Range(1, grade.Rows.Count - 1).Select(Function(i) Convert.ToString(grade(i, 6)) & "|" & Convert.ToString(grade(i, 7))))
+                    Assert.Contains("11 - Energia|" & Dinheiro(600), Enumerable.Range(1, grade.Rows.Count - 1).Select(Function(i) Convert.ToString(grade(i, 6)) & "|" & Convert.ToString(grade(i, 7))))
                     Fecha(tela)
                 End Sub)
     End Sub
