@@ -38,7 +38,7 @@ Partial Public Class FormRelatPedidoArvore
                 MessageBox.Show("Não foi possível exportar o relatório. Verifique se você tem permissão na pasta selecionada")
             End Try
 
-        ElseIf GuiaPedidos.IsSelected Then
+        ElseIf GuiaProdutos.IsSelected Then
 
 
             Try
@@ -212,7 +212,7 @@ Partial Public Class FormRelatPedidoArvore
                                "  [0142] Pedidos no período de: " & Convert.ToDateTime(data_inicial.Text).ToShortDateString & " à " & Convert.ToDateTime(data_final.Text).ToShortDateString & _
                                ControlChars.Tab & ControlChars.Tab & "Impresso em: " & Convert.ToDateTime(System.DateTime.Now).ToString, ControlChars.Tab & parametro & " - Página {0} de {1}" & ControlChars.Tab & "Belvebex Tecnologia")
 
-        ElseIf GuiaPedidos.IsSelected Then
+        ElseIf GuiaProdutos.IsSelected Then
             fgProduto.PrintGrid("rel0142", imprimir, empr & _
                                "  [0142] Pedidos agrupados por produto no período de: " & Convert.ToDateTime(data_inicial.Text).ToShortDateString & " à " & Convert.ToDateTime(data_final.Text).ToShortDateString & _
                                ControlChars.Tab & ControlChars.Tab & "Impresso em: " & Convert.ToDateTime(System.DateTime.Now).ToString, ControlChars.Tab & parametro & " - Página {0} de {1}" & ControlChars.Tab & "Belvebex Tecnologia")

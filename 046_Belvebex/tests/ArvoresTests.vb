@@ -126,6 +126,26 @@ Public Class ArvoresTests
     End Sub
 
     <Fact>
+    Public Sub PedidosPorProdutoExportaEImprimeAGradeDosProdutos()
+        Dim arquivo As String = Path.Combine(Path.GetTempPath(), "PedidosProdutos046.xls")
+        File.Delete(arquivo)
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Abre("142", "FormRelatPedidoArvore")
+                    Campo(Of DateTimePicker)(tela, "data_inicial").Value = New DateTime(2032, 5, 1)
+                    Campo(Of DateTimePicker)(tela, "data_final").Value = New DateTime(2032, 5, 31)
+                    Dim produtos As C1.Win.C1Command.C1DockingTabPage = Campo(Of C1.Win.C1Command.C1DockingTabPage)(tela, "GuiaProdutos")
+                    DirectCast(produtos.Parent, TabControl).SelectedTab = produtos
+                    Assert.Empty(Clica(tela, "BtGerarConsulta_1_Click"))
+                    Assert.Equal({"Relatório exportado com sucesso"}, ComArquivo(tela, arquivo, Sub() Campo(Of Button)(tela, "BtExportarExcel_1").PerformClick()))
+                    Assert.Contains("Piso 60x60", File.ReadAllText(arquivo))
+                    Assert.Equal({"rel0142"}, ComArquivo(tela, arquivo, Sub() Campo(Of Button)(tela, "BtImprimir_1").PerformClick()))
+                    tela.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PedidoGravadoEFinalizadoNa4615ApareceComoVendaEComSeusTitulos()
         Sai()
         Assert.Empty(Entra("admin", "admin"))
