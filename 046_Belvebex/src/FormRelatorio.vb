@@ -580,6 +580,9 @@ Public Class FormRelatorio
         If sql.Length > 5 Then
             AlimentaMultiploAvulso(sql, MultiplaEscolha)
         Else
+            ' The feeds below fill a combo of this field's own, not the previous field's, and the
+            ' checkbox list takes its rows.
+            ObjetoCombo = New C1.Win.C1List.C1Combo
 
             If AlimentarCampo = 6 Then
                 AlimentaTabelaClientes(ObjetoCombo)
@@ -737,6 +740,12 @@ Public Class FormRelatorio
 
             End If
 
+            If ObjetoCombo.DataSource IsNot Nothing Then
+                MultiplaEscolha.DataSource = ObjetoCombo.DataSource
+                MultiplaEscolha.ValueMember = ObjetoCombo.ValueMember
+                MultiplaEscolha.DisplayMember = ObjetoCombo.DisplayMember
+                MultiplaEscolha.Splits(0).DisplayColumns(0).Visible = False
+            End If
 
         End If
 

@@ -232,6 +232,32 @@ Public Class AdministracaoTests
     End Sub
 
     <Fact>
+    Public Sub RelatorioTipo5ListaOsClientesNaMultiplaEscolhaSemMudarOCampoAnterior()
+        Dim log As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rwrun60.log")
+        File.Delete(log)
+        ' A multiple choice of clients (feed 6, no query of its own) after the situation combo.
+        Grava("delete from sist_programas_relatorio where programa = 4622 and parametro = 'p_cliente'")
+        Grava("insert into sist_programas_relatorio (programa, parametro, descricao, sequencia, tipo_campo, alimentar_campo, tamanho_campo) values (4622, 'p_cliente', 'Clientes', 7, 4, 6, 300)")
+        Try
+            EmPortugues(Sub()
+                            Dim tela As Form = Abre("4622", "FormRelatorio")
+                            Dim painel As Control = Campo(Of Control)(tela, "c1Painel")
+                            Dim situacao As C1.Win.C1List.C1Combo = DirectCast(painel.Controls("p_situacao"), C1.Win.C1List.C1Combo)
+                            Assert.Equal({"Abertos", "Pagos"}, DirectCast(situacao.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("descricao").ToString()))
+                            Dim clientes As C1.Win.C1List.C1List = DirectCast(painel.Controls("p_cliente"), C1.Win.C1List.C1List)
+                            Dim nomes As String() = Enumerable.Range(0, clientes.ListCount).Select(Function(i) clientes.GetItemText(clientes.Items(i))).ToArray()
+                            clientes.SetItemChecked(Array.IndexOf(nomes, "Cliente Teste (10)"), True)
+                            DirectCast(painel.Controls("p_exporta_relatorio"), C1.Win.C1List.C1Combo).SelectedValue = "1"
+                            Assert.StartsWith("Gerando o relatório ", Clica(tela, "bt_gerar_Click").Single())
+                            Fecha(tela)
+                        End Sub)
+        Finally
+            Grava("delete from sist_programas_relatorio where programa = 4622 and parametro = 'p_cliente'")
+        End Try
+        Assert.Contains(" p_cliente=10 ", Registro("rwrun60", "PARAMFORM"))
+    End Sub
+
+    <Fact>
     Public Sub RelatorioGerencialSomaOMesDiaADia()
         EmPortugues(Sub()
                         Dim tela As Form = Abre("1957", "FormRelatorioGerencial_1")

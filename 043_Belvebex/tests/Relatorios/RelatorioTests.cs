@@ -52,5 +52,38 @@ namespace Belvebex.Relatorios.Tests
             Assert.Contains("rel4622.pdf p_exporta_relatorio=1 PARAMFORM=NO", linha);
             Tela.Responde(tela.Close);
         }
+
+        [Fact]
+        public void MultipleChoiceOfClientsListsThemAndLeavesThePreviousComboAsItWas()
+        {
+            string log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rwrun60.log");
+            File.Delete(log);
+            // A multiple choice of clients (feed 6, no query of its own) after the situation combo.
+            Tela.Executa("delete from sist_programas_relatorio where programa = 4622 and parametro = 'p_cliente'");
+            Tela.Executa("insert into sist_programas_relatorio (programa, parametro, descricao, sequencia, tipo_campo, alimentar_campo, tamanho_campo) values (4622, 'p_cliente', 'Clientes', 7, 4, 6, 300)");
+            try
+            {
+                var tela = Tela.Abre<FormRelatorio>("4622");
+                Assert.True(Tela.Mensagens.Count == 0, string.Join("\n", Tela.Mensagens));
+                Control painel = Tela.Campo<Control>(tela, "c1Painel");
+                var situacao = (C1.Win.C1List.C1Combo)painel.Controls["p_situacao"];
+                Assert.Equal(new[] { "Abertos", "Pagos" }, ((System.Data.DataTable)situacao.DataSource).Rows.Cast<System.Data.DataRow>().Select(r => r["descricao"].ToString()));
+                var clientes = (C1.Win.C1List.C1List)painel.Controls["p_cliente"];
+                var nomes = clientes.Items.Cast<object>().Select(clientes.GetItemText).ToList();
+                clientes.SetItemChecked(nomes.IndexOf("Cliente Teste (10)"), true);
+                ((C1.Win.C1List.C1Combo)painel.Controls["p_exporta_relatorio"]).SelectedValue = "1";
+                Tela.Responde(((Button)painel.Controls["bt_gerar"]).PerformClick);
+                Assert.StartsWith("Gerando o relatório ", Tela.Mensagens.Single());
+                Tela.Responde(tela.Close);
+            }
+            finally
+            {
+                Tela.Executa("delete from sist_programas_relatorio where programa = 4622 and parametro = 'p_cliente'");
+            }
+            string linha = "";
+            for (int i = 0; i < 100 && !linha.Contains("PARAMFORM"); i++, Thread.Sleep(100))
+                linha = File.Exists(log) ? File.ReadAllText(log) : "";
+            Assert.Contains(" p_cliente=10 ", linha);
+        }
     }
 }
