@@ -2,7 +2,7 @@ Imports System.Data.OracleClient
 Imports SControle
 
 Partial Public Class FormEstoque
-    Private Shared defaultInstance As FormTabelasEstoque
+    Private Shared defaultInstance As FormEstoque
     Dim adapterMovtoEstoque As OracleDataAdapter
     Dim c1TDBGridMovtoEstoque As C1.Win.C1TrueDBGrid.C1TrueDBGrid
     Dim Cols As C1.Win.C1TrueDBGrid.C1DisplayColumnCollection
@@ -32,10 +32,10 @@ Partial Public Class FormEstoque
     ''' A single shared instance is created on first use. The FormClosed handler clears it, so the
     ''' next access builds a new one.
     ''' </summary>
-    Public Shared ReadOnly Property [Default]() As FormTabelasEstoque
+    Public Shared ReadOnly Property [Default]() As FormEstoque
         Get
             If defaultInstance Is Nothing Then
-                defaultInstance = New FormTabelasEstoque()
+                defaultInstance = New FormEstoque()
                 AddHandler defaultInstance.FormClosed, AddressOf defaultInstance_FormClosed
             End If
             Return defaultInstance
