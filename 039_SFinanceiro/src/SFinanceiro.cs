@@ -1960,8 +1960,8 @@ namespace SFinanceiro
             Classe.Sessao = Sessao;
             OracleCommand oSelCmd, oInsCmd, oUpdCmd, oDelCmd;
             OracleConnection oCon = Classe.ConexaoBanco();
-            // banco_anterior and cep_anterior are snapshots of the key taken at select time. The
-            // update matches on them and then writes the new banco and cep.
+            // The update matches on the key as last read or saved (the row's original banco and
+            // cep) and then writes the new banco and cep.
             sSql = " select banco, cep, banco banco_anterior, cep cep_anterior " +
                     " from CONT_BANCO_PRACA_COBRANCA " +
                     " where (:banco is null or banco = :banco) " +
@@ -1990,8 +1990,8 @@ namespace SFinanceiro
             // cep is sent as a Number, so leading zeros are not stored, and the row must hold
             // digits only.
             oUpdCmd.Parameters.Add(new OracleParameter(":cep", OracleType.Number, 10, "cep"));
-            oUpdCmd.Parameters.Add(new OracleParameter(":banco_anterior", OracleType.Number, 10, "banco_anterior"));
-            oUpdCmd.Parameters.Add(new OracleParameter(":cep_anterior", OracleType.Number, 10, "cep_anterior"));
+            oUpdCmd.Parameters.Add(new OracleParameter(":banco_anterior", OracleType.Number, 10, "banco")).SourceVersion = DataRowVersion.Original;
+            oUpdCmd.Parameters.Add(new OracleParameter(":cep_anterior", OracleType.Number, 10, "cep")).SourceVersion = DataRowVersion.Original;
 
             //Insert do Adapter
             sSql = "INSERT INTO CONT_BANCO_PRACA_COBRANCA " +

@@ -117,10 +117,13 @@ Public Class FinancasTests
                     grade.BeginEdit(True)
                     grade.EditingControl.Text = "89010048"
                     Assert.Equal({"Cadastro salvo com sucesso"}, Mensagens(Sub() Campo(Of C1.Win.C1InputPanel.InputButton)(tela, "BtGravarPracaCobranca").PerformClick()))
+                    ' The place added in this session is saved again after a second change.
+                    nova("cep") = 1310047
+                    Assert.Equal({"Cadastro salvo com sucesso"}, Mensagens(Sub() Campo(Of C1.Win.C1InputPanel.InputButton)(tela, "BtGravarPracaCobranca").PerformClick()))
                     Fecha(tela)
                 End Sub)
         Assert.Equal("89010046", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 946"))
-        Assert.Equal("1310046", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 947"))
+        Assert.Equal("1310047", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 947"))
         Assert.Equal("89010048", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 948"))
     End Sub
 
