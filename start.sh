@@ -39,15 +39,6 @@ if [ -z "$exe" ]; then
 fi
 dir=$(dirname "$exe")
 lay_settings "$dir"
-# The web services some programs call stand in on this machine, at the addresses their settings name.
-serve() {
-    local port=$1
-    shift
-    (exec 3<>/dev/tcp/127.0.0.1/$port) 2>/dev/null && return 0
-    mkdir -p "$SERVE_DIR"
-    (cd "$OUT" && setsid sh -c 'echo $$ >"$0"; exec mono "$@"' "$SERVE_DIR/$port.pid" "$@" </dev/null >/dev/null 2>&1 &)
-    sleep 2
-}
 serve_focus() { serve 18431 FocusNFe.exe http://127.0.0.1:18431/v2/; }
 serve_gnre() { serve 18432 Gnre.exe http://127.0.0.1:18432/gnre/; certmgr -add -c My "$OUT/certificado.cer" >/dev/null 2>&1; }
 case "$program" in

@@ -16,8 +16,7 @@ build || exit 1
 stop_served
 # The main form's sales timers (parametros.xml: UrlSales) reach their stand-in, as under start.sh,
 # so that the screens' tests meet no connection error box from them; it keeps nothing on disk.
-mkdir -p "$SERVE_DIR"
-(cd "$OUT" && setsid sh -c 'echo $$ >"$0"; exec mono SalesApi.exe 18433' "$SERVE_DIR/18433.pid" </dev/null >/dev/null 2>&1 &)
+serve 18433 SalesApi.exe 18433
 start_display || exit 1
 # Mono's file dialogs open in the folder a dialog last used, else in the user's Desktop, and stop
 # on a message box when neither exists (the NF-e tests leave the Windows path c:\Belvebex\NFe\ there).

@@ -187,7 +187,18 @@ with_display() {
     fi
 }
 
-# Stops the stand-ins start.sh left running: the tests open their own servers on those ports.
+# The web services some programs call stand in on this machine, at the addresses their settings name.
+serve() {
+    local port=$1
+    shift
+    (exec 3<>/dev/tcp/127.0.0.1/$port) 2>/dev/null && return 0
+    mkdir -p "$SERVE_DIR"
+    (cd "$OUT" && setsid sh -c 'echo $$ >"$0"; exec mono "$@"' "$SERVE_DIR/$port.pid" "$@" </dev/null >/dev/null 2>&1 &)
+    sleep 2
+}
+
+# Stops the stand-ins serve started (those start.sh left running: the tests open their own servers
+# on those ports; test.sh's own at its end).
 stop_served() {
     local f
     for f in "$SERVE_DIR"/*.pid; do
