@@ -280,8 +280,8 @@ namespace _2328
             }
             else
             {
-                dTAdapterPrev_Canc.FillPrev866(DsTitulosPrev.DTPrev_Canc, EdDataIni.Text, EdDataFim.Text, _filial, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
-                dTAdapterCanc_Prev.FillDesp866(DsTitulosCanc.DTCanc_Prev, EdDataIni.Text, EdDataFim.Text, _filial, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
+                dTAdapterPrev_Canc.FillPrev866(DsTitulosPrev.DTPrev_Canc, EdDataIni.Text, EdDataFim.Text, _FilialTit, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
+                dTAdapterCanc_Prev.FillDesp866(DsTitulosCanc.DTCanc_Prev, EdDataIni.Text, EdDataFim.Text, _FilialTit, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
             }
         }
 
@@ -308,9 +308,9 @@ namespace _2328
                 }
                 else
                 {
-                    dTAdapterPrev_Canc.UpdatePrev866(gvTitPrevistos.GetFocusedRowCellValue("TITULO").ToString(), _empresa, _filial);
-                    dTAdapterPrev_Canc.FillPrev866(DsTitulosPrev.DTPrev_Canc, EdDataIni.Text, EdDataFim.Text, _filial, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
-                    dTAdapterCanc_Prev.FillDesp866(DsTitulosCanc.DTCanc_Prev, EdDataIni.Text, EdDataFim.Text, _filial, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
+                    dTAdapterPrev_Canc.UpdatePrev866(gvTitPrevistos.GetFocusedRowCellValue("TITULO").ToString(), _empresa, _FilialTit);
+                    dTAdapterPrev_Canc.FillPrev866(DsTitulosPrev.DTPrev_Canc, EdDataIni.Text, EdDataFim.Text, _FilialTit, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
+                    dTAdapterCanc_Prev.FillDesp866(DsTitulosCanc.DTCanc_Prev, EdDataIni.Text, EdDataFim.Text, _FilialTit, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
                 }
                 // Moves focus to the title just confirmed in the lower grid. If the refill no
                 // longer returns it, Find gives null, IndexOf returns -1 and the grid gets an
@@ -347,9 +347,8 @@ namespace _2328
                     }
                     else
                     {
-                        // In this mode the title's own filial (_FilialTit) is used, but confirming
-                        // a title uses _filial. Keep the two filial values apart when editing
-                        // these calls.
+                        // In this mode the title's own filial (_FilialTit) is used, as in loading,
+                        // confirming and refreshing.
                         dTAdapterCanc_Prev.UpdateDesp866(GvTitCancelados.GetFocusedRowCellValue("TITULO").ToString(), _empresa, _FilialTit);
                         dTAdapterPrev_Canc.FillPrev866(DsTitulosPrev.DTPrev_Canc, EdDataIni.Text, EdDataFim.Text, _FilialTit, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
                         dTAdapterCanc_Prev.FillDesp866(DsTitulosCanc.DTCanc_Prev, EdDataIni.Text, EdDataFim.Text, _FilialTit, _empresa, Convert.ToDecimal(CbFornecedor.EditValue));
@@ -367,7 +366,7 @@ namespace _2328
 
         /// <summary>
         /// Refills both grids for the current dates and supplier. In title mode the fills use
-        /// _FilialTit, while XtraForm1_Load uses _filial.
+        /// _FilialTit, as XtraForm1_Load does.
         /// </summary>
         private void BtConsultar_Click(object sender, EventArgs e)
         {

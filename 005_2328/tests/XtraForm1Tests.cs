@@ -102,7 +102,8 @@ namespace _2328.Tests
         [Fact]
         public void TitleModeNoOpensTheFormThatTurnsAForecastIntoAnExpenseAndBack()
         {
-            string saida = Rodar("EfetivaEVolta", DialogResult.No, "-xPREV-2328-1");
+            // Started from a session on another filial (-f2): the title's filial (-z1) is the one worked on.
+            string saida = Cena.Rodar("EfetivaEVolta", DialogResult.No, "-sBELVEBEX", "-u1", "-e1", "-f2", "-p2328", "-xPREV-2328-1", "-z1");
             Assert.Contains("MSG Deseja alterar somente o tipo do título PREV-2328-1?", saida);
             Assert.Equal(new[] { "PREV-2328-1", "PREV-2328-2" }, Titulos(saida, "ABERTO", "GdTitPrevistos"));
             Assert.Equal(new[] { "DESP-2328-1" }, Titulos(saida, "ABERTO", "GdTitCancelados"));
