@@ -18,7 +18,7 @@ namespace _02263.Tests
             return form;
         }
 
-        // A trip with one advance of 500 from account 61 to the driver, saved as new.
+        // A trip with two advances of 300 and 200 from account 61 to the driver, saved as new.
         public static void SalvaViagem()
         {
             Form1 form = Abrir();
@@ -28,7 +28,8 @@ namespace _02263.Tests
             Cena.Campo<TextBox>(form, "txtDestiny").Text = "Curitiba";
             Cena.Campo<MaskedTextBox>(form, "txtDateExit").Text = DateTime.Today.ToString("dd/MM/yyyy");
             Cena.Campo<MaskedTextBox>(form, "txtDateReturn").Text = DateTime.Today.AddDays(3).ToString("dd/MM/yyyy");
-            Cena.Campo<RadGridView>(form, "gridAdiantamento").Rows.Add(null, DateTime.Today, "Adiantamento", 500m, "61");
+            Cena.Campo<RadGridView>(form, "gridAdiantamento").Rows.Add(null, DateTime.Today, "Adiantamento", 300m, "61");
+            Cena.Campo<RadGridView>(form, "gridAdiantamento").Rows.Add(null, DateTime.Today, "Adiantamento", 200m, "61");
             Cena.Clicar(form, "cmdSaveTrip_Click");
         }
 
@@ -39,12 +40,22 @@ namespace _02263.Tests
             Assert.Contains("MSG Registro salvo com sucesso!", saida);
             string viagem = saida.Substring(saida.IndexOf("VIAGEM ") + 7, 5).TrimStart('0');
             Assert.Equal(0m, Classe.RetornaNumero("select situacao from fro_viagem where empresa = 1 and filial = 1 and codigo = " + viagem));
-            Assert.Equal(500m, Classe.RetornaNumero("select adiantamento from fro_viagem_frete where tipo_frete = 0 and viagem = " + viagem));
+            Assert.Equal(500m, Classe.RetornaNumero("select sum(adiantamento) from fro_viagem_frete where tipo_frete = 0 and viagem = " + viagem));
             Assert.Equal(-500m, Classe.RetornaNumero("select sum(valor) from cpag_movto_conta where conta = 61 and docto = '" + viagem + "'"));
             Assert.Equal(500m, Classe.RetornaNumero("select sum(valor) from cpag_movto_conta where conta = 3 and docto = '" + viagem + "'"));
+            // The second advance's movements take the balance that counts the first advance's.
+            foreach (int conta in new[] { 61, 3 })
+                Assert.True(SaldoAnteriorContaOsMovimentos(conta, Classe.RetornaNumero("select max(codigo) from cpag_movto_conta where conta = " + conta + " and docto = '" + viagem + "'")));
         }
 
-        // The saved trip is cancelled with 123,45 returned (the advance added by code is not in the
+        private static bool SaldoAnteriorContaOsMovimentos(int conta, decimal codigo)
+        {
+            string movimentos = " from cpag_movto_conta where empresa = 1 and filial = 1 and conta = " + conta;
+            return Classe.RetornaNumero("select saldo_anterior" + movimentos + " and codigo = " + codigo)
+                == Classe.RetornaNumero("select nvl(sum(saldo_anterior), 0) + nvl(sum(valor), 0)" + movimentos + " and codigo < " + codigo);
+        }
+
+        // The saved trip is cancelled with 123,45 returned (the advances added by code are not in the
         // totals), a balance of 123,45 that the save posts as -123,45.
         public static void CancelaViagem()
         {
@@ -59,13 +70,15 @@ namespace _02263.Tests
         [Fact]
         public void CancellingATripPostsItsBalanceOnTheParameter55AndDriverAccounts()
         {
-            // The advance's two legs and their two reversals come before the balance's.
-            decimal codigo = Classe.RetornaNumero("select max(codigo) from cpag_movto_conta where empresa = 1 and filial = 1") + 4;
+            // The advances' four legs and their four reversals come before the balance's.
+            decimal codigo = Classe.RetornaNumero("select max(codigo) from cpag_movto_conta where empresa = 1 and filial = 1") + 8;
             string saida = Cena.Rodar("ViagemTests.CancelaViagem", "-sBELVEBEX", "-u1", "-e1", "-f1", "-p2263");
             Assert.Contains("MSG Registro cancelado com sucesso!", saida);
             string movimento = " from cpag_movto_conta where empresa = 1 and filial = 1 and codigo = ";
             Assert.Equal(-123.45m, Classe.RetornaNumero("select valor" + movimento + (codigo + 1) + " and conta = 62 and historico = 'Vale para o motorista'"));
             Assert.Equal(123.45m, Classe.RetornaNumero("select valor" + movimento + (codigo + 2) + " and conta = 3 and historico = 'Vale para o motorista'"));
+            // The driver's balance leg counts the reversals just posted on his account.
+            Assert.True(SaldoAnteriorContaOsMovimentos(3, codigo + 2));
         }
 
         // A trip leaving tomorrow, printed (under Mono the written PDF is not opened: see the README).

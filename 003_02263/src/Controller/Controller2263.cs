@@ -127,6 +127,19 @@ namespace _02263.Controller
         }
 
         /// <summary>
+        /// An account's balance, read on the caller's command like NewMovtoConta, so inside a
+        /// transaction it counts the movements that transaction has already inserted. No value
+        /// reads as 0.
+        /// </summary>
+        public decimal SaldoConta(OracleCommand oCmd, string sSQL)
+        {
+            oCmd.CommandText = sSQL;
+            oCmd.Parameters.Clear();
+            object valor = oCmd.ExecuteScalar();
+            return valor is DBNull ? 0m : Convert.ToDecimal(valor);
+        }
+
+        /// <summary>
         /// Next expense code per trip, read on the caller's command like NewMovtoConta.
         /// </summary>
         public int NewDespesa(OracleCommand oCmd, string sViagem)
@@ -820,7 +833,7 @@ namespace _02263.Controller
                     // leaves the origin account and is credited to the driver's account.
                     for (int i = 0; i < viewAdiantamento.RowCount; i++)
                     {
-                        decimal vSaldo = _db.RetornaNumero("SELECT (NVL(SUM(SALDO_ANTERIOR), 0) + NVL(SUM(VALOR), 0) ) SALDO"
+                        decimal vSaldo = SaldoConta(oCmd, "SELECT (NVL(SUM(SALDO_ANTERIOR), 0) + NVL(SUM(VALOR), 0) ) SALDO"
                                                          + "    FROM CPAG_MOVTO_CONTA"
                                                          + "   WHERE EMPRESA = " + _empresa
                                                          + "    AND FILIAL  = " + _filial
@@ -853,7 +866,7 @@ namespace _02263.Controller
                         #endregion
 
                         #region "Movimenta Crédito - Crédito R$"
-                        vSaldo = _db.RetornaNumero("SELECT (NVL(SUM(SALDO_ANTERIOR), 0) + NVL(SUM(VALOR), 0) ) SALDO"
+                        vSaldo = SaldoConta(oCmd, "SELECT (NVL(SUM(SALDO_ANTERIOR), 0) + NVL(SUM(VALOR), 0) ) SALDO"
                                                  + "    FROM CPAG_MOVTO_CONTA"
                                                  + "   WHERE EMPRESA = " + _empresa
                                                  + "    AND FILIAL  = " + _filial
@@ -1167,7 +1180,7 @@ namespace _02263.Controller
                             oCmd.ExecuteNonQuery();
 
                             var SQLConta = _db.RetornoSelect("select valor from sist_parametro_item where campo = 55 and empresa = " + _empresa + " and filial = " + _filial);
-                            decimal nSaldo = _db.RetornaNumero("select (NVL(SUM(saldo_anterior), 0) + NVL(SUM(valor), 0) ) saldo"
+                            decimal nSaldo = SaldoConta(oCmd, "select (NVL(SUM(saldo_anterior), 0) + NVL(SUM(valor), 0) ) saldo"
                                                              + "   from cpag_movto_conta"
                                                              + "   where empresa = " + _empresa
                                                              + " and filial = " + _filial
@@ -1201,7 +1214,7 @@ namespace _02263.Controller
                             // driver's account. A return of 200 is +200 on the parameter-55
                             // account and -200 on the driver's account.
                             _valorDevolvido = _valorDevolvido * (-1);
-                            nSaldo = _db.RetornaNumero("select NVL(SUM(saldo_anterior), 0) + NVL(SUM(valor), 0) saldo"
+                            nSaldo = SaldoConta(oCmd, "select NVL(SUM(saldo_anterior), 0) + NVL(SUM(valor), 0) saldo"
                                                      + " from cpag_movto_conta"
                                                      + " where empresa = " + _empresa
                                                      + " and filial = " + _filial
@@ -1855,7 +1868,7 @@ namespace _02263.Controller
                         // gets posted.
                         if (a == 0)
                         {
-                            decimal vSaldo = _db.RetornaNumero("SELECT (SUM(NVL(SALDO_ANTERIOR, 0)) + SUM(NVL(VALOR, 0)) ) SALDO"
+                            decimal vSaldo = SaldoConta(oCmd, "SELECT (SUM(NVL(SALDO_ANTERIOR, 0)) + SUM(NVL(VALOR, 0)) ) SALDO"
                                                              + "    FROM CPAG_MOVTO_CONTA"
                                                              + "   WHERE EMPRESA = " + _empresa
                                                              + "    AND FILIAL  = " + _filial
@@ -1884,7 +1897,7 @@ namespace _02263.Controller
                             #endregion
 
                             #region "Movimenta Crédito - Crédito"
-                            vSaldo = _db.RetornaNumero("SELECT (SUM(NVL(SALDO_ANTERIOR, 0)) + SUM(NVL(VALOR, 0)) ) SALDO"
+                            vSaldo = SaldoConta(oCmd, "SELECT (SUM(NVL(SALDO_ANTERIOR, 0)) + SUM(NVL(VALOR, 0)) ) SALDO"
                                                      + "    FROM CPAG_MOVTO_CONTA"
                                                      + "   WHERE EMPRESA = " + _empresa
                                                      + "    AND FILIAL  = " + _filial
@@ -2318,7 +2331,7 @@ namespace _02263.Controller
                             oCmd.ExecuteNonQuery();
 
                             var SQLConta = _db.RetornoSelect("select valor from sist_parametro_item where campo = 55 and empresa = " + _empresa + " and filial = " + _filial);
-                            decimal nSaldo = _db.RetornaNumero("select (NVL(SUM(saldo_anterior), 0) + NVL(SUM(valor), 0) ) saldo"
+                            decimal nSaldo = SaldoConta(oCmd, "select (NVL(SUM(saldo_anterior), 0) + NVL(SUM(valor), 0) ) saldo"
                                                              + "   from cpag_movto_conta"
                                                              + "   where empresa = " + _empresa
                                                              + " and filial = " + _filial
@@ -2344,7 +2357,7 @@ namespace _02263.Controller
 
 
                             _valorDevolvido = _valorDevolvido * (-1);
-                            nSaldo = _db.RetornaNumero("select NVL(SUM(saldo_anterior), 0) + NVL(SUM(valor), 0) saldo"
+                            nSaldo = SaldoConta(oCmd, "select NVL(SUM(saldo_anterior), 0) + NVL(SUM(valor), 0) saldo"
                                                      + " from cpag_movto_conta"
                                                      + " where empresa = " + _empresa
                                                      + " and filial = " + _filial
@@ -2499,7 +2512,7 @@ namespace _02263.Controller
                             // money, so they are skipped.
                             if (a != 0)
                             {
-                                decimal vSaldo = _db.RetornaNumero("SELECT (SUM(NVL(SALDO_ANTERIOR, 0)) + SUM(NVL(VALOR, 0)) ) SALDO"
+                                decimal vSaldo = SaldoConta(oCmd, "SELECT (SUM(NVL(SALDO_ANTERIOR, 0)) + SUM(NVL(VALOR, 0)) ) SALDO"
                                                                  + "    FROM CPAG_MOVTO_CONTA"
                                                                  + "   WHERE EMPRESA = " + _empresa
                                                                  + "    AND FILIAL  = " + _filial
@@ -2530,7 +2543,7 @@ namespace _02263.Controller
                                 #endregion
 
                                 #region "Movimenta Crédito - Crédito"
-                                vSaldo = _db.RetornaNumero("SELECT (SUM(NVL(SALDO_ANTERIOR, 0)) + SUM(NVL(VALOR, 0)) ) SALDO"
+                                vSaldo = SaldoConta(oCmd, "SELECT (SUM(NVL(SALDO_ANTERIOR, 0)) + SUM(NVL(VALOR, 0)) ) SALDO"
                                                          + "    FROM CPAG_MOVTO_CONTA"
                                                          + "   WHERE EMPRESA = " + _empresa
                                                          + "    AND FILIAL  = " + _filial
@@ -2678,7 +2691,7 @@ namespace _02263.Controller
                             if (_situação == "1" || _situação == "2")
                             {
                                 var SQLConta = _db.RetornoSelect("select valor from sist_parametro_item where campo = 55 and empresa = " + _empresa + " and filial = " + _filial);
-                                decimal nSaldo = _db.RetornaNumero("select (SUM(saldo_anterior) + SUM(valor)) saldo"
+                                decimal nSaldo = SaldoConta(oCmd, "select (SUM(saldo_anterior) + SUM(valor)) saldo"
                                                                  + "   from cpag_movto_conta"
                                                                  + "   where empresa = " + _empresa
                                                                  + " and filial = " + _filial
@@ -2700,7 +2713,7 @@ namespace _02263.Controller
 
                                 if (_valorDevolvido < 0)
                                 {
-                                    nSaldo = _db.RetornaNumero("select SUM(saldo_anterior)+SUM(valor) saldo"
+                                    nSaldo = SaldoConta(oCmd, "select SUM(saldo_anterior)+SUM(valor) saldo"
                                                              + " from cpag_movto_conta"
                                                              + " where empresa = " + _empresa
                                                              + " and filial = " + _filial
