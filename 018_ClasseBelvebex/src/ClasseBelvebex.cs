@@ -1327,6 +1327,14 @@ namespace ClasseBelvebex
 			{
 				oracleConnection.Open();
 				oracleTransaction = oracleConnection.BeginTransaction();
+				foreach (OracleCommand oracleCommand in new OracleCommand[] { adapter.InsertCommand, adapter.UpdateCommand, adapter.DeleteCommand })
+				{
+					if (oracleCommand != null)
+					{
+						oracleCommand.Connection = oracleConnection;
+						oracleCommand.Transaction = oracleTransaction;
+					}
+				}
 				long registrosAtualizados;
 				if (da == null)
 				{

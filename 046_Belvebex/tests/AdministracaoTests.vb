@@ -83,6 +83,23 @@ Public Class AdministracaoTests
     End Sub
 
     <Fact>
+    Public Sub RuaRepetidaDesfazAsOutrasRuasDaMesmaGravacao()
+        Grava("delete from sist_ruas where codigo in (4631, 4632)")
+        Grava("insert into sist_ruas (codigo, descricao) values (4631, 'RUA DAS FLORES')")
+        Dim vistas As List(Of String) = Nothing
+        EmPortugues(Sub()
+                        Dim tela As Form = Abre("31", "Form0031")
+                        Dim ruas As DataTable = Campo(Of DataSet)(tela, "ds").Tables("sist_ruas")
+                        ruas.Rows.Add(4632, "RUA DOS IPES")
+                        ruas.Rows.Add(4631, "RUA REPETIDA")
+                        vistas = Clica(tela, "BtGravarRuas_Click", DialogResult.Yes)
+                        Fecha(tela)
+                    End Sub)
+        Assert.StartsWith("Os registros não foram atualizados.", vistas.Last())
+        Assert.Equal("0", Valor("select to_char(count(*)) from sist_ruas where codigo = 4632"))
+    End Sub
+
+    <Fact>
     Public Sub TabelasDoFinanceiroGravamTodasAsGuiasDeUmaVez()
         Grava("delete from crec_cobranca where codigo = 4673")
         Grava("delete from cpag_titulo_tipo where codigo = 4673")
