@@ -40,7 +40,6 @@ Partial Class FormPedidoLote
         Me.btnPesquisa.Text = "Pesquisar"
         Me.btnPesquisa.UseVisualStyleBackColor = True
         AddHandler Me.btnPesquisa.Click, AddressOf Me.btnPesquisa_Click
-        AddHandler Me.btnPesquisa.Enter, AddressOf Me.btnPesquisa_Click
         '
         'tbPedido
         '

@@ -443,8 +443,7 @@ Public Class FormPedidoLote
 
     ''' <summary>
     ''' Enter acts as Tab, and returning True keeps the key from reaching the focused control.
-    ''' btnPesquisa runs a search when focus lands on it and tbPedido when focus leaves it, so Enter
-    ''' in the order box loads the typed order.
+    ''' tbPedido runs a search when focus leaves it, so Enter in the order box loads the typed order.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = Keys.Enter Then
@@ -500,8 +499,8 @@ Public Class FormPedidoLote
     End Sub
 
     ''' <summary>
-    ''' This handler is also wired to the Enter event of btnPesquisa and the Leave event of tbPedido,
-    ''' so it runs whenever focus lands on the button or leaves the order box.
+    ''' This handler is also wired to the Leave event of tbPedido, so it runs whenever focus leaves the
+    ''' order box.
     ''' </summary>
     Private Sub btnPesquisa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim i As Integer

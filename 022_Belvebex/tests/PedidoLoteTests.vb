@@ -77,6 +77,30 @@ Public Class PedidoLoteTests
     End Sub
 
     <Fact>
+    Public Sub PesquisarBuscaOPedidoUmaVezAoSerClicado()
+        Grava("update coml_pedido set pendente_liberacao = 'S' where pedido = 2387001")
+        Try
+            Sai()
+            Assert.Empty(Entra("admin", "admin"))
+            Executa(Sub()
+                        Dispara(Global.Belvebex.Belvebex.Default, "BotaoComercial_Click")
+                        Dim tela As Form = Aberto("FormPedidoLote")
+                        tela.Controls.Find("tbCB", True)(0).Focus()
+                        tela.Controls.Find("tbPedido", True)(0).Text = "2387001"
+                        Dim botao As Button = CType(tela.Controls.Find("btnPesquisa", True)(0), Button)
+                        ' The button takes the focus, then is pressed: the blocked order's message shows once.
+                        Assert.Single(Responde(Sub()
+                                                   botao.Focus()
+                                                   botao.PerformClick()
+                                               End Sub))
+                        tela.Close()
+                    End Sub)
+        Finally
+            Grava("update coml_pedido set pendente_liberacao = null where pedido = 2387001")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LeituraComACaixaDoPedidoVaziaGravaOLoteNoPedidoDaGrade()
         Grava("delete from coml_pedido_lote where pedido = 2387001")
         Dim vistas As List(Of String) = Nothing
