@@ -305,6 +305,7 @@ namespace ImportaXmlNFe
                     base.Dispose();
                     this.Close();
                     System.Windows.Forms.Application.Exit();
+                    return;
                 }
 
                 // --------------------------------------

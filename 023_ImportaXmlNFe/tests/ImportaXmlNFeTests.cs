@@ -97,6 +97,18 @@ namespace ImportaXmlNFe.Tests
         }
 
         [Fact]
+        public void AnInvalidFileStopsBeforeItsKeyAndTheWholeFile()
+        {
+            string terminal = "X" + DateTime.Now.Ticks % 100000000;
+            string arquivo = ArquivoNota();
+            File.WriteAllText(arquivo, Nota.Replace("</emit>", "</emi>"));
+
+            Assert.StartsWith("Arquivo XML inválido", Importa("-sBELVEBEX", "-p" + arquivo, "-c" + terminal));
+            Assert.Equal(new[] { "IDE|0|NNF|123|0", "EMIT|0|XNOME|Fornecedor O'Neil Ltda|0" }, Linhas(terminal));
+            Assert.Equal(0m, Classe.RetornaNumero("select count(*) from nfe_leitura where seq_terminal = '" + terminal + "' and node = 'ARQUIVO_XML'"));
+        }
+
+        [Fact]
         public void LotFieldsNeedParameter920()
         {
             string terminal = "L" + DateTime.Now.Ticks % 100000000;
