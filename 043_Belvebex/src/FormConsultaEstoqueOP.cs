@@ -474,7 +474,7 @@ namespace Belvebex
                 _Fil = int.Parse(cbFilial.SelectedValue.ToString().Substring(3, 3));
                 if (_e != 0)
 				{
-					_condicao1 = string.Concat(new string[] { _condicao1, " and a.empresa = ", Conversions.ToString(_e) });
+					_condicao1 = string.Concat(new string[] { _condicao1, " and a.empresa = ", Conversions.ToString(_e), " and a.filial = ", Conversions.ToString(_Fil) });
 				}
 			}
 			catch (Exception ex)

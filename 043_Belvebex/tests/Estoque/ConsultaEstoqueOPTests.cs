@@ -45,13 +45,24 @@ namespace Belvebex.Estoque.Tests
         [Fact]
         public void StockSetsWhatTheOrdersStillNeedAgainstTheBalance()
         {
-            FormConsultaEstoqueOP tela = AbreMarco();
-            var fg = Tela.Campo<C1FlexGrid>(tela, "fg");
-            Tela.Campo<C1Combo>(tela, "cbEstoque").SelectedValue = "-2";
-            Tela.Clica(tela, "btEstoque_Click");
-            Assert.Equal(new[] { "E4303" }, Coluna(fg, 1));
-            Assert.Equal(new[] { 75m, 45m, 30m, 40m, 10m }, Enumerable.Range(3, 5).Select(c => Convert.ToDecimal(fg[1, c])));
-            tela.Close();
+            // An order of branch 2 needs 100 more, which branch 1's query leaves out.
+            Tela.Executa("delete from enge_ordem_producao where ordem = 4312");
+            Tela.Executa("insert into enge_ordem_producao (empresa, filial, ordem, codigo, produto, qtde, qtde_prevista, qtde_produzida, situacao, data_inicio) values (1, 2, 4312, 4312, 'E4301', 400, 400, 0, 0, to_date('20/03/2024','dd/mm/yyyy'))");
+            try
+            {
+                FormConsultaEstoqueOP tela = AbreMarco();
+                var fg = Tela.Campo<C1FlexGrid>(tela, "fg");
+                Tela.Campo<C1Combo>(tela, "cbEstoque").SelectedValue = "-2";
+                Tela.Campo<C1Combo>(tela, "cbFilial").SelectedValue = "001001";
+                Tela.Clica(tela, "btEstoque_Click");
+                Assert.Equal(new[] { "E4303" }, Coluna(fg, 1));
+                Assert.Equal(new[] { 75m, 45m, 30m, 40m, 10m }, Enumerable.Range(3, 5).Select(c => Convert.ToDecimal(fg[1, c])));
+                tela.Close();
+            }
+            finally
+            {
+                Tela.Executa("delete from enge_ordem_producao where ordem = 4312");
+            }
         }
 
         [Fact]
