@@ -166,9 +166,10 @@ namespace Belvebex
 			int ano = anoIni ;
 
 			// A period that crosses a year end counts past 12. For example, a start month of 11
-			// and an end month of 2 becomes 11 to 14, which gives four months.
-			if ( mesFim < mesIni ) {
-				mesFim = mesFim + 12 ;
+			// and an end month of 2 becomes 11 to 14, which gives four months. One that ends in
+			// its start month of the next year gets the twelve months the grid holds.
+			if ( mesFim < mesIni || anoFim > anoIni ) {
+				mesFim = Math.Min ( mesFim + 12 , mesIni + 11 ) ;
 				}
 
 			int indexMes = mesIni ;

@@ -47,6 +47,14 @@ namespace Belvebex.Caixa.Tests
             int energia = Enumerable.Range(1, fg.Rows.Count - 1).Single(i => Convert.ToString(fg[i, 5]) == "11 - Energia");
             // Month m of the period is in column 4 + 2m, its share of the month in the column after it.
             Assert.Equal(new[] { 0m, 200m, 300m }, new[] { 8, 10, 12 }.Select(c => Convert.ToDecimal(fg[energia, c])));
+
+            // From mid-March to March of the next year the twelve months show, April second.
+            Tela.Campo<DateTimePicker>(tela, "data_inicial").Value = new DateTime(2017, 3, 15);
+            Tela.Campo<DateTimePicker>(tela, "data_final").Value = new DateTime(2018, 3, 10);
+            Tela.Clica(tela, "BtGerarConsulta_1_Click");
+            energia = Enumerable.Range(1, fg.Rows.Count - 1).Single(i => Convert.ToString(fg[i, 5]) == "11 - Energia");
+            Assert.Equal(300m, Convert.ToDecimal(fg[energia, 8]));
+            Assert.All(Enumerable.Range(6, 24), c => Assert.True(fg.Cols[c].Visible));
             Tela.Responde(tela.Close);
         }
 
