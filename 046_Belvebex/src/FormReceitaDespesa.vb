@@ -1259,9 +1259,10 @@ Public Class FormReceitaDespesa
         Dim ano As Integer = anoInicial
         ' A range crossing a year end has mesFinal below mesInicial, and adding 12 keeps the loop
         ' counting up. November to February gives 11 to 14: four months, Nov, Dec, Jan and Feb of
-        ' the next year.
-        If mesFinal < mesInicial Then
-            mesFinal += 12
+        ' the next year. A range ending in its start month of the next year gets the twelve
+        ' months the grid holds.
+        If mesFinal < mesInicial OrElse anoFinal > anoInicial Then
+            mesFinal = Math.Min(mesFinal + 12, mesInicial + 11)
         End If
 
         Dim mes As Integer = mesInicial

@@ -286,6 +286,14 @@ Public Class FinancasTests
                     Assert.Equal({0D, 200D, 300D}, {8, 10, 12}.Select(Function(c) Convert.ToDecimal(fg(energia, c))))
                     ' December, the twelfth month, has its value in column 28 and its share of the month in 29.
                     Assert.Equal({100D, 1D}, {28, 29}.Select(Function(c) Convert.ToDecimal(fg(energia, c))))
+
+                    ' From mid-March to March of the next year every month column shows, up to 26 (the Sintético always hides 27 to 29); April is second.
+                    Campo(Of DateTimePicker)(tela, "data_inicial").Value = New Date(2016, 3, 15)
+                    Campo(Of DateTimePicker)(tela, "data_final").Value = New Date(2017, 3, 10)
+                    Assert.Empty(Mensagens(Sub() Campo(Of Button)(tela, "BtGerarConsulta_1").PerformClick()))
+                    energia = Enumerable.Range(1, fg.Rows.Count - 1).Single(Function(i) Convert.ToString(fg(i, 5)) = "11 - Energia")
+                    Assert.Equal(300D, Convert.ToDecimal(fg(energia, 8)))
+                    Assert.All(Enumerable.Range(6, 21), Sub(c) Assert.True(fg.Cols(c).Visible))
                     Fecha(tela)
                 End Sub)
     End Sub
