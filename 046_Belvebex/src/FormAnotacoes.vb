@@ -419,11 +419,11 @@ Partial Public Class FormAnotacoes
     End Sub
 
     ''' <summary>
-    ''' TxtCodigo must hold a loaded note's code, since Decimal.Parse throws on an empty box. The
-    ''' grid is rebuilt even when the user declines the deletion.
+    ''' A new note, or none loaded, leaves TxtCodigo empty: "0" is sent then, which deletes
+    ''' nothing. The grid is rebuilt even when the user declines the deletion.
     ''' </summary>
     Sub ExcluirCadastro()
-        ExcluirCadastro("P_EXCLUI_SIST_BLOCO_NOTAS", Decimal.Parse(TxtCodigo.Text))
+        ExcluirCadastro("P_EXCLUI_SIST_BLOCO_NOTAS", Decimal.Parse(If(TxtCodigo.Text = "", "0", TxtCodigo.Text)))
         MontaGrade()
         ControleRegistro = 0
         PainelCadastro.Enabled = False

@@ -165,6 +165,29 @@ Public Class BelvebexTests
     End Sub
 
     <Fact>
+    Public Sub BlocoDeNotasGravaEExcluiANota()
+        Grava("delete from sist_bloco_notas where usuario = 1")
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim principal As Global.Belvebex.Belvebex = Global.Belvebex.Belvebex.Default
+                    GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(principal.BotaoBlocoNotas, New Object() {EventArgs.Empty})
+                    Dim notas As FormAnotacoes = DirectCast(Aberto("FormAnotacoes"), FormAnotacoes)
+                    ' Excluir on a new note, which has no code yet, deletes nothing.
+                    notas.MenuNovoRegistro.PerformClick()
+                    Assert.Equal({"Confirma a exclusão deste cadastro"}, Mensagens(Sub() notas.MenuExcluirRegistro.PerformClick(), DialogResult.Yes))
+                    notas.MenuNovoRegistro.PerformClick()
+                    notas.TxtTitulo.Text = "Lembrete 046"
+                    notas.TxtBlocoNotas.Text = "Ligar ao fornecedor"
+                    Assert.Equal({"Cadastro salvo com sucesso"}, Mensagens(Sub() notas.MenuSalvar.PerformClick()))
+                    Assert.Equal("Lembrete 046", Valor("select titulo from sist_bloco_notas where usuario = 1"))
+                    Assert.Equal({"Confirma a exclusão deste cadastro"}, Mensagens(Sub() notas.MenuExcluirRegistro.PerformClick(), DialogResult.Yes))
+                    notas.Close()
+                End Sub)
+        Assert.Equal("0", Valor("select to_char(count(*)) from sist_bloco_notas where usuario = 1"))
+    End Sub
+
+    <Fact>
     Public Sub AlterarSenhaConfereASenhaAtualEOLoginPassaAUsarANova()
         Sai()
         Assert.Empty(Entra("consulta", "consulta"))
