@@ -304,13 +304,13 @@ namespace Belvebex
                 c1TDBGridTitulosCusto[c1TDBGridTitulosCusto.Row, 0] = Math.Round(valor, 2);
             }
 
+            // The edited row goes into its data source first, where the totals are summed.
+            c1TDBGridTitulosCusto.UpdateData();
+
             if (e.ColIndex == 0 || e.ColIndex == 1)
             {
                 ValoresTotais();
             }
-
-
-            c1TDBGridTitulosCusto.UpdateData();
         }
 
 

@@ -242,15 +242,15 @@ Partial Public Class FormConsultaTituloPagar
 
         End If
 
+        ' Pushes the edited cost row into its data source, where the totals are summed.
+        c1TDBGridTitulosCusto.UpdateData()
+
         ' Only amount or percentage edits change the totals, so only those refresh them.
         If e.ColIndex = 0 OrElse e.ColIndex = 1 Then
 
             ValoresTotais()
 
         End If
-
-        ' Pushes the edited cost row into its data source.
-        c1TDBGridTitulosCusto.UpdateData()
 
     End Sub
 
