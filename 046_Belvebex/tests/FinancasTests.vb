@@ -120,6 +120,13 @@ Public Class FinancasTests
                     ' The place added in this session is saved again after a second change.
                     nova("cep") = 1310047
                     Assert.Equal({"Cadastro salvo com sucesso"}, Mensagens(Sub() Campo(Of C1.Win.C1InputPanel.InputButton)(tela, "BtGravarPracaCobranca").PerformClick()))
+                    ' A place the database already holds is refused: its error is shown and the screen stays open.
+                    Dim repetida As DataRow = pracas.NewRow()
+                    repetida("banco") = 948
+                    repetida("cep") = 89010048
+                    pracas.Rows.Add(repetida)
+                    Assert.Contains("Exception", Mensagens(Sub() Campo(Of C1.Win.C1InputPanel.InputButton)(tela, "BtGravarPracaCobranca").PerformClick()).Single())
+                    Assert.False(tela.IsDisposed)
                     Fecha(tela)
                 End Sub)
         Assert.Equal("89010046", Valor("select cast(cep as char(10)) from cont_banco_praca_cobranca where banco = 946"))
