@@ -478,11 +478,11 @@ namespace Belvebex
                 while ((line = sr.ReadLine()) != null)
                 {
                     // Each data line needs at least 18 ';'-separated fields, since indexes 0 to 17
-                    // are read. A shorter line throws here with no catch around it and ends the
-                    // import.
+                    // are read.
                     string[] arrValores = line.Split(';');
-                    // Header lines contain "Final;" and are skipped before any field is used.
-                    if (line.Contains("Final;"))
+                    // Header lines contain "Final;", and shorter lines (a blank one among them) hold
+                    // no reading; both are skipped before any field is used.
+                    if (line.Contains("Final;") || arrValores.Length < 18)
                     {
                         continue;
                     }
@@ -490,7 +490,11 @@ namespace Belvebex
                     string Competenciax = arrValores[1];
                     // Field 1 must start with a dd/MM/yyyy date. Substring(3, 7) takes characters
                     // 3 to 9, so "dd/MM/yyyy" yields "MM/yyyy", the same form as the picker. A
-                    // field shorter than 10 characters throws here.
+                    // field shorter than 10 characters is no such date, and its line is skipped.
+                    if (Competenciax.Length < 10)
+                    {
+                        continue;
+                    }
                     Competenciax = Competenciax.Substring(3, 7);
                     DateTime DataPlano = pdCompPlano.Value;
                     string Competenciac = DataPlano.ToString("MM/yyyy");
@@ -581,13 +585,19 @@ namespace Belvebex
                         // from the contract item plus file field 11 gives the current mono
                         // reading; for example, 1000 + 250 = 1250. Field 8 gives the colour
                         // reading the same way. An unmatched serial keeps previous 0, so current
-                        // equals the file count.
+                        // equals the file count. A line whose counts are not whole numbers is
+                        // skipped.
                         int cont_pt_final_int = 0;
-                        int color_final_int =  int.Parse(arrValores[11].ToString());
+                        int color_final_int;
+                        int cont_color_interger;
+                        if (!int.TryParse(arrValores[11].ToString(), out color_final_int) ||
+                            !int.TryParse(arrValores[8].ToString(), out cont_color_interger))
+                        {
+                            continue;
+                        }
                         cont_pt_final_int = cont_pt + color_final_int;
 
                         int cont_color_final_int = 0;
-                        int cont_color_interger = int.Parse(arrValores[8].ToString());
                         cont_color_final_int = cont_color + cont_color_interger;
 
                         // The leading tab fills hidden column 0, and each following value lands in

@@ -177,7 +177,8 @@ namespace Belvebex.Administracao.Tests
         }
 
         /// <summary>The file's counts are added to the meters of the contract item whose serial
-        /// the line names; lines of another month than the picker's are left out.</summary>
+        /// the line names; lines of another month than the picker's, short, blank or with counts
+        /// that are no numbers are left out.</summary>
         [Fact]
         public void MeterReadingImportAddsTheFileCountsToTheContractMetersAndSavesTheLoad()
         {
@@ -189,7 +190,10 @@ namespace Belvebex.Administracao.Tests
             {
                 "Empresa;Data Final;Data Inicial;x;x;Serial;x;x;Color;x;x;Mono;PDC;Local;Modelo;Apelido;a;b",
                 "1;31/03/2030 10:00:00;01/03/2030;x;x;SER-2259;x;x;50;x;x;250;P1;Sala;M1;Impressora;a;b",
-                "1;28/02/2030 10:00:00;01/02/2030;x;x;SER-2259;x;x;9;x;x;9;P1;Sala;M1;Impressora;a;b"
+                "1;28/02/2030 10:00:00;01/02/2030;x;x;SER-2259;x;x;9;x;x;9;P1;Sala;M1;Impressora;a;b",
+                "1;31/03/2030 11:00:00;01/03/2030;x;x;SER-2259;x;x;cinco;x;x;9;P1;Sala;M1;Impressora;a;b",
+                "1;31/03",
+                ""
             });
             Tela.Executa("delete from sist_parametro_item where empresa = 1 and filial = 1 and campo = 1057");
             Tela.Executa("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, 1057, '" + pasta + "/')");
