@@ -814,6 +814,8 @@ namespace Belvebex
                 comandokit.Connection = conkit;
                 comandokit.Parameters.Add("p_qtde", OracleType.Double).Value = newQtde;
                 comandokit.Parameters.Add("p_codigo_kit", OracleType.VarChar).Value = codigokit;
+                // The item discount typed for the kit is applied to each component.
+                string descontoItemKit = pdDescontoItem.Text;
                 try
                 {
 
@@ -824,10 +826,14 @@ namespace Belvebex
                     while (reader.Read())
                     {
                         // Each component is put into the entry fields, because AdicionaItemKit
-                        // reads its values from the screen.
+                        // reads its values from the screen: its code, description and unit from
+                        // its own lookup, its value from its quantity and kit price.
                         pdProduto.Text = reader["produto"].ToString();
+                        VerificarProduto(pdProduto.Text, 0);
                         pdQtde.Text = reader["qtde"].ToString();
                         pdPrecoUnitario.Text = reader["valor_item"].ToString();
+                        pdDescontoItem.Text = descontoItemKit;
+                        CalculaValorUnitario();
 
                         AdicionaItemKit();
                     }

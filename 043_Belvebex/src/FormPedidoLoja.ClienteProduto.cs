@@ -844,19 +844,23 @@ namespace Belvebex
                                                 and filial = " + this._filial + @"
                                                 and codigo_kit = '" + codigo_kit.Replace("'", "''") + "'");
                 cmd.Connection = connection;
+                string descontoItemKit = pdDescontoItem.Text;
                 try
                 {
                     DbReader = Classe.DBReader();
                     DbReader = cmd.ExecuteReader();
 
-                    // Every component goes through AdicionaItemKit with the component's own price
-                    // from the kit table. The item discount typed for the kit is not used, because
-                    // the copied fields are reset for each component.
+                    // Every component goes through AdicionaItemKit with its own code, description,
+                    // unit and taxes from its lookup, the component's own price from the kit table
+                    // and the item discount typed for the kit; its value is worked out from them.
                     while (DbReader.Read())
                     {
                         pdProduto.Text = DbReader["produto"].ToString();
+                        this.VerificarProduto(pdProduto.Text, 0);
                         this.pdQtde.Text = DbReader["qtde"].ToString();
                         this.pdPrecoUnitario.Text = DbReader["valor_item"].ToString();
+                        this.pdDescontoItem.Text = descontoItemKit;
+                        this.CalculaValorUnitario();
                         this.AdicionaItemKit();
                     }
                 }

@@ -868,6 +868,8 @@ namespace Belvebex
                 cmd.Parameters.Add("p_empresa", System.Data.OracleClient.OracleType.Number, 5).Value = _empresa;
                 cmd.Parameters.Add("p_filial", System.Data.OracleClient.OracleType.Number, 5).Value = _filial;
                 cmd.Parameters.Add("p_codigo_kit", System.Data.OracleClient.OracleType.VarChar, 20).Value = codigoKit;
+                // The item discount typed for the kit is applied to each component.
+                string descontoItemKit = pdDescontoItem.Text;
                 try
                 {
                     System.Data.OracleClient.OracleDataReader resposta = Classe.DBReader();
@@ -876,10 +878,14 @@ namespace Belvebex
                     while (resposta.Read())
                     {
                         // Each component is written into the entry fields because AdicionaItemKit
-                        // reads its values from them.
+                        // reads its values from them: its code, description and unit from its own
+                        // lookup, its value from its quantity and kit price.
                         pdProduto.Text = resposta["produto"].ToString();
+                        VerificarProduto(pdProduto.Text, 0);
                         pdQtde.Text = resposta["qtde"].ToString();
                         pdPrecoUnitario.Text = resposta["valor_item"].ToString();
+                        pdDescontoItem.Text = descontoItemKit;
+                        CalculaValorUnitario();
 
                         AdicionaItemKit();
 
