@@ -413,6 +413,7 @@ Partial Public Class FormPedidoLoja
     Private Sub btImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         GravarCabecalhoPedido()
+        If Not _cabecalhoGravado Then Exit Sub
         GravarPedidoItens()
         inserirClicado = False
         Dim varRelatorio As String
@@ -488,6 +489,7 @@ Partial Public Class FormPedidoLoja
             varGravar = MessageBox.Show("Confirma a finalização do pedido? ", "Finalizar pedido", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If varGravar = Windows.Forms.DialogResult.Yes Then
                 GravarCabecalhoPedido()
+                If Not _cabecalhoGravado Then Exit Sub
                 GravarPedidoItens()
                 inserirClicado = False
 
