@@ -74,6 +74,30 @@ namespace Belvebex.View
             // atualiza saldo dos itens recebidos - para pedido antigo
             BuscaPedido(pdMesa.Text);
             string codigo_pedido = BelvebexConecta.Default.pedido;
+            // The item balances, the order's closing and the till entries are written in one
+            // transaction, so that a step that fails undoes those before it.
+            OracleConnection conn_efetivar = Classe.ConexaoBanco();
+            conn_efetivar.Open();
+            OracleTransaction tx_efetivar = conn_efetivar.BeginTransaction(IsolationLevel.ReadCommitted);
+            // A value read in that transaction, which sees what the receipt wrote so far.
+            string ValorNaTransacao(string sql)
+            {
+                OracleCommand cmd_valor = Classe.ConexaoComando(sql);
+                cmd_valor.Connection = conn_efetivar;
+                cmd_valor.Transaction = tx_efetivar;
+                try
+                {
+                    return Convert.ToString(cmd_valor.ExecuteScalar());
+                }
+                catch
+                {
+                    return "";
+                }
+                finally
+                {
+                    cmd_valor.Dispose();
+                }
+            }
             int i = 1;
 
             for (; i < fg.Rows.Count; i++)
@@ -83,31 +107,27 @@ namespace Belvebex.View
                     string quantidade_recebida = fg[i, 10].ToString();
                     string sequencia = fg[i, 7].ToString();
 
-                    OracleConnection conn_update_dep_parc = Classe.ConexaoBanco();
                     OracleCommand cmd_update_dep_parc = Classe.ConexaoComando(" update coml_pedido_itens  set saldo = saldo - :quantidade where empresa = " + _empresa + " and filial = " + _filial + " and sequencia = :sequencia and pedido = :pedido");
                     cmd_update_dep_parc.Parameters.AddWithValue("quantidade", quantidade_recebida);
                     cmd_update_dep_parc.Parameters.AddWithValue("sequencia", sequencia);
                     cmd_update_dep_parc.Parameters.AddWithValue("pedido", BelvebexConecta.Default.pedido);
                     try
                     {
-                        cmd_update_dep_parc.Connection = conn_update_dep_parc;
+                        cmd_update_dep_parc.Connection = conn_efetivar;
+                        cmd_update_dep_parc.Transaction = tx_efetivar;
                         cmd_update_dep_parc.CommandType = CommandType.Text;
-                        conn_update_dep_parc.Open();
                         cmd_update_dep_parc.ExecuteNonQuery();
-                        conn_update_dep_parc.Close();
                     }
 
                     catch (Exception er)
                     {
                         MessageBox.Show("Erro: " + er);
                         cmd_update_dep_parc.Dispose();
-                        conn_update_dep_parc.Close();
-                        conn_update_dep_parc.Dispose();
+                        tx_efetivar.Rollback();
+                        conn_efetivar.Close();
                         return;
                     }
                     cmd_update_dep_parc.Dispose();
-                    conn_update_dep_parc.Close();
-                    conn_update_dep_parc.Dispose();
                 }
                 catch
                 {
@@ -118,13 +138,12 @@ namespace Belvebex.View
             Classe.Sessao = BelvebexConecta.Default.Sessao;
 
             string Resultado4 = " select sum(saldo) saldo from coml_pedido_itens where empresa = " + _empresa + " and filial = " + _filial + " and pedido = '" + BelvebexConecta.Default.pedido + "'";
-            OracleConnection Linha4 = Classe.ConexaoBanco();
             OracleCommand DCmd4 = Classe.ConexaoComando(Resultado4);
-            DCmd4.Connection = Linha4;
+            DCmd4.Connection = conn_efetivar;
+            DCmd4.Transaction = tx_efetivar;
             DCmd4.CommandType = CommandType.Text;
             try
             {
-                Linha4.Open();
                 OracleDataReader row4 = Classe.DBReader();
                 row4 = DCmd4.ExecuteReader();
                 while (row4.Read())
@@ -132,48 +151,41 @@ namespace Belvebex.View
                     string saldo = row4["saldo"].ToString();
                     if (saldo == "0")
                     {
-                        OracleConnection conn_update_dep = Classe.ConexaoBanco();
                         OracleCommand cmd_update_dep = Classe.ConexaoComando(" update coml_pedido  set situacao = 2  where empresa = " + _empresa + " and filial = " + _filial + " and pedido = '" + BelvebexConecta.Default.pedido + "'");
                         try
                         {
-                            cmd_update_dep.Connection = conn_update_dep;
+                            cmd_update_dep.Connection = conn_efetivar;
+                            cmd_update_dep.Transaction = tx_efetivar;
                             cmd_update_dep.CommandType = CommandType.Text;
-                            conn_update_dep.Open();
                             cmd_update_dep.ExecuteNonQuery();
-                            conn_update_dep.Close();
                         }
 
                         catch (Exception er)
                         {
                             MessageBox.Show("Erro: " + er);
                             cmd_update_dep.Dispose();
-                            conn_update_dep.Close();
-                            conn_update_dep.Dispose();
+                            row4.Close();
+                            tx_efetivar.Rollback();
+                            conn_efetivar.Close();
                             return;
                         }
                         cmd_update_dep.Dispose();
-                        conn_update_dep.Close();
-                        conn_update_dep.Dispose();
                     }
                 }
             }
             catch (Exception er)
             {
                 DCmd4.Dispose();
-                Linha4.Close();
-                Linha4.Dispose();
+                tx_efetivar.Rollback();
+                conn_efetivar.Close();
                 MessageBox.Show(er.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 return;
             }
             finally
             {
                 DCmd4.Dispose();
-                Linha4.Close();
-                Linha4.Dispose();
             }
             DCmd4.Dispose();
-            Linha4.Close();
-            Linha4.Dispose();
 
             string Resultado2 = " select to_char(nvl(max(pdv_sequencial),0)) codigo " +
                                 "  from cpag_movto_conta " +
@@ -202,7 +214,6 @@ namespace Belvebex.View
 
 
 
-            OracleConnection Linha2 = Classe.ConexaoBanco();
             OracleCommand DCmd2 = Classe.ConexaoComando("insert into cpag_movto_conta (" +
                                                          "empresa, filial, codigo, conta, saldo_anterior," +
                                                          "valor,  emissao, historico, dep_um_dia, docto, tipo_movto, " +
@@ -226,23 +237,20 @@ namespace Belvebex.View
 
             try
             {
-                DCmd2.Connection = Linha2;
+                DCmd2.Connection = conn_efetivar;
+                DCmd2.Transaction = tx_efetivar;
                 DCmd2.CommandType = CommandType.Text;
-                Linha2.Open();
                 DCmd2.ExecuteNonQuery();
-                Linha2.Close();
             }
             catch (Exception er)
             {
                 MessageBox.Show("Erro: " + er);
                 DCmd2.Dispose();
-                Linha2.Close();
-                Linha2.Dispose();
+                tx_efetivar.Rollback();
+                conn_efetivar.Close();
                 return;
             }
             DCmd2.Dispose();
-            Linha2.Close();
-            Linha2.Dispose();
             // contra-partida
 
             if (banco_movto == "N")
@@ -250,20 +258,19 @@ namespace Belvebex.View
                 Resultado2 = " select to_char(f_cpag_saldo_anterior("
                         + _empresa + ", "
                         + _filial + ", 1, sysdate)) from dual";
-                Saldo_Ant2 = Classe.DBRetornaValor(Resultado2);
+                Saldo_Ant2 = ValorNaTransacao(Resultado2);
 
                 Resultado2 = " select to_char(nvl(max(codigo),0) + 1) codigo " +
                                     "  from cpag_movto_conta " +
                                     " where empresa = " + _empresa +
                                     "  and filial = " + _filial;
 
-                cpag_codigo = Classe.DBRetornaValor(Resultado2);
+                cpag_codigo = ValorNaTransacao(Resultado2);
 
                 historico = "Contra-Partida do pedido: " + BelvebexConecta.Default.pedido +
                                     " Mesa: " + pdMesa.Text + " Forma de pagamento: " + cbFormaPagto.Text;
                 recebido_atu = recebido_atu * -1;
 
-                OracleConnection Linha3 = Classe.ConexaoBanco();
                 OracleCommand DCmd3 = Classe.ConexaoComando("insert into cpag_movto_conta (" +
                                             "empresa, filial, codigo, conta, saldo_anterior," +
                                             "valor,  emissao, historico, dep_um_dia, docto, tipo_movto, " +
@@ -287,23 +294,20 @@ namespace Belvebex.View
 
                 try
                 {
-                    DCmd3.Connection = Linha3;
+                    DCmd3.Connection = conn_efetivar;
+                    DCmd3.Transaction = tx_efetivar;
                     DCmd3.CommandType = CommandType.Text;
-                    Linha3.Open();
                     DCmd3.ExecuteNonQuery();
-                    Linha3.Close();
                 }
                 catch (Exception er)
                 {
                     MessageBox.Show("Erro: " + er);
                     DCmd3.Dispose();
-                    Linha3.Close();
-                    Linha3.Dispose();
+                    tx_efetivar.Rollback();
+                    conn_efetivar.Close();
                     return;
                 }
                 DCmd3.Dispose();
-                Linha3.Close();
-                Linha3.Dispose();
                 // contra-partida
             }
 
@@ -319,21 +323,20 @@ namespace Belvebex.View
                 Resultado2 = " select to_char(f_cpag_saldo_anterior("
                             + _empresa + ", "
                             + _filial + ", 1, sysdate)) from dual";
-                 string Saldo_Ant2_2 = Classe.DBRetornaValor(Resultado2);
+                 string Saldo_Ant2_2 = ValorNaTransacao(Resultado2);
 
                  Resultado2 = " select to_char(nvl(max(codigo),0) + 1) codigo " +
                                      "  from cpag_movto_conta " +
                                      " where empresa = " + _empresa +
                                      "  and filial = " + _filial;
 
-                 string cpag_codigo2 = Classe.DBRetornaValor(Resultado2);
+                 string cpag_codigo2 = ValorNaTransacao(Resultado2);
 
                  string historico2 = "Recebimento do pedido: " + BelvebexConecta.Default.pedido +
                                  " Mesa: " + pdMesa.Text+ " Forma de pagamento: " + cbFormaPagto2.Text;
 
 
 
-                 OracleConnection Linha2_2 = Classe.ConexaoBanco();
                  OracleCommand DCmd2_2 = Classe.ConexaoComando("insert into cpag_movto_conta (" +
                                                               "empresa, filial, codigo, conta, saldo_anterior," +
                                                               "valor,  emissao, historico, dep_um_dia, docto, tipo_movto, " +
@@ -357,43 +360,39 @@ namespace Belvebex.View
 
                  try
                  {
-                     DCmd2_2.Connection = Linha2_2;
+                     DCmd2_2.Connection = conn_efetivar;
+                     DCmd2_2.Transaction = tx_efetivar;
                      DCmd2_2.CommandType = CommandType.Text;
-                     Linha2_2.Open();
                      DCmd2_2.ExecuteNonQuery();
-                     Linha2_2.Close();
                  }
                  catch (Exception er)
                  {
                      MessageBox.Show("Erro: " + er);
                      DCmd2_2.Dispose();
-                     Linha2_2.Close();
-                     Linha2_2.Dispose();
+                     tx_efetivar.Rollback();
+                     conn_efetivar.Close();
                      return;
                  }
                  DCmd2_2.Dispose();
-                 Linha2_2.Close();
-                 Linha2_2.Dispose();
                  // contra-partida
                  if (banco_movto2 == "N")
                  {
                         Resultado2 = " select to_char(f_cpag_saldo_anterior("
                         + _empresa + ", "
                         + _filial + ", 1, sysdate)) from dual";
-                        Saldo_Ant2 = Classe.DBRetornaValor(Resultado2);
+                        Saldo_Ant2 = ValorNaTransacao(Resultado2);
 
                         Resultado2 = " select to_char(nvl(max(codigo),0) + 1) codigo " +
                                             "  from cpag_movto_conta " +
                                             " where empresa = " + _empresa +
                                             "  and filial = " + _filial;
 
-                        cpag_codigo = Classe.DBRetornaValor(Resultado2);
+                        cpag_codigo = ValorNaTransacao(Resultado2);
 
                         historico = "Contra-Partida do pedido: " + BelvebexConecta.Default.pedido +
                                             " Mesa: " + pdMesa.Text  + " Forma de pagamento: " + cbFormaPagto2.Text;
                         recebido_atu2 = recebido_atu2 * -1;
 
-                        OracleConnection Linha3 = Classe.ConexaoBanco();
                         OracleCommand DCmd3 = Classe.ConexaoComando("insert into cpag_movto_conta (" +
                                                     "empresa, filial, codigo, conta, saldo_anterior," +
                                                     "valor,  emissao, historico, dep_um_dia, docto, tipo_movto, " +
@@ -417,28 +416,26 @@ namespace Belvebex.View
 
                         try
                         {
-                            DCmd3.Connection = Linha3;
+                            DCmd3.Connection = conn_efetivar;
+                            DCmd3.Transaction = tx_efetivar;
                             DCmd3.CommandType = CommandType.Text;
-                            Linha3.Open();
                             DCmd3.ExecuteNonQuery();
-                            Linha3.Close();
                         }
                         catch (Exception er)
                         {
                             MessageBox.Show("Erro: " + er);
                             DCmd3.Dispose();
-                            Linha3.Close();
-                            Linha3.Dispose();
+                            tx_efetivar.Rollback();
+                            conn_efetivar.Close();
                             return;
                         }
                         DCmd3.Dispose();
-                        Linha3.Close();
-                        Linha3.Dispose();
                         // contra-partida
                  }
 
             }
-
+            tx_efetivar.Commit();
+            conn_efetivar.Close();
 
 
             double troco_atu = 0;
