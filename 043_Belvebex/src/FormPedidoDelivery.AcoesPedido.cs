@@ -422,6 +422,7 @@ namespace Belvebex
                 // this one. It is reset to "N" on every path after saving.
                 copia_pedido = "S";
                 GravarCabecalhoPedido();
+                if (!_cabecalhoGravado) { copia_pedido = "N"; return; }
                 GravarPedidoItens();
                 if (erro_gravar_itens == "N")
                 {
@@ -541,6 +542,7 @@ namespace Belvebex
         {
             // The order is saved before the query so the nota lookup sees the current pedido.
             GravarCabecalhoPedido();
+            if (!_cabecalhoGravado) return;
             GravarPedidoItens();
             inserirClicado = false;
 

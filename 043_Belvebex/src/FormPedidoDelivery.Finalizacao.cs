@@ -168,6 +168,7 @@ namespace Belvebex
         {
             // The header and items are saved first so the report prints what is on screen.
             GravarCabecalhoPedido();
+            if (!_cabecalhoGravado) return;
             GravarPedidoItens();
             inserirClicado = false;
             string novoPedidoAntesFinalizar = String.Empty;
@@ -303,6 +304,7 @@ namespace Belvebex
                     codigoCFOP = 0;
                     codigoCFOPSeq = 0;
                     GravarCabecalhoPedido();
+                    if (!_cabecalhoGravado) return;
                     GravarPedidoItens();
                     // erro_gravar_itens is read right after GravarPedidoItens; on "S" the method
                     // returns with finalizar still "S".

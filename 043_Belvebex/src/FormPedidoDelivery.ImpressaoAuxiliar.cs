@@ -19,6 +19,7 @@ namespace Belvebex
                 // A failure while saving the header is shown and stops the method, so nothing is
                 // printed. With no number the method stops here.
                 GravarCabecalhoPedido();
+                if (!_cabecalhoGravado) return;
             }
             catch (Exception erroCabecalho)
             {

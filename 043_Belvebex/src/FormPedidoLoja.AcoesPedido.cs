@@ -639,6 +639,7 @@ namespace Belvebex
         {
             // GRAVAR O PEDIDO - CABEÇARIO e ITENS
             GravarCabecalhoPedido();
+            if (!_cabecalhoGravado) return;
             GravarPedidoItens();
             inserirClicado = false;
 
@@ -808,6 +809,7 @@ namespace Belvebex
                     // The order is saved before the operation code is chosen. If saving the items
                     // fails, the method stops with the order still marked as not finalizing.
                     GravarCabecalhoPedido();
+                    if (!_cabecalhoGravado) { finalizar = "N"; return; }
                     GravarPedidoItens();
                     if (erro_gravar_itens == "S") { finalizar = "N"; return; }
                     inserirClicado = false;
@@ -1575,6 +1577,7 @@ namespace Belvebex
                 // failure.
                 this.copia_pedido = "S";
                 this.GravarCabecalhoPedido();
+                if (!this._cabecalhoGravado) { this.copia_pedido = "N"; return; }
                 this.GravarPedidoItens();
                 if (this.erro_gravar_itens == "N")
                 {
@@ -1703,6 +1706,7 @@ namespace Belvebex
         private void btDanfe_Click(object sender, EventArgs e)
         {
             GravarCabecalhoPedido();
+            if (!_cabecalhoGravado) return;
             GravarPedidoItens();
 
             inserirClicado = false;

@@ -15,6 +15,7 @@ namespace Belvebex
             // The header and items are saved first so the report and the queries below read the
             // stored order.
             this.GravarCabecalhoPedido();
+            if (!this._cabecalhoGravado) return;
             this.GravarPedidoItens();
             this.inserirClicado = false;
             var dialogResult = DialogResult.No;

@@ -111,7 +111,9 @@ namespace Belvebex
 
         private void btDanfe_Click(object sender, EventArgs e)
         {
+            erro_gravar_itens = "N";
             GravarCabecalhoPedido();
+            if (erro_gravar_itens == "S") return;
             GravarPedidoItens();
 
             inserirClicado = false;
@@ -161,7 +163,9 @@ namespace Belvebex
         {
             try
             {
+                erro_gravar_itens = "N";
                 GravarCabecalhoPedido();
+                if (erro_gravar_itens == "S") return;
             }
             catch (Exception ERRO)
             {

@@ -155,6 +155,9 @@ namespace Belvebex.Pedidos.Tests
             // The header refuses the address number, so no item is written for an order that was not saved.
             Assert.Equal(new[] { "Confirma a gravação do pedido? ", "Informe um número de endereço válido, somente números." }, Tela.Mensagens);
             Assert.Equal("", Tela.Campo<Control>(tela, "pdNumero").Text);
+            // Imprimir saves the order first: the refused header stops it there too.
+            Tela.Clica(tela, "btImprimir_Click");
+            Assert.Equal(new[] { "Informe um número de endereço válido, somente números." }, Tela.Mensagens);
             Tela.Responde(tela.Close);
         }
 
