@@ -683,7 +683,6 @@ namespace Belvebex
                 // resulting number is shown as a quote. The flag is reset on both success and
                 // failure.
                 this.copia_pedido = "S";
-                this.erro_gravar_itens = "N";
                 this.GravarCabecalhoPedido();
                 if (this.erro_gravar_itens == "S") { this.copia_pedido = "N"; return; }
                 this.GravarPedidoItens();

@@ -473,7 +473,6 @@ namespace Belvebex
         private void btImprimir_Click(object sender, System.EventArgs e)
         {
             // GRAVAR O PEDIDO - CABEÇARIO e ITENS
-            erro_gravar_itens = "N";
             GravarCabecalhoPedido();
             if (erro_gravar_itens == "S") return;
             GravarPedidoItens();
@@ -644,7 +643,6 @@ namespace Belvebex
                     codigoCFOPSeq = 0;
                     // The order is saved before the operation code is chosen. If saving the items
                     // fails, the method stops with the order still marked as not finalizing.
-                    erro_gravar_itens = "N";
                     GravarCabecalhoPedido();
                     if (erro_gravar_itens == "S") { finalizar = "N"; return; }
                     GravarPedidoItens();

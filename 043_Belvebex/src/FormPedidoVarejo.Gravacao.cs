@@ -27,10 +27,11 @@ namespace Belvebex
         /// Saves the order header through pkgBelvebex.Belvebex_pedido and copies back the order
         /// number, branch and customer code that the procedure returns. It must run before
         /// GravarPedidoItens, because the items are written with TxtPedidoGravar.Text and
-        /// _filialPedido as they stand after this call.
+        /// _filialPedido as they stand after this call. A failure leaves erro_gravar_itens "S".
         /// </summary>
         private void GravarCabecalhoPedido()
         {
+            erro_gravar_itens = "N";
             Int32 tipo_pedido = 0;
             int i_validade = 0;
             double i_desconto = 0;

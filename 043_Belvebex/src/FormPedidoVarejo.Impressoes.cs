@@ -111,7 +111,6 @@ namespace Belvebex
 
         private void btDanfe_Click(object sender, EventArgs e)
         {
-            erro_gravar_itens = "N";
             GravarCabecalhoPedido();
             if (erro_gravar_itens == "S") return;
             GravarPedidoItens();
@@ -163,7 +162,6 @@ namespace Belvebex
         {
             try
             {
-                erro_gravar_itens = "N";
                 GravarCabecalhoPedido();
                 if (erro_gravar_itens == "S") return;
             }
