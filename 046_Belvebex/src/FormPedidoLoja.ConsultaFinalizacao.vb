@@ -491,6 +491,7 @@ Partial Public Class FormPedidoLoja
                 GravarCabecalhoPedido()
                 If Not _cabecalhoGravado Then Exit Sub
                 GravarPedidoItens()
+                If Not _itensGravados Then Exit Sub
                 inserirClicado = False
 
                 If _filialPedido < 500 And parametroFatura = "S" Then

@@ -420,9 +420,13 @@ Partial Public Class FormPedidoLoja
         conn.Close()
     End Sub
 
+    Private _itensGravados As Boolean
+
     Private Sub GravarPedidoItens()
         ' "N" means every row succeeded and the transaction is committed. Any row error sets "S",
-        ' stops the loop and rolls the transaction back.
+        ' stops the loop and rolls the transaction back; _itensGravados stays False, and saving and
+        ' finishing stop with the items still on the screen.
+        _itensGravados = False
         Dim salvar As String = "S"
         Dim conn As OracleConnection = Classe.ConexaoBanco()
         conn.Open()
@@ -548,6 +552,7 @@ Partial Public Class FormPedidoLoja
             Next
             If salvar = "N" Then
                 txn.Commit()
+                _itensGravados = True
                 comando.Dispose()
             Else
                 txn.Rollback()
@@ -576,6 +581,7 @@ Partial Public Class FormPedidoLoja
             GravarCabecalhoPedido()
             If Not _cabecalhoGravado Then Exit Sub
             GravarPedidoItens()
+            If Not _itensGravados Then Exit Sub
             inserirClicado = False
             AtualizaConsultaPedido()
             Dim _qtdeLinha As Integer = fg.Rows.Count - 1

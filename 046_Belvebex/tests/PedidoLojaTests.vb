@@ -182,11 +182,21 @@ Public Class PedidoLojaTests
                     Assert.Equal({"Favor informar o nome do cliente", "Favor corrigir os erros antes de gravar"},
                                  Chama(tela, "btGravar_Click", DialogResult.Yes, tela, EventArgs.Empty))
                     Campo(Of Control)(tela, "pdNomeCliente").Text = nome
+                    ' An ICMS typed as "18%" fails the item's save: the error shows and the item
+                    ' stays on the screen, to be corrected and saved again.
+                    Dim fg As C1.Win.C1FlexGrid.C1FlexGrid = Campo(Of C1.Win.C1FlexGrid.C1FlexGrid)(tela, "fg")
+                    fg.Select(1, 8)
+                    fg(1, 8) = "18%"
+                    Assert.Empty(Chama(tela, "fg_AfterEdit", DialogResult.Cancel, fg, New C1.Win.C1FlexGrid.RowColEventArgs(1, 8)))
+                    Dim vistas As List(Of String) = Chama(tela, "btGravar_Click", DialogResult.Yes, tela, EventArgs.Empty)
+                    Assert.StartsWith("Erro: ", vistas(1))
+                    Assert.Equal(2, fg.Rows.Count)
+                    Assert.Equal("I", fg(1, 13).ToString)
+                    fg(1, 8) = "18"
                     Assert.Equal({"Confirma a gravação do pedido? "}, Chama(tela, "btGravar_Click", DialogResult.Yes, tela, EventArgs.Empty))
                     pedido = Texto(tela, "pdNumero")
                     ' The saved order is read back on the screen.
                     Assert.Equal("Em aberto", Texto(tela, "pdDescSituacao"))
-                    Dim fg As C1.Win.C1FlexGrid.C1FlexGrid = Campo(Of C1.Win.C1FlexGrid.C1FlexGrid)(tela, "fg")
                     Assert.Equal(2, fg.Rows.Count)
                     Assert.Equal("N", fg(1, 13).ToString)
                 End Sub)
@@ -247,7 +257,19 @@ Public Class PedidoLojaTests
         Dim tela As Form = Abre()
         Executa(Sub()
                     Assert.Empty(Consulta(tela, "4646003"))
+                    ' The item's quantity changed to 3, with its ICMS typed as "18%": the item fails
+                    ' to save, so the order is not finished and the item stays to be corrected.
+                    Dim fg As C1.Win.C1FlexGrid.C1FlexGrid = Campo(Of C1.Win.C1FlexGrid.C1FlexGrid)(tela, "fg")
+                    fg.Select(1, 4)
+                    fg(1, 4) = "3"
+                    Assert.Empty(Chama(tela, "fg_AfterEdit", DialogResult.Cancel, fg, New C1.Win.C1FlexGrid.RowColEventArgs(1, 4)))
+                    fg(1, 8) = "18%"
                     Dim vistas As List(Of String) = Chama(tela, "btFinalizar_Click", DialogResult.Yes, tela, EventArgs.Empty)
+                    Assert.StartsWith("Erro: ", vistas(1))
+                    Assert.Equal("Em aberto", Texto(tela, "pdDescSituacao"))
+                    Assert.Equal("I", fg(1, 13).ToString)
+                    fg(1, 8) = "18"
+                    vistas = Chama(tela, "btFinalizar_Click", DialogResult.Yes, tela, EventArgs.Empty)
                     Assert.Equal("Confirma a finalização do pedido? ", vistas(0))
                     Assert.StartsWith("0-Pedido finalizado. Título padrão: ", vistas(1))
                     Assert.Equal("Finalizado", Texto(tela, "pdDescSituacao"))
@@ -257,7 +279,7 @@ Public Class PedidoLojaTests
                 End Sub)
         Fecha(tela)
         Assert.Equal("2", Valor("select to_char(situacao) from coml_pedido where empresa = 1 and filial = 1 and pedido = 4646003"))
-        Assert.Equal("100", Valor("select to_char(round(sum(valor))) from crec_titulo where empresa = 1 and filial = 1 and pedido = '4646003'"))
+        Assert.Equal("150", Valor("select to_char(round(sum(valor))) from crec_titulo where empresa = 1 and filial = 1 and pedido = '4646003'"))
     End Sub
 
     <Fact>
