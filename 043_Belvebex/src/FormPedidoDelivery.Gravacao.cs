@@ -18,8 +18,9 @@ namespace Belvebex
         /// <summary>
         /// Saves every grid row marked "I" or "E" (all rows when copying an order) through one
         /// stored-procedure command inside one transaction. Any row that throws stops the loop,
-        /// rolls back the rows already sent and sets erro_gravar_itens to "S". The caller reads
-        /// that flag to decide whether to refresh the screen.
+        /// rolls back the rows already sent and sets erro_gravar_itens to "S", as a transaction that
+        /// fails to start or commit does, with its error shown. The caller reads that flag to decide
+        /// whether to refresh the screen.
         /// </summary>
         private void GravarPedidoItens()
         {
@@ -300,8 +301,8 @@ namespace Belvebex
 
                 if (Estatus == "N")
                 {
-                    erro_gravar_itens = "N";
                     custoTransaction.Commit();
+                    erro_gravar_itens = "N";
                     command.Dispose();
 
                 }
@@ -312,8 +313,10 @@ namespace Belvebex
                 }
 
             }
-            catch
+            catch (Exception ex)
             {
+                erro_gravar_itens = "S";
+                MessageBox.Show("Erro: " + ex);
             }
             // Dispose already closes the connection, so the Close call after it has no further
             // effect.

@@ -591,8 +591,8 @@ namespace Belvebex
                 // this flag to decide whether to reload the screen.
                 if (erro == "N")
                 {
-                    erro_gravar_itens = "N";
                     trans.Commit();
+                    erro_gravar_itens = "N";
                     comm.Dispose();
                 }
                 else
@@ -601,7 +601,11 @@ namespace Belvebex
                     comm.Dispose();
                 }
             }
-            catch { }
+            catch (Exception ex)
+            {
+                erro_gravar_itens = "S";
+                MessageBox.Show("Erro: " + ex);
+            }
             conn.Dispose();
             conn.Close();
         }

@@ -424,8 +424,9 @@ Partial Public Class FormPedidoLoja
 
     Private Sub GravarPedidoItens()
         ' "N" means every row succeeded and the transaction is committed. Any row error sets "S",
-        ' stops the loop and rolls the transaction back; _itensGravados stays False, and saving and
-        ' finishing stop with the items still on the screen.
+        ' stops the loop and rolls the transaction back, and a transaction that fails to start or
+        ' commit shows its error; either way _itensGravados stays False, and saving and finishing
+        ' stop with the items still on the screen.
         _itensGravados = False
         Dim salvar As String = "S"
         Dim conn As OracleConnection = Classe.ConexaoBanco()
@@ -558,7 +559,8 @@ Partial Public Class FormPedidoLoja
                 txn.Rollback()
                 comando.Dispose()
             End If
-        Catch
+        Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show("Erro: " & ex.ToString)
         End Try
 
         conn.Dispose()
