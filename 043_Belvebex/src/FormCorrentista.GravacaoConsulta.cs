@@ -576,15 +576,21 @@ namespace Belvebex
         /// </summary>
         private void cbFornAtivo_Close(object sender, EventArgs e)
         {
-            if (cbFornAtivo.SelectedValue.ToString() == "N")
+            try
             {
-                FornInativadoEm.Text = System.DateTime.Now.ToString();
-                cbFornAtivo.SelectedValue = "N";
+                if (cbFornAtivo.SelectedValue.ToString() == "N")
+                {
+                    FornInativadoEm.Text = System.DateTime.Now.ToString();
+                    cbFornAtivo.SelectedValue = "N";
 
+                }
+                else
+                { FornInativadoEm.Text = ""; ds.Tables["cpag_fornecedor"].Rows[this.BindingContext[ds, "cpag_fornecedor"].Position]["baixa"] = DBNull.Value; cbFornAtivo.SelectedValue = "S"; };
             }
-            else
-            { FornInativadoEm.Text = ""; ds.Tables["cpag_fornecedor"].Rows[this.BindingContext[ds, "cpag_fornecedor"].Position]["baixa"] = DBNull.Value; cbFornAtivo.SelectedValue = "S"; };
-
+            catch
+            {
+                cbFornAtivo.SelectedValue = "S";
+            }
         }
 
         /// <summary>

@@ -439,16 +439,20 @@ Partial Public Class FormCorrentista
     End Sub
 
     Private Sub cbFornAtivo_Close(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.cbFornAtivo.SelectedValue.ToString = "N" Then
-            Me.FornInativadoEm.Text = Date.Now.ToString
-            Me.cbFornAtivo.SelectedValue = "N"
-        Else
-            Me.FornInativadoEm.Text = ""
-            ' Setting the supplier active again clears the baixa column of the supplier row at the
-            ' current binding position, along with the visible date.
-            Me.ds.Tables("cpag_fornecedor").Rows(Me.BindingContext(ds, "cpag_fornecedor").Position)("baixa") = DBNull.Value
+        Try
+            If Me.cbFornAtivo.SelectedValue.ToString = "N" Then
+                Me.FornInativadoEm.Text = Date.Now.ToString
+                Me.cbFornAtivo.SelectedValue = "N"
+            Else
+                Me.FornInativadoEm.Text = ""
+                ' Setting the supplier active again clears the baixa column of the supplier row at the
+                ' current binding position, along with the visible date.
+                Me.ds.Tables("cpag_fornecedor").Rows(Me.BindingContext(ds, "cpag_fornecedor").Position)("baixa") = DBNull.Value
+                Me.cbFornAtivo.SelectedValue = "S"
+            End If
+        Catch
             Me.cbFornAtivo.SelectedValue = "S"
-        End If
+        End Try
     End Sub
 
     Private Sub BtInserirFornecedor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
