@@ -42,9 +42,9 @@ namespace Belvebex
                         // The label sits in the second column and the value in a fixed later
                         // column; the tab count must match the value column of this layout or the
                         // number lands under the wrong header.
-                        strItem = "\tTotal receitas\t\t\t\t\t\t\t" + valorReceita.ToString("###,###,##0.00") + "\t";
+                        strItem = "\tTotal receitas\t\t\t\t\t\t\t\t\t\t" + valorReceita.ToString("###,###,##0.00") + "\t";
                         _flex.AddItem(strItem);
-                        strItem = "\tTotal despesas\t\t\t\t\t\t\t" + valorDespesa.ToString("###,###,##0.00") + "\t";
+                        strItem = "\tTotal despesas\t\t\t\t\t\t\t\t\t\t" + valorDespesa.ToString("###,###,##0.00") + "\t";
                         _flex.AddItem(strItem);
                         // Net result is revenues minus expenses; for example 1,500.00 of revenue
                         // and 2,000.00 of expenses gives -500.00, which is shown in red.
@@ -53,7 +53,7 @@ namespace Belvebex
                         // resultado_financeiro; the grouped, financial and summary views compute
                         // it locally and leave the field untouched.
                         resultado_financeiro = comiss;
-                        strItem = "\tResultado\t\t\t\t\t\t\t" + comiss.ToString("###,###,##0.00") + "\t";
+                        strItem = "\tResultado\t\t\t\t\t\t\t\t\t\t" + comiss.ToString("###,###,##0.00") + "\t";
                         _flex.AddItem(strItem);
                         // Both styles are added every time totals are built, with the grid's
                         // current font, so a change of font is picked up on the next run.
@@ -108,13 +108,13 @@ namespace Belvebex
                         _flex.AddItem(strItem);
                         // The value moves one column to the right compared with the layout without
                         // sectors, because the sector column comes before it.
-                        strItem = "\tTotal receitas\t\t\t\t\t\t\t\t" + valorReceita.ToString("###,###,##0.00") + "\t";
+                        strItem = "\tTotal receitas\t\t\t\t\t\t\t\t\t\t\t" + valorReceita.ToString("###,###,##0.00") + "\t";
                         _flex.AddItem(strItem);
-                        strItem = "\tTotal despesas\t\t\t\t\t\t\t\t" + valorDespesa.ToString("###,###,##0.00") + "\t";
+                        strItem = "\tTotal despesas\t\t\t\t\t\t\t\t\t\t\t" + valorDespesa.ToString("###,###,##0.00") + "\t";
                         _flex.AddItem(strItem);
                         comiss = valorReceita - valorDespesa;
                         resultado_financeiro = comiss;
-                        strItem = "\tResultado\t\t\t\t\t\t\t\t" + comiss.ToString("###,###,##0.00") + "\t";
+                        strItem = "\tResultado\t\t\t\t\t\t\t\t\t\t\t" + comiss.ToString("###,###,##0.00") + "\t";
                         _flex.AddItem(strItem);
                         CellStyle NewStyle = _flex.Styles.Add("EstiloTotal");
                         NewStyle.Font = new Font(_flex.Font, FontStyle.Bold);

@@ -871,13 +871,13 @@ Public Class FormReceitaDespesa
                 Dim resultado As Double = 0
                 s = vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab
                 _flex.AddItem(s)
-                s = vbTab & "Total receitas" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & valorReceita.ToString("###,###,##0.00") & vbTab
+                s = vbTab & "Total receitas" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & valorReceita.ToString("###,###,##0.00") & vbTab
                 _flex.AddItem(s)
-                s = vbTab & "Total despesas" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & valorDespesa.ToString("###,###,##0.00") & vbTab
+                s = vbTab & "Total despesas" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & valorDespesa.ToString("###,###,##0.00") & vbTab
                 _flex.AddItem(s)
                 ' Example: revenue 10,000 and expenses 12,500 give -2,500, drawn bold red.
                 resultado = valorReceita - valorDespesa
-                s = vbTab & "Resultado" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & resultado.ToString("###,###,##0.00") & vbTab
+                s = vbTab & "Resultado" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & resultado.ToString("###,###,##0.00") & vbTab
                 _flex.AddItem(s)
 
                 Dim estilo As C1.Win.C1FlexGrid.CellStyle

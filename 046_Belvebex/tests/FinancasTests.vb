@@ -513,6 +513,11 @@ Public Class FinancasTests
                     File.Delete(arquivo)
                     Assert.Equal({"Planilha exportada com sucesso"}, ComArquivo(tela, arquivo, Sub() Campo(Of Button)(tela, "BtExportarExcel_1").PerformClick()))
                     Assert.True(File.Exists(arquivo))
+                    ' With revenue shown, the totals close the grid under Valor (column 11), not under Docto (8).
+                    Assert.Empty(Mensagens(Sub() Campo(Of CheckBox)(tela, "Check_receitas").Checked = True))
+                    Dim totais As Integer() = {flex.Rows.Count - 3, flex.Rows.Count - 2, flex.Rows.Count - 1}
+                    Assert.Equal({"Total receitas|", "Total despesas|", "Resultado|"}, totais.Select(Function(i) Convert.ToString(flex(i, 1)) & "|" & Convert.ToString(flex(i, 8))))
+                    Assert.Equal(Convert.ToDecimal(flex(totais(0), 11)) - Convert.ToDecimal(flex(totais(1), 11)), Convert.ToDecimal(flex(totais(2), 11)))
                     Fecha(tela)
                 End Sub)
     End Sub

@@ -91,6 +91,12 @@ namespace Belvebex.Caixa.Tests
             var pagar = Application.OpenForms.OfType<FormConsultaTituloPagar>().Single();
             Assert.Equal("RD-P1", Tela.Campo<Control>(pagar, "TxtFiltroTitulo").Text);
             Tela.Responde(pagar.Close);
+            // With revenue shown, the totals close the grid under Valor (column 11), not under Docto (8).
+            Tela.Responde(() => Tela.Campo<CheckBox>(tela, "Check_receitas").Checked = true);
+            Assert.Empty(Tela.Mensagens);
+            var totais = new[] { flex.Rows.Count - 3, flex.Rows.Count - 2, flex.Rows.Count - 1 };
+            Assert.Equal(new[] { "Total receitas|", "Total despesas|", "Resultado|" }, totais.Select(i => flex[i, 1] + "|" + flex[i, 8]));
+            Assert.Equal(Convert.ToDecimal(flex[totais[0], 11]) - Convert.ToDecimal(flex[totais[1], 11]), Convert.ToDecimal(flex[totais[2], 11]));
             Tela.Responde(tela.Close);
         }
     }
