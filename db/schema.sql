@@ -6268,7 +6268,7 @@ create table cust_rateio (
 create table cust_rateio_contas (
   empresa number(5) not null,
   rateio number(10) not null,
-  conta_custo varchar2(100) not null,
+  conta varchar2(100) not null,
   percentual number(7,4)
 )
 /

@@ -460,9 +460,7 @@ namespace Belvebex
             empresa = Convert.ToInt32(c1TDBGridTitulos[c1TDBGridTitulos.Row, 86].ToString());
             filial = Convert.ToInt32(c1TDBGridTitulos[c1TDBGridTitulos.Row, 0].ToString());
             string titulo = c1TDBGridTitulos[c1TDBGridTitulos.Row, 1].ToString();
-            // Here the bill key comes from bill column 91, while the add-new handlers take
-            // titulo_padrao from column 17.
-            string titulo_padrao = c1TDBGridTitulos[c1TDBGridTitulos.Row, 91].ToString();
+            string titulo_padrao = c1TDBGridTitulos[c1TDBGridTitulos.Row, 17].ToString();
            
             if (cbRateioCusto.SelectedValue.ToString().Length == 0)
             {

@@ -377,7 +377,7 @@ Partial Public Class FormConsultaTituloPagar
         empresa = Convert.ToInt32(c1TDBGridTitulos.Item(c1TDBGridTitulos.Row, 86).ToString)
         filial = Convert.ToInt32(c1TDBGridTitulos.Item(c1TDBGridTitulos.Row, 0).ToString)
         Dim titulo As String = c1TDBGridTitulos.Item(c1TDBGridTitulos.Row, 1).ToString
-        Dim titulo_padrao As String = c1TDBGridTitulos.Item(c1TDBGridTitulos.Row, 91).ToString
+        Dim titulo_padrao As String = c1TDBGridTitulos.Item(c1TDBGridTitulos.Row, 17).ToString
 
         If cbRateioCusto.SelectedValue.ToString.Length = 0 Then
             MessageBox.Show("Favor selecionar a conta de rateio")

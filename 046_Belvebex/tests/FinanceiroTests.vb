@@ -66,4 +66,24 @@ Public Class FinanceiroTests
         Assert.Equal("20 0 Nota devolvida", Valor("select situacao || ' ' || floor(saldo) || ' ' || motivo_cancto from cpag_titulo where titulo = 'PV-2'"))
         Assert.Equal("20", Valor("select to_char(situacao) from cpag_titulo where titulo = 'PV-3'"))
     End Sub
+    <Fact>
+    Public Sub ContasAPagarInsereAsContasDoRateioEscolhido()
+        Titulo("PV-4", "PVD-4")
+        Grava("delete from cust_rateio_contas where rateio = 46")
+        Grava("delete from cust_rateio where codigo = 46")
+        Grava("insert into cust_rateio (empresa, codigo, descricao, receita_despesa) values (1, 46, 'Rateio 046', 'D')")
+        Grava("insert into cust_rateio_contas (empresa, rateio, conta, percentual) values (1, 46, '11', 30)")
+        Grava("insert into cust_rateio_contas (empresa, rateio, conta, percentual) values (1, 46, '12', 70)")
+        Sai()
+        Assert.Empty(Entra("admin", "admin"))
+        Executa(Sub()
+                    Dim tela As Form = Consulta("PV-4")
+                    Campo(Of C1.Win.C1List.C1Combo)(tela, "cbRateioCusto").SelectedValue = 46D
+                    Assert.Empty(Mensagens(Sub() Clica(Campo(Of Button)(tela, "BtInserirContas"))))
+                    Dim custos As DataTable = Campo(Of DataSet)(tela, "ds").Tables("cpag_titulo_conta_custo")
+                    Assert.Equal({"1 1 PV-4 PVD-4 11 30 90", "1 1 PV-4 PVD-4 12 70 210"},
+                                 custos.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {"empresa", "filial", "titulo", "titulo_padrao", "conta_custo", "percentual", "valor"}.Select(Function(c) Convert.ToString(r(c))))))
+                    Mensagens(Sub() tela.Close(), DialogResult.No)
+                End Sub)
+    End Sub
 End Class

@@ -132,6 +132,24 @@ namespace Belvebex.Financeiro.Tests
             }
         }
 
+        [Fact]
+        public void InsereAsContasDoRateioEscolhidoComOTituloPadrao()
+        {
+            Titulo("PT-7", "PAD-7");
+            Tela.Executa("delete from cust_rateio_contas where rateio = 43");
+            Tela.Executa("delete from cust_rateio where codigo = 43");
+            Tela.Executa("insert into cust_rateio (empresa, codigo, descricao, receita_despesa) values (1, 43, 'Rateio 043', 'D')");
+            Tela.Executa("insert into cust_rateio_contas (empresa, rateio, conta, percentual) values (1, 43, '11', 30)");
+            Tela.Executa("insert into cust_rateio_contas (empresa, rateio, conta, percentual) values (1, 43, '12', 70)");
+            var form = Consulta("PT-7");
+            Tela.Campo<C1.Win.C1List.C1Combo>(form, "cbRateioCusto").SelectedValue = 43m;
+            Tela.ComMensagens(() => Tela.Chama(form, "BtInserirContas_Click", null, EventArgs.Empty));
+            Assert.Empty(Tela.Mensagens);
+            var custos = Tela.Campo<DataSet>(form, "ds").Tables["cpag_titulo_conta_custo"];
+            Assert.Equal(new[] { "1 1 PT-7 PAD-7 11 30 90", "1 1 PT-7 PAD-7 12 70 210" },
+                custos.Rows.Cast<DataRow>().Select(r => string.Join(" ", new[] { "empresa", "filial", "titulo", "titulo_padrao", "conta_custo", "percentual", "valor" }.Select(c => Convert.ToString(r[c])))));
+        }
+
         /// <summary>The Oracle Forms stand-in's log lines of program codigo, waited for a while.</summary>
         private static string Forms(string codigo)
         {
