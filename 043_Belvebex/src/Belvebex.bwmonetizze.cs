@@ -75,13 +75,19 @@ public partial class Belvebex {
                     // buscar_pedidos_monetizze. They are shared FormSales state, and that call
                     // runs with whatever values they hold at that point.
 #if FORMSALES
-                    FormSales.ambiente_urls(ambiente_SALES);
-                    FormSales.buscar_pedidos_monetizze();
+                    try
+                    {
+                        FormSales.ambiente_urls(ambiente_SALES);
+                        FormSales.buscar_pedidos_monetizze();
+                    }
+                    catch (Exception ex)
+                    {
+                        MessageBox.Show(ex.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                    }
 #endif
 
-                    // This step sets the flag back so the next run will pick up the branch. It is
-                    // only reached if the fetch returns normally. An exception jumps to the catch
-                    // and leaves the flag at 'N'.
+                    // This step sets the flag back so the next run will pick up the branch, also
+                    // after a fetch that failed, whose error is shown above.
                     BelvebexConecta.Default.strSQL = " Update sist_empresa set sincroniza_SALES = 'S' " +
                                             " where empresa = " + BelvebexConecta.Default.CodigoEmpresa +
                                             " and filial = " + filial;

@@ -6,6 +6,7 @@ using System.Net.Sockets;
 using System.Reflection;
 using System.Windows.Forms;
 using Newtonsoft.Json.Linq;
+using Belvebex.Estoque.Tests;
 using SalesApi;
 using Xunit;
 
@@ -185,6 +186,25 @@ namespace Belvebex.Vendas.Tests
             Assert.Equal("1", classe.DBRetornaValor("select to_char(count(*)) from coml_pedido"));
             Assert.Equal("777|03/05/2024|P5", classe.DBRetornaValor(
                 "select to_char(p.pedido_internet) || '|' || to_char(p.emissao, 'dd/mm/yyyy') || '|' || i.produto from coml_pedido p, coml_pedido_itens i where i.pedido = p.pedido"));
+        }
+
+        /// <summary>The main form's worker for a web store whose fetch fails (its server is down)
+        /// shows the error and sets its branch's sincroniza_SALES back to S, so later runs take the
+        /// branch again.</summary>
+        [Theory]
+        [InlineData("bwmonetizze_DoWork", 1240)]
+        public void BuscaQueFalhaDevolveAFilialAsProximasSincronizacoes(string trabalho, int campo)
+        {
+            Tela.Abre<FormConsultaPedidoLote>("2174").Close();
+            classe.DBdml("delete from sist_parametro_item where empresa = 1 and campo = " + campo);
+            Assert.True(classe.DBdml("insert into sist_parametro_item (empresa, filial, campo, valor) values (1, 1, " + campo + ", 'S')"), classe.DBErro);
+            servidor.Dispose();
+
+            Tela.Responde(() => Tela.Chama(Belvebex.Default, trabalho, Belvebex.Default, new System.ComponentModel.DoWorkEventArgs(null)));
+
+            classe.DBdml("delete from sist_parametro_item where empresa = 1 and campo = " + campo);
+            Assert.Contains(Tela.Mensagens, m => m.Contains("Exception"));
+            Assert.Equal("S", classe.DBRetornaValor("select nvl(sincroniza_SALES, 'S') from sist_empresa where empresa = 1 and filial = 1"));
         }
     }
 }
