@@ -225,8 +225,15 @@ public partial class Belvebex {
                     FormSales.Classe.Sessao = BelvebexConecta.Default.Sessao;
                     FormSales.ambiente = ambiente_SALES;
 #if FORMSALES
-                    FormSales.ambiente_urls(ambiente_SALES);
-                    FormSales.buscar_pedidos_lojaintegrada();
+                    try
+                    {
+                        FormSales.ambiente_urls(ambiente_SALES);
+                        FormSales.buscar_pedidos_lojaintegrada();
+                    }
+                    catch (Exception ex)
+                    {
+                        MessageBox.Show(ex.ToString(), "ERRO: ", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                    }
 #endif
 
                     BelvebexConecta.Default.strSQL = " Update sist_empresa set sincroniza_SALES = 'S' " +

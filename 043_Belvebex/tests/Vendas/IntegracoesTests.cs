@@ -193,6 +193,7 @@ namespace Belvebex.Vendas.Tests
         /// branch again.</summary>
         [Theory]
         [InlineData("bwmonetizze_DoWork", 1240)]
+        [InlineData("bwLojaIntegrada_DoWork", 1242)]
         public void BuscaQueFalhaDevolveAFilialAsProximasSincronizacoes(string trabalho, int campo)
         {
             Tela.Abre<FormConsultaPedidoLote>("2174").Close();
