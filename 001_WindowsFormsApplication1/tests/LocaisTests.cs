@@ -260,7 +260,8 @@ namespace WindowsFormsApplication1.Tests
             }, Passos("LocaisTests.Cidades"));
         }
 
-        // A state inserted with its ICMS, discount and entry ICMS, its ICMS changed, then deleted.
+        // A state refused without its country and ST, inserted with its ICMS, discount and entry
+        // ICMS, its ICMS changed, then deleted.
         public static void Estados()
         {
             LocationsForm form = Cena.Abrir();
@@ -268,6 +269,7 @@ namespace WindowsFormsApplication1.Tests
             Texto(form, "txtCodeRegion", "98");
             Texto(form, "txtDescriptionRegion", "Estado Teste");
             Texto(form, "txtSiglaRegion", "ET");
+            Cena.Clicar(form, "cmdBtnSaveRegion");
             Escolher(form, "cbxPais", "Brasil");
             Texto(form, "txtIBGERegion", "98");
             Texto(form, "txtPercIcmsRegion", "17");
@@ -293,7 +295,7 @@ namespace WindowsFormsApplication1.Tests
             Classe.DBdml("delete from sist_estado where codigo = 98");
             Assert.Equal(new[]
             {
-                "MSG O registro foi inserido com sucesso!", "LINHA 98|Estado Teste|ET|Brasil|98|17|2|7|SIM",
+                "MSG Selecione o país e a ST!", "MSG O registro foi inserido com sucesso!", "LINHA 98|Estado Teste|ET|Brasil|98|17|2|7|SIM",
                 "MSG O registro foi atualizado com sucesso!", "LINHA 98|Estado Teste|ET|Brasil|98|19|2|7|SIM", "DB icms 1",
                 "MSG O registro foi excluido com sucesso!", "LINHA nenhuma"
             }, Passos("LocaisTests.Estados"));

@@ -793,10 +793,14 @@ namespace WindowsFormsApplication1.View.Modulos.Central_de_Controle
 
         private void cmdBtnSaveRegion_Click(object sender, EventArgs e)
         {
+            // A country and an ST choice must both be selected: with either empty, nothing is saved.
+            if (this.cbxPais.SelectedValue == null || this.cbxST.SelectedValue == null)
+            {
+                MessageBox.Show("Selecione o país e a ST!", "Atenção", MessageBoxButtons.OK, MessageBoxIcon.Warning);
+                return;
+            }
             if (this.tpUpdate == true)
             {
-                // A country and an ST choice must both be selected. With either empty,
-                // SelectedValue is null and ToString throws before anything is saved.
                 ctrlCentral.UpdateValues(this.txtCodeRegion.Text, this.txtDescriptionRegion.Text, this.txtSiglaRegion.Text,
                     this.cbxPais.SelectedValue.ToString(), this.txtIBGERegion.Text, this.txtPercIcmsRegion.Text,
                     this.txtDescRegion.Text, this.txtPercEntradaRegion.Text, this.cbxST.SelectedValue.ToString());
