@@ -114,7 +114,7 @@ namespace WindowsFormsApplication1.Tests
             object controle = Campo<object>(form, botao);
             if (controle is CommandBarButton comando)
                 ((ToolStripItem)comando.GetType().GetProperty("ToolItem", Membros).GetValue(comando)).PerformClick();
-            else
+            else if (((Control)controle).Enabled)
                 typeof(Control).GetMethod("OnClick", Membros).Invoke(controle, new object[] { EventArgs.Empty });
         }
 

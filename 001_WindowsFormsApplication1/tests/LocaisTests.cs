@@ -261,7 +261,7 @@ namespace WindowsFormsApplication1.Tests
         }
 
         // A state refused without its country and ST, inserted with its ICMS, discount and entry
-        // ICMS, its ICMS changed, then deleted.
+        // ICMS, its ICMS changed, then deleted; a tax code chosen after that is not added.
         public static void Estados()
         {
             LocationsForm form = Cena.Abrir();
@@ -287,17 +287,21 @@ namespace WindowsFormsApplication1.Tests
             Cena.ClicarLinha(form, "gridViewRegion", 98);
             Cena.Clicar(form, "cmdBtnDeleteRegion");
             Cena.Linha(form, "gridViewRegion", 98);
+            Escolher(form, "cbxCFOP", "Venda de mercadoria");
+            Cena.Clicar(form, "btnAdd");
+            Console.WriteLine("DB cfops " + Classe.RetornaNumero("select count(*) from sist_estado_cfop"));
         }
 
         [Fact]
         public void AStateKeepsItsIcmsAndDiscountApartThroughInsertAndUpdate()
         {
             Classe.DBdml("delete from sist_estado where codigo = 98");
+            decimal cfops = Classe.RetornaNumero("select count(*) from sist_estado_cfop");
             Assert.Equal(new[]
             {
                 "MSG Selecione o país e a ST!", "MSG O registro foi inserido com sucesso!", "LINHA 98|Estado Teste|ET|Brasil|98|17|2|7|SIM",
                 "MSG O registro foi atualizado com sucesso!", "LINHA 98|Estado Teste|ET|Brasil|98|19|2|7|SIM", "DB icms 1",
-                "MSG O registro foi excluido com sucesso!", "LINHA nenhuma"
+                "MSG O registro foi excluido com sucesso!", "LINHA nenhuma", "DB cfops " + cfops
             }, Passos("LocaisTests.Estados"));
         }
 

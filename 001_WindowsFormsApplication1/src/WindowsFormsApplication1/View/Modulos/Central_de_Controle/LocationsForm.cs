@@ -824,6 +824,10 @@ namespace WindowsFormsApplication1.View.Modulos.Central_de_Controle
             this.txtCodeRegion.Enabled = false;
             this.PermissionEdit(false, "region");
             this.cmdBtnEditRegion.Enabled = false;
+            // The reloaded grid's rows no longer follow indexRegion, so adding or removing a tax
+            // code waits for a state row click again.
+            btnAdd.Enabled = false;
+            btnCancel.Enabled = false;
         }
 
         private void cmdBtnDeleteRegion_Click(object sender, EventArgs e)
@@ -843,6 +847,8 @@ namespace WindowsFormsApplication1.View.Modulos.Central_de_Controle
             this.txtPercEntradaRegion.Clear();
             this.cbxPais.SelectedIndex = -1;
             this.cbxST.SelectedIndex = -1;
+            btnAdd.Enabled = false;
+            btnCancel.Enabled = false;
         }
 
         private void cmdBtnPrintRegion_Click(object sender, EventArgs e)
