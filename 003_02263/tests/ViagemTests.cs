@@ -18,7 +18,8 @@ namespace _02263.Tests
             return form;
         }
 
-        // A trip with two advances of 300 and 200 from account 61 to the driver, saved as new.
+        // A trip with two advances of 300 and 200 from account 61 to the driver, saved as new;
+        // with -c the driver's account is cleared once the form has listed him.
         public static void SalvaViagem()
         {
             Form1 form = Abrir();
@@ -30,6 +31,8 @@ namespace _02263.Tests
             Cena.Campo<MaskedTextBox>(form, "txtDateReturn").Text = DateTime.Today.AddDays(3).ToString("dd/MM/yyyy");
             Cena.Campo<RadGridView>(form, "gridAdiantamento").Rows.Add(null, DateTime.Today, "Adiantamento", 300m, "61");
             Cena.Campo<RadGridView>(form, "gridAdiantamento").Rows.Add(null, DateTime.Today, "Adiantamento", 200m, "61");
+            if (Array.IndexOf(Environment.GetCommandLineArgs(), "-c") >= 0)
+                Classe.DBdml("update cpag_fornecedor set conta = null where codigo = 700");
             Cena.Clicar(form, "cmdSaveTrip_Click");
         }
 
@@ -46,6 +49,22 @@ namespace _02263.Tests
             // The second advance's movements take the balance that counts the first advance's.
             foreach (int conta in new[] { 61, 3 })
                 Assert.True(SaldoAnteriorContaOsMovimentos(conta, Classe.RetornaNumero("select max(codigo) from cpag_movto_conta where conta = " + conta + " and docto = '" + viagem + "'")));
+        }
+
+        [Fact]
+        public void ADriverWithoutAnAccountStopsTheSave()
+        {
+            try
+            {
+                string saida = Cena.Rodar("ViagemTests.SalvaViagem", "-sBELVEBEX", "-u1", "-e1", "-f1", "-p2263", "-c");
+                Assert.Contains("MSG O motorista não possui uma conta de custo vinculada, favor cadastrar a conta", saida);
+                string viagem = saida.Substring(saida.IndexOf("VIAGEM ") + 7, 5).TrimStart('0');
+                Assert.Equal(0m, Classe.RetornaNumero("select count(*) from fro_viagem where empresa = 1 and filial = 1 and codigo = " + viagem));
+            }
+            finally
+            {
+                Classe.DBdml("update cpag_fornecedor set conta = 3 where codigo = 700");
+            }
         }
 
         private static bool SaldoAnteriorContaOsMovimentos(int conta, decimal codigo)

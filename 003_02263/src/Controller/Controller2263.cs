@@ -788,8 +788,7 @@ namespace _02263.Controller
                     // TIPO_FRETE (0, 1, 2) tells them apart.
                     int sCont = 1;
 
-                    // NVL turns a driver with no account into 0, so the account text is never
-                    // empty here.
+                    // NVL turns a driver with no account into 0, which stops the save below.
                     string SQL_conta = "SELECT NVL(CONTA, 0)"
                                      + "   FROM CPAG_FORNECEDOR"
                                      + "   WHERE CODIGO = " + _motorista;
@@ -801,7 +800,7 @@ namespace _02263.Controller
                     // throws if the parameter is missing.
                     string iConta = _db.RetornoSelect("select valor from sist_parametro_item where campo = 55 and empresa = " + _empresa + " and filial = " + _filial).ToString();
 
-                    if (String.IsNullOrEmpty(contaMotorista))
+                    if (iCodmov == 0)
                     {
                         MessageBox.Show("O motorista não possui uma conta de custo vinculada, favor cadastrar a conta", "Atenção", MessageBoxButtons.OK, MessageBoxIcon.Hand);
                         return false;
@@ -1807,7 +1806,7 @@ namespace _02263.Controller
 
                     _db.RetornoSelect("select valor from sist_parametro_item where campo = 55 and empresa = " + _empresa + " and filial = " + _filial).ToString();
 
-                    if (String.IsNullOrEmpty(contaMotorista))
+                    if (iCodmov == 0)
                     {
                         MessageBox.Show("O motorista não possui uma conta de custo vinculada, favor cadastrar a conta", "Atenção", MessageBoxButtons.OK, MessageBoxIcon.Hand);
                         return false;
@@ -2458,7 +2457,7 @@ namespace _02263.Controller
 
                         string contaMotorista = iCodmov.ToString();
 
-                        if (String.IsNullOrEmpty(contaMotorista))
+                        if (iCodmov == 0)
                         {
                             MessageBox.Show("O motorista não possui uma conta de custo vinculada, favor cadastrar a conta", "Atenção", MessageBoxButtons.OK, MessageBoxIcon.Hand);
                             return false;
