@@ -2427,8 +2427,7 @@ namespace ComboBelvebex
 
         #region Combo Filial
         /// <summary>
-        /// The parameter is a user code but is passed on unused. The list comes from
-        /// crec_titulo_situacao, with its columns renamed.
+        /// Lists the branches the user given by CodigoUsuario may work in.
         /// </summary>
         public void ComboFilial(string Sessao, decimal MeuEstilo, int CodigoUsuario, C1.Win.C1List.C1Combo CB, bool filtro)
         {
@@ -3333,16 +3332,17 @@ namespace ComboBelvebex
         #region Filial
         private void PreencheFilial(string Sessao, int CodigoUsuario, bool filtro)
         {
-            string strSql = "select codigo codigo_empresa, nome nome_empresa from crec_titulo_situacao ";
+            string strSql = "select b.filial codigo_empresa, b.fantasia||' ('||b.empresa||'/'||b.filial||' )' nome_empresa from sist_empresa_usuario a, sist_empresa b where a.empresa = b.empresa and a.filial = b.filial and a.usuario = :p_usuario ";
 
             if (filtro)
-                strSql = strSql + " union all select -1 codigo_empresa, 'Todas situações' nome_empresa from dual ";
+                strSql = strSql + " union all select -1 codigo_empresa, 'Todas as filiais' nome_empresa from dual ";
             else
                 strSql = strSql + " union all select null codigo_empresa, '' nome_empresa from dual ";
 
             strSql += " order by 2 ";
 
             adapter = SControle.SQL_CONSULTA(Sessao, strSql);
+            adapter.SelectCommand.Parameters.AddWithValue(":p_usuario", CodigoUsuario);
             adapter.Fill(ds, "Tabelafilial");
         }
         #endregion

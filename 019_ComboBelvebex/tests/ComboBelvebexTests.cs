@@ -130,7 +130,7 @@ namespace ComboBelvebex.Tests
                 ("GrupoEconomico", cb => combos.ComboGrupoEconomico(Sessao, 1, 1, cb), 1, "Grupo Sul"),
                 ("Cidade", cb => combos.ComboCidade(Sessao, 1, 1, cb), 4106902, "Curitiba (4106902)"),
                 ("Cliente", cb => combos.ComboCliente(Sessao, 1, 1, cb, false), 10, "Cliente Teste(10)"),
-                ("Filial", cb => combos.ComboFilial(Sessao, 1, 1, cb, false), 2, "Liquidado"),
+                ("Filial", cb => combos.ComboFilial(Sessao, 1, 1, cb, false), 1, "Belvebex (1/1 )"),
                 ("Transportadora", cb => combos.ComboTransportadora(Sessao, 1, 1, cb), 20, "Transportes Teste (20)"),
                 ("ProdutoVenda", cb => combos.ComboProdutoVenda(Sessao, 1, 1, cb), "1002", "Piso 45x45 (1002)"),
                 ("ProdutoMP", cb => combos.ComboProdutoMP(Sessao, 1, 1, cb), "2001", "Argila vermelha (2001)"),
