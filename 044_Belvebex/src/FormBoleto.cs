@@ -865,7 +865,7 @@ namespace Belvebex
                 versao = "0";
             }
             
-            int VersaoConvertida = Convert.ToUInt16(versao) + 100;
+            long VersaoConvertida = Convert.ToInt64(versao) + 100;
 
             if(VersaoConvertida < 0)
             {

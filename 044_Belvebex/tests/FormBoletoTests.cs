@@ -79,6 +79,14 @@ namespace Belvebex.Tests
         }
 
         [Fact]
+        public void ConsultarGoesOnAfterAStoredVersionAbove65535()
+        {
+            Assert.True(classe.DBdml("insert into nfe_compras (empresa, filial, chave, versao, tipo) values (1, 1, '" + Nfe1 + "', 70000, 'NFE')"));
+            Tela.Roda<FormBoleto>(Argumentos, form => Tela.Clica(form, "btConsultaNSU_Click2"), m => DialogResult.No, prepara: NoFocus);
+            Assert.Equal(Cte, classe.DBRetornaValor("select chave from nfe_compras where tipo = 'CTE'"));
+        }
+
+        [Fact]
         public void ChoosingAKeyAcknowledgesAPartialNoteAndOpensTheEntryOfACompleteOne()
         {
             focus.Manifestos[Nfe2] = "ciencia";
