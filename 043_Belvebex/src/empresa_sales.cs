@@ -77,10 +77,9 @@ namespace belvebex
             public string regime_tributario { get; set; }
 
             /// <summary>
-            /// Int, so a fractional rate in the response makes deserialization throw rather than
-            /// truncate.
+            /// Double, so a fractional rate in the response is kept as sent.
             /// </summary>
-            public int icms_aliquota_credito_simples { get; set; }
+            public double icms_aliquota_credito_simples { get; set; }
 
             public int serie_nfe { get; set; }
         }

@@ -69,9 +69,9 @@ namespace connect_db_bubble
             public string regime_tributario { get; set; }
 
             /// <summary>
-            /// Held as int, so a fractional rate in the reply would not fit.
+            /// Held as double, so a fractional rate in the reply is kept as sent.
             /// </summary>
-            public int icms_aliquota_credito_simples { get; set; }
+            public double icms_aliquota_credito_simples { get; set; }
 
             public int serie_nfe { get; set; }
 

@@ -80,6 +80,16 @@ namespace Belvebex.Vendas.Tests
         }
 
         [Fact]
+        public void ProdutoVaiComOIdDaEmpresaDeAliquotaFracionada()
+        {
+            servidor.Colecao("sales/empresa").Add(JObject.FromObject(new { _id = "e1", cpf_cnpj = Cnpj, icms_aliquota_credito_simples = 1.25 }));
+
+            Chama("envia_produtos", "1001");
+
+            Assert.Equal("e1", (string)servidor.Colecao("sales/produtos").Single(p => (string)p["codigo"] == "1001")["empresa"]);
+        }
+
+        [Fact]
         public void ItemExcluidoNoPedidoEApagadoNoSalesUmaVezSo()
         {
             servidor.Colecao("sales/comanda").Add(JObject.FromObject(new { _id = "c2", codigo = "40", comanda = 3, status = 0, docto_empresa = Cnpj }));
