@@ -42,10 +42,10 @@ namespace connect_db_bubble
             public string _id { get; set; }
             public Boolean agenda { get; set; }
             /// <summary>
-            /// custo_medio is an int when read, so a fractional cost cannot be held here. The
-            /// update form sends it as a double.
+            /// custo_medio is a double when read, as the update form sends it, so a fractional
+            /// cost is held as sent.
             /// </summary>
-            public int custo_medio { get; set; }
+            public double custo_medio { get; set; }
             public string ncm { get; set; }
             public string cst_icms { get; set; }
             public string ncm_codigo { get; set; }
