@@ -298,7 +298,7 @@ namespace Belvebex
             empresa = Convert.ToInt32(c1TDBGridTitulos[c1TDBGridTitulos.Row, 86].ToString());
             filial = Convert.ToInt32(c1TDBGridTitulos[c1TDBGridTitulos.Row, 0].ToString());
             string titulo = c1TDBGridTitulos[c1TDBGridTitulos.Row, 1].ToString();
-            string tituloPadrao = c1TDBGridTitulos[c1TDBGridTitulos.Row, 91].ToString();
+            string tituloPadrao = c1TDBGridTitulos[c1TDBGridTitulos.Row, 17].ToString();
 
             if (cbRateioCusto.SelectedValue.ToString().Length == 0)
             {

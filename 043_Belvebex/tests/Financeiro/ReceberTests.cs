@@ -145,6 +145,23 @@ namespace Belvebex.Financeiro.Tests
         }
 
         [Fact]
+        public void InsereAsContasDoRateioEscolhidoComOTituloPadrao()
+        {
+            Titulo("RT-8", "RPAD-8");
+            Tela.Executa("delete from cust_rateio_contas where rateio = 44");
+            Tela.Executa("delete from cust_rateio where codigo = 44");
+            Tela.Executa("insert into cust_rateio (empresa, codigo, descricao, receita_despesa) values (1, 44, 'Rateio 044', 'D')");
+            Tela.Executa("insert into cust_rateio_contas (empresa, rateio, conta, percentual) values (1, 44, '11', 40)");
+            Tela.Executa("insert into cust_rateio_contas (empresa, rateio, conta, percentual) values (1, 44, '12', 60)");
+            var form = Consulta("RT-8");
+            Tela.Campo<C1.Win.C1List.C1Combo>(form, "cbRateioCusto").SelectedValue = 44m;
+            Tela.ComMensagens(() => Tela.Chama(form, "BtInserirContas_Click", null, EventArgs.Empty));
+            var custos = Tela.Campo<DataSet>(form, "ds").Tables["crec_titulo_conta_custo"];
+            Assert.Equal(new[] { "RT-8 RPAD-8 11 40", "RT-8 RPAD-8 12 60" },
+                custos.Rows.Cast<DataRow>().Select(r => string.Join(" ", new[] { "titulo", "titulo_padrao", "conta_custo", "percentual" }.Select(c => Convert.ToString(r[c])))));
+        }
+
+        [Fact]
         public void OBoletoMarcadoEImpressoComAContaEscolhida()
         {
             string log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rwrun60.log");
