@@ -1756,10 +1756,9 @@ namespace Belvebex
 
 
 
-                string tempDownLoad = GrtUrl(url_envio, 3, token);
-
                 try
                 {
+                    string tempDownLoad = GrtUrl(url_envio, 3, token);
 
                     WebClient webClient = new WebClient();
                     webClient.DownloadFile(tempDownLoad, path);
@@ -1786,10 +1785,9 @@ namespace Belvebex
 
 
 
-                string tempDownLoad = GrtUrl(url_envio, 3, token);
-
                 try
                 {
+                    string tempDownLoad = GrtUrl(url_envio, 3, token);
 
                     WebClient webClient = new WebClient();
                     webClient.DownloadFile(tempDownLoad, path);

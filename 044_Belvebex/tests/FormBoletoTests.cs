@@ -134,15 +134,18 @@ namespace Belvebex.Tests
         {
             string pdf = "c:\\Belvebex\\NFe\\" + Nfe1 + ".pdf";
             File.Delete(pdf);
-            Tela.Roda<FormBoleto>(Argumentos, form =>
+            var mensagens = Tela.Roda<FormBoleto>(Argumentos, form =>
             {
                 Tela.Clica(form, "btConsultaNSU_Click2");
                 var grade = Grade(form);
                 grade.Select(Enumerable.Range(1, grade.Rows.Count - 1).First(l => (string)grade.GetData(l, 0) == Nfe1), 0);
+                Tela.Campo<Control>(form, "tbChaveManifesta").Text = Nfe2.Replace("1020", "1029");
+                Tela.Clica(form, "btDanfe_Click");
                 Tela.Campo<Control>(form, "tbChaveManifesta").Text = Nfe1;
                 Tela.Clica(form, "btDanfe_Click");
                 Tela.Clica(form, "btDescartar_Click");
             }, prepara: NoFocus);
+            Assert.Contains("Arquivo não encontrado no servidor", mensagens);
             Assert.StartsWith("%PDF", File.ReadAllText(pdf));
             Assert.Contains("DANFE " + Nfe1, File.ReadAllText(pdf));
             Assert.Equal("S", classe.DBRetornaValor("select descartado from nfe_compras where chave = '" + Nfe1 + "'"));
