@@ -213,6 +213,11 @@ namespace ImportaXmlNFe
                            
                         }
 
+                        else if (xmlfullnfe.NodeType == XmlNodeType.EndElement && xmlfullnfe.Name == "ICMS")
+                        {
+                            vbase_icms = "N";
+                        }
+
                         // -------------------------
                         // Monta insert do node
                         // -------------------------
@@ -222,9 +227,9 @@ namespace ImportaXmlNFe
                             
                             String xInsert_Nfe_Nodo = "";                            
                             
-                            // Text belongs to the last element opened. After an ICMS element, only
-                            // the next VBC is stored as VBCICMS, because the flag is cleared once
-                            // that row is written.
+                            // Text belongs to the last element opened. Inside an ICMS group, only
+                            // its VBC is stored as VBCICMS, because the flag is cleared once that
+                            // row is written or the group ends.
                             if (vbase_icms == "S" && xmlnode == "VBC")
                             {
                             xmlnode = "VBCICMS";

@@ -25,7 +25,9 @@ namespace ImportaXmlNFe.Tests
         </prod>
         <imposto><ICMS><ICMS00><vBC>10.00</vBC></ICMS00></ICMS></imposto>
       </det>
-      <det nItem=""2""><prod><cProd>B2</cProd></prod></det>
+      <det nItem=""2""><prod><cProd>B2</cProd></prod>
+        <imposto><ICMS><ICMS40><CST>40</CST></ICMS40></ICMS><IPI><IPITrib><vBC>5.00</vBC></IPITrib></IPI></imposto>
+      </det>
       <total><ICMSTot><vBC>10.00</vBC></ICMSTot></total>
     </infNFe>
   </NFe>
@@ -89,6 +91,8 @@ namespace ImportaXmlNFe.Tests
                 "PROD|1|QLOTE|2.000|1",
                 "PROD|1|VBCICMS|10.00|0",
                 "PROD|2|CPROD|B2|0",
+                "PROD|2|CST|40|0",
+                "PROD|2|VBC|5.00|0",
                 "TOTAL|0|VBC|10.00|0",
                 "ID|0|IdChaveNfe|NFe35201200000000000191550010000001231000001234|"
             }, Linhas(terminal));
