@@ -466,7 +466,9 @@ namespace webservice
                         v_comm.Connection = v_conexao;
                         v_comm.CommandType = CommandType.Text;
                         v_conexao.Open();
-                        v_comm.ExecuteNonQuery();
+                        // A file with a failed line is not recorded, so the next pass reads it again.
+                        if (!erro)
+                            v_comm.ExecuteNonQuery();
                         v_conexao.Close();
                     }
                     catch (Exception)

@@ -84,5 +84,39 @@ namespace webservice.Tests
             Assert.Equal(1m, Classe.RetornaNumero("select forma_pagto from coml_cupom_forma_pagto where empresa = 1 and filial = 1 and sequencia_cupom = " + cupom + " and valor_pago = 25.50"));
             Assert.Equal(1m, Classe.RetornaNumero("select count(*) from coml_arquivo_ecf where empresa = 1 and filial = 1 and tipo_arquivo = 'RET' and codigo = " + arquivo + " and arquivo = 'RT" + arquivo.ToString("00000000") + ".djm'"));
         }
+
+        [Fact]
+        public void AReturnFileWithAFailedLineIsReadAgainOnTheNextPass()
+        {
+            int arquivo = (int)Classe.RetornaNumero("select nvl(max(codigo), 0) + 1 from coml_arquivo_ecf where empresa = 1 and filial = 1 and tipo_arquivo = 'RET'");
+            int cupom = 800000 + arquivo;
+            string nome = Path.Combine(Exportar, "RT" + arquivo.ToString("00000000") + ".djm");
+            File.WriteAllLines(nome, new[] { "CAB|" + arquivo, "DPG||||" + cupom + "|1||CH|40.00" });
+            Assert.True(Classe.DBdml("alter table coml_cupom_forma_pagto add constraint ck_042_teste check (sequencia_cupom <> " + cupom + ")"));
+            bool ficou = false;
+            decimal registrado = -1;
+            Form1 form = Integrador("1");
+            try
+            {
+                Dialogs.Run(form, () =>
+                {
+                    Dialogs.Call(form, "button1_Click", null, EventArgs.Empty);
+                    ficou = File.Exists(nome);
+                    registrado = Classe.RetornaNumero("select count(*) from coml_arquivo_ecf where empresa = 1 and filial = 1 and tipo_arquivo = 'RET' and codigo = " + arquivo);
+                    Classe.DBdml("alter table coml_cupom_forma_pagto drop constraint ck_042_teste");
+                    Dialogs.Call(form, "button1_Click", null, EventArgs.Empty);
+                    Application.Exit();
+                });
+            }
+            finally
+            {
+                Classe.DBdml("alter table coml_cupom_forma_pagto drop constraint ck_042_teste");
+            }
+
+            Assert.True(ficou);
+            Assert.Equal(0m, registrado);
+            Assert.False(File.Exists(nome));
+            Assert.Equal(2m, Classe.RetornaNumero("select forma_pagto from coml_cupom_forma_pagto where empresa = 1 and filial = 1 and sequencia_cupom = " + cupom + " and valor_pago = 40"));
+        }
     }
 }
